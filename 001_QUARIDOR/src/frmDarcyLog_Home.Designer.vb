@@ -1,0 +1,56 @@
+Partial Class frmDarcyLog_Home
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents Check_NoPerm As System.Windows.Forms.CheckBox
+    Public WithEvents cmdData_Acquisition As System.Windows.Forms.Button
+    Public WithEvents cmdInfos As System.Windows.Forms.Button
+    Public WithEvents cmdReport_Ascii As System.Windows.Forms.Button
+    Public WithEvents cmdExperiment_Data As System.Windows.Forms.Button
+    Public WithEvents cmdCalculate_Volume As System.Windows.Forms.Button
+    Public WithEvents lblRecord_Memory As System.Windows.Forms.Label
+    Public WithEvents lblDisplay_Memory As System.Windows.Forms.Label
+    Public WithEvents lblOvervoltage As System.Windows.Forms.Label
+    Public WithEvents FrameHome As System.Windows.Forms.Panel
+    Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents Check_Database As System.Windows.Forms.CheckBox
+    Public WithEvents txtLiquid As System.Windows.Forms.TextBox
+    Public WithEvents txtSample_Name As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_Pyc_GrainDensity As System.Windows.Forms.ComboBox
+    Public WithEvents txtPyc_GrainDensity As System.Windows.Forms.TextBox
+    Public WithEvents txtPyc_Porosity As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_Pyc_Porosity As System.Windows.Forms.ComboBox
+    Public WithEvents txtDiameter_Min As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_Viscosity As System.Windows.Forms.ComboBox
+    Public WithEvents txtNbCuttings As System.Windows.Forms.TextBox
+    Public WithEvents txtViscosity As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_K_Weight As System.Windows.Forms.ComboBox
+    Public WithEvents txtK_Weight As System.Windows.Forms.TextBox
+    Public WithEvents checkCalc_Viscosity As System.Windows.Forms.CheckBox
+    Public WithEvents txtTemperature As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_temperature As System.Windows.Forms.ComboBox
+    Public WithEvents txtK_poreVolume As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_K_PoreVolume As System.Windows.Forms.ComboBox
+    Public WithEvents cboUnit_Diameter As System.Windows.Forms.ComboBox
+    Public WithEvents txtDiameter_Max As System.Windows.Forms.TextBox
+    Public WithEvents optionNbCuttings_Density As System.Windows.Forms.RadioButton
+    Public WithEvents optionNbCuttings_Count As System.Windows.Forms.RadioButton
+    Public WithEvents Label16 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents Label9 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents frameExperimental As System.Windows.Forms.GroupBox
+    Public WithEvents cmdvalidate As System.Windows.Forms.Button
+    Public WithEvents cmdSimDirect As System.Windows.Forms.Button
+    Public WithEvents txtCout As System.Windows.Forms.TextBox
+    Public WithEvents checkConvergence As System.Windows.Forms.CheckBox
+    Public WithEvents cmdAccept As System.Windows.Forms.Button
+    Public WithEvents checkVG_HorsCuttings_Fit As System.Windows.Forms.CheckBox
+    Public WithEvents txtVG_HorsCuttings_Initial As System.Windows.Forms.TextBox
+    Public WithEvents txtVG_HorsCuttings_Final As System.Windows.Forms.TextBox
+    Public WithEvents cboUnit_VG_HorsCuttings As System.Windows.Forms.ComboBox
+End Class

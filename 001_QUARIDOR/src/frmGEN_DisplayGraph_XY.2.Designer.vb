@@ -1,0 +1,65 @@
+Partial Friend Class frmGEN_DisplayGraph_XY
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents cmdLoadDefault As System.Windows.Forms.Button
+	Public WithEvents cmdDefault_Cancel As System.Windows.Forms.Button
+	Public WithEvents FrameGeneralDefaut As System.Windows.Forms.GroupBox
+	Public WithEvents HScroll3 As System.Windows.Forms.HScrollBar
+	Public WithEvents HScroll4 As System.Windows.Forms.HScrollBar
+	Public WithEvents VScroll3 As System.Windows.Forms.VScrollBar
+	Public WithEvents VScroll4 As System.Windows.Forms.VScrollBar
+	Public WithEvents cmdMargin_Reset As System.Windows.Forms.Button
+	Public WithEvents FrameGeneralMargin As System.Windows.Forms.GroupBox
+	Public WithEvents txtYTitle As System.Windows.Forms.TextBox
+	Public WithEvents txtXTitle As System.Windows.Forms.TextBox
+	Public WithEvents txtGraphTitle As System.Windows.Forms.TextBox
+	Public WithEvents cmdFontsTitle As System.Windows.Forms.Button
+	Public WithEvents HScrollLabelY As System.Windows.Forms.HScrollBar
+	Public WithEvents HScrollLabelX As System.Windows.Forms.HScrollBar
+	Public WithEvents checkXunitInCaption As System.Windows.Forms.CheckBox
+	Public WithEvents checkYunitInCaption As System.Windows.Forms.CheckBox
+	Public WithEvents cmdDefault_Caption As System.Windows.Forms.Button
+	Public WithEvents _LabelTitreAxes_1 As System.Windows.Forms.Label
+	Public WithEvents LabelGraphTitle As System.Windows.Forms.Label
+	Public WithEvents _LabelTitreAxes_0 As System.Windows.Forms.Label
+	Public WithEvents lblDistanceLeftAxis As System.Windows.Forms.Label
+	Public WithEvents lblDistanceBottAxis As System.Windows.Forms.Label
+	Public WithEvents _LabelDistanceAxe_1 As System.Windows.Forms.Label
+	Public WithEvents _LabelDistanceAxe_0 As System.Windows.Forms.Label
+	Public WithEvents FrameGeneralCaption As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents cmdExport As System.Windows.Forms.Button
+	Public WithEvents cmdprint2 As System.Windows.Forms.Button
+	Public WithEvents optionJPEG_bitmap As System.Windows.Forms.RadioButton
+	Public WithEvents optionJPEG_Metafile As System.Windows.Forms.RadioButton
+	Public WithEvents optionJPEG_JPEG As System.Windows.Forms.RadioButton
+	Public WithEvents FrameExportFileType As System.Windows.Forms.GroupBox
+	Public WithEvents CommandCopy As System.Windows.Forms.Button
+	Public WithEvents OptionBitmap As System.Windows.Forms.RadioButton
+	Public WithEvents OptionMetafile As System.Windows.Forms.RadioButton
+	Public WithEvents FrameExportClipboard As System.Windows.Forms.GroupBox
+	Public WithEvents checkJPEG_Gray As System.Windows.Forms.CheckBox
+	Public WithEvents checkJPEG_Speed As System.Windows.Forms.CheckBox
+	Public WithEvents HScroll_JPEG As System.Windows.Forms.HScrollBar
+	Public WithEvents optionJPEG_PropH As System.Windows.Forms.RadioButton
+	Public WithEvents optionJPEG_PropV As System.Windows.Forms.RadioButton
+	Public WithEvents txtJPEG_SizeH As System.Windows.Forms.TextBox
+	Public WithEvents txtJPEG_SizeV As System.Windows.Forms.TextBox
+	Public WithEvents optionJPEG_HV As System.Windows.Forms.RadioButton
+	Public WithEvents lblFile_Size As System.Windows.Forms.Label
+	Public WithEvents _lblExport_4 As System.Windows.Forms.Label
+	Public WithEvents lblQuality As System.Windows.Forms.Label
+	Public WithEvents _lblExport_0 As System.Windows.Forms.Label
+	Public WithEvents _lblExport_2 As System.Windows.Forms.Label
+	Public WithEvents _lblExport_3 As System.Windows.Forms.Label
+	Public WithEvents _lblExport_1 As System.Windows.Forms.Label
+	Public WithEvents frameJPRG As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage3 As System.Windows.Forms.TabPage
+	Public WithEvents txtWarning As System.Windows.Forms.TextBox
+	Public WithEvents frmWarningScientificNotation As System.Windows.Forms.GroupBox
+	Public WithEvents checkTable As System.Windows.Forms.CheckBox
+	Public WithEvents txtYFormat_Table As System.Windows.Forms.TextBox
+	Public WithEvents txtXFormat_Table As System.Windows.Forms.TextBox
+	Public WithEvents _lblXY_1 As System.Windows.Forms.Label
+#End Region 
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmRELPERM_KrUSS_JBN
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents _Option_Affichage_0 As System.Windows.Forms.RadioButton
+    Public WithEvents Frame_Option_Affichage As System.Windows.Forms.GroupBox
+    Public WithEvents txtSatInit As System.Windows.Forms.TextBox
+    Public WithEvents cbo_SatInit_SatUnit As System.Windows.Forms.ComboBox
+    Public WithEvents txtKrInit As System.Windows.Forms.TextBox
+    Public WithEvents lblSaturation As System.Windows.Forms.Label
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents frameSatInit As System.Windows.Forms.GroupBox
+    Public WithEvents cmdFit_KrRef_S As System.Windows.Forms.Button
+    Public WithEvents cboFit_KrRef_S As System.Windows.Forms.ComboBox
+    Public WithEvents cmdFit_KrNonRef_S As System.Windows.Forms.Button
+    Public WithEvents cboFit_KrNonRef_S As System.Windows.Forms.ComboBox
+    Public WithEvents cmdEdit_KrRef_S As System.Windows.Forms.Button
+    Public WithEvents cmdEdit_KrNonRef_S As System.Windows.Forms.Button
+    Public WithEvents lbl_KrRef_S As System.Windows.Forms.Label
+    Public WithEvents lbl_KrNonRef_S As System.Windows.Forms.Label
+    Public WithEvents Frame_Kr_Fit As System.Windows.Forms.GroupBox
+    Public WithEvents cmdEdit_KrNonref_t As System.Windows.Forms.Button
+    Public WithEvents cboFit_Knonref_t As System.Windows.Forms.ComboBox
+    Public WithEvents cmdFit_Knonref_t As System.Windows.Forms.Button
+    Public WithEvents cmdEdit_KrRef_t As System.Windows.Forms.Button
+    Public WithEvents cboFit_Kref_t As System.Windows.Forms.ComboBox
+    Public WithEvents cmdFit_Kref_t As System.Windows.Forms.Button
+    Public WithEvents cmdFit_S_t As System.Windows.Forms.Button
+    Public WithEvents cboFit_S_t As System.Windows.Forms.ComboBox
+    Public WithEvents cmdEdit_S_t As System.Windows.Forms.Button
+    Public WithEvents lbl_Knonref_t As System.Windows.Forms.Label
+    Public WithEvents lbl_Kref_t As System.Windows.Forms.Label
+    Public WithEvents lbl_S_t As System.Windows.Forms.Label
+    Public WithEvents frame_JonesRoszelles As System.Windows.Forms.GroupBox
+    Public WithEvents CheckPositive_Nul As System.Windows.Forms.CheckBox
+    Public WithEvents CheckMonotonuous As System.Windows.Forms.CheckBox
+    Public WithEvents checkLogScale_Kr As System.Windows.Forms.CheckBox
+    Public WithEvents checkPositive_Kr As System.Windows.Forms.CheckBox
+    Public WithEvents txtNbPoints_Kr As System.Windows.Forms.TextBox
+    Public WithEvents Label21 As System.Windows.Forms.Label
+    Public WithEvents lblRefFluid_Remaining As System.Windows.Forms.Label
+    Public WithEvents lblNonRefFluid_Remaining As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents frameparameters As System.Windows.Forms.GroupBox
+    Public WithEvents cboBT_Vol_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtBT_Vol As System.Windows.Forms.TextBox
+    Public WithEvents txtBT_Time As System.Windows.Forms.TextBox
+    Public WithEvents cboBT_Time_U As System.Windows.Forms.ComboBox
+    Public WithEvents _Label1_1 As System.Windows.Forms.Label
+    Public WithEvents _Label1_0 As System.Windows.Forms.Label
+    Public WithEvents frameBreakthrough As System.Windows.Forms.GroupBox
+    Public WithEvents cboEffluent_Ref As System.Windows.Forms.ComboBox
+    Public WithEvents cboEffluent_NonRef As System.Windows.Forms.ComboBox
+    Public WithEvents lblEffluents_Ref As System.Windows.Forms.Label
+    Public WithEvents lblEffluents_NonRef As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmTPF_Kr_Home
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents lblLET_RefFluid As Label
+    Public WithEvents _lblLET_1 As Label
+    Public WithEvents _lblLET_3 As Label
+    Public WithEvents _lblLET_5 As Label
+    Public WithEvents frameLET As GroupBox
+    Public WithEvents cmdCalculate As Button
+    Public WithEvents cmdLET As Button
+    Public WithEvents cmdModCorey As Button
+    Public WithEvents cmdCorey As Button
+    Public WithEvents lblAnalytical_NonRef As Label
+    Public WithEvents lblAnalytical_Ref As Label
+    Public WithEvents frameAnalytical As GroupBox
+    Public WithEvents cmdKrSS As Button
+    Public WithEvents cmdkrFit As Button
+    Public WithEvents cmdJBN As Button
+    Public WithEvents cmdDatapoints As Button
+    Public WithEvents lblDataPoints_NonRef As Label
+    Public WithEvents lblDataPoints_Ref As Label
+    Public WithEvents frameKrdatapoints As GroupBox
+    Public WithEvents txtEndPoints_SatMax As TextBox
+    Public WithEvents txtEndPoints_SatMin As TextBox
+    Public WithEvents cboEndPoints_SatUnit As ComboBox
+    Public WithEvents txtEndPoints_NonRefFluid_KrMax As TextBox
+    Public WithEvents txtEndPoints_RefFluid_KrMax As TextBox
+    Public WithEvents lblEndPoints_SatMax As Label
+    Public WithEvents lblEndPoints_SatMin As Label
+    Public WithEvents _lblEndPointsSat_1 As Label
+    Public WithEvents _lblEndPointsSat_0 As Label
+    Public WithEvents lblKrMax As Label
+    Public WithEvents lblEndPoints_NonRefFluid As Label
+    Public WithEvents lblEndPoints_RefFluid As Label
+    Public WithEvents frameEndPoints As GroupBox
+    Public WithEvents cmdValidate As Button
+    Public WithEvents cmdTransferFromCorey As Button
+    Public WithEvents txtModCorey_NonRefFluid_V As TextBox
+    Public WithEvents txtModCorey_NonRefFluid_H As TextBox
+    Public WithEvents txtModCorey_RefFluid_V As TextBox
+    Public WithEvents txtModCorey_RefFluid_H As TextBox
+    Public WithEvents txtModCorey_RefFluid_Alpha As TextBox
+    Public WithEvents txtModCorey_NonRefFluid_Alpha As TextBox
+    Public WithEvents _lblModCorey_5 As Label
+    Public WithEvents _lblModCorey_3 As Label
+    Public WithEvents _lblModCorey_1 As Label
+    Public WithEvents _lblModCorey_4 As Label
+    Public WithEvents _lblModCorey_2 As Label
+    Public WithEvents lblModCorey_RefFluid As Label
+    Public WithEvents lblModCorey_NonRefFluid As Label
+    Public WithEvents _lblModCorey_0 As Label
+    Public WithEvents frameModCorey As GroupBox
+    Public WithEvents txtCoreyRefFluid_Alpha As TextBox
+    Public WithEvents txtCoreyNonRefFluid_Alpha As TextBox
+    Public WithEvents lblCoreyRefFluid As Label
+    Public WithEvents lblCoreyNonRefFluid As Label
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmTPF_Parameters_EOR
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents txtb_Alkali As System.Windows.Forms.TextBox
+    Public WithEvents cbob_Alkali_U As System.Windows.Forms.ComboBox
+    Public WithEvents optionViscosity_NonRefFluid As System.Windows.Forms.RadioButton
+    Public WithEvents cmdValidate As System.Windows.Forms.Button
+    Public WithEvents cboC_initial_Polymer_U As System.Windows.Forms.ComboBox
+    Public WithEvents cboC_initial_Surfactant_U As System.Windows.Forms.ComboBox
+    Public WithEvents cboC_initial_Alkali_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtC_initial_Alkali As System.Windows.Forms.TextBox
+    Public WithEvents txtC_initial_Surfactant As System.Windows.Forms.TextBox
+    Public WithEvents txtC_initial_Polymer As System.Windows.Forms.TextBox
+    Public WithEvents txtPc_IFT As System.Windows.Forms.TextBox
+    Public WithEvents cboPc_IFT_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtRock_Density As System.Windows.Forms.TextBox
+    Public WithEvents cboRock_Density_U As System.Windows.Forms.ComboBox
+    Public WithEvents optionReductionFactor As System.Windows.Forms.RadioButton
+    Public WithEvents optionKrmax_NonRef As System.Windows.Forms.RadioButton
+    Public WithEvents optionKrmax_Ref As System.Windows.Forms.RadioButton
+    Public WithEvents optionDesaturationCurve As System.Windows.Forms.RadioButton
+    Public WithEvents optionIFT As System.Windows.Forms.RadioButton
+    Public WithEvents optionViscosity_RefFluid As System.Windows.Forms.RadioButton
+    Public WithEvents cmdModifyPoints As System.Windows.Forms.Button
+    Public WithEvents cmdLoadData As System.Windows.Forms.Button
+    Public WithEvents cmdEditPoints As System.Windows.Forms.Button
+    Public WithEvents cboFit_Type As System.Windows.Forms.ComboBox
+    Public WithEvents cmdFit As System.Windows.Forms.Button
+    Public WithEvents cmdremove As System.Windows.Forms.Button
+    Public WithEvents FrameFit_Edit As System.Windows.Forms.GroupBox
+    Public WithEvents txtVolume_exclusion As System.Windows.Forms.TextBox
+    Public WithEvents cbob_Surfactant_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtb_Surfactant As System.Windows.Forms.TextBox
+    Public WithEvents cboCmax_Surfactant_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtCmax_Surfactant As System.Windows.Forms.TextBox
+    Public WithEvents cbob_Polymer_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtb_Polymer As System.Windows.Forms.TextBox
+    Public WithEvents cboCmax_Polymer_U As System.Windows.Forms.ComboBox
+    Public WithEvents txtCmax_Polymer As System.Windows.Forms.TextBox
+    Public WithEvents lblEquation_Langmuir As System.Windows.Forms.Label
+    Public WithEvents lbl_title_Polymer As System.Windows.Forms.Label
+    Public WithEvents lbl_title_Surfactants As System.Windows.Forms.Label
+    Public WithEvents lblb_Surfactant As System.Windows.Forms.Label
+    Public WithEvents lblCmax_Surfactant As System.Windows.Forms.Label
+    Public WithEvents lblb_Polymer As System.Windows.Forms.Label
+    Public WithEvents lblCmax_Polymer As System.Windows.Forms.Label
+    Public WithEvents FrameLangmuir As System.Windows.Forms.GroupBox
+    Public WithEvents lblPolymer As System.Windows.Forms.Label
+    Public WithEvents lblCmax_Alkali As System.Windows.Forms.Label
+    Public WithEvents lblb_Alkali As System.Windows.Forms.Label
+    Public WithEvents lbl_title_Alkali As System.Windows.Forms.Label
+    Public WithEvents lblC_initial_Alkali As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmTPF_SampleFluids
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents cboUnitBetaNonRef As System.Windows.Forms.ComboBox
+    Public WithEvents cboUnitBetaRef As System.Windows.Forms.ComboBox
+    Public WithEvents txtBetaRef As System.Windows.Forms.TextBox
+    Public WithEvents txtBetaNonRef As System.Windows.Forms.TextBox
+    Public WithEvents txtBRef As System.Windows.Forms.TextBox
+    Public WithEvents txtBNonRef As System.Windows.Forms.TextBox
+    Public WithEvents _OptionInertial_0 As System.Windows.Forms.RadioButton
+    Public WithEvents _OptionInertial_1 As System.Windows.Forms.RadioButton
+    Public WithEvents _lblInertial_2 As System.Windows.Forms.Label
+    Public WithEvents _lblInertial_0 As System.Windows.Forms.Label
+    Public WithEvents _lblInertial_1 As System.Windows.Forms.Label
+    Public WithEvents frameInertial As System.Windows.Forms.Panel
+    Public WithEvents _txtSamplePermeability_2 As System.Windows.Forms.TextBox
+    Public WithEvents _cboUnitPermeability_2 As System.Windows.Forms.ComboBox
+    Public WithEvents cboHeterogeneity As System.Windows.Forms.ComboBox
+    Public WithEvents txtSamplePoreVolume As System.Windows.Forms.TextBox
+    Public WithEvents txtSampleSection As System.Windows.Forms.TextBox
+    Public WithEvents cboUnitPoreVolume As System.Windows.Forms.ComboBox
+    Public WithEvents OptionPoreVolume As System.Windows.Forms.RadioButton
+    Public WithEvents OptionDiameter As System.Windows.Forms.RadioButton
+    Public WithEvents optionSection As System.Windows.Forms.RadioButton
+    Public WithEvents cboUnitSection As System.Windows.Forms.ComboBox
+    Public WithEvents _cboUnitPermeability_0 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboUnitPorosity_0 As System.Windows.Forms.ComboBox
+    Public WithEvents cboUnitLength As System.Windows.Forms.ComboBox
+    Public WithEvents cboUnitDiameter As System.Windows.Forms.ComboBox
+    Public WithEvents txtSampleLength As System.Windows.Forms.TextBox
+    Public WithEvents txtSampleDiameter As System.Windows.Forms.TextBox
+    Public WithEvents _txtSamplePorosity_0 As System.Windows.Forms.TextBox
+    Public WithEvents _txtSamplePermeability_0 As System.Windows.Forms.TextBox
+    Public WithEvents _cboUnitPermeability_1 As System.Windows.Forms.ComboBox
+    Public WithEvents _cboUnitPorosity_1 As System.Windows.Forms.ComboBox
+    Public WithEvents _txtSamplePorosity_1 As System.Windows.Forms.TextBox
+    Public WithEvents _txtSamplePermeability_1 As System.Windows.Forms.TextBox
+    Public WithEvents cboPc_PermPhi_Type As System.Windows.Forms.ComboBox
+    Public WithEvents _lblPorosity_1 As System.Windows.Forms.Label
+    Public WithEvents _lblPerm_1 As System.Windows.Forms.Label
+    Public WithEvents lblPc_PermPhi_Type As System.Windows.Forms.Label
+    Public WithEvents FramePc_PermPhi As System.Windows.Forms.Panel
+    Public WithEvents _lblPerm_2 As System.Windows.Forms.Label
+    Public WithEvents LblMsg As System.Windows.Forms.Label
+    Public WithEvents lblCboHeterogeneity As System.Windows.Forms.Label
+    Public WithEvents lblSampleName As System.Windows.Forms.Label
+    Public WithEvents LblSampleLength As System.Windows.Forms.Label
+    Public WithEvents _lblPorosity_0 As System.Windows.Forms.Label
+    Public WithEvents _lblPerm_0 As System.Windows.Forms.Label
+    Public WithEvents frameSample As System.Windows.Forms.GroupBox
+    Public WithEvents cmdNonRefFluidProperties As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,31 @@
+''' <summary>
+''' Users are written without $id/$ref reference metadata.
+''' </summary>
+<Newtonsoft.Json.JsonObject(IsReference:=False)>
+Public Class User
+    Public Property Id As Integer
+    Public Property Email As String
+    Public Property Password As String
+    Public Property NbComputers As Integer
+    Public Property QuaridorVersion As String
+    Public Property LicenseType As LicenseType
+    Public Property ReadOnlyOption As Boolean
+    Public Property AssociatedComputers As List(Of Computer)
+    Public Property UserModules As List(Of UserModule)
+    Public Property DateUserRegistered As Date
+    Public Property LicenseExpiration As Date
+
+    ''' <summary>
+    ''' never serialize user id as we just use it to find the user
+    ''' </summary>
+    Public Function ShouldSerializeId() As Boolean
+        ' Json.NET finds ShouldSerializeId by name, so renaming either member breaks it; False
+        ' only drops Id on output, and incoming JSON can still set it.
+        Return False
+    End Function
+End Class
+Public Class UserDTO
+    Public DtoUser As User
+    Public AdditionalString As String
+    Public OtherString As String
+End Class
