@@ -2,8 +2,6 @@ Option Compare Text
 
 Partial Module GEN_OpenSave
 
-    Private balise$
-    Private a$
     Private c$
     Private b$
     '-----------------------------------------------------------------------------------------

@@ -10,10 +10,6 @@ Imports System.Runtime.InteropServices
 Partial Friend Class frmCentri_DAQ_Home
 	Inherits System.Windows.Forms.Form
 
-	<DllImport("CentriShared_StabilDLL.dll", EntryPoint:="EcritGodet", ExactSpelling:=True, CharSet:=CharSet.Ansi, SetLastError:=True)>
-	Private Shared Sub EcritGodet(NumGodet As Integer, TNow As Double, Jour As Integer, Mois As Integer, Annee As Integer, Heure As Integer, Minute_Renamed As Integer, Seconde As Integer, MilliSeconde As Integer,
-		vitesse As Double, altitude As Double)
-	End Sub
 
 	''' <summary>
 	''' Runs one acquisition scan. It reads the channels, refreshes the graphs, computes volume,

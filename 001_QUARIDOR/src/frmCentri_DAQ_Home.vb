@@ -80,8 +80,6 @@ Partial Friend Class frmCentri_DAQ_Home
     Dim Stabilisation As Double
 
 	
-    ' Lecture des positions PMD
-    Private Declare Sub LitGodet Lib "CentriSharedDLL.dll" (ByVal NumGodet As Integer, ByRef TNow As Double, ByRef Jour As Integer, ByRef Mois As Integer, ByRef Annee As Integer, ByRef Heure As Integer, ByRef Minute_Renamed As Integer, ByRef Seconde As Integer, ByRef MilliSeconde As Integer, ByRef vitesse As Double, ByRef altitude As Double)
 
 
     ' Lecture Horloge PMD

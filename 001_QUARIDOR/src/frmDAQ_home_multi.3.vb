@@ -5,7 +5,6 @@ Partial Friend Class frmDAQ_home_multi
 	'
     '
     '
-    Private Declare Function LockWindowUpdate Lib "user32" (ByVal hwnd As Integer) As Integer
 
 
     Private Sub frmDAQ_home_multi_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

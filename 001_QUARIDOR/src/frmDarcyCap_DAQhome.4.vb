@@ -5,7 +5,6 @@ Option Explicit On
 Partial Friend Class frmDarcyCap_DAQhome
     Inherits System.Windows.Forms.Form
 
-    Const labelInfo_NoPMD As String = "no board" & vbCrLf & "demo mode"
     ' permet de calculer la période mini des donnees d'affichage par la carte carte daq.
 
     ' chargement des controles par effacement et rechargement

@@ -6,7 +6,6 @@ Imports VB = Microsoft.VisualBasic
 Partial Friend Class frmTPF_Exper_Type
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function LockWindowUpdate Lib "user32" (ByVal hwnd As Integer) As Integer
 
     Private Sub Actualise_Frames_Centri()
 

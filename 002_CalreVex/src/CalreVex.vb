@@ -29,3 +29,13 @@ Public Class UserDTO
     Public AdditionalString As String
     Public OtherString As String
 End Class
+Public Class LicenseType
+    Public Property Id As Integer
+    Public Property LicenseName As String
+End Class
+Public Class Computer
+    Public Property Id As Integer
+    Public Property ComputerCode As String
+End Class
+Public Class UserModule
+End Class

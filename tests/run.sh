@@ -1,0 +1,16 @@
+#!/usr/bin/env bash
+# Builds the solution, runs the tests under Mono (under Xvfb where there is no display) and ends with "N passed, N failed".
+set -u
+cd "$(dirname "$0")/.."
+dotnet build QUARIDOR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
+if [ -f stubs/native/Makefile ]; then make -s -C stubs/native || exit 1; fi
+pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+run="mono"; [ -z "${DISPLAY:-}" ] && run="xvfb-run -a mono"
+log=$(mktemp)
+MONO_IOMAP=all $run "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+  tests/bin/Debug/net48/QUARIDOR.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+sum=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
+[ -z "$sum" ] && { echo "0 passed, 1 failed"; exit 1; }
+read -r total errors failed skipped <<<"$(echo "$sum" | tr -dc '0-9 ,' | tr ',' ' ')"
+echo "$((total - errors - failed - skipped)) passed, $((errors + failed)) failed"
+[ $((errors + failed)) -eq 0 ] && [ "$total" -gt 0 ]
