@@ -2,8 +2,8 @@
 # Builds the solution, runs the tests under Mono (under Xvfb where there is no display) and ends with "N passed, N failed".
 set -u
 cd "$(dirname "$0")/.."
-dotnet build QUARIDOR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 if [ -f stubs/native/Makefile ]; then make -s -C stubs/native || exit 1; fi
+dotnet build QUARIDOR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 run="mono"; [ -z "${DISPLAY:-}" ] && run="xvfb-run -a mono"
 log=$(mktemp)
