@@ -178,7 +178,7 @@ Partial Friend Class frmATAP_Panel
 
 	End Sub
 
-	Private Sub frmATAP_Panel_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs)
+	Private Sub frmATAP_Panel_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
@@ -189,7 +189,7 @@ Partial Friend Class frmATAP_Panel
 		eventArgs.Cancel = Cancel
 	End Sub
 
-	Private Sub frmATAP_Panel_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+	Private Sub frmATAP_Panel_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Short = eventArgs.KeyCode
 		' Modifier flags in KeyData sit above bit 16, so dividing by 65536 and masking with 7
 		' gives Shift 1, Control 2, Alt 4.
@@ -200,7 +200,7 @@ Partial Friend Class frmATAP_Panel
 		End With
 	End Sub
 
-	Private Sub frmATAP_Panel_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+	Private Sub frmATAP_Panel_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		Dim KeyCode As Short = eventArgs.KeyCode
 		Dim Shift As Short = eventArgs.KeyData \ 65536
 		With GEN_Defaut.Navigation
@@ -210,7 +210,7 @@ Partial Friend Class frmATAP_Panel
 	End Sub
 
 
-	Private Sub frmATAP_Panel_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs)
+	Private Sub frmATAP_Panel_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
 		' Bounds are saved only in the normal window state, so the next open does not restore a
 		' minimized or maximized size.
@@ -231,7 +231,7 @@ Partial Friend Class frmATAP_Panel
 
 	End Sub
 
-	Private Sub TimerATAP_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub TimerATAP_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TimerATAP.Tick
 		Dim Data As Short
 		Dim Rep As Integer = DAQ_Misc.cbDIn(0, 1, Data)
 		' A nonzero status from cbDIn skips the tick and leaves the last valve state shown.

@@ -146,6 +146,11 @@ Partial Class frmLabCon_Panel
         AddHandler Me._Vanne_Out_A_1.VanneClicked, New Vanne.VanneClickedEventHandler(AddressOf Me.Actualise_Tubing)
         AddHandler Me._Vanne_Out_B_0.VanneClicked, New Vanne.VanneClickedEventHandler(AddressOf Me.Actualise_Tubing)
         AddHandler Me._Vanne_Out_B_1.VanneClicked, New Vanne.VanneClickedEventHandler(AddressOf Me.Actualise_Tubing)
+        ' As in the ATAP panel: port 1 of board 0 is set as input, then TimerLabCon reads it every second.
+        Try
+            If DAQ_Misc.cbDConfigPort(0, 1, 2) = 0 Then TimerLabCon.Interval = 1000 : TimerLabCon.Start()
+        Catch ex As Exception
+        End Try
 
 
         ' Entry 99 flags this panel as open, and FormClosing and FormClosed clear the same entry.
