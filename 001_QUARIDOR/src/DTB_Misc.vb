@@ -246,11 +246,9 @@ Module DTB_Misc
         If DataBase.Nb_DataBases = 0 Then Exit Sub
         For k = 1 To DataBase.Nb_DataBases
 
-            ' File number 1 is closed first in case an earlier call left it open, so that FileOpen
-            ' does not fail on a number already in use.
-            FileClose(1)
-            ' OpenMode.Output truncates the file, so any record not written below is lost from it.
-            FileOpen(1, DataBase.List_DataBases(k), OpenMode.Output)
+            ' loWriteLine appends to GEN_Info.SaveStringFile, which replaces the file once the index
+            ' is complete, so any record not written below is lost from it.
+            GEN_Info.SaveStringFile = New System.Text.StringBuilder
 
             ' Start_New_Line is set again before every call, so nothing a call leaves in it
             ' carries into the next one.
@@ -336,7 +334,7 @@ Module DTB_Misc
                     End With
                 End If
             Next i
-            FileClose(1)
+            SavingGEN_Info_SaveStringFile(DataBase.List_DataBases(k), GEN_Info.SaveStringFile.ToString, "")
         Next k
 
     End Sub

@@ -25,6 +25,7 @@ Partial Class frmDarcyLog_RawData
     Public WithEvents lblFileName_Pressure As System.Windows.Forms.Label
     Public WithEvents Frame1 As System.Windows.Forms.GroupBox
     Public WithEvents optionPc_1 As System.Windows.Forms.RadioButton
+    Public WithEvents optionLabjack As System.Windows.Forms.RadioButton
     Public WithEvents optionCampbell As System.Windows.Forms.RadioButton
     Public WithEvents frame_RawData As System.Windows.Forms.GroupBox
     Public WithEvents txtAverage_01 As System.Windows.Forms.TextBox
@@ -70,6 +71,7 @@ Partial Class frmDarcyLog_RawData
         Me.lblFileName_Pressure = New System.Windows.Forms.Label()
         Me.frame_RawData = New System.Windows.Forms.GroupBox()
         Me.optionPc_1 = New System.Windows.Forms.RadioButton()
+        Me.optionLabjack = New System.Windows.Forms.RadioButton()
         Me.optionCampbell = New System.Windows.Forms.RadioButton()
         Me.Frame4 = New System.Windows.Forms.GroupBox()
         Me.txtAverage_01 = New System.Windows.Forms.TextBox()
@@ -152,6 +154,7 @@ Partial Class frmDarcyLog_RawData
         '
         Me.frame_RawData.BackColor = System.Drawing.SystemColors.Control
         Me.frame_RawData.Controls.Add(Me.optionPc_1)
+        Me.frame_RawData.Controls.Add(Me.optionLabjack)
         Me.frame_RawData.Controls.Add(Me.optionCampbell)
         Me.frame_RawData.ForeColor = System.Drawing.SystemColors.ControlText
         Me.frame_RawData.Location = New System.Drawing.Point(0, 0)
@@ -168,7 +171,7 @@ Partial Class frmDarcyLog_RawData
         Me.optionPc_1.BackColor = System.Drawing.SystemColors.Control
         Me.optionPc_1.Cursor = System.Windows.Forms.Cursors.Default
         Me.optionPc_1.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.optionPc_1.Location = New System.Drawing.Point(136, 24)
+        Me.optionPc_1.Location = New System.Drawing.Point(96, 24)
         Me.optionPc_1.Name = "optionPc_1"
         Me.optionPc_1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optionPc_1.Size = New System.Drawing.Size(49, 17)
@@ -177,12 +180,20 @@ Partial Class frmDarcyLog_RawData
         Me.optionPc_1.Text = "Pc 1"
         Me.optionPc_1.UseVisualStyleBackColor = False
         '
+        'optionLabjack
+        '
+        Me.optionLabjack.Location = New System.Drawing.Point(152, 24)
+        Me.optionLabjack.Name = "optionLabjack"
+        Me.optionLabjack.Size = New System.Drawing.Size(70, 17)
+        Me.optionLabjack.TabIndex = 33
+        Me.optionLabjack.Text = "LabJack"
+        '
         'optionCampbell
         '
         Me.optionCampbell.BackColor = System.Drawing.SystemColors.Control
         Me.optionCampbell.Cursor = System.Windows.Forms.Cursors.Default
         Me.optionCampbell.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.optionCampbell.Location = New System.Drawing.Point(32, 24)
+        Me.optionCampbell.Location = New System.Drawing.Point(8, 24)
         Me.optionCampbell.Name = "optionCampbell"
         Me.optionCampbell.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.optionCampbell.Size = New System.Drawing.Size(73, 17)

@@ -98,10 +98,11 @@ Partial Friend Class frmDarcyLog_RawData
             lblFileName_Pressure.Text = .Manip_FileName
 
 
-            ' Both options and frames are cleared first. "DAQ" or an unknown type leaves both
-            ' unchecked and hidden.
+            ' The options and frames are cleared first. An unknown type leaves them all unchecked
+            ' and hidden.
             optionCampbell.Checked = False
             optionPc_1.Checked = False
+            optionLabjack.Checked = False
 
             frameCampbell.Visible = False
             framePc_1.Visible = False
@@ -114,7 +115,8 @@ Partial Friend Class frmDarcyLog_RawData
                 Case "Pc_1"
                     optionPc_1.Checked = True
                     framePc_1.Visible = True
-                Case "DAQ"
+                Case "LabJack"
+                    optionLabjack.Checked = True
             End Select
 
             'campbell
@@ -270,12 +272,13 @@ Error_Renamed:
         End If
     End Sub
 
-    Private Sub optionLabjack_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub optionLabjack_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionLabjack.CheckedChanged
         If eventSender.Checked Then
             If Navigation.Flag_ActualiseFrames Then Exit Sub
             If Navigation.Flag_Initialization Then Exit Sub
             With Cuttings
                 .Manip_Type = ""
+                If optionLabjack.Checked = True Then .Manip_Type = "LabJack"
                 Actualise_Frames()
             End With
         End If
@@ -292,7 +295,7 @@ Error_Renamed:
                 Call Load_Campbell()
             Case "Pc_1"
                 Call Load_Pc_1()
-            Case "DAQ"
+            Case "LabJack"
                 Call Load_LabJack()
             Case Else : MsgBox("error: type of acquisition not defined, check the acquisition menu")
         End Select
@@ -597,6 +600,82 @@ Fin:
         ChDrive(My.Application.Info.DirectoryPath)
         ChDir(My.Application.Info.DirectoryPath)
 
+        Cursor.Current = Cursors.Default
+        Exit Sub
+ErrorHandler:
+        Cursor.Current = Cursors.Default
+        FileClose(1)
+        If Err.Number <> 32755 Then
+            Select Case Err.Number
+                Case 53
+                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                Case 13
+                    MsgBox("non compatible format ")
+                Case Else
+                    MsgBox("problem with file " & GEN_Info.NomProjetShort)
+            End Select
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' LabJack logger file: header lines, then one row per reading, fields separated by tabs,
+    ''' commas or spaces, time in seconds in column 1 and the pressure in bar in column
+    ''' Manip_Labjack_Col_P of Manip_Labjack_Col_Total. Rows that are not numbers are skipped.
+    ''' Fills slot 2 like Load_Campbell and Load_Pc_1, time counted from the first reading.
+    ''' </summary>
+    Private Sub Load_LabJack()
+
+        Dim LineInputStr() As String
+        Dim TM As Double
+        Dim iRet
+
+        On Error GoTo ErrorHandler
+        If Navigation.Modif Then
+            iRet = MsgBox("this action will erease the existing data. Continue ?", 35, "new data points")
+            If iRet = MsgBoxResult.No Or iRet = MsgBoxResult.Cancel Then Exit Sub
+        End If
+        Navigation.Modif = True
+
+        With frmGEN_Main.dlgCommonDialogOpen
+            .InitialDirectory = GEN_Info.Dir_Ascii
+            .FileName = ""
+            .Title = "Open LabJack File"
+            .Filter = "all the files (*.*)|*.*|data files (*.dat)|*.dat"
+            .FilterIndex = 2
+            If .ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If Len(.FileName) = 0 Then Exit Sub
+
+            GEN_Info.FileAscii = .FileName
+            GEN_Info.FileAsciiShort = New DirectoryInfo(.FileName).Name
+            GEN_Info.Dir_Ascii = Directory.GetParent(GEN_Info.FileAscii).ToString & Path.DirectorySeparatorChar
+
+            Cuttings.Manip_FileName = New DirectoryInfo(.FileName).Name
+            lblFileName_Pressure.Text = Cuttings.Manip_FileName
+        End With
+
+        Cursor.Current = Cursors.WaitCursor
+
+        FileClose(1)
+        FileOpen(1, GEN_Info.FileAscii, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+
+        With VAR_DataPoints(2)
+            .NbPoints = 0
+            Do While Not EOF(1)
+                LineInputStr = Split(Trim(Replace(Replace(LineInput(1), vbTab, " "), ",", " ")), " ")
+                LineInputStr = Array.FindAll(LineInputStr, Function(t As String) t <> "")
+                If LineInputStr.Length < Cuttings.Manip_Labjack_Col_Total Then Continue Do
+                If Not IsNumeric(LineInputStr(0)) Then Continue Do
+
+                If .NbPoints = 0 Then TM = Double.Parse(LineInputStr(0))
+                .NbPoints = .NbPoints + 1
+                ReDim Preserve .Values_SI(3, .NbPoints)
+                .Values_SI(1, .NbPoints) = Double.Parse(LineInputStr(0)) - TM
+                .Values_SI(2, .NbPoints) = GEN_Units.Factor_Unit("pressure", "bar") * Double.Parse(LineInputStr(Cuttings.Manip_Labjack_Col_P - 1))
+                .Values_SI(3, .NbPoints) = 1
+            Loop
+        End With
+
+        FileClose(1)
         Cursor.Current = Cursors.Default
         Exit Sub
 ErrorHandler:
