@@ -39,6 +39,7 @@ Module PUR_Selection
             Indice = Indice_Loop
             If VAR_DataPoints(Indice).NbPoints > 0 Then Open_Actualisation_EditPoints()
         Next
+        ' Slot 2 holds the measured pressure-volume curve.
         Indice = 2
         frmPUR_Home.PUR_Moteur()
     End Sub
