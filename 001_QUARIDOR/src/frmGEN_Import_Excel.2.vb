@@ -134,12 +134,12 @@ Partial Public Class frmGEN_Import_Excel
 
         ' Below 2024 the centrifuge option is forced off and the stored setting is overwritten.
         ' Flag_ActualiseFrames is True only while that change is made.
-        If Control_version >= 2024 Then
+        If GEN_Info.Control_version >= 2024 Then
         Else
-            Flag_ActualiseFrames = True
+            Navigation.Flag_ActualiseFrames = True
             CheckBoxCoreLabCentri.Checked = False
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CheckBoxCoreLabCentri", CStr(False))
-            Flag_ActualiseFrames = False
+            Navigation.Flag_ActualiseFrames = False
         End If
     End Sub
 
@@ -184,7 +184,7 @@ Partial Public Class frmGEN_Import_Excel
 ErrLabel:
         ' Flag_ErrMessageDone limits the user to one message box. Once it is set, later errors
         ' only reach the log.
-        If Err.Number <> 32755 And Flag_ErrMessageDone = False Then
+        If Err.Number <> 32755 And Navigation.Flag_ErrMessageDone = False Then
             'Selon les erreurs
             Select Case Err.Number
                 Case 53
@@ -194,7 +194,7 @@ ErrLabel:
                 Case Else
                     MsgBox("problem to open file:  " & frmGEN_Main.dlgCommonDialogOpen.FileName)
             End Select
-            Flag_ErrMessageDone = True
+            Navigation.Flag_ErrMessageDone = True
         End If
         ImportLog.AppendLine("Error loading Excel file")
         UpdateTextBoxProcessLog()
@@ -247,7 +247,7 @@ ErrLabel:
 
         Exit Sub
 ErrLabel:
-        If Err.Number <> 32755 And Flag_ErrMessageDone = False Then
+        If Err.Number <> 32755 And Navigation.Flag_ErrMessageDone = False Then
             'Selon les erreurs
             Select Case Err.Number
                 Case 53
@@ -257,7 +257,7 @@ ErrLabel:
                 Case Else
                     MsgBox("problem to open file:  " & frmGEN_Main.dlgCommonDialogOpen.FileName)
             End Select
-            Flag_ErrMessageDone = True
+            Navigation.Flag_ErrMessageDone = True
         End If
         ImportLog.AppendLine("Error loading Template file")
         UpdateTextBoxProcessLog()
@@ -334,10 +334,10 @@ CloseImportLabel:
         'declare a new Excel application
         'the creation will raise exception if com object not registered
         Try
-            ' COM creation throws COMException when the class is not registered. Any other
-            ' exception goes to the On Error handler in btnImport_Click.
-            ExcelApp = CType(Activator.CreateInstance(Marshal.GetTypeFromCLSID(New Guid("00024500-0000-0000-C000-000000000046"))), Microsoft.Office.Interop.Excel.Application)
-        Catch ex As COMException
+            ' CreateObject makes the class whose ProgId is "Excel.Application" and throws when there
+            ' is none.
+            ExcelApp = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        Catch ex As Exception
             ImportLog.AppendLine("New Excel Application could Not be created.  Excel Is probably Not installed.")
             UpdateTextBoxProcessLog()
             Return False
@@ -346,7 +346,7 @@ CloseImportLabel:
 
         If ExcelApp IsNot Nothing Then
             ExcelApp.Quit()
-            ReleaseComObject(ExcelApp)
+            ReleaseObject(ExcelApp)
             ExcelApp = Nothing
         End If
         ' The instance was only created as a probe. Quit, release and force finalizers so the

@@ -7,7 +7,7 @@ Partial Public Class frmGEN_Import_Excel
     Inherits System.Windows.Forms.Form
 
     '---------------------------ImportJallaRelExcelFile------------------------------------------------------
-    Private Function LoadJallaRelExcelFile(ByRef ErrMessageMain As String) As Boolean
+    Private Function LoadCoreLabExcelFile(ByRef ErrMessageMain As String) As Boolean
 
         'Verify if excel file exist
         Dim ErMes As String = ""

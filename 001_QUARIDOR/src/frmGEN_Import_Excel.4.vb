@@ -204,10 +204,10 @@ Partial Public Class frmGEN_Import_Excel
             ErrMessage = valueResult
         Finally
             excelApp.Quit()
-            If IsNothing(excelWorkbook) = False Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelWorkbook)
-            If IsNothing(excelWorksheet) = False Then System.Runtime.InteropServices.Marshal.ReleaseComObject(excelWorksheet)
-            If IsNothing(usedRange) = False Then System.Runtime.InteropServices.Marshal.ReleaseComObject(usedRange)
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(excelApp)
+            ReleaseObject(excelWorkbook)
+            ReleaseObject(excelWorksheet)
+            ReleaseObject(usedRange)
+            ReleaseObject(excelApp)
         End Try
 
 
