@@ -13,6 +13,7 @@ unsigned int GetTickCount(void) {
 
 typedef struct { short wYear, wMonth, wDayOfWeek, wDay, wHour, wMinute, wSecond, wMilliseconds; } SYSTEMTIME;
 void GetSystemTime(SYSTEMTIME *st) {   /* UTC */
+    if (!st) return;
     struct timespec t; struct tm u; clock_gettime(CLOCK_REALTIME, &t); gmtime_r(&t.tv_sec, &u);
     st->wYear = u.tm_year + 1900; st->wMonth = u.tm_mon + 1; st->wDayOfWeek = u.tm_wday; st->wDay = u.tm_mday;
     st->wHour = u.tm_hour; st->wMinute = u.tm_min; st->wSecond = u.tm_sec; st->wMilliseconds = t.tv_nsec / 1000000;
