@@ -1675,4 +1675,68 @@ Module TPF_Definitions
 
     End Structure
 
+    'Column indices of TPF_Simul.Tab_Profil, Vect_Entree and Vect_Sortie, as the solvers read them
+    '(n = non-reference fluid, r = reference fluid)
+    Enum TPF_Var
+        Position = 1         'cell centre
+        Longueur_Maille = 3  'distance from the previous centre
+        Pas_Maille = 4       'distance to the next centre
+        Pext = 9             'capillary pressure
+        Pl = 11              'pressure of the non-reference fluid
+        Pg = 12              'pressure of the reference fluid
+        Q_Total_NonRef = 16  'IMPES rate of the non-reference fluid
+        Sat = 19
+        Sigma_F = 24         'scaling factor of the Pc curve (hysteresis alpha)
+        Q_Total_Ref = 27     'IMPES rate of the reference fluid
+        Sw_Min = 28
+        Sw_Max = 29
+        Rho_NonRef = 32
+        Rho_Ref = 33
+        Perm = 34
+        Centri_Radius = 36
+    End Enum
+
+    'Graph indices used by TPF_Calcul_GraphData_XY_adim_time
+    Enum VariablesDistrib
+        D_DistribTemp_ini = 7
+        D_DistribTemp_vol_dimtau = 9
+        D_DistribDimTau = 15
+        Pia_DistribTemp = 27
+        PresCapVsSatT = 33
+        PresCapVsLogT = 34
+        PressMultiStep_XI_time = 35
+        LogFlowRateVsTime = 36
+        MeRelPermImbibition = 37
+        D_DistribTau = 39
+        RelPermImbibition = 40
+        PresCapVsTime = 55
+        LogSatVsTime = 60
+        VelMultiStep_XI_bloctime = 61
+        SatVsTime = 65
+        SatVsTime_MePorPlate = 66
+        Sta_Kolomog_DistribTau = 85
+        SatProfRef_space_time = 96
+        SatProfNonRef_space_time = 97
+        PressVsTime = 99
+        PressVsTime_MePorPlate_Comp = 101
+        VelVsTime_Dupuit_6_0 = 104
+        B2_VelVsTime_Dupuit_8_11 = 108
+        LogFlowRateVsTime_adim = 111
+        RelPermDrainage = 112
+        RelPermImbibition_adim = 113
+        Geometry_x_pressure_sensors = 114
+        Sta_Rank_DistribParam = 115
+        Sta_denspart_y = 154
+        LogSatVsTime_MePorPlate = 162
+        LogSatVsTime_MePorPlate_Comp = 177
+        ICP_press = 184
+        ICP_log_press = 189
+        RelPermSum = 190
+        wThetaStar_adim = 201
+    End Enum
+
+    Enum Nombre_Graphs
+        Aucun = 0
+    End Enum
+
 End Module

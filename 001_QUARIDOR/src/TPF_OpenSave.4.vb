@@ -156,4 +156,46 @@ Partial Module TPF_OpenSave
         End With
     End Sub
 
+    ''' <summary>
+    ''' Reads back the keys written by TPFSave_TPF_flow. A field whose key is absent keeps its
+    ''' value; an array whose bound is absent keeps its array.
+    ''' </summary>
+    Public Sub TPFOpen_TPF_flow(ByRef loFlow As TPF_Definitions.TPF_Flow_Def, balise As String)
+        Dim Boite As Object = loFlow, Valeur As Object, Tableau As Array, Bornes() As String
+        Dim Elem As Type, i, j As Integer
+        Call GetFile_Balise(balise) : If GEN_Defaut.Navigation.SuccesGetData = False Then Exit Sub
+
+        For Each Champ As Reflection.FieldInfo In GetType(TPF_Definitions.TPF_Flow_Def).GetFields()
+            a = balise & "." & Champ.Name
+            If Not Champ.FieldType.IsArray Then
+                Valeur = Champ.GetValue(Boite) : Call GetData_Balise(a, Valeur)
+                Champ.SetValue(Boite, CTypeDynamic(Valeur, Champ.FieldType))
+                Continue For
+            End If
+            Valeur = Nothing : Call GetData_Balise(a, Valeur)
+            If Valeur Is Nothing OrElse Valeur = "" Then Continue For
+            Bornes = Split(Trim(Valeur), " ")
+            Elem = Champ.FieldType.GetElementType()
+            If Bornes.Length = 1 Then
+                Tableau = Array.CreateInstance(Elem, CInt(Bornes(0)) + 1)
+                For i = 0 To Tableau.GetUpperBound(0)
+                    a = balise & "." & Champ.Name & "_" & i
+                    Valeur = Tableau.GetValue(i) : Call GetData_Balise(a, Valeur)
+                    Tableau.SetValue(CTypeDynamic(Valeur, Elem), i)
+                Next
+            Else
+                Tableau = Array.CreateInstance(Elem, CInt(Bornes(0)) + 1, CInt(Bornes(1)) + 1)
+                For i = 0 To Tableau.GetUpperBound(0)
+                    For j = 0 To Tableau.GetUpperBound(1)
+                        a = balise & "." & Champ.Name & "_" & i & "_" & j
+                        Valeur = Tableau.GetValue(i, j) : Call GetData_Balise(a, Valeur)
+                        Tableau.SetValue(CTypeDynamic(Valeur, Elem), i, j)
+                    Next
+                Next
+            End If
+            Champ.SetValue(Boite, Tableau)
+        Next
+        loFlow = CType(Boite, TPF_Definitions.TPF_Flow_Def)
+    End Sub
+
 End Module

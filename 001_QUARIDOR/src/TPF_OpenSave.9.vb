@@ -62,6 +62,38 @@ Partial Module TPF_OpenSave
         End With
     End Sub
 
+    ''' <summary>
+    ''' Writes every TPF_Flow_Def field under balise & "." & its name. An array gets its upper
+    ''' bound(s) under its name and each entry under its name plus the indices, e.g. ".Psensor_x_2"
+    ''' or ".RI_Param_1_2". TPFOpen_TPF_flow reads the same keys.
+    ''' </summary>
+    Public Sub TPFSave_TPF_flow(ByRef loFlow As TPF_Definitions.TPF_Flow_Def, balise As String)
+        Dim Tableau As Array, i, j As Integer
+        c = Nothing
+        loWriteLine(1, balise, c, c)
+        For Each Champ As Reflection.FieldInfo In GetType(TPF_Definitions.TPF_Flow_Def).GetFields()
+            If Not Champ.FieldType.IsArray Then
+                loWriteLine(1, balise & "." & Champ.Name, Champ.GetValue(loFlow), c)
+                Continue For
+            End If
+            Tableau = Champ.GetValue(loFlow)
+            If Tableau Is Nothing Then Continue For
+            If Tableau.Rank = 1 Then
+                loWriteLine(1, balise & "." & Champ.Name, Tableau.GetUpperBound(0), c)
+                For i = 0 To Tableau.GetUpperBound(0)
+                    loWriteLine(1, balise & "." & Champ.Name & "_" & i, Tableau.GetValue(i), c)
+                Next
+            Else
+                loWriteLine(1, balise & "." & Champ.Name, Tableau.GetUpperBound(0) & " " & Tableau.GetUpperBound(1), c)
+                For i = 0 To Tableau.GetUpperBound(0)
+                    For j = 0 To Tableau.GetUpperBound(1)
+                        loWriteLine(1, balise & "." & Champ.Name & "_" & i & "_" & j, Tableau.GetValue(i, j), c)
+                    Next
+                Next
+            End If
+        Next
+    End Sub
+
     Public Sub TPFSaveAscii()
         Dim VAR_SAV_Ascii() As Ascii_Param
         ' With On Error Resume Next, a failing step leaves its lines as they were and the export

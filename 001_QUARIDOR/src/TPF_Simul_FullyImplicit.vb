@@ -120,7 +120,7 @@ Module TPF_Simul_FullyImplicit
                             ' Math.Abs(Not Pc_Nul) is 1 when capillary pressure is not zero.
                             ' CL_Sat = 1 removes the outlet capillary-slope terms from the last
                             ' cell's Jacobian rows.
-                            CL_Sat = Math.Abs(Not .Pc_Nul)
+                            CL_Sat = Math.Abs(CInt(Not .Pc_Nul))
                         End If
                     Case "SL_r", "SL_r-BFn0"
                         .Vect_Sortie(11) = .Vect_Sortie(12) + .Vect_Sortie(9)
@@ -128,7 +128,7 @@ Module TPF_Simul_FullyImplicit
                             Qn_Out = 0
                         Else
                             Qn_Out = 1
-                            CL_Sat = Math.Abs(Not .Pc_Nul)
+                            CL_Sat = Math.Abs(CInt(Not .Pc_Nul))
                         End If
                     Case "Qn0Pr" : .Vect_Sortie(11) = .Vect_Sortie(12) + .Vect_Sortie(9)
                     Case "PnQr0" : .Vect_Sortie(12) = .Vect_Sortie(11) - .Vect_Sortie(9)
@@ -414,13 +414,13 @@ Fin:
             ' 0/1 Double used as a switch inside the formulas. Example "E_PnQr0": Pn_In = 1 (has
             ' "P"), Qn_IN = 1 (no "Qn"), Qr_IN = 0 (has "Qr"). Rn_In is 1 only if Resistance_In >
             ' 0 as well. The matches ignore case.
-            Pn_In = Math.Abs(InStr(.Entree_Type, "P", vbTextCompare) > 0)
+            Pn_In = Math.Abs(CInt(InStr(.Entree_Type, "P", vbTextCompare) > 0))
             ' Qn_IN = 1 means the n inlet rate is computed from the inlet potential. Any type
             ' containing "Qn", "Qn0" included, takes it from the input table instead.
-            Qn_IN = Math.Abs(InStr(.Entree_Type, "Qn", vbTextCompare) = 0)
-            Qr_IN = Math.Abs(InStr(.Entree_Type, "Qr", vbTextCompare) = 0)
-            Rn_In = Math.Abs(.Resistance_In > 0.0#) * Math.Abs(InStr(.Entree_Type, "Qr0", vbTextCompare) > 0)
-            Rr_IN = Math.Abs(.Resistance_In > 0.0#) * Math.Abs(InStr(.Entree_Type, "Qn0", vbTextCompare) > 0)
+            Qn_IN = Math.Abs(CInt(InStr(.Entree_Type, "Qn", vbTextCompare) = 0))
+            Qr_IN = Math.Abs(CInt(InStr(.Entree_Type, "Qr", vbTextCompare) = 0))
+            Rn_In = Math.Abs(CInt(.Resistance_In > 0.0#)) * Math.Abs(CInt(InStr(.Entree_Type, "Qr0", vbTextCompare) > 0))
+            Rr_IN = Math.Abs(CInt(.Resistance_In > 0.0#)) * Math.Abs(CInt(InStr(.Entree_Type, "Qn0", vbTextCompare) > 0))
 
             CL_Sat = 0#
             ' With zero capillary pressure, breakthrough counts as reached from the start.

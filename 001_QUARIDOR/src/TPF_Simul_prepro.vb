@@ -2805,7 +2805,7 @@ fin_profils:
 
         Dim Message As String = ""
 
-        Dim temps_depart As Double = Timer
+        Dim temps_depart As Double = DateAndTime.Timer
 
         Dim Pref As Double
         Dim Sref As Double
@@ -3137,7 +3137,7 @@ fin_Simul:
 
         End With
 
-        Dim temps_succes As Double = Timer
+        Dim temps_succes As Double = DateAndTime.Timer
         Cursor.Current = Cursors.Default
         If Navigation.Feuille_Visible(Feuille.Simulation) Then
 
@@ -3189,7 +3189,7 @@ fin_erreur:
         Dim referenceVolume As Double
         Dim ReferencePressure As Double
 
-        Dim temps_depart As Double = Timer
+        Dim temps_depart As Double = DateAndTime.Timer
 
         On Error Resume Next
         Application.DoEvents()
@@ -3510,7 +3510,7 @@ suite2:     'on sort de la boucle de temps physique du bloc time courant
 
 dernier_test:
 
-        Dim temps_succes As Double = Timer
+        Dim temps_succes As Double = DateAndTime.Timer
         Cursor.Current = Cursors.Default
         If Navigation.Feuille_Visible(Feuille.Simulation) Then
             frmTPF_Simulation.lblBlocTime.Text = 0

@@ -345,11 +345,11 @@ Partial Friend Class frmTPF_Exper_Type
                 Case "KrUSS"
                     ' Each helper form draws its picture first. Only then is its image copied
                     ' here.
-                    frmTPF_Exper_Images_Kr.Affiche_KrUSS()
-                    .Image = frmTPF_Exper_Images_Kr.PictBoxKr.Image
+                    frmTPF_Exper_images_Kr.Affiche_KrUSS()
+                    .Image = frmTPF_Exper_images_Kr.PictBoxKr.Image
                 Case "KrSS"
-                    frmTPF_Exper_Images_Kr.Affiche_KrSS()
-                    .Image = frmTPF_Exper_Images_Kr.PictBoxKr.Image
+                    frmTPF_Exper_images_Kr.Affiche_KrSS()
+                    .Image = frmTPF_Exper_images_Kr.PictBoxKr.Image
                 Case "SDM_Pos"
                     frmTPF_Exper_Images_SDM.Affiche_SDM_Pos()
                     .Image = frmTPF_Exper_Images_SDM.PictBoxSDM.Image

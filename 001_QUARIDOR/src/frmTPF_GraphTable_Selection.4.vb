@@ -442,7 +442,7 @@ Partial Friend Class frmTPF_GraphTable_Selection
                             ' Math.Abs maps both -1 (the VB value of True) and 1 to 1, so a flag
                             ' stored either way ticks the box. Only visible boxes with a numeric
                             ' Tag are synced; hidden ones keep their old state.
-                            cc.Checked = Math.Abs(VAR_DisplayGraph_XY(zz).Visible)
+                            cc.Checked = Math.Abs(CInt(VAR_DisplayGraph_XY(zz).Visible))
                         End If
                     End If
                 Next
@@ -459,7 +459,7 @@ Partial Friend Class frmTPF_GraphTable_Selection
                             cc = dd
                             Dim zz As Integer
                             zz = dd.Tag
-                            cc.Checked = Math.Abs(VAR_DisplayGraph_XY(zz).Visible)
+                            cc.Checked = Math.Abs(CInt(VAR_DisplayGraph_XY(zz).Visible))
                         End If
                     End If
                 Next

@@ -323,7 +323,7 @@ Friend Class frmTPF_Interpol_Optim
 
             NbPoints = 1
             If VAR_OptimPoints(Index).NbPoints = 0 Then Exit Sub
-            For c = 1 To .NbPoints
+            For c As Integer = 1 To .NbPoints
                 If NbPoints <= VAR_OptimPoints(Index).NbPoints Then
                     If VAR_OptimPoints(Index).Values_SI(3, NbPoints) = c Then
                         val_y = TPF_Optim.OptimPoints_Initial_SI(Index, NbPoints) / VAR_DataPoints(Index).UnitYFactor

@@ -15,7 +15,7 @@ Partial Friend Class frmTPF_Optim_Pc
         Navigation.Flag_ActualiseFrames = True
 
         'visibilite checkbox GraphPc
-        checkGraphPc.CheckState = Math.Abs(VAR_DisplayGraph_XY(1).Visible)
+        checkGraphPc.CheckState = Math.Abs(CInt(VAR_DisplayGraph_XY(1).Visible))
 
         'largeur frames
         Dim W_Frame As Integer
