@@ -161,7 +161,7 @@ Partial Module TPF_OpenSave
     ''' value; an array whose bound is absent keeps its array.
     ''' </summary>
     Public Sub TPFOpen_TPF_flow(ByRef loFlow As TPF_Definitions.TPF_Flow_Def, balise As String)
-        Dim Boite As Object = loFlow, Valeur As Object, Tableau As Array, Bornes() As String
+        Dim Boite As ValueType = loFlow, Valeur As Object, Tableau As Array, Bornes() As String
         Dim Elem As Type, i, j As Integer
         Call GetFile_Balise(balise) : If GEN_Defaut.Navigation.SuccesGetData = False Then Exit Sub
 
