@@ -26,6 +26,7 @@ Module DAQ_Misc
     Public Const DIGITALIN As Short = 2
 
     Public Const DONTSTOP As Short = 0      'Indicates to UL to not stop on an error
+    Public Const STOPALL As Short = 2       'Indicates to UL to stop on any error
     Public Const NOCALIBRATEDATA As Integer = &H8000
     Public Const CALIBRATEDATA As Integer = &H0
 

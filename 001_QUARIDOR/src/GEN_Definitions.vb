@@ -81,6 +81,97 @@ Public Module GEN_Definitions
   Public Const Err_Unit As Integer = vbObjectError + 517 ' unit Error
 
   ''' <summary>
+  ''' Cache state of the list views of the fit forms (switched off when a fit is validated).
+  ''' </summary>
+  Structure ListViewCache_Def
+    Dim Active As Boolean
+  End Structure
+  Public ListViewCache As ListViewCache_Def
+
+  Public Const FAUX As Boolean = False
+  Public Const VRAI As Boolean = True
+
+  ''' <summary>
+  ''' Rows of the Value arrays (Analytical_Value, EditPoints_Value, Values_SI...): X, Y, point code.
+  ''' </summary>
+  Public Const Value_X As Integer = 1
+  Public Const Value_Y As Integer = 2
+  Public Const Value_Code As Integer = 3
+
+  ''' <summary>
+  ''' Curve kinds: first index of the LineColor/SymColor/SymStyle... arrays of a DisplayGraph.
+  ''' </summary>
+  Public Enum Variable
+    Editpoints = 0
+    Analytical = 1
+    SImulation = 2
+    CurveBackUp = 3
+    Optimized = 4
+  End Enum
+
+  ''' <summary>
+  ''' Graph index of the time data (VAR_DataPoints / VAR_EditPoints).
+  ''' </summary>
+  Public Enum E_VAR
+    V_TIME = 1
+  End Enum
+
+  ''' <summary>
+  ''' Test types, compared with the graph index (Indice) in GEN_Combo_TimeUnit_Select.
+  ''' </summary>
+  Public Enum E_TestType
+    TPF_Tempe_in_Comprehensive = 1
+    TPF_Tempe_in_Steady_State = 2
+    TPF_Tempe_in_Unsteady_State = 3
+    TPF_Tempe_Gas_out_Gas_sat = 4
+    TPF_Tempe_Gas_out_Water_sat = 5
+    TPF_Tempe_In_in_Grav_Gas_fixed = 6
+    TPD_Pc_Gas = 7
+    TPD_Pc_Gas_In_in_Grav = 8
+    TPD_Pc_Gas_In_in_Grav_Water_sat = 9
+    TPD_Pc_Gas_Out_in_Grav = 10
+    TPD_Pc_Gas_Out_in_Grav_Gas_sat = 11
+    TPD_Pc_KrG_Out_in_Grav_Water_sat = 12
+    TPD_75pc_Pc_KrG_KrW_se_Gas = 13
+    TPD_75pc_Pc_Kr_se_Gas = 14
+    TPD_Pc_Kr_Gas_Flooding = 15
+    TPD_Pc_Kr_Gas_In_in_Gravity = 16
+    TPD_Pc_Kr_Gas_Out_in_Gravity = 17
+    TPD_Comprehensive_ZallelioTests = 18
+    TPD_Pc_HYSTERESIS_KRG = 19
+    TPD_Pc_HYSTERESIS_KRW = 20
+    TPD_Pc_KR_EndPoint = 21
+    TPD_Pc_KR_IMBI = 22
+    TPD_Pc_KR_DISPLACEMENT = 23
+    TPD_Pc_KrG_Brush_Graph = 24
+    TPD_Pc_KrO_Brush_graph = 25
+    USS_to_SS_Gas_in_Gravity = 26
+    Unstable_Gas_In_in_Gravity = 27
+    Unstable_Gas_Out_in_Gravity = 28
+    Unstable_Gas_Gas_in_Drainage = 29
+    Unstable_Gas_Gas_in_Drainage_Large = 30
+    Unstable_Gas_Out_in_Drainage = 31
+    USSTPD_SwPc = 32
+    Unstable_Gas_Gas_Out_in_Brush = 33
+    Unstable_Gas_Gas_In_Drainage_no_Grav = 34
+    TPF_Siphon_Dia1_or_Dia2 = 35
+    TPF_RPI_dia1_or_dia2 = 36
+    TPF_holdback_dia1_or_dia2 = 37
+    Unstable_Gas_In_Drainage_no_Grav = 38
+    USS_to_SS_Gas_One_phase_Under_Pressure = 39
+    Test_Spontaneous_Imbibition_Sw_evolution = 40
+    TPF_Drainage_Calibration_Transient = 41
+    USS_VacOwater_Imb_1D_grav = 42
+    Diffusion_Reservoir = 43
+    Diffusion_Rock_Sample = 44
+    Geiger_Saturation = 45
+    Geiger_Drainage = 46
+    Geiger_Imbibition = 47
+    Geiger_Brush_Graph = 48
+    AAA = 49
+  End Enum
+
+  ''' <summary>
   ''' These are module fields, not Const, because System.Drawing.Color cannot be a constant.
   ''' Assigning one changes the colour for every later reader.
   ''' </summary>

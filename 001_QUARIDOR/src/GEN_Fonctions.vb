@@ -533,4 +533,18 @@ Error_Management:
 
     End Sub
 
+    ''' <summary>
+    ''' Number of points of an analytical curve whose graph sets none: the default graph's.
+    ''' </summary>
+    Public Function GEN_Calcul_NbPoints_Analytical() As Integer
+        GEN_Calcul_NbPoints_Analytical = GEN_DisplayGraph_Default.Analytical_NbPoints
+    End Function
+
+    ''' <summary>
+    ''' Shows a trapped error: where it happened, its number and description.
+    ''' </summary>
+    Public Sub ErrorMsg(ByVal Txt As String, ByVal loErr As ErrObject)
+        MsgBox("error: " & Txt & vbCrLf & loErr.Number & " : " & loErr.Description)
+    End Sub
+
 End Module

@@ -3,6 +3,7 @@ Option Compare Text
 Partial Module GEN_OpenSave
 
     Dim Chaine As String
+    Dim Cle, Valeur As String
 
     ''' <summary>
     ''' Loads a multi-step two-exponential fit saved under the given tag.

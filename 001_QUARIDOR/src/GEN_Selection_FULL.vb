@@ -676,7 +676,7 @@ Erreur:
             ' after midnight, the last save is moved back one day so the comparison still works
             ' after Timer wraps. Example: saving at 86000 with a 600 s interval gives 86600, which
             ' is stored as -400; after midnight, Timer reaches -400 + 600 = 200.
-            .AutoSaveLastSave = Timer
+            .AutoSaveLastSave = VB.Timer
             If (.AutoSaveLastSave + .AutoSaveInterval_SI > 86399) Then .AutoSaveLastSave -= 86400
         End With
 

@@ -432,11 +432,11 @@ Module TPF_Simul_prepro
             ' restarted.
             If NbGrillage = 1 Then
                 .Nb_Maille = Nmaille_max
-                If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                     frmTPF_Simulation.Actualise_Frames()
                 End If
 
-                If Navigation.Feuille_Visible(Feuille.Numerical_Expert) Then
+                If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
                     TPF_Numerical_Customized.Nb_Maille = TPF_Numerical.Nb_Maille
                     frmTPF_Numerical_Expert.Actualise_Frames()
                 End If
@@ -503,7 +503,7 @@ Module TPF_Simul_prepro
                 TPF_Numerical.Dt_Max = TPF_Numerical_Default.Dt_Max
                 TPF_Numerical.Dt_Init = TPF_Numerical_Default.Dt_Init
                 TPF_Numerical.Dt_Min = TPF_Numerical_Default.Dt_Min
-                If Navigation.Feuille_Visible(Feuille.Numerical_Expert) Then
+                If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
                     frmTPF_Numerical_Expert.Actualise_Frames()
                 End If
             End If
@@ -2861,7 +2861,7 @@ fin_profils:
         Navigation.Flag_Simul_Continue = False
         Navigation.Flag_Simul_Premier_Dt = True
 
-        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             frmTPF_Simulation.cmdPauseContinue.Text = "pause"
         End If
 
@@ -2889,7 +2889,7 @@ fin_profils:
             Navigation.Flag_Simul_Adjust = False
             For DtBT = 1 To TPF_flow.BlocTime_Nb
                 .BT_Courant = DtBT
-                If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                     frmTPF_Simulation.lblBlocTime.Text = .BT_Courant
                 End If
 
@@ -3013,7 +3013,7 @@ tutu:
                     If TPF_flow.Outlet_DeadVolume_Active Then
                         Call DeadVolume_Calculation()
                     End If
-                    If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                    If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                         frmTPF_Simulation.TxtSat_Moy.Text = Format(.Sat_Moy_SI, TPF_Numerical.Sat_Moy_F)
 
                     End If
@@ -3022,7 +3022,7 @@ tutu:
                     If TPF_Simul.Debug_Window Then frmTPF_Debug.Affichage_Debug()
 
                     If .StepDt Then
-                        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                             frmTPF_Simulation.pauseContinue()
                         End If
                         .Result_NbPoints_Acquis = .Result_NbPoints_Acquis + 1
@@ -3139,12 +3139,12 @@ fin_Simul:
 
         Dim temps_succes As Double = Timer
         Cursor.Current = Cursors.Default
-        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
 
             frmTPF_Simulation.lblBlocTime.Text = 0
         End If
         'debug des flags
-        If Navigation.Feuille_Visible(Feuille.Numerical_Expert) Then
+        If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
             frmTPF_Numerical_Expert.txtNb_iterations.Text = TPF_Numerical.Nb_Iterations
         End If
 
@@ -3157,11 +3157,11 @@ fin_erreur:
         If Navigation.Flag_Optim = False Then MsgBox(Message)
 
         Cursor.Current = Cursors.Default
-        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             frmTPF_Simulation.lblBlocTime.Text = 0
         End If
         'debug des flags
-        If Navigation.Feuille_Visible(Feuille.Numerical_Expert) Then
+        If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
             frmTPF_Numerical_Expert.txtNb_iterations.Text = TPF_Numerical.Nb_Iterations
         End If
     End Sub
@@ -3207,7 +3207,7 @@ fin_erreur:
         End If
 
 
-        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             frmTPF_Simulation.cmdPauseContinue.Text = "pause"
         End If
 
@@ -3243,7 +3243,7 @@ fin_erreur:
             Navigation.Flag_Simul_Adjust = False
             For TempsAff = 1 To TPF_flow.BlocTime_Nb
                 .BT_Courant = TempsAff
-                If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                     frmTPF_Simulation.lblBlocTime.Text = .BT_Courant
                 End If
 
@@ -3386,7 +3386,7 @@ fin_erreur:
 
                     .Sat_Moy_SI = Sat_Real_simul(Vsref)
 
-                    If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                    If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                         frmTPF_Simulation.TxtSat_Moy.Text = Format(.Sat_Moy_SI, TPF_Numerical.Sat_Moy_F)
                     End If
 
@@ -3395,7 +3395,7 @@ fin_erreur:
 
                     'gestion des enregistrements et affichage
                     If .StepDt Then
-                        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+                        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                             frmTPF_Simulation.pauseContinue()
                         End If
                         .Result_NbPoints_Acquis = .Result_NbPoints_Acquis + 1
@@ -3512,7 +3512,7 @@ dernier_test:
 
         Dim temps_succes As Double = Timer
         Cursor.Current = Cursors.Default
-        If Navigation.Feuille_Visible(Feuille.Simulation) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             frmTPF_Simulation.lblBlocTime.Text = 0
         End If
 

@@ -379,7 +379,7 @@ Partial Friend Class frmDAQ_home
         On Error Resume Next
         ' Controls set programmatically below can raise their own events. Every handler exits
         ' while this flag is True, so a refresh never re-enters validation or the record commands.
-        Flag_ActualiseFrames = True
+        Navigation.Flag_ActualiseFrames = True
 
         Dim Factor As Double
 
@@ -537,7 +537,7 @@ Partial Friend Class frmDAQ_home
                 Actualise_Frames_PMD()
         End Select
 
-        Flag_ActualiseFrames = False
+        Navigation.Flag_ActualiseFrames = False
 
     End Sub
     Private Sub Actualise_Frames_CUT()
@@ -559,7 +559,7 @@ Partial Friend Class frmDAQ_home
         'Updates the DAQ display
 
         On Error Resume Next
-        Flag_ActualiseFrames = True
+        Navigation.Flag_ActualiseFrames = True
 
         Dim Factor As Double
 
@@ -596,7 +596,7 @@ Partial Friend Class frmDAQ_home
 
         End With
 
-        Flag_ActualiseFrames = False
+        Navigation.Flag_ActualiseFrames = False
 
     End Sub
 

@@ -50,7 +50,7 @@ Public Class frmDISP_Coats_Smith
         GEN_Combo_Unit(cboUnittMax, "time_with_PoreVolume")
 
         ' This flag records that the window is open. FormClosed clears it.
-        Navigation.Feuille_Visible(FeuilleHistoriqueCo.DISP_Coats_Smith) = True
+        Navigation.Feuille_Visible(FORM_DISP_COATS_SMITH) = True
     End Sub
 
     Private Sub frmDISP_Coats_Smith_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -60,7 +60,7 @@ Public Class frmDISP_Coats_Smith
             SaveSetting(My.Application.Info.Title, "Settings_v8", "DISP_Coats_SmithLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "DISP_Coats_SmithTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(FeuilleHistoriqueCo.DISP_Coats_Smith) = False
+        Navigation.Feuille_Visible(FORM_DISP_COATS_SMITH) = False
     End Sub
 
     Private Sub cboUnitParam_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUnitParam_2.SelectedIndexChanged, cboUnitParam_1.SelectedIndexChanged, cboUnitParam.SelectedIndexChanged, cboUnittMax.SelectedIndexChanged

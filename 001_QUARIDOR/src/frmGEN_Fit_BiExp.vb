@@ -35,7 +35,7 @@ Friend Class frmGEN_Fit_BiExp
     ''' Yinf from the series' lower and larger Y values, alpha 1, both taus 1/3 of the x range.
     ''' </summary>
     Private Sub cmddefault_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmddefault.Click
-		If Flag_ActualiseFrames Then
+		If Navigation.Flag_ActualiseFrames Then
 			Exit Sub
 		End If
         With VAR_BiExpFit(Indice)
@@ -53,15 +53,15 @@ Friend Class frmGEN_Fit_BiExp
     ''' work triggered by this bulk change.
     ''' </summary>
     Private Sub CheckAll_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CheckAll.CheckStateChanged
-        If Flag_Initialization = True Then Exit Sub
-        If Flag_ActualiseFrames = True Then Exit Sub
-        Flag_ActualiseFrames = True
+        If Navigation.Flag_Initialization = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
+        Navigation.Flag_ActualiseFrames = True
         Me.checkYo_Fit.CheckState = Me.CheckAll.CheckState
         Me.checkTau1_Fit.CheckState = Me.CheckAll.CheckState
         Me.checkAlpha_Fit.CheckState = Me.CheckAll.CheckState
         Me.checkTau2_Fit.CheckState = Me.CheckAll.CheckState
         Me.checkYinf_Fit.CheckState = Me.CheckAll.CheckState
-        Flag_ActualiseFrames = False
+        Navigation.Flag_ActualiseFrames = False
 
     End Sub
 
@@ -70,14 +70,14 @@ Friend Class frmGEN_Fit_BiExp
 		' Modifier bits sit above bit 16 of KeyData. Dividing by &H10000 and masking with 7 gives
 		' Shift = 1, Ctrl = 2, Alt = 4; for example Ctrl+Shift gives 3.
 		Dim Shift As Short = eventArgs.KeyData \ &H10000
-		Flag_KeyCode = KeyCode
-		Flag_KeyShift = Shift And 7
+		Navigation.Flag_KeyCode = KeyCode
+		Navigation.Flag_KeyShift = Shift And 7
 	End Sub
 	Private Sub frmGEN_Fit_BiExp_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
 		Dim KeyCode As Short = eventArgs.KeyCode
 		Dim Shift As Short = eventArgs.KeyData \ &H10000
-		Flag_KeyCode = 0
-		Flag_KeyShift = 0
+		Navigation.Flag_KeyCode = 0
+		Navigation.Flag_KeyShift = 0
 	End Sub
 
 	Private Sub frmGEN_Fit_BiExp_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -130,7 +130,7 @@ Friend Class frmGEN_Fit_BiExp
         End With
 
 		' Slot 26 matches the form's Tag and the Feuille_Nb set in Validate_Renamed.
-		Feuille_Visible(26) = True
+		Navigation.Feuille_Visible(26) = True
     End Sub
 
     Private Sub frmGEN_Fit_BiExp_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
@@ -146,7 +146,7 @@ Friend Class frmGEN_Fit_BiExp
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "var_biExpFit(indice)Left", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "var_biExpFit(indice)Top", CStr(Me.Top))
 		End If
-        Feuille_Visible(26) = False
+        Navigation.Feuille_Visible(26) = False
         ' Closing overwrites the working values with the initial ones, so fit results that were
         ' not accepted are dropped.
         With VAR_BiExpFit(Indice)
@@ -157,7 +157,7 @@ Friend Class frmGEN_Fit_BiExp
             .Tau2_SI = .Tau2_Initial_SI
         End With
 
-		If Not Feuille_Visible(18) Then
+		If Not Navigation.Feuille_Visible(18) Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
                 VAR_DisplayGraph_EditPoints(Indice).Visible = False
                 ' Indice is saved and put back, so it is unchanged after
@@ -179,7 +179,7 @@ Friend Class frmGEN_Fit_BiExp
         ' Only the window bound to the current series refreshes; other instances leave their boxes
         ' alone.
         If Not (Indice = frmIndex) Then Exit Sub
-        Flag_ActualiseFrames = True
+        Navigation.Flag_ActualiseFrames = True
         Dim TimeRange As Double
         Dim UnitYFactor As Double,  UnitXFactor As Double
         Dim UnitYshift As Double,  UnitXshift As Double
@@ -273,7 +273,7 @@ Friend Class frmGEN_Fit_BiExp
             Me.txtTau2_Final.Text = Format(ds, .Tau2_Final_F)
             Me.txtTau2_Final.AccessibleDescription = .Tau2_Final_F
         End With
-        Flag_ActualiseFrames = False
+        Navigation.Flag_ActualiseFrames = False
     End Sub
 	''' <summary>
 	''' Copies each box's format string back into the record, which is the reverse of what
@@ -313,7 +313,7 @@ Friend Class frmGEN_Fit_BiExp
 		' sequence have already been stored by then.
 		On Error GoTo Error1
 		Flag_Erreur = False
-		Modif = True
+		Navigation.Modif = True
         If Indice = 0 Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             Exit Sub
@@ -380,7 +380,7 @@ Friend Class frmGEN_Fit_BiExp
 
         End With
 		
-		Feuille_Nb = 26
+		Navigation.Feuille_Nb = 26
 		
 		VAR_InfoProperties(Indice).Analytical_Type = "bi-exponential"
 		
@@ -426,15 +426,15 @@ Error1:
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
 		Validate_Renamed()
 		' Fit_Asked is raised only for the duration of the engine call.
-		Fit_Asked = True
+		Navigation.Fit_Asked = True
 		Select_Moteur()
-		Fit_Asked = False
+		Navigation.Fit_Asked = False
 		
 	End Sub
 	
 	Private Sub cmdvalidate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValidate.Click
 		' Skips validation while the form is writing its own controls.
-		If Flag_ActualiseFrames = True Then Exit Sub
+		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Validate_Renamed()
 	End Sub
 
@@ -472,43 +472,43 @@ Error1:
 
     Private Sub txtYo_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtYo_Initial.Validating
         ' Each box validates the whole form on leaving, except during a refresh.
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtYinf_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtYinf_Initial.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtAlpha_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtAlpha_Initial.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtTau1_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtTau1_Initial.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtTau2_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtTau2_Initial.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtYo_final_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtYo_Final.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtYinf_final_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtYinf_Final.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtAlpha_final_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtAlpha_Final.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtTau1_final_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtTau1_Final.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub txtTau2_final_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtTau2_Final.Validating
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Validate_Renamed()
     End Sub
 End Class

@@ -7,13 +7,11 @@ Friend Class frmGEN_Fit_Power
 
    Private Sub frmGEN_Fit_Power_Activated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Activated
 
-      With GEN_Defaut
          '
-         .Navigation.Flag_ActualiseFrames = True
-         optionComplementary.Checked = .VAR_PowerFit(Indice).Complementary
-         .Navigation.Flag_ActualiseFrames = False
+         Navigation.Flag_ActualiseFrames = True
+         optionComplementary.Checked = VAR_PowerFit(Indice).Complementary
+         Navigation.Flag_ActualiseFrames = False
          '
-      End With
 
    End Sub
 
@@ -32,12 +30,10 @@ Friend Class frmGEN_Fit_Power
       ' Shift = 1, Ctrl = 2, Alt = 4.
       Dim Shift As Short = eventArgs.KeyData \ &H10000
 
-      With GEN_Defaut
          '
-         .Navigation.Flag_KeyCode = KeyCode
-         .Navigation.Flag_KeyShift = (Shift And 7)
+         Navigation.Flag_KeyCode = KeyCode
+         Navigation.Flag_KeyShift = (Shift And 7)
          '
-      End With
 
    End Sub
 
@@ -46,10 +42,8 @@ Friend Class frmGEN_Fit_Power
       Dim KeyCode As Short = eventArgs.KeyCode
       Dim Shift As Short = eventArgs.KeyData \ &H10000
       '
-      With GEN_Defaut
-         .Navigation.Flag_KeyCode = 0
-         .Navigation.Flag_KeyShift = 0
-      End With
+         Navigation.Flag_KeyCode = 0
+         Navigation.Flag_KeyShift = 0
       '
    End Sub
 
@@ -112,9 +106,8 @@ Friend Class frmGEN_Fit_Power
       GEN_Defaut.Navigation.Feuille_Visible(15) = False
       '
       If Not GEN_Defaut.Navigation.Feuille_Visible(18) Then
-         With GEN_Defaut
-            If .VAR_DisplayGraph_EditPoints(Indice).Visible Then
-               .VAR_DisplayGraph_EditPoints(Indice).Visible = False
+            If VAR_DisplayGraph_EditPoints(Indice).Visible Then
+               VAR_DisplayGraph_EditPoints(Indice).Visible = False
                Dim OldIndice As Integer = Indice
                ' Indice is changed only around the erase call and restored, so later code still
                ' sees this window's index.
@@ -122,7 +115,6 @@ Friend Class frmGEN_Fit_Power
                Call GEN_Efface_GraphEditPoints()
                Indice = OldIndice
             End If
-         End With
       End If
       '
    End Sub

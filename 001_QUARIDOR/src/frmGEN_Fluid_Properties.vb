@@ -112,9 +112,9 @@ Friend Class frmGEN_Fluid_Properties
 
                     ' A True Boolean is -1 in VB, so Abs gives 1, which is CheckState.Checked.
                     ' False gives 0, which is Unchecked.
-                    Me.CheckLiquid_CalcViscosity.CheckState = Abs(.CalcViscosity)
-                    Me.CheckLiquid_Calcdensity.CheckState = Abs(.CalcDensity)
-                    Me.CheckLiquid_CalcCompressibility.CheckState = Abs(.CalcCompressibility)
+                    Me.CheckLiquid_CalcViscosity.CheckState = Abs(CInt(.CalcViscosity))
+                    Me.CheckLiquid_Calcdensity.CheckState = Abs(CInt(.CalcDensity))
+                    Me.CheckLiquid_CalcCompressibility.CheckState = Abs(CInt(.CalcCompressibility))
 
                     ' If any property is marked for calculation, the tall frame is used so the
                     ' calculation controls show. Otherwise the frame is cut down to the first
@@ -191,8 +191,8 @@ Friend Class frmGEN_Fluid_Properties
                     FrameGas.Visible = True
                     FrameLiquid.Visible = False
 
-                    Me.CheckGas_CalcViscosity.CheckState = Abs(.CalcViscosity)
-                    Me.Checkgas_Calcdensity.CheckState = Abs(.CalcDensity)
+                    Me.CheckGas_CalcViscosity.CheckState = Abs(CInt(.CalcViscosity))
+                    Me.Checkgas_Calcdensity.CheckState = Abs(CInt(.CalcDensity))
 
                     If (Me.CheckGas_CalcViscosity.CheckState Or Me.Checkgas_Calcdensity.CheckState) Then
                         Me.FrameGas.Height = 353

@@ -82,7 +82,7 @@ Friend Class frmGEN_Infos
         GEN_Combo_Unit(cboExp_Temp, "temperature")
 
         ' Feuille visible
-        Navigation.Feuille_Visible(GEN_Feuilles.Infos) = True
+        Navigation.Feuille_Visible(FORM_GEN_EDITINFO) = True
 
     End Sub
     ''' <summary>
@@ -103,7 +103,7 @@ Friend Class frmGEN_Infos
 		End If
 
 		' Feuille visible
-		Navigation.Feuille_Visible(GEN_Feuilles.Infos) = False
+		Navigation.Feuille_Visible(FORM_GEN_EDITINFO) = False
 
 	End Sub
 	''' <summary>
@@ -510,7 +510,7 @@ Friend Class frmGEN_Infos
             .Unconsolidated = -checkUnconsolidated.CheckState
             .DoublePorosity = -checkDoublePorosity.CheckState
 
-            Navigation.Feuille_Focus = GEN_Feuilles.Infos
+            Navigation.Feuille_Focus = FORM_GEN_EDITINFO
             Actualise_Format()
             ' The boxes are rewritten from the stored SI values, so the user sees the value after
             ' the round trip through units and formats.

@@ -148,10 +148,10 @@ Friend Class frmPERM_GraphTable_Selection
 		End Select
 
 		'Confirmation de l'affichage de la forme
-		GEN_Defaut.Navigation.Feuille_Visible(ENUM_Forms.frmPERM_GraphTable_Selection) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) = True
 
 		'Etablissement de la feuille de variable
-		GEN_Defaut.Navigation.Feuille_Focus = ENUM_Forms.frmPERM_GraphTable_Selection
+		GEN_Defaut.Navigation.Feuille_Focus = FORM_PERM_GRAPHTABLE_SELECTION
 
 	End Sub
 
@@ -165,7 +165,7 @@ Friend Class frmPERM_GraphTable_Selection
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Graphtable_SelectTop", CStr(Top))
 		End If
 
-		GEN_Defaut.Navigation.Feuille_Visible(ENUM_Forms.frmPERM_GraphTable_Selection) = False
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) = False
 
 	End Sub
 
