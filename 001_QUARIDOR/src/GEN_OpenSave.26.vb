@@ -183,7 +183,7 @@ Partial Module GEN_OpenSave
     '                           GEN GET TOUTES BALISES   newbutasslow
     '-----------------------------------------------------------------------------------------
 
-    Public Sub GetFile_Balise(ByRef balise As String)
+    Public Sub GetFile_Balise_newbutasslow(ByRef balise As String)
 
         Dim results() As String = Nothing
         Dim i_value As Integer
@@ -290,7 +290,7 @@ Partial Module GEN_OpenSave
 
     End Sub
 
-    Public Sub GetFile_Balise_old(ByRef balise As String)
+    Public Sub GetFile_Balise(ByRef balise As String)
 
         Dim n_balise, i_value As Integer
         Dim Valeur$, Clef$, X2$, Z2$

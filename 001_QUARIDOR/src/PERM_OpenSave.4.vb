@@ -30,6 +30,7 @@ Partial Module PERM_OpenSave
 #Region "Corrélation de Klinken"
 
     Public Sub PERMsave_Klinken_Correl()
+        Dim b As Integer
 
         balise = "PERM_Klinken_correl"
         loWriteLine(1, balise, c, c)

@@ -4,7 +4,7 @@ Module PUR_OpenSave
 
     Dim I, J As Integer
     ':string of balises
-    Public balise, c, a As String
+    Private balise, c, a As String
 
     Public Sub PURSave_Save()
 
