@@ -367,7 +367,7 @@ errLabel:
     Public Sub notFirstTime()
         On Error Resume Next
 
-        For Each c In CurveProperties
+        For Each c As Object In CurveProperties
             c.firstTime = False
         Next
         For Each axe In AxisProperties

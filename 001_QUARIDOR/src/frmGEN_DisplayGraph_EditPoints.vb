@@ -31,7 +31,7 @@ Partial Friend Class frmGEN_DisplayGraph_EditPoints
 	''' Arrays cannot be declared WithEvents, so no Handles clause can catch events from the Vanne
 	''' items here; any handler must be attached with AddHandler on each element.
 	''' </summary>
-	Friend VanneArray1() As Vanne
+	Friend VanneArray1() As Control
 #End Region
 
     ' Index of the form (given by the original form)

@@ -409,7 +409,7 @@ fin:    CommonDialog_Font.Dispose()
         Dim PropIndex As Short = CShort(findIndexInArray(Sender, CurvesDisplay))
         Dim CurveIndex As Short = e.CurveIndex
         ' The checked state of the clicked curve is kept in Flag_Series for later curve adds.
-        Flag_Series = Me.CurvesDisplay(PropIndex).item(CurveIndex)
+        Flag_Series = Me.CurvesDisplay(PropIndex).DisplayCurve(CurveIndex)
         If Flag_Series Then
             ' A curve being switched on with both line and points hidden would draw nothing, so
             ' the line is turned on.

@@ -307,24 +307,24 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                 checkFullWindow.Visible = False
             Else
                 checkFullWindow.Visible = True
-                ' Abs turns True (-1) into 1, which is Checked.
-                checkFullWindow.CheckState = Abs(.FullWindow)
+                ' -CInt turns True (-1) into 1, which is Checked.
+                checkFullWindow.CheckState = -CInt(.FullWindow)
             End If
 
-            checkOrigine.CheckState = Abs(.Origine)
-            checkKnots.CheckState = Abs(.knots)
+            checkOrigine.CheckState = -CInt(.Origine)
+            checkKnots.CheckState = -CInt(.knots)
 
-            checkReticule.CheckState = Abs(.Reticule)
-            CheckBlocTimes.CheckState = Abs(.BlocTimes)
-            CheckPsensors.CheckState = Abs(.Psensors)
+            checkReticule.CheckState = -CInt(.Reticule)
+            CheckBlocTimes.CheckState = -CInt(.BlocTimes)
+            CheckPsensors.CheckState = -CInt(.Psensors)
 
             lblCurve(0).Text = .LabelCurve_1
             lblCurve(1).Text = .LabelCurve_2
             lblCurve(2).Text = .LabelCurve_3
 
-            checkMemory.CheckState = Abs(.Memory)
+            checkMemory.CheckState = -CInt(.Memory)
 
-            checkAnalytical_LogScale.CheckState = Abs(.Analytical_LogScale)
+            checkAnalytical_LogScale.CheckState = -CInt(.Analytical_LogScale)
             txtNbPoints.Text = .Analytical_NbPoints
 
         End With
@@ -599,7 +599,7 @@ boucle:
         GEN_Defaut.Navigation.Flag_ActualiseFrames = True
         With GEN_Defaut.VAR_DisplayGraph_XY(frmIndex)
 
-            checkTable.CheckState = Abs(.Table_Visible)
+            checkTable.CheckState = -CInt(.Table_Visible)
 
             If .TableFormat_X = "" Then
                 txtXFormat_Table.Text = "0.000"

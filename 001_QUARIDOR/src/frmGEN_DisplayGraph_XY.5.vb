@@ -4,7 +4,6 @@ Option Explicit On
 
 Imports Steema.TeeChart.Drawing
 Imports Steema.TeeChart.Styles
-Imports Steema.TeeChart.ChartListBox
 
 Partial Friend Class frmGEN_DisplayGraph_XY
     Inherits System.Windows.Forms.Form

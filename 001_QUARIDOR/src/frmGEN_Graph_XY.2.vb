@@ -14,6 +14,7 @@ Partial Public Class frmGEN_Graph_XY
     Private N_Tool_Move As Integer
     Private SeriesIndice(,) As Integer
     Private iDisplay_MultiAxes As Integer
+    Private FlagMultipleAxis As Boolean
     Private AxisIndice() As Integer
     Private iToolScroll As Integer
 

@@ -10,6 +10,7 @@ Namespace Steema.TeeChart.Drawing
         Public Property Visible As Boolean = True
         Public Property Style As DashStyle = DashStyle.Solid
         Public Property Transparency As Integer
+        Public Property Fill As New ChartBrush
         Friend Function MakePen() As Pen
             Dim p As New Pen(Color.FromArgb(255 * (100 - Math.Max(0, Math.Min(100, Transparency))) \ 100, Color), Math.Max(1, Width))
             p.DashStyle = Style
@@ -30,6 +31,8 @@ Namespace Steema.TeeChart.Drawing
         Public Property Visible As Boolean = True
         Public Property Transparency As Integer
         Public Property Gradient As New Gradient
+        ''' <summary>The code sets Vertical for a filled pointer and Horizontal for a hollow one; filled is the default.</summary>
+        Public Property Style As HatchStyle = HatchStyle.Vertical
     End Class
 
     Public Class ChartFont
@@ -38,12 +41,18 @@ Namespace Steema.TeeChart.Drawing
         Public Property Bold As Boolean
         Public Property Italic As Boolean
         Public Property Underline As Boolean
+        Public Property Strikeout As Boolean
         Public Property Color As Color = Color.Black
         Public Property Brush As New ChartBrush With {.Color = Color.Black}
         Friend Function DrawingFont() As Font
-            Dim st As FontStyle = If(Bold, FontStyle.Bold, 0) Or If(Italic, FontStyle.Italic, 0) Or If(Underline, FontStyle.Underline, 0)
+            Dim st As FontStyle = If(Bold, FontStyle.Bold, 0) Or If(Italic, FontStyle.Italic, 0) Or If(Underline, FontStyle.Underline, 0) Or If(Strikeout, FontStyle.Strikeout, 0)
             Return New Font(Name, Math.Max(1.0F, Size), st)
         End Function
+    End Class
+
+    ''' <summary>The base of TeeChart's objects: the code reads a series' Tag through it.</summary>
+    Public Class TeeBase
+        Public Property Tag As Object
     End Class
 
     ''' <summary>The canvas a chart event draws on: text in the chart's pixels.</summary>

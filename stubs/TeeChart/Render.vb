@@ -161,7 +161,7 @@ Namespace Steema.TeeChart
                         Dim si = pane.AddCurve(If(inLegend, s.Title, ""), Pts(s, grp), grp.Key.Item2, Symbol(grp.Key.Item1))
                         si.Line.IsVisible = False
                         si.Symbol.Size = Math.Max(2, 2 * Math.Max(cp.Pointer.HorizSize, cp.Pointer.VertSize) - 1)
-                        si.Symbol.Fill = New ZG.Fill(grp.Key.Item2)
+                        si.Symbol.Fill = If(cp.Pointer.Brush.Style = Drawing2D.HatchStyle.Horizontal, New ZG.Fill(Color.White), New ZG.Fill(grp.Key.Item2))
                         si.Symbol.Border.Color = If(cp.Pointer.Pen.Color = Color.Black, grp.Key.Item2, cp.Pointer.Pen.Color)
                         si.Symbol.Border.Width = Math.Max(1, cp.Pointer.Pen.Width)
                         si.Label.IsVisible = inLegend

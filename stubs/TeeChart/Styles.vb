@@ -263,6 +263,10 @@ Namespace Steema.TeeChart.Styles
         Public Function Add(x As Double, y As Double, color As Color) As Integer
             Return Add(x, y, "", color)
         End Function
+        ''' <summary>Adds the points (x(i), y(i)).</summary>
+        Public Sub Add(x As Double(), y As Double())
+            For i = 0 To Math.Min(x.Length, y.Length) - 1 : Add(x(i), y(i), "", Color.Empty) : Next
+        End Sub
         Public Function Add(y As Double) As Integer
             Return Add(XValues.Count, y, "", Color.Empty)
         End Function
@@ -469,11 +473,4 @@ Namespace Steema.TeeChart.Styles
         Both
         Custom
     End Enum
-End Namespace
-
-Namespace Steema.TeeChart
-    ''' <summary>The base of TeeChart's objects: the code reads Tag through it.</summary>
-    Public Class TeeBase
-        Public Property Tag As Object
-    End Class
 End Namespace
