@@ -391,18 +391,25 @@ Namespace Steema.TeeChart
             MyBase.OnMouseDown(e)
             downAt = e.Location
             For Each t In Tools.OfType(Of DragPoint)()
-                If t.Active AndAlso t.Series IsNot Nothing AndAlso t.Series.Visible Then
+                If e.Button = MouseButtons.Left AndAlso t.Active AndAlso t.Series IsNot Nothing AndAlso t.Series.Visible Then
                     Dim i = t.Series.Clicked(e.X, e.Y)
-                    If i >= 0 Then dragTool = t : dragIndex = i : Return
+                    If i >= 0 Then dragTool = t : dragIndex = i : Exit For
                 End If
             Next
-            For Each t In Tools.OfType(Of AxisScroll)()
-                If t.Active AndAlso t.Axis IsNot Nothing AndAlso t.Axis.Clicked(e.X, e.Y) Then scrollTool = t : scrollFrom = e.Location : Return
-            Next
+            If dragTool Is Nothing Then
+                For Each t In Tools.OfType(Of AxisScroll)()
+                    If t.Active AndAlso t.Axis IsNot Nothing AndAlso t.Axis.Clicked(e.X, e.Y) Then scrollTool = t : scrollFrom = e.Location : Return
+                Next
+            End If
             For k = Series.Count - 1 To 0 Step -1
                 Dim s = Series(k), i = s.Clicked(e.X, e.Y)
-                If i >= 0 Then RaiseEvent ClickSeries(Me, s, i, e) : Return
+                If i >= 0 Then
+                    RaiseEvent ClickSeries(Me, s, i, e)
+                    If Control.MouseButtons = MouseButtons.None Then dragTool = Nothing ' a dialog took the mouse
+                    Return
+                End If
             Next
+            If dragTool IsNot Nothing Then Return
             For Each a In Axes.All()
                 If a.Visible AndAlso a.Clicked(e.X, e.Y) Then RaiseEvent ClickAxis(a, e) : Return
             Next

@@ -116,9 +116,9 @@ Namespace Steema.TeeChart
 
             Dim ax = ch.Axes
             SetAxis(pane.XAxis, ax.Bottom, ax.Visible)
-            SetAxis(pane.X2Axis, ax.Top, ax.Visible)
+            SetAxis(pane.X2Axis, ax.Top, ax.Visible AndAlso ax.Top.SeriesOn().Any())
             SetAxis(pane.YAxis, ax.Left, ax.Visible)
-            SetAxis(pane.Y2Axis, ax.Right, ax.Visible)
+            SetAxis(pane.Y2Axis, ax.Right, ax.Visible AndAlso ax.Right.SeriesOn().Any())
             Dim yIndex As New Dictionary(Of Axis, Integer)
             For Each a As Axis In ax.Custom
                 If a.Horizontal Then Continue For
