@@ -151,9 +151,9 @@ Namespace Steema.TeeChart
             Return Chart.Series.Cast(Of Series)().Where(Function(s) s.Visible AndAlso
                 If(Horizontal, s.GetHorizAxis() Is Me, s.GetVertAxis() Is Me))
         End Function
-        Private Function Values(ofX As Boolean) As IEnumerable(Of Double)
+        Private Function Values(ofX As Boolean, Optional positive As Boolean = False) As IEnumerable(Of Double)
             Return SeriesOn().SelectMany(Function(s) If(ofX, s.XValues.Items, s.YValues.Items)).
-                Where(Function(v) Not Double.IsNaN(v) AndAlso Not Double.IsInfinity(v) AndAlso (Not Logarithmic OrElse v > 0))
+                Where(Function(v) Not Double.IsNaN(v) AndAlso Not Double.IsInfinity(v) AndAlso (Not positive OrElse v > 0))
         End Function
         Public Function MinXValue() As Double
             Dim v = Values(True) : Return If(v.Any(), v.Min(), 0)
@@ -170,7 +170,8 @@ Namespace Steema.TeeChart
 
         Friend Sub ComputeAuto()
             Dim lo As Double, hi As Double
-            If Horizontal Then lo = MinXValue() : hi = MaxXValue() Else lo = MinYValue() : hi = MaxYValue()
+            Dim v = Values(Horizontal, Logarithmic)
+            If v.Any() Then lo = v.Min() : hi = v.Max()
             If hi <= lo Then
                 If Logarithmic AndAlso lo > 0 Then hi = lo * 10 : lo /= 10 Else hi = lo + 1 : lo -= If(hi - 1 = 0, 0, 1)
             End If

@@ -49,6 +49,10 @@ Namespace Steema.TeeChart
             z.MinorGrid.IsVisible = a.MinorGrid.Visible : z.MinorGrid.Color = a.MinorGrid.Color
             z.MinorTic.IsAllTics = a.MinorTicks.Visible
             z.Color = a.AxisPen.Color
+            Using f = a.Labels.Font.DrawingFont()
+                Dim w = Math.Max(TextRenderer.MeasureText(Fmt(lo), f).Width, TextRenderer.MeasureText(Fmt(hi), f).Width)
+                a.Labels.Size = New Size(If(a.Horizontal, 0, w), f.Height)
+            End Using
         End Sub
 
         Private Function Pts(s As Series, idx As IEnumerable(Of Integer)) As ZG.PointPairList

@@ -111,7 +111,7 @@ Namespace Steema.TeeChart.Styles
         End Property
         Public Property Color As Color
             Get
-                Return s.Colors(i)
+                Return If(s.Colors(i) = Color.Empty, s.Color, s.Colors(i))
             End Get
             Set(v As Color)
                 s.Colors(i) = v : s.Changed()
@@ -360,10 +360,9 @@ Namespace Steema.TeeChart.Styles
             Return Clicked(p.X, p.Y)
         End Function
 
-        ''' <summary>The colour a point is drawn with.</summary>
+        ''' <summary>The colour a point is drawn with: its own only when ColorEach.</summary>
         Friend Function PointColor(i As Integer) As Color
-            If ColorEach OrElse Colors(i) <> Color.Empty Then If Colors(i) <> Color.Empty Then Return Colors(i)
-            Return Color
+            Return If(ColorEach AndAlso Colors(i) <> Color.Empty, Colors(i), Color)
         End Function
     End Class
 
