@@ -326,7 +326,7 @@ Namespace Steema.TeeChart
         ''' <summary>The plot rectangle for a chart of the given size: panel margins, header, legend and axis labels taken off.</summary>
         Friend Function ComputeChartRect(w As Integer, h As Integer) As Rectangle
             Dim l = CInt(w * Panel.MarginLeft / 100) + If(Axes.Left.Visible AndAlso Axes.Visible, 55, 10)
-            Dim r = w - CInt(w * Panel.MarginRight / 100) - If(Axes.Right.Visible AndAlso Axes.Visible, 55, 10)
+            Dim r = w - CInt(w * Panel.MarginRight / 100) - If(Axes.Right.Visible AndAlso Axes.Visible AndAlso Axes.Right.SeriesOn().Any(), 55, 10)
             Dim t = CInt(h * Panel.MarginTop / 100) + If(Header.Visible AndAlso Header.Text <> "", 10 + CInt(Header.Font.Size * 2 * Header.Lines.Length), 5)
             Dim b = h - CInt(h * Panel.MarginBottom / 100) - If(Axes.Bottom.Visible AndAlso Axes.Visible, 40, 10)
             If Legend.Visible AndAlso ShownInLegend().Any() Then

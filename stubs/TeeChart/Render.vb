@@ -29,7 +29,7 @@ Namespace Steema.TeeChart
         End Sub
 
         ''' <summary>Copies one TeeChart axis onto a ZedGraph axis.</summary>
-        Private Sub SetAxis(z As ZG.Axis, a As Axis, show As Boolean)
+        Private Sub SetAxis(z As ZG.Axis, a As Axis, show As Boolean, g As Graphics)
             z.IsVisible = show AndAlso a.Visible
             Dim lo = a.Minimum, hi = a.Maximum
             If a.Logarithmic AndAlso (lo <= 0 OrElse hi <= 0) Then a.Logarithmic = False
@@ -40,8 +40,8 @@ Namespace Steema.TeeChart
             If a.Increment > 0 AndAlso Not a.Logarithmic AndAlso (hi - lo) / a.Increment < 200 Then z.Scale.MajorStep = a.Increment : z.Scale.MajorStepAuto = False
             z.Scale.IsReverse = a.Inverted
             z.Scale.IsVisible = a.Labels.Visible
-            Dim fmt = If(a.IsDateTime, a.Labels.DateTimeFormat, a.Labels.ValueFormat)
-            If fmt <> "" Then z.Scale.Format = fmt : z.Scale.FormatAuto = False
+            Dim labelFormat = If(a.IsDateTime, a.Labels.DateTimeFormat, a.Labels.ValueFormat)
+            If labelFormat <> "" Then z.Scale.Format = labelFormat : z.Scale.FormatAuto = False
             SetFont(z.Scale.FontSpec, a.Labels.Font)
             z.Title.Text = a.Title.Caption : z.Title.IsVisible = a.Title.Visible AndAlso a.Title.Caption <> ""
             SetFont(z.Title.FontSpec, a.Title.Font)
@@ -50,8 +50,8 @@ Namespace Steema.TeeChart
             z.MinorTic.IsAllTics = a.MinorTicks.Visible
             z.Color = a.AxisPen.Color
             Using f = a.Labels.Font.DrawingFont()
-                Dim w = Math.Max(TextRenderer.MeasureText(Fmt(lo), f).Width, TextRenderer.MeasureText(Fmt(hi), f).Width)
-                a.Labels.Size = New Size(If(a.Horizontal, 0, w), f.Height)
+                Dim w = Math.Max(g.MeasureString(Fmt(lo), f).Width, g.MeasureString(Fmt(hi), f).Width)
+                a.Labels.Size = New Size(If(a.Horizontal, 0, CInt(w)), f.Height)
             End Using
         End Sub
 
@@ -119,16 +119,16 @@ Namespace Steema.TeeChart
             SetFont(pane.Legend.FontSpec, ch.Legend.Font)
 
             Dim ax = ch.Axes
-            SetAxis(pane.XAxis, ax.Bottom, ax.Visible)
-            SetAxis(pane.X2Axis, ax.Top, ax.Visible AndAlso ax.Top.SeriesOn().Any())
-            SetAxis(pane.YAxis, ax.Left, ax.Visible)
-            SetAxis(pane.Y2Axis, ax.Right, ax.Visible AndAlso ax.Right.SeriesOn().Any())
+            SetAxis(pane.XAxis, ax.Bottom, ax.Visible, g)
+            SetAxis(pane.X2Axis, ax.Top, ax.Visible AndAlso ax.Top.SeriesOn().Any(), g)
+            SetAxis(pane.YAxis, ax.Left, ax.Visible, g)
+            SetAxis(pane.Y2Axis, ax.Right, ax.Visible AndAlso ax.Right.SeriesOn().Any(), g)
             Dim yIndex As New Dictionary(Of Axis, Integer)
             For Each a As Axis In ax.Custom
                 If a.Horizontal Then Continue For
                 Dim z As New ZG.YAxis(a.Title.Caption)
                 pane.YAxisList.Add(z) : yIndex(a) = pane.YAxisList.Count - 1
-                SetAxis(z, a, ax.Visible)
+                SetAxis(z, a, ax.Visible, g)
             Next
 
             For Each band In ch.Tools.OfType(Of ColorBand)()
@@ -149,8 +149,7 @@ Namespace Steema.TeeChart
                 Dim cp = TryCast(s, CustomPoint)
                 Dim all = Enumerable.Range(0, s.Count)
                 Dim inLegend = s.Legend.Visible AndAlso s.ShowInLegend AndAlso s.Title <> ""
-                If TypeOf s Is Line Then
-                    Dim lc = If(cp.LinePen.Color = Color.Empty OrElse cp.LinePen.Color = Color.Black AndAlso s.Color <> Color.Black, s.Color, cp.LinePen.Color)
+                If TypeOf s Is Line Then ' the line is drawn in the series colour with the LinePen's width and style
                     Dim li = pane.AddCurve(s.Title, Pts(s, all), s.Color, ZG.SymbolType.None)
                     li.Line.IsVisible = cp.LinePen.Visible
                     li.Line.Width = Math.Max(1, cp.LinePen.Width)
@@ -161,12 +160,15 @@ Namespace Steema.TeeChart
                 End If
                 If cp IsNot Nothing AndAlso cp.Pointer.Visible Then
                     ' one symbol curve per style and colour, so GetPointerStyle and point colours show
-                    For Each grp In all.GroupBy(Function(i) Tuple.Create(cp.StyleOf(i), s.PointColor(i)))
+                    For Each grp In all.GroupBy(Function(i) Tuple.Create(cp.StyleOf(i), cp.PointerColor(i)))
                         Dim si = pane.AddCurve(If(inLegend, s.Title, ""), Pts(s, grp), grp.Key.Item2, Symbol(grp.Key.Item1))
                         si.Line.IsVisible = False
                         si.Symbol.Size = Math.Max(2, 2 * Math.Max(cp.Pointer.HorizSize, cp.Pointer.VertSize) - 1)
-                        si.Symbol.Fill = If(cp.Pointer.Brush.Style = Drawing2D.HatchStyle.Horizontal, New ZG.Fill(Color.White), New ZG.Fill(grp.Key.Item2))
-                        si.Symbol.Border.Color = If(cp.Pointer.Pen.Color = Color.Black, grp.Key.Item2, cp.Pointer.Pen.Color)
+                        si.Symbol.Fill = If(cp.Pointer.Brush.Visible, New ZG.Fill(grp.Key.Item2), New ZG.Fill(Color.Empty))
+                        si.Symbol.Fill.IsVisible = cp.Pointer.Brush.Visible
+                        si.Symbol.Border.IsVisible = cp.Pointer.Pen.Visible
+                        Dim lineOnly = {PointerStyles.Cross, PointerStyles.DiagCross, PointerStyles.Star, PointerStyles.SmallDot}.Contains(grp.Key.Item1)
+                        si.Symbol.Border.Color = If(cp.Pointer.Brush.Visible AndAlso Not lineOnly, cp.Pointer.Pen.Color, grp.Key.Item2)
                         si.Symbol.Border.Width = Math.Max(1, cp.Pointer.Pen.Width)
                         si.Label.IsVisible = inLegend
                         Place(si, s, pane, yIndex, ch)

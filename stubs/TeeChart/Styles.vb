@@ -372,8 +372,21 @@ Namespace Steema.TeeChart.Styles
         Public Property Pointer As New SeriesPointer
         Public Property LinePen As New ChartPen
         Public Event GetPointerStyle(series As CustomPoint, e As GetPointerStyleEventArgs)
+        ''' <summary>Setting the series colour colours its pointer too.</summary>
+        Public Overrides Property Color As Color
+            Get
+                Return MyBase.Color
+            End Get
+            Set(v As Color)
+                MyBase.Color = v : Pointer.Brush.Color = v
+            End Set
+        End Property
+        ''' <summary>The fill of point i's pointer: its own colour when ColorEach, else the pointer's.</summary>
+        Friend Function PointerColor(i As Integer) As Color
+            Return If(ColorEach AndAlso Colors(i) <> Color.Empty, Colors(i), Pointer.Brush.Color)
+        End Function
         Friend Function StyleOf(i As Integer) As PointerStyles
-            Dim e As New GetPointerStyleEventArgs With {.ValueIndex = i, .Style = Pointer.Style, .Color = PointColor(i)}
+            Dim e As New GetPointerStyleEventArgs With {.ValueIndex = i, .Style = Pointer.Style, .Color = PointerColor(i)}
             RaiseEvent GetPointerStyle(Me, e)
             Return e.Style
         End Function
