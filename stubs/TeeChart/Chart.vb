@@ -405,7 +405,6 @@ Namespace Steema.TeeChart
                 Dim s = Series(k), i = s.Clicked(e.X, e.Y)
                 If i >= 0 Then
                     RaiseEvent ClickSeries(Me, s, i, e)
-                    If Control.MouseButtons = MouseButtons.None Then dragTool = Nothing ' a dialog took the mouse
                     Return
                 End If
             Next
@@ -418,6 +417,7 @@ Namespace Steema.TeeChart
 
         Protected Overrides Sub OnMouseMove(e As MouseEventArgs)
             MyBase.OnMouseMove(e)
+            If e.Button = MouseButtons.None Then dragTool = Nothing : scrollTool = Nothing : zoomBox = Nothing ' released elsewhere (a dialog took the mouse)
             If dragTool IsNot Nothing Then
                 Dim s = dragTool.Series
                 If dragTool.Style <> DragPointStyles.Y Then s.XValues(dragIndex) = s.XScreenToValue(e.X)
