@@ -401,7 +401,7 @@ SysInfoErr:
         If result = Windows.Forms.DialogResult.No Then Exit Sub
 
         success = False
-        LicMgmt_Functions.DeleteLicenseFile(success)
+        CydAuthFunctions.DeleteLicenseFile(success)
 
         If success Then
             MessageBox.Show("Please restart QUARIDOR to update license.")

@@ -7,7 +7,7 @@ imports System.IO
 imports System.Runtime.InteropServices
 imports System.Xml
 imports Newtonsoft.Json
-imports nlog = NLog
+imports NLog
 imports CalreVex
 
 Friend Class frmGEN_Main
@@ -226,7 +226,7 @@ Friend Class frmGEN_Main
         logger.Info("activation of computer")
 
         'Loginrequest / Authentication / activation
-        LicMgmt_Functions.GetUserSavedInfo(CurrentUserDTO)
+        CydAuthFunctions.GetUserSavedInfo(CurrentUserDTO)
 
         If Not IsNothing(CurrentUserDTO.DtoUser) Then
         Else
@@ -289,7 +289,7 @@ Friend Class frmGEN_Main
 
             ' The user's details are stored only after a new login; a saved user skips the whole
             ' block above.
-            LicMgmt_Functions.SetUserSavedInfo(CurrentUserDTO)
+            CydAuthFunctions.SetUserSavedInfo(CurrentUserDTO)
         End If
 
         'Enable / Disable Modules

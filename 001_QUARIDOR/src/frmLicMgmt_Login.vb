@@ -26,7 +26,7 @@ Public Class frmLicMgmt_Login
     Public Shared Function IsInternetAvailable() As Boolean
         Try
             Using ping As New Ping()
-                Dim reply As PingReply = ping.Send("8.8.8.8", 3000) ' Ping a reliable service like Google DNS
+                Dim reply As PingReply = ping.Send(My.Settings.PingTarget, 3000) ' Ping the service named in the settings
                 Return reply.Status = IPStatus.Success
             End Using
         Catch

@@ -55,7 +55,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("https://auth.example")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:39147")>  _
         Public ReadOnly Property ReleaseWSUri() As String
             Get
                 Return CType(Me("ReleaseWSUri"),String)
@@ -64,7 +64,7 @@ Namespace My
         
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("server=db.example;port=3306;uid=app_user;password="& _ 
+         Global.System.Configuration.DefaultSettingValueAttribute("server=127.0.0.1;port=3306;uid=app_user;password="& _ 
             "{0};database=app_db;")>  _
         Public ReadOnly Property DatabaseConnectionString() As String
             Get
@@ -78,6 +78,15 @@ Namespace My
         Public ReadOnly Property DebugWSUriBackup() As String
             Get
                 Return CType(Me("DebugWSUriBackup"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>  _
+        Public ReadOnly Property PingTarget() As String
+            Get
+                Return CType(Me("PingTarget"),String)
             End Get
         End Property
     End Class
