@@ -17,5 +17,6 @@ Module GEN_Selection_Software_Full
             GEN_Initialisation.Quaridor_PCName = System.Environment.MachineName
 
         GEN_Fonctions.Main_Client()
+        Application.Run(frmGEN_Main)
         End Sub
 End Module
