@@ -41,32 +41,19 @@ Public Class UserModule
 End Class
 ''' <summary>
 ''' The licence admin database's password and the salt of the master passwords. Neither is held in
-''' the code: both are read from the program's settings (section CalreVex.My.MySettings of its
-''' .config file).
+''' the code: both are read from the program's settings (section applicationSettings/CalreVex.My.MySettings
+''' of its .config file).
 ''' </summary>
 Public Class SecurityManager
     Public Shared Function GetPass() As String
-        Return My.MySettings.Default.DatabasePassword
+        Return Setting("DatabasePassword")
     End Function
     Public Shared Function GetSec() As String
-        Return My.MySettings.Default.PasswordSalt
+        Return Setting("PasswordSalt")
+    End Function
+    Private Shared Function Setting(ByVal name As String) As String
+        Dim section = TryCast(System.Configuration.ConfigurationManager.GetSection("applicationSettings/CalreVex.My.MySettings"), System.Configuration.ClientSettingsSection)
+        Dim element = If(section Is Nothing, Nothing, section.Settings.Get(name))
+        Return If(element Is Nothing, "", element.Value.ValueXml.InnerText)
     End Function
 End Class
-Namespace My
-    Friend NotInheritable Class MySettings
-        Inherits Global.System.Configuration.ApplicationSettingsBase
-        Public Shared ReadOnly [Default] As New MySettings
-        <Global.System.Configuration.ApplicationScopedSetting(), Global.System.Configuration.DefaultSettingValue("")>
-        Public ReadOnly Property DatabasePassword As String
-            Get
-                Return CStr(Me("DatabasePassword"))
-            End Get
-        End Property
-        <Global.System.Configuration.ApplicationScopedSetting(), Global.System.Configuration.DefaultSettingValue("")>
-        Public ReadOnly Property PasswordSalt As String
-            Get
-                Return CStr(Me("PasswordSalt"))
-            End Get
-        End Property
-    End Class
-End Namespace
