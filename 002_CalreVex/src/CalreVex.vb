@@ -39,3 +39,21 @@ Public Class Computer
 End Class
 Public Class UserModule
 End Class
+''' <summary>
+''' The licence admin database's password and the salt of the master passwords. Neither is held in
+''' the code: both are read from the program's settings (section applicationSettings/CalreVex.My.MySettings
+''' of its .config file).
+''' </summary>
+Public Class SecurityManager
+    Public Shared Function GetPass() As String
+        Return Setting("DatabasePassword")
+    End Function
+    Public Shared Function GetSec() As String
+        Return Setting("PasswordSalt")
+    End Function
+    Private Shared Function Setting(ByVal name As String) As String
+        Dim section = TryCast(System.Configuration.ConfigurationManager.GetSection("applicationSettings/CalreVex.My.MySettings"), System.Configuration.ClientSettingsSection)
+        Dim element = If(section Is Nothing, Nothing, section.Settings.Get(name))
+        Return If(element Is Nothing, "", element.Value.ValueXml.InnerText)
+    End Function
+End Class
