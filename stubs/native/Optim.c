@@ -31,7 +31,7 @@ static double m_logbeta(const double *p, double X, const fitdata *d, int i) {
   if (d->choix == 1) return p[3] - p[2] * log(x < c ? c : x);
   if (d->choix == 2) return p[3] + p[2] * log(1 - x < c ? c : 1 - x);
   double b = p[3] < c ? c : p[3], s = (p[4] - p[0]) / (p[1] - p[0]);
-  if (x < c) x = c; if (x > 1 - c) x = 1 - c; if (s < c) s = c; if (s > 1 - c) s = 1 - c;
+  x = fmin(fmax(x, c), 1 - c); s = fmin(fmax(s, c), 1 - c);
   double xb = pow(x, b), sb = pow(s, b);
   return p[2] * (1 - pow(0.5, b)) / (2 * b) * (log(1 - xb) - log(xb) - log(1 - sb) + log(sb));
 }
