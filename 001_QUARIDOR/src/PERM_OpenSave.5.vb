@@ -84,9 +84,7 @@ Partial Module PERM_OpenSave
             Call loWriteLine(1, balise & ".Data_Pin_Constant", .Data_Pin_Constant, c)
             Call loWriteLine(1, balise & ".Data_Pin_Constant_SI", .Data_Pin_Constant_SI, c)
             Call loWriteLine(1, balise & ".Data_Pin_Offset_SI", .Data_Pin_Offset_SI, c)
-            ' The key reads "Data_Pin_OffsetF" with no underscore before F, although the field is
-            ' Data_Pin_Offset_F. The other groups' OffsetF keys follow the same pattern.
-            Call loWriteLine(1, balise & ".Data_Pin_OffsetF", .Data_Pin_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_Pin_Offset_F", .Data_Pin_Offset_F, c)
 
             ' Same count-then-values layout as the inlet pressure group. The values come from the
             ' _SI array, while the _F and _U entries are saved beside them and are not applied to
@@ -104,7 +102,7 @@ Partial Module PERM_OpenSave
             Call loWriteLine(1, balise & ".Data_Pout_Constant", .Data_Pout_Constant, c)
             Call loWriteLine(1, balise & ".Data_Pout_Constant_SI", .Data_Pout_Constant_SI, c)
             Call loWriteLine(1, balise & ".Data_Pout_Offset_SI", .Data_Pout_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_Pout_OffsetF", .Data_Pout_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_Pout_Offset_F", .Data_Pout_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_DP_F", .Data_DP_F, c)
             Call loWriteLine(1, balise & ".Data_DP_U", .Data_DP_U, c)
@@ -119,7 +117,7 @@ Partial Module PERM_OpenSave
             ' own set of trailing fields, so keep each set as it stands.
             Call loWriteLine(1, balise & ".Data_DP_Measured", .Data_DP_Measured, c)
             Call loWriteLine(1, balise & ".Data_DP_Offset_SI", .Data_DP_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_DP_OffsetF", .Data_DP_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_DP_Offset_F", .Data_DP_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_PQ_F", .Data_PQ_F, c)
             Call loWriteLine(1, balise & ".Data_PQ_U", .Data_PQ_U, c)
@@ -135,7 +133,7 @@ Partial Module PERM_OpenSave
             Call loWriteLine(1, balise & ".Data_PQ_Constant", .Data_PQ_Constant, c)
             Call loWriteLine(1, balise & ".Data_PQ_Constant_SI", .Data_PQ_Constant_SI, c)
             Call loWriteLine(1, balise & ".Data_PQ_Offset_SI", .Data_PQ_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_PQ_OffsetF", .Data_PQ_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_PQ_Offset_F", .Data_PQ_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_Patm_F", .Data_Patm_F, c)
             Call loWriteLine(1, balise & ".Data_Patm_U", .Data_Patm_U, c)
@@ -150,7 +148,7 @@ Partial Module PERM_OpenSave
             Call loWriteLine(1, balise & ".Data_Patm_Constant", .Data_Patm_Constant, c)
             Call loWriteLine(1, balise & ".Data_Patm_Constant_SI", .Data_Patm_Constant_SI, c)
             Call loWriteLine(1, balise & ".Data_Patm_Offset_SI", .Data_Patm_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_Patm_OffsetF", .Data_Patm_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_Patm_Offset_F", .Data_Patm_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_Qmass_F", .Data_Qmass_F, c)
             Call loWriteLine(1, balise & ".Data_Qmass_U", .Data_Qmass_U, c)
@@ -163,7 +161,7 @@ Partial Module PERM_OpenSave
             End If
             ' The flow groups write only offsets after their values.
             Call loWriteLine(1, balise & ".Data_Qmass_Offset_SI", .Data_Qmass_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_Qmass_OffsetF", .Data_Qmass_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_Qmass_Offset_F", .Data_Qmass_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_Qvol_F", .Data_Qvol_F, c)
             Call loWriteLine(1, balise & ".Data_Qvol_U", .Data_Qvol_U, c)
@@ -175,7 +173,7 @@ Partial Module PERM_OpenSave
                 Next i
             End If
             Call loWriteLine(1, balise & ".Data_Qvol_Offset_SI", .Data_Qvol_Offset_SI, c)
-            Call loWriteLine(1, balise & ".Data_Qvol_OffsetF", .Data_Qvol_Offset_F, c)
+            Call loWriteLine(1, balise & ".Data_Qvol_Offset_F", .Data_Qvol_Offset_F, c)
 
             Call loWriteLine(1, balise & ".Data_Tin_F", .Data_Tin_F, c)
             Call loWriteLine(1, balise & ".Data_Tin_U", .Data_Tin_U, c)

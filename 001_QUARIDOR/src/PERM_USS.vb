@@ -173,7 +173,7 @@ NextIteration1:
 
         On Error GoTo L99
 
-        Dim StartTime As Double = Timer 'temps de départ
+        Dim StartTime As Double = DateAndTime.Timer 'temps de départ
         Dim pente As Double
         Dim Error_Message As String
 
@@ -468,7 +468,7 @@ NextIteration1:
 
             End While  ' Fin de Boucle Touts les Pas de temps  .
 
-            Dim EndTime As Double = Timer 'temps d'arrivé
+            Dim EndTime As Double = DateAndTime.Timer 'temps d'arrivé
 
             GoTo ExitSimul
         End With

@@ -73,8 +73,8 @@ Friend Class frmPERM_DarcyPress_DataPoints
         Me.cmdEditPoints.BackColor = Color_EditFit_Button
 
         ' Index 96 matches this form's Tag and is cleared again in FormClosed.
-        Feuille_Visible(96) = True
-        FlagCallMoteur = True
+        Navigation.Feuille_Visible(96) = True
+        Navigation.FlagCallMoteur = True
 
         ' Only the last dimension can grow with ReDim Preserve, so the combo number is the first
         ' dimension.
@@ -89,15 +89,15 @@ Friend Class frmPERM_DarcyPress_DataPoints
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_DataPointsLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_DataPointsTop", CStr(Me.Top))
         End If
-        Feuille_Visible(96) = False
+        Navigation.Feuille_Visible(96) = False
 	End Sub
 
 	Private Sub cboRawData_Channel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboRawData_Channel_0.SelectedIndexChanged, _cboRawData_Channel_2.SelectedIndexChanged, _cboRawData_Channel_1.SelectedIndexChanged
         Dim ii As Integer
         ' Actualise_Frames sets SelectedIndex itself. Without these guards, that refresh would
         ' relink channels again.
-        If Flag_ActualiseFrames = True Then Exit Sub
-        If Flag_Initialization = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_Initialization = True Then Exit Sub
         Dim Indice As Short = CShort(getIndex(eventSender))
         ' GEN_Definitions.Indice is switched to the combo's series for RawData_Channel and
         ' restored afterwards.
@@ -110,19 +110,19 @@ Friend Class frmPERM_DarcyPress_DataPoints
 	Private Sub cmdEditPoints_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEditPoints.Click
 		Dim Message As String
 		Message = ""
-		Flag_ModifGraph_TeeChart = False
+		Navigation.Flag_ModifGraph_TeeChart = False
         Recherche_Indice()
 		Verif_Edition(Message)
 		If Message <> "" Then
 			MsgBox(Message)
 		Else
 			' Closing an open edit window first makes it reopen for the current series.
-			If Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+			If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
 			' Handlers that check Flag_Initialization ignore events while the edit window is being
 			' shown.
-			Flag_Initialization = True
+			Navigation.Flag_Initialization = True
 			frmGEN_EditPoints.Show()
-			Flag_Initialization = False
+			Navigation.Flag_Initialization = False
 			frmGEN_EditPoints.Activate()
 			frmGEN_EditPoints.Actualise_Frames()
 			VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = True
@@ -139,7 +139,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
             MsgBox(Message)
             Exit Sub
         End If
-        Flag_ModifGraph_TeeChart = False
+        Navigation.Flag_ModifGraph_TeeChart = False
         VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = True
         Navigation.Modif = True
         VAR_InfoProperties(GEN_Definitions.Indice).Analytical_Type = cboFit_Type.Text
@@ -147,7 +147,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
     End Sub
 
     Private Sub cmdLoadData_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLoadData.Click
-        If Flag_ActualiseFrames = True Then Exit Sub
+        If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         LoadData()
     End Sub
 
@@ -164,7 +164,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
                 MsgBox("error: an option must be selected")
                 Exit Sub
         End Select
-        Flag_ModifyData = True
+        Navigation.Flag_ModifyData = True
         Call GEN_Lance_LoadData()
     End Sub
 
@@ -236,13 +236,13 @@ ErrorHandler:
 	End Sub
 
 	Private Sub cmdvalidate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdvalidate.Click
-		If Flag_ActualiseFrames = True Then Exit Sub
+		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Call Validate_Renamed()
 	End Sub
 
 	Private Sub optionPressures_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _optionPressures_0.CheckedChanged, _optionPressures_1.CheckedChanged, _optionPressures_2.CheckedChanged, _optionPressures_3.CheckedChanged, _optionPressures_4.CheckedChanged, _optionPressures_5.CheckedChanged, _optionPressures_6.CheckedChanged
-		If Flag_ActualiseFrames = True Then Exit Sub
-		If Flag_Initialization = True Then Exit Sub
+		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
+		If Navigation.Flag_Initialization = True Then Exit Sub
         ' CheckedChanged also fires on the button being unchecked, so only the newly checked one
         ' is acted on.
         If eventSender.Checked Then
@@ -266,7 +266,7 @@ ErrorHandler:
 		' Errors skip single steps, so the refresh goes on and Flag_ActualiseFrames is always
 		' cleared at the end.
 		On Error Resume Next
-		Flag_ActualiseFrames = True
+		Navigation.Flag_ActualiseFrames = True
 
         ' Indices below 7 are not series of this window, so the first corrected series is used.
         If GEN_Definitions.Indice < 7 Then
@@ -346,7 +346,7 @@ ActualiseFrame_Exit0:
         ' "log(X^beta)" leaves the combo text unchanged.
         If VAR_InfoProperties(GEN_Definitions.Indice).Analytical_Type <> "log(X^beta)" Then cboFit_Type.Text = VAR_InfoProperties(GEN_Definitions.Indice).Analytical_Type
 
-		Flag_ActualiseFrames = False
+		Navigation.Flag_ActualiseFrames = False
 	End Sub
 
     Private Sub Actualise_Option_Color()
@@ -400,7 +400,7 @@ ActualiseFrame_Exit0:
 				Exit Sub
 		End Select
 
-		Flag_ModifyData = False
+		Navigation.Flag_ModifyData = False
 		VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = True
         GEN_Lance_LoadData()
 
@@ -505,7 +505,7 @@ ActualiseFrame_Exit0:
 		Next loForm
 
 		GEN_Efface_GraphEditPoints()
-		If Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+		If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
 
 		Call Actualise_Format()
 		Call Actualise_Frames()

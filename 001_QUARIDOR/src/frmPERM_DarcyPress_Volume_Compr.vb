@@ -226,6 +226,114 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Call Validate_Renamed()
     End Sub
+    ''' <summary>
+    ''' Shows the dead volumes, compressibilities and saved volumes of Permeability_USS, as
+    ''' frmPERM_DataPoints_USS does for the same fields. txtVol(1 to 3) and txtVol(5) (V cell) show
+    ''' Vol_Saved(2, 1 to 4); txtVol(4) (V down) shows Vol_Saved(1, 1).
+    ''' </summary>
+    Public Sub Actualise_Frames()
+        Dim i, j, r, k As Short
+        Dim Value As Double
+        Dim Mesg As String = ""
+
+        GEN_Defaut.Navigation.Flag_ActualiseFrames = True
+        With Permeability_USS
+            lblWarningDead_Volume.Text = ""
+            For j = 1 To 2
+                ' As on frmPERM_Home, an automatic dead volume is computed from the edited
+                ' pressures and shown read-only.
+                check_Dead_Volume_Auto(j).Checked = .Dead_Volume_Auto(j)
+                If .Dead_Volume_Auto(j) Then
+                    PERM_USS_DeadVolume_Verif(j, Mesg)
+                    If Mesg = "" Then PERM_USS_DeadVolume(j) Else lblWarningDead_Volume.Text = Mesg
+                    txtDead_Volume(j).BackColor = Color_Read_Only
+                Else
+                    txtDead_Volume(j).BackColor = Color_Write
+                End If
+                If .Dead_Volume_U(j) = "" Then .Dead_Volume_U(j) = "cm3"
+                cboUnit_Dead_Volume(j).Text = .Dead_Volume_U(j)
+                Value = .Dead_Volume_SI(j) / Factor_Unit("volume", .Dead_Volume_U(j))
+                txtDead_Volume(j).Text = Format(Value, .Dead_Volume_F(j))
+                txtDead_Volume(j).AccessibleDescription = .Dead_Volume_F(j)
+
+                If .ComprV_U(j) = "" Then .ComprV_U(j) = "1/bar"
+                cboUnit_ComprV(j).Text = .ComprV_U(j)
+                Value = .ComprV_SI(j) / Factor_Unit("inverse_pressure", .ComprV_U(j))
+                txtComprV(j).Text = Format(Value, .ComprV_F(j))
+                txtComprV(j).AccessibleDescription = .ComprV_F(j)
+            Next j
+
+            If .ComprCell_U = "" Then .ComprCell_U = "1/bar"
+            cboUnit_ComprCell.Text = .ComprCell_U
+            Value = .ComprCell_SI / Factor_Unit("inverse_pressure", .ComprCell_U)
+            txtComprCell.Text = Format(Value, .ComprCell_F)
+            txtComprCell.AccessibleDescription = .ComprCell_F
+
+            For i = 1 To 5
+                ' txtVol(4) is V down, slot (1, 1); txtVol(5) is V cell, slot (2, 4).
+                r = If(i = 4, 1, 2) : k = If(i = 4, 1, If(i = 5, 4, i))
+                If .Vol_Saved_U(r, k) = "" Then .Vol_Saved_U(r, k) = "cm3"
+                cboUnit_Vol(i).Text = .Vol_Saved_U(r, k)
+                Value = .Vol_Saved_SI(r, k) / Factor_Unit("volume", .Vol_Saved_U(r, k))
+                txtVol(i).Text = Format(Value, .Vol_Saved_F(r, k))
+                txtVol(i).AccessibleDescription = .Vol_Saved_F(r, k)
+            Next i
+        End With
+        GEN_Defaut.Navigation.Flag_ActualiseFrames = False
+    End Sub
+
+    ''' <summary>
+    ''' Stores the boxes into Permeability_USS, as frmPERM_DataPoints_USS does. Value first takes the
+    ''' stored value in the chosen unit, so a box that fails to parse keeps it. A dead volume in
+    ''' automatic mode is not read from its box.
+    ''' </summary>
+    Public Sub Validate_Renamed()
+        On Error GoTo ErrorHandler
+        Dim i, j, r, k As Short
+        Dim Value As Double
+
+        GEN_Defaut.Navigation.Modif = True
+        With Permeability_USS
+            For j = 1 To 2
+                .Dead_Volume_Auto(j) = check_Dead_Volume_Auto(j).Checked
+                .Dead_Volume_U(j) = cboUnit_Dead_Volume(j).Text
+                If Not .Dead_Volume_Auto(j) Then
+                    Value = .Dead_Volume_SI(j) / Factor_Unit("volume", .Dead_Volume_U(j))
+                    Value = CDbl(txtDead_Volume(j).Text)
+                    .Dead_Volume_SI(j) = Value * Factor_Unit("volume", .Dead_Volume_U(j))
+                End If
+
+                .ComprV_U(j) = cboUnit_ComprV(j).Text
+                Value = .ComprV_SI(j) / Factor_Unit("inverse_pressure", .ComprV_U(j))
+                Value = CDbl(txtComprV(j).Text)
+                .ComprV_SI(j) = Value * Factor_Unit("inverse_pressure", .ComprV_U(j))
+            Next j
+
+            .ComprCell_U = cboUnit_ComprCell.Text
+            Value = .ComprCell_SI / Factor_Unit("inverse_pressure", .ComprCell_U)
+            Value = CDbl(txtComprCell.Text)
+            .ComprCell_SI = Value * Factor_Unit("inverse_pressure", .ComprCell_U)
+
+            For i = 1 To 5
+                r = If(i = 4, 1, 2) : k = If(i = 4, 1, If(i = 5, 4, i))
+                .Vol_Saved_U(r, k) = cboUnit_Vol(i).Text
+                Value = .Vol_Saved_SI(r, k) / Factor_Unit("volume", .Vol_Saved_U(r, k))
+                Value = CDbl(txtVol(i).Text)
+                .Vol_Saved_SI(r, k) = Value * Factor_Unit("volume", .Vol_Saved_U(r, k))
+            Next i
+        End With
+
+        Actualise_Format()
+        frmPERM_Home.PERM_Actualisation_Feuilles()
+        Exit Sub
+
+ErrorHandler:
+        If Err.Number = 13 Then
+            MsgBox("error: missing or non numeric data", MsgBoxStyle.OkOnly)
+        End If
+        Resume Next
+    End Sub
+
     Sub Actualise_Format()
         ' Any assignment that fails, for example before Load has built the arrays, is skipped.
         ' That format slot keeps its previous value.

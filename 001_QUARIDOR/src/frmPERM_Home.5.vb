@@ -620,7 +620,7 @@ Fin:
 		Dim Valeur As String
 		Dim Indice_Feuille As Integer
 		Dim temp_voisine As Double
-		Dim DisplayGraph_XY As DisplayGraph_XY_Def
+		Dim DisplayGraph_XY As displaygraph
 		Dim Display_Errors As Integer
 		Dim TemperatureUnitPrevious As String
 		Dim flag_Linear_Tempo As Boolean
