@@ -12,7 +12,7 @@ Partial Public Module GEN_Fonctions
                 ByVal lpFileName As String, _
                 ByVal nSize As Integer) As Integer
 
-    Declare Sub GetSystemTime Lib "kernel32" (lpSystemTime As GEN_Definitions.SystemTime)
+    Declare Sub GetSystemTime Lib "kernel32" (ByRef lpSystemTime As GEN_Definitions.SystemTime)
     Private Declare Function GetTempPath Lib "kernel32" Alias "GetTempPathA" (ByVal nBufferLength As Integer, ByVal lpBuffer As String) As Integer
     Private Declare Function SHGetFolderPath Lib "shell32.dll" Alias "SHGetFolderPathA" (ByVal hwndOwner As Integer, ByVal nFolder As Integer, ByVal hToken As Integer, ByVal dwReserved As Integer, ByVal lpszPath As String) As Integer
 

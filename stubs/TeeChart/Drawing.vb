@@ -23,6 +23,7 @@ Namespace Steema.TeeChart.Drawing
         Public Property StartColor As Color = Color.White
         Public Property MiddleColor As Color = Color.Empty
         Public Property EndColor As Color = Color.White
+        Public Property Direction As Integer
     End Class
 
     Public Class ChartBrush

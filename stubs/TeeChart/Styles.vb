@@ -81,6 +81,16 @@ Namespace Steema.TeeChart.Styles
                 Return If(Items.Count = 0, 0, Items.Min())
             End Get
         End Property
+        Public ReadOnly Property Total As Double
+            Get
+                Return Items.Sum()
+            End Get
+        End Property
+        Public ReadOnly Property TotalABS As Double
+            Get
+                Return Items.Sum(Function(v) Math.Abs(v))
+            End Get
+        End Property
         ''' <summary>Index of the first value equal to v, or -1.</summary>
         Public Function Locate(v As Double) As Integer
             Return Items.IndexOf(v)
