@@ -926,7 +926,7 @@ ErrorHandler:
         Dim IPARAM() As Integer
         Dim RPARAM() As Double
         Dim FVEC() As Double
-        Dim FJAC(,) As Double
+        Dim FJAC(,), FJAC_T(,) As Double
         Dim LDFJAC As Integer
         Dim IWK() As Integer
         Dim LIWK As Integer    'Length of IWK
@@ -1045,7 +1045,9 @@ Debut:
 Appel:
                 ChDrive(My.Application.Info.DirectoryPath)
                 ChDir(My.Application.Info.DirectoryPath)
-                Call GEN_Gestion_Fit.BCNLSDIALOG(NbF, N_X, NCON, C_Con(1, 1), LDC, BL(1), BU(1), IRTYPE(1), XLB(1), XUB(1), XGUESS(1), XSim(1), RNORM, ITRMCD, IPARAM(1), RPARAM(1), FVEC(1), FJAC(1, 1), LDFJAC, IWK(1), LIWK, WK(1), LWK, IDO, IERR)
+                ' The dll reads the Jacobian column by column, as the other callers hand it over.
+                FJAC_T = TransposeReOrderMatrix_Inv(FJAC)
+                Call GEN_Gestion_Fit.BCNLSDIALOG(NbF, N_X, NCON, C_Con(1, 1), LDC, BL(1), BU(1), IRTYPE(1), XLB(1), XUB(1), XGUESS(1), XSim(1), RNORM, ITRMCD, IPARAM(1), RPARAM(1), FVEC(1), FJAC_T(0, 0), LDFJAC, IWK(1), LIWK, WK(1), LWK, IDO, IERR)
                 ISco = ISco + 1
 
 10:

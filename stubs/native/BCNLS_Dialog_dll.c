@@ -27,7 +27,7 @@
 
 static struct {
     int phase, m, n, iter, nev, maxit, maxev;
-    double tol[5], lam, cost, ct;
+    double tol[5], lam, delta, cost, ct;
     double *lo, *hi, *x, *xt, *f, *J, *d;
 } S;
 
@@ -114,11 +114,18 @@ static int lm_step(int mcon, const double *C, int ldc, const double *BL, const d
     return dm > 0;
 }
 
-/* next trial from the current point, or an end code */
+/* largest change of a variable relative to its size */
+static double scaled(const double *d) {
+    double v = 0;
+    for (int j = 0; j < S.n; j++) v = fmax(v, fabs(d[j]) / fmax(fabs(S.x[j]), 1e-3));
+    return v;
+}
+
+/* next trial from the current point, or an end code; more damping until the step is within S.delta */
 static int propose(int mcon, const double *C, int ldc, const double *BL, const double *BU, const int *IRTYPE, double *X) {
     for (;;) {
-        if (!lm_step(mcon, C, ldc, BL, BU, IRTYPE)) {
-            if (S.lam < 1e10) { S.lam *= 10; continue; }
+        if (!lm_step(mcon, C, ldc, BL, BU, IRTYPE) || scaled(S.d) > S.delta) {
+            if (S.lam < 1e12) { S.lam = fmax(S.lam * 4, 1e-6); continue; }
             return 2;
         }
         double dm = 0, xm = 0;
@@ -152,6 +159,7 @@ void BCNLSDIALOG(int *M, int *N, int *MCON, double *C, int *LDC, double *BL, dou
         const double def[5] = {1e-10, 1e-8, 1e-12, 1e-10, 1e-3};
         for (int k = 0; k < 5; k++) S.tol[k] = RPARAM[k] > 0 ? RPARAM[k] : def[k];
         S.lam = S.tol[4];
+        S.delta = 1;
         S.lo = malloc(sizeof(double) * n); S.hi = malloc(sizeof(double) * n);
         S.x = malloc(sizeof(double) * n); S.xt = malloc(sizeof(double) * n); S.d = malloc(sizeof(double) * n);
         S.f = malloc(sizeof(double) * m); S.J = malloc(sizeof(double) * m * n);
@@ -185,6 +193,7 @@ void BCNLSDIALOG(int *M, int *N, int *MCON, double *C, int *LDC, double *BL, dou
         for (int j = 0; j < n; j++) for (int i = 0; i < m; i++) S.J[i + j * m] = FJ[i + j * ldfj];
         S.cost = ct;
         S.lam = fmax(S.lam / 3, 1e-12);
+        S.delta = fmin(fmax(S.delta, 2 * scaled(S.d)), 1e10);
         S.iter++;
         double cmax = 0;                                       /* largest cosine between F and a free column */
         for (int j = 0; j < n; j++) {
@@ -194,8 +203,8 @@ void BCNLSDIALOG(int *M, int *N, int *MCON, double *C, int *LDC, double *BL, dou
             cmax = fmax(cmax, fabs(g) / sqrt(jj * 2 * ct));
         }
         if (ct == 0 || (S.lam < 1 && old - ct <= S.tol[3] * old) || cmax <= S.tol[0] || S.iter >= S.maxit) { code = 2; goto done; }
-    } else {                                                   /* trial rejected: more damping */
-        S.lam *= 10;
+    } else {                                                   /* trial rejected: a step 4 times shorter */
+        S.delta = 0.25 * scaled(S.d);
         if (S.lam > 1e12) { code = 2; goto done; }
     }
     if (S.nev >= S.maxev) { code = 2; goto done; }
