@@ -71,14 +71,22 @@ void DISPERSIONMODEL(double *tPoints, double *YPoints, double *XPoints, double *
     *Isev = 1;
     if (*N != 1 || d.m < 1 || !(d.v > 0)) return;
     double lo = XLB[0] > 1e-300 ? XLB[0] : 1e-300, hi = XUB[0] > lo ? XUB[0] : lo;
-    double g = XGUESS[0] > lo ? (XGUESS[0] < hi ? XGUESS[0] : hi) : lo;
-    /* scan ln p over 8 decades each side of the guess, inside the bounds */
-    double a = fmax(log(lo), log(g) - 8 * M_LN10), b = fmin(log(hi), log(g) + 8 * M_LN10);
+    double g = XGUESS[0] > 0 && isfinite(XGUESS[0]) ? XGUESS[0] : 1;
+    g = g > lo ? (g < hi ? g : hi) : lo;
+    /* scan ln p over 8 decades each side of the guess, inside the bounds; the window moves on while the
+       best value sits on an edge that is not a bound */
     int K = 321, kb = 0;
-    double h = (b - a) / (K - 1), best = HUGE_VAL;
-    for (int k = 0; k < K; k++) {
-        double s = sse_log(a + k * h, &d);
-        if (s < best) { best = s; kb = k; }
+    double c = log(g), a = 0, b = 0, h = 0, best = HUGE_VAL;
+    for (int shift = 0; shift < 6; shift++) {
+        a = fmax(log(lo), c - 8 * M_LN10); b = fmin(log(hi), c + 8 * M_LN10);
+        h = (b - a) / (K - 1); best = HUGE_VAL; kb = 0;
+        for (int k = 0; k < K; k++) {
+            double s = sse_log(a + k * h, &d);
+            if (s < best) { best = s; kb = k; }
+        }
+        if (kb == 0 && a > log(lo)) c = a - 7 * M_LN10;
+        else if (kb == K - 1 && b < log(hi)) c = b + 7 * M_LN10;
+        else break;
     }
     double lp = a + kb * h;
     if (kb > 0 && kb < K - 1 && h > 0) {
