@@ -155,7 +155,7 @@ static void run(int closed, int *N_maille, int *Nb_Pression, int *Nb_sorties, do
             double ch = fabs(pi - piold);
             for (int i = 0; i < nc; i++) ch = fmax(ch, fabs(p[i] - pold[i]));
             t += h;
-            dt = fmin(dtmax, ch > 0.2 ? h / 2 : (ch < 0.05 ? h * 1.5 : h));
+            dt = fmin(dtmax, ch > 0.05 ? h / 2 : (ch < 0.01 ? h * 1.5 : h));
             if (dt < dtmin) dt = dtmin;
         }
         double Vout = (m.pi0 * Vg - m.Q * (ubar(p, V, nc) - m.ubar0)) / pi;
