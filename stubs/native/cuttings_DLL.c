@@ -6,7 +6,8 @@
  * pressure p(r, t) obeys phi Sg0 dp/dt = div(K krg/mu p grad p), krg = Sg^alpha (Corey, Sg = max(Sg0, SgMin),
  * alpha <= 0 gives 1). With p~ = p / P_init, r~ = r / R and t~ = t D / R^2, D = K P_init / (Sg0 mu phi)
  * (Vect_Reel(17), as the caller computes it): dp~/dt~ = krg div(p~ grad p~), p~ = 1 at t = 0, p~ = P(t)/P_init at
- * r~ = 1. Implicit finite volumes on N_maille spherical shells, Newton iterations, adaptive time step.
+ * r~ = 1. Implicit finite volumes on N_maille spherical shells, Newton iterations, a time grid set by the
+ * result times (graded towards t = 0).
  * The gas outside the cuttings (volume VG at the starting pressure P0, moles ~ P V) loses what the cuttings
  * take: P V_out + N Vpore Sg0 <p> = P0 VG + N Vpore Sg0 P_init. Volume(2, j) = VG - V_out(t_j), the volume
  * lost by the outside gas, as CUT_Calcul_VolumeData reads it from the spring (V(P0) - V(P)).
@@ -16,8 +17,8 @@
  *                  (2, 3) = spring volume at t = 0, so P0 = ((2, 3) - a0) / a1; P(t) is solved with the spheres.
  * Arguments (by reference, arrays by element 1, VB indices): N_maille shells, Nb_Pression columns of Bound_P,
  * Nb_sorties result times t_j = j Duration / Nb_sorties; Vect_Entier(2) cuttings count; Vect_Reel 2 phi,
- * 3 Sg0, 4 R, 7 VG, 11 Newton tolerance, 13 first step, 14 duration, 15 SgMin, 17 D, 19 pore volume of one
- * cutting, 25 P_init, 30/31 smallest/largest step, 33 Corey alpha (times dimensionless).
+ * 3 Sg0, 4 R, 7 VG, 11 Newton tolerance, 14 duration, 15 SgMin, 17 D, 19 pore volume of one cutting,
+ * 25 P_init, 30/31 smallest/largest step, 33 Corey alpha (times dimensionless; 13, the first step, is not needed).
  * Out: Volume(1, j) = t_j, Volume(2, j) (m3), Vect_Entier(4) = results written, Vect_Entier(5) = status:
  * 0 ok, 1 unusable input, 2 no convergence, 3 no shell or no cutting, 4 more shells than MAXC,
  * 5 duration past the last boundary time (Vect_Reel(20) = duration, (21) = last time), 6 spring a1 too small.
@@ -108,13 +109,11 @@ static void run(int closed, int *N_maille, int *Nb_Pression, int *Nb_sorties, do
     if (nc <= 0 || ncut <= 0) { VE[4] = 3; return; }
     if (nc > MAXC) { VE[4] = 4; return; }
     double phi = VR[1], Sg0 = VR[2], R = VR[3], Vg = VR[6], tol = VR[10] > 0 ? VR[10] : 1e-6;
-    double dt = VR[12], Tend = VR[13], SgMin = VR[14], Dref = VR[16], Vpore = VR[18], Pinit = VR[24];
+    double Tend = VR[13], SgMin = VR[14], Dref = VR[16], Vpore = VR[18], Pinit = VR[24];
     double dtmin = VR[29], dtmax = VR[30], alpha = VR[32];
     if (!(phi > 0) || !(Sg0 > 0) || !(R > 0) || !(Dref > 0) || !(Pinit > 0) || !(Tend > 0) || !(Vpore > 0)
         || !isfinite(Vg) || *Nb_Pression < (closed ? 3 : 1)) { VE[4] = 1; return; }
-    if (!(dt > 0)) dt = 1e-6 * Tend;
     if (!(dtmin > 0)) dtmin = 1e-14 * Tend;
-    if (!(dtmax > 0)) dtmax = Tend / 20;
     Model m = {nc, closed, *Nb_Pression, 1, 0, Vg, 0, 0, 0, Bound_P, Pinit};
     double Sg = Sg0 > SgMin ? Sg0 : SgMin;
     m.krg = alpha > 0 ? pow(Sg < 1 ? Sg : 1, alpha) : 1;
@@ -140,26 +139,32 @@ static void run(int closed, int *N_maille, int *Nb_Pression, int *Nb_sorties, do
     }
     m.ubar0 = ubar(p, V, nc);
     gsl_set_error_handler_off();
-    double t = 0, pi = m.pi0;
+    /* time grid fixed by the result times (so results move smoothly with the parameters): 60 steps graded as
+       k^3 up to the first result time, 20 even steps (or more, to keep within the largest step) after */
+    double pi = m.pi0;
     for (int j = 1; j <= nout; j++) {
-        double tj = Tend * j / nout;
-        while (t < tj * (1 - 1e-12)) {
-            double h = fmin(dt, tj - t), piold = pi;
-            memcpy(pold, p, sizeof(double) * nc);
-            if (!step(&m, V, T, pold, p, &pi, t + h, h, tol)) {
-                memcpy(p, pold, sizeof(double) * nc); pi = piold;
-                dt = h / 2;
-                if (dt < dtmin) { VE[4] = 2; return; }
-                continue;
+        double t0 = Tend * (j - 1) / nout, t1 = Tend * j / nout;
+        int ns = j == 1 ? 60 : 20;
+        if (dtmax > 0 && (t1 - t0) / ns > dtmax) ns = (int)ceil((t1 - t0) / dtmax);
+        for (int k = 1; k <= ns; k++) {
+            double ta = j == 1 ? t1 * pow((k - 1.0) / ns, 3) : t0 + (t1 - t0) * (k - 1) / ns;
+            double tb = j == 1 ? t1 * pow((double)k / ns, 3) : t0 + (t1 - t0) * k / ns;
+            double t = ta, h = tb - ta;
+            while (t < tb * (1 - 1e-14)) {                /* halves the step where Newton fails */
+                double piold = pi;
+                h = fmin(h, tb - t);
+                memcpy(pold, p, sizeof(double) * nc);
+                if (!step(&m, V, T, pold, p, &pi, t + h, h, tol)) {
+                    memcpy(p, pold, sizeof(double) * nc); pi = piold;
+                    h /= 2;
+                    if (h < dtmin) { VE[4] = 2; return; }
+                    continue;
+                }
+                t += h;
             }
-            double ch = fabs(pi - piold);
-            for (int i = 0; i < nc; i++) ch = fmax(ch, fabs(p[i] - pold[i]));
-            t += h;
-            dt = fmin(dtmax, ch > 0.05 ? h / 2 : (ch < 0.01 ? h * 1.5 : h));
-            if (dt < dtmin) dt = dtmin;
         }
         double Vout = (m.pi0 * Vg - m.Q * (ubar(p, V, nc) - m.ubar0)) / pi;
-        Volume[2 * (j - 1)] = tj;
+        Volume[2 * (j - 1)] = t1;
         Volume[2 * (j - 1) + 1] = Vg - Vout;
         VE[3] = j;
     }
