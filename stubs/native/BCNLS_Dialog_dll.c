@@ -1,7 +1,9 @@
 /* Stand-in for BCNLS_Dialog_dll.dll: INIT_DB2NLS_PARAM and BCNLSDIALOG, the reverse-communication bounded
  * nonlinear least squares that TPF_Optimisation (Boucle_Optimisation_BCNLS), PERM_USS_Optim, PDOS_Optim and
  * DISP_Gestion_Fit drive. Written from those callers; a bounded Levenberg-Marquardt method (GSL solves the
- * damped normal equations).
+ * damped normal equations). A trial that does not lower the sum of squares is followed by one at most a quarter
+ * as long (the callers restart after three such trials in a row); the first step changes no variable by more
+ * than 100 %.
  *
  * INIT_DB2NLS_PARAM(IPARAM(1..6), RPARAM(1..7)) writes the defaults and starts a new run:
  *   IPARAM: 1 = 1 (set), 2 = iteration limit (100), 3 = print level (0), 4 = evaluation limit (1000),
