@@ -822,6 +822,7 @@ Module DAQ_DAQ
 
         'Convert data from channel to Datapoints (GEN_Defaut.VAR_DataPoints & ...), works with SI
         DAQ_Channel_To_DataPoint(iArray, loVar_Loop.T_SI - t0, FlagRecord)
+        If FlagRecord And DAQ_Misc.DAQ.Fic > 0 Then DAQ_ASCII_File_Print_Line(iArray, loVar_Loop.T_SI - t0)
 
         'Set the time for the next measurement loop
         DAQ_Set_T_Mesure(loVar_Loop, Period_SI)    'for the next loop

@@ -149,10 +149,10 @@ Partial Friend Class frmDAQ_home_multi
         BackColor = _ColorBack
         ' Colours are applied after Load_Controls, so the controls present at that point are
         ' covered.
-        modifyFieldForAllControls(Me, "BackColor", _ColorBack, "GroupBox", "CheckBox", "Panel")
+        modifyFieldForAllControls(Me, "BackColor", _ColorBack, {"GroupBox", "CheckBox", "Panel"})
 
-        modifyFieldForAllControls(Me, "ForeColor", _ColorText, "GroupBox", "CheckBox")
-        modifyFieldForAllControls(Me, "ForeColor", _ColorText, "Label")
+        modifyFieldForAllControls(Me, "ForeColor", _ColorText, {"GroupBox", "CheckBox"})
+        modifyFieldForAllControls(Me, "ForeColor", _ColorText, {"Label"})
 
         cmdConfig.BackColor = Color_Parameter
 

@@ -400,6 +400,16 @@ Partial Friend Class frmDAQ_home_multi
         Loop
 
     End Sub
+    ''' <summary>
+    ''' Copies the number formats the frames hold (AccessibleDescription) into DAQ before the frames
+    ''' are refreshed from DAQ; frames not given a format yet leave DAQ's own.
+    ''' </summary>
+    Private Sub GEN_Copy_Frames_To_Variables(ByRef frm As frmDAQ_home_multi)
+        If frm.txtPeriod_asked.AccessibleDescription <> "" Then frm.Actualise_Format()
+    End Sub
+
+    Private Flag_DispSetup As Short 'set to 0 when no board answers
+
     Private Sub DAQ_Init(ByRef loSucces As Boolean)
 
         '_________________ DAQ ______________________________________________________________________
@@ -708,6 +718,59 @@ Partial Friend Class frmDAQ_home_multi
             .Display_PremierPassage = False
             Call GEN_Selection_FULL.Select_Moteur()
         End With
+
+    End Sub
+
+    ''' <summary>
+    ''' One acquisition scan, as frmCentri_DAQ_Home.Centri_Loop_Step: the display channels, then the
+    ''' record channels while recording. A new point goes to the graphs and LED windows, a pending
+    ''' annotation to the record; a series whose memory is full is no longer measured.
+    ''' </summary>
+    Private Sub DAQ_Loop_Step()
+        Dim j As Integer
+
+        On Error Resume Next
+        Navigation.Modif = True
+        Var_loop(0).T_SI = SystemTime_SI()
+        Var_loop(1).T_SI = Var_loop(0).T_SI
+
+        If DAQ.Display_Run And Not DAQ.Display_Pause And DAQ.Display_Nb < DAQ.Display_Nb_Total Then
+            DAQ_Mesure(Var_loop(0), DAQ.Period_Display_SI, DAQ.Display_Temps_Zero, DAQ.iDisplay_Array, DAQ.Display_Nb, DAQ.Display_PremierPassage, False)
+            If Not Var_loop(0).Flag_End Then
+                DAQ_Graphs_Multi(DAQ.iDisplay_Array, DAQ.iDisplay_CPArray, Var_loop(0).T_SI - DAQ.Display_Temps_Zero, False)
+                For Each j In DAQ.iDisplay_Array
+                    If VAR_DisplayLED(j).Visible And frmVAR_LED(j) IsNot Nothing Then
+                        VAR_DisplayLED(j).Value_SI = Channel(j).Value_SI
+                        frmVAR_LED(j).Actualise_Frames()
+                    End If
+                Next
+            End If
+        Else
+            Var_loop(0).T_start = 0
+        End If
+
+        If DAQ.Record_Record And Not DAQ.Record_Pause And DAQ.Record_Nb < DAQ.Record_Nb_Total Then
+            DAQ_Mesure(Var_loop(1), DAQ.Period_Record_SI, DAQ.Record_Temps_Zero, DAQ.iRecord_Array, DAQ.Record_Nb, DAQ.Record_PremierPassage, True)
+            DAQ.RecordTime_SI = Var_loop(1).T_SI - DAQ.Record_Temps_Zero
+            If Not Var_loop(1).Flag_End Then
+                DAQ_Graphs_Multi(DAQ.iRecord_Array, DAQ.iRecord_CPArray, DAQ.RecordTime_SI, True)
+                If Anot.Insert Then
+                    With Anot
+                        .Ipt(.Nb) = DAQ.Record_Nb
+                        .X_SI(.Nb) = DAQ.RecordTime_SI
+                        If VAR_DisplayGraph_XY(.Indice).Visible Then frmVAR_Graph_XY(.Indice).Add_Anot(.X_SI(.Nb) / VAR_InfoGraph_XY(.Indice).UnitXFactor - VAR_InfoGraph_XY(.Indice).UnitXshift, 0, .Text(.Nb))
+                        .Insert = False
+                    End With
+                End If
+            End If
+        Else
+            Var_loop(1).T_start = 0
+        End If
+
+        DAQ_RAZ_CTR(Var_loop)
+        If Navigation.Feuille_Visible(100) Then frmATAP_Panel.Actualise_Frames_DAQ_Loop()
+        If Navigation.Feuille_Visible(99) Then frmLabCon_Panel.Actualise_Frames()
+        Actualise_Frames_DAQ_Loop()
 
     End Sub
 

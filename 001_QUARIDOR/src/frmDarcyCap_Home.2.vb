@@ -207,15 +207,15 @@ Partial Public Class frmDarcyCap_Home
             ' Two porous plates, indices 0 and 1, each with its own value and format but one
             ' shared unit.
             For i As Integer = 0 To 1
-                txtPorousPlate_L.Item(i).Text = Format(.PorousPlate_Length_SI(i) / Factor_Unit("length", .PorousPlate_Length_U), .PorousPlate_Length_F(i))
-                txtPorousPlate_L.Item(i).AccessibleDescription = .PorousPlate_Length_F(i)
+                txtPorousPlate_L(i).Text = Format(.PorousPlate_Length_SI(i) / Factor_Unit("length", .PorousPlate_Length_U), .PorousPlate_Length_F(i))
+                txtPorousPlate_L(i).AccessibleDescription = .PorousPlate_Length_F(i)
             Next
 
             If .PorousPlate_Perm_U = vbNullString Then .PorousPlate_Perm_U = "mdarcy"
             cboPorousPlate_Perm.Text = .PorousPlate_Perm_U
             For i As Integer = 0 To 1
-                txtPorousPlate_Perm.Item(i).Text = Format(.PorousPlate_Perm_SI(i) / Factor_Unit("permeability", .PorousPlate_Perm_U), .PorousPlate_Perm_F(i))
-                txtPorousPlate_Perm.Item(i).AccessibleDescription = .PorousPlate_Perm_F(i)
+                txtPorousPlate_Perm(i).Text = Format(.PorousPlate_Perm_SI(i) / Factor_Unit("permeability", .PorousPlate_Perm_U), .PorousPlate_Perm_F(i))
+                txtPorousPlate_Perm(i).AccessibleDescription = .PorousPlate_Perm_F(i)
             Next
         End With
 
@@ -363,11 +363,11 @@ Partial Public Class frmDarcyCap_Home
             For i = 0 To 1
                 ' Entered values are multiplied by Factor_Unit and shown values are divided by it.
                 ' A factor of 0.01 turns an entry of 2.5 into 0.025, which displays again as 2.5.
-                .PorousPlate_Length_SI(i) = CDbl(txtPorousPlate_L.Item(i).Text) * Factor_Unit("length", .PorousPlate_Length_U)
+                .PorousPlate_Length_SI(i) = CDbl(txtPorousPlate_L(i).Text) * Factor_Unit("length", .PorousPlate_Length_U)
             Next i
             .PorousPlate_Perm_U = cboPorousPlate_Perm.Text
             For i = 0 To 1
-                .PorousPlate_Perm_SI(i) = CDbl(txtPorousPlate_Perm.Item(i).Text) * Factor_Unit("permeability", .PorousPlate_Perm_U)
+                .PorousPlate_Perm_SI(i) = CDbl(txtPorousPlate_Perm(i).Text) * Factor_Unit("permeability", .PorousPlate_Perm_U)
             Next i
         End With
 
