@@ -1,0 +1,90 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports CalreVex
+Imports QUARIDOR
+
+' What the tests share. Tests begin behind the licence checks: LogIn sets the logged-in state
+' itself, as a successful server login would (nothing in the program sets it otherwise). Every
+' form runs on one UI thread (Ui), where the message boxes the program shows are closed as they
+' come and their texts kept in Messages.
+Friend Module TestSupport
+    Public Const AllModules As String = "Core Analysis" & vbTab & "Curve Fitting" & vbTab & "DataBase" & vbTab & "PMD" & vbTab & "PMD_Multi" & vbTab &
+        "ATAP" & vbTab & "LabCon" & vbTab & "DarcyCap" & vbTab & "Darcypress" & vbTab & "CentriVinci" & vbTab & "CentriDAQ" & vbTab &
+        "PDOS" & vbTab & "EOR" & vbTab & "Dispersion" & vbTab & "TPF_Centri" & vbTab & "Cuttings"
+    Public ReadOnly Messages As New List(Of String)
+    ' The program's default form instances (frmGEN_Main, frmGEN_Home...), as its own code reaches them.
+    Public ReadOnly Property Forms As QUARIDOR.My.MyProject.MyForms
+        Get
+            Return QUARIDOR.My.MyProject.Forms
+        End Get
+    End Property
+    Private uiThread As Thread
+    Private uiContext As Control
+
+    Public Sub LogIn(Optional modules As String = AllModules)
+        CydAuthFunctions.CurrentUserDTO = New UserDTO With {.AdditionalString = modules, .OtherString = "",
+            .DtoUser = New User With {.Email = "test@example.com", .Password = "test", .QuaridorVersion = "2024",
+                .LicenseType = New LicenseType With {.LicenseName = "full"}, .LicenseExpiration = Date.Today.AddYears(1)}}
+        Company.Modules = modules
+        Company.LicenseType = "full"
+        ' The disclaimer was accepted for this version (the program keeps that under its entry assembly's title).
+        Dim info = QUARIDOR.My.MyProject.Application.Info
+        SaveSetting(info.Title, "Settings_v8", "Company_License_Version", "License " & info.Version.ToString())
+    End Sub
+
+    ' Runs the action on the UI thread and waits for it; an exception there fails the test.
+    Public Sub Ui(action As Action, Optional seconds As Integer = 300)
+        SyncLock Messages
+            If uiThread Is Nothing Then
+                Dim ready As New ManualResetEvent(False)
+                uiThread = New Thread(Sub()
+                                          uiContext = New Control()
+                                          uiContext.CreateControl()
+                                          Dim closer As New Windows.Forms.Timer With {.Interval = 150}
+                                          AddHandler closer.Tick, AddressOf CloseMessageBoxes
+                                          closer.Start()
+                                          ready.Set()
+                                          Application.Run()
+                                      End Sub)
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.IsBackground = True
+                uiThread.Start()
+                ready.WaitOne()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEvent(False)
+        uiContext.BeginInvoke(Sub()
+                                  Try
+                                      action()
+                                  Catch ex As Exception
+                                      failure = ex
+                                  Finally
+                                      done.Set()
+                                  End Try
+                              End Sub)
+        If Not done.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not end")
+        If failure IsNot Nothing Then Throw New Exception("on the UI thread: " & failure.Message, failure)
+    End Sub
+
+    ' Lets the UI thread handle its pending messages (timers, paints) for a while.
+    Public Sub Pump(milliseconds As Integer)
+        Ui(Sub()
+               Dim until = Date.Now.AddMilliseconds(milliseconds)
+               Do While Date.Now < until
+                   Application.DoEvents()
+                   Thread.Sleep(10)
+               Loop
+           End Sub)
+    End Sub
+
+    Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
+            Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            SyncLock Messages
+                Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
+            End SyncLock
+            f.Close()
+        Next
+    End Sub
+End Module
