@@ -332,6 +332,11 @@ Partial Friend Class frmPERM_Home
 		'   Modules called : PERM_Code
 		'   Flowchart : PERM_Focus
 		'------------------------------------------------------------------------------
+		' Under Mono, Activate takes the focus from the window's active box, whose Validating
+		' runs the engine again, which comes back here: the nested call brings no window forward.
+		Static Busy As Boolean
+		If Busy Then Exit Sub
+		Busy = True
 		With Navigation
 			Select Case .Feuille_Focus
 				Case 51 ' Permeability sample if steady state
@@ -410,6 +415,7 @@ Partial Friend Class frmPERM_Home
 					End If
 			End Select
 		End With
+		Busy = False
 	End Sub
 	
 	

@@ -31,10 +31,10 @@ Friend Class frmPERM_Sample
     End Sub
 	Private Sub frmPERM_Sample_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         'creates the arrays of the indexed controls
-        OptionSampleGeometry = InitArray(Me, "_OptionSampleGeometry_", Nothing)
-        cboUnitSampleGeometry = InitArray(Me, "_cboUnitSampleGeometry_", Nothing)
-        lblPorosity = InitArray(Me, "_lblPorosity_", Nothing)
-        txtSampleGeometry = InitArray(Me, "_txtSampleGeometry_", Nothing)
+        OptionSampleGeometry = InitArray(Me, "_OptionSampleGeometry_", Nothing).Cast(Of System.Windows.Forms.RadioButton).ToArray()
+        cboUnitSampleGeometry = InitArray(Me, "_cboUnitSampleGeometry_", Nothing).Cast(Of System.Windows.Forms.ComboBox).ToArray()
+        lblPorosity = InitArray(Me, "_lblPorosity_", Nothing).Cast(Of System.Windows.Forms.Label).ToArray()
+        txtSampleGeometry = InitArray(Me, "_txtSampleGeometry_", Nothing).Cast(Of System.Windows.Forms.TextBox).ToArray()
 
         ' The form sees keys before the focused text box, so the navigation flags are set whatever
         ' control has focus.
@@ -93,7 +93,9 @@ Friend Class frmPERM_Sample
 	
 	Private Sub frmPERM_Sample_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		' Left and Top are only meaningful in the normal state, so validating and saving the
-		' position are skipped when the form is minimized or maximized.
+		' position are skipped when the form is minimized or maximized. The window is marked
+		' closed first, so the engine that validation runs does not bring it back.
+		GEN_Defaut.Navigation.Feuille_Visible(53) = False
 		If WindowState <> System.Windows.Forms.FormWindowState.Minimized And WindowState <> System.Windows.Forms.FormWindowState.Maximized Then
 			'validation of user inputs
 			Validate_Renamed()
@@ -101,7 +103,6 @@ Friend Class frmPERM_Sample
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_SampleLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_SampleTop", CStr(Me.Top))
 		End If
-		GEN_Defaut.Navigation.Feuille_Visible(53) = False
 	End Sub
 	
 	Private Sub cboUnitLength_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUnitLength.SelectedIndexChanged

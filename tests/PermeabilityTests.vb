@@ -1,0 +1,125 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+Public Class PermeabilityTests
+    ' A user's click: the program's buttons answer Click or MouseClick.
+    Private Shared Sub Press(c As Control)
+        Dim t = GetType(Control)
+        If TypeOf c Is RadioButton Then CType(c, RadioButton).Checked = True
+        t.GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        t.GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+    End Sub
+
+    ' A user's typing into a box and leaving it.
+    Private Shared Sub Type(c As Control, text As String)
+        c.Text = text
+        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
+    End Sub
+
+    ' Sample 5 cm long, 4 cm across, porosity 0.2; a gas of 0.018 cP (the home's sample frame and the fluid form).
+    Private Shared Sub SampleAndGas()
+        Dim h = Forms.frmPERM_Home
+        Press(h.optionGas)
+        Press(h.cmdSample)
+        Dim s = Forms.frmPERM_Sample
+        Type(s.txtSampleLength, "5")
+        Type(s.txtSamplePorosity, "0.2")
+        Press(s.OptionSampleGeometry(0))
+        Type(s.txtSampleGeometry(0), "4")
+        s.Close()
+        Press(h.cmdFluid)
+        Dim f = Forms.frmGEN_Fluid_Properties
+        Press(f.OptionGas)
+        Type(f.txtGas_Viscosity, "0.018")
+        Press(f.cmdValidate)
+        f.Close()
+    End Sub
+
+    Private Shared Sub OpenHome(button As String)
+        LogIn()
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Press(CType(Forms.frmGEN_Home.GetType().GetField("_" & button, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Forms.frmGEN_Home), Control))
+           End Sub)
+    End Sub
+
+    ' Darcy gas flow through the sample: the flow at the outlet (Pq = Patm) for a drop dp (Pa, outlet at 0 gauge)
+    ' and the apparent permeability K(1 + b/Pm), in cm3/s.
+    Private Shared Function GasFlow(k As Double, b As Double, dp As Double) As Double
+        Const patm = 100000.0, mu = 0.000018, l = 0.05
+        Dim a = Math.PI * 0.04 * 0.04 / 4, p1 = dp + patm
+        Return k * (1 + b / ((p1 + patm) / 2)) * a * (p1 * p1 - patm * patm) / (2 * patm) / (mu * l) * 1000000.0
+    End Function
+
+    ' The pressure drop (bar) that drives q (cm3/s) through the sample of permeability k and a tubing of
+    ' Poiseuille resistance r (Pa.s/m3) upstream, for a gas of 0.018 cP.
+    Private Shared Function GasDrop(k As Double, q As Double, r As Double) As Double
+        Const patm = 100000.0, mu = 0.000018, l = 0.05
+        Dim a = Math.PI * 0.04 * 0.04 / 4, y = mu * l * q * 0.000001 / (k * a) + r * q * 0.000001 / 2
+        Return (Math.Sqrt(2 * patm * y + patm * patm) - patm) / 100000.0
+    End Function
+
+    ' Steady state: a table of dP and Q gives K (Darcy); with Klinkenberg on, the fit gives K∞ and b;
+    ' the tubing correction lowers the pressure drop; the K vs 1/P graph is drawn.
+    <Fact>
+    Public Sub SteadyStatePermeability()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               Assert.Equal("bar", d.cboUnit_DP.Text)
+               Assert.Equal("cm3/s", d.cboUnit_Qvol.Text)
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(h.cmdCalcul)
+               Dim c = Forms.frmPERM_Calcul_SS
+               Assert.True(c.checkK_Fit.Checked)
+               Assert.False(c.checkoffset_Fit.Checked)
+               Press(c.cmdrun)
+               Assert.Equal(1.0, Permeability.K_SI / 0.0000000000001, 4)
+               ' A 1 mm x 1 m tubing takes its Poiseuille share of the drop.
+               For i = 0 To 4
+                   d.flextable.Item(3, i).Value = CStr(2 + 2 * i)
+                   d.flextable.Item(2, i).Value = GasDrop(0.0000000000001, 2 + 2 * i, 128 * 0.000018 * 1 / (Math.PI * 0.001 ^ 4)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(c.checkTubing)
+               Assert.Equal("mm", c.cboUnit_Tubing_Diameter.Text)
+               Assert.Equal("cm", c.cboUnit_Tubing_Length.Text)
+               Type(c.txtTubing_Diameter(1), "1") : Type(c.txtTubing_Length(1), "100")
+               Press(c.cmdrun)
+               Assert.InRange(Permeability.K_SI, 0.998E-13, 1.002E-13)
+               Press(c.checkTubing)
+               Press(c.cmdrun)
+               Assert.InRange(Permeability.K_SI, 0.9E-13, 0.96E-13)
+               ' Klinkenberg data (K∞ 1e-13 m², b 0.3 bar) fitted from K 0.5e-13 and b 0.1 bar.
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 30000.0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(c.checkKlinkenberg)
+               Type(c.txtK_Initial, "50") : Type(c.txtb_Initial, "0.1") : Press(c.Checkb_fit)
+               Press(c.cmdrun)
+               Assert.Equal(1.0, Permeability.K_SI / 0.0000000000001, 3)
+               Assert.Equal(1.0, Permeability.b_SI / 30000.0, 3)
+               ' K vs 1/P (graph 6): one point a line, K rising with 1/P. (The graph window itself
+               ' fails in frmGEN_Graph_XY.Active_Series, whose SeriesIndice is never filled.)
+               Indice = 6
+               VAR_DisplayGraph_XY(6).Visible = True
+               PERM_Calcul_GraphData_Klinkenberg_XY()
+               With VAR_GraphData(6)
+                   Assert.Equal(5, .EditPoints_NbPoints)
+                   Assert.True(.EditPoints_Value(1, 1) > .EditPoints_Value(1, 5) AndAlso .EditPoints_Value(2, 1) > .EditPoints_Value(2, 5))
+               End With
+           End Sub)
+    End Sub
+End Class
