@@ -102,8 +102,8 @@ Module DarcyCap_Selection
 
     Public Sub Select_ValeursParDefault_DarcyCap()
 
-        ' The index limit is set before the general defaults run.
-        GEN_IndexMax = 211
+        ' The index limit is set before the general defaults run; TPF_Fonction_Name fills slots up to 271.
+        GEN_IndexMax = 271
         GEN_ValeursParDefault()
         ValeursParDefault_TPF()
 

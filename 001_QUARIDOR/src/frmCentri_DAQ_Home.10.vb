@@ -189,7 +189,11 @@ Partial Class frmCentri_DAQ_Home
         Actualise_Format()
 
         CentriDAQ_Moteur()
+        ' Activating an MDI child validates its active box again (Mono): the flag keeps that
+        ' validation from coming back here.
+        Navigation.Flag_ActualiseFrames = True
         Activate()
+        Navigation.Flag_ActualiseFrames = False
     End Sub
 
     Private Sub cmd_Load_speed_Click(sender As Object, e As EventArgs) Handles cmd_Load_speed.Click

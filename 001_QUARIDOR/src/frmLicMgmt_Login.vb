@@ -89,6 +89,7 @@ Public Class frmLicMgmt_Login
         Me.UserNameTextBox.Text = Me.UserNameTextBox.Text.ToLower().Trim()
         Me.PasswordTextBox.Text = Me.PasswordTextBox.Text.Trim()
         If Not ValidateInputs() Then
+            GoTo end_of_function
         Else
 
             logger.Info("accessing registry")
