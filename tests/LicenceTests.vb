@@ -34,27 +34,29 @@ Public Class LicenceTests
                       End Using
                   End Function
         sql("DELETE FROM Settings")
-        Dim f As New frmLicMgmt_MasterPass
-        f.Show()
-        Dim box = Function(n As String) f.Controls.Find(n, True)(0)
-        Dim hash = Function(p As String) String.Concat(System.Security.Cryptography.SHA256.Create().ComputeHash(Text.Encoding.UTF8.GetBytes(p & SecurityManager.GetSec())).Select(Function(b) b.ToString("x2")))
-        Dim admin = Function(old As String, pass As String) As Object
-                        box("AdminOldPasswordTextBox").Text = old
-                        box("AdminNewPasswordTextBox").Text = pass
-                        ClickAndCloseMessage(box("ChangeAdminPasswordButton"))
-                        Return sql("SELECT Value FROM Settings WHERE Label = 'MAINPASS_ADMIN'")
-                    End Function
-        For Each p In {"users1", "users2"}
-            box("UserPasswordTextBox").Text = p
-            ClickAndCloseMessage(box("ChangeUserPasswordButton"))
-            Assert.Equal(hash(p), sql("SELECT Value FROM Settings WHERE Label = 'MAINPASS_USERS'"))
-        Next
-        Assert.Equal(hash("admin1"), admin("", "admin1"))
-        Assert.Equal(hash("admin1"), admin("wrong", "admin2"))
-        Assert.Equal(hash("admin1"), admin("admin1", "ab"))
-        Assert.Equal(hash("admin2"), admin("admin1", "admin2"))
-        Assert.Equal(2L, Convert.ToInt64(sql("SELECT COUNT(*) FROM Settings")))
-        f.Close()
+        Ui(Sub()
+               Dim f As New frmLicMgmt_MasterPass
+               f.Show()
+               Dim box = Function(n As String) f.Controls.Find(n, True)(0)
+               Dim hash = Function(p As String) String.Concat(System.Security.Cryptography.SHA256.Create().ComputeHash(Text.Encoding.UTF8.GetBytes(p & SecurityManager.GetSec())).Select(Function(b) b.ToString("x2")))
+               Dim admin = Function(old As String, pass As String) As Object
+                               box("AdminOldPasswordTextBox").Text = old
+                               box("AdminNewPasswordTextBox").Text = pass
+                               CType(box("ChangeAdminPasswordButton"), Button).PerformClick()
+                               Return sql("SELECT Value FROM Settings WHERE Label = 'MAINPASS_ADMIN'")
+                           End Function
+               For Each p As String In {"users1", "users2"}
+                   box("UserPasswordTextBox").Text = p
+                   CType(box("ChangeUserPasswordButton"), Button).PerformClick()
+                   Assert.Equal(hash(p), sql("SELECT Value FROM Settings WHERE Label = 'MAINPASS_USERS'"))
+               Next
+               Assert.Equal(hash("admin1"), admin("", "admin1"))
+               Assert.Equal(hash("admin1"), admin("wrong", "admin2"))
+               Assert.Equal(hash("admin1"), admin("admin1", "ab"))
+               Assert.Equal(hash("admin2"), admin("admin1", "admin2"))
+               Assert.Equal(2L, Convert.ToInt64(sql("SELECT COUNT(*) FROM Settings")))
+               f.Close()
+           End Sub)
         con.Close()
     End Sub
 
@@ -142,18 +144,5 @@ Public Class LicenceTests
                       End Function
         Assert.Equal({"cmdPDOS", "cmdLISS"}, enabled("PDOS" & vbTab & "Curve Fitting", "full"))
         Assert.Equal({"cmdTPF", "cmdLISS"}, enabled(AllModules, "free"))
-    End Sub
-
-    ' Clicks the button and closes the message box it shows.
-    Private Shared Sub ClickAndCloseMessage(b As Control)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each m In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
-                                   m.Close()
-                               Next
-                           End Sub
-        t.Start()
-        CType(b, Button).PerformClick()
-        t.Dispose()
     End Sub
 End Class
