@@ -35,9 +35,8 @@ Public Class StartTests
 
     Private Shared Function Xdo(args As String) As String
         Using x = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim out = x.StandardOutput.ReadToEnd()
-            x.WaitForExit(5000)
-            Return out
+            If Not x.WaitForExit(5000) Then x.Kill() ' a window gone before it took the focus
+            Return x.StandardOutput.ReadToEnd()
         End Using
     End Function
 
