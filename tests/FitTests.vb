@@ -1,0 +1,131 @@
+Imports QUARIDOR
+Imports QUARIDOR.GEN_Defaut
+Imports QUARIDOR.GEN_Definitions
+
+' Curve fits of the "Curve Fitting" module: the points of graph 1 are made from the fit's own
+' model (Calcul_Analytical with known parameters), then GEN_CalculFit_Fit fits them from other
+' starting values and GEN_Calcul_GraphData_EditPoints draws the fitted curve.
+Public Class FitTests
+    Private Const N As Integer = 21
+
+    ' Parameters of each kind, as the record holds them (SI), in a fixed order.
+    Private Shared Function Params(kind As String) As Double()
+        Select Case kind
+            Case "power" : With VAR_PowerFit(1) : Return {.Alpha_SI, .YMax_SI} : End With
+            Case "modified Power" : With VAR_ModPowerFit(1) : Return {.Alpha_SI, .YMax_SI, .H_SI, .V_SI} : End With
+            Case "LET" : With VAR_LETFit(1) : Return {.E_SI, .YMax_SI, .L_SI, .T_SI} : End With
+            Case "log(1-X/X)" : With VAR_LogXFit(1) : Return {.Eps_SI, .a_SI, .b_SI} : End With
+            Case "bi-exponential" : With VAR_BiExpFit(1) : Return {.Yo_SI, .Yinf_SI, .Alpha_SI, .Tau1_SI, .Tau2_SI} : End With
+            Case "parabolic" : With VAR_ParaboleFit(1) : Return {.a0_SI, .a1_SI, .a2_SI} : End With
+            Case "modified hyperbolic" : With VAR_HyperbolicFit(1) : Return {.a_SI, .b_SI, .c_SI, .Alpha_SI} : End With
+        End Select
+        Return Nothing
+    End Function
+
+    ' Sets the parameters (SI) and, when guess is set, the same values as starting values with every parameter free.
+    Private Shared Sub SetParams(kind As String, p As Double(), guess As Boolean)
+        Select Case kind
+            Case "power"
+                With VAR_PowerFit(1)
+                    .Alpha_SI = p(0) : .YMax_SI = p(1)
+                    .Alpha_Initial_SI = p(0) : .YMax_Initial_SI = p(1) : .Alpha_Fit = guess : .YMax_Fit = guess
+                End With
+            Case "modified Power"
+                With VAR_ModPowerFit(1)
+                    .Alpha_SI = p(0) : .YMax_SI = p(1) : .H_SI = p(2) : .V_SI = p(3)
+                    .Alpha_Initial_SI = p(0) : .YMax_Initial_SI = p(1) : .H_Initial_SI = p(2) : .V_Initial_SI = p(3)
+                    .Alpha_Fit = guess : .YMax_Fit = guess : .H_Fit = guess : .V_Fit = guess
+                End With
+            Case "LET"
+                With VAR_LETFit(1)
+                    .E_SI = p(0) : .YMax_SI = p(1) : .L_SI = p(2) : .T_SI = p(3)
+                    .E_Initial_SI = p(0) : .YMax_Initial_SI = p(1) : .L_Initial_SI = p(2) : .T_Initial_SI = p(3)
+                    .E_Fit = guess : .YMax_Fit = guess : .L_Fit = guess : .T_Fit = guess
+                End With
+            Case "log(1-X/X)"
+                With VAR_LogXFit(1)
+                    .Eps_SI = p(0) : .a_SI = p(1) : .b_SI = p(2)
+                    .Eps_Initial_SI = p(0) : .a_Initial_SI = p(1) : .b_Initial_SI = p(2)
+                    .Eps_Fit = guess : .a_Fit = guess : .b_Fit = guess
+                End With
+            Case "bi-exponential"
+                With VAR_BiExpFit(1)
+                    .Yo_SI = p(0) : .Yinf_SI = p(1) : .Alpha_SI = p(2) : .Tau1_SI = p(3) : .Tau2_SI = p(4)
+                    .Yo_Initial_SI = p(0) : .Yinf_Initial_SI = p(1) : .Alpha_Initial_SI = p(2) : .Tau1_Initial_SI = p(3) : .Tau2_Initial_SI = p(4)
+                    .Yo_Fit = guess : .Yinf_Fit = guess : .Alpha_Fit = guess : .Tau1_Fit = guess : .Tau2_Fit = guess
+                End With
+            Case "parabolic"
+                With VAR_ParaboleFit(1)
+                    .a0_SI = p(0) : .a1_SI = p(1) : .a2_SI = p(2)
+                    .a0_Initial_SI = p(0) : .a1_Initial_SI = p(1) : .a2_Initial_SI = p(2)
+                    .a0_Fit = guess : .a1_Fit = guess : .a2_Fit = guess
+                End With
+            Case "modified hyperbolic"
+                With VAR_HyperbolicFit(1)
+                    .a_SI = p(0) : .b_SI = p(1) : .c_SI = p(2) : .Alpha_SI = p(3)
+                    .a_Fit = guess : .b_Fit = guess : .c_Fit = guess : .Alpha_Fit = guess
+                End With
+        End Select
+    End Sub
+
+    ' A fresh Curve Fitting project whose graph 1 holds N points on X in [0, 2] made by the model of kind with p.
+    Friend Shared Sub MakeData(kind As String, p As Double(), Optional setParamsOf As Action = Nothing)
+        LogIn()
+        GEN_Info.Categorie = "Curve Fitting"
+        Select_ValeursParDefault_LISS()
+        Indice = 1
+        VAR_InfoProperties(1).Analytical_Type = kind
+        VAR_InfoProperties(1).LowerX_Values_SI = 0 : VAR_InfoProperties(1).LargerX_Values_SI = 2
+        If setParamsOf Is Nothing Then SetParams(kind, p, False) Else setParamsOf()
+        Dim v(3, N) As Double, y As Double, ok As Boolean
+        For k = 1 To N
+            Dim xa = (k - 1) / (N - 1.0)
+            Calcul_Analytical(xa, y, ok)
+            Assert.True(ok, kind & " model at " & xa)
+            v(1, k) = 2 * xa : v(2, k) = y : v(3, k) = 1
+        Next
+        With VAR_EditPoints(1)
+            .NbPoints = N : .Values_SI = v : .LowerX_Values_SI = 0 : .LargerX_Values_SI = 2
+            .LowerY_Values_SI = v(2, 1) : .LargerY_Values_SI = v(2, N)
+        End With
+        With VAR_DataPoints(1)
+            .NbPoints = N : .Values_SI = v.Clone()
+        End With
+    End Sub
+
+    ' The fitted curve drawn for graph 1 runs through the points of the model.
+    Friend Shared Sub AssertCurveFits(tolerance As Double)
+        GEN_Calcul_GraphData_EditPoints()
+        With VAR_GraphData(1)
+            Assert.True(.Analytical_NbPoints >= 40, "points of the fitted curve: " & .Analytical_NbPoints)
+            Dim pts = VAR_EditPoints(1).Values_SI
+            For k = 1 To N
+                Dim j = Enumerable.Range(1, .Analytical_NbPoints).OrderBy(Function(i) Math.Abs(.Analytical_Value(1, i) - pts(1, k))).First()
+                If Math.Abs(.Analytical_Value(1, j) - pts(1, k)) < 0.000001 Then
+                    Assert.True(Math.Abs(.Analytical_Value(2, j) - pts(2, k)) <= tolerance, "curve at X=" & pts(1, k) & ": " & .Analytical_Value(2, j) & " vs " & pts(2, k))
+                End If
+            Next
+        End With
+    End Sub
+
+    <Theory>
+    <InlineData("power", New Double() {1.5, 2}, New Double() {1, 1})>
+    <InlineData("modified Power", New Double() {1.5, 2, 0.3, 1.2}, New Double() {1.2, 1.5, 0.2, 1})>
+    <InlineData("LET", New Double() {2, 0.8, 2.5, 1.5}, New Double() {1, 1, 2, 2})>
+    <InlineData("log(1-X/X)", New Double() {0.2, 2, 5}, New Double() {0.5, 1, 1})>
+    <InlineData("bi-exponential", New Double() {1, 10, 0.3, 0.05, 0.5}, New Double() {2, 8, 0.5, 0.1, 0.3})>
+    <InlineData("parabolic", New Double() {1, -2, 3}, New Double() {0, 0, 1})>
+    <InlineData("modified hyperbolic", New Double() {-0.2, 1, 0.5, 1.5}, New Double() {-0.5, 0, 1, 1})>
+    Public Sub FitRecoversItsModel(kind As String, truth As Double(), guess As Double())
+        Ui(Sub()
+               MakeData(kind, truth)
+               SetParams(kind, guess, True)
+               GEN_CalculFit_Fit()
+               Dim got = Params(kind)
+               For i = 0 To truth.Length - 1
+                   Assert.True(Math.Abs(got(i) - truth(i)) <= 0.001 * (1 + Math.Abs(truth(i))), kind & " parameter " & (i + 1) & ": " & got(i) & " vs " & truth(i))
+               Next
+               AssertCurveFits(0.001)
+           End Sub)
+    End Sub
+End Class
