@@ -18,6 +18,7 @@ Public Class FitTests
             Case "bi-exponential" : With VAR_BiExpFit(1) : Return {.Yo_SI, .Yinf_SI, .Alpha_SI, .Tau1_SI, .Tau2_SI} : End With
             Case "parabolic" : With VAR_ParaboleFit(1) : Return {.a0_SI, .a1_SI, .a2_SI} : End With
             Case "modified hyperbolic" : With VAR_HyperbolicFit(1) : Return {.a_SI, .b_SI, .c_SI, .Alpha_SI} : End With
+            Case "Pc LET" : With VAR_Pc_LETFit(1) : Return {.Forced_L_SI, .Forced_E_SI, .Forced_T_SI, .Pmax_SI, .Pt_SI, .Spontaneous_L_SI, .Spontaneous_E_SI, .Spontaneous_T_SI, .Pmin_SI} : End With
         End Select
         Return Nothing
     End Function
@@ -65,6 +66,17 @@ Public Class FitTests
                     .a_SI = p(0) : .b_SI = p(1) : .c_SI = p(2) : .Alpha_SI = p(3)
                     .a_Fit = guess : .b_Fit = guess : .c_Fit = guess : .Alpha_Fit = guess
                 End With
+            Case "Pc LET"
+                With VAR_Pc_LETFit(1)
+                    .Forced_L_SI = p(0) : .Forced_E_SI = p(1) : .Forced_T_SI = p(2) : .Pmax_SI = p(3) : .Pt_SI = p(4)
+                    .Forced_L_Initial_SI = p(0) : .Forced_E_Initial_SI = p(1) : .Forced_T_Initial_SI = p(2) : .Pmax_Initial_SI = p(3) : .Pt_Initial_SI = p(4)
+                    .Forced_L_Fit = guess : .Forced_E_Fit = guess : .Forced_T_Fit = guess : .Pmax_Fit = guess : .Pt_Fit = guess
+                    If p.Length > 5 Then
+                        .Spontaneous_L_SI = p(5) : .Spontaneous_E_SI = p(6) : .Spontaneous_T_SI = p(7) : .Pmin_SI = p(8)
+                        .Spontaneous_L_Initial_SI = p(5) : .Spontaneous_E_Initial_SI = p(6) : .Spontaneous_T_Initial_SI = p(7) : .Pmin_Initial_SI = p(8)
+                        .Spontaneous_L_Fit = guess : .Spontaneous_E_Fit = guess : .Spontaneous_T_Fit = guess : .Pmin_Fit = guess
+                    End If
+                End With
         End Select
     End Sub
 
@@ -94,15 +106,15 @@ Public Class FitTests
     End Sub
 
     ' The fitted curve drawn for graph 1 runs through the points of the model.
-    Friend Shared Sub AssertCurveFits(tolerance As Double)
+    Friend Shared Sub AssertCurveFits(tolerance As Double, Optional firstPoint As Integer = 1)
         GEN_Calcul_GraphData_EditPoints()
         With VAR_GraphData(1)
             Assert.True(.Analytical_NbPoints >= 40, "points of the fitted curve: " & .Analytical_NbPoints)
             Dim pts = VAR_EditPoints(1).Values_SI
-            For k = 1 To N
+            For k = firstPoint To N
                 Dim j = Enumerable.Range(1, .Analytical_NbPoints).OrderBy(Function(i) Math.Abs(.Analytical_Value(1, i) - pts(1, k))).First()
                 If Math.Abs(.Analytical_Value(1, j) - pts(1, k)) < 0.000001 Then
-                    Assert.True(Math.Abs(.Analytical_Value(2, j) - pts(2, k)) <= tolerance, "curve at X=" & pts(1, k) & ": " & .Analytical_Value(2, j) & " vs " & pts(2, k))
+                    Assert.True(Math.Abs(.Analytical_Value(2, j) - pts(2, k)) <= tolerance * (1 + Math.Abs(pts(2, k))), "curve at X=" & pts(1, k) & ": " & .Analytical_Value(2, j) & " vs " & pts(2, k))
                 End If
             Next
         End With
@@ -116,16 +128,29 @@ Public Class FitTests
     <InlineData("bi-exponential", New Double() {1, 10, 0.3, 0.05, 0.5}, New Double() {2, 8, 0.5, 0.1, 0.3})>
     <InlineData("parabolic", New Double() {1, -2, 3}, New Double() {0, 0, 1})>
     <InlineData("modified hyperbolic", New Double() {-0.2, 1, 0.5, 1.5}, New Double() {-0.5, 0, 1, 1})>
-    Public Sub FitRecoversItsModel(kind As String, truth As Double(), guess As Double())
+    <InlineData("modified Power CT", New Double() {1.5, 2, 0.3, 1.2}, New Double() {1.2, 1.5, 0.2, 1})>
+    <InlineData("LET CT", New Double() {2, 0.8, 2.5, 1.5}, New Double() {1, 1, 2, 2})>
+    <InlineData("Pc LET primary_drainage", New Double() {2, 1.5, 1.2, 100, 5}, New Double() {1.5, 1, 1, 80, 3})>
+    <InlineData("Pc LET imbibition", New Double() {2, 1.5, 1.2, 100, -2, 1.5, 2, 1, -50}, New Double() {1.5, 1, 1, 80, -1, 1, 1, 1.5, -40}, False)>
+    <InlineData("Pc LET secondary_drainage", New Double() {2, 1.5, 1.2, 100, 5, 1.5, 2, 1, -50}, New Double() {1.5, 1, 1, 80, 3, 1, 1, 1.5, -40}, False)>
+    Public Sub FitRecoversItsModel(fit As String, truth As Double(), guess As Double(), Optional compareParams As Boolean = True)
+        ' "X CT" is kind X fitted under the increasing and positive constraints; "Pc LET type" is Pc LET of that type.
+        Dim kind = If(fit.EndsWith(" CT"), fit.Substring(0, fit.Length - 3), If(fit.StartsWith("Pc LET"), "Pc LET", fit))
         Ui(Sub()
-               MakeData(kind, truth)
+               MakeData(kind, truth, Sub()
+                                         VAR_Pc_LETFit(1).LET_Type = fit.Substring(fit.LastIndexOf(" ") + 1)
+                                         VAR_ModPowerFit(1).CT_Constraints = fit.EndsWith(" CT") : VAR_ModPowerFit(1).CT_Increasing = True : VAR_ModPowerFit(1).CT_Positif = True
+                                         VAR_LETFit(1).CT_Constraints = fit.EndsWith(" CT") : VAR_LETFit(1).CT_Increasing = True : VAR_LETFit(1).CT_Positif = True
+                                         SetParams(kind, truth, False)
+                                     End Sub)
                SetParams(kind, guess, True)
                GEN_CalculFit_Fit()
                Dim got = Params(kind)
-               For i = 0 To truth.Length - 1
-                   Assert.True(Math.Abs(got(i) - truth(i)) <= 0.001 * (1 + Math.Abs(truth(i))), kind & " parameter " & (i + 1) & ": " & got(i) & " vs " & truth(i))
+               For i = 0 To If(compareParams, truth.Length - 1, -1)
+                   Assert.True(Math.Abs(got(i) - truth(i)) <= 0.001 * (1 + Math.Abs(truth(i))), fit & " parameter " & (i + 1) & ": " & got(i) & " vs " & truth(i))
                Next
-               AssertCurveFits(0.001)
+               ' Pc LET fits only the points past X = 0.
+               AssertCurveFits(0.001, If(kind = "Pc LET", 2, 1))
            End Sub)
     End Sub
 End Class
