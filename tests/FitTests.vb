@@ -83,8 +83,9 @@ Public Class FitTests
     ' A fresh Curve Fitting project whose graph 1 holds N points on X in [0, 2] made by the model of kind with p.
     Friend Shared Sub MakeData(kind As String, p As Double(), Optional setParamsOf As Action = Nothing)
         LogIn()
-        GEN_Info.Categorie = "Curve Fitting"
+        Forms.frmGEN_Main.Show()
         Select_ValeursParDefault_LISS()
+        GEN_Info.Categorie = "Curve Fitting"
         Indice = 1
         VAR_InfoProperties(1).Analytical_Type = kind
         VAR_InfoProperties(1).LowerX_Values_SI = 0 : VAR_InfoProperties(1).LargerX_Values_SI = 2
@@ -96,13 +97,10 @@ Public Class FitTests
             Assert.True(ok, kind & " model at " & xa)
             v(1, k) = 2 * xa : v(2, k) = y : v(3, k) = 1
         Next
-        With VAR_EditPoints(1)
-            .NbPoints = N : .Values_SI = v : .LowerX_Values_SI = 0 : .LargerX_Values_SI = 2
-            .LowerY_Values_SI = v(2, 1) : .LargerY_Values_SI = v(2, N)
-        End With
-        With VAR_DataPoints(1)
-            .NbPoints = N : .Values_SI = v.Clone()
-        End With
+        VAR_DataPoints(1).NbPoints = N : VAR_DataPoints(1).Values_SI = v
+        DataPoints_MinMax()
+        GEN_DataPoints_to_EditPoints()
+        VAR_InfoGraph_EditPoints(1).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(1).UnitYFactor = 1
     End Sub
 
     ' The fitted curve drawn for graph 1 runs through the points of the model.
@@ -151,6 +149,125 @@ Public Class FitTests
                Next
                ' Pc LET fits only the points past X = 0.
                AssertCurveFits(0.001, If(kind = "Pc LET", 2, 1))
+           End Sub)
+    End Sub
+
+    ' A held parameter keeps its value (even a wrong one) while the free ones fit the rest; a free
+    ' parameter whose best value lies outside its bounds stops at the bound.
+    <Fact>
+    Public Sub HeldParametersStayAndBoundsHold()
+        Ui(Sub()
+               MakeData("power", {1.5, 2})
+               SetParams("power", {1, 3}, True)
+               VAR_PowerFit(1).YMax_Fit = False
+               GEN_CalculFit_Fit()
+               Assert.Equal(3.0, VAR_PowerFit(1).YMax_SI)
+               Assert.NotEqual(1.0, VAR_PowerFit(1).Alpha_SI)
+
+               MakeData("log(1-X/X)", {0.02, 2, 5})
+               SetParams("log(1-X/X)", {0.5, 1, 1}, True)
+               GEN_CalculFit_Fit()
+               With VAR_LogXFit(1)
+                   Assert.InRange(.Eps_SI, .Eps_Low, .Eps_Up)
+                   Assert.InRange(.a_SI, 1 * .A_Low, 1 * .A_Up)
+                   Assert.Equal(.Eps_Low, .Eps_SI, 6)
+               End With
+           End Sub)
+    End Sub
+
+    ' The power fit from its window: the typed starting values and the Calculate button fit graph 1
+    ' and show the edit-points graph with the fitted curve.
+    <Fact>
+    Public Sub PowerWindowCalculates()
+        Ui(Sub()
+               MakeData("power", {1.5, 2})
+               Messages.Clear()
+               Select_Initialisation_LISS()
+               Dim home = Forms.frmTOOLS_LISS_Home
+               home.cboFit_Type.SelectedIndex = home.cboFit_Type.Items.IndexOf("power")
+               home.cmdFit.PerformClick()
+               Dim f = Forms.frmGEN_Fit_Power
+               Assert.True(f.Visible)
+               f.txtAlpha_Initial.Text = "1.2" : f.txtYMax_Initial.Text = "1.5"
+               f.checkAlpha_Fit.Checked = True : f.checkYMax_Fit.Checked = True
+               f.cmdCalculate.PerformClick()
+               Assert.Equal(1.5, VAR_PowerFit(1).Alpha_SI, 3)
+               Assert.Equal(2.0, VAR_PowerFit(1).YMax_SI, 3)
+               Assert.Equal("1.500", f.txtAlpha_Final.Text)
+               Assert.True(frmVAR_Graph_EditPoints(1) IsNot Nothing AndAlso frmVAR_Graph_EditPoints(1).Visible)
+               AssertCurveFits(0.001)
+               Assert.Empty(Messages)
+               f.Close() : home.Close()
+           End Sub)
+    End Sub
+
+    ' A cubic B-spline reproduces a smooth decreasing curve under its default monotony constraint,
+    ' and a given first value binds the curve there.
+    <Fact>
+    Public Sub SplinesFitUnderConstraints()
+        Ui(Sub()
+               MakeData("parabolic", {3, -1, -0.5})
+               VAR_InfoProperties(1).Analytical_Type = "splines"
+               GEN_CalculFit_Fit()
+               Assert.True(Navigation.Succes_SplinesFit)
+               AssertCurveFits(0.001)
+               With VAR_splinesfit(1)
+                   .Check_FirstPoint_Value = True : .TypeFirstPoint = "value" : .FirstPoint_Value_Given = 3.2
+               End With
+               GEN_CalculFit_Fit()
+               GEN_Calcul_GraphData_EditPoints()
+               Assert.Equal(3.2, VAR_GraphData(1).Analytical_Value(2, 1), 4)
+               For i = 2 To VAR_GraphData(1).Analytical_NbPoints
+                   Assert.True(VAR_GraphData(1).Analytical_Value(2, i) <= VAR_GraphData(1).Analytical_Value(2, i - 1) + 0.000001, "decreasing at " & i)
+               Next
+           End Sub)
+    End Sub
+
+    ' Each interpolation runs through every point and follows the smooth curve between them.
+    <Theory>
+    <InlineData("Splines Interpolation")>
+    <InlineData("Akima Interpolation")>
+    <InlineData("Hermite Interpolation")>
+    Public Sub InterpolationPassesThroughThePoints(kind As String)
+        Ui(Sub()
+               MakeData("parabolic", {3, -1, -0.5})
+               VAR_InfoProperties(1).Analytical_Type = kind
+               GEN_CalculFit_Fit()
+               AssertCurveFits(0.000001)
+               Dim y As Double, ok As Boolean
+               Calcul_Analytical(0.525, y, ok)
+               Assert.True(ok)
+               Assert.Equal(3 - 0.525 - 0.5 * 0.525 * 0.525, y, 2)
+           End Sub)
+    End Sub
+
+    ' The Klinkenberg fit of steady-state gas permeability: Y = MuQ / K * Pm / (Pm + b) in the
+    ' adimensional variables gives back K infinite and b; the held offset and beta stay at 0.
+    <Fact>
+    Public Sub KlinkenbergGivesKAndB()
+        Ui(Sub()
+               LogIn()
+               Sample.Porosity_SI = 0.2
+               With PERM_Misc.Permeability
+                   .Number_Of_Points = 8
+                   .Calcul_P_Ref = 100000.0 : .Calcul_K_Ref = 1.0E-13
+                   ReDim .Calcul_Y_Adim(8), .Calcul_MuQ_Adim(8), .Calcul_Pm_Adim(8), .Calcul_Patm_Adim(8), .Calcul_Reynolds(8)
+                   For i = 1 To 8
+                       .Calcul_MuQ_Adim(i) = i / 8.0
+                       .Calcul_Pm_Adim(i) = 0.25 * i : .Calcul_Patm_Adim(i) = 1
+                       Dim pm = .Calcul_Pm_Adim(i) + .Calcul_Patm_Adim(i)
+                       .Calcul_Y_Adim(i) = .Calcul_MuQ_Adim(i) / 0.5 * pm / (pm + 0.3)
+                   Next
+                   .K_Initial_SI = 1.0E-13 : .b_Initial_SI = 10000.0 : .Offset_Initial_SI = 0 : .beta_Initial_SI = 0
+                   .K_Fit = True : .b_Fit = True : .Offset_Fit = False : .beta_Fit = False
+               End With
+               PERM_Gestion_Fit.GEN_CalculFit_Permeability()
+               With PERM_Misc.Permeability
+                   Assert.InRange(.K_SI, 4.99E-14, 5.01E-14)
+                   Assert.InRange(.b_SI, 29900.0, 30100.0)
+                   Assert.Equal(0.0, .Offset_SI)
+                   Assert.Equal(0.0, .beta_SI)
+               End With
            End Sub)
     End Sub
 End Class
