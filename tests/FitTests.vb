@@ -18,6 +18,7 @@ Public Class FitTests
             Case "bi-exponential" : With VAR_BiExpFit(1) : Return {.Yo_SI, .Yinf_SI, .Alpha_SI, .Tau1_SI, .Tau2_SI} : End With
             Case "parabolic" : With VAR_ParaboleFit(1) : Return {.a0_SI, .a1_SI, .a2_SI} : End With
             Case "modified hyperbolic" : With VAR_HyperbolicFit(1) : Return {.a_SI, .b_SI, .c_SI, .Alpha_SI} : End With
+            Case "log(X^Beta)" : With VAR_LogBetaFit(1) : Return {.Smin_SI, .Smax_SI, .Po_SI, .beta_SI, .So_SI} : End With
             Case "Pc LET" : With VAR_Pc_LETFit(1) : Return {.Forced_L_SI, .Forced_E_SI, .Forced_T_SI, .Pmax_SI, .Pt_SI, .Spontaneous_L_SI, .Spontaneous_E_SI, .Spontaneous_T_SI, .Pmin_SI} : End With
         End Select
         Return Nothing
@@ -66,6 +67,13 @@ Public Class FitTests
                     .a_SI = p(0) : .b_SI = p(1) : .c_SI = p(2) : .Alpha_SI = p(3)
                     .a_Fit = guess : .b_Fit = guess : .c_Fit = guess : .Alpha_Fit = guess
                 End With
+            Case "log(X^Beta)"
+                ' Without threshold; the saturation ends Smin and Smax stay held.
+                With VAR_LogBetaFit(1)
+                    .Threshold = "nothreshold" : .Weight = 0
+                    .Smin_SI = p(0) : .Smax_SI = p(1) : .Po_SI = p(2) : .beta_SI = p(3) : .So_SI = p(4) : .So_Adim = GEN_Calcul_XAdim(p(4))
+                    .Smin_Fit = False : .Smax_Fit = False : .Po_Fit = guess : .beta_Fit = guess : .So_Fit = guess
+                End With
             Case "Pc LET"
                 With VAR_Pc_LETFit(1)
                     .Forced_L_SI = p(0) : .Forced_E_SI = p(1) : .Forced_T_SI = p(2) : .Pmax_SI = p(3) : .Pt_SI = p(4)
@@ -81,21 +89,22 @@ Public Class FitTests
     End Sub
 
     ' A fresh Curve Fitting project whose graph 1 holds N points on X in [0, 2] made by the model of kind with p.
-    Friend Shared Sub MakeData(kind As String, p As Double(), Optional setParamsOf As Action = Nothing)
+    Friend Shared Sub MakeData(kind As String, p As Double(), Optional setParamsOf As Action = Nothing, Optional lo As Double = 0, Optional hi As Double = 2)
         LogIn()
         Forms.frmGEN_Main.Show()
         Select_ValeursParDefault_LISS()
         GEN_Info.Categorie = "Curve Fitting"
         Indice = 1
         VAR_InfoProperties(1).Analytical_Type = kind
-        VAR_InfoProperties(1).LowerX_Values_SI = 0 : VAR_InfoProperties(1).LargerX_Values_SI = 2
+        VAR_InfoProperties(1).LowerX_Values_SI = lo : VAR_InfoProperties(1).LargerX_Values_SI = hi
         If setParamsOf Is Nothing Then SetParams(kind, p, False) Else setParamsOf()
         Dim v(3, N) As Double, y As Double, ok As Boolean
         For k = 1 To N
-            Dim xa = (k - 1) / (N - 1.0)
+            v(1, k) = lo + (hi - lo) * (k - 1) / (N - 1.0)
+            Dim xa = GEN_Calcul_XAdim(v(1, k))
             Calcul_Analytical(xa, y, ok)
             Assert.True(ok, kind & " model at " & xa)
-            v(1, k) = 2 * xa : v(2, k) = y : v(3, k) = 1
+            v(2, k) = y : v(3, k) = 1
         Next
         VAR_DataPoints(1).NbPoints = N : VAR_DataPoints(1).Values_SI = v
         DataPoints_MinMax()
@@ -126,6 +135,7 @@ Public Class FitTests
     <InlineData("bi-exponential", New Double() {1, 10, 0.3, 0.05, 0.5}, New Double() {2, 8, 0.5, 0.1, 0.3})>
     <InlineData("parabolic", New Double() {1, -2, 3}, New Double() {0, 0, 1})>
     <InlineData("modified hyperbolic", New Double() {-0.2, 1, 0.5, 1.5}, New Double() {-0.5, 0, 1, 1})>
+    <InlineData("log(X^Beta)", New Double() {0.1, 0.9, 5, 1.5, 0.5}, New Double() {0.1, 0.9, 3, 1, 0.4})>
     <InlineData("modified Power CT", New Double() {1.5, 2, 0.3, 1.2}, New Double() {1.2, 1.5, 0.2, 1})>
     <InlineData("LET CT", New Double() {2, 0.8, 2.5, 1.5}, New Double() {1, 1, 2, 2})>
     <InlineData("Pc LET primary_drainage", New Double() {2, 1.5, 1.2, 100, 5}, New Double() {1.5, 1, 1, 80, 3})>
@@ -139,8 +149,9 @@ Public Class FitTests
                                          VAR_Pc_LETFit(1).LET_Type = fit.Substring(fit.LastIndexOf(" ") + 1)
                                          VAR_ModPowerFit(1).CT_Constraints = fit.EndsWith(" CT") : VAR_ModPowerFit(1).CT_Increasing = True : VAR_ModPowerFit(1).CT_Positif = True
                                          VAR_LETFit(1).CT_Constraints = fit.EndsWith(" CT") : VAR_LETFit(1).CT_Increasing = True : VAR_LETFit(1).CT_Positif = True
+                                         If kind = "log(X^Beta)" Then VAR_InfoProperties(1).LowerX_Values_SI = truth(0) : VAR_InfoProperties(1).LargerX_Values_SI = truth(1)
                                          SetParams(kind, truth, False)
-                                     End Sub)
+                                     End Sub, If(kind = "log(X^Beta)", 0.15, 0), If(kind = "log(X^Beta)", 0.85, 2))
                SetParams(kind, guess, True)
                GEN_CalculFit_Fit()
                Dim got = Params(kind)
