@@ -122,4 +122,27 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' Klinkenberg correlation (home's button): from Kg, P and φ, each correlation gives K∞ and b with
+    ' Kg = K∞ (1 + b/P), K∞ below Kg.
+    <Fact>
+    Public Sub KlinkenbergCorrelation()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Press(Forms.frmPERM_Home.cmdKlinkenCorr)
+               Dim k = Forms.frmPERM_Klinkenberg_correlation
+               If k.check_KgP_auto.Checked Then Press(k.check_KgP_auto)
+               k.cboPermGas.Text = "mdarcy" : k.txtPermGas.Text = "10"
+               k.cboPorosity.Text = "frac." : k.txtPorosity.Text = "0.2"
+               k.cboPressure.Text = "bar" : k.txtPressure.Text = "5"
+               Press(k.cmdCalculate)
+               With Klinken_Correl
+                   Assert.Equal(4, .NbCorr)
+                   For i = 1 To 4
+                       Assert.Equal(1.0, .KInf_SI(i) * (1 + .b_SI(i) / 500000.0) / (10 * 9.869233E-16), 6)
+                       Assert.InRange(.KInf_SI(i), 0, 10 * 9.869233E-16)
+                       Assert.Equal(.KInf_SI(i) / 9.869233E-16, CDbl(k.txtKInf(i).Text), 2)
+                   Next
+               End With
+           End Sub)
+    End Sub
 End Class
