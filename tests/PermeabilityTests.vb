@@ -145,4 +145,33 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' PDOS (home's button): fluid, granular sample (10 g of 1 mm grains), cell volume, K and φ; Sim runs
+    ' the pressure decay model.
+    <Fact>
+    Public Sub PdosSimulation()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               Dim h = Forms.frmPDOS_Home
+               Assert.True(h.Visible)
+               Press(h.cmdPDOS_Fluid)
+               Dim f = Forms.frmGEN_Fluid_Properties
+               Press(f.OptionGas)
+               Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
+               Press(f.cmdValidate)
+               f.Close()
+               Type(h.txtGranular_GrainDensity, "2.65") : Type(h.txtGranular_Mass, "10") : Type(h.txtGranular_MeanDiameter, "1")
+               If Not h.CheckGranular.Checked Then Press(h.CheckGranular)
+               Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
+               Press(h.cmdsim)
+               ' Gas flows from the grains into the cell: the cell pressure rises and levels off at equilibrium.
+               With PDOS
+                   Assert.Equal(100, .Result_Nb)
+                   For i = 4 To .Result_Nb
+                       Assert.True(.Result_Pressure(i) >= .Result_Pressure(i - 1))
+                   Next
+                   Assert.InRange(.Result_Pressure(.Result_Nb) - .Result_Pressure(.Result_Nb - 1), 0, 0.001 * .Result_Pressure(.Result_Nb))
+                   Assert.True(.Result_Pressure(10) < 0.99 * .Result_Pressure(.Result_Nb))
+               End With
+           End Sub)
+    End Sub
 End Class

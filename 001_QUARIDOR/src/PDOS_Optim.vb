@@ -920,6 +920,7 @@ Erreur_Stop:
                     X_BCNLS(Ext_Jc) = PREC_VAR + Delta_Grad
                     If X_BCNLS(Ext_Jc) > XNU(Ext_Jc) Then
                         Delta_Grad = -Delta_Grad
+                        X_BCNLS(Ext_Jc) = PREC_VAR + Delta_Grad
                     End If
                     Call PDOS_Optim_Exchange("OpttoSim", X_BCNLS)
                     Call PDOS_Simul()
