@@ -32,7 +32,7 @@ Public Class PermeabilityTests
         Press(h.cmdFluid)
         Dim f = Forms.frmGEN_Fluid_Properties
         Press(f.OptionGas)
-        Type(f.txtGas_Viscosity, "0.018")
+        Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
         Press(f.cmdValidate)
         f.Close()
     End Sub
@@ -171,6 +171,37 @@ Public Class PermeabilityTests
                    Next
                    Assert.InRange(.Result_Pressure(.Result_Nb) - .Result_Pressure(.Result_Nb - 1), 0, 0.001 * .Result_Pressure(.Result_Nb))
                    Assert.True(.Result_Pressure(10) < 0.99 * .Result_Pressure(.Result_Nb))
+               End With
+           End Sub)
+    End Sub
+    ' Transient (USS): experiment type, sample and gas, K, pressures and volumes (data points window),
+    ' duration (Numerical menu); the direct simulation gives the two pressure histories.
+    <Fact>
+    Public Sub TransientPermeability()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               Press(h.optionExperiment(0))
+               SampleAndGas()
+               Press(h.cmdCalcul)
+               Dim c = Forms.frmPERM_Calcul_USS
+               Type(c.txtK_Initial, "0.1")
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_USS
+               d.txt_Pressure(0).Text = "1" : d.txt_Pressure(1).Text = "5" : d.txt_Pressure(2).Text = "0" : d.txt_Pressure(3).Text = "0"
+               d.txtVol_USS(1).Text = "10" : d.txtVol_USS(2).Text = "10"
+               Press(d.cmdValidate)
+               Assert.Equal(500000.0, Permeability_USS.Pressure_SI(1))
+               Forms.frmGEN_Main.mnuNumerical.PerformClick()
+               If Forms.frmPERM_Parameters_USS.Checkduration_from_Files.Checked Then Press(Forms.frmPERM_Parameters_USS.Checkduration_from_Files)
+               Type(Forms.frmPERM_Parameters_USS.txtDuration, "100")
+               Press(c.cmdSimDirect)
+               ' Gas crosses the sample: downstream pressure rises towards the upstream one, always below it.
+               With Permeability_USS
+                   Assert.Equal(101, .Result_Time.Length)
+                   For i = 2 To 100
+                       Assert.True(.Result_Pressure(2, i) > .Result_Pressure(2, i - 1) AndAlso .Result_Pressure(2, i) < .Result_Pressure(1, i))
+                   Next
                End With
            End Sub)
     End Sub
