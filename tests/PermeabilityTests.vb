@@ -205,4 +205,35 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' Save and reopen a PERM project: sample, gas, data points, Klinkenberg correlation and the USS set-up
+    ' come back as they were saved.
+    <Fact>
+    Public Sub SaveAndReopenPermProject()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               d.flextable.Item(2, 0).Value = "0.5" : d.flextable.Item(3, 0).Value = "2"
+               d.flextable.Item(2, 1).Value = "1" : d.flextable.Item(3, 1).Value = "4.5"
+               Press(d.cmdValidate)
+               Permeability_USS.Pressure_SI(1) = 420000.0
+               Klinken_Correl.Kg_SI = 1.0E-14
+               Dim dir = Path.Combine(Path.GetTempPath(), "permtest_" & Guid.NewGuid().ToString("N"))
+               Directory.CreateDirectory(dir)
+               GEN_Info.NomProjet = Path.Combine(dir, "perm.cydx")
+               Forms.frmGEN_Main.Save()
+               Assert.True(File.Exists(GEN_Info.NomProjet))
+               Sample.Length_SI = 0 : PermFluid.Viscosity_SI = 0 : Permeability.Number_Of_Points = 0
+               Permeability_USS.Pressure_SI(1) = 0 : Klinken_Correl.Kg_SI = 0
+               Select_Open()
+               Assert.Equal(0.05, Sample.Length_SI, 10)
+               Assert.Equal(0.000018, PermFluid.Viscosity_SI, 10)
+               Assert.Equal(2, Permeability.Number_Of_Points)
+               Assert.Equal(100000.0, Permeability.Data_DP_SI(2), 6)
+               Assert.Equal(420000.0, Permeability_USS.Pressure_SI(1), 6)
+               Assert.Equal(1.0, Klinken_Correl.Kg_SI / 1.0E-14, 10)
+           End Sub)
+    End Sub
 End Class
