@@ -236,4 +236,29 @@ Public Class PermeabilityTests
                Assert.Equal(1.0, Klinken_Correl.Kg_SI / 1.0E-14, 10)
            End Sub)
     End Sub
+    ' DarcyPress: the experiment window, the pressure edit window, and Load model, which takes another
+    ' project's set-up (volumes, pressures) without its data points.
+    <Fact>
+    Public Sub DarcyPressLoadModel()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               Assert.Equal("DarcyPress", h.Text)
+               Press(h.cmdExperiment)
+               Assert.True(Forms.frmPERM_DarcyPress_Experiment.Visible)
+               Press(h.cmdPressure_Offset)
+               Assert.True(Forms.frmPERM_Pressure_Edit.Visible)
+               Permeability_USS.Vol_USS_SI(1) = 0.00002 : Permeability_USS.Pressure_SI(1) = 300000.0
+               Dim dir = Path.Combine(Path.GetTempPath(), "permtest_" & Guid.NewGuid().ToString("N"))
+               Directory.CreateDirectory(dir)
+               GEN_Info.NomProjet = Path.Combine(dir, "model.cydx")
+               Forms.frmGEN_Main.Save()
+               Permeability_USS.Vol_USS_SI(1) = 0 : Permeability_USS.Pressure_SI(1) = 0
+               GEN_Info.File_Model = GEN_Info.NomProjet
+               Press(h.cmdLoadModel)
+               Assert.Equal(0.00002, Permeability_USS.Vol_USS_SI(1), 12)
+               Assert.Equal(300000.0, Permeability_USS.Pressure_SI(1), 6)
+               Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error when loading"))
+           End Sub)
+    End Sub
 End Class
