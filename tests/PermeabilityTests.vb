@@ -243,7 +243,7 @@ Public Class PermeabilityTests
         OpenHome("cmdDarcyPress")
         Ui(Sub()
                Dim h = Forms.frmPERM_Home
-               Assert.Equal("DarcyPress", h.Text)
+               Assert.Equal("darcypress", GEN_Info.Categorie)
                Press(h.cmdExperiment)
                Assert.True(Forms.frmPERM_DarcyPress_Experiment.Visible)
                Press(h.cmdPressure_Offset)
