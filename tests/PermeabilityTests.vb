@@ -111,11 +111,10 @@ Public Class PermeabilityTests
                Press(c.cmdrun)
                Assert.Equal(1.0, Permeability.K_SI / 0.0000000000001, 3)
                Assert.Equal(1.0, Permeability.b_SI / 30000.0, 3)
-               ' K vs 1/P (graph 6): one point a line, K rising with 1/P. (The graph window itself
-               ' fails in frmGEN_Graph_XY.Active_Series, whose SeriesIndice is never filled.)
-               Indice = 6
-               VAR_DisplayGraph_XY(6).Visible = True
-               PERM_Calcul_GraphData_Klinkenberg_XY()
+               ' K vs 1/P (graph 6), opened from the display menu's graph table: one point a line, K rising with 1/P.
+               Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
+               Press(Forms.frmPERM_GraphTable_Selection.Check_Graph(6))
+               Assert.Single(Application.OpenForms.OfType(Of frmGEN_Graph_XY)(), Function(f) f.frmIndex = 6)
                With VAR_GraphData(6)
                    Assert.Equal(5, .EditPoints_NbPoints)
                    Assert.True(.EditPoints_Value(1, 1) > .EditPoints_Value(1, 5) AndAlso .EditPoints_Value(2, 1) > .EditPoints_Value(2, 5))
