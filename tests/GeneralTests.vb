@@ -1,0 +1,58 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+Public Class GeneralTests
+    ' A permeability project, as frmGEN_Home's button starts it.
+    Private Shared Sub NewPermProject()
+        LogIn()
+        Forms.frmGEN_Main.Show()
+        GEN_Defaut.Navigation.Modif = False
+        GEN_Defaut.GEN_Info.IsReadOnly = False
+        GEN_Defaut.GEN_Info.NomProjet = ""
+        Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+        Forms.frmGEN_Home.cmdPERM.PerformClick()
+    End Sub
+
+    Private Shared Function TempFile(name As String) As String
+        Dim d = Path.Combine(Path.GetTempPath(), "quaridor-gen-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return Path.Combine(d, name)
+    End Function
+
+    ' Job 1: New, Save, Open (through the recent-file list) give back the sample, fluid and data points.
+    <Fact>
+    Public Sub ProjectSavedAndOpenedAgainHoldsTheSameData()
+        Dim prj = TempFile("core1.cydx")
+        Ui(Sub()
+               NewPermProject()
+               Assert.Equal("Permeability", GEN_Defaut.GEN_Info.Categorie)
+               GEN_Defaut.Sample.Name = "Core A-12"
+               GEN_Defaut.Sample.Length_SI = 0.0512
+               PERM_Misc.PermFluid.Type_Fluid = "liquid"
+               PERM_Misc.PermFluid.Viscosity_SI = 0.00105
+               With GEN_Defaut.VAR_DataPoints(1)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = i * 10 : .Values_SI(2, i) = i * 0.5 : Next
+               End With
+               GEN_Defaut.GEN_Info.NomProjet = prj
+               Forms.frmGEN_Main.Save()
+           End Sub)
+        Assert.True(File.Exists(prj))
+        Ui(Sub()
+               GEN_Defaut.Sample.Name = "other"
+               PERM_Misc.PermFluid.Type_Fluid = "gas" : PERM_Misc.PermFluid.Viscosity_SI = 0.00002
+               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0
+               Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
+               Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("Core A-12", GEN_Defaut.Sample.Name)
+               Assert.Equal(0.0512, GEN_Defaut.Sample.Length_SI, 6)
+               Assert.Equal("liquid", PERM_Misc.PermFluid.Type_Fluid)
+               Assert.Equal(0.00105, PERM_Misc.PermFluid.Viscosity_SI, 8)
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               Assert.Equal(30.0, GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 6)
+               Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
+           End Sub)
+    End Sub
+End Class
