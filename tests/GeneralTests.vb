@@ -55,4 +55,38 @@ Public Class GeneralTests
                Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
            End Sub)
     End Sub
+
+    ' Fills the import table as a paste would and sets the form's rows, columns and units.
+    Private Shared Sub FillAscii(frm As frmGEN_Ascii, rows As String()(), first As Integer, last As Integer, colX As Integer, colY As Integer, unitX As String, unitY As String)
+        With frm.flextable
+            .Rows.Clear()
+            .ColumnCount = rows(0).Length
+            For Each r In rows : .Rows.Add(r) : Next
+        End With
+        frm.txtPoints_FirstRow.Text = CStr(first)
+        frm.txtPoints_LastRow.Text = CStr(last)
+        frm.txtPoints_Col_X.Text = CStr(colX)
+        frm.txtPoints_Col_Y.Text = CStr(colY)
+        frm.cboUnitX.Text = unitX
+        frm.cboUnitY.Text = unitY
+    End Sub
+
+    ' Job 2: ASCII import of data points: the chosen rows and columns, in the chosen units, become the series (SI).
+    <Fact>
+    Public Sub AsciiImportReadsChosenRowsColumnsAndUnits()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"time", "Q", "P"}, New String() {"1", "60", "2"}, New String() {"2", "120", "3.5"}, New String() {"3", "180", "5"}}, 2, 4, 2, 3, "cm3/min", "mbar")
+               frm.cmdLoadData.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(1)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(120 * Factor_Unit("flowrate", "cm3/min"), .Values_SI(1, 2), 12)
+                   Assert.Equal(3.5 * 100, .Values_SI(2, 2), 6)
+               End With
+               frm.Close()
+           End Sub)
+    End Sub
 End Class
