@@ -89,4 +89,55 @@ Public Class GeneralTests
                frm.Close()
            End Sub)
     End Sub
+
+    ' Job 3: sample information and the water and gas formulas of the fluid properties.
+    <Fact>
+    Public Sub SampleInfoAndFluidFormulas()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Open_Feuilles(FORM_GEN_EDITINFO)
+               With Forms.frmGEN_Infos
+                   .txtClient.Text = "Talrivik Oil"
+                   .txtWell.Text = "W-7"
+                   .txtSampleName.Text = "plug 12"
+                   .txtSeries_Reference.Text = "42"
+                   .cmdValidate.PerformClick()
+               End With
+               Assert.Equal("Talrivik Oil", GEN_Defaut.GEN_Info.Client)
+               Assert.Equal("W-7", GEN_Defaut.GEN_Info.Well)
+               Assert.Equal(42, GEN_Defaut.GEN_Info.Series_Reference)
+               Assert.Equal("plug 12", GEN_Defaut.Sample.Name)
+               Forms.frmGEN_Infos.Close()
+
+               ' Pure water at 20 °C, as the module's fluid button opens the form.
+               With PERM_Misc.PermFluid
+                   .Type_Fluid = "liquid" : .Type_Liquid = "pure water" : .Temperature_SI = 20
+               End With
+               GEN_Defaut.Fluid_Gen = PERM_Misc.PermFluid.Clone()
+               GEN_Open_Feuilles(FORM_GEN_FLUID_PROPERTIES)
+               With Forms.frmGEN_Fluid_Properties
+                   .CheckLiquid_CalcViscosity.Checked = True
+                   .CheckLiquid_Calcdensity.Checked = True
+                   .cmdliquid_Calculate.PerformClick()
+               End With
+               Assert.Equal(0.0010243, PERM_Misc.PermFluid.Viscosity_SI, 7)
+               Assert.Equal(997.744, PERM_Misc.PermFluid.Density_SI, 3)
+
+               ' Air at 20 °C: Sutherland viscosity.
+               Forms.frmGEN_Fluid_Properties.Close()
+               With PERM_Misc.PermFluid
+                   .Type_Fluid = "gas" : .Type_Gas = "air" : .Gas_PVT = "ideal gas" : .Temperature_SI = 20 : .Pressure_SI = 100000
+               End With
+               GEN_Defaut.Fluid_Gen = PERM_Misc.PermFluid.Clone()
+               GEN_Open_Feuilles(FORM_GEN_FLUID_PROPERTIES)
+               With Forms.frmGEN_Fluid_Properties
+                   .CheckGas_CalcViscosity.Checked = True
+                   .Checkgas_Calcdensity.Checked = False
+                   .cmdGas_Calculate.PerformClick()
+               End With
+               Dim mu = 0.00001827 * (293.15 / 291.15) ^ 1.5 * (291.15 + 120) / (293.15 + 120)
+               Assert.Equal(mu, PERM_Misc.PermFluid.Viscosity_SI, 9)
+               Forms.frmGEN_Fluid_Properties.Close()
+           End Sub)
+    End Sub
 End Class

@@ -373,6 +373,9 @@ Friend Class frmGEN_Infos
         Dim Aux As Double
 
         Dim Anormal As Boolean = False
+        ' Under Mono, activating this MDI child (by the engine's refresh or below) raises the text
+        ' boxes' Validating again; a validation already under way is not started a second time.
+        If Navigation.Retour_Gen_Info Then Exit Sub
 
         ' With Resume Next, a failing parse or conversion is skipped silently and the old SI value
         ' stays in place.
@@ -516,12 +519,13 @@ Friend Class frmGEN_Infos
             ' the round trip through units and formats.
             Actualise_Frames()
 
-            ' This flag is True only for the duration of the Select_Moteur call made from here.
+            ' This flag is True only for the duration of the Select_Moteur call made from here
+            ' and of the activation after it.
             Navigation.Retour_Gen_Info = True
             Select_Moteur()
-            Navigation.Retour_Gen_Info = False
 
             Me.Activate()
+            Navigation.Retour_Gen_Info = False
             Exit Sub
         End With
 
