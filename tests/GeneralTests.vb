@@ -140,4 +140,32 @@ Public Class GeneralTests
                Forms.frmGEN_Fluid_Properties.Close()
            End Sub)
     End Sub
+
+    ' Job 5: Edit > Settings writes the autosave preferences, which are read back at the next start; Help > About opens.
+    <Fact>
+    Public Sub SettingsWrittenAndReadBackAndAbout()
+        Ui(Sub()
+               NewPermProject()
+               Forms.frmGEN_Main.mnuEditSettings_Click(Nothing, EventArgs.Empty)
+               With Forms.frmGEN_Preferences
+                   .Check_AutoSave.Checked = True
+                   .Check_AutoSaveKeepFile.Checked = False
+                   .cboUnit_AutoSave.Text = "min"
+                   .text_AutoSave.Text = "15"
+                   .cmdValidate.PerformClick()
+                   .Close()
+               End With
+               GEN_Defaut.GEN_Info.AutoSaveInterval_SI = 1 : GEN_Defaut.GEN_Info.AutoSaveFlag = False : GEN_Defaut.GEN_Info.AutosaveKeepFile = True
+               GEN_OpenSave.GENOpen_GetSetting()
+               Assert.Equal(900.0, GEN_Defaut.GEN_Info.AutoSaveInterval_SI, 6)
+               Assert.Equal("min", GEN_Defaut.GEN_Info.AutoSaveInterval_U)
+               Assert.True(GEN_Defaut.GEN_Info.AutoSaveFlag)
+               Assert.False(GEN_Defaut.GEN_Info.AutosaveKeepFile)
+
+               Forms.frmGEN_Main.AboutQuaridorToolStripMenuItem.PerformClick()
+               Assert.True(Forms.frmGEN_About.Visible)
+               Assert.StartsWith("Built version", Forms.frmGEN_About.lblVersion.Text)
+               Forms.frmGEN_About.Close()
+           End Sub)
+    End Sub
 End Class

@@ -145,8 +145,8 @@ Partial Module GEN_OpenSave
         Dim Save_String As String
         Dim SaveKeep_String As String
         With GEN_Defaut.GEN_Info
-            Save_String = GetSetting(My.Application.Info.Title, "Autosave", "AutoSaveFlag_String", "True")
-            SaveKeep_String = GetSetting(My.Application.Info.Title, "Autosave", "AutosaveKeepFile_String", "True")
+            Save_String = GetSetting(My.Application.Info.Title, "Autosave", "AutoSaveFlag_string", "True")
+            SaveKeep_String = GetSetting(My.Application.Info.Title, "Autosave", "AutosaveKeepFile_string", "True")
 
             ' Under On Error Resume Next, a stored value that Double.Parse rejects skips this
             ' statement, and AutoSaveInterval_SI keeps its previous value.
