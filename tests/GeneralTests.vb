@@ -168,4 +168,48 @@ Public Class GeneralTests
                Forms.frmGEN_About.Close()
            End Sub)
     End Sub
+
+    ' Job 4: the Edit menu on a table: delete a line, copy and paste cells, insert a line after a row.
+    <Fact>
+    Public Sub EditMenuCopyPasteInsertAndDeleteLines()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"1", "60"}, New String() {"2", "120"}, New String() {"3", "180"}}, 1, 3, 1, 2, "cm3/min", "bar")
+               Dim grid = frm.flextable
+               Dim main = Forms.frmGEN_Main
+               frm.Activate()
+               frm.ActiveControl = grid
+               Assert.Same(frm, main.ActiveMdiChild)
+               ' Rows are picked by their headers, as flextable_RowHeaderMouseClick does.
+               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
+               grid.ClearSelection()
+               grid.Rows(0).Selected = True
+               main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "3"}, Column(grid, 0))
+
+               grid.SelectionMode = DataGridViewSelectionMode.CellSelect
+               grid.ClearSelection()
+               grid(0, 0).Selected = True : grid(1, 0).Selected = True
+               main.mnuEditCopy_Click(Nothing, EventArgs.Empty)
+               grid.CurrentCell = grid(0, 1)
+               main.mnuEditPaste_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "2"}, Column(grid, 0))
+               Assert.Equal({"120", "120"}, Column(grid, 1))
+
+               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
+               grid.ClearSelection()
+               grid.CurrentCell = grid(0, 0)
+               grid.Rows(0).Selected = True
+               main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "", "2"}, Column(grid, 0))
+               frm.Close()
+           End Sub)
+    End Sub
+
+    Private Shared Function Column(grid As DataGridView, c As Integer) As String()
+        Return Enumerable.Range(0, grid.Rows.Count).Where(Function(r) Not grid.Rows(r).IsNewRow).Select(Function(r) Convert.ToString(grid(c, r).Value)).ToArray()
+    End Function
 End Class
