@@ -3,6 +3,17 @@ Imports System.Windows.Forms
 Imports QUARIDOR
 
 Public Class GeneralTests
+    Implements IDisposable
+
+    ' The module's windows are closed after each test, so none is left painting when the runner unloads.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub()
+               GEN_Defaut.GEN_Info.AutoSaveFlag = False
+               Forms.frmGEN_Main.EnableTimerMain()
+               For Each f In Forms.frmGEN_Main.MdiChildren : f.Close() : Next
+           End Sub)
+        Pump(200)
+    End Sub
     ' A permeability project, as frmGEN_Home's button starts it.
     Private Shared Sub NewPermProject()
         LogIn()
