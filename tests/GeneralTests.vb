@@ -223,4 +223,29 @@ Public Class GeneralTests
     Private Shared Function Column(grid As DataGridView, c As Integer) As String()
         Return Enumerable.Range(0, grid.Rows.Count).Where(Function(r) Not grid.Rows(r).IsNewRow).Select(Function(r) Convert.ToString(grid(c, r).Value)).ToArray()
     End Function
+
+    ' A malformed line stops the import with its row number and keeps the previous points.
+    <Fact>
+    Public Sub AsciiImportMalformedLineKeepsPreviousPoints()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"1", "60"}, New String() {"2", "120"}, New String() {"3", "180"}}, 1, 3, 1, 2, "cm3/min", "bar")
+               frm.cmdLoadData.PerformClick()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               FillAscii(frm, {New String() {"5", "60"}, New String() {"6", "1,2.x"}}, 1, 2, 1, 2, "cm3/min", "bar")
+               frm.cmdLoadData.PerformClick()
+           End Sub)
+        Pump(400)
+        SyncLock Messages
+            Assert.Contains(Messages, Function(m) m.StartsWith("error: nonnumeric or missing data: row"))
+        End SyncLock
+        Ui(Sub()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               Assert.Equal(3.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 12)
+           End Sub)
+    End Sub
 End Class
