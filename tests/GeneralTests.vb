@@ -248,4 +248,27 @@ Public Class GeneralTests
                Assert.Equal(3.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 12)
            End Sub)
     End Sub
+
+    ' Autosave: the main timer writes the autosave file only once the chosen interval has passed since the last save.
+    <Fact>
+    Public Sub AutosaveWaitsForTheInterval()
+        Ui(Sub()
+               NewPermProject()
+               Dim tick = GetType(frmGEN_Main).GetMethod("TimerMain_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+               With GEN_Defaut.GEN_Info
+                   .NomProjetShort = "auto" & Guid.NewGuid().ToString("N") & ".cydx"
+                   .AutoSaveInterval_SI = 600
+                   .AutoSaveLastSave = Microsoft.VisualBasic.DateAndTime.Timer
+                   .FileAutoSave(1) = "" : .FileAutoSave(2) = ""
+               End With
+               Dim expected = Path.Combine(GetTemporyFolderPath(), "AutoSave_" & GEN_Defaut.GEN_Info.NomProjetShort.Replace(".cydx", "") & "_1.cydx")
+               tick.Invoke(Forms.frmGEN_Main, {Nothing, EventArgs.Empty})
+               Assert.False(File.Exists(expected))
+               GEN_Defaut.GEN_Info.AutoSaveLastSave -= 700
+               tick.Invoke(Forms.frmGEN_Main, {Nothing, EventArgs.Empty})
+               Assert.True(File.Exists(expected))
+               File.Delete(expected)
+               GEN_Defaut.GEN_Info.NomProjetShort = ""
+           End Sub)
+    End Sub
 End Class

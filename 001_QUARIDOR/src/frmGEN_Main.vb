@@ -836,7 +836,7 @@ ErrorHandler:
                 With GEN_Defaut.GEN_Info
                     ' Elapsed time is vb.Timer minus the last save stamp. The stamp is shifted
                     ' below when needed so this difference stays positive across midnight.
-                    If vb.Timer - .AutoSaveLastSave > .AutoSaveInterval_SI - 20000 Then 'No save yet, launch AutoSave
+                    If vb.Timer - .AutoSaveLastSave > .AutoSaveInterval_SI Then 'No save yet, launch AutoSave
                         Cursor.Current = Cursors.WaitCursor
                         sbStatusBar.Items(0).Text = "AutoSaving..."
                         System.Windows.Forms.Application.DoEvents()
