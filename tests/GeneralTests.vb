@@ -1,0 +1,274 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+Public Class GeneralTests
+    Implements IDisposable
+
+    ' The module's windows are closed after each test, so none is left painting when the runner unloads.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub()
+               GEN_Defaut.GEN_Info.AutoSaveFlag = False
+               Forms.frmGEN_Main.EnableTimerMain()
+               For Each f In Forms.frmGEN_Main.MdiChildren : f.Close() : Next
+           End Sub)
+        Pump(200)
+    End Sub
+    ' A permeability project, as frmGEN_Home's button starts it.
+    Private Shared Sub NewPermProject()
+        LogIn()
+        Forms.frmGEN_Main.Show()
+        GEN_Defaut.Navigation.Modif = False
+        GEN_Defaut.GEN_Info.IsReadOnly = False
+        GEN_Defaut.GEN_Info.NomProjet = ""
+        Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+        Forms.frmGEN_Home.cmdPERM.PerformClick()
+    End Sub
+
+    Private Shared Function TempFile(name As String) As String
+        Dim d = Path.Combine(Path.GetTempPath(), "quaridor-gen-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return Path.Combine(d, name)
+    End Function
+
+    ' Job 1: New, Save, Open (through the recent-file list) give back the sample, fluid and data points.
+    <Fact>
+    Public Sub ProjectSavedAndOpenedAgainHoldsTheSameData()
+        Dim prj = TempFile("core1.cydx")
+        Ui(Sub()
+               NewPermProject()
+               Assert.Equal("Permeability", GEN_Defaut.GEN_Info.Categorie)
+               GEN_Defaut.Sample.Name = "Core A-12"
+               GEN_Defaut.Sample.Length_SI = 0.0512
+               PERM_Misc.PermFluid.Type_Fluid = "liquid"
+               PERM_Misc.PermFluid.Viscosity_SI = 0.00105
+               With GEN_Defaut.VAR_DataPoints(1)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = i * 10 : .Values_SI(2, i) = i * 0.5 : Next
+               End With
+               GEN_Defaut.GEN_Info.NomProjet = prj
+               Forms.frmGEN_Main.Save()
+           End Sub)
+        Assert.True(File.Exists(prj))
+        Ui(Sub()
+               GEN_Defaut.Sample.Name = "other"
+               PERM_Misc.PermFluid.Type_Fluid = "gas" : PERM_Misc.PermFluid.Viscosity_SI = 0.00002
+               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0
+               Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
+               Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("Core A-12", GEN_Defaut.Sample.Name)
+               Assert.Equal(0.0512, GEN_Defaut.Sample.Length_SI, 6)
+               Assert.Equal("liquid", PERM_Misc.PermFluid.Type_Fluid)
+               Assert.Equal(0.00105, PERM_Misc.PermFluid.Viscosity_SI, 8)
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               Assert.Equal(30.0, GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 6)
+               Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
+           End Sub)
+    End Sub
+
+    ' Fills the import table as a paste would and sets the form's rows, columns and units.
+    Private Shared Sub FillAscii(frm As frmGEN_Ascii, rows As String()(), first As Integer, last As Integer, colX As Integer, colY As Integer, unitX As String, unitY As String)
+        With frm.flextable
+            .Rows.Clear()
+            .ColumnCount = rows(0).Length
+            For Each r In rows : .Rows.Add(r) : Next
+        End With
+        frm.txtPoints_FirstRow.Text = CStr(first)
+        frm.txtPoints_LastRow.Text = CStr(last)
+        frm.txtPoints_Col_X.Text = CStr(colX)
+        frm.txtPoints_Col_Y.Text = CStr(colY)
+        frm.cboUnitX.Text = unitX
+        frm.cboUnitY.Text = unitY
+    End Sub
+
+    ' Job 2: ASCII import of data points: the chosen rows and columns, in the chosen units, become the series (SI).
+    <Fact>
+    Public Sub AsciiImportReadsChosenRowsColumnsAndUnits()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"time", "Q", "P"}, New String() {"1", "60", "2"}, New String() {"2", "120", "3.5"}, New String() {"3", "180", "5"}}, 2, 4, 2, 3, "cm3/min", "mbar")
+               frm.cmdLoadData.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(1)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(120 * Factor_Unit("flowrate", "cm3/min"), .Values_SI(1, 2), 12)
+                   Assert.Equal(3.5 * 100, .Values_SI(2, 2), 6)
+               End With
+               frm.Close()
+           End Sub)
+    End Sub
+
+    ' Job 3: sample information and the water and gas formulas of the fluid properties.
+    <Fact>
+    Public Sub SampleInfoAndFluidFormulas()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Open_Feuilles(FORM_GEN_EDITINFO)
+               With Forms.frmGEN_Infos
+                   .txtClient.Text = "Talrivik Oil"
+                   .txtWell.Text = "W-7"
+                   .txtSampleName.Text = "plug 12"
+                   .txtSeries_Reference.Text = "42"
+                   .cmdValidate.PerformClick()
+               End With
+               Assert.Equal("Talrivik Oil", GEN_Defaut.GEN_Info.Client)
+               Assert.Equal("W-7", GEN_Defaut.GEN_Info.Well)
+               Assert.Equal(42, GEN_Defaut.GEN_Info.Series_Reference)
+               Assert.Equal("plug 12", GEN_Defaut.Sample.Name)
+               Forms.frmGEN_Infos.Close()
+
+               ' Pure water at 20 °C, as the module's fluid button opens the form.
+               With PERM_Misc.PermFluid
+                   .Type_Fluid = "liquid" : .Type_Liquid = "pure water" : .Temperature_SI = 20
+               End With
+               GEN_Defaut.Fluid_Gen = PERM_Misc.PermFluid.Clone()
+               GEN_Open_Feuilles(FORM_GEN_FLUID_PROPERTIES)
+               With Forms.frmGEN_Fluid_Properties
+                   .CheckLiquid_CalcViscosity.Checked = True
+                   .CheckLiquid_Calcdensity.Checked = True
+                   .cmdliquid_Calculate.PerformClick()
+               End With
+               Assert.Equal(0.0010243, PERM_Misc.PermFluid.Viscosity_SI, 7)
+               Assert.Equal(997.744, PERM_Misc.PermFluid.Density_SI, 3)
+
+               ' Air at 20 °C: Sutherland viscosity.
+               Forms.frmGEN_Fluid_Properties.Close()
+               With PERM_Misc.PermFluid
+                   .Type_Fluid = "gas" : .Type_Gas = "air" : .Gas_PVT = "ideal gas" : .Temperature_SI = 20 : .Pressure_SI = 100000
+               End With
+               GEN_Defaut.Fluid_Gen = PERM_Misc.PermFluid.Clone()
+               GEN_Open_Feuilles(FORM_GEN_FLUID_PROPERTIES)
+               With Forms.frmGEN_Fluid_Properties
+                   .CheckGas_CalcViscosity.Checked = True
+                   .Checkgas_Calcdensity.Checked = False
+                   .cmdGas_Calculate.PerformClick()
+               End With
+               Dim mu = 0.00001827 * (293.15 / 291.15) ^ 1.5 * (291.15 + 120) / (293.15 + 120)
+               Assert.Equal(mu, PERM_Misc.PermFluid.Viscosity_SI, 9)
+               Forms.frmGEN_Fluid_Properties.Close()
+           End Sub)
+    End Sub
+
+    ' Job 5: Edit > Settings writes the autosave preferences, which are read back at the next start; Help > About opens.
+    <Fact>
+    Public Sub SettingsWrittenAndReadBackAndAbout()
+        Ui(Sub()
+               NewPermProject()
+               Forms.frmGEN_Main.mnuEditSettings_Click(Nothing, EventArgs.Empty)
+               With Forms.frmGEN_Preferences
+                   .Check_AutoSave.Checked = True
+                   .Check_AutoSaveKeepFile.Checked = False
+                   .cboUnit_AutoSave.Text = "min"
+                   .text_AutoSave.Text = "15"
+                   .cmdValidate.PerformClick()
+                   .Close()
+               End With
+               GEN_Defaut.GEN_Info.AutoSaveInterval_SI = 1 : GEN_Defaut.GEN_Info.AutoSaveFlag = False : GEN_Defaut.GEN_Info.AutosaveKeepFile = True
+               GEN_OpenSave.GENOpen_GetSetting()
+               Assert.Equal(900.0, GEN_Defaut.GEN_Info.AutoSaveInterval_SI, 6)
+               Assert.Equal("min", GEN_Defaut.GEN_Info.AutoSaveInterval_U)
+               Assert.True(GEN_Defaut.GEN_Info.AutoSaveFlag)
+               Assert.False(GEN_Defaut.GEN_Info.AutosaveKeepFile)
+
+               Forms.frmGEN_Main.AboutQuaridorToolStripMenuItem.PerformClick()
+               Assert.True(Forms.frmGEN_About.Visible)
+               Assert.StartsWith("Built version", Forms.frmGEN_About.lblVersion.Text)
+               Forms.frmGEN_About.Close()
+           End Sub)
+    End Sub
+
+    ' Job 4: the Edit menu on a table: delete a line, copy and paste cells, insert a line after a row.
+    <Fact>
+    Public Sub EditMenuCopyPasteInsertAndDeleteLines()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"1", "60"}, New String() {"2", "120"}, New String() {"3", "180"}}, 1, 3, 1, 2, "cm3/min", "bar")
+               Dim grid = frm.flextable
+               Dim main = Forms.frmGEN_Main
+               frm.Activate()
+               frm.ActiveControl = grid
+               Assert.Same(frm, main.ActiveMdiChild)
+               ' Rows are picked by their headers, as flextable_RowHeaderMouseClick does.
+               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
+               grid.ClearSelection()
+               grid.Rows(0).Selected = True
+               main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "3"}, Column(grid, 0))
+
+               grid.SelectionMode = DataGridViewSelectionMode.CellSelect
+               grid.ClearSelection()
+               grid(0, 0).Selected = True : grid(1, 0).Selected = True
+               main.mnuEditCopy_Click(Nothing, EventArgs.Empty)
+               grid.CurrentCell = grid(0, 1)
+               main.mnuEditPaste_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "2"}, Column(grid, 0))
+               Assert.Equal({"120", "120"}, Column(grid, 1))
+
+               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
+               grid.ClearSelection()
+               grid.CurrentCell = grid(0, 0)
+               grid.Rows(0).Selected = True
+               main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"2", "", "2"}, Column(grid, 0))
+               frm.Close()
+           End Sub)
+    End Sub
+
+    Private Shared Function Column(grid As DataGridView, c As Integer) As String()
+        Return Enumerable.Range(0, grid.Rows.Count).Where(Function(r) Not grid.Rows(r).IsNewRow).Select(Function(r) Convert.ToString(grid(c, r).Value)).ToArray()
+    End Function
+
+    ' A malformed line stops the import with its row number and keeps the previous points.
+    <Fact>
+    Public Sub AsciiImportMalformedLineKeepsPreviousPoints()
+        Ui(Sub()
+               NewPermProject()
+               GEN_Definitions.Indice = 1
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               Dim frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"1", "60"}, New String() {"2", "120"}, New String() {"3", "180"}}, 1, 3, 1, 2, "cm3/min", "bar")
+               frm.cmdLoadData.PerformClick()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               FillAscii(frm, {New String() {"5", "60"}, New String() {"6", "1,2.x"}}, 1, 2, 1, 2, "cm3/min", "bar")
+               frm.cmdLoadData.PerformClick()
+           End Sub)
+        Pump(400)
+        SyncLock Messages
+            Assert.Contains(Messages, Function(m) m.StartsWith("error: nonnumeric or missing data: row"))
+        End SyncLock
+        Ui(Sub()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               Assert.Equal(3.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 12)
+           End Sub)
+    End Sub
+
+    ' Autosave: the main timer writes the autosave file only once the chosen interval has passed since the last save.
+    <Fact>
+    Public Sub AutosaveWaitsForTheInterval()
+        Ui(Sub()
+               NewPermProject()
+               Dim tick = GetType(frmGEN_Main).GetMethod("TimerMain_Tick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+               With GEN_Defaut.GEN_Info
+                   .NomProjetShort = "auto" & Guid.NewGuid().ToString("N") & ".cydx"
+                   .AutoSaveInterval_SI = 600
+                   .AutoSaveLastSave = Microsoft.VisualBasic.DateAndTime.Timer
+                   .FileAutoSave(1) = "" : .FileAutoSave(2) = ""
+               End With
+               Dim expected = Path.Combine(GetTemporyFolderPath(), "AutoSave_" & GEN_Defaut.GEN_Info.NomProjetShort.Replace(".cydx", "") & "_1.cydx")
+               tick.Invoke(Forms.frmGEN_Main, {Nothing, EventArgs.Empty})
+               Assert.False(File.Exists(expected))
+               GEN_Defaut.GEN_Info.AutoSaveLastSave -= 700
+               tick.Invoke(Forms.frmGEN_Main, {Nothing, EventArgs.Empty})
+               Assert.True(File.Exists(expected))
+               File.Delete(expected)
+               GEN_Defaut.GEN_Info.NomProjetShort = ""
+           End Sub)
+    End Sub
+End Class
