@@ -6,9 +6,9 @@ Friend Class frmTPF_Simulation
 	''' <summary>
 	''' Filled in Load by InitArray from controls named with these prefixes.
 	''' </summary>
-	Public lblEndPoints() As System.Windows.Forms.Label
-	Public lblParam() As System.Windows.Forms.Label
-	Public lblSim() As System.Windows.Forms.Label
+	Public lblEndPoints() As Object
+	Public lblParam() As Object
+	Public lblSim() As Object
 
 	Private Sub check_EOR_BT_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles check_EOR_BT.CheckStateChanged
 		'---------------------------------------------------------------------------------------

@@ -1,0 +1,119 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' Two Phase Flow as frmGEN_Home's button opens it: a 5 cm plug, a water flood of 2 min at 60 cm3/h, Corey Kr, no Pc.
+Public Class TwoPhaseFlowTests
+    Private Shared Function OpenTPF() As frmTPF_Home
+        LogIn()
+        Dim home As frmTPF_Home = Nothing
+        Ui(Sub()
+               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmRELPERM*").ToList()
+                   f.Close()
+               Next
+               Navigation.Flag_Initialization = False
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
+               home.cmdSampleFluids.PerformClick()
+               With Forms.frmTPF_SampleFluids
+                   .txtSampleLength.Text = "5" : .txtSampleDiameter.Text = "3.8" : ._txtSamplePorosity_0.Text = "0.2" : ._txtSamplePermeability_0.Text = "100"
+                   .txtRefFluidViscosity.Text = "1" : .txtNonRefFluidViscosity.Text = "2" : .txtRefFluidDensity.Text = "1" : .txtNonRefFluidDensity.Text = "0.8"
+                   .Validate_Renamed()
+               End With
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .flextable.Item(0, 0).Value = "2" : .flextable.Item(1, 0).Value = "60"
+                   .Validate_Renamed()
+               End With
+               home.cmdKr.PerformClick()
+               Forms.frmTPF_Kr_Home.cmdCorey.PerformClick()
+               Forms.frmTPF_Kr_Home.Close()
+               home.cmdPc.PerformClick()
+               Forms.frmTPF_Pc_Home.cmdNul.PerformClick()
+               Forms.frmTPF_Pc_Home.Close()
+           End Sub)
+        Return home
+    End Function
+
+    ' Runs the simulation with the solver at this place of the expert list, as Shift+Simulation offers it.
+    Private Shared Sub Simulate(home As frmTPF_Home, solver As Integer)
+        Ui(Sub()
+               Navigation.Flag_KeyShift = 1
+               home.cmdSimul.PerformClick()
+               Forms.frmTPF_Numerical_Expert.txtNb_maille.Text = "10"
+               Forms.frmTPF_Numerical_Expert.cboSolverType.SelectedIndex = solver
+               Forms.frmTPF_Simulation.cmdNum_Simul.PerformClick()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExperimentSetUpAndSchematic()
+        Dim home = OpenTPF()
+        Ui(Sub()
+               Assert.Equal("KrUSS", TPF_flow.ExperimentType, ignoreCase:=True)
+               Assert.Equal(120, TPF_flow.BlocTime_1_SI(1), 6)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               Assert.Equal(Math.PI * 0.019 ^ 2 * 0.05 * 0.2, Sample.PoreVolume_SI, 9)
+               home.cmdExper_type.PerformClick()
+               Assert.Same(Forms.frmTPF_Exper_images_Kr.PictBoxKr.Image, Forms.frmTPF_Exper_Type.pictAffichage.Image)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KrCoreyAndNoPc()
+        OpenTPF()
+        Ui(Sub()
+               Assert.Equal("power", RelPerm.Type)
+               Dim kr As Double, ok As Boolean
+               Indice = 2 : Calcul_Analytical(0.5, kr, ok)
+               Assert.True(ok)
+               Assert.InRange(kr, 0.0, 1.0)
+           End Sub)
+    End Sub
+
+    ' A water flood of the homogeneous plug with each solver: production, pressure drop, and volume in = volume out.
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    <InlineData(2)>
+    <InlineData(3)>
+    Public Sub DirectSimulationEachSolver(solver As Integer)
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Simulate(home, solver)
+        Ui(Sub()
+               Assert.Equal({"impes_incomp", "semiimpl_incomp", "fully_implicit_incomp", "fully_implicit"}(solver), TPF_Numerical.Solver)
+               Assert.Empty(Messages)
+               With TPF_Simul
+                   Dim n = .Result_NbPoints_Acquis
+                   Assert.True(n > 1)
+                   Assert.True(.Result_vs_Time(9, n) > 0)
+                   Assert.Equal(0.000002, .Result_vs_Time(15, n), 8)
+                   Assert.Equal(.Result_vs_Time(15, n), .Result_vs_Time(12, n), 8)
+                   Assert.True(.Result_vs_Time(11, n) > 0)
+                   Assert.True(.Tab_Profil(TPF_Var.Sat, 1) > .Tab_Profil(TPF_Var.Sat, .Nb_Mailles))
+               End With
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndReopenProject()
+        OpenTPF()
+        Dim file = Path.Combine(Path.GetTempPath(), "tpf_" & Guid.NewGuid().ToString("N") & ".cydx")
+        Ui(Sub()
+               GEN_Info.NomProjet = file
+               Select_Save()
+               Assert.True(IO.File.Exists(file))
+               TPF_flow.BlocTime_2_SI(1) = 0 : TPF_flow.BlocTime_Nb = 0 : Sample.Length_SI = 0 : RelPerm.Type = ""
+               GEN_Info.NomProjet = file
+               Select_Open()
+               Assert.Equal(1, TPF_flow.BlocTime_Nb)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               Assert.Equal(0.05, Sample.Length_SI, 6)
+               Assert.Equal("power", RelPerm.Type)
+           End Sub)
+        IO.File.Delete(file)
+    End Sub
+End Class
