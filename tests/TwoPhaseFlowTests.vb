@@ -24,13 +24,14 @@ Public Class TwoPhaseFlowTests
                End With
                home.cmdExper_BlocTimes.PerformClick()
                With Forms.frmTPF_Exper_BlocTimes
-                   .flextable.Item(0, 0).Value = "2" : .flextable.Item(1, 0).Value = "60"
+                   .flextable.Item(0, 0).Value = "20" : .flextable.Item(1, 0).Value = "60"
                    .Validate_Renamed()
                End With
                home.cmdKr.PerformClick()
                Forms.frmTPF_Kr_Home.cmdCorey.PerformClick()
                Forms.frmTPF_Kr_Home.Close()
                home.cmdPc.PerformClick()
+               Forms.frmTPF_Pc_Home.txtLogBeta_So.Text = "0.5" : Forms.frmTPF_Pc_Home.cmdValidate_LogBeta.PerformClick()
                Forms.frmTPF_Pc_Home.cmdNul.PerformClick()
                Forms.frmTPF_Pc_Home.Close()
            End Sub)
@@ -53,7 +54,7 @@ Public Class TwoPhaseFlowTests
         Dim home = OpenTPF()
         Ui(Sub()
                Assert.Equal("KrUSS", TPF_flow.ExperimentType, ignoreCase:=True)
-               Assert.Equal(120, TPF_flow.BlocTime_1_SI(1), 6)
+               Assert.Equal(1200, TPF_flow.BlocTime_1_SI(1), 6)
                Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
                Assert.Equal(Math.PI * 0.019 ^ 2 * 0.05 * 0.2, Sample.PoreVolume_SI, 9)
                home.cmdExper_type.PerformClick()
@@ -90,7 +91,7 @@ Public Class TwoPhaseFlowTests
                    Dim n = .Result_NbPoints_Acquis
                    Assert.True(n > 1)
                    Assert.True(.Result_vs_Time(9, n) > 0)
-                   Assert.Equal(0.000002, .Result_vs_Time(15, n), 8)
+                   Assert.Equal(0.00002, .Result_vs_Time(15, n), 8)
                    Assert.Equal(.Result_vs_Time(15, n), .Result_vs_Time(12, n), 8)
                    Assert.True(.Result_vs_Time(11, n) > 0)
                    Assert.True(.Tab_Profil(TPF_Var.Sat, 1) > .Tab_Profil(TPF_Var.Sat, .Nb_Mailles))
@@ -115,5 +116,69 @@ Public Class TwoPhaseFlowTests
                Assert.Equal("power", RelPerm.Type)
            End Sub)
         IO.File.Delete(file)
+    End Sub
+
+    ' History matching on data the program's own simulation made with Corey alpha 2: the Kr window moves the
+    ' water alpha to 3, the optimisation window fits it back on the oil production points and Accept keeps it.
+    Private Shared Sub PrepareHistoryMatch(home As frmTPF_Home, optimiser As Integer)
+        Simulate(home, 2)
+        Ui(Sub()
+               With TPF_Simul
+                   Dim n = .Result_NbPoints_Acquis
+                   VAR_DataPoints(11).NbPoints = n
+                   ReDim VAR_DataPoints(11).Values_SI(3, n)
+                   For i = 1 To n
+                       VAR_DataPoints(11).Values_SI(1, i) = .Result_Time(i) : VAR_DataPoints(11).Values_SI(2, i) = .Result_vs_Time(11, i) : VAR_DataPoints(11).Values_SI(3, i) = i
+                   Next
+                   Indice = 11 : GEN_DataPoints_to_EditPoints()
+               End With
+               Forms.frmTPF_Simulation.Close()
+               Forms.frmTPF_Numerical_Expert.Close()
+               home.cmdKr.PerformClick()
+               Forms.frmTPF_Kr_Home.txtCoreyRefFluid_Alpha.Text = "3"
+               Forms.frmTPF_Kr_Home.Validate_Renamed()
+               Forms.frmTPF_Kr_Home.Close()
+               Navigation.Flag_KeyShift = 1
+               home.cmdOptim.PerformClick()
+               Forms.frmTPF_Optim_Param.cboSolverType.SelectedIndex = optimiser
+               Forms.frmTPF_Optim_Home.cmdKr.PerformClick()
+               Forms.frmTPF_Optim_Kr.checkRef_Power_Alpha_Fit.CheckState = CheckState.Checked
+               Forms.frmTPF_Optim_Home.cmdObjective.PerformClick()
+               Forms.frmTPF_Optim_Objective.checkData(2).CheckState = CheckState.Checked
+               Forms.frmTPF_Optim_Objective.checkData_Points(2).CheckState = CheckState.Checked
+           End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(0, "NCONF")>
+    <InlineData(1, "BCNLS")>
+    Public Sub HistoryMatchingFitsBackAndAccepts(optimiser As Integer, solver As String)
+        PrepareHistoryMatch(OpenTPF(), optimiser)
+        Ui(Sub()
+               Assert.Equal(solver, TPF_Optim.Solver)
+               Assert.Equal(3, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+               Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
+               Assert.Equal(2, TPF_Optim.Ref_Power_Alpha_Final_SI, 2)
+               Assert.Equal(3, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+               Forms.frmTPF_Optim_Home.cmdAccept.PerformClick()
+               Assert.Equal(TPF_Optim.Ref_Power_Alpha_Final_SI, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+           End Sub)
+    End Sub
+
+    ' Stop, pressed while the fit runs, ends it before it reaches the known alpha.
+    <Fact>
+    Public Sub HistoryMatchingStop()
+        PrepareHistoryMatch(OpenTPF(), 0)
+        Ui(Sub()
+               Dim t As New Timer With {.Interval = 200}
+               AddHandler t.Tick, Sub()
+                                      t.Stop()
+                                      Forms.frmTPF_Optim_Home.cmdStop.PerformClick()
+                                  End Sub
+               t.Start()
+               Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
+               Assert.True(Navigation.Flag_OptimStop)
+               Assert.True(TPF_Optim.Ref_Power_Alpha_Final_SI > 2.1)
+           End Sub)
     End Sub
 End Class
