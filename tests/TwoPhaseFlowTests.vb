@@ -4,14 +4,24 @@ Imports QUARIDOR
 
 ' Two Phase Flow as frmGEN_Home's button opens it: a 5 cm plug, a water flood of 2 min at 60 cm3/h, Corey Kr, no Pc.
 Public Class TwoPhaseFlowTests
+    Implements IDisposable
+
+    ' Each test leaves no TPF window behind.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub() CloseTPFForms())
+    End Sub
+
+    Private Shared Sub CloseTPFForms()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmRELPERM*" OrElse x.GetType().Name = "frmGEN_Graph_XY").Reverse().ToList()
+            f.Close()
+        Next
+        Navigation.Flag_Initialization = False
+    End Sub
     Private Shared Function OpenTPF() As frmTPF_Home
         LogIn()
         Dim home As frmTPF_Home = Nothing
         Ui(Sub()
-               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmRELPERM*").ToList()
-                   f.Close()
-               Next
-               Navigation.Flag_Initialization = False
+               CloseTPFForms()
                Forms.frmGEN_Main.Show()
                Forms.frmGEN_Home.Show()
                Forms.frmGEN_Home.cmdTPF.PerformClick()
@@ -179,6 +189,30 @@ Public Class TwoPhaseFlowTests
                Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
                Assert.True(Navigation.Flag_OptimStop)
                Assert.True(TPF_Optim.Ref_Power_Alpha_Final_SI > 2.1)
+           End Sub)
+    End Sub
+    ' Steady-state Kr from the KrSS table (pressure drop in bar): Darcy's law for each fluid.
+    <Fact>
+    Public Sub SteadyStateKrFromTable()
+        Dim home = OpenTPF()
+        Ui(Sub()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type._optionExperimentType_1.PerformClick()
+               Assert.Equal("KrSS", TPF_flow.ExperimentType)
+               home.cmdAnalytical_RelPerm.PerformClick()
+               With Forms.frmRELPERM_KrSS_Analytical
+                   For r = 0 To 2
+                       .flextable.Item(0, r).Value = CStr(0.1 * (3 - r)) : .flextable.Item(1, r).Value = CStr(0.1 * (r + 1)) : .flextable.Item(2, r).Value = "1" : .flextable.Item(3, r).Value = CStr(0.3 + 0.2 * r)
+                   Next
+                   .cmdCalculate_Kr.PerformClick()
+               End With
+               Dim darcy = 0.05 / (Math.PI * 0.019 ^ 2 * 100 * 9.869233E-16 * 100000.0)
+               Assert.Equal(3, VAR_DataPoints(2).NbPoints)
+               For r = 1 To 3
+                   Assert.Equal(0.1 + 0.2 * r, VAR_DataPoints(2).Values_SI(1, r), 9)
+                   Assert.Equal(KrSS.Values_Rate_SI(1, r) * darcy * 0.001, VAR_DataPoints(2).Values_SI(2, r), 6)
+                   Assert.Equal(KrSS.Values_Rate_SI(2, r) * darcy * 0.002, VAR_DataPoints(3).Values_SI(2, r), 6)
+               Next
            End Sub)
     End Sub
 End Class
