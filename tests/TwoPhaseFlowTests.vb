@@ -1,0 +1,218 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' Two Phase Flow as frmGEN_Home's button opens it: a 5 cm plug, a water flood of 2 min at 60 cm3/h, Corey Kr, no Pc.
+Public Class TwoPhaseFlowTests
+    Implements IDisposable
+
+    ' Each test leaves no TPF window behind.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub() CloseTPFForms())
+    End Sub
+
+    Private Shared Sub CloseTPFForms()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmRELPERM*" OrElse x.GetType().Name = "frmGEN_Graph_XY").Reverse().ToList()
+            f.Close()
+        Next
+        Navigation.Flag_Initialization = False
+    End Sub
+    Private Shared Function OpenTPF() As frmTPF_Home
+        LogIn()
+        Dim home As frmTPF_Home = Nothing
+        Ui(Sub()
+               CloseTPFForms()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
+               home.cmdSampleFluids.PerformClick()
+               With Forms.frmTPF_SampleFluids
+                   .txtSampleLength.Text = "5" : .txtSampleDiameter.Text = "3.8" : ._txtSamplePorosity_0.Text = "0.2" : ._txtSamplePermeability_0.Text = "100"
+                   .txtRefFluidViscosity.Text = "1" : .txtNonRefFluidViscosity.Text = "2" : .txtRefFluidDensity.Text = "1" : .txtNonRefFluidDensity.Text = "0.8"
+                   .Validate_Renamed()
+               End With
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .flextable.Item(0, 0).Value = "20" : .flextable.Item(1, 0).Value = "60"
+                   .Validate_Renamed()
+               End With
+               home.cmdKr.PerformClick()
+               Forms.frmTPF_Kr_Home.cmdCorey.PerformClick()
+               Forms.frmTPF_Kr_Home.Close()
+               home.cmdPc.PerformClick()
+               Forms.frmTPF_Pc_Home.txtLogBeta_So.Text = "0.5" : Forms.frmTPF_Pc_Home.cmdValidate_LogBeta.PerformClick()
+               Forms.frmTPF_Pc_Home.cmdNul.PerformClick()
+               Forms.frmTPF_Pc_Home.Close()
+           End Sub)
+        Return home
+    End Function
+
+    ' Runs the simulation with the solver at this place of the expert list, as Shift+Simulation offers it.
+    Private Shared Sub Simulate(home As frmTPF_Home, solver As Integer)
+        Ui(Sub()
+               Navigation.Flag_KeyShift = 1
+               home.cmdSimul.PerformClick()
+               Forms.frmTPF_Numerical_Expert.txtNb_maille.Text = "10"
+               Forms.frmTPF_Numerical_Expert.cboSolverType.SelectedIndex = solver
+               Forms.frmTPF_Simulation.cmdNum_Simul.PerformClick()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExperimentSetUpAndSchematic()
+        Dim home = OpenTPF()
+        Ui(Sub()
+               Assert.Equal("KrUSS", TPF_flow.ExperimentType, ignoreCase:=True)
+               Assert.Equal(1200, TPF_flow.BlocTime_1_SI(1), 6)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               Assert.Equal(Math.PI * 0.019 ^ 2 * 0.05 * 0.2, Sample.PoreVolume_SI, 9)
+               home.cmdExper_type.PerformClick()
+               Assert.Same(Forms.frmTPF_Exper_images_Kr.PictBoxKr.Image, Forms.frmTPF_Exper_Type.pictAffichage.Image)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KrCoreyAndNoPc()
+        OpenTPF()
+        Ui(Sub()
+               Assert.Equal("power", RelPerm.Type)
+               Dim kr As Double, ok As Boolean
+               Indice = 2 : Calcul_Analytical(0.5, kr, ok)
+               Assert.True(ok)
+               Assert.InRange(kr, 0.0, 1.0)
+           End Sub)
+    End Sub
+
+    ' A water flood of the homogeneous plug with each solver: production, pressure drop, and volume in = volume out.
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    <InlineData(2)>
+    <InlineData(3)>
+    Public Sub DirectSimulationEachSolver(solver As Integer)
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Simulate(home, solver)
+        Ui(Sub()
+               Assert.Equal({"impes_incomp", "semiimpl_incomp", "fully_implicit_incomp", "fully_implicit"}(solver), TPF_Numerical.Solver)
+               Assert.Empty(Messages)
+               With TPF_Simul
+                   Dim n = .Result_NbPoints_Acquis
+                   Assert.True(n > 1)
+                   Assert.True(.Result_vs_Time(9, n) > 0)
+                   Assert.Equal(0.00002, .Result_vs_Time(15, n), 8)
+                   Assert.Equal(.Result_vs_Time(15, n), .Result_vs_Time(12, n), 8)
+                   Assert.True(.Result_vs_Time(11, n) > 0)
+                   Assert.True(.Tab_Profil(TPF_Var.Sat, 1) > .Tab_Profil(TPF_Var.Sat, .Nb_Mailles))
+               End With
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveAndReopenProject()
+        OpenTPF()
+        Dim file = Path.Combine(Path.GetTempPath(), "tpf_" & Guid.NewGuid().ToString("N") & ".cydx")
+        Ui(Sub()
+               GEN_Info.NomProjet = file
+               Select_Save()
+               Assert.True(IO.File.Exists(file))
+               TPF_flow.BlocTime_2_SI(1) = 0 : TPF_flow.BlocTime_Nb = 0 : Sample.Length_SI = 0 : RelPerm.Type = ""
+               GEN_Info.NomProjet = file
+               Select_Open()
+               Assert.Equal(1, TPF_flow.BlocTime_Nb)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               Assert.Equal(0.05, Sample.Length_SI, 6)
+               Assert.Equal("power", RelPerm.Type)
+           End Sub)
+        IO.File.Delete(file)
+    End Sub
+
+    ' History matching on data the program's own simulation made with Corey alpha 2: the Kr window moves the
+    ' water alpha to 3, the optimisation window fits it back on the oil production points and Accept keeps it.
+    Private Shared Sub PrepareHistoryMatch(home As frmTPF_Home, optimiser As Integer)
+        Simulate(home, 2)
+        Ui(Sub()
+               With TPF_Simul
+                   Dim n = .Result_NbPoints_Acquis
+                   VAR_DataPoints(11).NbPoints = n
+                   ReDim VAR_DataPoints(11).Values_SI(3, n)
+                   For i = 1 To n
+                       VAR_DataPoints(11).Values_SI(1, i) = .Result_Time(i) : VAR_DataPoints(11).Values_SI(2, i) = .Result_vs_Time(11, i) : VAR_DataPoints(11).Values_SI(3, i) = i
+                   Next
+                   Indice = 11 : GEN_DataPoints_to_EditPoints()
+               End With
+               Forms.frmTPF_Simulation.Close()
+               Forms.frmTPF_Numerical_Expert.Close()
+               home.cmdKr.PerformClick()
+               Forms.frmTPF_Kr_Home.txtCoreyRefFluid_Alpha.Text = "3"
+               Forms.frmTPF_Kr_Home.Validate_Renamed()
+               Forms.frmTPF_Kr_Home.Close()
+               Navigation.Flag_KeyShift = 1
+               home.cmdOptim.PerformClick()
+               Forms.frmTPF_Optim_Param.cboSolverType.SelectedIndex = optimiser
+               Forms.frmTPF_Optim_Home.cmdKr.PerformClick()
+               Forms.frmTPF_Optim_Kr.checkRef_Power_Alpha_Fit.CheckState = CheckState.Checked
+               Forms.frmTPF_Optim_Home.cmdObjective.PerformClick()
+               Forms.frmTPF_Optim_Objective.checkData(2).CheckState = CheckState.Checked
+               Forms.frmTPF_Optim_Objective.checkData_Points(2).CheckState = CheckState.Checked
+           End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData(0, "NCONF")>
+    <InlineData(1, "BCNLS")>
+    Public Sub HistoryMatchingFitsBackAndAccepts(optimiser As Integer, solver As String)
+        PrepareHistoryMatch(OpenTPF(), optimiser)
+        Ui(Sub()
+               Assert.Equal(solver, TPF_Optim.Solver)
+               Assert.Equal(3, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+               Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
+               Assert.Equal(2, TPF_Optim.Ref_Power_Alpha_Final_SI, 2)
+               Assert.Equal(3, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+               Forms.frmTPF_Optim_Home.cmdAccept.PerformClick()
+               Assert.Equal(TPF_Optim.Ref_Power_Alpha_Final_SI, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+           End Sub)
+    End Sub
+
+    ' Stop, pressed while the fit runs, ends it before it reaches the known alpha.
+    <Fact>
+    Public Sub HistoryMatchingStop()
+        PrepareHistoryMatch(OpenTPF(), 0)
+        Ui(Sub()
+               Dim t As New Timer With {.Interval = 200}
+               AddHandler t.Tick, Sub()
+                                      t.Stop()
+                                      Forms.frmTPF_Optim_Home.cmdStop.PerformClick()
+                                  End Sub
+               t.Start()
+               Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
+               Assert.True(Navigation.Flag_OptimStop)
+               Assert.True(TPF_Optim.Ref_Power_Alpha_Final_SI > 2.1)
+           End Sub)
+    End Sub
+    ' Steady-state Kr from the KrSS table (pressure drop in bar): Darcy's law for each fluid.
+    <Fact>
+    Public Sub SteadyStateKrFromTable()
+        Dim home = OpenTPF()
+        Ui(Sub()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type._optionExperimentType_1.PerformClick()
+               Assert.Equal("KrSS", TPF_flow.ExperimentType)
+               home.cmdAnalytical_RelPerm.PerformClick()
+               With Forms.frmRELPERM_KrSS_Analytical
+                   For r = 0 To 2
+                       .flextable.Item(0, r).Value = CStr(0.1 * (3 - r)) : .flextable.Item(1, r).Value = CStr(0.1 * (r + 1)) : .flextable.Item(2, r).Value = "1" : .flextable.Item(3, r).Value = CStr(0.3 + 0.2 * r)
+                   Next
+                   .cmdCalculate_Kr.PerformClick()
+               End With
+               Dim darcy = 0.05 / (Math.PI * 0.019 ^ 2 * 100 * 9.869233E-16 * 100000.0)
+               Assert.Equal(3, VAR_DataPoints(2).NbPoints)
+               For r = 1 To 3
+                   Assert.Equal(0.1 + 0.2 * r, VAR_DataPoints(2).Values_SI(1, r), 9)
+                   Assert.Equal(KrSS.Values_Rate_SI(1, r) * darcy * 0.001, VAR_DataPoints(2).Values_SI(2, r), 6)
+                   Assert.Equal(KrSS.Values_Rate_SI(2, r) * darcy * 0.002, VAR_DataPoints(3).Values_SI(2, r), 6)
+               Next
+           End Sub)
+    End Sub
+End Class
