@@ -6,8 +6,8 @@ Imports Steema.TeeChart.Styles
 Public Class ChartTests
     ' A Curve Fitting project with six points y = 2x + 1: ticking graph 1 in the graph selection
     ' draws the points and the linear fit through them, with the axes on the data range.
-    <Fact>
-    Public Sub CurveFittingGraphShowsPointsFitAndAxes()
+    ' A Curve Fitting project with six points y = 2x + 1, graph 1 ticked in the graph selection.
+    Private Shared Sub CurveFittingGraph()
         LogIn()
         Ui(Sub()
                Forms.frmGEN_Main.Show()
@@ -28,8 +28,24 @@ Public Class ChartTests
                Next
                Select_Initialisation()
                Forms.frmTOOLS_LISS_GraphTable_Selection.Show()
+               Forms.frmTOOLS_LISS_GraphTable_Selection.check_1.CheckState = CheckState.Unchecked
                Forms.frmTOOLS_LISS_GraphTable_Selection.check_1.CheckState = CheckState.Checked
+           End Sub)
+    End Sub
 
+    Private Shared Sub CloseProject()
+        Pump(200)
+        Ui(Sub()
+               Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew.PerformClick()
+           End Sub)
+    End Sub
+
+    ' The graph draws the points and the linear fit through them, with the axes on the data range.
+    <Fact>
+    Public Sub CurveFittingGraphShowsPointsFitAndAxes()
+        CurveFittingGraph()
+        Ui(Sub()
                Dim chart = frmVAR_Graph_XY(1).TChart
                Assert.True(frmVAR_Graph_XY(1).Visible)
                Dim shown = chart.Series.Cast(Of Series)().Where(Function(s) s.Active AndAlso s.Count > 0).ToList()
@@ -41,10 +57,19 @@ Public Class ChartTests
                Next
                Assert.Equal({1.0, 6.0, 3.0, 13.0}, {chart.Axes.Bottom.Minimum, chart.Axes.Bottom.Maximum, chart.Axes.Left.Minimum, chart.Axes.Left.Maximum})
            End Sub)
-        Pump(200)
+        CloseProject()
+    End Sub
+
+    ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.
+    <Fact>
+    Public Sub GraphCopiesToTheClipboard()
+        CurveFittingGraph()
         Ui(Sub()
-               Navigation.Modif = False
-               Forms.frmGEN_Main.mnuFileNew.PerformClick()
+               Clipboard.Clear()
+               GEN_Info.GraphExport_Clip_Type = "bmp"
+               GEN_Graph_Copy_Clipboard(frmVAR_Graph_XY(1).TChart)
+               Assert.True(Clipboard.ContainsImage())
            End Sub)
+        CloseProject()
     End Sub
 End Class

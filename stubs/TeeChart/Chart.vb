@@ -251,7 +251,7 @@ Namespace Steema.TeeChart
             owner = c : Image = New ExportImage(c)
         End Sub
         Public Sub CopyToClipboard()
-            Using bmp = owner.Snapshot(0, 0) : Clipboard.SetImage(bmp) : End Using
+            Clipboard.SetImage(owner.Snapshot(0, 0)) ' the clipboard keeps the picture: it is not disposed here
         End Sub
     End Class
 
