@@ -95,4 +95,10 @@ Module TOOLS_Misc
         Map = Nothing
     End Sub
 
+    ' The routines change drive before their native calls; a path with no drive letter (Mono) has no
+    ' drive to change to, and VB's ChDrive refuses it.
+    Sub ChDrive(ByVal Drive As String)
+        If Drive Like "[A-Za-z]:*" Then FileSystem.ChDrive(Drive)
+    End Sub
+
 End Module

@@ -132,6 +132,9 @@ Partial Class frmPUR_Home
 
         IndiceSave = Indice
 
+        ' Under Mono, re-activating the calling form raises its text box's Validating again, which
+        ' would run the engine inside itself without end.
+        If Navigation.Moteur Then Exit Sub
         Navigation.Moteur = True
 
         ' When only the chart was edited, just the edit-points graph is relaunched, and the fit is
