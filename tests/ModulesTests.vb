@@ -142,6 +142,72 @@ Public Class ModulesTests
         Assert.Equal(p(n - 1) * 6894.757, VAR_DataPoints(2).Values_SI(1, n), 1)
     End Sub
 
+    Private Shared Function OpenForm(name As String, Optional text As String = Nothing) As Form
+        Return Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = name AndAlso (text Is Nothing OrElse f.Text = text))
+    End Function
+
+    Private Shared Sub SetText(f As Form, ParamArray pairs As String())
+        For i = 0 To pairs.Length - 1 Step 2
+            f.Controls.Find(pairs(i), True)(0).Text = pairs(i + 1)
+        Next
+    End Sub
+
+    ' Dispersion: a 10 cm core at 1 cm3/min; a Coats-Smith run without stagnant fraction makes
+    ' the effluent of a known dispersivity, which is loaded as data and fitted back by the classic
+    ' model, then by the Koval and Coats-Smith fits; saved and reopened.
+    <Fact>
+    Public Sub Dispersion()
+        Dim t(), y() As Double
+        Ui(Sub()
+               Home("cmdDISP")
+               Assert.Equal("Dispersion", GEN_Info.Categorie)
+               Click(Forms.frmDISP_Home, "cmdSample")
+               Dim sampleForm = OpenForm("frmDISP_Sample")
+               SetText(sampleForm, "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60", "txtPerm", "100")
+               Click(sampleForm, "cmdValidate")
+               Assert.True(DISP.Q_SI > 0 AndAlso GEN_Defaut.Sample.PoreVolume_SI > 0, Said())
+               Click(Forms.frmDISP_Home, "cmdCoatsSmith")
+               Dim cs = OpenForm("frmDISP_Coats_Smith")
+               SetText(cs, "txtParam_Initial", "0.5", "txtParam_Initial_1", "0", "txtParam_Initial_2", "1", "txt_tmax", "60", "txt_nPoints", "40")
+               Click(cs, "cmdRun")
+               Assert.True(DISP.Result_NbPoints > 10, Said())
+               t = Enumerable.Range(1, DISP.Result_NbPoints).Select(Function(i) DISP.Result_Time(i) / 60).ToArray()
+               y = Enumerable.Range(1, DISP.Result_NbPoints).Select(Function(i) DISP.Result_vs_Time(1, i)).ToArray()
+               Click(Forms.frmDISP_Home, "cmdDataPoints")
+               Click(OpenForm("frmDISP_DataPoints"), "cmdLoadData")
+               LoadAscii(t, y, "min", "none")
+               Assert.True(VAR_DataPoints(1).NbPoints = t.Length, Said())
+               Click(Forms.frmDISP_Home, "cmdCorrection")
+               Dim corr = OpenForm("frmDISP_Correction_Normalization")
+               CType(corr.Controls.Find("check_Normalization", True)(0), CheckBox).Checked = True
+               Click(corr, "cmdCalculation")
+               Assert.Equal(t.Length, VAR_EditPoints(5).NbPoints)
+               For Each model In {"cmdModelClassic", "cmdKoval"}
+                   Click(Forms.frmDISP_Home, model)
+                   Dim m = OpenForm("frmDISP_Models", If(model = "cmdKoval", "Koval' s model", "Hydrodynamic dispersion"))
+                   SetText(m, "txtParam_Initial", "0.2")
+                   CType(m.Controls.Find("check_Fit_effluent", True)(0), CheckBox).Checked = True
+                   Click(m, "cmdCalculate")
+                   Click(m, "cmdAccept")
+               Next
+               Assert.InRange(DISP.Dispersivity.Final_SI, 0.0045, 0.0056)
+               Assert.True(DISP.H_Koval.Final_SI > 1, Said())
+               SetText(cs, "txtParam_Initial", "0.3")
+               For Each c In {"check_Dispersivity", "check_K", "check_Sf"}
+                   CType(cs.Controls.Find(c, True)(0), CheckBox).Checked = (c = "check_Dispersivity")
+               Next
+               Click(cs, "cmdCalculate")
+               Assert.InRange(DISP.Disp_CS.Final_SI, 0.0049, 0.0051)
+               Click(Forms.frmDISP_Home, "cmdStratified")
+               Dim strat = OpenForm("frmDISP_Stratified")
+               Click(strat, "cmdCalculationEffluent")
+               Assert.Equal(t.Length, VAR_DataPoints(12).NbPoints)
+               SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
+               Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
+               Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
+           End Sub)
+    End Sub
+
     Private Shared Function Said() As String
         SyncLock TestSupport.Messages
             Return String.Join(" | ", TestSupport.Messages)

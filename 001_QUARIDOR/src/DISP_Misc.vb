@@ -358,6 +358,9 @@ Debut:
 
         Dim i As Integer
         Dim Valeur_Bool As Boolean
+        ' Under Mono, re-activating the calling form raises its text box's Validating again, which
+        ' would run the engine inside itself without end.
+        If Navigation.Moteur Then Exit Sub
         Navigation.Moteur = True
         Dim ind_save As Integer
         Dim ind As Integer
