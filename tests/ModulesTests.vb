@@ -208,6 +208,31 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
+    ' Cuttings: a pressure decay read from LabJack and Campbell logger files; saved and reopened.
+    <Fact>
+    Public Sub Cuttings()
+        Dim rows = Enumerable.Range(0, 200).Select(Function(i) New With {.t = i * 3.0, .p = 1 + 4 * Math.Exp(-i * 3.0 / 150)}).ToList()
+        Dim campbell = Path.Combine(Dir, "c.dat"), labjack = Path.Combine(Dir, "l.dat")
+        File.WriteAllLines(campbell, rows.Select(Function(r, i) String.Join(",", i, Math.Floor(r.t / 60), r.t Mod 60, r.p)))
+        File.WriteAllLines(labjack, {"time v1 v2 p"}.Concat(rows.Select(Function(r) String.Join(vbTab, r.t, 0, 0, r.p))))
+        Ui(Sub()
+               Home("cmdCuttings")
+               Assert.Equal("Cuttings", GEN_Info.Categorie)
+               Click(Forms.frmDarcyLog_Home, "cmdExperiment_Data")
+               For Each source In {"optionLabjack", "optionCampbell"}
+                   Navigation.Modif = False
+                   CType(Forms.frmDarcyLog_RawData.Controls.Find(source, True)(0), RadioButton).Checked = True
+                   AnswerFileDialog(If(source = "optionCampbell", campbell, labjack))
+                   Click(Forms.frmDarcyLog_RawData, "cmdLoad_RawFile")
+                   Assert.True(rows.Count = VAR_DataPoints(2).NbPoints, source & ": " & Said())
+                   Assert.Equal(rows(199).t, VAR_DataPoints(2).Values_SI(1, 200), 6)
+                   Assert.Equal(rows(199).p * 100000.0, VAR_DataPoints(2).Values_SI(2, 200), 3)
+               Next
+               SaveAndReopen(Path.Combine(Dir, "cut.cydx"))
+               Assert.Equal(rows.Count, VAR_DataPoints(2).NbPoints)
+           End Sub)
+    End Sub
+
     Private Shared Function Said() As String
         SyncLock TestSupport.Messages
             Return String.Join(" | ", TestSupport.Messages)

@@ -115,7 +115,7 @@ Partial Friend Class frmDarcyLog_Home
         lblRecord_Memory.Visible = False
         lblOvervoltage.Visible = False
         cmdReport_Print.Visible = False
-        cmdExperiment_Data.Visible = False
+        ' cmdExperiment_Data stays shown: it is the only way to the logger-file import.
 
 
         Dim CUL_Version As Single

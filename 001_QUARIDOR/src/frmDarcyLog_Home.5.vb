@@ -134,7 +134,7 @@ Partial Class frmDarcyLog_Home
             Cuttings.Sg0_SI = X0(2)							'New variables
             Cuttings.VG_HorsCuttings_SI = X0(3) * Cuttings.VG_HorsCuttings_Initial_SI
 
-            CUT_Initalise_Vecteurs()
+            CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
 
             CUTRESOLUTION_VB()
             ' A failed simulation ends the fit here without a message of its own.
@@ -172,7 +172,7 @@ Partial Class frmDarcyLog_Home
             Cuttings.K_SI = X0(1) * Cuttings.K_Initial_SI
             Cuttings.Sg0_SI = X0(2)							'New variables
             Cuttings.VG_HorsCuttings_SI = X0(3) * Cuttings.VG_HorsCuttings_Initial_SI
-            CUT_Initalise_Vecteurs()
+            CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
             CUTRESOLUTION_VB()
             If Navigation.Flag_Succes = False Then Exit Sub
 
@@ -204,7 +204,7 @@ Partial Class frmDarcyLog_Home
                 Cuttings.K_SI = X0(1) * Cuttings.K_Initial_SI * (1 + deriv)
                 Cuttings.Sg0_SI = X0(2)							'New variables
                 Cuttings.VG_HorsCuttings_SI = X0(3) * Cuttings.VG_HorsCuttings_Initial_SI
-                CUT_Initalise_Vecteurs()
+                CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
@@ -239,7 +239,7 @@ Partial Class frmDarcyLog_Home
                 Cuttings.K_SI = X0(1) * Cuttings.K_Initial_SI
                 Cuttings.Sg0_SI = X0(2) * (1 + Cout_Param)
                 Cuttings.VG_HorsCuttings_SI = X0(3) * Cuttings.VG_HorsCuttings_Initial_SI
-                CUT_Initalise_Vecteurs()
+                CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
@@ -271,7 +271,7 @@ Partial Class frmDarcyLog_Home
                 Cuttings.K_SI = X0(1) * Cuttings.K_Initial_SI
                 Cuttings.Sg0_SI = X0(2)							'New variables
                 Cuttings.VG_HorsCuttings_SI = X0(3) * (1 + Slope) * Cuttings.VG_HorsCuttings_Initial_SI
-                CUT_Initalise_Vecteurs()
+                CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
@@ -344,7 +344,7 @@ Partial Class frmDarcyLog_Home
         Cuttings.VG_HorsCuttings_Final_SI = Cuttings.VG_HorsCuttings_SI
 
         Actualise_Frames()
-        CUT_Initalise_Vecteurs()
+        CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
         Simul_Direct()
         If Navigation.Flag_Succes = False Then Exit Sub
 
