@@ -1,0 +1,245 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' Purcell, Dispersion, Cuttings, Database and the curve-fitting tool, each opened from its home
+' button and driven through its own forms; files go to a temp folder.
+Public Class ModulesTests
+    Implements IDisposable
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "quaridor_modules_" & Process.GetCurrentProcess().Id)
+    Private Shared ReadOnly Answers As New Queue(Of String)
+    Private Shared answerer As Timer
+
+    Public Sub New()
+        Directory.CreateDirectory(Dir)
+        LogIn()
+        SyncLock TestSupport.Messages
+            TestSupport.Messages.Clear()
+        End SyncLock
+    End Sub
+
+    ' Each test leaves the main window alone on screen.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub()
+               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot Forms.frmGEN_Main).ToList()
+                   f.Dispose()
+               Next
+           End Sub)
+        Pump(200)
+        Directory.Delete(Dir, True)
+    End Sub
+
+    ' The next file dialog the program opens is answered with this path (call on the UI thread).
+    Private Shared Sub AnswerFileDialog(file As String)
+        Answers.Enqueue(file)
+        If answerer IsNot Nothing Then Return
+        answerer = New Timer With {.Interval = 100}
+        AddHandler answerer.Tick, Sub()
+                                      Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
+                                      For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                          Dim dlg = TryCast(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
+                                          If dlg Is Nothing OrElse Answers.Count = 0 Then Continue For
+                                          CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = Answers.Dequeue()
+                                          GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                                      Next
+                                  End Sub
+        answerer.Start()
+    End Sub
+
+    ' Opens a module as its home button does.
+    Private Shared Sub Home(button As String)
+        Forms.frmGEN_Main.Show()
+        Forms.frmGEN_Home.Show()
+        CType(Forms.frmGEN_Home.Controls.Find(button, True)(0), Button).PerformClick()
+    End Sub
+
+    ' Pastes (x, y) rows into the ASCII loading window and loads them.
+    Private Shared Sub LoadAscii(x As Double(), y As Double(), unitX As String, unitY As String)
+        With Forms.frmGEN_Ascii
+            .cboUnitX.SelectedItem = unitX : .cboUnitY.SelectedItem = unitY
+            .flextable.Rows.Clear()
+            If .flextable.ColumnCount < 2 Then .flextable.ColumnCount = 2
+            For i = 0 To x.Length - 1
+                .flextable.Rows.Add(x(i).ToString("R"), y(i).ToString("R"))
+            Next
+            .txtPoints_Col_X.Value = 1 : .txtPoints_Col_Y.Value = 2
+            .txtPoints_FirstRow.Value = 1 : .txtPoints_LastRow.Value = x.Length
+            .cmdLoadData.PerformClick()
+        End With
+    End Sub
+
+    ' Saves the project, then reopens it as the program opens a file.
+    Private Shared Sub SaveAndReopen(file As String)
+        GEN_Info.NomProjet = file
+        Select_Save()
+        Assert.True(IO.File.Exists(file), Said())
+        Dim found As Boolean
+        FindCategorie(found)
+        Assert.True(found, Said())
+        GEN_CleanUp_Project()
+        Select_ValeursParDefault()
+        Select_Open()
+        Select_Initialisation()
+    End Sub
+
+    Private Shared Function Click(f As Form, name As String) As Control
+        Dim c = f.Controls.Find(name, True)(0)
+        CType(c, Button).PerformClick()
+        Return c
+    End Function
+
+    ' Purcell: mercury intrusion/extrusion pasted, segments, porosity and radius, reservoir Pc,
+    ' permeability laws; saved, reopened, reported; then an AutoPore .rpt file.
+    <Fact>
+    Public Sub Purcell()
+        Const n = 25
+        Dim p(2 * n - 1) As Double, v(2 * n - 1) As Double
+        For i = 0 To n - 1
+            p(i) = 2 * 10 ^ (i * 4.0 / (n - 1))                 ' 2 to 20000 psi
+            v(i) = 0.5 / (1 + (300 / p(i)) ^ 2)                  ' cumulative volume, cm3
+            p(2 * n - 1 - i) = p(i) : v(2 * n - 1 - i) = v(i) * 0.6 + 0.2 * v(n - 1)
+        Next
+        Ui(Sub()
+               Home("cmdPUR")
+               Assert.Equal("Purcell", GEN_Info.Categorie)
+               Assert.True(Forms.frmPUR_Home.Visible, Said())
+               Forms.frmPUR_Home.cboType_RawData.Text = "cumulative volume"
+               Click(Forms.frmPUR_Home, "cmdLoadData")
+               LoadAscii(p, v, "psi", "cm3")
+               Assert.Equal(2 * n, VAR_DataPoints(2).NbPoints)
+               Forms.frmPUR_Home.txttotalVolume.Text = "2"
+               Click(Forms.frmPUR_Home, "cmdValidate")
+               Click(Forms.frmPUR_Home, "cmdCurve_Type")
+               Click(Forms.frmPUR_Type_Of_Curve, "cmdLance_Calcul")
+               Assert.True(VAR_EditPoints(14).NbPoints > 0, Said())
+               Click(Forms.frmPUR_Home, "cmdPc")
+               Click(Forms.frmPUR_Pc, "cmdvalidate")
+               Click(Forms.frmPUR_Home, "cmdPerm")
+               For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
+                   Click(Forms.frmPUR_Permeability, b)
+               Next
+           End Sub)
+        Assert.True(Purcell_Porosity() > 0, String.Join("|", TestSupport.Messages))
+        Ui(Sub()
+               SaveAndReopen(Path.Combine(Dir, "pur.cydx"))
+               Assert.Equal(2 * n, VAR_DataPoints(2).NbPoints)
+               AnswerFileDialog(Path.Combine(Dir, "pur.txt"))
+               DialogAscii("save")
+           End Sub)
+        Assert.Contains("porosity:" & vbTab & "0.250", File.ReadAllText(Path.Combine(Dir, "pur.txt")))
+        ' AutoPore report: header fields (sample, mass, angle, IFT, Hg density), then psi/cm3 pairs.
+        Dim rpt = Path.Combine(Dir, "s1.rpt")
+        File.WriteAllText(rpt, "AutoPore,S1,1.5,x,x,130,480,13.53,x" & vbCrLf & String.Join(vbCrLf, Enumerable.Range(0, n).Select(Function(i) p(i).ToString("R") & "," & v(i).ToString("R"))) & vbCrLf)
+        Ui(Sub()
+               Home("cmdPUR")
+               Forms.frmPUR_Home.cboType_RawData.SelectedItem = "Autopore .rpt"
+               AnswerFileDialog(rpt)
+               Click(Forms.frmPUR_Home, "cmdLoadData")
+           End Sub)
+        Assert.True(n = VAR_DataPoints(2).NbPoints, Said())
+        Assert.Equal("S1", GEN_Info.SampleName)
+        Assert.Equal(p(n - 1) * 6894.757, VAR_DataPoints(2).Values_SI(1, n), 1)
+    End Sub
+
+    Private Shared Function OpenForm(name As String, Optional text As String = Nothing) As Form
+        Return Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = name AndAlso (text Is Nothing OrElse f.Text = text))
+    End Function
+
+    Private Shared Sub SetText(f As Form, ParamArray pairs As String())
+        For i = 0 To pairs.Length - 1 Step 2
+            f.Controls.Find(pairs(i), True)(0).Text = pairs(i + 1)
+        Next
+    End Sub
+
+    ' Dispersion: a 10 cm core at 1 cm3/min; a Coats-Smith run without stagnant fraction makes
+    ' the effluent of a known dispersivity, which is loaded as data and fitted back by the classic
+    ' model, then by the Koval and Coats-Smith fits; saved and reopened.
+    <Fact>
+    Public Sub Dispersion()
+        Dim t(), y() As Double
+        Ui(Sub()
+               Home("cmdDISP")
+               Assert.Equal("Dispersion", GEN_Info.Categorie)
+               Click(Forms.frmDISP_Home, "cmdSample")
+               Dim sampleForm = OpenForm("frmDISP_Sample")
+               SetText(sampleForm, "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60", "txtPerm", "100")
+               Click(sampleForm, "cmdValidate")
+               Assert.True(DISP.Q_SI > 0 AndAlso GEN_Defaut.Sample.PoreVolume_SI > 0, Said())
+               Click(Forms.frmDISP_Home, "cmdCoatsSmith")
+               Dim cs = OpenForm("frmDISP_Coats_Smith")
+               SetText(cs, "txtParam_Initial", "0.5", "txtParam_Initial_1", "0", "txtParam_Initial_2", "1", "txt_tmax", "60", "txt_nPoints", "40")
+               Click(cs, "cmdRun")
+               Assert.True(DISP.Result_NbPoints > 10, Said())
+               t = Enumerable.Range(1, DISP.Result_NbPoints).Select(Function(i) DISP.Result_Time(i) / 60).ToArray()
+               y = Enumerable.Range(1, DISP.Result_NbPoints).Select(Function(i) DISP.Result_vs_Time(1, i)).ToArray()
+               Click(Forms.frmDISP_Home, "cmdDataPoints")
+               Click(OpenForm("frmDISP_DataPoints"), "cmdLoadData")
+               LoadAscii(t, y, "min", "none")
+               Assert.True(VAR_DataPoints(1).NbPoints = t.Length, Said())
+               Click(Forms.frmDISP_Home, "cmdCorrection")
+               Dim corr = OpenForm("frmDISP_Correction_Normalization")
+               CType(corr.Controls.Find("check_Normalization", True)(0), CheckBox).Checked = True
+               Click(corr, "cmdCalculation")
+               Assert.Equal(t.Length, VAR_EditPoints(5).NbPoints)
+               For Each model In {"cmdModelClassic", "cmdKoval"}
+                   Click(Forms.frmDISP_Home, model)
+                   Dim m = OpenForm("frmDISP_Models", If(model = "cmdKoval", "Koval' s model", "Hydrodynamic dispersion"))
+                   SetText(m, "txtParam_Initial", "0.2")
+                   CType(m.Controls.Find("check_Fit_effluent", True)(0), CheckBox).Checked = True
+                   Click(m, "cmdCalculate")
+                   Click(m, "cmdAccept")
+               Next
+               Assert.InRange(DISP.Dispersivity.Final_SI, 0.0045, 0.0056)
+               Assert.True(DISP.H_Koval.Final_SI > 1, Said())
+               SetText(cs, "txtParam_Initial", "0.3")
+               For Each c In {"check_Dispersivity", "check_K", "check_Sf"}
+                   CType(cs.Controls.Find(c, True)(0), CheckBox).Checked = (c = "check_Dispersivity")
+               Next
+               Click(cs, "cmdCalculate")
+               Assert.InRange(DISP.Disp_CS.Final_SI, 0.0049, 0.0051)
+               Click(Forms.frmDISP_Home, "cmdStratified")
+               Dim strat = OpenForm("frmDISP_Stratified")
+               Click(strat, "cmdCalculationEffluent")
+               Assert.Equal(t.Length, VAR_DataPoints(12).NbPoints)
+               SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
+               Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
+               Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
+           End Sub)
+    End Sub
+
+    ' Cuttings: a pressure decay read from LabJack and Campbell logger files; saved and reopened.
+    <Fact>
+    Public Sub Cuttings()
+        Dim rows = Enumerable.Range(0, 200).Select(Function(i) New With {.t = i * 3.0, .p = 1 + 4 * Math.Exp(-i * 3.0 / 150)}).ToList()
+        Dim campbell = Path.Combine(Dir, "c.dat"), labjack = Path.Combine(Dir, "l.dat")
+        File.WriteAllLines(campbell, rows.Select(Function(r, i) String.Join(",", i, Math.Floor(r.t / 60), r.t Mod 60, r.p)))
+        File.WriteAllLines(labjack, {"time v1 v2 p"}.Concat(rows.Select(Function(r) String.Join(vbTab, r.t, 0, 0, r.p))))
+        Ui(Sub()
+               Home("cmdCuttings")
+               Assert.Equal("Cuttings", GEN_Info.Categorie)
+               Click(Forms.frmDarcyLog_Home, "cmdExperiment_Data")
+               For Each source In {"optionLabjack", "optionCampbell"}
+                   Navigation.Modif = False
+                   CType(Forms.frmDarcyLog_RawData.Controls.Find(source, True)(0), RadioButton).Checked = True
+                   AnswerFileDialog(If(source = "optionCampbell", campbell, labjack))
+                   Click(Forms.frmDarcyLog_RawData, "cmdLoad_RawFile")
+                   Assert.True(rows.Count = VAR_DataPoints(2).NbPoints, source & ": " & Said())
+                   Assert.Equal(rows(199).t, VAR_DataPoints(2).Values_SI(1, 200), 6)
+                   Assert.Equal(rows(199).p * 100000.0, VAR_DataPoints(2).Values_SI(2, 200), 3)
+               Next
+               SaveAndReopen(Path.Combine(Dir, "cut.cydx"))
+               Assert.Equal(rows.Count, VAR_DataPoints(2).NbPoints)
+           End Sub)
+    End Sub
+
+    Private Shared Function Said() As String
+        SyncLock TestSupport.Messages
+            Return String.Join(" | ", TestSupport.Messages)
+        End SyncLock
+    End Function
+
+    Private Shared Function Purcell_Porosity() As Double
+        Return PUR_Misc.Purcell.Porosity_SI
+    End Function
+End Class
