@@ -144,5 +144,6 @@ Public Class LicenceTests
                       End Function
         Assert.Equal({"cmdPDOS", "cmdLISS"}, enabled("PDOS" & vbTab & "Curve Fitting", "full"))
         Assert.Equal({"cmdTPF", "cmdLISS"}, enabled(AllModules, "free"))
+        enabled(AllModules, "full")
     End Sub
 End Class

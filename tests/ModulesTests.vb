@@ -50,6 +50,8 @@ Public Class ModulesTests
     ' Opens a module as its home button does.
     Private Shared Sub Home(button As String)
         Forms.frmGEN_Main.Show()
+        Navigation.Modif = False
+        Forms.frmGEN_Main.mnuFileNew.PerformClick()
         Forms.frmGEN_Home.Show()
         CType(Forms.frmGEN_Home.Controls.Find(button, True)(0), Button).PerformClick()
     End Sub
