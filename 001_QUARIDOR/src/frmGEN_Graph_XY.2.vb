@@ -12,15 +12,15 @@ Partial Public Class frmGEN_Graph_XY
     Private IndexPtsMv As Integer
     Private IndexSerMv As Integer
     Private N_Tool_Move As Integer
-    Private SeriesIndice(,) As Integer
+    Private SeriesIndice(5, 2) As Integer
     Private iDisplay_MultiAxes As Integer
     Private FlagMultipleAxis As Boolean
     Private AxisIndice() As Integer
     Private iToolScroll As Integer
 
-    Private Val_Renamed() As Double
-    Private AxeMin() As Double
-    Private AxeMax() As Double
+    Private Val_Renamed(1) As Double
+    Private AxeMin(1) As Double
+    Private AxeMax(1) As Double
     Private Index_Serie_locked As Boolean
     Private Scroll_On As Boolean
     Private FlagAnot As Boolean

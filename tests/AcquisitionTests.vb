@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' The acquisition jobs (PMD, multi-board, rig panels, centrifuge, DarcyCap, Excel import), run on the stand-ins:
+' the board reads the file named by QUARIDOR_DAQ_FILE, the centrifuge QUARIDOR_CENTRI_FILE.
+Public Class AcquisitionTests
+    Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "quaridor_daq_" & Process.GetCurrentProcess().Id)
+
+    Shared Sub New()
+        Directory.CreateDirectory(Dir)
+        Environment.SetEnvironmentVariable("QUARIDOR_DAQ_FILE", Path.Combine(Dir, "board.txt"))
+        Environment.SetEnvironmentVariable("QUARIDOR_CENTRI_FILE", Path.Combine(Dir, "centri.txt"))
+        Environment.SetEnvironmentVariable("QUARIDOR_CENTRI_STAB_FILE", Path.Combine(Dir, "stab.txt"))
+    End Sub
+
+    Private Shared Sub Board(ParamArray lines As String())
+        File.WriteAllLines(Path.Combine(Dir, "board.txt"), lines)
+    End Sub
+
+    ' Opens the home screen and clicks one of its buttons.
+    Private Shared Sub Home(button As String)
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               CType(Forms.frmGEN_Home.Controls.Find(button, True)(0), Button).PerformClick()
+           End Sub)
+        Pump(300)
+    End Sub
+
+    ' PMD: channel 1 (board input 1, calibration 2·V + 1) is recorded to a file with an annotation, and shown in an LED window.
+    <Fact>
+    Public Sub PmdRecordsBoardVoltagesThroughCalibration()
+        LogIn()
+        Board("AI 0 0 2.5", "AI 0 1 -1.25")
+        Home("cmdPMD")
+        Dim rec = Path.Combine(Dir, "pmd.xls")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s"
+               f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = True
+               Channel(1).Cal_a_SI = 2 : Channel(1).Cal_b_SI = 1 : Channel(1).Record = True
+               DAQ.Filename = rec
+               f.cmdRecord_Record.PerformClick()
+               Indice = 1 : VAR_DisplayLED(1).Visible = True : DAQ_Lance_LED()
+           End Sub)
+        Pump(1000)
+        Ui(Sub()
+               Forms.frmDAQ_home.txtAnot.Text = "valve opened"
+               Forms.frmDAQ_home.cmdAnot.PerformClick()
+           End Sub)
+        Pump(1000)
+        Ui(Sub()
+               Assert.Equal(-1.5, Channel(1).Value_SI, 3)
+               Assert.Equal(-1.5, VAR_DisplayLED(1).Value_SI, 3)
+               Assert.True(frmVAR_LED(1).Visible)
+               Dim pts = VAR_DataPoints(Channel(1).I_Data_Record)
+               Assert.True(pts.NbPoints >= 3)
+               Assert.Equal(-1.5, pts.Values_SI(2, pts.NbPoints), 3)
+               Assert.Equal(1, Anot.Nb)
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+        Dim lines = File.ReadAllLines(rec)
+        Console.WriteLine(String.Join(vbLf, lines))
+        Assert.Contains(lines, Function(l) l.Contains("valve opened"))
+        Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
+    End Sub
+End Class
