@@ -18,12 +18,14 @@ Public Class AcquisitionTests
         File.WriteAllLines(Path.Combine(Dir, "board.txt"), lines)
     End Sub
 
-    ' Opens the home screen and clicks one of its buttons.
+    ' Opens the home screen and clicks one of its buttons (the ATAP and CentriDAQ buttons are hidden by its designer:
+    ' their click handler is run as a click would).
     Private Shared Sub Home(button As String)
         Ui(Sub()
                Forms.frmGEN_Main.Show()
                Forms.frmGEN_Home.Show()
-               CType(Forms.frmGEN_Home.Controls.Find(button, True)(0), Button).PerformClick()
+               Dim b = CType(Forms.frmGEN_Home.Controls.Find(button, True)(0), Button)
+               GetType(Button).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, {EventArgs.Empty})
            End Sub)
         Pump(300)
     End Sub
@@ -66,5 +68,70 @@ Public Class AcquisitionTests
         Console.WriteLine(String.Join(vbLf, lines))
         Assert.Contains(lines, Function(l) l.Contains("valve opened"))
         Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
+    End Sub
+
+    Private Shared Sub ClickValve(v As Vanne)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Fluids(f As Form) As String
+        Return String.Join(",", f.Controls.OfType(Of Tubing)().OrderBy(Function(t) t.Name).Select(Function(t) CStr(t.FluidsNb)))
+    End Function
+
+    ' ATAP panel: the valves follow the board's digital port; by hand, a valve click toggles it and the tubing follows.
+    <Fact>
+    Public Sub AtapPanelValvesFollowPortAndClicks()
+        LogIn()
+        Board("DI 0 1 0")
+        Home("cmdATAP")
+        Pump(300)
+        Board("DI 0 1 38")
+        Pump(1500)
+        Ui(Sub()
+               Dim p = Forms.frmATAP_Panel
+               Assert.True(p.Visible)
+               Assert.True(p._Vanne_In_A_0.Closed And p._Vanne_Out_B_0.Closed And p._Vanne_Out_B_1.Closed)
+               Assert.False(p._Vanne_In_B_0.Closed Or p._Vanne_In_A_1.Closed)
+               Assert.Contains(p.Controls.OfType(Of Arrow)(), Function(a) a.Visible)
+               p._OptionPanelType_0.Checked = True
+               Dim before = Fluids(p)
+               ClickValve(p._Vanne_In_A_0)
+               Assert.False(p._Vanne_In_A_0.Closed)
+               Assert.NotEqual(before, Fluids(p))
+           End Sub)
+    End Sub
+
+    ' LabCon panel: the same rig rules on its own form.
+    <Fact>
+    Public Sub LabConPanelValvesFollowPortAndClicks()
+        LogIn()
+        Board("DI 0 1 0")
+        Home("cmdLabCon")
+        Pump(300)
+        Board("DI 0 1 10")
+        Pump(1500)
+        Ui(Sub()
+               Dim p = Forms.frmLabCon_Panel
+               Assert.True(p.Visible)
+               Assert.True(p._Vanne_Out_B_0.Closed And p._Vanne_Out_A_0.Closed)
+               Assert.False(p._Vanne_In_B_0.Closed)
+               Dim before = Fluids(p)
+               ClickValve(p._Vanne_Out_A_0)
+               Assert.False(p._Vanne_Out_A_0.Closed)
+               Assert.NotEqual(before, Fluids(p))
+           End Sub)
+    End Sub
+
+    ' Help > About shows the About form with its version.
+    <Fact>
+    Public Sub AboutShows()
+        LogIn()
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Main.AboutQuaridorToolStripMenuItem.PerformClick()
+               Assert.True(Forms.frmGEN_About.Visible)
+               Assert.StartsWith("Built version", Forms.frmGEN_About.lblVersion.Text)
+               Forms.frmGEN_About.Close()
+           End Sub)
     End Sub
 End Class
