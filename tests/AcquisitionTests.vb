@@ -65,7 +65,6 @@ Public Class AcquisitionTests
                Forms.frmDAQ_home.cmdStop.PerformClick()
            End Sub)
         Dim lines = File.ReadAllLines(rec)
-        Console.WriteLine(String.Join(vbLf, lines))
         Assert.Contains(lines, Function(l) l.Contains("valve opened"))
         Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
     End Sub
@@ -133,5 +132,41 @@ Public Class AcquisitionTests
                Assert.StartsWith("Built version", Forms.frmGEN_About.lblVersion.Text)
                Forms.frmGEN_About.Close()
            End Sub)
+    End Sub
+
+    ' CentriVinci: cups' altitude and speed come from the centrifuge software's memory; stability is written back.
+    <Fact>
+    Public Sub CentriVinciFollowsCupsAndWritesStability()
+        LogIn()
+        File.WriteAllLines(Path.Combine(Dir, "centri.txt"), {"1 10 3000 12.5", "2 10 3000 20", "3 10 3000 0", "4 10 3000 0", "5 10 3000 0", "6 10 3000 0"})
+        Home("_cmdDAQ_Centri_0")
+        Ui(Sub()
+               Dim f = Forms.frmCentri_DAQ_Home
+               f.txtPeriod_asked.Text = "0.3"
+               For c As Integer = 0 To 5
+                   CentriDAQ_Data.Godet_Active(c) = c < 2
+                   RefFluid_CentriDAQ(c).Density_SI = 1000 : NonRefFluid_CentriDAQ(c).Density_SI = 800
+                   Sample_CentriDAQ(c).Length_SI = 0.05 : Sample_CentriDAQ(c).PoreVolume_SI = 0.000002
+                   TPF_Flow_CentriDAQ(c).ExperimentType = "centri" : TPF_Flow_CentriDAQ(c).DisplacementType = "drainage"
+                   TPF_Flow_CentriDAQ(c).SatInit_SI = 1 : TPF_Flow_CentriDAQ(c).Centri_TubeDiameter_SI = 0.01
+                   TPF_Flow_CentriDAQ(c).CentriType = "top" : TPF_Flow_CentriDAQ(c).Centri_InputRadius = "Rmin" : TPF_Flow_CentriDAQ(c).Centri_RadiusMin_SI = 0.1
+               Next
+               f.cmdValidate.PerformClick()
+               f.cmdDisplay_Run.PerformClick()
+           End Sub)
+        Pump(700)
+        File.WriteAllLines(Path.Combine(Dir, "centri.txt"), {"1 20 2000 13.5", "2 20 2000 20", "3 20 2000 0", "4 20 2000 0", "5 20 2000 0", "6 20 2000 0"})
+        Pump(1200)
+        Ui(Sub()
+               With CentriDAQ_Data
+                   Assert.Equal(2000 * Math.PI / 30, Channel(7).Value_SI, 6)
+                   Assert.Equal(0.0135, .X_SI(0), 9)
+                   Assert.Equal(1 - 0.001 * Math.PI * 0.01 ^ 2 / 4 / 0.000002, .Sat_SI(0), 6)
+                   Assert.Equal(1.0, .Sat_SI(1), 9)
+               End With
+               Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
+           End Sub)
+        Dim stab = File.ReadAllLines(Path.Combine(Dir, "stab.txt"))
+        Assert.StartsWith("1 20 ", stab(0))
     End Sub
 End Class
