@@ -173,28 +173,32 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
-    ' Transient (USS): experiment type, sample and gas, K, pressures and volumes (data points window),
-    ' duration (Numerical menu); the direct simulation gives the two pressure histories.
+    ' Transient (USS) set-up: experiment type, sample and gas, K, pressures and volumes (data points window),
+    ' duration (Numerical menu).
+    Private Shared Sub UssSetUp()
+        Dim h = Forms.frmPERM_Home
+        Press(h.optionExperiment(0))
+        SampleAndGas()
+        Press(h.cmdCalcul)
+        Type(Forms.frmPERM_Calcul_USS.txtK_Initial, "0.1")
+        Press(h.cmdDataPoints)
+        Dim d = Forms.frmPERM_DataPoints_USS
+        d.txt_Pressure(0).Text = "1" : d.txt_Pressure(1).Text = "5" : d.txt_Pressure(2).Text = "0" : d.txt_Pressure(3).Text = "0"
+        d.txtVol_USS(1).Text = "10" : d.txtVol_USS(2).Text = "10"
+        Press(d.cmdValidate)
+        Assert.Equal(500000.0, Permeability_USS.Pressure_SI(1))
+        Forms.frmGEN_Main.mnuNumerical.PerformClick()
+        If Forms.frmPERM_Parameters_USS.Checkduration_from_Files.Checked Then Press(Forms.frmPERM_Parameters_USS.Checkduration_from_Files)
+        Type(Forms.frmPERM_Parameters_USS.txtDuration, "100")
+    End Sub
+
+    ' Transient (USS): the direct simulation gives the two pressure histories.
     <Fact>
     Public Sub TransientPermeability()
         OpenHome("cmdPERM")
         Ui(Sub()
-               Dim h = Forms.frmPERM_Home
-               Press(h.optionExperiment(0))
-               SampleAndGas()
-               Press(h.cmdCalcul)
-               Dim c = Forms.frmPERM_Calcul_USS
-               Type(c.txtK_Initial, "0.1")
-               Press(h.cmdDataPoints)
-               Dim d = Forms.frmPERM_DataPoints_USS
-               d.txt_Pressure(0).Text = "1" : d.txt_Pressure(1).Text = "5" : d.txt_Pressure(2).Text = "0" : d.txt_Pressure(3).Text = "0"
-               d.txtVol_USS(1).Text = "10" : d.txtVol_USS(2).Text = "10"
-               Press(d.cmdValidate)
-               Assert.Equal(500000.0, Permeability_USS.Pressure_SI(1))
-               Forms.frmGEN_Main.mnuNumerical.PerformClick()
-               If Forms.frmPERM_Parameters_USS.Checkduration_from_Files.Checked Then Press(Forms.frmPERM_Parameters_USS.Checkduration_from_Files)
-               Type(Forms.frmPERM_Parameters_USS.txtDuration, "100")
-               Press(c.cmdSimDirect)
+               UssSetUp()
+               Press(Forms.frmPERM_Calcul_USS.cmdSimDirect)
                ' Gas crosses the sample: downstream pressure rises towards the upstream one, always below it.
                With Permeability_USS
                    Assert.Equal(101, .Result_Time.Length)
@@ -202,6 +206,45 @@ Public Class PermeabilityTests
                        Assert.True(.Result_Pressure(2, i) > .Result_Pressure(2, i - 1) AndAlso .Result_Pressure(2, i) < .Result_Pressure(1, i))
                    Next
                End With
+           End Sub)
+    End Sub
+
+    ' USS fit: the two pressure histories simulated with K 0.1 mD, b 0.5 bar and φ 0.2 go in as measured
+    ' series 7 and 8 (as a load puts them); from K 0.05 mD, b 1 bar and φ 0.1, the fit on both pressures
+    ' (on the data points, fine time steps, 10 cells) finds K, b and φ back.
+    <Fact>
+    Public Sub TransientFit()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               UssSetUp()
+               Type(Forms.frmPERM_Parameters_USS.txtUSS_precision, "0.0001") : Type(Forms.frmPERM_Parameters_USS.txtUSS_Nb_mailles, "10")
+               Dim c = Forms.frmPERM_Calcul_USS
+               If Not c.Check_Klinken_USS_corr.Checked Then Press(c.Check_Klinken_USS_corr)
+               Type(c.txtb_Initial, "0.5")
+               Press(c.cmdSimDirect)
+               With Permeability_USS
+                   For side = 1 To 2
+                       Dim n = 20, v(3, n) As Double
+                       For i = 1 To n
+                           v(1, i) = .Result_Time(5 * i) : v(2, i) = .Result_Pressure(side, 5 * i) : v(3, i) = 1
+                       Next
+                       Indice = 6 + side
+                       VAR_DataPoints(Indice).NbPoints = n : VAR_DataPoints(Indice).Values_SI = v
+                       DataPoints_MinMax()
+                       GEN_DataPoints_to_EditPoints()
+                   Next
+               End With
+               Dim p = Forms.frmPERM_Parameters_USS
+               If Not p.CheckFitOnData.Checked Then Press(p.CheckFitOnData)
+               Press(c.checkP_Fit(3))
+               If Not c.checkK_Fit.Checked Then Press(c.checkK_Fit)
+               If Not c.Checkb_fit.Checked Then Press(c.Checkb_fit)
+               If Not c.CheckPhi_Fit.Checked Then Press(c.CheckPhi_Fit)
+               Type(c.txtK_Initial, "0.05") : Type(c.txtb_Initial, "1") : Type(c.txtPhi_Initial, "0.1")
+               Press(c.cmdrun)
+               Assert.Equal(1.0, Permeability.K_SI / (0.1 * 9.869233E-16), 2)
+               Assert.InRange(Permeability.b_SI, 49000.0, 51000.0)
+               Assert.Equal(0.2, Permeability_USS.Phi_SI, 3)
            End Sub)
     End Sub
     ' Save and reopen a PERM project: sample, gas, data points, Klinkenberg correlation and the USS set-up
