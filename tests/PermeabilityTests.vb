@@ -144,24 +144,28 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
-    ' PDOS (home's button): fluid, granular sample (10 g of 1 mm grains), cell volume, K and φ; Sim runs
-    ' the pressure decay model.
+    ' PDOS set-up (home's button): fluid, granular sample (10 g of 1 mm grains), cell volume, K and φ.
+    Private Shared Sub PdosSetUp()
+        Dim h = Forms.frmPDOS_Home
+        Assert.True(h.Visible)
+        Press(h.cmdPDOS_Fluid)
+        Dim f = Forms.frmGEN_Fluid_Properties
+        Press(f.OptionGas)
+        Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
+        Press(f.cmdValidate)
+        f.Close()
+        Type(h.txtGranular_GrainDensity, "2.65") : Type(h.txtGranular_Mass, "10") : Type(h.txtGranular_MeanDiameter, "1")
+        If Not h.CheckGranular.Checked Then Press(h.CheckGranular)
+        Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
+    End Sub
+
+    ' PDOS: Sim runs the pressure decay model.
     <Fact>
     Public Sub PdosSimulation()
         OpenHome("cmdPDOS")
         Ui(Sub()
-               Dim h = Forms.frmPDOS_Home
-               Assert.True(h.Visible)
-               Press(h.cmdPDOS_Fluid)
-               Dim f = Forms.frmGEN_Fluid_Properties
-               Press(f.OptionGas)
-               Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
-               Press(f.cmdValidate)
-               f.Close()
-               Type(h.txtGranular_GrainDensity, "2.65") : Type(h.txtGranular_Mass, "10") : Type(h.txtGranular_MeanDiameter, "1")
-               If Not h.CheckGranular.Checked Then Press(h.CheckGranular)
-               Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
-               Press(h.cmdsim)
+               PdosSetUp()
+               Press(Forms.frmPDOS_Home.cmdsim)
                ' Gas flows from the grains into the cell: the cell pressure rises and levels off at equilibrium.
                With PDOS
                    Assert.Equal(100, .Result_Nb)
@@ -171,6 +175,37 @@ Public Class PermeabilityTests
                    Assert.InRange(.Result_Pressure(.Result_Nb) - .Result_Pressure(.Result_Nb - 1), 0, 0.001 * .Result_Pressure(.Result_Nb))
                    Assert.True(.Result_Pressure(10) < 0.99 * .Result_Pressure(.Result_Nb))
                End With
+           End Sub)
+    End Sub
+
+    ' PDOS fit: the decay simulated with K 0.1 µD and φ 0.1 goes in as the measured series 1 (as the raw data
+    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back (grains: the
+    ' decay depends on K/φ only, so φ stays fixed).
+    <Fact>
+    Public Sub PdosFit()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.cmdsim)
+               With PDOS
+                   Dim n = .Result_Nb, v(3, n) As Double
+                   For i = 1 To n
+                       v(1, i) = .Result_Time(i) - .Result_Time(1) : v(2, i) = .Result_Pressure(i) : v(3, i) = 1
+                   Next
+                   Indice = 1
+                   VAR_DataPoints(1).NbPoints = n : VAR_DataPoints(1).Values_SI = v
+                   DataPoints_MinMax()
+                   GEN_DataPoints_to_EditPoints()
+                   Actualisation_EditPoints()
+                   VAR_InfoProperties(1).Analytical_Type = "linear"
+                   GEN_CalculFit_Fit()
+               End With
+               If Not h.checkKH_Fit.Checked Then Press(h.checkKH_Fit)
+               If h.checkPhi_Fit.Checked Then Press(h.checkPhi_Fit)
+               Type(h.txtKH_Initial, "0.05")
+               Press(h.cmdRun)
+               Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
            End Sub)
     End Sub
     ' Transient (USS) set-up: experiment type, sample and gas, K, pressures and volumes (data points window),
