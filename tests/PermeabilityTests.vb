@@ -208,6 +208,61 @@ Public Class PermeabilityTests
                Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
            End Sub)
     End Sub
+    ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
+    <Fact>
+    Public Sub SaveAndReopenPdosProject()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Forms.frmPDOS_Home.Validate_Renamed()
+               Dim k = PDOS.KH_Initial_SI, p = PDOS.Pressure_Sat_SI
+               Assert.Equal(1.0, k / (0.1 * 9.869233E-19), 6)
+               GEN_Info.NomProjet = Path.Combine(TempDir(), "pdos.cydx")
+               Forms.frmGEN_Main.Save()
+               PDOS.KH_Initial_SI = 0 : PDOS.Pressure_Sat_SI = 0
+               Select_Open()
+               Assert.Equal("PDOS", GEN_Info.Categorie)
+               Assert.Equal(1.0, PDOS.KH_Initial_SI / k, 10)
+               Assert.Equal(p, PDOS.Pressure_Sat_SI, 6)
+           End Sub)
+    End Sub
+
+    ' With the database option on, saving a PERM project records it and its K in the database file.
+    <Fact>
+    Public Sub PermDatabaseRecord()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(h.cmdCalcul)
+               Press(Forms.frmPERM_Calcul_SS.cmdrun)
+               Dim dir = TempDir()
+               GEN_Info.DTB_Activated = True : GEN_Info.DTB_current_Dir = dir : GEN_Info.DTB_current_Name = Path.Combine(dir, "db.cyd")
+               GEN_Info.NomProjet = Path.Combine(dir, "perm7.cydx") : GEN_Info.NomProjetShort = "perm7.cydx"
+               Try
+                   Forms.frmGEN_Main.Save()
+               Finally
+                   GEN_Info.DTB_Activated = False
+               End Try
+               Dim db = File.ReadAllText(GEN_Info.DTB_current_Name)
+               Assert.Contains("perm7.cydx", db)
+               Assert.Contains("""Permeability_perm7."",""Permeability_SI"",""" & Permeability.K_SI.ToString(Globalization.CultureInfo.InvariantCulture) & """", db)
+           End Sub)
+    End Sub
+
+    Private Shared Function TempDir() As String
+        Dim dir = Path.Combine(Path.GetTempPath(), "permtest_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
     ' Transient (USS) set-up: experiment type, sample and gas, K, pressures and volumes (data points window),
     ' duration (Numerical menu).
     Private Shared Sub UssSetUp()

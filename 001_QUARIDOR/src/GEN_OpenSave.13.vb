@@ -53,6 +53,7 @@ Partial Module GEN_OpenSave
         ' Frees file number 1 in case an earlier routine left it open.
         FileClose(1)
 
+        On Error Resume Next
         FileOpen(1, GEN_Info.DTB_current_Name, OpenMode.Input)
 
         Colonne = Err.Number
@@ -65,6 +66,7 @@ Partial Module GEN_OpenSave
                 FileOpen(1, GEN_Info.DTB_current_Name, OpenMode.Output)
 
         End Select
+        On Error GoTo L0
 
         FileClose(1)
 
@@ -100,6 +102,7 @@ Partial Module GEN_OpenSave
 
             Call loWriteLine(1, "GEN_Info.Date", (Today), Invariant)
 
+            Print(1, GEN_Info.SaveStringFile.ToString()) : GEN_Info.SaveStringFile.Clear()
             FileClose(1)
         Else
             'Verify that the file is the DataBase file GEN_Info.Categorie=DataBase
@@ -259,7 +262,7 @@ Partial Module GEN_OpenSave
         ' order.
         For m = 1 To NbCodeNotOK
             ligne = TabCodeNotOK(m)
-            PrintLine(1, ligne)
+            GEN_Info.SaveStringFile.Append(ligne & vbCrLf)
         Next m
 
         ' Save Data
@@ -310,14 +313,16 @@ Partial Module GEN_OpenSave
         End With
         For m = 1 To NbCodeOK
             ligne = TabCodeOK(m)
-            PrintLine(1, ligne)
+            GEN_Info.SaveStringFile.Append(ligne & vbCrLf)
         Next m
 
+        Print(1, GEN_Info.SaveStringFile.ToString()) : GEN_Info.SaveStringFile.Clear()
         FileClose(1)
 
         Exit Sub
 
 L0:
+        GEN_Info.SaveStringFile.Clear()
         FileClose(1)
         FileClose(2)
         FileClose(3)

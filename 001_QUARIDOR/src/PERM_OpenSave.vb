@@ -9,6 +9,7 @@ Partial Module PERM_OpenSave
 #Region "PROCEDURES OPEN/SAVE"
 
     Public Sub PERM_CalculDataBase()
+        GEN_DataRecord.Permeability_SI = Permeability.K_SI
     End Sub
 
     'COMPATIBILITE NOUVEAU QUARIDOR
