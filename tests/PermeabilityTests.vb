@@ -393,4 +393,59 @@ Public Class PermeabilityTests
                Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error when loading"))
            End Sub)
     End Sub
+    ' DarcyPress: the volumes and compressibility window (from the experiment window) stores what is typed
+    ' and shows what is stored; the sintered-disk window takes the tubings' Poiseuille share off the measured
+    ' disk permeability; a recorded pressure channel chosen in the data points window fills series 17.
+    <Fact>
+    Public Sub DarcyPressVolumesDisksChannels()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               Press(h.cmdExperiment)
+               Dim e = Forms.frmPERM_DarcyPress_Experiment
+               Press(e.cmdDead_Saved_Vol_Compr)
+               Dim v = Forms.frmPERM_DarcyPress_Volume_Compr
+               Assert.True(v.Visible)
+               If v.check_Dead_Volume_Auto(1).Checked Then Press(v.check_Dead_Volume_Auto(1))
+               Type(v.txtVol(1), "12")
+               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.002") : Type(v.txtDead_Volume(1), "1.5")
+               With Permeability_USS
+                   Assert.Equal(0.000012, .Vol_Saved_SI(2, 1), 12)
+                   Assert.Equal(0.000007, .Vol_Saved_SI(1, 1), 12)
+                   Assert.Equal(0.00000002, .ComprCell_SI, 15)
+                   Assert.Equal(0.0000015, .Dead_Volume_SI(1), 12)
+                   .Vol_Saved_SI(2, 4) = 0.00003
+               End With
+               v.Actualise_Frames()
+               Assert.Equal(30.0, CDbl(v.txtVol(5).Text), 6)
+               ' Disk 2 cm across, 0.5 cm thick, 100 mD measured; tubings 1 mm x 10 cm and 2 mm x 20 cm.
+               Press(e.cmdCorrFritte)
+               Dim t = Forms.frmPERM_Tubing_Correction_USS
+               Type(t.txtTubing_Diameter(1), "1") : Type(t.txtTubing_Length(1), "10")
+               Type(t.txtTubing_Diameter(2), "2") : Type(t.txtTubing_Length(2), "20")
+               Type(t.txtFrittes(0), "2") : Type(t.txtFrittes(1), "0.5") : Type(t.txtFrittes(2), "100")
+               Press(t.cmdCalculate)
+               Dim a = Math.PI * 0.02 ^ 2 / 4, km = 100 * 9.869233E-16
+               Dim rt = 128 * 0.1 / (Math.PI * 0.001 ^ 4) + 128 * 0.2 / (Math.PI * 0.002 ^ 4)
+               Assert.Equal(1.0, Permeability_USS.Fritte_Perm_Corr_SI / (0.005 / a / (0.005 / (a * km) - rt)), 6)
+               ' A recorded channel (channel A's record) linked to series 17 as the user picks it.
+               Dim rec = Channel(1).I_Data_Record, pts(3, 3) As Double
+               For i = 1 To 3
+                   pts(1, i) = 10 * i : pts(2, i) = 100000.0 + i
+               Next
+               VAR_DataPoints(rec).NbPoints = 3 : VAR_DataPoints(rec).Values_SI = pts
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DarcyPress_DataPoints
+               Assert.Equal("channel A", d.cboRawData_Channel(1).Items(0))
+               d.ActiveControl = d.cboRawData_Channel(1)
+               d.cboRawData_Channel(1).SelectedIndex = -1 : d.cboRawData_Channel(1).SelectedIndex = 0
+               With VAR_DataPoints(17)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(100002.0, .Values_SI(2, 2))
+                   Assert.Equal(rec, CInt(.Values_SI(3, 1)))
+               End With
+               Assert.Equal(17, CInt(VAR_DataPoints(rec).Values_SI(3, 1)))
+           End Sub)
+        Pump(500) ' the windows' pending paints, before the runner unloads the test domain
+    End Sub
 End Class

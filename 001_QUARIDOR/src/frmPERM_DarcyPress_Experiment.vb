@@ -202,12 +202,13 @@ Friend Class frmPERM_DarcyPress_Experiment
     End Sub
     Private Sub cmdCorrFritte_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCorrFritte.Click
         ' The flag is raised only for Show, so events during the child's loading are ignored by
-        ' handlers that test it. The child is refreshed after the flag is lowered.
+        ' handlers that test it. The child is refreshed after the flag is lowered, before it is
+        ' activated (Mono validates the activated child's first box).
         GEN_Defaut.Navigation.Flag_Initialization = True
         frmPERM_Tubing_Correction_USS.Show()
         GEN_Defaut.Navigation.Flag_Initialization = False
-        frmPERM_Tubing_Correction_USS.Activate()
         frmPERM_Tubing_Correction_USS.Actualise_Frames()
+        frmPERM_Tubing_Correction_USS.Activate()
     End Sub
     Private Sub cmdDead_Saved_Vol_Compr_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDead_Saved_Vol_Compr.Click
         GEN_Defaut.Navigation.Flag_Initialization = True

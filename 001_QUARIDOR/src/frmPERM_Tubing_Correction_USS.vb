@@ -130,6 +130,7 @@ Friend Class frmPERM_Tubing_Correction_USS
     End Sub
     Private Sub txtFrittes_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtFrittes_0.Validating, _txtFrittes_1.Validating, _txtFrittes_2.Validating, _txtFrittes_3.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
@@ -139,6 +140,7 @@ Friend Class frmPERM_Tubing_Correction_USS
     End Sub
     Private Sub txtTubing_Diameter_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtTubing_Diameter_1.Validating, _txtTubing_Diameter_2.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
@@ -148,6 +150,7 @@ Friend Class frmPERM_Tubing_Correction_USS
     End Sub
     Private Sub txtTubing_length_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtTubing_Length_1.Validating, _txtTubing_Length_2.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
