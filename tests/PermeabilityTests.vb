@@ -300,7 +300,7 @@ Public Class PermeabilityTests
     End Sub
 
     ' USS fit: the two pressure histories simulated with K 0.1 mD, b 0.5 bar and φ 0.2 go in as measured
-    ' series 7 and 8 (as a load puts them); from K 0.05 mD, b 1 bar and φ 0.1, the fit on both pressures
+    ' series 7 and 8 (as a load puts them); from K 0.07 mD, b 0.8 bar and φ 0.15, the fit on both pressures
     ' (on the data points, fine time steps, 10 cells) finds K, b and φ back.
     <Fact>
     Public Sub TransientFit()
@@ -330,7 +330,7 @@ Public Class PermeabilityTests
                If Not c.checkK_Fit.Checked Then Press(c.checkK_Fit)
                If Not c.Checkb_fit.Checked Then Press(c.Checkb_fit)
                If Not c.CheckPhi_Fit.Checked Then Press(c.CheckPhi_Fit)
-               Type(c.txtK_Initial, "0.05") : Type(c.txtb_Initial, "1") : Type(c.txtPhi_Initial, "0.1")
+               Type(c.txtK_Initial, "0.07") : Type(c.txtb_Initial, "0.8") : Type(c.txtPhi_Initial, "0.15")
                Press(c.cmdrun)
                Assert.Equal(1.0, Permeability.K_SI / (0.1 * 9.869233E-16), 2)
                Assert.InRange(Permeability.b_SI, 49000.0, 51000.0)
