@@ -144,24 +144,28 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
-    ' PDOS (home's button): fluid, granular sample (10 g of 1 mm grains), cell volume, K and φ; Sim runs
-    ' the pressure decay model.
+    ' PDOS set-up (home's button): fluid, granular sample (10 g of 1 mm grains), cell volume, K and φ.
+    Private Shared Sub PdosSetUp()
+        Dim h = Forms.frmPDOS_Home
+        Assert.True(h.Visible)
+        Press(h.cmdPDOS_Fluid)
+        Dim f = Forms.frmGEN_Fluid_Properties
+        Press(f.OptionGas)
+        Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
+        Press(f.cmdValidate)
+        f.Close()
+        Type(h.txtGranular_GrainDensity, "2.65") : Type(h.txtGranular_Mass, "10") : Type(h.txtGranular_MeanDiameter, "1")
+        If Not h.CheckGranular.Checked Then Press(h.CheckGranular)
+        Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
+    End Sub
+
+    ' PDOS: Sim runs the pressure decay model.
     <Fact>
     Public Sub PdosSimulation()
         OpenHome("cmdPDOS")
         Ui(Sub()
-               Dim h = Forms.frmPDOS_Home
-               Assert.True(h.Visible)
-               Press(h.cmdPDOS_Fluid)
-               Dim f = Forms.frmGEN_Fluid_Properties
-               Press(f.OptionGas)
-               Type(f.txtGas_Viscosity, "0.018") : Type(f.txtGas_Density, "1.2")
-               Press(f.cmdValidate)
-               f.Close()
-               Type(h.txtGranular_GrainDensity, "2.65") : Type(h.txtGranular_Mass, "10") : Type(h.txtGranular_MeanDiameter, "1")
-               If Not h.CheckGranular.Checked Then Press(h.CheckGranular)
-               Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
-               Press(h.cmdsim)
+               PdosSetUp()
+               Press(Forms.frmPDOS_Home.cmdsim)
                ' Gas flows from the grains into the cell: the cell pressure rises and levels off at equilibrium.
                With PDOS
                    Assert.Equal(100, .Result_Nb)
@@ -173,28 +177,118 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
-    ' Transient (USS): experiment type, sample and gas, K, pressures and volumes (data points window),
-    ' duration (Numerical menu); the direct simulation gives the two pressure histories.
+
+    ' PDOS fit: the decay simulated with K 0.1 µD and φ 0.1 goes in as the measured series 1 (as the raw data
+    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back (grains: the
+    ' decay depends on K/φ only, so φ stays fixed).
+    <Fact>
+    Public Sub PdosFit()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.cmdsim)
+               With PDOS
+                   Dim n = .Result_Nb, v(3, n) As Double
+                   For i = 1 To n
+                       v(1, i) = .Result_Time(i) - .Result_Time(1) : v(2, i) = .Result_Pressure(i) : v(3, i) = 1
+                   Next
+                   Indice = 1
+                   VAR_DataPoints(1).NbPoints = n : VAR_DataPoints(1).Values_SI = v
+                   DataPoints_MinMax()
+                   GEN_DataPoints_to_EditPoints()
+                   Actualisation_EditPoints()
+                   VAR_InfoProperties(1).Analytical_Type = "linear"
+                   GEN_CalculFit_Fit()
+               End With
+               If Not h.checkKH_Fit.Checked Then Press(h.checkKH_Fit)
+               If h.checkPhi_Fit.Checked Then Press(h.checkPhi_Fit)
+               Type(h.txtKH_Initial, "0.05")
+               Press(h.cmdRun)
+               Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
+           End Sub)
+    End Sub
+    ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
+    <Fact>
+    Public Sub SaveAndReopenPdosProject()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Forms.frmPDOS_Home.Validate_Renamed()
+               Dim k = PDOS.KH_Initial_SI, p = PDOS.Pressure_Sat_SI
+               Assert.Equal(1.0, k / (0.1 * 9.869233E-19), 6)
+               GEN_Info.NomProjet = Path.Combine(TempDir(), "pdos.cydx")
+               Forms.frmGEN_Main.Save()
+               PDOS.KH_Initial_SI = 0 : PDOS.Pressure_Sat_SI = 0
+               Select_Open()
+               Assert.Equal("PDOS", GEN_Info.Categorie)
+               Assert.Equal(1.0, PDOS.KH_Initial_SI / k, 10)
+               Assert.Equal(p, PDOS.Pressure_Sat_SI, 6)
+           End Sub)
+    End Sub
+
+    ' With the database option on, saving a PERM project records it and its K in the database file.
+    <Fact>
+    Public Sub PermDatabaseRecord()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(h.cmdCalcul)
+               Press(Forms.frmPERM_Calcul_SS.cmdrun)
+               Dim dir = TempDir()
+               GEN_Info.DTB_Activated = True : GEN_Info.DTB_current_Dir = dir : GEN_Info.DTB_current_Name = Path.Combine(dir, "db.cyd")
+               GEN_Info.NomProjet = Path.Combine(dir, "perm7.cydx") : GEN_Info.NomProjetShort = "perm7.cydx"
+               Try
+                   Forms.frmGEN_Main.Save()
+               Finally
+                   GEN_Info.DTB_Activated = False
+               End Try
+               Dim db = File.ReadAllText(GEN_Info.DTB_current_Name)
+               Assert.Contains("perm7.cydx", db)
+               Assert.Contains("""Permeability_perm7."",""Permeability_SI"",""" & Permeability.K_SI.ToString(Globalization.CultureInfo.InvariantCulture) & """", db)
+           End Sub)
+    End Sub
+
+    Private Shared Function TempDir() As String
+        Dim dir = Path.Combine(Path.GetTempPath(), "permtest_" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Return dir
+    End Function
+
+    ' Transient (USS) set-up: experiment type, sample and gas, K, pressures and volumes (data points window),
+    ' duration (Numerical menu).
+    Private Shared Sub UssSetUp()
+        Dim h = Forms.frmPERM_Home
+        Press(h.optionExperiment(0))
+        SampleAndGas()
+        Press(h.cmdCalcul)
+        Type(Forms.frmPERM_Calcul_USS.txtK_Initial, "0.1")
+        Press(h.cmdDataPoints)
+        Dim d = Forms.frmPERM_DataPoints_USS
+        d.txt_Pressure(0).Text = "1" : d.txt_Pressure(1).Text = "5" : d.txt_Pressure(2).Text = "0" : d.txt_Pressure(3).Text = "0"
+        d.txtVol_USS(1).Text = "10" : d.txtVol_USS(2).Text = "10"
+        Press(d.cmdValidate)
+        Assert.Equal(500000.0, Permeability_USS.Pressure_SI(1))
+        Forms.frmGEN_Main.mnuNumerical.PerformClick()
+        If Forms.frmPERM_Parameters_USS.Checkduration_from_Files.Checked Then Press(Forms.frmPERM_Parameters_USS.Checkduration_from_Files)
+        Type(Forms.frmPERM_Parameters_USS.txtDuration, "100")
+    End Sub
+
+    ' Transient (USS): the direct simulation gives the two pressure histories.
     <Fact>
     Public Sub TransientPermeability()
         OpenHome("cmdPERM")
         Ui(Sub()
-               Dim h = Forms.frmPERM_Home
-               Press(h.optionExperiment(0))
-               SampleAndGas()
-               Press(h.cmdCalcul)
-               Dim c = Forms.frmPERM_Calcul_USS
-               Type(c.txtK_Initial, "0.1")
-               Press(h.cmdDataPoints)
-               Dim d = Forms.frmPERM_DataPoints_USS
-               d.txt_Pressure(0).Text = "1" : d.txt_Pressure(1).Text = "5" : d.txt_Pressure(2).Text = "0" : d.txt_Pressure(3).Text = "0"
-               d.txtVol_USS(1).Text = "10" : d.txtVol_USS(2).Text = "10"
-               Press(d.cmdValidate)
-               Assert.Equal(500000.0, Permeability_USS.Pressure_SI(1))
-               Forms.frmGEN_Main.mnuNumerical.PerformClick()
-               If Forms.frmPERM_Parameters_USS.Checkduration_from_Files.Checked Then Press(Forms.frmPERM_Parameters_USS.Checkduration_from_Files)
-               Type(Forms.frmPERM_Parameters_USS.txtDuration, "100")
-               Press(c.cmdSimDirect)
+               UssSetUp()
+               Press(Forms.frmPERM_Calcul_USS.cmdSimDirect)
                ' Gas crosses the sample: downstream pressure rises towards the upstream one, always below it.
                With Permeability_USS
                    Assert.Equal(101, .Result_Time.Length)
@@ -202,6 +296,45 @@ Public Class PermeabilityTests
                        Assert.True(.Result_Pressure(2, i) > .Result_Pressure(2, i - 1) AndAlso .Result_Pressure(2, i) < .Result_Pressure(1, i))
                    Next
                End With
+           End Sub)
+    End Sub
+
+    ' USS fit: the two pressure histories simulated with K 0.1 mD, b 0.5 bar and φ 0.2 go in as measured
+    ' series 7 and 8 (as a load puts them); from K 0.07 mD, b 0.8 bar and φ 0.15, the fit on both pressures
+    ' (on the data points, fine time steps, 10 cells) finds K, b and φ back.
+    <Fact>
+    Public Sub TransientFit()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               UssSetUp()
+               Type(Forms.frmPERM_Parameters_USS.txtUSS_precision, "0.0001") : Type(Forms.frmPERM_Parameters_USS.txtUSS_Nb_mailles, "10")
+               Dim c = Forms.frmPERM_Calcul_USS
+               If Not c.Check_Klinken_USS_corr.Checked Then Press(c.Check_Klinken_USS_corr)
+               Type(c.txtb_Initial, "0.5")
+               Press(c.cmdSimDirect)
+               With Permeability_USS
+                   For side = 1 To 2
+                       Dim n = 20, v(3, n) As Double
+                       For i = 1 To n
+                           v(1, i) = .Result_Time(5 * i) : v(2, i) = .Result_Pressure(side, 5 * i) : v(3, i) = 1
+                       Next
+                       Indice = 6 + side
+                       VAR_DataPoints(Indice).NbPoints = n : VAR_DataPoints(Indice).Values_SI = v
+                       DataPoints_MinMax()
+                       GEN_DataPoints_to_EditPoints()
+                   Next
+               End With
+               Dim p = Forms.frmPERM_Parameters_USS
+               If Not p.CheckFitOnData.Checked Then Press(p.CheckFitOnData)
+               Press(c.checkP_Fit(3))
+               If Not c.checkK_Fit.Checked Then Press(c.checkK_Fit)
+               If Not c.Checkb_fit.Checked Then Press(c.Checkb_fit)
+               If Not c.CheckPhi_Fit.Checked Then Press(c.CheckPhi_Fit)
+               Type(c.txtK_Initial, "0.07") : Type(c.txtb_Initial, "0.8") : Type(c.txtPhi_Initial, "0.15")
+               Press(c.cmdrun)
+               Assert.Equal(1.0, Permeability.K_SI / (0.1 * 9.869233E-16), 2)
+               Assert.InRange(Permeability.b_SI, 49000.0, 51000.0)
+               Assert.Equal(0.2, Permeability_USS.Phi_SI, 3)
            End Sub)
     End Sub
     ' Save and reopen a PERM project: sample, gas, data points, Klinkenberg correlation and the USS set-up
@@ -259,5 +392,60 @@ Public Class PermeabilityTests
                Assert.Equal(300000.0, Permeability_USS.Pressure_SI(1), 6)
                Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error when loading"))
            End Sub)
+    End Sub
+    ' DarcyPress: the volumes and compressibility window (from the experiment window) stores what is typed
+    ' and shows what is stored; the sintered-disk window takes the tubings' Poiseuille share off the measured
+    ' disk permeability; a recorded pressure channel chosen in the data points window fills series 17.
+    <Fact>
+    Public Sub DarcyPressVolumesDisksChannels()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               Press(h.cmdExperiment)
+               Dim e = Forms.frmPERM_DarcyPress_Experiment
+               Press(e.cmdDead_Saved_Vol_Compr)
+               Dim v = Forms.frmPERM_DarcyPress_Volume_Compr
+               Assert.True(v.Visible)
+               If v.check_Dead_Volume_Auto(1).Checked Then Press(v.check_Dead_Volume_Auto(1))
+               Type(v.txtVol(1), "12")
+               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.002") : Type(v.txtDead_Volume(1), "1.5")
+               With Permeability_USS
+                   Assert.Equal(0.000012, .Vol_Saved_SI(2, 1), 12)
+                   Assert.Equal(0.000007, .Vol_Saved_SI(1, 1), 12)
+                   Assert.Equal(0.00000002, .ComprCell_SI, 15)
+                   Assert.Equal(0.0000015, .Dead_Volume_SI(1), 12)
+                   .Vol_Saved_SI(2, 4) = 0.00003
+               End With
+               v.Actualise_Frames()
+               Assert.Equal(30.0, CDbl(v.txtVol(5).Text), 6)
+               ' Disk 2 cm across, 0.5 cm thick, 100 mD measured; tubings 1 mm x 10 cm and 2 mm x 20 cm.
+               Press(e.cmdCorrFritte)
+               Dim t = Forms.frmPERM_Tubing_Correction_USS
+               Type(t.txtTubing_Diameter(1), "1") : Type(t.txtTubing_Length(1), "10")
+               Type(t.txtTubing_Diameter(2), "2") : Type(t.txtTubing_Length(2), "20")
+               Type(t.txtFrittes(0), "2") : Type(t.txtFrittes(1), "0.5") : Type(t.txtFrittes(2), "100")
+               Press(t.cmdCalculate)
+               Dim a = Math.PI * 0.02 ^ 2 / 4, km = 100 * 9.869233E-16
+               Dim rt = 128 * 0.1 / (Math.PI * 0.001 ^ 4) + 128 * 0.2 / (Math.PI * 0.002 ^ 4)
+               Assert.Equal(1.0, Permeability_USS.Fritte_Perm_Corr_SI / (0.005 / a / (0.005 / (a * km) - rt)), 6)
+               ' A recorded channel (channel A's record) linked to series 17 as the user picks it.
+               Dim rec = Channel(1).I_Data_Record, pts(3, 3) As Double
+               For i = 1 To 3
+                   pts(1, i) = 10 * i : pts(2, i) = 100000.0 + i
+               Next
+               VAR_DataPoints(rec).NbPoints = 3 : VAR_DataPoints(rec).Values_SI = pts
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DarcyPress_DataPoints
+               Assert.Equal("channel A", d.cboRawData_Channel(1).Items(0))
+               d.ActiveControl = d.cboRawData_Channel(1)
+               d.cboRawData_Channel(1).SelectedIndex = -1 : d.cboRawData_Channel(1).SelectedIndex = 0
+               With VAR_DataPoints(17)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(100002.0, .Values_SI(2, 2))
+                   Assert.Equal(rec, CInt(.Values_SI(3, 1)))
+               End With
+               Assert.Equal(17, CInt(VAR_DataPoints(rec).Values_SI(3, 1)))
+           End Sub)
+        Pump(500) ' the windows' pending paints, before the runner unloads the test domain
     End Sub
 End Class
