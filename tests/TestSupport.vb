@@ -43,6 +43,12 @@ Friend Module TestSupport
                                           Dim closer As New Windows.Forms.Timer With {.Interval = 150}
                                           AddHandler closer.Tick, AddressOf CloseMessageBoxes
                                           closer.Start()
+                                          ' An exception that escapes to the message loop is kept, not shown in a dialog.
+                                          AddHandler Application.ThreadException, Sub(s, e)
+                                                                                      SyncLock Messages
+                                                                                          Messages.Add("exception: " & e.Exception.Message)
+                                                                                      End SyncLock
+                                                                                  End Sub
                                           ready.Set()
                                           Application.Run()
                                       End Sub)
