@@ -1064,4 +1064,27 @@ Module DAQ_Misc
         Navigation.FirstPassage = True
         Navigation.Flag_Misc = False
     End Sub
+
+    ''' <summary>The LED windows of the display channels show the channels' new values (one acquisition scan).</summary>
+    Public Sub DAQ_Actualise_LED()
+        For Each j As Integer In DAQ.iDisplay_Array
+            If VAR_DisplayLED(j).Visible And frmVAR_LED(j) IsNot Nothing Then
+                VAR_DisplayLED(j).Value_SI = Channel(j).Value_SI
+                frmVAR_LED(j).Actualise_Frames()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>A pending annotation goes to the record point just stored, and onto its graph.</summary>
+    Public Sub DAQ_Insert_Anot()
+        If Anot.Insert Then
+            With Anot
+                .Ipt(.Nb) = DAQ.Record_Nb
+                .X_SI(.Nb) = DAQ.RecordTime_SI
+                If VAR_DisplayGraph_XY(.Indice).Visible Then frmVAR_Graph_XY(.Indice).Add_Anot(.X_SI(.Nb) / VAR_InfoGraph_XY(.Indice).UnitXFactor - VAR_InfoGraph_XY(.Indice).UnitXshift, 0, .Text(.Nb))
+                .Insert = False
+            End With
+        End If
+    End Sub
+
 End Module

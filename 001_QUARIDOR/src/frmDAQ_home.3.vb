@@ -701,12 +701,7 @@ Partial Friend Class frmDAQ_home
             DAQ_Mesure(Var_loop(0), DAQ.Period_Display_SI, DAQ.Display_Temps_Zero, DAQ.iDisplay_Array, DAQ.Display_Nb, DAQ.Display_PremierPassage, False)
             If Not Var_loop(0).Flag_End Then
                 DAQ_Graphs(DAQ.iDisplay_Array, CShort(DAQ.iDisplay_CP), Var_loop(0).T_SI - DAQ.Display_Temps_Zero, False)
-                For Each j In DAQ.iDisplay_Array
-                    If VAR_DisplayLED(j).Visible And frmVAR_LED(j) IsNot Nothing Then
-                        VAR_DisplayLED(j).Value_SI = Channel(j).Value_SI
-                        frmVAR_LED(j).Actualise_Frames()
-                    End If
-                Next
+                DAQ_Actualise_LED()
             End If
         Else
             Var_loop(0).T_start = 0
@@ -717,14 +712,7 @@ Partial Friend Class frmDAQ_home
             DAQ.RecordTime_SI = Var_loop(1).T_SI - DAQ.Record_Temps_Zero
             If Not Var_loop(1).Flag_End Then
                 DAQ_Graphs(DAQ.iRecord_Array, CShort(DAQ.iRecord_CP), DAQ.RecordTime_SI, True)
-                If Anot.Insert Then
-                    With Anot
-                        .Ipt(.Nb) = DAQ.Record_Nb
-                        .X_SI(.Nb) = DAQ.RecordTime_SI
-                        If VAR_DisplayGraph_XY(.Indice).Visible Then frmVAR_Graph_XY(.Indice).Add_Anot(.X_SI(.Nb) / VAR_InfoGraph_XY(.Indice).UnitXFactor - VAR_InfoGraph_XY(.Indice).UnitXshift, 0, .Text(.Nb))
-                        .Insert = False
-                    End With
-                End If
+                DAQ_Insert_Anot()
             End If
         Else
             Var_loop(1).T_start = 0
