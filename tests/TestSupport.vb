@@ -92,5 +92,8 @@ Friend Module TestSupport
             End SyncLock
             f.Close()
         Next
+        ' The disclaimer that a first start shows is accepted.
+        Dim disclaimer = Application.OpenForms.OfType(Of frmGEN_Disclaimer)().FirstOrDefault()
+        If disclaimer IsNot Nothing AndAlso disclaimer.Visible Then disclaimer.cmdAccept.PerformClick()
     End Sub
 End Module
