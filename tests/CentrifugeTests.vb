@@ -1,0 +1,131 @@
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' The centrifuge as frmGEN_Home's Centri button opens it: a 5 cm plug (k 100 mD, porosity 0.2) spun at a 10 cm
+' inner radius, water (1 g/cm3, 1 cP) drained by oil (0.8 g/cm3). The known local Pc: threshold 5 kPa, then
+' S = 0.2 + 0.8 (5000/Pc)^2 up to 20 kPa.
+Public Class CentrifugeTests
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub() CloseForms())
+    End Sub
+    Private Shared Sub CloseForms()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmGEN_[AFG]*").Reverse().ToList()
+            f.Close()
+        Next
+        Navigation.Flag_Initialization = False
+    End Sub
+
+    Private Shared Function SatOfPc(p As Double) As Double
+        Return If(p <= 5000, 1, 0.2 + 0.8 * (5000 / p) ^ 2)
+    End Function
+
+    Private Shared Function OpenCentri() As frmTPF_Home
+        LogIn()
+        Dim home As frmTPF_Home = Nothing
+        Ui(Sub()
+               CloseForms()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdCentri.PerformClick()
+               home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
+               home.cmdSampleFluids.PerformClick()
+               With Forms.frmTPF_SampleFluids
+                   .txtSampleLength.Text = "5" : .txtSampleDiameter.Text = "3.8" : ._txtSamplePorosity_0.Text = "0.2" : ._txtSamplePermeability_0.Text = "100"
+                   .txtRefFluidViscosity.Text = "1" : .txtRefFluidDensity.Text = "1" : .txtNonRefFluidDensity.Text = "0.8"
+                   .Validate_Renamed()
+               End With
+               home.cmdExper_type.PerformClick()
+               With Forms.frmTPF_Exper_Type
+                   ._optionExperimentType_7.PerformClick()
+                   .optionDrainage.PerformClick()
+                   .txtCentri_InputRadius(0).Text = "10" : .txtSatInit.Text = "1"
+                   .cmdValidate.PerformClick()
+               End With
+           End Sub)
+        Return home
+    End Function
+
+    ' The production a spin at each speed gives: the program's own "Pc(<S>) from Pc(S)" turns the known local
+    ' curve (table 1) into average saturations, which are loaded as speed data (table 30) through the data
+    ' window and the ASCII loader, then fitted.
+    Private Shared Sub LoadProduction(home As frmTPF_Home, Optional check As Action = Nothing)
+        Ui(Sub()
+               Dim n = 41
+               With VAR_DataPoints(1)
+                   .NbPoints = n : ReDim .Values_SI(3, n)
+                   For i = 1 To n
+                       .Values_SI(1, i) = 0.25 + 0.75 * (i - 1) / (n - 1) : .Values_SI(2, i) = If(i = n, 5000, 5000 * Math.Sqrt(0.8 / (.Values_SI(1, i) - 0.2))) : .Values_SI(3, i) = 1
+                   Next
+               End With
+               VAR_InfoProperties(1).Analytical_Type = "linear"
+               Indice = 1 : GEN_DataPoints_to_EditPoints() : Actualisation_EditPoints() : GEN_CalculFit_Fit()
+               home.cmd_PcCentri.PerformClick()
+               Dim f = Forms.frmCentri_Pc_Home
+               f.optionCalcul(0).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               If check IsNot Nothing Then check()
+               f.cmdLoad_SatSpeed.PerformClick()
+               Forms.frmTPF_DataPoints.cmdModifyPoints.PerformClick()
+               With Forms.frmGEN_Ascii
+                   .cboUnitX.SelectedItem = "rd/s" : .cboUnitY.SelectedItem = "frac."
+                   .flextable.Rows.Clear()
+                   If .flextable.ColumnCount < 2 Then .flextable.ColumnCount = 2
+                   For i = 1 To PcCentri.HB_Average_Nb Step 37
+                       .flextable.Rows.Add(Math.Sqrt(PcCentri.HB_Average_Value(2, i) / PcCentri.Coeff).ToString("R"), PcCentri.HB_Average_Value(1, i).ToString("R"))
+                   Next
+                   .txtPoints_Col_X.Value = 1 : .txtPoints_Col_Y.Value = 2
+                   .txtPoints_FirstRow.Value = 1 : .txtPoints_LastRow.Value = .flextable.Rows.Count
+                   .cmdLoadData.PerformClick()
+                   .Close()
+               End With
+               Forms.frmTPF_DataPoints.Close()
+               f.cboFit_sat_Pc.Text = "Akima Interpolation"
+               f.cmdFit_Sat_Pc.PerformClick()
+           End Sub)
+    End Sub
+
+    ' The largest gap between the local curve accepted into table 1 and the known one.
+    Private Shared Function AcceptedError() As Double
+        Forms.frmCentri_Pc_Home.cmdAccept.PerformClick()
+        Dim e = 0.0
+        With VAR_DataPoints(1)
+            Assert.True(.NbPoints > 100)
+            For i = 1 To .NbPoints
+                e = Math.Max(e, Math.Abs(.Values_SI(1, i) - SatOfPc(.Values_SI(2, i))))
+            Next
+        End With
+        Return e
+    End Function
+
+    ' Job 1: Pc(<S>) from Pc(S) gives the average saturation the known curve implies (E/P times the integral of
+    ' S/sqrt(1 - b p/P) from 0 to P); from the speeds and those saturations, Forbes and splines give back the
+    ' local curve, and HB (which leaves out the radial term b) comes near it.
+    <Fact>
+    Public Sub PcFromProductionByEachMethod()
+        Dim home = OpenCentri()
+        LoadProduction(home, Sub()
+                                 With PcCentri
+                                     Assert.Equal(5 / 9, .b, 9) : Assert.Equal(5 / 6, .E, 9)
+                                     Dim p = .HB_Average_Value(2, 500), m = 20000, sum = 0.0
+                                     For k = 0 To m - 1
+                                         sum += SatOfPc((k + 0.5) * p / m) / Math.Sqrt(1 - .b * (k + 0.5) / m)
+                                     Next
+                                     Assert.Equal(sum * .E / m, .HB_Average_Value(1, 500), 3)
+                                 End With
+                             End Sub)
+        Ui(Sub()
+               Assert.Equal(20000, VAR_DataPoints(28).Values_SI(1, VAR_DataPoints(28).NbPoints), 3)
+               Dim f = Forms.frmCentri_Pc_Home
+               Dim tolerance = {0.07, 0.015, 0.015}
+               For m = 1 To 3
+                   Messages.Clear()
+                   f.optionCalcul(m).PerformClick()
+                   f.cmdCalculPc_Sat.PerformClick()
+                   Assert.True(AcceptedError() < tolerance(m - 1), PcCentri.Calcul_Type & ": " & AcceptedError())
+                   Assert.Empty(Messages)
+               Next
+           End Sub)
+    End Sub
+End Class
