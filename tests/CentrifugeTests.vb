@@ -128,4 +128,44 @@ Public Class CentrifugeTests
                Next
            End Sub)
     End Sub
+
+    ' Job 2: one hour at 1000 rpm; the water produced is the gravity drainage (no Pc) of Corey Kr = S^2: with
+    ' G = k drho w^2 R / (mu phi L), the outlet keeps S = 1 until t0 = 1/(2G), then S = t0/t and the production
+    ' is 1 - S + G t S^2 pore volumes. Hagoort gives back Kr(S) = S^2.
+    <Fact>
+    Public Sub KrHagoortFromProduction()
+        Dim home = OpenCentri()
+        Ui(Sub()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .flextable.Item(0, 0).Value = "60" : .flextable.Item(1, 0).Value = "1000"
+                   .Validate_Renamed()
+               End With
+               Dim g = 100 * 9.869233E-16 * 200 * (1000 * Math.PI / 30) ^ 2 * 0.125 / (0.001 * 0.2 * 0.05), t0 = 1 / (2 * g), n = 41
+               With VAR_DataPoints(10)
+                   .NbPoints = n : ReDim .Values_SI(3, n)
+                   For i = 1 To n
+                       Dim t = 3600 * ((i - 1) / (n - 1)) ^ 2, sat = Math.Min(1, t0 / t)
+                       .Values_SI(1, i) = t : .Values_SI(2, i) = (1 - sat + g * t * sat * sat) * Sample.PoreVolume_SI : .Values_SI(3, i) = 1
+                   Next
+               End With
+               VAR_InfoProperties(10).Analytical_Type = "Akima Interpolation"
+               Indice = 10 : GEN_DataPoints_to_EditPoints() : Actualisation_EditPoints() : GEN_CalculFit_Fit()
+               Messages.Clear()
+               home.cmd_KrCentri.PerformClick()
+               With Forms.frmCentri_Kr_Home
+                   .cboFirstPoint.Text = "none" : .txtNbPoints_Kr.Text = "100"
+                   .cmdAnalytical_Kr.PerformClick()
+                   .cmdAccept.PerformClick()
+               End With
+               Assert.Empty(Messages)
+               With VAR_DataPoints(2)
+                   Assert.True(.NbPoints > 20)
+                   Assert.InRange(.Values_SI(1, 1), 0.0, t0 / 3000)
+                   For i = 1 To .NbPoints
+                       Assert.InRange(.Values_SI(2, i) - .Values_SI(1, i) ^ 2, -0.01, 0.01)
+                   Next
+               End With
+           End Sub)
+    End Sub
 End Class
