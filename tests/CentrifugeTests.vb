@@ -11,7 +11,7 @@ Public Class CentrifugeTests
         Ui(Sub() CloseForms())
     End Sub
     Private Shared Sub CloseForms()
-        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frm[TC][PE]*" OrElse x.GetType().Name Like "frmGEN_[AFG]*").Reverse().ToList()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name Like "frmTPF*" OrElse x.GetType().Name Like "frmCentri*" OrElse x.GetType().Name Like "frmGEN_[AFG]*").Reverse().ToList()
             f.Close()
         Next
         Navigation.Flag_Initialization = False
@@ -164,6 +164,43 @@ Public Class CentrifugeTests
                    Assert.InRange(.Values_SI(1, 1), 0.0, t0 / 3000)
                    For i = 1 To .NbPoints
                        Assert.InRange(.Values_SI(2, i) - .Values_SI(1, i) ^ 2, -0.01, 0.01)
+                   Next
+               End With
+           End Sub)
+    End Sub
+
+    ' Job 3: the splines method's fit through the native optimiser (Parameters window: fit on the data points, power
+    ' correction) of the last local saturation and the shape exponent H: on the production of the known curve it
+    ' gives back its end point (0.25 at 20 kPa) with no shape correction (H = 1), and the average curve of the
+    ' fitted spline runs through the production data.
+    <Fact>
+    Public Sub PcParameterFitGivesBackTheKnownCurve()
+        Dim home = OpenCentri()
+        LoadProduction(home)
+        Ui(Sub()
+               Dim f = Forms.frmCentri_Pc_Home
+               f.cmdParameters.PerformClick()
+               With Forms.frmCentri_Pc_Advanced
+                   Assert.True(PcCentri.LastPoint_Sat_Auto)
+                   Assert.Equal("10", .txtNb_Knots.Text)
+                   .OptionSplines_DataPoints.Checked = True
+                   .cmdvalidate.PerformClick()
+               End With
+               Messages.Clear()
+               f.optionCalcul(3).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.Empty(Messages)
+               With PcCentri
+                   Assert.True(.Fit_sur_DataPoints)
+                   Assert.True(GEN_Optim_Function.NbSteps > 0)
+                   Assert.InRange(.SatFinal_Cor, 0.25, 0.265)
+                   Assert.InRange(.H, 0.99, 1.01)
+               End With
+               With VAR_DataPoints(28)
+                   For i = 1 To .NbPoints
+                       Dim average As Double
+                       PcCentri_Splines_Courbe_Moyenne_Point(.Values_SI(1, i), average)
+                       Assert.InRange(average - .Values_SI(2, i), -0.003, 0.003)
                    Next
                End With
            End Sub)

@@ -259,6 +259,9 @@ Friend Class frmCentri_Pc_Home
         frmTPF_DataPoints.Activate()
     End Sub
     Private Sub cmdParameters_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdParameters.Click
+        ' Showing the window validates its first box (Mono), which must not store the blank boxes
+        ' before Actualise_Frames (which clears this flag) has filled them.
+        Navigation.Flag_ActualiseFrames = True
         frmCentri_Pc_Advanced.Visible = True
 		Navigation.Flag_Initialization = True
         frmCentri_Pc_Advanced.Show()
