@@ -205,4 +205,32 @@ Public Class CentrifugeTests
                End With
            End Sub)
     End Sub
+
+    ' Rules of the speed data: Pc = Coeff w^2 with Coeff = drho (Rplate^2 - Rmin^2)/2 (top); a new radius rescales
+    ' the Pc of the loaded speeds; an Accept needs a calculation of the chosen method; a footbath stops it.
+    <Fact>
+    Public Sub PcRulesOfSpeedDataAndRefusals()
+        Dim home = OpenCentri()
+        LoadProduction(home)
+        Ui(Sub()
+               Dim f = Forms.frmCentri_Pc_Home
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.txtCentri_InputRadius(0).Text = "20"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Assert.Equal(0.5 * 200 * (0.25 ^ 2 - 0.2 ^ 2), PcCentri.Coeff, 9)
+               For i = 1 To VAR_DataPoints(30).NbPoints
+                   Assert.Equal(PcCentri.Coeff * VAR_DataPoints(30).Values_SI(1, i) ^ 2, VAR_DataPoints(28).Values_SI(1, i), 6)
+               Next
+               Messages.Clear()
+               f.optionCalcul(1).PerformClick()
+               f.cmdAccept.PerformClick()
+               Assert.Equal({"you must calculate the curves Pc (local sat)"}, Messages)
+               Forms.frmTPF_Exper_Type.txtCentri_Plaque.Text = "0.5"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Messages.Clear()
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.Equal(1, Messages.Count)
+               Assert.StartsWith("Sorry: Pc calculation is not working with a footbath", Messages(0))
+           End Sub)
+    End Sub
 End Class
