@@ -18,6 +18,7 @@ Public Class CentrifugeTests
     End Sub
 
     Private Shared Function SatOfPc(p As Double) As Double
+        If p < 0 Then Return If(p >= -5000, 0.3, 0.8 - 0.5 * (5000 / p) ^ 2)
         Return If(p <= 5000, 1, 0.2 + 0.8 * (5000 / p) ^ 2)
     End Function
 
@@ -50,13 +51,19 @@ Public Class CentrifugeTests
     ' The production a spin at each speed gives: the program's own "Pc(<S>) from Pc(S)" turns the known local
     ' curve (table 1) into average saturations, which are loaded as speed data (table 30) through the data
     ' window and the ASCII loader, then fitted.
-    Private Shared Sub LoadProduction(home As frmTPF_Home, Optional check As Action = Nothing)
+    Private Shared Sub LoadProduction(home As frmTPF_Home, Optional check As Action = Nothing, Optional imbibition As Boolean = False)
         Ui(Sub()
                Dim n = 41
                With VAR_DataPoints(1)
                    .NbPoints = n : ReDim .Values_SI(3, n)
                    For i = 1 To n
-                       .Values_SI(1, i) = 0.25 + 0.75 * (i - 1) / (n - 1) : .Values_SI(2, i) = If(i = n, 5000, 5000 * Math.Sqrt(0.8 / (.Values_SI(1, i) - 0.2))) : .Values_SI(3, i) = 1
+                       Dim x = (i - 1) / (n - 1)
+                       If imbibition Then
+                           .Values_SI(1, i) = 0.3 + 0.46875 * x : .Values_SI(2, i) = -5000 * Math.Sqrt(0.5 / (0.8 - .Values_SI(1, i)))
+                       Else
+                           .Values_SI(1, i) = 0.25 + 0.75 * x : .Values_SI(2, i) = If(i = n, 5000, 5000 * Math.Sqrt(0.8 / (.Values_SI(1, i) - 0.2)))
+                       End If
+                       .Values_SI(3, i) = 1
                    Next
                End With
                VAR_InfoProperties(1).Analytical_Type = "linear"
@@ -231,6 +238,49 @@ Public Class CentrifugeTests
                f.cmdCalculPc_Sat.PerformClick()
                Assert.Equal(1, Messages.Count)
                Assert.StartsWith("Sorry: Pc calculation is not working with a footbath", Messages(0))
+           End Sub)
+    End Sub
+
+    ' The imbibition branches (bottom, Pc < 0): known curve Sw = 0.3 down to -5 kPa, then 0.8 - 0.5 (5000/Pc)^2.
+    ' From Pc(S) gives the implied average; Forbes gives back the local curve, HB comes near it, and splines
+    ' warn until the reversed log scale is chosen, then give it back as well.
+    <Fact>
+    Public Sub PcImbibitionByEachMethod()
+        Dim home = OpenCentri()
+        Ui(Sub()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.optionImbibition.PerformClick()
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Assert.Equal("bottom", TPF_flow.CentriType)
+           End Sub)
+        LoadProduction(home, Sub()
+                                 With PcCentri
+                                     Assert.Equal(-1.25, .Coeff, 9)
+                                     Dim p = .HB_Average_Value(2, 800), m = 20000, sum = 0.0
+                                     For k = 0 To m - 1
+                                         sum += SatOfPc((k + 0.5) * p / m) / Math.Sqrt(1 - .b * (k + 0.5) / m)
+                                     Next
+                                     Assert.Equal(sum * .E / m, .HB_Average_Value(1, 800), 3)
+                                 End With
+                             End Sub, True)
+        Ui(Sub()
+               Dim f = Forms.frmCentri_Pc_Home
+               Messages.Clear()
+               f.optionCalcul(1).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.InRange(AcceptedError(), 0, 0.05)
+               f.optionCalcul(2).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.InRange(AcceptedError(), 0, 0.01)
+               f.optionCalcul(3).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.Equal("Reverse log scale in parameters should be checked for an imbibition", f.txtWarningCenter.Text)
+               f.cmdParameters.PerformClick()
+               Forms.frmCentri_Pc_Advanced.CheckLogscale_reverse.CheckState = CheckState.Checked
+               f.cmdCalculPc_Sat.PerformClick()
+               Assert.Equal("", f.txtWarningCenter.Text)
+               Assert.InRange(AcceptedError(), 0, 0.01)
+               Assert.Empty(Messages)
            End Sub)
     End Sub
 End Class
