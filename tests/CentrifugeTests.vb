@@ -283,4 +283,52 @@ Public Class CentrifugeTests
                Assert.Empty(Messages)
            End Sub)
     End Sub
+
+    ' The Kr speed correction (one block time per speed step): it needs the splines of the Pc window first; on
+    ' production that follows the model, the speeds it puts in the block times stay within 0.5 % of the measured
+    ' ones at the same saturations, and unticking it gives the measured speeds back.
+    <Fact>
+    Public Sub KrSpeedCorrection()
+        Dim home = OpenCentri()
+        LoadProduction(home)
+        Ui(Sub()
+               Dim f = Forms.frmCentri_Pc_Home, n = VAR_EditPoints(30).NbPoints
+               Dim w = Enumerable.Range(1, n).Select(Function(i) VAR_EditPoints(30).Values_SI(1, i)).ToArray()
+               Dim sat = Enumerable.Range(1, n).Select(Function(i) VAR_EditPoints(30).Values_SI(2, i)).ToArray()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .flextable.RowCount = n
+                   For i = 0 To n - 1
+                       .flextable.Item(0, i).Value = "60" : .flextable.Item(1, i).Value = (w(i) * 30 / Math.PI).ToString("R")
+                   Next
+                   .Validate_Renamed()
+               End With
+               f.optionCalcul(2).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Messages.Clear()
+               home.cmd_KrCentri.PerformClick()
+               Forms.frmCentri_Kr_Home.check_Speed_Cor.CheckState = CheckState.Checked
+               Assert.StartsWith("Missing information for calculation.", Messages.Single())
+               Assert.False(KrCentri.Speed_Correction)
+               f.optionCalcul(3).PerformClick()
+               f.cmdCalculPc_Sat.PerformClick()
+               Messages.Clear()
+               With Forms.frmCentri_Kr_Home
+                   .cboSpeed_Cor_Type.Text = "Forbes"
+                   .check_Speed_Cor.CheckState = CheckState.Checked
+               End With
+               Assert.Empty(Messages)
+               Assert.True(KrCentri.Speed_Correction)
+               Assert.Equal(n, TPF_flow.BlocTime_Nb)
+               For i = 1 To n
+                   Assert.InRange(TPF_flow.BlocTime_6_SI(i) / w(i - 1), 0.995, 1.005)
+                   Assert.Equal(sat(i - 1), VAR_EditPoints(30).Values_SI(2, i), 9)
+               Next
+               Forms.frmCentri_Kr_Home.check_Speed_Cor.CheckState = CheckState.Unchecked
+               Assert.False(KrCentri.Speed_Correction)
+               For i = 1 To n
+                   Assert.Equal(w(i - 1), TPF_flow.BlocTime_6_SI(i), 9)
+               Next
+           End Sub)
+    End Sub
 End Class
