@@ -143,21 +143,7 @@ Public Class CentrifugeTests
     Public Sub KrHagoortFromProduction()
         Dim home = OpenCentri()
         Ui(Sub()
-               home.cmdExper_BlocTimes.PerformClick()
-               With Forms.frmTPF_Exper_BlocTimes
-                   .flextable.Item(0, 0).Value = "60" : .flextable.Item(1, 0).Value = "1000"
-                   .Validate_Renamed()
-               End With
-               Dim g = 100 * 9.869233E-16 * 200 * (1000 * Math.PI / 30) ^ 2 * 0.125 / (0.001 * 0.2 * 0.05), t0 = 1 / (2 * g), n = 41
-               With VAR_DataPoints(10)
-                   .NbPoints = n : ReDim .Values_SI(3, n)
-                   For i = 1 To n
-                       Dim t = 3600 * ((i - 1) / (n - 1)) ^ 2, sat = Math.Min(1, t0 / t)
-                       .Values_SI(1, i) = t : .Values_SI(2, i) = (1 - sat + g * t * sat * sat) * Sample.PoreVolume_SI : .Values_SI(3, i) = 1
-                   Next
-               End With
-               VAR_InfoProperties(10).Analytical_Type = "Akima Interpolation"
-               Indice = 10 : GEN_DataPoints_to_EditPoints() : Actualisation_EditPoints() : GEN_CalculFit_Fit()
+               Dim t0 = Produce(home, 10, 0.001)
                Messages.Clear()
                home.cmd_KrCentri.PerformClick()
                With Forms.frmCentri_Kr_Home
@@ -173,6 +159,73 @@ Public Class CentrifugeTests
                        Assert.InRange(.Values_SI(2, i) - .Values_SI(1, i) ^ 2, -0.01, 0.01)
                    Next
                End With
+           End Sub)
+    End Sub
+
+    ' One block of an hour at 1000 rpm, and the volume of the displaced fluid (table 10 water, 11 oil; viscosity
+    ' mu in Pa.s) that comes out of the plug; returns t0.
+    Private Shared Function Produce(home As frmTPF_Home, table As Integer, mu As Double) As Double
+        home.cmdExper_BlocTimes.PerformClick()
+        With Forms.frmTPF_Exper_BlocTimes
+            .flextable.Item(0, 0).Value = "60" : .flextable.Item(1, 0).Value = "1000"
+            .Validate_Renamed()
+        End With
+        Dim g = 100 * 9.869233E-16 * 200 * (1000 * Math.PI / 30) ^ 2 * 0.125 / (mu * 0.2 * 0.05), t0 = 1 / (2 * g), n = 41
+        With VAR_DataPoints(table)
+            .NbPoints = n : ReDim .Values_SI(3, n)
+            For i = 1 To n
+                Dim t = 3600 * ((i - 1) / (n - 1)) ^ 2, sat = Math.Min(1, t0 / t)
+                .Values_SI(1, i) = t : .Values_SI(2, i) = (1 - sat + g * t * sat * sat) * Sample.PoreVolume_SI : .Values_SI(3, i) = 1
+            Next
+        End With
+        VAR_InfoProperties(table).Analytical_Type = "Akima Interpolation"
+        Indice = table : GEN_DataPoints_to_EditPoints() : Actualisation_EditPoints() : GEN_CalculFit_Fit()
+        Return t0
+    End Function
+
+    ' Hagoort's branches: in imbibition the oil produced (2 cP) gives the oil Kr against the water saturation,
+    ' (1 - Sw)^2; a user-defined first point sets Kr at the start; a production that falls, or no mobile
+    ' saturation, is refused with the user's message.
+    <Fact>
+    Public Sub KrHagoortBranches()
+        Dim home = OpenCentri()
+        Ui(Sub()
+               home.cmdSampleFluids.PerformClick()
+               Forms.frmTPF_SampleFluids.txtNonRefFluidViscosity.Text = "2"
+               Forms.frmTPF_SampleFluids.Validate_Renamed()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.optionImbibition.PerformClick()
+               Forms.frmTPF_Exper_Type.txtSatInit.Text = "0"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Produce(home, 11, 0.002)
+               Messages.Clear()
+               home.cmd_KrCentri.PerformClick()
+               With Forms.frmCentri_Kr_Home
+                   .cboFirstPoint.Text = "user defined" : .txtFirstPoint.Text = "0.9"
+                   .cmdAnalytical_Kr.PerformClick()
+                   .cmdAccept.PerformClick()
+               End With
+               Assert.Empty(Messages)
+               With VAR_DataPoints(3)
+                   Assert.True(.NbPoints > 20)
+                   Assert.Equal(0, .Values_SI(1, 1), 9)
+                   Assert.Equal(0.9, .Values_SI(2, 1), 9)
+                   For i = 2 To .NbPoints
+                       Assert.InRange(.Values_SI(2, i) - (1 - .Values_SI(1, i)) ^ 2, -0.01, 0.01)
+                   Next
+               End With
+               With VAR_DataPoints(11)
+                   For i = 1 To .NbPoints : .Values_SI(2, i) = -.Values_SI(2, i) : Next
+               End With
+               Indice = 11 : GEN_DataPoints_to_EditPoints() : Actualisation_EditPoints() : GEN_CalculFit_Fit()
+               Indice = 1 ' the curve last worked on is another one
+               Forms.frmCentri_Kr_Home.cmdAnalytical_Kr.PerformClick()
+               Assert.Equal({"The fit of the production curve is non monotonic and not increasing. Nothing to be done"}, Messages)
+               Messages.Clear()
+               Forms.frmTPF_Exper_Type.txtSatInit.Text = "1"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Forms.frmCentri_Kr_Home.cmdAnalytical_Kr.PerformClick()
+               Assert.Equal({"check initiale saturation and/or immobile saturation."}, Messages)
            End Sub)
     End Sub
 

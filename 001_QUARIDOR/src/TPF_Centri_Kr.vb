@@ -475,13 +475,15 @@ Hagoort_Loop:
             i_nb = 1
 
             'rosaire utilise pour connaitre le monotonisme de la courbe
+            ' The slope is that of the production fit, read as a fraction of the mobile pore volume.
+            Indice = Hagoort_Indice
             For i_nb = 1 To .Calcul_NbPoints
                 X_Adim = (i_nb - 1) / (.Calcul_NbPoints - 1)
                 Call Calcul_Analytical_Deriv(1, X_Adim, derivee, flag_ok)
 
                 If flag_ok Then
                     'le fit est monotone
-                    If derivee < -0.001 Then
+                    If derivee / Sample.PoreVolume_SI / S_Ref_Mobile < -0.001 Then
                         Message = "The fit of the production curve is non monotonic and not increasing. Nothing to be done"
                         Exit For
                     End If
