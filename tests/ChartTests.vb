@@ -1,3 +1,6 @@
+Imports System.Diagnostics
+Imports System.IO
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports QUARIDOR
 Imports Steema.TeeChart.Styles
@@ -56,6 +59,89 @@ Public Class ChartTests
                    Assert.Equal(2 * fit.XValues(k) + 1, fit.YValues(k), 6)
                Next
                Assert.Equal({1.0, 6.0, 3.0, 13.0}, {chart.Axes.Bottom.Minimum, chart.Axes.Bottom.Maximum, chart.Axes.Left.Minimum, chart.Axes.Left.Maximum})
+           End Sub)
+        CloseProject()
+    End Sub
+
+    ' A control's own event, as it raises it (e.g. "MouseDown", "DoubleClick", "Validating").
+    Private Shared Sub Raise(c As Control, what As String, e As EventArgs)
+        GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
+    End Sub
+    ' The chart's left-button mouse events at a point of the chart.
+    Private Shared Sub Mouse(chart As Control, what As String, x As Integer, y As Integer)
+        Raise(chart, "Mouse" & what, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
+    End Sub
+    Private Shared Sub Xdo(args As String)
+        Using x = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False})
+            x.WaitForExit(5000)
+        End Using
+    End Sub
+
+    ' Dragging a box down-right zooms on it (the window title says so), dragging back up-left undoes
+    ' the zoom; a Shift-click on the curve at (3, 7) shows the number and value of the point there.
+    <Fact>
+    Public Sub GraphZoomsUndoesAndShowsAPointOnShiftClick()
+        CurveFittingGraph()
+        Dim g = frmVAR_Graph_XY(1)
+        Dim chart = g.TChart
+        Ui(Sub()
+               Dim bx = chart.Axes.Bottom, ly = chart.Axes.Left
+               Dim x0 = bx.CalcXPosValue(2), y0 = ly.CalcYPosValue(12), x1 = bx.CalcXPosValue(4), y1 = ly.CalcYPosValue(4)
+               Mouse(chart, "Down", x0, y0)
+               Mouse(chart, "Move", x1, y1)
+               Mouse(chart, "Up", x1, y1)
+               Assert.EndsWith("(zoomed in)", g.Text)
+               Assert.Equal(2, bx.Minimum, 1) : Assert.Equal(4, bx.Maximum, 1) : Assert.Equal(4, ly.Minimum, 1) : Assert.Equal(12, ly.Maximum, 1)
+               Mouse(chart, "Down", x1, y1)
+               Mouse(chart, "Move", x0, y0)
+               Mouse(chart, "Up", x0, y0)
+               Assert.DoesNotContain("zoom", g.Text)
+               Assert.Equal({1.0, 6.0, 3.0, 13.0}, {bx.Minimum, bx.Maximum, ly.Minimum, ly.Maximum})
+               g.Activate() : chart.Focus()
+           End Sub)
+        Messages.Clear()
+        Xdo("keydown shift")
+        Pump(300)
+        Ui(Sub() Mouse(chart, "Down", chart.Axes.Bottom.CalcXPosValue(3), chart.Axes.Left.CalcYPosValue(7)))
+        Xdo("keyup shift")
+        Pump(400)
+        Dim shown = Text.RegularExpressions.Regex.Match(Messages.Single(), "^Point # \d+\r\n\(x, y\): \(([\d.]+), ([\d.]+)\)$")
+        Assert.True(shown.Success)
+        Assert.InRange(Val(shown.Groups(1).Value), 2.95, 3.05) : Assert.InRange(Val(shown.Groups(2).Value), 6.9, 7.1)
+        CloseProject()
+    End Sub
+
+    ' The settings window a double-click on the chart opens: the fit hidden and shown again dashed,
+    ' the X axis set to 2..5, a log Y axis and a new title all show on the chart.
+    <Fact>
+    Public Sub ChartSettingsChangeWhatTheChartShows()
+        CurveFittingGraph()
+        Dim chart = frmVAR_Graph_XY(1).TChart
+        Ui(Sub()
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Dim f = Forms.frmGEN_DisplayGraph_XY
+               Assert.True(f.Visible)
+               Dim fit = f.CurvesDisplay.Single(Function(d) CStr(d.Tag) = "Analytical")
+               fit._checkCurve_0.CheckState = CheckState.Unchecked
+               Assert.False(chart.Series(9).Visible)
+               fit._checkCurve_0.CheckState = CheckState.Checked
+               Assert.True(chart.Series(9).Visible)
+               Raise(fit.FrameCurvesDisplay, "Click", EventArgs.Empty)
+               f.CurveProperties(0).cboLineStyle.SelectedIndex = 1
+               Assert.Equal(Drawing.Drawing2D.DashStyle.Dash, CType(chart.Series(9), Line).LinePen.Style)
+               f.SSTab1.SelectedIndex = 1
+               With f.AxisProperties(0)
+                   .checkAuto.CheckState = CheckState.Unchecked
+                   .txtMin.Text = "2" : Raise(.txtMin, "Validating", New System.ComponentModel.CancelEventArgs)
+                   .txtMax.Text = "5" : Raise(.txtMax, "Validating", New System.ComponentModel.CancelEventArgs)
+               End With
+               Assert.Equal({2.0, 5.0}, {chart.Axes.Bottom.Minimum, chart.Axes.Bottom.Maximum})
+               f.AxisProperties(1).checkLogScale.CheckState = CheckState.Checked
+               Assert.True(chart.Axes.Left.Logarithmic)
+               f.SSTab1.SelectedIndex = 2
+               f.txtGraphTitle.Text = "Linear fit" : Raise(f.txtGraphTitle, "Validating", New System.ComponentModel.CancelEventArgs)
+               Assert.StartsWith("Linear fit", chart.Header.Text)
+               f.Close()
            End Sub)
         CloseProject()
     End Sub

@@ -72,15 +72,15 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         ' frmIndex selects this window's entries in VAR_DisplayGraph_XY, frmVAR_Graph_XY and the
         ' other per-window arrays.
         frmIndex = GEN_Definitions.Indice
-        LabelDistanceAxe = GEN_Fonctions.InitArray(Me, "_LabelDistanceAxe_", Nothing)
-        LabelTitreAxes = GEN_Fonctions.InitArray(Me, "_LabelTitreAxes_", Nothing)
-        Label_Curve_Nb = GEN_Fonctions.InitArray(Me, "_Label_Curve_Nb_", Nothing)
-        OptionGradient = GEN_Fonctions.InitArray(Me, "_OptionGradient_", Nothing)
-        lblAxesGrid = GEN_Fonctions.InitArray(Me, "_lblAxesGrid_", Nothing)
-        lblCurve = GEN_Fonctions.InitArray(Me, "_lblCurve_", Nothing)
-        lblExport = GEN_Fonctions.InitArray(Me, "_lblExport_", Nothing)
-        lblXY = GEN_Fonctions.InitArray(Me, "_lblXY_", Nothing)
-        lblZ = GEN_Fonctions.InitArray(Me, "_lblZ_", Nothing)
+        LabelDistanceAxe = GEN_Fonctions.InitArray(Me, "_LabelDistanceAxe_", Nothing).Cast(Of Label)().ToArray()
+        LabelTitreAxes = GEN_Fonctions.InitArray(Me, "_LabelTitreAxes_", Nothing).Cast(Of Label)().ToArray()
+        Label_Curve_Nb = GEN_Fonctions.InitArray(Me, "_Label_Curve_Nb_", Nothing).Cast(Of Label)().ToArray()
+        OptionGradient = GEN_Fonctions.InitArray(Me, "_OptionGradient_", Nothing).Cast(Of RadioButton)().ToArray()
+        lblAxesGrid = GEN_Fonctions.InitArray(Me, "_lblAxesGrid_", Nothing).Cast(Of Label)().ToArray()
+        lblCurve = GEN_Fonctions.InitArray(Me, "_lblCurve_", Nothing).Cast(Of Label)().ToArray()
+        lblExport = GEN_Fonctions.InitArray(Me, "_lblExport_", Nothing).Cast(Of Label)().ToArray()
+        lblXY = GEN_Fonctions.InitArray(Me, "_lblXY_", Nothing).Cast(Of Label)().ToArray()
+        lblZ = GEN_Fonctions.InitArray(Me, "_lblZ_", Nothing).Cast(Of Label)().ToArray()
 
         ' The designer-placed panels are disposed and replaced by new instances held in these
         ' arrays. The handlers find the sending panel's slot with findIndexInArray against these
