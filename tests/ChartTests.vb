@@ -146,6 +146,40 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' Export in the settings window: the save dialog (answered here as a user would: type PNG, a
+    ' file name, Save) leads to the chart's picture written as a PNG of the chart's size.
+    <Fact>
+    Public Sub ChartExportsToAnImageFile()
+        CurveFittingGraph()
+        Dim dir = Path.Combine(Path.GetTempPath(), "chart-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim file = Path.Combine(dir, "graph.png")
+        Dim chart = frmVAR_Graph_XY(1).TChart
+        Ui(Sub()
+               Dim answer As New Timer With {.Interval = 100}
+               AddHandler answer.Tick, Sub()
+                                           Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
+                                           Dim dlg = Forms.frmGEN_Main.dlgCommonDialogSave
+                                           If Not Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "DialogForm") Then Return
+                                           answer.Stop()
+                                           CType(GetType(FileDialog).GetField("fileTypeComboBox", bf).GetValue(dlg), ComboBox).SelectedIndex = 5
+                                           CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                           GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                                       End Sub
+               answer.Start()
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Forms.frmGEN_DisplayGraph_XY.SSTab1.SelectedIndex = 3
+               Forms.frmGEN_DisplayGraph_XY.cmdExport.PerformClick()
+               Forms.frmGEN_DisplayGraph_XY.Close()
+               Using img = Drawing.Image.FromFile(file)
+                   Assert.Equal(Drawing.Imaging.ImageFormat.Png.Guid, img.RawFormat.Guid)
+                   Assert.Equal(chart.Size, img.Size)
+               End Using
+           End Sub)
+        Directory.Delete(dir, True)
+        CloseProject()
+    End Sub
+
     ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.
     <Fact>
     Public Sub GraphCopiesToTheClipboard()
