@@ -146,6 +146,22 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' The next file dialog is answered as a user would: file type (when given), file name, Save.
+    Private Shared Sub AnswerFileDialog(file As String, Optional type As Integer = -1)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick, Sub()
+                                    Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
+                                    Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
+                                    If f Is Nothing Then Return
+                                    answer.Stop()
+                                    Dim dlg = CType(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
+                                    If type >= 0 Then CType(GetType(FileDialog).GetField("fileTypeComboBox", bf).GetValue(dlg), ComboBox).SelectedIndex = type
+                                    CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                    GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                                End Sub
+        answer.Start()
+    End Sub
+
     ' Export in the settings window: the save dialog (answered here as a user would: type PNG, a
     ' file name, Save) leads to the chart's picture written as a PNG of the chart's size.
     <Fact>
@@ -156,17 +172,7 @@ Public Class ChartTests
         Dim file = Path.Combine(dir, "graph.png")
         Dim chart = frmVAR_Graph_XY(1).TChart
         Ui(Sub()
-               Dim answer As New Timer With {.Interval = 100}
-               AddHandler answer.Tick, Sub()
-                                           Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
-                                           Dim dlg = Forms.frmGEN_Main.dlgCommonDialogSave
-                                           If Not Application.OpenForms.Cast(Of Form)().Any(Function(x) x.GetType().Name = "DialogForm") Then Return
-                                           answer.Stop()
-                                           CType(GetType(FileDialog).GetField("fileTypeComboBox", bf).GetValue(dlg), ComboBox).SelectedIndex = 5
-                                           CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
-                                           GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
-                                       End Sub
-               answer.Start()
+               AnswerFileDialog(file, 5)
                Raise(chart, "DoubleClick", EventArgs.Empty)
                Forms.frmGEN_DisplayGraph_XY.SSTab1.SelectedIndex = 3
                Forms.frmGEN_DisplayGraph_XY.cmdExport.PerformClick()
@@ -178,6 +184,45 @@ Public Class ChartTests
            End Sub)
         Directory.Delete(dir, True)
         CloseProject()
+    End Sub
+
+    ' 2D Maps: two Campbell files (a header line, then "row, column, value" records of a 3 x 2 grid)
+    ' exported as an animation: one numbered JPEG frame per file, each drawing its own grid
+    ' (grey levels: the lowest value black, the highest white).
+    <Fact>
+    Public Sub MapWritesOneJpegFramePerCampbellFile()
+        LogIn()
+        Dim dir = Path.Combine(Path.GetTempPath(), "map-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        For n = 1 To 2
+            File.WriteAllLines(Path.Combine(dir, "camp.000" & n), {"Campbell"}.Concat(Enumerable.Range(1, 6).Select(Function(i) $"{(i - 1) \ 3 + 1},{(i - 1) Mod 3 + 1},{If(n = 1, i, 7 - i)}")))
+        Next
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdMap.Enabled = True : Forms.frmGEN_Home.cmdMap.Visible = True
+               Forms.frmGEN_Home.cmdMap.PerformClick()
+               GEN_Info.Dir_Ascii = dir & Path.DirectorySeparatorChar
+               With Forms.frmTOOLS_MAP_Home
+                   For Each t In {(.txtNbCols, "3"), (.txtNbRows, "2"), (.txtNb_TextLines, "1")}
+                       t.Item1.Text = t.Item2 : Raise(t.Item1, "Leave", EventArgs.Empty)
+                   Next
+                   .txtNbFiles.Text = "2" : .txtFirstFile_Name.Text = "camp" : .txtIncrement.Text = "1" : .txtFirstFile_Nb.Text = "1"
+                   AnswerFileDialog(Path.Combine(dir, "frame"))
+                   .cmdExport.PerformClick()
+                   Assert.Equal(6, .TChart1.Series(0).Count)
+                   .Close()
+               End With
+           End Sub)
+        For n = 1 To 2
+            Using img As New Drawing.Bitmap(Path.Combine(dir, $"frame_{n}.jpg"))
+                Assert.Equal(Drawing.Imaging.ImageFormat.Jpeg.Guid, img.RawFormat.Guid)
+                Assert.Equal(New Drawing.Size(750, 300), img.Size)
+                Dim first = img.GetPixel(125, 225).GetBrightness(), last = img.GetPixel(625, 75).GetBrightness()
+                Assert.True(If(n = 1, first < 0.1 And last > 0.9, first > 0.9 And last < 0.1))
+            End Using
+        Next
+        Directory.Delete(dir, True)
     End Sub
 
     ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.
