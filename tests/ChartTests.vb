@@ -12,6 +12,7 @@ Public Class ChartTests
     ' A Curve Fitting project with six points y = 2x + 1, graph 1 ticked in the graph selection.
     Private Shared Sub CurveFittingGraph()
         LogIn()
+        Messages.Clear()
         Ui(Sub()
                Forms.frmGEN_Main.Show()
                Forms.frmGEN_Home.Show()
@@ -36,8 +37,10 @@ Public Class ChartTests
            End Sub)
     End Sub
 
+    ' Closes the project; no fault has escaped to the message loop meanwhile.
     Private Shared Sub CloseProject()
         Pump(200)
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("exception"))
         Ui(Sub()
                Navigation.Modif = False
                Forms.frmGEN_Main.mnuFileNew.PerformClick()
@@ -223,6 +226,32 @@ Public Class ChartTests
             End Using
         Next
         Directory.Delete(dir, True)
+    End Sub
+
+    ' In the point editor (Edit points, then Move), dragging edit point 3 from (3, 7) up to y = 9
+    ' moves it there in the data and on the chart; the main window's Undo puts it back. A
+    ' double-click on the editor's chart opens its settings window.
+    <Fact>
+    Public Sub EditPointDragMovesItAndUndoRestoresIt()
+        CurveFittingGraph()
+        Ui(Sub()
+               Forms.frmTOOLS_LISS_Home.cmdEditPoints.PerformClick()
+               Forms.frmGEN_EditPoints.cmdMove.PerformClick()
+               Dim chart = frmVAR_Graph_EditPoints(1).TChart, edited = chart.Series(10)
+               Dim x = chart.Axes.Bottom.CalcXPosValue(3)
+               Mouse(chart, "Down", x, chart.Axes.Left.CalcYPosValue(7))
+               Mouse(chart, "Move", x, chart.Axes.Left.CalcYPosValue(9))
+               Mouse(chart, "Up", x, chart.Axes.Left.CalcYPosValue(9))
+               Assert.Equal(3, VAR_EditPoints(1).Values_SI(1, 3), 1) : Assert.Equal(9, VAR_EditPoints(1).Values_SI(2, 3), 1)
+               Assert.Equal(9, edited.YValues(2), 1)
+               Forms.frmGEN_Main._mnuEditUndo_1.PerformClick()
+               Assert.Equal({3.0, 7.0}, {VAR_EditPoints(1).Values_SI(1, 3), VAR_EditPoints(1).Values_SI(2, 3)})
+               Assert.Equal(7.0, edited.YValues(2))
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Assert.True(Forms.frmGEN_DisplayGraph_EditPoints.Visible)
+               Forms.frmGEN_DisplayGraph_EditPoints.Close()
+           End Sub)
+        CloseProject()
     End Sub
 
     ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.

@@ -609,6 +609,9 @@ Friend Class frmGEN_EditPoints
 	''' This one handler serves both point-number boxes.
 	''' </summary>
 	Private Sub UpDown_FirstPoint_Nb_Change() Handles txtFirstPoint_Nb.ValueChanged, txtLastPoint_Nb.ValueChanged
+		' Mono raises ValueChanged while InitializeComponent sets the boxes, before Load gives the
+		' window its index: that change must not point the shared Indice at 0.
+		If frmIndex = 0 Then Exit Sub
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
 		If Navigation.Flag_Initialization Then Exit Sub
 		Validate_Renamed()
