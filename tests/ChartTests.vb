@@ -254,6 +254,31 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' PMD_Multi: the board's panel graph, ticked in the graph selection, has one Y axis per active
+    ' channel (two custom axes beside the left one), each marked with its legend box; its settings
+    ' window has one axis tab per Y axis.
+    <Fact>
+    Public Sub MultiChannelPanelGraphHasOneAxisAndLegendPerChannel()
+        LogIn()
+        Messages.Clear()
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Raise(Forms.frmGEN_Home.cmdPMD_Multi, "Click", EventArgs.Empty)
+               For i = 1 To 3 : Channel(i).Actif = True : Next
+               Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
+               Forms.frmDAQ_GraphTable_Selection_Multi.checkChannel_Display(DAQ.Total_NumberChannels + 1).CheckState = CheckState.Checked
+               Dim g = frmVAR_Graph_XY(19)
+               Assert.Equal(2, g.TChart.Axes.Custom.Count)
+               Assert.Equal(3, g.Controls.OfType(Of PictureBox)().Count(Function(p) p.Visible))
+               Raise(g.TChart, "DoubleClick", EventArgs.Empty)
+               Assert.Equal(3, Forms.frmGEN_DisplayGraph_XY.SSTabAxeY.TabPages.Count)
+               Forms.frmGEN_DisplayGraph_XY.Close()
+               Forms.frmDAQ_GraphTable_Selection_Multi.Close()
+           End Sub)
+        CloseProject()
+    End Sub
+
     ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.
     <Fact>
     Public Sub GraphCopiesToTheClipboard()
