@@ -165,6 +165,29 @@ Public Class ChartTests
         answer.Start()
     End Sub
 
+    ' A log axis cannot start at 0: a minimum of 0 typed for a log X axis puts the axis back on
+    ' automatic (the data range, 1 to 6) instead of drawing it from 0.
+    <Fact>
+    Public Sub LogAxisGivenAZeroMinimumFallsBackToTheDataRange()
+        CurveFittingGraph()
+        Dim chart = frmVAR_Graph_XY(1).TChart
+        Ui(Sub()
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Dim f = Forms.frmGEN_DisplayGraph_XY
+               f.SSTab1.SelectedIndex = 1
+               With f.AxisProperties(0)
+                   .checkLogScale.CheckState = CheckState.Checked
+                   .checkAuto.CheckState = CheckState.Unchecked
+                   .txtMin.Text = "0" : Raise(.txtMin, "Validating", New System.ComponentModel.CancelEventArgs)
+               End With
+               Assert.True(chart.Axes.Bottom.Logarithmic)
+               Assert.True(chart.Axes.Bottom.Automatic)
+               Assert.Equal({1.0, 6.0}, {chart.Axes.Bottom.Minimum, chart.Axes.Bottom.Maximum})
+               f.Close()
+           End Sub)
+        CloseProject()
+    End Sub
+
     ' Export in the settings window: the save dialog (answered here as a user would: type PNG, a
     ' file name, Save) leads to the chart's picture written as a PNG of the chart's size.
     <Fact>
