@@ -5,10 +5,9 @@ Imports System.Windows.Forms
 Imports QUARIDOR
 Imports Steema.TeeChart.Styles
 
-' The chart jobs: a module's result graph (here Curve Fitting's Y(X) graph).
+' The chart jobs: a module's result graph (here Curve Fitting's Y(X) graph and PMD_Multi's panel
+' graph) with its mouse work, settings window and export, the point editor's graph, and 2D Maps.
 Public Class ChartTests
-    ' A Curve Fitting project with six points y = 2x + 1: ticking graph 1 in the graph selection
-    ' draws the points and the linear fit through them, with the axes on the data range.
     ' A Curve Fitting project with six points y = 2x + 1, graph 1 ticked in the graph selection.
     Private Shared Sub CurveFittingGraph()
         LogIn()
