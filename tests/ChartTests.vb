@@ -301,6 +301,48 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' Two Phase Flow history matching on interpolated Kr: in the Kr result graph, dragging the third
+    ' point of the reference fluid's Kr up to 0.4 moves that edit point; the main window's Undo puts
+    ' it back.
+    <Fact>
+    Public Sub ResultGraphEditPointDragMovesItAndUndoRestoresIt()
+        LogIn()
+        Messages.Clear()
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               ' Both Kr as five data points, interpolated.
+               For k = 2 To 3
+                   With VAR_DataPoints(k)
+                       .NbPoints = 5 : ReDim .Values_SI(3, 5)
+                       For i = 1 To 5
+                           .Values_SI(1, i) = 0.1 + 0.15 * i : .Values_SI(2, i) = If(k = 2, (i / 6) ^ 2, (1 - i / 6) ^ 2) : .Values_SI(3, i) = i
+                       Next
+                   End With
+                   VAR_InfoProperties(k).Analytical_Type = "Akima Interpolation"
+                   Indice = k : GEN_DataPoints_to_EditPoints()
+               Next
+               ' The Kr graph is open when the Kr history match starts.
+               Indice = 4 : VAR_DisplayGraph_XY(4).Visible = True : TPF_Lance_Graph_XY()
+               Application.OpenForms.OfType(Of frmTPF_Home)().Last().cmdOptim.PerformClick()
+               Forms.frmTPF_Optim_Home.cmdKr.PerformClick()
+               Dim chart = frmVAR_Graph_XY(4).TChart, kr = chart.Series(7)
+               Dim x0 = kr.XValues(2), y0 = kr.YValues(2), px = kr.CalcXPos(2), py = kr.GetVertAxis.CalcYPosValue(0.4)
+               Mouse(chart, "Down", px, kr.CalcYPos(2)) : Mouse(chart, "Move", px, py) : Mouse(chart, "Up", px, py)
+               Assert.Equal(0.4, VAR_EditPoints(2).Values_SI(2, 3), 2)
+               Assert.Equal(0.4, chart.Series(7).YValues(2), 2)
+               frmVAR_Graph_XY(4).Activate()
+               Forms.frmGEN_Main._mnuEditUndo_1.PerformClick()
+               Assert.Equal({x0, y0}, {VAR_EditPoints(2).Values_SI(1, 3), VAR_EditPoints(2).Values_SI(2, 3)})
+               Assert.Equal(y0, chart.Series(7).YValues(2))
+               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.GetType().Name Like "frmTPF*" OrElse w Is frmVAR_Graph_XY(4)).Reverse().ToList()
+                   f.Close()
+               Next
+           End Sub)
+        CloseProject()
+    End Sub
+
     ' Copy to clipboard (as the graph's menu does) puts the chart's picture there.
     <Fact>
     Public Sub GraphCopiesToTheClipboard()
