@@ -384,4 +384,26 @@ Public Class CentrifugeTests
                Next
            End Sub)
     End Sub
+
+    ' The integrals of the Pc window: of the local curve (table 1) over S, 10000 (0.8 - 0.2) = 6000 J/m3 for the
+    ' known curve, and of Pc over the average saturation (table 29), as its points give it (trapezoids).
+    <Fact>
+    Public Sub PcIntegrals()
+        Dim home = OpenCentri()
+        LoadProduction(home)
+        Ui(Sub()
+               Dim f = Forms.frmCentri_Pc_Home
+               f.cmdIntCalcul_S_local.PerformClick()
+               Assert.InRange(CapPressure.Int_SI, 5970, 6030)
+               f.cmdIntCalcul_S_average.PerformClick()
+               Dim sum = 0.0
+               With VAR_EditPoints(29)
+                   For i = 2 To .NbPoints
+                       sum += 0.5 * (.Values_SI(2, i) + .Values_SI(2, i - 1)) * (.Values_SI(1, i) - .Values_SI(1, i - 1))
+                   Next
+               End With
+               Assert.Equal(Math.Abs(sum), f.Pc_Integral_S_Average, 0)
+               Assert.Empty(Messages.Where(Function(m) m.Contains("Pc")))
+           End Sub)
+    End Sub
 End Class
