@@ -130,9 +130,14 @@ Public Class CentrifugeTests
                    Messages.Clear()
                    f.optionCalcul(m).PerformClick()
                    f.cmdCalculPc_Sat.PerformClick()
-                   Assert.True(AcceptedError() < tolerance(m - 1), PcCentri.Calcul_Type & ": " & AcceptedError())
+                   Dim e = AcceptedError()
+                   Assert.True(e < tolerance(m - 1), PcCentri.Calcul_Type & ": " & e)
                    Assert.Empty(Messages)
                Next
+               ' Forbes' average curve, made again from its local curve, runs back through the data.
+               With VAR_DataPoints(28)
+                   Assert.InRange(PcCentri.Forbes_Average_Value(1, PcCentri.Forbes_Average_Nb) - .Values_SI(2, .NbPoints), -0.002, 0.002)
+               End With
            End Sub)
     End Sub
 
