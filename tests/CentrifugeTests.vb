@@ -164,6 +164,17 @@ Public Class CentrifugeTests
                        Assert.InRange(.Values_SI(2, i) - .Values_SI(1, i) ^ 2, -0.01, 0.01)
                    Next
                End With
+               ' The Corey coefficients the user reads off (n = 2, Kr0 = 1) become the water Kr model.
+               With Forms.frmCentri_Kr_Home
+                   .txtHagoortN.Text = "2" : .txtHagoortKro.Text = "1"
+                   .cmdAcceptCoeff.PerformClick()
+               End With
+               Assert.Equal("power", VAR_InfoProperties(2).Analytical_Type)
+               Indice = 2
+               Dim kr As Double, ok As Boolean
+               Calcul_Analytical(0.5, kr, ok)
+               Assert.True(ok)
+               Assert.Equal(0.25, kr, 9)
            End Sub)
     End Sub
 
