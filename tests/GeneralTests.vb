@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Windows.Forms
 Imports QUARIDOR
 
@@ -65,6 +65,37 @@ Public Class GeneralTests
                Assert.Equal(30.0, GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 6)
                Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
            End Sub)
+    End Sub
+
+    ' Answers the next file dialog of the program (Mono draws it as a form) with a file name, as a user types it and clicks Save/Open.
+    Private Shared Sub AnswerFileDialog(dlg As FileDialog, fileName As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = GetType(CommonDialog).GetField("form", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                               Dim frm = TryCast(f?.GetValue(dlg), Form)
+                               If frm Is Nothing OrElse Not frm.Visible Then Exit Sub
+                               t.Stop()
+                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                               CType(field("fileNameComboBox"), Control).Text = fileName
+                               CType(field("openSaveButton"), Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' Job 1: File > Save As writes the project under the name typed in its dialog (".cydx" added) and keeps it as the project's name.
+    <Fact>
+    Public Sub SaveAsWritesTheProjectUnderTheNewName()
+        Dim prj = TempFile("copy")
+        Ui(Sub()
+               NewPermProject()
+               GEN_Defaut.Sample.Name = "Core B-3"
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogSave, prj)
+               Forms.frmGEN_Main.mnuFileSaveAs_Click(Nothing, EventArgs.Empty)
+               Assert.Equal(prj & ".cydx", GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("copy.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
+               Assert.False(GEN_Defaut.Navigation.Modif)
+           End Sub)
+        Assert.Contains("Core B-3", File.ReadAllText(prj & ".cydx"))
     End Sub
 
     ' Fills the import table as a paste would and sets the form's rows, columns and units.

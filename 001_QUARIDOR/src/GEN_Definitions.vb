@@ -1,4 +1,4 @@
-Option Strict Off
+﻿Option Strict Off
 Option Explicit On
 Imports System.Reflection
 Public Module GEN_Definitions
@@ -110,10 +110,11 @@ Public Module GEN_Definitions
   End Enum
 
   ''' <summary>
-  ''' Graph index of the time data (VAR_DataPoints / VAR_EditPoints).
+  ''' Graph index of the injected volume vs time (VAR_DataPoints / VAR_EditPoints), through which
+  ''' TPF and DISP turn time into pore volumes (Indice = 15 in TPF_Simul_Graph, DISP_Gestion_Graphs).
   ''' </summary>
   Public Enum E_VAR
-    V_TIME = 1
+    V_TIME = 15
   End Enum
 
   ''' <summary>
