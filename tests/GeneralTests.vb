@@ -132,6 +132,61 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' Fills an import grid as a paste would.
+    Private Shared Sub Paste(grid As DataGridView, ParamArray rows As String())
+        grid.Rows.Clear()
+        grid.ColumnCount = rows(0).Split(" "c).Length
+        For Each r In rows : grid.Rows.Add(r.Split(" "c)) : Next
+    End Sub
+
+    ' Job 2: profiles (Dispersion, profile data): X in column 1, one profile per column, the times on the top row.
+    <Fact>
+    Public Sub AsciiImportOfProfilesAndTheirTimes()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdDISP.PerformClick()
+               Assert.Equal("Dispersion", GEN_Defaut.GEN_Info.Categorie)
+               Forms.frmDISP_Home.cmdDataPoints.PerformClick()
+               With Application.OpenForms.OfType(Of frmDISP_DataPoints)().Last()
+                   Dim profiles = .Controls.Find("frameRawData", True)(0).Controls.OfType(Of RadioButton)().First(Function(r) CStr(r.Tag) = "2")
+                   .ActiveControl = profiles : profiles.PerformClick()
+                   .cmdLoadData.PerformClick()
+               End With
+               Dim frm = Forms.frmGEN_Ascii_Profils
+               Assert.True(frm.Visible)
+               Paste(frm.flextable, "x 1 2 4", "0 10 20 40", "5 11 21 41", "10 12 22 42")
+               frm.txtProfils_FirstRow.Text = "2" : frm.txtprofils_LastRow.Text = "4"
+               frm.txtProfils_Col_X.Text = "1" : frm.txtProfils_FirstCol_Y.Text = "2" : frm.txtProfils_LastCol_Y.Text = "4"
+               frm.cboUnitX.Text = "cm"
+               frm.cmdLoadProfils.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(2)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(3, .NbProfils)
+                   Assert.Equal(0.1, .Values_Profils_X(3, 2), 9)
+                   Assert.Equal(21.0 * .UnitYFactor, .Values_Profils_Y(2, 2), 9)
+               End With
+               frm.OptionTimes_Top.Checked = True
+               frm.txtTimesTop_Row.Text = "1"
+               frm.cboUnitTime.Text = "min"
+               frm.cmdloadTimes.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(3)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(240.0, .Values_SI(2, 3), 9)
+               End With
+               ' Times given as dates, in the format typed: seconds from the first one.
+               frm.cboUnitTime.Text = "date"
+               frm.txtDateFormat.Text = "yyyy-MM-dd HH:mm"
+               For k As Integer = 1 To 3 : frm.flextable(k, 0).Value = "2024-03-0" & k & " 10:00" : Next
+               frm.cmdloadTimes.PerformClick()
+               Assert.Equal(2 * 86400.0, GEN_Defaut.VAR_DataPoints(3).Values_SI(2, 3), 3)
+               frm.Close()
+           End Sub)
+    End Sub
+
     ' Job 3: sample information and the water and gas formulas of the fluid properties.
     <Fact>
     Public Sub SampleInfoAndFluidFormulas()

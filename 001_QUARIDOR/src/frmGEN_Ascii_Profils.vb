@@ -1420,18 +1420,18 @@ ErrorHandler:
                 Case "Dispersion"
                     Select Case frmIndex
                         Case 2
-                            Indice = 3
+                            Indice_rnc = 3
                     End Select
                 Case Else
                     Select Case frmIndex
                         Case 33
-                            Indice = 49
+                            Indice_rnc = 49
                         Case 34
-                            Indice = 50
+                            Indice_rnc = 50
                         Case 36
-                            Indice = 32
+                            Indice_rnc = 32
                         Case 37
-                            Indice = 38
+                            Indice_rnc = 38
                         Case 161
                             Indice_rnc = 160
                         Case 35
