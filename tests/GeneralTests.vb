@@ -132,11 +132,12 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
-    ' Fills an import grid as a paste would.
+    ' Fills the top left cells of an import grid as a paste would.
     Private Shared Sub Paste(grid As DataGridView, ParamArray rows As String())
-        grid.Rows.Clear()
-        grid.ColumnCount = rows(0).Split(" "c).Length
-        For Each r In rows : grid.Rows.Add(r.Split(" "c)) : Next
+        For r = 0 To rows.Length - 1
+            Dim cells = rows(r).Split(" "c)
+            For k = 0 To cells.Length - 1 : grid(k, r).Value = cells(k) : Next
+        Next
     End Sub
 
     ' Job 2: profiles (Dispersion, profile data): X in column 1, one profile per column, the times on the top row.
@@ -183,6 +184,36 @@ Public Class GeneralTests
                For k As Integer = 1 To 3 : frm.flextable(k, 0).Value = "2024-03-0" & k & " 10:00" : Next
                frm.cmdloadTimes.PerformClick()
                Assert.Equal(2 * 86400.0, GEN_Defaut.VAR_DataPoints(3).Values_SI(2, 3), 3)
+               frm.Close()
+           End Sub)
+    End Sub
+
+    ' Job 2: the acquisition module's ASCII import: X column, the Y columns chosen as "2-3", names and units read from their rows.
+    <Fact(Skip:="waits for DAQ_Selection.Select_Ascii_Import_DAQ to read Read_RowOrCol's 1-based arrays")>
+    Public Sub AsciiImportOfAcquisitionChannels()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdPMD.PerformClick()
+               Assert.Equal("DAQ", GEN_Defaut.GEN_Info.Categorie)
+               GEN_Open_Feuilles(FORM_GEN_ASCII_IMPORT)
+               Dim frm = Forms.frmGEN_Ascii_import
+               Paste(frm.flextable, "t Pin Pout", "s bar mbar", "0 1.5 20", "60 2.5 30", "120 3.5 40")
+               frm.txtPoints_FirstRow.Text = "3" : frm.txtPoints_LastRow.Text = "5" : frm.txtPoints_Col_X.Text = "1"
+               frm.txtYColSelNb.Text = "2-3" : frm.txtRowName.Text = "1" : frm.txtRowUnit.Text = "2"
+               frm.cboUnitX.Text = "min"
+               frm._cmdLoadData_1.PerformClick()
+               Dim n = DAQ_Misc.DAQ.Total_NumberChannels
+               Assert.Equal(2, DAQ_Misc.DAQ.NumberChannels)
+               Assert.Equal("Pout", Channel(2).Name)
+               With GEN_Defaut.VAR_DataPoints(n + 2)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(7200.0, .Values_SI(1, 3), 6)
+                   Assert.Equal(4000.0, .Values_SI(2, 3), 6)
+               End With
                frm.Close()
            End Sub)
     End Sub

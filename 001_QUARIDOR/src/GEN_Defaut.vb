@@ -193,6 +193,7 @@ Public Module GEN_Defaut
             ' GEN_DisplayGraph_Default.
             VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints.Clone
         Next
+        Import_Ascii.Initialize()
 
         ' Default_Navigation clears this flag again when it resets all of Navigation.
         Navigation.Flag_Initialization = False

@@ -42,10 +42,10 @@ Friend Class frmGEN_Ascii_import
         ' any control.
         KeyPreview = True
 
-		ctrlArray = InitArray(Me, "cmdLoadData", Nothing)
+		ctrlArray = InitArray(Me, "_cmdLoadData_", Nothing)
 		ReDim cmdLoadData(ctrlArray.Length - 1)
 		System.Array.Copy(ctrlArray, cmdLoadData, cmdLoadData.Length)
-		ctrlArray = InitArray(Me, "lblRowSelect", Nothing)
+		ctrlArray = InitArray(Me, "_lblRowSelect_", Nothing)
 		ReDim lblRowSelect(ctrlArray.Length - 1)
 		System.Array.Copy(ctrlArray, lblRowSelect, lblRowSelect.Length)
 		frmIndex = Indice
