@@ -269,6 +269,35 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' Job 3: data offset (pressure vs time of a permeability test): Y offsets typed at Xmin and Xmax (display units) are taken off the points along X.
+    <Fact>
+    Public Sub DataOffsetShiftsThePointsLinearlyAlongX()
+        Ui(Sub()
+               NewPermProject()
+               With GEN_Defaut.VAR_DataPoints(14)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = (i - 1) * 10 : .Values_SI(2, i) = i * 100000.0 : .Values_SI(3, i) = 1 : Next
+               End With
+               GEN_Definitions.Indice = 14
+               GEN_DataPoints_to_EditPoints()
+               GEN_Open_Feuilles(FORM_GEN_DATAOFFSET)
+               Dim frm = Forms.frmGEN_DataOffset
+               frm.txt_Offset(0).Text = "0" : frm.txt_Offset(1).Text = "0.5" : frm.txt_Offset(2).Text = "1.5"
+               frm.cmdCalculate.PerformClick()
+               Dim f = GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitYFactor
+               Assert.Equal(100000.0, f)
+               Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
+               With GEN_Defaut.VAR_EditPoints(14)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(100000.0 - 0.5 * f, .Values_SI(2, 1), 6)
+                   Assert.Equal(200000.0 - 1.0 * f, .Values_SI(2, 2), 6)
+                   Assert.Equal(300000.0 - 1.5 * f, .Values_SI(2, 3), 6)
+               End With
+               frm.Close()
+           End Sub)
+    End Sub
+
     ' Job 5: Edit > Settings writes the autosave preferences, which are read back at the next start; Help > About opens.
     <Fact>
     Public Sub SettingsWrittenAndReadBackAndAbout()
