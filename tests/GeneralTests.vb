@@ -298,6 +298,37 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' Jobs 3 and 4: a point typed in the interpolation table (Edit points > Move) moves the edit point; Edit > Undo puts it back, Redo again.
+    <Fact>
+    Public Sub InterpolationTableEditThenUndoAndRedo()
+        Ui(Sub()
+               NewPermProject()
+               With GEN_Defaut.VAR_DataPoints(14)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = (i - 1) * 60 : .Values_SI(2, i) = i * 100000.0 : .Values_SI(3, i) = 1 : Next
+               End With
+               GEN_Definitions.Indice = 14
+               GEN_Open_Feuilles(FORM_GEN_EDITPOINTS)
+               ' As the modules' edit buttons do: the edit points window and its graph.
+               GEN_Defaut.VAR_DisplayGraph_EditPoints(14).Visible = True
+               GEN_Lance_Graph_EditPoints()
+               Forms.frmGEN_EditPoints.cmdMove.PerformClick()
+               Dim table = Forms.frmGEN_Interpol_Table
+               Assert.Equal("2", CStr(table.flextable(1, 1).Value).Substring(0, 1))
+               table.flextable(1, 1).Value = "2.5"
+               Dim y = Function() GEN_Defaut.VAR_EditPoints(14).Values_SI(2, 2)
+               Assert.Equal(250000.0, y(), 3)
+               table.Activate()
+               Forms.frmGEN_Main.mnuEditUndo_Click(Forms.frmGEN_Main._mnuEditUndo_1, EventArgs.Empty)
+               Assert.Equal(200000.0, y(), 3)
+               Forms.frmGEN_Main.mnuEditUndo_Click(Forms.frmGEN_Main._mnuEditUndo_0, EventArgs.Empty)
+               Assert.Equal(250000.0, y(), 3)
+               table.Close()
+               Forms.frmGEN_EditPoints.Close()
+           End Sub)
+    End Sub
+
     ' Job 5: Edit > Settings writes the autosave preferences, which are read back at the next start; Help > About opens.
     <Fact>
     Public Sub SettingsWrittenAndReadBackAndAbout()

@@ -100,6 +100,15 @@ Friend Class frmGEN_Interpol_Table
         Validate_Renamed()
     End Sub
 
+    ' A typed or pasted cell is the modified row (1-based) that Validate_Renamed copies back to the
+    ' points; cells written by Actualise_Frames are not edits.
+    Private Sub flextable_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles flextable.CellValueChanged
+        If Navigation.Flag_ActualiseFrames Or e.RowIndex < 0 Then Exit Sub
+        Modified_row(0) = e.RowIndex + 1
+        Modified_row(1) = e.RowIndex + 1
+        Validate_Renamed()
+    End Sub
+
     Private Sub flextable_ColumnHeaderMouseClick(ByVal sender As Object, ByVal e As DataGridViewCellMouseEventArgs) Handles flextable.ColumnHeaderMouseClick
         Dim grid As DataGridView = sender
         grid.ClearSelection()
