@@ -82,6 +82,19 @@ Public Class GeneralTests
         t.Start()
     End Sub
 
+    ' Answers the next input box (a form with a text box and an OK button) with a text, as a user types it.
+    Private Shared Sub AnswerInputBox(answer As String)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.AcceptButton IsNot Nothing AndAlso f.Controls.OfType(Of TextBox)().Any())
+                               If box Is Nothing Then Exit Sub
+                               t.Stop()
+                               box.Controls.OfType(Of TextBox)().First().Text = answer
+                               box.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
     ' Job 1: File > Save As writes the project under the name typed in its dialog (".cydx" added) and keeps it as the project's name.
     <Fact>
     Public Sub SaveAsWritesTheProjectUnderTheNewName()
@@ -271,7 +284,7 @@ Public Class GeneralTests
 
     ' Job 3: data offset (pressure vs time of a permeability test): Y offsets typed at Xmin and Xmax (display units) are taken off the points along X.
     <Fact>
-    Public Sub DataOffsetShiftsThePointsLinearlyAlongX()
+    Public Sub DataOffsetShiftsThePointsAlongXAndTakesANumberFormat()
         Ui(Sub()
                NewPermProject()
                With GEN_Defaut.VAR_DataPoints(14)
@@ -294,6 +307,13 @@ Public Class GeneralTests
                    Assert.Equal(200000.0 - 1.0 * f, .Values_SI(2, 2), 6)
                    Assert.Equal(300000.0 - 1.5 * f, .Values_SI(2, 3), 6)
                End With
+               ' Job 4: Format > Number on the offset box, the format answered in its input box.
+               frm.Activate()
+               frm.ActiveControl = frm.txt_Offset(1)
+               AnswerInputBox("0.000")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Offset_F(1))
+               Assert.Equal(0.5.ToString("0.000"), frm.txt_Offset(1).Text)
                frm.Close()
            End Sub)
     End Sub
