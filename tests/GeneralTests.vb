@@ -318,7 +318,8 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
-    ' Jobs 3 and 4: a point typed in the interpolation table (Edit points > Move) moves the edit point; Edit > Undo puts it back, Redo again.
+    ' Jobs 3 and 4: a point typed in the interpolation table (Edit points > Move) moves the edit point; Edit > Undo puts it back, Redo again;
+    ' then a number format for the Y column.
     <Fact>
     Public Sub InterpolationTableEditThenUndoAndRedo()
         Ui(Sub()
@@ -344,6 +345,17 @@ Public Class GeneralTests
                Assert.Equal(200000.0, y(), 3)
                Forms.frmGEN_Main.mnuEditUndo_Click(Forms.frmGEN_Main._mnuEditUndo_0, EventArgs.Empty)
                Assert.Equal(250000.0, y(), 3)
+               ' Format > Number on the Y column (picked by its header) formats the Y values.
+               With table.flextable
+                   .SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
+                   .ClearSelection()
+                   .Columns(1).Selected = True
+               End With
+               table.Activate() : table.ActiveControl = table.flextable
+               AnswerInputBox("0.000")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Format_Y)
+               Assert.Equal(1.0.ToString("0.000"), CStr(table.flextable(1, 0).Value))
                table.Close()
                Forms.frmGEN_EditPoints.Close()
            End Sub)

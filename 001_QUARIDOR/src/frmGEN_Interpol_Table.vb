@@ -238,7 +238,8 @@ Friend Class frmGEN_Interpol_Table
         Navigation.Modif = True        'data are modified
         Dim i As Integer
         With flextable
-            i = .SelectedColumns.Count
+            ' The selected column picks the format: column 1 is X, column 2 is Y.
+            If .SelectedColumns.Count > 0 Then i = .SelectedColumns(0).Index + 1
         End With
 
         If frmIndex = 0 Then Exit Sub
