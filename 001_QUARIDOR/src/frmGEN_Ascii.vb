@@ -471,9 +471,9 @@ Friend Class frmGEN_Ascii
 
         Dim InputTitle, ReturnValue As String
         With flextable
-            ' The number of selected columns, not which column is selected, picks the format: 1
-            ' edits Format_X and 2 edits Format_Y.
-            Selection_Type = .SelectedColumns.Count
+            ' The selected column picks the format: column 1 (X) edits Format_X and column 2 (Y)
+            ' edits Format_Y.
+            If .SelectedColumns.Count > 0 Then Selection_Type = .SelectedColumns(0).Index + 1
         End With
         If frmIndex = 0 Then Exit Sub
         With VAR_DataPoints(frmIndex)
