@@ -361,6 +361,31 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' A time axis of a two-phase-flow graph offers pore volumes once the injected volume vs time (graph 15) has points.
+    <Fact>
+    Public Sub TimeAxisOffersPoreVolumesOnceTheInjectedVolumeIsKnown()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               GEN_Defaut.Sample.PoreVolume_SI = 0.00001
+               GEN_Definitions.Indice = 9
+               Assert.Equal("time", GEN_Combo_TimeUnit_Select("time"))
+               With GEN_Defaut.VAR_DataPoints(15)
+                   .NbPoints = 2
+                   ReDim .Values_SI(3, 2)
+                   .Values_SI(1, 2) = 60 : .Values_SI(2, 2) = 0.000001 : .Values_SI(3, 1) = 1 : .Values_SI(3, 2) = 1
+               End With
+               GEN_Definitions.Indice = 15
+               GEN_DataPoints_to_EditPoints()
+               GEN_Definitions.Indice = 9
+               Assert.Equal("time_with_PoreVolume", GEN_Combo_TimeUnit_Select("time"))
+           End Sub)
+    End Sub
+
     ' Job 5: Edit > Settings writes the autosave preferences, which are read back at the next start; Help > About opens.
     <Fact>
     Public Sub SettingsWrittenAndReadBackAndAbout()
