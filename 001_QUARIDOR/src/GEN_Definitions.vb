@@ -163,13 +163,15 @@ Public Module GEN_Definitions
     Test_Spontaneous_Imbibition_Sw_evolution = 40
     TPF_Drainage_Calibration_Transient = 41
     USS_VacOwater_Imb_1D_grav = 42
-    Diffusion_Reservoir = 43
-    Diffusion_Rock_Sample = 44
-    Geiger_Saturation = 45
-    Geiger_Drainage = 46
-    Geiger_Imbibition = 47
-    Geiger_Brush_Graph = 48
-    AAA = 49
+    ' Dispersion: its time graphs (1 and its copies 5, 7, 9, 15, 17 in DISP_Default_InfoGraph; GEN_IndexMax
+    ' is 17 there); 4 already has the pore-volume time axis.
+    Diffusion_Reservoir = 1
+    Diffusion_Rock_Sample = 5
+    Geiger_Saturation = 7
+    Geiger_Drainage = 9
+    Geiger_Imbibition = 15
+    Geiger_Brush_Graph = 17
+    AAA = 4
   End Enum
 
   ''' <summary>
