@@ -197,6 +197,10 @@ Public Class GeneralTests
                For k As Integer = 1 To 3 : frm.flextable(k, 0).Value = "2024-03-0" & k & " 10:00" : Next
                frm.cmdloadTimes.PerformClick()
                Assert.Equal(2 * 86400.0, GEN_Defaut.VAR_DataPoints(3).Values_SI(2, 3), 3)
+               Assert.Equal("yyyy-MM-dd HH:mm", frm.txtDateFormat.Text)
+               GEN_Defaut.VAR_DataPoints(3).NbPoints = 0
+               frm.cmdloadTimes.PerformClick()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(3).NbPoints)
                frm.Close()
            End Sub)
     End Sub

@@ -947,6 +947,8 @@ next1:
                         Indice1 = 160
                     Case 35
 				End Select
+				' Dispersion's profiles (2) keep their times in 3, as Validate_Renamed and LoadTimes read them.
+				If GEN_Info.Categorie = "Dispersion" And frmIndex = 2 Then Indice1 = 3
 				lblDateFormat.Visible = True
 				txtDateFormat.Visible = True
                 ' A date time unit needs a date layout. An empty format, or the numeric "0.0000",
