@@ -107,8 +107,14 @@ Public Class GeneralTests
                Assert.Equal(prj & ".cydx", GEN_Defaut.GEN_Info.NomProjet)
                Assert.Equal("copy.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
                Assert.False(GEN_Defaut.Navigation.Modif)
+               ' An old-style ".cyd" name typed in the dialog is saved as ".cydx", under that name.
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogSave, prj & "2.cyd")
+               Forms.frmGEN_Main.mnuFileSaveAs_Click(Nothing, EventArgs.Empty)
+               Assert.Equal(prj & "2.cydx", GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("copy2.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
            End Sub)
         Assert.Contains("Core B-3", File.ReadAllText(prj & ".cydx"))
+        Assert.True(File.Exists(prj & "2.cydx"))
     End Sub
 
     ' Fills the import table as a paste would and sets the form's rows, columns and units.

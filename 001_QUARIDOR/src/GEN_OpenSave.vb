@@ -256,7 +256,8 @@ traite_erreur:
                             End Select
                         End If
                     End If
-                    infoFile = New IO.DirectoryInfo(.FileName)
+                    ' The short name follows the name saved (.cydx), not the one typed.
+                    infoFile = New IO.DirectoryInfo(GEN_Info.NomProjet)
                     GEN_Info.NomProjetShort = infoFile.Name
                     GEN_Info.Dir_Cyd = infoFile.Parent.FullName
 
