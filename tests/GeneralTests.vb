@@ -112,9 +112,16 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFileSaveAs_Click(Nothing, EventArgs.Empty)
                Assert.Equal(prj & "2.cydx", GEN_Defaut.GEN_Info.NomProjet)
                Assert.Equal("copy2.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
+               ' An old ".cyd" project saved again becomes ".cydx" beside it, whatever its folder is called.
+               Dim old = Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cyd")
+               Directory.CreateDirectory(Path.GetDirectoryName(old))
+               GEN_Defaut.GEN_Info.NomProjet = old
+               Forms.frmGEN_Main.Save()
+               Assert.Equal(old & "x", GEN_Defaut.GEN_Info.NomProjet)
            End Sub)
         Assert.Contains("Core B-3", File.ReadAllText(prj & ".cydx"))
         Assert.True(File.Exists(prj & "2.cydx"))
+        Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cydx")))
     End Sub
 
     ' Fills the import table as a paste would and sets the form's rows, columns and units.

@@ -211,7 +211,7 @@ traite_erreur:
                     .InitialDirectory = GEN_Info.Dir_Cyd
                     If GEN_Info.NomProjet <> vbNullString Then
                         If GEN_Info.NomProjet.Substring(GEN_Info.NomProjet.Length - 4) = ".cyd" Then
-                            GEN_Info.NomProjet = Replace(GEN_Info.NomProjet, ".cyd", ".cydx")
+                            GEN_Info.NomProjet = GEN_Info.NomProjet & "x"
                         End If
                         If GEN_Info.NomProjet.Substring(GEN_Info.NomProjet.Length - 5) = ".cydx" Then
                         Else
@@ -236,7 +236,7 @@ traite_erreur:
                     GEN_Info.NomProjet = .FileName
                     'que l'on ait un fichier en .cyd ou .cydx, on veut enregistrer en .cydx
                     If GEN_Info.NomProjet.Substring(GEN_Info.NomProjet.Length - 4) = ".cyd" Then
-                        GEN_Info.NomProjet = Replace(GEN_Info.NomProjet, ".cyd", ".cydx")
+                        GEN_Info.NomProjet = GEN_Info.NomProjet & "x"
                         If File.Exists(GEN_Info.NomProjet) Then
                             Select Case MsgBox("File already exits. Do you want to overwrite?", MsgBoxStyle.YesNoCancel, "File already exist")
                                 Case MsgBoxResult.No, MsgBoxResult.Cancel

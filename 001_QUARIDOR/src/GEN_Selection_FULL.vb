@@ -604,8 +604,8 @@ Erreur:
         ' and core.txt becomes core.txt.cydx.
         If GEN_Info.NomProjet.Substring(GEN_Info.NomProjet.Length - 4) = ".cyd" Then
 
-            ' Replace changes every occurrence of .cyd in the full path, not only the extension.
-            GEN_Info.NomProjet = Replace(GEN_Info.NomProjet, ".cyd", ".cydx", 1, -1, CompareMethod.Text)
+            ' Only the extension changes, not a ".cyd" elsewhere in the path.
+            GEN_Info.NomProjet = GEN_Info.NomProjet & "x"
 
         End If
 
