@@ -95,7 +95,8 @@ Public Class GeneralTests
         t.Start()
     End Sub
 
-    ' Job 1: File > Save As writes the project under the name typed in its dialog (".cydx" added) and keeps it as the project's name.
+    ' Job 1: File > Save As writes the project under the name typed in its dialog (".cydx" added) and keeps it as the project's name;
+    ' then the rules for old ".cyd" names (typed, or of a project saved again).
     <Fact>
     Public Sub SaveAsWritesTheProjectUnderTheNewName()
         Dim prj = TempFile("copy")
