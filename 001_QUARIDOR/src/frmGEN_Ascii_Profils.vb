@@ -947,6 +947,8 @@ next1:
                         Indice1 = 160
                     Case 35
 				End Select
+				' Dispersion's profiles (2) keep their times in 3, as Validate_Renamed and LoadTimes read them.
+				If GEN_Info.Categorie = "Dispersion" And frmIndex = 2 Then Indice1 = 3
 				lblDateFormat.Visible = True
 				txtDateFormat.Visible = True
                 ' A date time unit needs a date layout. An empty format, or the numeric "0.0000",
@@ -1420,18 +1422,18 @@ ErrorHandler:
                 Case "Dispersion"
                     Select Case frmIndex
                         Case 2
-                            Indice = 3
+                            Indice_rnc = 3
                     End Select
                 Case Else
                     Select Case frmIndex
                         Case 33
-                            Indice = 49
+                            Indice_rnc = 49
                         Case 34
-                            Indice = 50
+                            Indice_rnc = 50
                         Case 36
-                            Indice = 32
+                            Indice_rnc = 32
                         Case 37
-                            Indice = 38
+                            Indice_rnc = 38
                         Case 161
                             Indice_rnc = 160
                         Case 35
