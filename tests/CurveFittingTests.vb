@@ -1,0 +1,103 @@
+Imports System.IO
+Imports System.Windows.Forms
+Imports QUARIDOR
+
+' The curve-fitting tool (LISS): a fit of graph 1, the curves derived from it, the moments of the
+' fitted curve inside the reticle, and the project saved and reopened.
+Public Class CurveFittingTests
+    ' A Curve Fitting project from the home button, six points y = 2x + 1 on X in [1, 6] (SI units),
+    ' fitted linear, with the graph selection window open.
+    Private Shared Function Project() As frmTOOLS_LISS_GraphTable_Selection
+        LogIn()
+        Forms.frmGEN_Main.Show()
+        Navigation.Modif = False
+        Forms.frmGEN_Main.mnuFileNew.PerformClick()
+        Forms.frmGEN_Home.Show()
+        Forms.frmGEN_Home.cmdLISS.PerformClick()
+        Dim v(3, 6) As Double
+        For i = 1 To 6
+            v(1, i) = i : v(2, i) = 2 * i + 1 : v(3, i) = 1
+        Next
+        Indice = 1
+        VAR_DataPoints(1).NbPoints = 6 : VAR_DataPoints(1).Values_SI = v
+        DataPoints_MinMax()
+        GEN_DataPoints_to_EditPoints()
+        ' As the data import leaves them: SI units.
+        For i = 1 To GEN_IndexMax
+            VAR_InfoGraph_XY(i).UnitXFactor = 1 : VAR_InfoGraph_XY(i).UnitYFactor = 1
+            VAR_InfoGraph_EditPoints(i).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(i).UnitYFactor = 1
+        Next
+        Select_Initialisation_LISS()
+        Forms.frmTOOLS_LISS_Home.cmdFit.PerformClick()
+        Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
+        Return Forms.frmTOOLS_LISS_GraphTable_Selection
+    End Function
+
+    ' Curve i at its first and last sample (X, Y, X, Y), to 6 decimals.
+    Private Shared Function Ends(i As Integer) As Double()
+        With VAR_GraphData(i)
+            Return {.Analytical_Value(1, 1), .Analytical_Value(2, 1), .Analytical_Value(1, .Analytical_NbPoints), .Analytical_Value(2, .Analytical_NbPoints)}.Select(Function(x) Math.Round(x, 6)).ToArray()
+        End With
+    End Function
+
+    ' The fit gives Y = 2X + 1; ticking the derived curves draws dY/dX, X dY/dX, Y + dY/dX and the
+    ' integral of Y from X min; the Heaviside moments of the reticle [2, 4] are those of dY/dX = 2
+    ' there (area 4, mean 3, variance 1/3), the Dirac ones those of Y itself.
+    <Fact>
+    Public Sub FitDerivedCurvesAndMoments()
+        Ui(Sub()
+               Dim s = Project()
+               For Each cb In New CheckBox() {s.check_1, s.check_3, s.check_4, s.Check_7, s.Check_8}
+                   cb.CheckState = CheckState.Checked
+               Next
+               Assert.Equal({1.0, 3.0, 6.0, 13.0}, Ends(1))
+               Assert.Equal({1.0, 2.0, 6.0, 2.0}, Ends(3))
+               Assert.Equal({1.0, 2.0, 6.0, 12.0}, Ends(4))
+               Assert.Equal({1.0, 5.0, 6.0, 15.0}, Ends(7))
+               Assert.Equal({1.0, 0.0, 6.0, 40.0}, Ends(8))
+               Assert.Equal({"40.000", "-34.000"}, {Forms.frmTOOLS_LISS_Home.txt_Intmax.Text, Forms.frmTOOLS_LISS_Home.txt_Int_Xmax.Text})
+               ' Moments inside the reticle [2, 4].
+               s.checkXAuto.CheckState = CheckState.Unchecked
+               s.txtXMin.Text = "2" : s.txtXMax.Text = "4"
+               s.OptionVariance_Heaviside.Checked = True
+               With Lissage
+                   Assert.Equal(4.0, .Moment0, 3) : Assert.Equal(3.0, .Average, 3) : Assert.Equal(1 / 3, .variance, 3)
+               End With
+               s.optionVariance_Dirac.Checked = True
+               With Lissage
+                   Assert.Equal(14.0, .Moment0, 3)
+                   Assert.Equal(130 / 42, .Average, 3)
+               End With
+               Assert.Equal(Lissage.Average.ToString("0.000"), s.txtAverage.Text)
+           End Sub)
+    End Sub
+
+    ' Save and reopen: the points, the fit type, the reticle and the moment settings come back.
+    <Fact>
+    Public Sub SaveAndReopen()
+        Ui(Sub()
+               Dim s = Project()
+               s.checkXAuto.CheckState = CheckState.Unchecked
+               s.txtXMin.Text = "2" : s.txtXMax.Text = "4" : s.txtDeriv_n.Text = "2"
+               s.OptionVariance_Heaviside.Checked = True
+               Dim dir = Path.Combine(Path.GetTempPath(), "lisstest_" & Guid.NewGuid().ToString("N"))
+               Directory.CreateDirectory(dir)
+               GEN_Info.NomProjet = Path.Combine(dir, "liss.cydx")
+               Forms.frmGEN_Main.Save()
+               ValeursParDefault_LISS()
+               VAR_DataPoints(1).NbPoints = 0 : VAR_InfoProperties(1).Analytical_Type = ""
+               Select_Open()
+               Assert.Equal("Curve Fitting", GEN_Info.Categorie)
+               Assert.Equal(6, VAR_DataPoints(1).NbPoints)
+               Assert.Equal(13.0, VAR_DataPoints(1).Values_SI(2, 6))
+               Assert.Equal("linear", VAR_InfoProperties(1).Analytical_Type)
+               With Lissage
+                   Assert.Equal({2.0, 4.0, 4.0}, {.Xmin_SI, .Xmax_SI, .Moment0})
+                   Assert.False(.Xauto)
+                   Assert.Equal(2, .Deriv_n)
+                   Assert.Equal("Heaviside", .OptionVariance)
+               End With
+               Directory.Delete(dir, True)
+           End Sub)
+    End Sub
+End Class
