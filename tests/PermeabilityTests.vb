@@ -448,4 +448,53 @@ Public Class PermeabilityTests
            End Sub)
         Pump(500) ' the windows' pending paints, before the runner unloads the test domain
     End Sub
+
+    ' The next file dialog the program opens is answered with this path, as a user picks it.
+    Private Shared Sub AnswerFileDialog(file As String)
+        Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                   Dim dlg = TryCast(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' PDOS raw data: a logger file (ms, mbar) with 5 bar before the pulse at 10 s, then 1 bar rising to 2 bar,
+    ' loaded from the raw data window; the pressure edit (its defaults: pulse found by a drop over 100 mbar,
+    ' the point after it dropped, points averaged by time window) gives the decay as series 1, time from 0,
+    ' and the saturation pressure (absolute) from the points before the pulse.
+    <Fact>
+    Public Sub PdosRawDataLoad()
+        OpenHome("cmdPDOS")
+        Dim file = Path.Combine(TempDir(), "pdos.csv")
+        Dim mbar = Function(t As Integer) If(t < 10, 5000, 2000 - 1000 * Math.Exp(-(t - 10) / 20))
+        IO.File.WriteAllLines(file, Enumerable.Range(0, 101).Select(Function(t) (1000 * t) & "," & mbar(t).ToString("R", Globalization.CultureInfo.InvariantCulture)))
+        Ui(Sub()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.cmdExperiment_Data)
+               Dim r = Forms.frmPDOS_RawData
+               Navigation.Modif = False
+               AnswerFileDialog(file)
+               Press(r.cmdLoad_RawFile)
+               Assert.Equal(101, VAR_DataPoints(2).NbPoints)
+               Assert.Equal({100.0, 500000.0}, {VAR_DataPoints(2).Values_SI(1, 101), VAR_DataPoints(2).Values_SI(2, 10)})
+               Press(r.cmdfinish)
+               Press(h.cmdpressure_Edit)
+               Press(Forms.frmPDOS_Pressure_Edit.cmdPressure)
+               ' Windows: 1 point below 0.1 s and below 1 s, 4 below 10 s, 10 below 100 s (an unfinished group is dropped).
+               With VAR_DataPoints(1)
+                   Dim times = Enumerable.Range(1, .NbPoints).Select(Function(i) .Values_SI(1, i)).ToArray()
+                   Assert.Equal({0.0, 1, 2, 4.5, 10, 15.5, 25.5, 35.5, 45.5, 55.5, 65.5, 75.5}, times)
+                   Assert.Equal(100 * mbar(11), .Values_SI(2, 1), 6)
+                   Assert.Equal(100 * Enumerable.Range(14, 4).Average(Function(t) mbar(t)), .Values_SI(2, 4), 6)
+               End With
+               Assert.Equal(500000.0 + PDOS.Manip_P_Atm_SI, PDOS.Pressure_Sat_SI, 6)
+           End Sub)
+    End Sub
 End Class
