@@ -497,4 +497,34 @@ Public Class PermeabilityTests
                Assert.Equal(500000.0 + PDOS.Manip_P_Atm_SI, PDOS.Pressure_Sat_SI, 6)
            End Sub)
     End Sub
+
+    ' The ASCII report (home's Report button, a file picked in its save dialog) holds the experiment,
+    ' the calculated K in its unit and the data table.
+    <Fact>
+    Public Sub PermAsciiReport()
+        OpenHome("cmdPERM")
+        Dim file = Path.Combine(TempDir(), "report.txt")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(h.cmdCalcul)
+               Press(Forms.frmPERM_Calcul_SS.cmdrun)
+               GEN_Info.FileReport = ""
+               AnswerFileDialog(file)
+               Press(h.cmdReport)
+           End Sub)
+        Dim text = IO.File.ReadAllText(file)
+        Assert.Contains("length:" & vbTab & "5" & vbTab & "cm", text)
+        Assert.Contains("type:" & vbTab & "Steady-State", text)
+        Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
+        ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
+        Assert.Matches("\t0\.625\t[0-9.]+\t0\.625\t", text)
+    End Sub
 End Class
