@@ -487,6 +487,7 @@ Public Class PermeabilityTests
                Press(r.cmdfinish)
                Press(h.cmdpressure_Edit)
                Press(Forms.frmPDOS_Pressure_Edit.cmdPressure)
+               Assert.Equal("10.000", Forms.frmPDOS_Pressure_Edit.txtInitialT.Text)
                ' Windows: 1 point below 0.1 s and below 1 s, 4 below 10 s, 10 below 100 s (an unfinished group is dropped).
                With VAR_DataPoints(1)
                    Dim times = Enumerable.Range(1, .NbPoints).Select(Function(i) .Values_SI(1, i)).ToArray()
@@ -526,5 +527,38 @@ Public Class PermeabilityTests
         Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
         ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
         Assert.Matches("\t0\.625\t[0-9.]+\t0\.625\t", text)
+    End Sub
+
+    ' DarcyPress pressure edit: the raw P down and P up (series 17 and 18, 0 to 60 s) cut to the window
+    ' 10 s to 50 s, less their offsets (100 mbar and 0.5 bar), go to P down and P up (series 7 and 8) from
+    ' time 0, and DP (series 14) is the difference.
+    <Fact>
+    Public Sub DarcyPressPressureEdit()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               For k = 0 To 1
+                   Dim v(3, 61) As Double
+                   For i = 1 To 61
+                       v(1, i) = i - 1 : v(2, i) = If(k = 0, 100000.0 + 500 * (i - 1), 600000.0 - 1000 * (i - 1)) : v(3, i) = 1
+                   Next
+                   VAR_DataPoints(17 + k).NbPoints = 61 : VAR_DataPoints(17 + k).Values_SI = v
+               Next
+               Press(Forms.frmPERM_Home.cmdPressure_Offset)
+               Dim p = Forms.frmPERM_Pressure_Edit
+               Assert.Equal("60.00", p.txtFinalT.Text)
+               Type(p.txtInitialT, "10") : Type(p.txtFinalT, "50")
+               Assert.Equal({"mbar", "bar"}, {p.cboUnit_P_OffSet(0).Text, p.cboUnit_P_OffSet(1).Text})
+               Type(p.txtP_OffSet(0), "100") : Type(p.txtP_OffSet(1), "0.5")
+               p.Check_Calcul_DP.CheckState = CheckState.Checked
+               Press(p.cmdPressure)
+               For Each n In {7, 8, 14}
+                   Assert.Equal(41, VAR_DataPoints(n).NbPoints)
+                   Assert.Equal({0.0, 40.0}, {VAR_DataPoints(n).Values_SI(1, 1), VAR_DataPoints(n).Values_SI(1, 41)})
+               Next
+               Assert.Equal({95000.0, 115000.0}, {VAR_DataPoints(7).Values_SI(2, 1), VAR_DataPoints(7).Values_SI(2, 41)})
+               Assert.Equal({540000.0, 500000.0}, {VAR_DataPoints(8).Values_SI(2, 1), VAR_DataPoints(8).Values_SI(2, 41)})
+               Assert.Equal({-445000.0, -385000.0}, {VAR_DataPoints(14).Values_SI(2, 1), VAR_DataPoints(14).Values_SI(2, 41)})
+           End Sub)
+        Pump(500)
     End Sub
 End Class

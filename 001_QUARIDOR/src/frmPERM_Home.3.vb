@@ -234,8 +234,9 @@ Partial Friend Class frmPERM_Home
         frmPERM_Pressure_Edit.Show()
         Navigation.Flag_Initialization = False
 
-        frmPERM_Pressure_Edit.Activate()
+        ' Refreshed before it is activated (Mono validates the activated child's first box).
         frmPERM_Pressure_Edit.Actualise_Frames()
+        frmPERM_Pressure_Edit.Activate()
 
     End Sub
 

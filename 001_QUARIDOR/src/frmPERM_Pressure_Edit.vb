@@ -402,6 +402,7 @@ Friend Class frmPERM_Pressure_Edit
     End Sub
     Private Sub txtP_OffSet_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtP_OffSet_1.Validating, _txtP_OffSet_0.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
+        If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
 
