@@ -561,4 +561,33 @@ Public Class PermeabilityTests
            End Sub)
         Pump(500)
     End Sub
+
+    ' Pressure edit, automatic branches: the window starts at the sample before the first jump of P down over
+    ' the threshold (100 mbar, at 10 s), and the automatic P down offset is the mean of the 5 samples
+    ' before that start.
+    <Fact>
+    Public Sub DarcyPressPressureEditAutomatic()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               Dim v(3, 31) As Double
+               For i = 1 To 31
+                   v(1, i) = i - 1 : v(2, i) = If(i <= 10, 100000.0 + 100 * (i - 1), 300000.0) : v(3, i) = 1
+               Next
+               VAR_DataPoints(17).NbPoints = 31 : VAR_DataPoints(17).Values_SI = v
+               Press(Forms.frmPERM_Home.cmdPressure_Offset)
+               Dim p = Forms.frmPERM_Pressure_Edit
+               Type(p.txtAuto_DP, "100")
+               p.checkAuto_Interval.CheckState = CheckState.Checked
+               Assert.Equal(9.0, Permeability_USS.Manip_Temps_Init_SI)
+               p.txt_NbPtsMoy.Text = "5"
+               p.checkP_OffSet(0).CheckState = CheckState.Checked
+               Assert.Equal(100600.0, Permeability_USS.Manip_P_OffSet_SI(0), 6)
+               Press(p.cmdPressure)
+               With VAR_DataPoints(7)
+                   Assert.Equal(22, .NbPoints)
+                   Assert.Equal({0.0, 300.0, 1.0, 199400.0}, {.Values_SI(1, 1), .Values_SI(2, 1), .Values_SI(1, 2), .Values_SI(2, 2)})
+               End With
+           End Sub)
+        Pump(500)
+    End Sub
 End Class

@@ -879,6 +879,10 @@ suivant:
             .Manip_Time_Shift_SI = txtTime_Shift.Text * Factor_Unit("time", .Manip_Time_Shift_U)
             ' Only P1 has an auto check box. The auto flag for index 1 keeps its stored value.
             .Manip_P_OffSet_Auto(0) = checkP_OffSet(0).CheckState
+            .Manip_P_Moy_NbPts = txt_NbPtsMoy.Text
+            If .Manip_P_Moy_NbPts > Max_NbPoints Then .Manip_P_Moy_NbPts = Max_NbPoints
+            ' The means are taken again over the window and the point count just read.
+            Calcul_P_Moy_Time_Indices() : Calcul_P_Moy()
 
             Dim numero As Integer
             For numero = 0 To 1
@@ -886,13 +890,11 @@ suivant:
                 If Not .Manip_P_OffSet_Auto(numero) Then
                     .Manip_P_OffSet_SI(numero) = txtP_OffSet(numero).Text * Factor_Unit("pressure", .Manip_P_OffSet_U(numero))
                 Else
-                    ' An automatic offset takes the pre-window mean from the last Calcul_P_Moy.
+                    ' An automatic offset takes the pre-window mean.
                     .Manip_P_OffSet_SI(numero) = .Manip_P_Moy_SI(numero)
                 End If
                 .Manip_P_Moy_U(numero) = cboUnit_P_Moy(numero).Text
             Next numero
-            .Manip_P_Moy_NbPts = txt_NbPtsMoy.Text
-            If .Manip_P_Moy_NbPts > Max_NbPoints Then .Manip_P_Moy_NbPts = Max_NbPoints
             .Manip_Atm_Corr = Check_Atm_Correction.CheckState
             .Manip_Average = checkAverage.CheckState
             .Manip_Average_Tmax_U = cboUnit_Average_Tps.Text
