@@ -100,4 +100,21 @@ Public Class CurveFittingTests
                Directory.Delete(dir, True)
            End Sub)
     End Sub
+
+    ' The numerical integral (trapezoids) of the fitted line is exact, as the analytical one; the
+    ' second derivative of a line is 0.
+    <Fact>
+    Public Sub NumericalIntegralAndSecondDerivative()
+        Ui(Sub()
+               Dim s = Project()
+               s.Check_8.CheckState = CheckState.Checked
+               s.CheckIntegral_num.CheckState = CheckState.Checked
+               Assert.True(Lissage.Int_Num)
+               Assert.Equal({1.0, 0.0, 6.0, 40.0}, Ends(8))
+               s.txtDeriv_n.Text = "2"
+               s.check_3.CheckState = CheckState.Checked
+               s.cmdValidate.PerformClick()
+               Assert.Equal({1.0, 0.0, 6.0, 0.0}, Ends(3))
+           End Sub)
+    End Sub
 End Class
