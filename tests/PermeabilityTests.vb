@@ -448,4 +448,146 @@ Public Class PermeabilityTests
            End Sub)
         Pump(500) ' the windows' pending paints, before the runner unloads the test domain
     End Sub
+
+    ' The next file dialog the program opens is answered with this path, as a user picks it.
+    Private Shared Sub AnswerFileDialog(file As String)
+        Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                   Dim dlg = TryCast(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' PDOS raw data: a logger file (ms, mbar) with 5 bar before the pulse at 10 s, then 1 bar rising to 2 bar,
+    ' loaded from the raw data window; the pressure edit (its defaults: pulse found by a drop over 100 mbar,
+    ' the point after it dropped, points averaged by time window) gives the decay as series 1, time from 0,
+    ' and the saturation pressure (absolute) from the points before the pulse.
+    <Fact>
+    Public Sub PdosRawDataLoad()
+        OpenHome("cmdPDOS")
+        Dim file = Path.Combine(TempDir(), "pdos.csv")
+        Dim mbar = Function(t As Integer) If(t < 10, 5000, 2000 - 1000 * Math.Exp(-(t - 10) / 20))
+        IO.File.WriteAllLines(file, Enumerable.Range(0, 101).Select(Function(t) (1000 * t) & "," & mbar(t).ToString("R", Globalization.CultureInfo.InvariantCulture)))
+        Ui(Sub()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.cmdExperiment_Data)
+               Dim r = Forms.frmPDOS_RawData
+               Navigation.Modif = False
+               AnswerFileDialog(file)
+               Press(r.cmdLoad_RawFile)
+               Assert.Equal(101, VAR_DataPoints(2).NbPoints)
+               Assert.Equal({100.0, 500000.0}, {VAR_DataPoints(2).Values_SI(1, 101), VAR_DataPoints(2).Values_SI(2, 10)})
+               Press(r.cmdfinish)
+               Press(h.cmdpressure_Edit)
+               Press(Forms.frmPDOS_Pressure_Edit.cmdPressure)
+               Assert.Equal("10.000", Forms.frmPDOS_Pressure_Edit.txtInitialT.Text)
+               ' Windows: 1 point below 0.1 s and below 1 s, 4 below 10 s, 10 below 100 s (an unfinished group is dropped).
+               With VAR_DataPoints(1)
+                   Dim times = Enumerable.Range(1, .NbPoints).Select(Function(i) .Values_SI(1, i)).ToArray()
+                   Assert.Equal({0.0, 1, 2, 4.5, 10, 15.5, 25.5, 35.5, 45.5, 55.5, 65.5, 75.5}, times)
+                   Assert.Equal(100 * mbar(11), .Values_SI(2, 1), 6)
+                   Assert.Equal(100 * Enumerable.Range(14, 4).Average(Function(t) mbar(t)), .Values_SI(2, 4), 6)
+               End With
+               Assert.Equal(500000.0 + PDOS.Manip_P_Atm_SI, PDOS.Pressure_Sat_SI, 6)
+           End Sub)
+    End Sub
+
+    ' The ASCII report (home's Report button, a file picked in its save dialog) holds the experiment,
+    ' the calculated K in its unit and the data table.
+    <Fact>
+    Public Sub PermAsciiReport()
+        OpenHome("cmdPERM")
+        Dim file = Path.Combine(TempDir(), "report.txt")
+        Ui(Sub()
+               Dim h = Forms.frmPERM_Home
+               SampleAndGas()
+               Press(h.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               For i = 0 To 4
+                   d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i)
+                   d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
+               Next
+               Press(d.cmdValidate)
+               Press(h.cmdCalcul)
+               Press(Forms.frmPERM_Calcul_SS.cmdrun)
+               GEN_Info.FileReport = ""
+               AnswerFileDialog(file)
+               Press(h.cmdReport)
+           End Sub)
+        Dim text = IO.File.ReadAllText(file)
+        Assert.Contains("length:" & vbTab & "5" & vbTab & "cm", text)
+        Assert.Contains("type:" & vbTab & "Steady-State", text)
+        Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
+        ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
+        Assert.Matches("\t0\.625\t[0-9.]+\t0\.625\t", text)
+    End Sub
+
+    ' DarcyPress pressure edit: the raw P down and P up (series 17 and 18, 0 to 60 s) cut to the window
+    ' 10 s to 50 s, less their offsets (100 mbar and 0.5 bar), go to P down and P up (series 7 and 8) from
+    ' time 0, and DP (series 14) is the difference.
+    <Fact>
+    Public Sub DarcyPressPressureEdit()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               For k = 0 To 1
+                   Dim v(3, 61) As Double
+                   For i = 1 To 61
+                       v(1, i) = i - 1 : v(2, i) = If(k = 0, 100000.0 + 500 * (i - 1), 600000.0 - 1000 * (i - 1)) : v(3, i) = 1
+                   Next
+                   VAR_DataPoints(17 + k).NbPoints = 61 : VAR_DataPoints(17 + k).Values_SI = v
+               Next
+               Press(Forms.frmPERM_Home.cmdPressure_Offset)
+               Dim p = Forms.frmPERM_Pressure_Edit
+               Assert.Equal("60.00", p.txtFinalT.Text)
+               Type(p.txtInitialT, "10") : Type(p.txtFinalT, "50")
+               Assert.Equal({"mbar", "bar"}, {p.cboUnit_P_OffSet(0).Text, p.cboUnit_P_OffSet(1).Text})
+               Type(p.txtP_OffSet(0), "100") : Type(p.txtP_OffSet(1), "0.5")
+               p.Check_Calcul_DP.CheckState = CheckState.Checked
+               Press(p.cmdPressure)
+               For Each n In {7, 8, 14}
+                   Assert.Equal(41, VAR_DataPoints(n).NbPoints)
+                   Assert.Equal({0.0, 40.0}, {VAR_DataPoints(n).Values_SI(1, 1), VAR_DataPoints(n).Values_SI(1, 41)})
+               Next
+               Assert.Equal({95000.0, 115000.0}, {VAR_DataPoints(7).Values_SI(2, 1), VAR_DataPoints(7).Values_SI(2, 41)})
+               Assert.Equal({540000.0, 500000.0}, {VAR_DataPoints(8).Values_SI(2, 1), VAR_DataPoints(8).Values_SI(2, 41)})
+               Assert.Equal({-445000.0, -385000.0}, {VAR_DataPoints(14).Values_SI(2, 1), VAR_DataPoints(14).Values_SI(2, 41)})
+           End Sub)
+        Pump(500)
+    End Sub
+
+    ' Pressure edit, automatic branches: the window starts at the sample before the first jump of P down over
+    ' the threshold (100 mbar, at 10 s), and the automatic P down offset is the mean of the 5 samples
+    ' before that start.
+    <Fact>
+    Public Sub DarcyPressPressureEditAutomatic()
+        OpenHome("cmdDarcyPress")
+        Ui(Sub()
+               Dim v(3, 31) As Double
+               For i = 1 To 31
+                   v(1, i) = i - 1 : v(2, i) = If(i <= 10, 100000.0 + 100 * (i - 1), 300000.0) : v(3, i) = 1
+               Next
+               VAR_DataPoints(17).NbPoints = 31 : VAR_DataPoints(17).Values_SI = v
+               Press(Forms.frmPERM_Home.cmdPressure_Offset)
+               Dim p = Forms.frmPERM_Pressure_Edit
+               Type(p.txtAuto_DP, "100")
+               p.checkAuto_Interval.CheckState = CheckState.Checked
+               Assert.Equal(9.0, Permeability_USS.Manip_Temps_Init_SI)
+               p.txt_NbPtsMoy.Text = "5"
+               p.checkP_OffSet(0).CheckState = CheckState.Checked
+               Assert.Equal(100600.0, Permeability_USS.Manip_P_OffSet_SI(0), 6)
+               Press(p.cmdPressure)
+               With VAR_DataPoints(7)
+                   Assert.Equal(22, .NbPoints)
+                   Assert.Equal({0.0, 300.0, 1.0, 199400.0}, {.Values_SI(1, 1), .Values_SI(2, 1), .Values_SI(1, 2), .Values_SI(2, 2)})
+               End With
+           End Sub)
+        Pump(500)
+    End Sub
 End Class
