@@ -220,7 +220,7 @@ Public Class GeneralTests
     End Sub
 
     ' Job 2: the acquisition module's ASCII import: X column, the Y columns chosen as "2-3", names and units read from their rows.
-    <Fact(Skip:="waits for DAQ_Selection.Select_Ascii_Import_DAQ to read Read_RowOrCol's 1-based arrays")>
+    <Fact>
     Public Sub AsciiImportOfAcquisitionChannels()
         Ui(Sub()
                LogIn()

@@ -80,7 +80,7 @@ Module DAQ_Selection
                     If Navigation.Flag_Add = True Then
                         s_code = Math.Abs(GEN_Info.Date_Temps_Zero.ToOADate())
                     End If
-                    GEN_Info.Date_Temps_Zero = CDate(Format(Data_Start(0), Import_Ascii.Datapoints_Renamed.Format_X))
+                    GEN_Info.Date_Temps_Zero = CDate(Format(Data_Start(1), Import_Ascii.Datapoints_Renamed.Format_X))
                 End If
                 '
                 Application.DoEvents()
@@ -114,7 +114,7 @@ Module DAQ_Selection
                         ' Cas1 : Les unités se trouvent dans une ligne du fichier
                         If (Import_Ascii.NumRowUnit > 0) Then
                             Call Read_RowOrCol(.ColY, Import_Ascii.NumRowUnit, Import_Ascii.NumRowUnit, Units, "col", Table)
-                            Unit = Units(0)
+                            Unit = Units(1)
                             Unit_type = Get_UnitType(Unit, 0)
                             If (Unit_type <> "none") Then
                                 ' A saturation unit is stored under the fluid level measure type.
@@ -142,8 +142,8 @@ Module DAQ_Selection
                             For i = 1 To .NbPoints
                                 ' Dates go through their OLE Automation day number before the X
                                 ' factor and shift are applied.
-                                .Values_SI(1, i) = .UnitXFactor * (CDate(Format(Data_Start(i - 1), .Format_X)).ToOADate() + .UnitXshift)
-                                .Values_SI(2, i) = .UnitYFactor * (Double.Parse(Data(i - 1)) + .UnitYshift)
+                                .Values_SI(1, i) = .UnitXFactor * (CDate(Format(Data_Start(i), .Format_X)).ToOADate() + .UnitXshift)
+                                .Values_SI(2, i) = .UnitYFactor * (Double.Parse(Data(i)) + .UnitYshift)
                                 .Values_SI(3, i) = 1
                                 '
                                 Application.DoEvents()
@@ -157,9 +157,9 @@ Module DAQ_Selection
                                 ' curve. Values_SI is cut to the rows before it and NbPoints is
                                 ' lowered, so a blank or text row in the middle drops every row
                                 ' after it.
-                                If (GEN_Fonctions.loIsNumeric(Data_Start(i - 1))) And (GEN_Fonctions.loIsNumeric(Data(i - 1))) Then
-                                    .Values_SI(1, i) = .UnitXFactor * (Double.Parse(Data_Start(i - 1)) + .UnitXshift)
-                                    .Values_SI(2, i) = .UnitYFactor * (Double.Parse(Data(i - 1)) + .UnitYshift)
+                                If (GEN_Fonctions.loIsNumeric(Data_Start(i))) And (GEN_Fonctions.loIsNumeric(Data(i))) Then
+                                    .Values_SI(1, i) = .UnitXFactor * (Double.Parse(Data_Start(i)) + .UnitXshift)
+                                    .Values_SI(2, i) = .UnitYFactor * (Double.Parse(Data(i)) + .UnitYshift)
                                     .Values_SI(3, i) = 1
                                     Application.DoEvents()
                                     If Navigation.Flag_Stop = True Then Exit Sub
@@ -180,8 +180,8 @@ Module DAQ_Selection
                             ' Data is reused for the name cell. The Y values are already in
                             ' Values_SI by this point.
                             Call GEN_Fonctions.Read_RowOrCol(.ColY, Import_Ascii.NumRowName, Import_Ascii.NumRowName, Data, "col", Table)
-                            Channel(Indice - DAQ.Total_NumberChannels).Name = Data(0)
-                            VAR_InfoGraph_XY(Indice).Title = Data(0)
+                            Channel(Indice - DAQ.Total_NumberChannels).Name = Data(1)
+                            VAR_InfoGraph_XY(Indice).Title = Data(1)
                         End If
                     End With
                     ' The curve takes a copy of the import point set. NbProfils is zeroed on that
