@@ -235,6 +235,80 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
+    ' Cuttings: the closed-cell simulation (CUTNOP) of known K = 0.005 mD, Sg0 = 0.5, VG = 1000 mm3
+    ' gives a pressure decay, written as a Pc_1 logger file, imported and turned into volumes through
+    ' the spring; the measured-pressure simulation (CUTRESOLUTION) runs on it and the fits of K with
+    ' Sg0, then K with VG, give them back; the report is written.
+    <Fact>
+    Public Sub CuttingsFit()
+        Dim pc1 = Path.Combine(Dir, "p.txt"), report = Path.Combine(Dir, "cut.txt")
+        Dim writePc1 = Sub(p As IEnumerable(Of Double)) File.WriteAllLines(pc1, {"//V1 V2 V3"}.Concat(Enumerable.Repeat(5.0, 5).Concat(p).Select(Function(v, i) i & vbTab & "0" & vbTab & v.ToString("R"))))
+        Dim h As frmDarcyLog_Home = Nothing
+        Dim load = Sub()
+                       Navigation.Modif = False
+                       AnswerFileDialog(pc1)
+                       Click(Forms.frmDarcyLog_RawData, "cmdLoad_RawFile")
+                       Click(h, "cmdCalculate_Volume")
+                       SetText(Forms.frmDarcyLog_Calculate_Volume, "txtAuto_DP", "0.01")
+                       For Each b In {"cmdValidate", "cmdPressure", "cmdVolume"}
+                           Click(Forms.frmDarcyLog_Calculate_Volume, b)
+                       Next
+                       Assert.True(VAR_DataPoints(1).NbPoints = 51, Said())
+                   End Sub
+        Dim numerical = Sub(measured As Boolean, nbFit As String)
+                            Forms.frmGEN_Main.mnuNumerical.PerformClick()
+                            If measured Then Forms.frmDarcyLog_Parameters.OptionPressure_Exp.Checked = True Else Forms.frmDarcyLog_Parameters.OptionPressure_Calculated.Checked = True
+                            SetText(Forms.frmDarcyLog_Parameters, "txt_a1", "0.2", "txtNbFit", nbFit)     ' spring 0.2 cm3/bar
+                            Click(Forms.frmDarcyLog_Parameters, "cmdvalidate")
+                        End Sub
+        writePc1(Enumerable.Range(1, 50).Select(Function(j) 5 - j / 50.0))
+        Ui(Sub()
+               Home("cmdCuttings")
+               h = Forms.frmDarcyLog_Home
+               numerical(False, "50")
+               SetText(h, "txtSample_Name", "C1", "txtPyc_GrainDensity", "2.65", "txtPyc_Porosity", "0.1", "txtViscosity", "1.0", "txtDuration", "50",
+                       "txtNbCuttings", "1000", "txtK_Initial", "0.02", "txtSg0_Initial", "0.5", "txtVG_HorsCuttings_Initial", "1000")
+               h.optionNbCuttings_Count.Checked = True
+               Click(h, "cmdExperiment_Data")
+               Forms.frmDarcyLog_RawData.optionPc_1.Checked = True
+               SetText(Forms.frmDarcyLog_RawData, "txtPc_1_Frequency", "1")
+               Click(Forms.frmDarcyLog_RawData, "cmdValidate")
+               load()
+               Click(h, "cmdSimDirect")
+               Assert.True(CUT_Misc.Cuttings.Result_Nb = 50, Said())
+           End Sub)
+        Dim made = CUT_Misc.Cuttings.Result_Volume.Skip(1).ToArray()
+        writePc1(made.Select(Function(v) 5 - v / 0.0000002))
+        Ui(Sub()
+               load()
+               numerical(True, "50")
+               Click(h, "cmdSimDirect")
+               For j = 1 To 50
+                   Assert.InRange(CUT_Misc.Cuttings.Result_Volume(j) / made(j - 1), 0.98, 1.04)
+               Next
+               ' the fits stop one point inside the data (49 s at 1 s steps); from 0.01 mD they end within
+               ' a few percent of the known values (the 1 % forward differences of the fit move its end along
+               ' the K-Sg0 and K-VG valleys)
+               numerical(False, "49")
+               For Each fit In {"checkSg0_Fit", "checkVG_HorsCuttings_Fit"}
+                   SetText(h, "txtK_Initial", "0.01", "txtSg0_Initial", If(fit = "checkSg0_Fit", "0.6", "0.5"), "txtDuration", "49",
+                           "txtVG_HorsCuttings_Initial", If(fit = "checkSg0_Fit", "1000", "1200"))
+                   For Each c In {"checkK_Fit", "checkSg0_Fit", "checkVG_HorsCuttings_Fit"}
+                       CType(h.Controls.Find(c, True)(0), CheckBox).Checked = (c = "checkK_Fit" OrElse c = fit)
+                   Next
+                   Click(h, "cmdrun")
+                   With CUT_Misc.Cuttings
+                       Assert.InRange(.K_Final_SI / 0.000000000000000019739208, 0.95, 1.05)
+                       Assert.InRange(If(fit = "checkSg0_Fit", .Sg0_Final_SI / 0.5, .VG_HorsCuttings_Final_SI / 0.000001), 0.98, 1.02)
+                   End With
+               Next
+               Click(h, "cmdAccept")
+               AnswerFileDialog(report)
+               Click(h, "cmdReport_Ascii")
+           End Sub)
+        Assert.Contains("initial gas saturation:" & vbTab & "0.500", File.ReadAllText(report))
+    End Sub
+
     Private Shared Function Said() As String
         SyncLock TestSupport.Messages
             Return String.Join(" | ", TestSupport.Messages)
