@@ -309,6 +309,48 @@ Public Class ModulesTests
         Assert.Contains("initial gas saturation:" & vbTab & "0.500", File.ReadAllText(report))
     End Sub
 
+    ' Database: two cuttings projects recorded into a new index file chosen in the record window; the
+    ' index opened in the database window, filtered by experimentator, one record removed (the index
+    ' is saved), then the other experiment opened from the reopened index.
+    <Fact>
+    Public Sub DataBase()
+        Dim index = Path.Combine(Dir, "index.cydx")
+        Ui(Sub()
+               Home("cmdCuttings")
+               Forms.frmGEN_Main.mnuDatabase_Click(Nothing, EventArgs.Empty)
+               GEN_Info.DTB_customized_Dir = Dir : GEN_Info.DTB_current_Dir = Dir    ' not a folder of an earlier run
+               Forms.frmDTB_Record.optionFiles_Customized.Checked = True
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Record, "cmdChangeRecord_File")
+               Forms.frmDTB_Record.optionFileRecord_yes.Checked = True
+               For Each who In {"Ann", "Bob"}
+                   GEN_Info.Experimentator = who : GEN_Info.SampleName = "S_" & who
+                   GEN_Info.NomProjet = Path.Combine(Dir, who & ".cydx") : GEN_Info.NomProjetShort = who & ".cydx"
+                   Select_Save()
+               Next
+               Home("cmdDTB")
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Home, "cmdDTB_Open")
+               Assert.True(2 = DTB_Misc.DataBase.Records_Nb, Said())
+               Forms.frmDTB_Home.cboExperimentator.SelectedItem = "Bob"
+               Click(Forms.frmDTB_Home, "cmdFind")
+               Assert.StartsWith("Cuttings_Bob", Assert.Single(Forms.frmDTB_Home.listSearch_Result.Items.Cast(Of String)()))
+               Click(Forms.frmDTB_Home, "cmdDeleteRecord")
+           End Sub)
+        Dim text = File.ReadAllText(index)
+        Assert.True(text.Contains("Cuttings_Ann") AndAlso Not text.Contains("Cuttings_Bob"), text)
+        Ui(Sub()
+               Home("cmdDTB")
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Home, "cmdDTB_Open")
+               Click(Forms.frmDTB_Home, "cmdFind")
+               Assert.StartsWith("Cuttings_Ann", Assert.Single(Forms.frmDTB_Home.listSearch_Result.Items.Cast(Of String)()))
+               Click(Forms.frmDTB_Home, "cmdOpen_Manip")
+               Assert.Equal("Cuttings", GEN_Info.Categorie)
+               Assert.Equal("S_Ann", GEN_Info.SampleName)
+           End Sub)
+    End Sub
+
     Private Shared Function Said() As String
         SyncLock TestSupport.Messages
             Return String.Join(" | ", TestSupport.Messages)

@@ -76,6 +76,9 @@ Partial Friend Class frmDarcyLog_Home
 
         'met à la bonne dimension/position la frame de la feuille car il n'y a pas de frame dans les fenêtres VB
         Call UpdateFrameFont(Me)
+        ' Filled now: Mono validates the focused box when the form is activated, and Validate_Renamed
+        ' would read empty boxes over the project.
+        Actualise_Frames()
 
         'initialisation des variables generales
         GEN_Defaut.GEN_Info.Customer = Company.Login
