@@ -204,6 +204,18 @@ Public Class ModulesTests
                Dim strat = OpenForm("frmDISP_Stratified")
                Click(strat, "cmdCalculationEffluent")
                Assert.Equal(t.Length, VAR_DataPoints(12).NbPoints)
+               ' temperature correction: 21 C against T0 = 20 C with b = 0.01 lowers each point by 0.01
+               Dim before = VAR_DataPoints(15).Values_SI(2, 10)
+               Dim data = OpenForm("frmDISP_DataPoints")
+               Dim option4 = CType(data.Controls.Find("optionTemperature", True)(0), RadioButton)
+               data.ActiveControl = option4                ' as the click that checks it
+               option4.Checked = True
+               Click(data, "cmdLoadData")
+               LoadAscii(t, t.Select(Function(x) 21.0).ToArray(), "min", "Celsius")
+               CType(corr.Controls.Find("check_T_correction", True)(0), CheckBox).Checked = True
+               SetText(corr, "txt_To", "20", "txt_a", "0", "txt_b", "0.01")
+               Click(corr, "cmdCalculation")
+               Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
