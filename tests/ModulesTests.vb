@@ -116,7 +116,17 @@ Public Class ModulesTests
                Click(Forms.frmPUR_Type_Of_Curve, "cmdLance_Calcul")
                Assert.True(VAR_EditPoints(14).NbPoints > 0, Said())
                Click(Forms.frmPUR_Home, "cmdPc")
-               Click(Forms.frmPUR_Pc, "cmdvalidate")
+               ' Leverett scaling: a reservoir 4 times as permeable (same porosity) halves the reservoir Pc
+               Dim pcRes = Function(kRes As String) As Double
+                               SetText(Forms.frmPUR_Pc, "txtleverett_Perm_Pc_Hg", "100", "txtLeverett_Perm_Pc_res", kRes, "txtLeverett_Porosity_Pc_Hg", "0.2", "txtLeverett_Porosity_Pc_res", "0.2")
+                               Click(Forms.frmPUR_Pc, "cmdvalidate")
+                               Indice = 17
+                               Forms.frmPUR_Home.PUR_Calcul_GraphData_XY_Pc_h()
+                               Assert.True(VAR_GraphData(17).Analytical_NbPoints > 10, Said())
+                               Return VAR_GraphData(17).Analytical_Value(2, 10)
+                           End Function
+               Dim pc1 = pcRes("100")
+               Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
