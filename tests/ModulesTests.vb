@@ -373,6 +373,29 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
+    ' Cuttings runs refuse an initial Sg0 above 0.99, a fit with nothing to fit, and a run before
+    ' the volumes are calculated; each refusal ends the run.
+    <Fact>
+    Public Sub CuttingsRefusals()
+        Dim seen As String = Nothing
+        Ui(Sub()
+               Home("cmdCuttings")
+               Dim h = Forms.frmDarcyLog_Home
+               SetText(h, "txtPyc_Porosity", "0.1", "txtViscosity", "1.0", "txtNbCuttings", "10", "txtK_Initial", "0.02", "txtVG_HorsCuttings_Initial", "1000", "txtSg0_Initial", "0.995")
+               h.optionNbCuttings_Count.Checked = True
+               SyncLock Messages
+                   Messages.Clear()
+               End SyncLock
+               Click(h, "cmdSimDirect")
+               SetText(h, "txtSg0_Initial", "0.5")
+               Click(h, "cmdrun")
+               Click(h, "cmdSimDirect")
+               seen = Said()
+           End Sub)
+        Assert.Equal("error: initial gas saturation cannot be >0.99 | error during simulation | Please choose at least one variable to optimize. | error during simulation |  error: volumes have not been calculated | error during simulation", seen)
+        Assert.Equal(0, CUT_Misc.Cuttings.Result_Nb)
+    End Sub
+
     Private Shared Function Said() As String
         SyncLock TestSupport.Messages
             Return String.Join(" | ", TestSupport.Messages)
