@@ -116,7 +116,17 @@ Public Class ModulesTests
                Click(Forms.frmPUR_Type_Of_Curve, "cmdLance_Calcul")
                Assert.True(VAR_EditPoints(14).NbPoints > 0, Said())
                Click(Forms.frmPUR_Home, "cmdPc")
-               Click(Forms.frmPUR_Pc, "cmdvalidate")
+               ' Leverett scaling: a reservoir 4 times as permeable (same porosity) halves the reservoir Pc
+               Dim pcRes = Function(kRes As String) As Double
+                               SetText(Forms.frmPUR_Pc, "txtleverett_Perm_Pc_Hg", "100", "txtLeverett_Perm_Pc_res", kRes, "txtLeverett_Porosity_Pc_Hg", "0.2", "txtLeverett_Porosity_Pc_res", "0.2")
+                               Click(Forms.frmPUR_Pc, "cmdvalidate")
+                               Indice = 17
+                               Forms.frmPUR_Home.PUR_Calcul_GraphData_XY_Pc_h()
+                               Assert.True(VAR_GraphData(17).Analytical_NbPoints > 10, Said())
+                               Return VAR_GraphData(17).Analytical_Value(2, 10)
+                           End Function
+               Dim pc1 = pcRes("100")
+               Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
@@ -204,6 +214,18 @@ Public Class ModulesTests
                Dim strat = OpenForm("frmDISP_Stratified")
                Click(strat, "cmdCalculationEffluent")
                Assert.Equal(t.Length, VAR_DataPoints(12).NbPoints)
+               ' temperature correction: 21 C against T0 = 20 C with b = 0.01 lowers each point by 0.01
+               Dim before = VAR_DataPoints(15).Values_SI(2, 10)
+               Dim data = OpenForm("frmDISP_DataPoints")
+               Dim option4 = CType(data.Controls.Find("optionTemperature", True)(0), RadioButton)
+               data.ActiveControl = option4                ' as the click that checks it
+               option4.Checked = True
+               Click(data, "cmdLoadData")
+               LoadAscii(t, t.Select(Function(x) 21.0).ToArray(), "min", "Celsius")
+               CType(corr.Controls.Find("check_T_correction", True)(0), CheckBox).Checked = True
+               SetText(corr, "txt_To", "20", "txt_a", "0", "txt_b", "0.01")
+               Click(corr, "cmdCalculation")
+               Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
@@ -233,6 +255,145 @@ Public Class ModulesTests
                SaveAndReopen(Path.Combine(Dir, "cut.cydx"))
                Assert.Equal(rows.Count, VAR_DataPoints(2).NbPoints)
            End Sub)
+    End Sub
+
+    ' Cuttings: the closed-cell simulation (CUTNOP) of known K = 0.005 mD, Sg0 = 0.5, VG = 1000 mm3
+    ' gives a pressure decay, written as a Pc_1 logger file, imported and turned into volumes through
+    ' the spring; the measured-pressure simulation (CUTRESOLUTION) runs on it and the fits of K with
+    ' Sg0, then K with VG, give them back; the report is written.
+    <Fact>
+    Public Sub CuttingsFit()
+        Dim pc1 = Path.Combine(Dir, "p.txt"), report = Path.Combine(Dir, "cut.txt")
+        Dim writePc1 = Sub(p As IEnumerable(Of Double)) File.WriteAllLines(pc1, {"//V1 V2 V3"}.Concat(Enumerable.Repeat(5.0, 5).Concat(p).Select(Function(v, i) i & vbTab & "0" & vbTab & v.ToString("R"))))
+        Dim h As frmDarcyLog_Home = Nothing
+        Dim load = Sub()
+                       Navigation.Modif = False
+                       AnswerFileDialog(pc1)
+                       Click(Forms.frmDarcyLog_RawData, "cmdLoad_RawFile")
+                       Click(h, "cmdCalculate_Volume")
+                       SetText(Forms.frmDarcyLog_Calculate_Volume, "txtAuto_DP", "0.01")
+                       For Each b In {"cmdValidate", "cmdPressure", "cmdVolume"}
+                           Click(Forms.frmDarcyLog_Calculate_Volume, b)
+                       Next
+                       Assert.True(VAR_DataPoints(1).NbPoints = 51, Said())
+                   End Sub
+        Dim numerical = Sub(measured As Boolean, nbFit As String)
+                            Forms.frmGEN_Main.mnuNumerical.PerformClick()
+                            If measured Then Forms.frmDarcyLog_Parameters.OptionPressure_Exp.Checked = True Else Forms.frmDarcyLog_Parameters.OptionPressure_Calculated.Checked = True
+                            SetText(Forms.frmDarcyLog_Parameters, "txt_a1", "0.2", "txtNbFit", nbFit)     ' spring 0.2 cm3/bar
+                            Click(Forms.frmDarcyLog_Parameters, "cmdvalidate")
+                        End Sub
+        writePc1(Enumerable.Range(1, 50).Select(Function(j) 5 - j / 50.0))
+        Ui(Sub()
+               Home("cmdCuttings")
+               h = Forms.frmDarcyLog_Home
+               numerical(False, "50")
+               SetText(h, "txtSample_Name", "C1", "txtPyc_GrainDensity", "2.65", "txtPyc_Porosity", "0.1", "txtViscosity", "1.0", "txtDuration", "50",
+                       "txtNbCuttings", "1000", "txtK_Initial", "0.02", "txtSg0_Initial", "0.5", "txtVG_HorsCuttings_Initial", "1000")
+               h.optionNbCuttings_Count.Checked = True
+               Click(h, "cmdExperiment_Data")
+               Forms.frmDarcyLog_RawData.optionPc_1.Checked = True
+               SetText(Forms.frmDarcyLog_RawData, "txtPc_1_Frequency", "1")
+               Click(Forms.frmDarcyLog_RawData, "cmdValidate")
+               load()
+               Click(h, "cmdSimDirect")
+               Assert.True(CUT_Misc.Cuttings.Result_Nb = 50, Said())
+           End Sub)
+        Dim made = CUT_Misc.Cuttings.Result_Volume.Skip(1).ToArray()
+        writePc1(made.Select(Function(v) 5 - v / 0.0000002))
+        Ui(Sub()
+               load()
+               numerical(True, "50")
+               Click(h, "cmdSimDirect")
+               For j = 1 To 50
+                   Assert.InRange(CUT_Misc.Cuttings.Result_Volume(j) / made(j - 1), 0.98, 1.04)
+               Next
+               ' the fits stop one point inside the data (49 s at 1 s steps); from 0.01 mD they end within
+               ' a few percent of the known values (the 1 % forward differences of the fit move its end along
+               ' the K-Sg0 and K-VG valleys)
+               numerical(False, "49")
+               For Each fit In {"checkSg0_Fit", "checkVG_HorsCuttings_Fit"}
+                   SetText(h, "txtK_Initial", "0.01", "txtSg0_Initial", If(fit = "checkSg0_Fit", "0.6", "0.5"), "txtDuration", "49",
+                           "txtVG_HorsCuttings_Initial", If(fit = "checkSg0_Fit", "1000", "1200"))
+                   For Each c In {"checkK_Fit", "checkSg0_Fit", "checkVG_HorsCuttings_Fit"}
+                       CType(h.Controls.Find(c, True)(0), CheckBox).Checked = (c = "checkK_Fit" OrElse c = fit)
+                   Next
+                   Click(h, "cmdrun")
+                   With CUT_Misc.Cuttings
+                       Assert.InRange(.K_Final_SI / 0.000000000000000019739208, 0.95, 1.05)
+                       Assert.InRange(If(fit = "checkSg0_Fit", .Sg0_Final_SI / 0.5, .VG_HorsCuttings_Final_SI / 0.000001), 0.98, 1.02)
+                   End With
+               Next
+               Click(h, "cmdAccept")
+               AnswerFileDialog(report)
+               Click(h, "cmdReport_Ascii")
+           End Sub)
+        Assert.Contains("initial gas saturation:" & vbTab & "0.500", File.ReadAllText(report))
+    End Sub
+
+    ' Database: two cuttings projects recorded into a new index file chosen in the record window; the
+    ' index opened in the database window, filtered by experimentator, one record removed (the index
+    ' is saved), then the other experiment opened from the reopened index.
+    <Fact>
+    Public Sub DataBase()
+        Dim index = Path.Combine(Dir, "index.cydx")
+        Ui(Sub()
+               Home("cmdCuttings")
+               Forms.frmGEN_Main.mnuDatabase_Click(Nothing, EventArgs.Empty)
+               GEN_Info.DTB_customized_Dir = Dir : GEN_Info.DTB_current_Dir = Dir    ' not a folder of an earlier run
+               Forms.frmDTB_Record.optionFiles_Customized.Checked = True
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Record, "cmdChangeRecord_File")
+               Forms.frmDTB_Record.optionFileRecord_yes.Checked = True
+               For Each who In {"Ann", "Bob"}
+                   GEN_Info.Experimentator = who : GEN_Info.SampleName = "S_" & who
+                   GEN_Info.NomProjet = Path.Combine(Dir, who & ".cydx") : GEN_Info.NomProjetShort = who & ".cydx"
+                   Select_Save()
+               Next
+               Home("cmdDTB")
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Home, "cmdDTB_Open")
+               Assert.True(2 = DTB_Misc.DataBase.Records_Nb, Said())
+               Forms.frmDTB_Home.cboExperimentator.SelectedItem = "Bob"
+               Click(Forms.frmDTB_Home, "cmdFind")
+               Assert.StartsWith("Cuttings_Bob", Assert.Single(Forms.frmDTB_Home.listSearch_Result.Items.Cast(Of String)()))
+               Click(Forms.frmDTB_Home, "cmdDeleteRecord")
+           End Sub)
+        Dim text = File.ReadAllText(index)
+        Assert.True(text.Contains("Cuttings_Ann") AndAlso Not text.Contains("Cuttings_Bob"), text)
+        Ui(Sub()
+               Home("cmdDTB")
+               AnswerFileDialog(index)
+               Click(Forms.frmDTB_Home, "cmdDTB_Open")
+               Click(Forms.frmDTB_Home, "cmdFind")
+               Assert.StartsWith("Cuttings_Ann", Assert.Single(Forms.frmDTB_Home.listSearch_Result.Items.Cast(Of String)()))
+               Click(Forms.frmDTB_Home, "cmdOpen_Manip")
+               Assert.Equal("Cuttings", GEN_Info.Categorie)
+               Assert.Equal("S_Ann", GEN_Info.SampleName)
+           End Sub)
+    End Sub
+
+    ' Cuttings runs refuse an initial Sg0 above 0.99, a fit with nothing to fit, and a run before
+    ' the volumes are calculated; each refusal ends the run.
+    <Fact>
+    Public Sub CuttingsRefusals()
+        Dim seen As String = Nothing
+        Ui(Sub()
+               Home("cmdCuttings")
+               Dim h = Forms.frmDarcyLog_Home
+               SetText(h, "txtPyc_Porosity", "0.1", "txtViscosity", "1.0", "txtNbCuttings", "10", "txtK_Initial", "0.02", "txtVG_HorsCuttings_Initial", "1000", "txtSg0_Initial", "0.995")
+               h.optionNbCuttings_Count.Checked = True
+               SyncLock Messages
+                   Messages.Clear()
+               End SyncLock
+               Click(h, "cmdSimDirect")
+               SetText(h, "txtSg0_Initial", "0.5")
+               Click(h, "cmdrun")
+               Click(h, "cmdSimDirect")
+               seen = Said()
+           End Sub)
+        Assert.Equal("error: initial gas saturation cannot be >0.99 | error during simulation | Please choose at least one variable to optimize. | error during simulation |  error: volumes have not been calculated | error during simulation", seen)
+        Assert.Equal(0, CUT_Misc.Cuttings.Result_Nb)
     End Sub
 
     Private Shared Function Said() As String
