@@ -130,10 +130,9 @@ Partial Module GEN_OpenSave
         FileClose(1)
 
         balise = GEN_Info.NomProjetShort
-        ' Drops the last four characters, the file extension: "Sample12.cyd" gives "Sample12",
-        ' then balise becomes "<Categorie>_Sample12". A name shorter than four characters raises
-        ' an error that lands in L0.
-        t = Len(balise) - 4
+        ' Drops the file extension: "Sample12.cydx" gives "Sample12", then balise becomes
+        ' "<Categorie>_Sample12". A name without extension raises an error that lands in L0.
+        t = InStrRev(balise, ".") - 1
         balise = Left(balise, t)
         balise = GEN_Info.Categorie & "_" & balise
 
