@@ -253,7 +253,7 @@ Public Class PermeabilityTests
                End Try
                Dim db = File.ReadAllText(GEN_Info.DTB_current_Name)
                Assert.Contains("perm7.cydx", db)
-               Assert.Contains("""Permeability_perm7."",""Permeability_SI"",""" & Permeability.K_SI.ToString(Globalization.CultureInfo.InvariantCulture) & """", db)
+               Assert.Contains("""Permeability_perm7"",""Permeability_SI"",""" & Permeability.K_SI.ToString(Globalization.CultureInfo.InvariantCulture) & """", db)
            End Sub)
     End Sub
 
