@@ -69,6 +69,38 @@ Public Class AcquisitionTests
         Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
     End Sub
 
+    ' PMD_Multi: the boards the board file names (0 and 3) are found, and each one's channels (input 1 by default) are recorded.
+    <Fact>
+    Public Sub MultiBoardFindsBoardsAndRecordsEachChannels()
+        LogIn()
+        Board("AI 0 1 2.5", "AI 3 1 -1.25")
+        Home("cmdPMD_Multi")
+        Dim rec = Path.Combine(Dir, "multi.xls")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home_multi
+               Assert.Equal(2, DAQ.NumberBoards)
+               Assert.Equal({"0", "3"}, f.ComboBoxDAQBoard.Items.Cast(Of String)().ToArray())
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckSave_Ascii.Checked = True
+               f.CheckPeriod_Average.Checked = False : f.cmdValidate.PerformClick()
+               For Each i In {1, 10} : Channel(i).Actif = True : Channel(i).Record = True : Next
+               DAQ.Filename = rec
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1500)
+        Ui(Sub()
+               Assert.Equal(3, Channel(10).BoardNb)
+               Assert.Equal(-1.25, Channel(10).Value_SI, 3)
+               Dim pts = VAR_DataPoints(Channel(10).I_Data_Record)
+               Assert.True(pts.NbPoints >= 3)
+               Assert.Equal(-1.25, pts.Values_SI(2, pts.NbPoints), 3)
+               Assert.Equal(2.5, VAR_DataPoints(Channel(1).I_Data_Record).Values_SI(2, 1), 3)
+               Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+           End Sub)
+        Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
+    End Sub
+
     Private Shared Sub ClickValve(v As Vanne)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {EventArgs.Empty})
     End Sub

@@ -368,6 +368,7 @@ Partial Friend Class frmDAQ_home_multi
             DAQ.Total_NumberChannels = 9 * int_NbDevices
             DAQ.NumberBoards = int_NbDevices
             DAQ.Fonction_Nb = DAQ.Total_NumberChannels 'number of channels displayed
+            ReDim DAQ.Fonction_Name(0 To GEN_IndexMax) 'channel names, positions (the defaults below read them)
             DAQ.iDisplay_CP = 0
             DAQ.iRecord_CP = 0
 
@@ -379,8 +380,6 @@ Partial Friend Class frmDAQ_home_multi
 
 
             With DAQ
-                'channel names, positions
-                ReDim .Fonction_Name(0 To GEN_IndexMax)
                 ' Preserve keeps existing channel entries. Index 0 is not used, since channels are
                 ' numbered from 1.
                 ReDim Preserve Channel(0 To .Total_NumberChannels)
