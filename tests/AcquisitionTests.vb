@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Windows.Forms
 Imports QUARIDOR
@@ -99,6 +100,70 @@ Public Class AcquisitionTests
                Forms.frmDAQ_home_multi.cmdStop.PerformClick()
            End Sub)
         Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
+    End Sub
+
+    ' The next file dialog the program opens is answered with this path (Mono's dialog, closed from a timer).
+    Private Shared Sub AnswerFileDialog(file As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                   Dim dlg = TryCast(d.GetType().GetField("owner", bf).GetValue(d), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' CentriDAQ: cups' volumes (board inputs 0-5, cm3 per volt) and speed (input 6, 1200 rpm per volt) give each cup's
+    ' volume, saturation, Pc = Coeff·ω² and stability; the tab-text export writes one file per active cup.
+    <Fact>
+    Public Sub CentriDaqComputesCupsAndExports()
+        LogIn()
+        Board("AI 0 0 2.5", "AI 0 1 0", "AI 0 6 2.5")
+        Home("_cmdDAQ_Centri_1")
+        Dim rpt = Path.Combine(Dir, "centri.xls")
+        Ui(Sub()
+               Dim f = Forms.frmCentri_DAQ_Home
+               f.txtPeriod_asked.Text = "0.3" : f.txtStab_Duree.Text = "0.01" : f.TxtStabilization.Text = "0.01"
+               Navigation.Flag_Initialization = True
+               For c As Integer = 0 To 5
+                   f.CheckSample_Active(c).Checked = c < 2 : f.CheckDAQ_xInit_auto(c).Checked = False : f.txtDAQ_xInit(c).Text = "0"
+                   RefFluid_CentriDAQ(c).Density_SI = 1000 : NonRefFluid_CentriDAQ(c).Density_SI = 800
+                   Sample_CentriDAQ(c).Length_SI = 0.05 : Sample_CentriDAQ(c).PoreVolume_SI = 0.00001
+                   TPF_Flow_CentriDAQ(c).ExperimentType = "centri" : TPF_Flow_CentriDAQ(c).DisplacementType = "drainage"
+                   TPF_Flow_CentriDAQ(c).SatInit_SI = 1 : TPF_Flow_CentriDAQ(c).Centri_Plaque_SI = 0
+                   TPF_Flow_CentriDAQ(c).CentriType = "top" : TPF_Flow_CentriDAQ(c).Centri_InputRadius = "Rmin" : TPF_Flow_CentriDAQ(c).Centri_RadiusMin_SI = 0.1
+               Next
+               Navigation.Flag_Initialization = False
+               Channel(7).Cal_a_SI = 1200 * Math.PI / 30
+               f.cmdValidate.PerformClick()
+               f.cmdDisplay_Run.PerformClick()
+           End Sub)
+        Pump(2500)
+        Ui(Sub()
+               Dim w = 3000 * Math.PI / 30
+               With CentriDAQ_Data
+                   Assert.Equal(w, .Speed_SI, 4)
+                   Assert.Equal(0.0000025, .Vol_SI(0), 9)
+                   Assert.Equal(0.75, .Sat_SI(0), 4)
+                   Assert.Equal(1.0, .Sat_SI(1), 4)
+                   Assert.Equal(0.5 * 200 * (0.15 ^ 2 - 0.1 ^ 2) * w ^ 2, .Pc_SI(0), 0)
+                   Assert.Equal(Color.LightGreen, .Stab_Color(0))
+               End With
+               Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
+               AnswerFileDialog(rpt)
+               Forms.frmCentri_DAQ_Home.cmdExcel.PerformClick()
+           End Sub)
+        Assert.Contains("reports saved", Messages)
+        Assert.EndsWith(" 3", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+        Dim rows = File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")).Where(Function(l) l.Split(ControlChars.Tab).Length = 9 AndAlso IsNumeric(l.Split(ControlChars.Tab)(0))).ToList()
+        Assert.True(rows.Count >= 3)
+        Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
+        Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
     End Sub
 
     Private Shared Sub ClickValve(v As Vanne)

@@ -67,6 +67,9 @@ Partial Class frmCentri_DAQ_Home
 
         '******* Entrées erronées ************************
         On Error Resume Next
+        ' Showing the form (Flag_Initialization) activates it, and Mono then validates its first box before
+        ' Actualise_Frames has filled the boxes: nothing is read back from them then.
+        If Navigation.Flag_Initialization Then Exit Sub
 
         Navigation.Modif = True
         If Navigation.Feuille_Visible(1) Then
