@@ -166,7 +166,46 @@ Public Class AcquisitionTests
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
     End Sub
 
-    Private Shared Sub ClickValve(v As Vanne)
+    ' DarcyCap: sample, fluids and plates typed on its home form are validated; its acquisition records the board's
+    ' channels (input 1 by default); the serial balance is not opened here.
+    <Fact>
+    Public Sub DarcyCapTakesSamplePlatesAndRecordsBoard()
+        LogIn()
+        Board("AI 0 1 1.25")
+        Home("cmdDarcyCap")
+        Ui(Sub()
+               Dim h = Forms.frmDarcyCap_Home
+               h.txtSample_Name.Text = "plug 7" : h.cboUnitLength.Text = "cm" : h.txtSampleLength.Text = "4"
+               h.cboDisplacedFluid.Text = "brine" : h.cboUnitRefFluidDensity.Text = "g/cm3" : h.txtRefFluidDensity.Text = "1.05"
+               h.cboPorousPlate_Length.Text = "cm" : h.txtPorousPlate_L(0).Text = "0.5"
+               h.cboFluidHeight_Length.Text = "cm" : h.TextBoxInletFluidHeight.Text = "12"
+               ClickValve(h.ButtonValidateForm) ' hidden by its designer: its click is run as a click would
+               Assert.Equal("plug 7", Sample.Name)
+               Assert.Equal(0.04, Sample.Length_SI, 9)
+               Assert.Equal(1050, RefFluid.Density_SI, 6)
+               Assert.Equal(0.005, TPF_flow.PorousPlate_Length_SI(0), 9)
+               Assert.Equal(0.12, DarcyCap.FluidHeight_Inlet_SI, 9)
+               h.cmdData_Acquisition.PerformClick()
+               Dim f = Forms.frmDarcyCap_DAQhome
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False
+               f.cmdValidate.PerformClick()
+               Channel(1).Actif = True : Channel(1).Record = True
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1500)
+        Ui(Sub()
+               Assert.Equal(1.25, Channel(1).Value_SI, 3)
+               Dim pts = VAR_DataPoints(Channel(1).I_Data_Record)
+               Assert.True(pts.NbPoints >= 3)
+               Assert.Equal(1.25, pts.Values_SI(2, pts.NbPoints), 3)
+               Assert.False(RS232_Balance.PortOpen)
+               Forms.frmDarcyCap_DAQhome.cmdRecord_End.PerformClick()
+               Forms.frmDarcyCap_DAQhome.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
+    Private Shared Sub ClickValve(v As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {EventArgs.Empty})
     End Sub
 
