@@ -205,6 +205,115 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' Writes an .xlsx (plain XML parts, inline strings, numbers as numbers) with one sheet per (name, rows).
+    Private Shared Sub Xlsx(file As String, ParamArray sheets As Tuple(Of String, String()())())
+        Dim x = Function(v As String) Security.SecurityElement.Escape(v)
+        Using z = IO.Compression.ZipFile.Open(file, IO.Compression.ZipArchiveMode.Create)
+            Dim put = Sub(n As String, c As String)
+                          Using w As New StreamWriter(z.CreateEntry(n).Open()) : w.Write("<?xml version=""1.0"" encoding=""UTF-8""?>" & c) : End Using
+                      End Sub
+            Const ns = "http://schemas.openxmlformats.org/"
+            put("[Content_Types].xml", "<Types xmlns=""" & ns & "package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/>" &
+                String.Concat(sheets.Select(Function(sh, i) "<Override PartName=""/xl/worksheets/sheet" & (i + 1) & ".xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/>")) & "</Types>")
+            put("_rels/.rels", "<Relationships xmlns=""" & ns & "package/2006/relationships""><Relationship Id=""r1"" Type=""" & ns & "officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>")
+            put("xl/workbook.xml", "<workbook xmlns=""" & ns & "spreadsheetml/2006/main"" xmlns:r=""" & ns & "officeDocument/2006/relationships""><sheets>" &
+                String.Concat(sheets.Select(Function(sh, i) "<sheet name=""" & x(sh.Item1) & """ sheetId=""" & (i + 1) & """ r:id=""r" & (i + 1) & """/>")) & "</sheets></workbook>")
+            put("xl/_rels/workbook.xml.rels", "<Relationships xmlns=""" & ns & "package/2006/relationships"">" &
+                String.Concat(sheets.Select(Function(sh, i) "<Relationship Id=""r" & (i + 1) & """ Type=""" & ns & "officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet" & (i + 1) & ".xml""/>")) & "</Relationships>")
+            For i = 0 To sheets.Length - 1
+                put("xl/worksheets/sheet" & (i + 1) & ".xml", "<worksheet xmlns=""" & ns & "spreadsheetml/2006/main""><sheetData>" &
+                    String.Concat(sheets(i).Item2.Select(Function(r, j) "<row r=""" & (j + 1) & """>" & String.Concat(r.Select(Function(c, k) If(c = "", "",
+                        "<c r=""" & ChrW(65 + k) & (j + 1) & """" & If(IsNumeric(c), "><v>" & c & "</v></c>", " t=""inlineStr""><is><t>" & x(c) & "</t></is></c>")))) & "</row>")) & "</sheetData></worksheet>")
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function Sheet(name As String, ParamArray rows As String()()) As Tuple(Of String, String()())
+        Return Tuple.Create(name, rows)
+    End Function
+
+    ' Opens the import form with its options set as a user sets them.
+    Private Shared Function ImportForm(file As String, coreLab As Boolean) As frmGEN_Import_Excel
+        Dim f = Forms.frmGEN_Import_Excel
+        f.Show()
+        Ctl(Of CheckBox)(f, "chkOpenQUARIDORFile").Checked = False : Ctl(Of CheckBox)(f, "chkSaveLogFile").Checked = True
+        Ctl(Of CheckBox)(f, "CheckBoxCoreLabCentri").Checked = coreLab
+        f.Path_ExcelFile = file
+        Return f
+    End Function
+
+    ' A control of a form whose designer keeps it private, found by name.
+    Private Shared Function Ctl(Of T As Control)(f As Form, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' Excel import, template format: the template maps the Data sheet's cells to the sample, fluids, the data points
+    ' (series 10, volume out against time) and the centrifuge's steps (block times); the project is saved beside the workbook with its log.
+    <Fact>
+    Public Sub ExcelImportsTemplateWorkbook()
+        LogIn()
+        Dim tpl = Path.Combine(Dir, "tpl.xlsx"), book = Path.Combine(Dir, "run1.xlsx")
+        Dim m = Function(cell As String, param As String) New String() {"x", "x", cell, param}
+        Xlsx(tpl, Sheet("template", m("Data", "sheet_data"), m("B:1", "GEN_Info.SampleName"), m("B:2", "sample.Length_SI"), m("C:2", "sample.UnitLength"),
+                        m("B:3", "RefFluid.Density_SI"), m("C:3", "RefFluid.Density_U"), m("B:4", "NonRefFluid.Density_SI"), m("C:4", "NonRefFluid.Density_U"),
+                        m("A:6", "VAR_DataPoints(10).UnitX"), m("B:6", "VAR_DataPoints(10).UnitY"), m("A:7", "VAR_DataPoints(10).X"), m("B:7", "VAR_DataPoints(10).Y"),
+                        m("D:6", "TPF_flow.BlocTime_UnitTime"), m("E:6", "TPF_flow.BlocTime_UnitSpeed"), m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_6_SI")))
+        Xlsx(book, Sheet("Data", {"sample", "plug A"}, {"length", "5", "cm"}, {"ref density", "1.1", "g/cm3"}, {"nonref density", "0.8", "g/cm3"},
+                         {"time", "vol out", "", "step end", "speed"}, {"s", "cm3", "", "s", "rpm"}, {"0", "0"}, {"100", "0.5"}, {"300", "0.7", "", "100", "1000"}, {"", "", "", "300", "2000"}))
+        Ui(Sub()
+               Dim f = ImportForm(book, False)
+               Ctl(Of TextBox)(f, "txtTemplateFilePath").Text = tpl
+               Ctl(Of CheckBox)(f, "chkSelectExperimentTypeManually").Checked = True
+               Ctl(Of ComboBox)(f, "cboSelectExpType").SelectedIndex = 2 : Ctl(Of ComboBox)(f, "cboSelectFlowType").SelectedIndex = 1
+               f.btnImport_Click(Nothing, EventArgs.Empty)
+           End Sub)
+        Assert.Equal("plug A", GEN_Info.SampleName)
+        Assert.Equal(0.05, Sample.Length_SI, 9)
+        Assert.Equal(1100, RefFluid.Density_SI, 6)
+        Assert.Equal(800, NonRefFluid.Density_SI, 6)
+        Assert.Equal("drainage", TPF_flow.DisplacementType)
+        With VAR_DataPoints(10)
+            Assert.Equal(3, .NbPoints)
+            Assert.Equal(300, .Values_SI(1, 3), 9)
+            Assert.Equal(0.0000007, .Values_SI(2, 3), 12)
+        End With
+        Assert.Equal(2, TPF_flow.BlocTime_Nb)
+        Assert.Equal(200, TPF_flow.BlocTime_1_NoCor_SI(2), 9)
+        Assert.Equal(2000 * Math.PI / 30, TPF_flow.BlocTime_6_SI(2), 6)
+        Assert.True(File.Exists(Path.Combine(Dir, "run1.cydx")))
+        Assert.Contains("Loaded 3 points for VAR_DataPoints(10).", File.ReadAllText(Path.Combine(Dir, "run1.log")))
+    End Sub
+
+    ' Excel import, CoreLab format: each sheet (one per sample) holds its parameters under "DATA LOG" and its
+    ' measurements under "Date" (its first row titles the columns); each becomes a project file beside the workbook, with the import's log.
+    <Fact>
+    Public Sub ExcelImportsCoreLabWorkbook()
+        LogIn()
+        GEN_Info.Control_version = 2024 ' as the login of a 2024 licence sets it (frmGEN_Main); the option needs it
+        Dim book = Path.Combine(Dir, "corelab.xlsx")
+        Dim p = Function(label As String, unit As String, value As String) New String() {label, unit, value}
+        Xlsx(book, Sheet("S1", {"Centrifuge report"}, {"DATA LOG"}, p("Start Date", "", "2024-03-01"), p("Start Time", "", "10:30:00"), p("Rotor Model", "", "R1"), p("Rotor S/N", "", "7"),
+                         p("Radius of Rotation", "cm", "8"), p("Calibration Factor", "", "1"), p("Sample Material", "", "sandstone"), p("cup #", "", "2"),
+                         p("Heavy Reference", "", "0"), p("R-Tube Name", "", "T"), p("R-Tube ID", "mm", "4"), p("Dry Weight", "g", "50"), p("Sample ID", "", "S-12"),
+                         p("Drainage/Imbib", "", "Drainage"), p("Sample Diameter", "cm", "3.8"), p("Sample Length", "cm", "5"), p("Pore Volume", "cm3", "10"),
+                         p("Heavy Fluid", "", "brine"), p("Heavy Fluid Density", "g/cm3", "1.05"), p("Light Fluid", "", "oil"), p("Light Fluid Density", "g/cm3", "0.85"),
+                         {"***"}, {"Date", "", "Time", "Speed", "", "", "", "Sat"}, {}, {"", "", "s", "rpm", "", "", "", "frac."},
+                         {"d1", "", "60", "1000", "", "", "", "0.9"}, {"d2", "", "120", "2000", "", "", "", "0.75"}))
+        Ui(Sub() ImportForm(book, True).btnImport_Click(Nothing, EventArgs.Empty))
+        Assert.Equal("S1", GEN_Info.SampleName)
+        Assert.Equal("S-12", GEN_Info.SampleNb)
+        Assert.Equal("drainage", TPF_flow.DisplacementType)
+        Assert.Equal(0.05, Sample.Length_SI, 9)
+        Assert.Equal(0.00001 / (0.05 * Math.PI * 0.019 ^ 2), Sample.Porosity_SI, 6)
+        Assert.Equal(1050, RefFluid.Density_SI, 6)
+        Assert.Equal("oil", NonRefFluid.Name)
+        Assert.Equal(2, VAR_DataPoints(10).NbPoints)
+        Assert.Equal(0.75, VAR_DataPoints(10).Values_SI(2, 2), 9)
+        Assert.Equal(2000 * Math.PI / 30, VAR_DataPoints(67).Values_SI(2, 2), 6)
+        Assert.True(File.Exists(Path.Combine(Dir, "corelab-S1.cydx")))
+        Assert.Contains("Saving QUARIDOR file", File.ReadAllText(Path.Combine(Dir, "corelab.log")))
+    End Sub
+
     Private Shared Sub ClickValve(v As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {EventArgs.Empty})
     End Sub

@@ -184,7 +184,7 @@ ErrorImportJallaRelTrucFileNotFound:
                 Dim Str_value As String = If(dt.Columns.Count > 2, dt.Rows(i)(2).ToString().Trim(), "")
 
                 ' For a repeated label the last row wins.
-                dataDictionary(firstcell) = New DataEntry(unit, Str_value)
+                dataDictionary(firstcell) = New DataEntry(Str_value, unit)
 
             End If
 
