@@ -102,6 +102,36 @@ Public Class AcquisitionTests
         Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
     End Sub
 
+    ' End of a record in Cuttings (DarcyLog's acquisition): the pressure channel's record becomes the pressure series (2)
+    ' and the temperature channel's the temperature series (5), in SI through the channels' calibration.
+    <Fact>
+    Public Sub CuttingsTakesTheRecordedChannelsAtRecordEnd()
+        LogIn()
+        Board("AI 0 0 1.25", "AI 0 1 0.3125")
+        Home("cmdCuttings")
+        Ui(Sub()
+               GEN_Info.NomProjet = Path.Combine(Dir, "cut.cydx")
+               Forms.frmDarcyLog_Home.cmdData_Acquisition.PerformClick()
+               Dim f = Forms.frmDAQ_home
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s"
+               f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1200)
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               ' pressure 2.5 bar/V - 1.25 bar, temperature 100 °C/V (the Cuttings channels' defaults)
+               For Each k As Tuple(Of Integer, Integer, Double) In {Tuple.Create(1, 2, 187500.0), Tuple.Create(2, 5, 31.25)}
+                   Dim rec = VAR_DataPoints(Channel(k.Item1).I_Data_Record), cut = VAR_DataPoints(k.Item2)
+                   Assert.True(rec.NbPoints >= 3)
+                   Assert.Equal(rec.NbPoints, cut.NbPoints)
+                   Assert.Equal(k.Item3, cut.Values_SI(2, cut.NbPoints), 6)
+               Next
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
     ' The next file dialog the program opens is answered with this path (Mono's dialog, closed from a timer).
     Private Shared Sub AnswerFileDialog(file As String)
         Dim t As New Timer With {.Interval = 100}
