@@ -577,6 +577,7 @@ Module TPF_Centri_DAQ_Misc
             .Display_Reset = False
             .Display_PremierPassage = True
             .Display_Temps_Zero = 0
+            .Display_Nb = 0 ' a new project's first scan is point 1 (an earlier acquisition's count would carry over)
             .Display_PremierPassage = True
 
             .Record_PremierPassage = True
