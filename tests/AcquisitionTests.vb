@@ -102,6 +102,38 @@ Public Class AcquisitionTests
         Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
     End Sub
 
+    ' PMD_Multi's layout for other board counts: one board keeps its channels' record graphs (the control panels come
+    ' after them), three boards get their control panels within the graphs there are, and each records.
+    <Fact>
+    Public Sub MultiBoardLayoutFollowsBoardCount()
+        For Each boards In {New Integer() {2}, New Integer() {0, 1, 5}}
+            LogIn()
+            Board(boards.Select(Function(b) "AI " & b & " 1 " & (b + 1) * 0.625).ToArray())
+            DAQ.NumberBoards = 0
+            Home("cmdPMD_Multi")
+            Ui(Sub()
+                   Dim f = Forms.frmDAQ_home_multi
+                   Assert.Equal(boards.Length, DAQ.NumberBoards)
+                   Assert.Equal(boards.Select(Function(b) CStr(b)).ToArray(), f.ComboBoxDAQBoard.Items.Cast(Of String)().ToArray())
+                   Assert.Equal("volt", VAR_InfoGraph_XY(Channel(1).I_Data_Record).UnitY)
+                   Assert.All(DAQ.iRecord_CPArray, Sub(i) Assert.InRange(i, 2 * DAQ.Total_NumberChannels + 1, GEN_IndexMax))
+                   f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1" : f.CheckPeriod_Average.Checked = False
+                   f.cmdValidate.PerformClick()
+                   Channel(9 * (boards.Length - 1) + 1).Record = True : Channel(9 * (boards.Length - 1) + 1).Actif = True
+                   f.cmdRecord_Record.PerformClick()
+               End Sub)
+            Pump(1000)
+            Ui(Sub()
+                   Dim last = Channel(9 * (boards.Length - 1) + 1)
+                   Assert.Equal((boards.Last() + 1) * 0.625, last.Value_SI, 3)
+                   Assert.True(VAR_DataPoints(last.I_Data_Record).NbPoints >= 2)
+                   Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+                   Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+                   Forms.frmDAQ_home_multi.Close()
+               End Sub)
+        Next
+    End Sub
+
     ' End of a record in Cuttings (DarcyLog's acquisition): the pressure channel's record becomes the pressure series (2)
     ' and the temperature channel's the temperature series (5), in SI through the channels' calibration.
     <Fact>

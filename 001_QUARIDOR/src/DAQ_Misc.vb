@@ -806,10 +806,10 @@ Module DAQ_Misc
         ReDim DisplayGraph_MultiAxes(2)
 
         If GEN_Info.SousCategorie = "PMD_Multi" Then
-            ' Control-panel range for PMD_Multi. Total_NumberChannels already includes the board
-            ' count, so 2 boards (18 channels) give slots 37 to 40.
-            Indice_labcon = DAQ.Total_NumberChannels * DAQ.NumberBoards + 1
-            Indice_ATAP = DAQ.Total_NumberChannels * DAQ.NumberBoards + 2 * DAQ.NumberBoards
+            ' Control-panel range for PMD_Multi, after the channels' display and record slots: 1 board
+            ' (9 channels) gives slots 19 to 20, 2 boards (18 channels) give 37 to 40.
+            Indice_labcon = 2 * DAQ.Total_NumberChannels + 1
+            Indice_ATAP = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
         Else
             Indice_labcon = 2 * DAQ.Total_NumberChannels + 1
             Indice_ATAP = 2 * DAQ.Total_NumberChannels + 2
@@ -936,8 +936,8 @@ Module DAQ_Misc
         Next
 
         If GEN_Info.SousCategorie = "PMD_Multi" Then
-            Dim ind1 As Integer = DAQ.Total_NumberChannels * DAQ.NumberBoards + 1
-            Dim ind2 As Integer = DAQ.Total_NumberChannels * DAQ.NumberBoards + 2 * DAQ.NumberBoards
+            Dim ind1 As Integer = 2 * DAQ.Total_NumberChannels + 1
+            Dim ind2 As Integer = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
             ' Uses the same slot range as Default_DisplayGraph. Even slots are titled as record
             ' panels and odd slots as display panels.
             For i = ind1 To ind2

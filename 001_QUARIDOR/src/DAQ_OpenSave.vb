@@ -621,11 +621,11 @@ Module DAQ_OpenSave
     If GEN_Info.SousCategorie = "PMD_Multi" Then
       Dim dummy1 As Integer, dummy2 As Integer, dummy3 As Integer
       Dim Incr As Integer
-      ' Example: 9 channels and 2 boards give the range 19..22. The odd numbers 19 and 21 go to
-      ' display and the even numbers 20 and 22 to record. Incr advances after each even number, so
-      ' each board gets one pair when the range starts on an odd number.
-      dummy1 = DAQ.Total_NumberChannels * DAQ.NumberBoards + 1
-      dummy2 = DAQ.Total_NumberChannels * DAQ.NumberBoards + 2 * DAQ.NumberBoards
+      ' Example: 2 boards (18 channels) give the range 37..40, after the channels' slots. The odd
+      ' numbers 37 and 39 go to display and the even numbers 38 and 40 to record. Incr advances
+      ' after each even number, so each board gets one pair when the range starts on an odd number.
+      dummy1 = 2 * DAQ.Total_NumberChannels + 1
+      dummy2 = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
       Incr = 0
 
       ReDim DAQ.iDisplay_CPArray(DAQ.NumberBoards - 1)

@@ -274,10 +274,10 @@ Partial Friend Class frmDAQ_home_multi
                     '-----------------------------------
 
                     'dimension the graphname array (length is function of boardNumber)
-                    intFirstBoardAddress = DAQ.Total_NumberChannels * DAQ.NumberBoards + 1
+                    intFirstBoardAddress = 2 * DAQ.Total_NumberChannels + 1
                     'there is 9 channels plus apncontrol & display (also control-1-2-3 + disp-1-2-3 for darcy press!!!
                     ' therefore a constant defined later in "valeurs par defaut" sub is used
-                    intLastBoardAddress = DAQ.Total_NumberChannels * DAQ.NumberBoards + 2 * DAQ.NumberBoards
+                    intLastBoardAddress = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
 
                     'Counter of CP channels
                     Counter = 0
@@ -408,6 +408,9 @@ Partial Friend Class frmDAQ_home_multi
                         intFirstBoardAddress = 37
                         intLastBoardAddress = 40
 
+                    Case Else ' after the 18 slots of each board, as above
+                        intFirstBoardAddress = 2 * DAQ.Total_NumberChannels + 1
+                        intLastBoardAddress = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
                 End Select
 
                 'Counter of CP channels
