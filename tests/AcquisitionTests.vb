@@ -102,14 +102,13 @@ Public Class AcquisitionTests
         Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
     End Sub
 
-    ' PMD_Multi's layout for other board counts: one board keeps its channels' record graphs (the control panels come
-    ' after them), three boards get their control panels within the graphs there are, and each records.
+    ' PMD_Multi's layout for other board counts, one new project after the other: three boards get their control panels
+    ' within the graphs there are, one board keeps its channels' record graphs (the panels come after them); each records.
     <Fact>
     Public Sub MultiBoardLayoutFollowsBoardCount()
-        For Each boards In {New Integer() {2}, New Integer() {0, 1, 5}}
+        For Each boards In {New Integer() {0, 1, 5}, New Integer() {2}}
             LogIn()
             Board(boards.Select(Function(b) "AI " & b & " 1 " & (b + 1) * 0.625).ToArray())
-            DAQ.NumberBoards = 0
             Home("cmdPMD_Multi")
             Ui(Sub()
                    Dim f = Forms.frmDAQ_home_multi

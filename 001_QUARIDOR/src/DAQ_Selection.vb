@@ -447,6 +447,7 @@ label_next:
         If IsNothing(GEN_Info.SousCategorie) Then GEN_Info.SousCategorie = ""
 
         If GEN_Info.SousCategorie = "PMD_Multi" Then
+            DAQ.NumberBoards = 1 ' one board's layout (GEN_IndexMax 20) unless the project's file names more
             If Not IsNothing(GEN_Info.NomProjet) And GEN_Info.NomProjet <> "" Then
                 numberofCards = GetNumberofDAQCardsFromFile()
                 If numberofCards = 0 Then
