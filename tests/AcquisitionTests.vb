@@ -133,6 +133,53 @@ Public Class AcquisitionTests
         Next
     End Sub
 
+    ' DarcyCap's balance settings: "other" keeps the line settings typed (wrong bytes are refused), the balance takes
+    ' them back, and a port that can't be opened is reported with the balance left closed.
+    <Fact>
+    Public Sub DarcyCapBalanceSettingsAndUnreachablePort()
+        LogIn()
+        Board("AI 0 1 0")
+        Home("cmdDarcyCap")
+        Ui(Sub()
+               Forms.frmDarcyCap_Home.cmdData_Acquisition.PerformClick()
+               Forms.frmDarcyCap_DAQhome.cmdBalanceConfig.PerformClick()
+               Dim b = Application.OpenForms.OfType(Of frmDarcyCap_BalanceAcquisition)().Last()
+               b.cboBalanceType.Text = "other" : b.cboPortName.Text = "/dev/quaridor-no-balance" : b.cboBaud.Text = "9600"
+               b.cboDataBits.Text = "7" : b.cboParity.Text = "even" : b.cboStopBits.Text = "2" : b.cboRts.Text = "true" : b.cboDtr.Text = "false"
+               b.txtBytesToRead.Text = "12" : b.txtSendingInstruction.Text = "" : b.txtBytesToSend.Text = "79 56"
+               Messages.Clear()
+               b.cmdOK.PerformClick()
+               Assert.Contains(Messages, Function(m) m.StartsWith("wrong balance settings"))
+               b.txtBytesToSend.Text = "80 73 13 10"
+               b.cmdOK.PerformClick()
+               With RS232_Balance
+                   Assert.Equal("other", .BalanceName)
+                   Assert.Equal(9600, .Baud) : Assert.Equal(7, .DataBits) : Assert.Equal("even", .Parity) : Assert.Equal(2, .StopBits)
+                   Assert.Equal(New Byte() {80, 73, 13, 10}, .BytesToSend)
+                   Assert.False(.PortOpen)
+               End With
+               Assert.Contains(Messages, Function(m) m.Contains("/dev/quaridor-no-balance could not be opened"))
+               SaveSetting(QUARIDOR.My.MyProject.Application.Info.Title, "Settings_v8", "DarcyCap_BalanceName", "Metler")
+           End Sub)
+    End Sub
+
+    ' The board's serial number is checked against the customer's: another board (the stand-in's own) refuses to record.
+    <Fact>
+    Public Sub PmdRefusesABoardOfAnotherCustomer()
+        LogIn()
+        Board("AI 0 1 1")
+        Home("cmdPMD")
+        Dim saved = Company.Login
+        Ui(Sub()
+               Company.Login = "Dalrato"
+               Messages.Clear()
+               Forms.frmDAQ_home.cmdRecord_Record.PerformClick()
+               Company.Login = saved
+               Assert.Contains("Card Number does not match records", Messages)
+               Assert.False(DAQ.Record_Record)
+           End Sub)
+    End Sub
+
     ' End of a record in Cuttings (DarcyLog's acquisition): the pressure channel's record becomes the pressure series (2)
     ' and the temperature channel's the temperature series (5), in SI through the channels' calibration.
     <Fact>
