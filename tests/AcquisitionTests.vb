@@ -141,6 +141,7 @@ Public Class AcquisitionTests
         Board("AI 0 1 0")
         Home("cmdDarcyCap")
         Ui(Sub()
+               For Each w In Application.OpenForms.OfType(Of frmDarcyCap_DAQhome)().ToList() : w.Close() : Next ' an earlier test's window
                Forms.frmDarcyCap_Home.cmdData_Acquisition.PerformClick()
                Forms.frmDarcyCap_DAQhome.cmdBalanceConfig.PerformClick()
                Dim b = Application.OpenForms.OfType(Of frmDarcyCap_BalanceAcquisition)().Last()
