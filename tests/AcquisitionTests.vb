@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Windows.Forms
 Imports QUARIDOR
@@ -69,7 +70,360 @@ Public Class AcquisitionTests
         Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
     End Sub
 
-    Private Shared Sub ClickValve(v As Vanne)
+    ' PMD_Multi: the boards the board file names (0 and 3) are found, and each one's channels (input 1 by default) are recorded.
+    <Fact>
+    Public Sub MultiBoardFindsBoardsAndRecordsEachChannels()
+        LogIn()
+        Board("AI 0 1 2.5", "AI 3 1 -1.25")
+        Home("cmdPMD_Multi")
+        Dim rec = Path.Combine(Dir, "multi.xls")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home_multi
+               Assert.Equal(2, DAQ.NumberBoards)
+               Assert.Equal({"0", "3"}, f.ComboBoxDAQBoard.Items.Cast(Of String)().ToArray())
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckSave_Ascii.Checked = True
+               f.CheckPeriod_Average.Checked = False : f.cmdValidate.PerformClick()
+               For Each i In {1, 10} : Channel(i).Actif = True : Channel(i).Record = True : Next
+               DAQ.Filename = rec
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1500)
+        Ui(Sub()
+               Assert.Equal(3, Channel(10).BoardNb)
+               Assert.Equal(-1.25, Channel(10).Value_SI, 3)
+               Dim pts = VAR_DataPoints(Channel(10).I_Data_Record)
+               Assert.True(pts.NbPoints >= 3)
+               Assert.Equal(-1.25, pts.Values_SI(2, pts.NbPoints), 3)
+               Assert.Equal(2.5, VAR_DataPoints(Channel(1).I_Data_Record).Values_SI(2, 1), 3)
+               Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+           End Sub)
+        Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
+    End Sub
+
+    ' PMD_Multi's layout for other board counts, one new project after the other: three boards get their control panels
+    ' within the graphs there are, one board keeps its channels' record graphs (the panels come after them); each records.
+    <Fact>
+    Public Sub MultiBoardLayoutFollowsBoardCount()
+        For Each boards In {New Integer() {0, 1, 5}, New Integer() {2}}
+            LogIn()
+            Board(boards.Select(Function(b) "AI " & b & " 1 " & (b + 1) * 0.625).ToArray())
+            Home("cmdPMD_Multi")
+            Ui(Sub()
+                   Dim f = Forms.frmDAQ_home_multi
+                   Assert.Equal(boards.Length, DAQ.NumberBoards)
+                   Assert.Equal(boards.Select(Function(b) CStr(b)).ToArray(), f.ComboBoxDAQBoard.Items.Cast(Of String)().ToArray())
+                   Assert.Equal("volt", VAR_InfoGraph_XY(Channel(1).I_Data_Record).UnitY)
+                   Assert.All(DAQ.iRecord_CPArray, Sub(i) Assert.InRange(i, 2 * DAQ.Total_NumberChannels + 1, GEN_IndexMax))
+                   f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1" : f.CheckPeriod_Average.Checked = False
+                   f.cmdValidate.PerformClick()
+                   Channel(9 * (boards.Length - 1) + 1).Record = True : Channel(9 * (boards.Length - 1) + 1).Actif = True
+                   f.cmdRecord_Record.PerformClick()
+               End Sub)
+            Pump(1000)
+            Ui(Sub()
+                   Dim last = Channel(9 * (boards.Length - 1) + 1)
+                   Assert.Equal((boards.Last() + 1) * 0.625, last.Value_SI, 3)
+                   Assert.True(VAR_DataPoints(last.I_Data_Record).NbPoints >= 2)
+                   Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+                   Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+                   Forms.frmDAQ_home_multi.Close()
+               End Sub)
+        Next
+    End Sub
+
+    ' DarcyCap's balance settings: "other" keeps the line settings typed (wrong bytes are refused), the balance takes
+    ' them back, and a port that can't be opened is reported with the balance left closed.
+    <Fact>
+    Public Sub DarcyCapBalanceSettingsAndUnreachablePort()
+        LogIn()
+        Board("AI 0 1 0")
+        Home("cmdDarcyCap")
+        Ui(Sub()
+               For Each w In Application.OpenForms.OfType(Of frmDarcyCap_DAQhome)().ToList() : w.Close() : Next ' an earlier test's window
+               Forms.frmDarcyCap_Home.cmdData_Acquisition.PerformClick()
+               Forms.frmDarcyCap_DAQhome.cmdBalanceConfig.PerformClick()
+               Dim b = Application.OpenForms.OfType(Of frmDarcyCap_BalanceAcquisition)().Last()
+               b.cboBalanceType.Text = "other" : b.cboPortName.Text = "/dev/quaridor-no-balance" : b.cboBaud.Text = "9600"
+               b.cboDataBits.Text = "7" : b.cboParity.Text = "even" : b.cboStopBits.Text = "2" : b.cboRts.Text = "true" : b.cboDtr.Text = "false"
+               b.txtBytesToRead.Text = "12" : b.txtSendingInstruction.Text = "" : b.txtBytesToSend.Text = "79 56"
+               Messages.Clear()
+               b.cmdOK.PerformClick()
+               Assert.Contains(Messages, Function(m) m.StartsWith("wrong balance settings"))
+               b.txtBytesToSend.Text = "80 73 13 10"
+               b.cmdOK.PerformClick()
+               With RS232_Balance
+                   Assert.Equal("other", .BalanceName)
+                   Assert.Equal(9600, .Baud) : Assert.Equal(7, .DataBits) : Assert.Equal("even", .Parity) : Assert.Equal(2, .StopBits)
+                   Assert.Equal(New Byte() {80, 73, 13, 10}, .BytesToSend)
+                   Assert.False(.PortOpen)
+               End With
+               Assert.Contains(Messages, Function(m) m.Contains("/dev/quaridor-no-balance could not be opened"))
+               SaveSetting(QUARIDOR.My.MyProject.Application.Info.Title, "Settings_v8", "DarcyCap_BalanceName", "Metler")
+           End Sub)
+    End Sub
+
+    ' The board's serial number is checked against the customer's: another board (the stand-in's own) refuses to record.
+    <Fact>
+    Public Sub PmdRefusesABoardOfAnotherCustomer()
+        LogIn()
+        Board("AI 0 1 1")
+        Home("cmdPMD")
+        Dim saved = Company.Login
+        Ui(Sub()
+               Company.Login = "Dalrato"
+               Messages.Clear()
+               Forms.frmDAQ_home.cmdRecord_Record.PerformClick()
+               Company.Login = saved
+               Assert.Contains("Card Number does not match records", Messages)
+               Assert.False(DAQ.Record_Record)
+           End Sub)
+    End Sub
+
+    ' End of a record in Cuttings (DarcyLog's acquisition): the pressure channel's record becomes the pressure series (2)
+    ' and the temperature channel's the temperature series (5), in SI through the channels' calibration.
+    <Fact>
+    Public Sub CuttingsTakesTheRecordedChannelsAtRecordEnd()
+        LogIn()
+        Board("AI 0 0 1.25", "AI 0 1 0.3125")
+        Home("cmdCuttings")
+        Ui(Sub()
+               GEN_Info.NomProjet = Path.Combine(Dir, "cut.cydx")
+               Forms.frmDarcyLog_Home.cmdData_Acquisition.PerformClick()
+               Dim f = Forms.frmDAQ_home
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s"
+               f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1200)
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               ' pressure 2.5 bar/V - 1.25 bar, temperature 100 °C/V (the Cuttings channels' defaults)
+               For Each k As Tuple(Of Integer, Integer, Double) In {Tuple.Create(1, 2, 187500.0), Tuple.Create(2, 5, 31.25)}
+                   Dim rec = VAR_DataPoints(Channel(k.Item1).I_Data_Record), cut = VAR_DataPoints(k.Item2)
+                   Assert.True(rec.NbPoints >= 3)
+                   Assert.Equal(rec.NbPoints, cut.NbPoints)
+                   Assert.Equal(k.Item3, cut.Values_SI(2, cut.NbPoints), 6)
+               Next
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
+    ' The next file dialog the program opens is answered with this path (Mono's dialog, closed from a timer).
+    Private Shared Sub AnswerFileDialog(file As String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                   Dim dlg = TryCast(d.GetType().GetField("owner", bf).GetValue(d), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' CentriDAQ: cups' volumes (board inputs 0-5, cm3 per volt) and speed (input 6, 1200 rpm per volt) give each cup's
+    ' volume, saturation, Pc = Coeff·ω² and stability; the tab-text export writes one file per active cup.
+    <Fact>
+    Public Sub CentriDaqComputesCupsAndExports()
+        LogIn()
+        Board("AI 0 0 2.5", "AI 0 1 0", "AI 0 6 2.5")
+        Home("_cmdDAQ_Centri_1")
+        Dim rpt = Path.Combine(Dir, "centri.xls")
+        Ui(Sub()
+               Dim f = Forms.frmCentri_DAQ_Home
+               f.txtPeriod_asked.Text = "0.3" : f.txtStab_Duree.Text = "0.01" : f.TxtStabilization.Text = "0.01"
+               Navigation.Flag_Initialization = True
+               For c As Integer = 0 To 5
+                   f.CheckSample_Active(c).Checked = c < 2 : f.CheckDAQ_xInit_auto(c).Checked = False : f.txtDAQ_xInit(c).Text = "0"
+                   RefFluid_CentriDAQ(c).Density_SI = 1000 : NonRefFluid_CentriDAQ(c).Density_SI = 800
+                   Sample_CentriDAQ(c).Length_SI = 0.05 : Sample_CentriDAQ(c).PoreVolume_SI = 0.00001
+                   TPF_Flow_CentriDAQ(c).ExperimentType = "centri" : TPF_Flow_CentriDAQ(c).DisplacementType = "drainage"
+                   TPF_Flow_CentriDAQ(c).SatInit_SI = 1 : TPF_Flow_CentriDAQ(c).Centri_Plaque_SI = 0
+                   TPF_Flow_CentriDAQ(c).CentriType = "top" : TPF_Flow_CentriDAQ(c).Centri_InputRadius = "Rmin" : TPF_Flow_CentriDAQ(c).Centri_RadiusMin_SI = 0.1
+               Next
+               Navigation.Flag_Initialization = False
+               Channel(7).Cal_a_SI = 1200 * Math.PI / 30
+               f.cmdValidate.PerformClick()
+               f.cmdDisplay_Run.PerformClick()
+           End Sub)
+        Pump(2500)
+        Ui(Sub()
+               Dim w = 3000 * Math.PI / 30
+               With CentriDAQ_Data
+                   Assert.Equal(w, .Speed_SI, 4)
+                   Assert.Equal(0.0000025, .Vol_SI(0), 9)
+                   Assert.Equal(0.75, .Sat_SI(0), 4)
+                   Assert.Equal(1.0, .Sat_SI(1), 4)
+                   Assert.Equal(0.5 * 200 * (0.15 ^ 2 - 0.1 ^ 2) * w ^ 2, .Pc_SI(0), 0)
+                   Assert.Equal(Color.LightGreen, .Stab_Color(0))
+               End With
+               Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
+               AnswerFileDialog(rpt)
+               Forms.frmCentri_DAQ_Home.cmdExcel.PerformClick()
+           End Sub)
+        Assert.Contains("reports saved", Messages)
+        Assert.EndsWith(" 3", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+        Dim rows = File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")).Where(Function(l) l.Split(ControlChars.Tab).Length = 9 AndAlso IsNumeric(l.Split(ControlChars.Tab)(0))).ToList()
+        Assert.True(rows.Count >= 3)
+        Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
+        Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
+    End Sub
+
+    ' DarcyCap: sample, fluids and plates typed on its home form are validated; its acquisition records the board's
+    ' channels (input 1 by default); the serial balance is not opened here.
+    <Fact>
+    Public Sub DarcyCapTakesSamplePlatesAndRecordsBoard()
+        LogIn()
+        Board("AI 0 1 1.25")
+        Home("cmdDarcyCap")
+        Ui(Sub()
+               Dim h = Forms.frmDarcyCap_Home
+               h.txtSample_Name.Text = "plug 7" : h.cboUnitLength.Text = "cm" : h.txtSampleLength.Text = "4"
+               h.cboDisplacedFluid.Text = "brine" : h.cboUnitRefFluidDensity.Text = "g/cm3" : h.txtRefFluidDensity.Text = "1.05"
+               h.cboPorousPlate_Length.Text = "cm" : h.txtPorousPlate_L(0).Text = "0.5"
+               h.cboFluidHeight_Length.Text = "cm" : h.TextBoxInletFluidHeight.Text = "12"
+               ClickValve(h.ButtonValidateForm) ' hidden by its designer: its click is run as a click would
+               Assert.Equal("plug 7", Sample.Name)
+               Assert.Equal(0.04, Sample.Length_SI, 9)
+               Assert.Equal(1050, RefFluid.Density_SI, 6)
+               Assert.Equal(0.005, TPF_flow.PorousPlate_Length_SI(0), 9)
+               Assert.Equal(0.12, DarcyCap.FluidHeight_Inlet_SI, 9)
+               h.cmdData_Acquisition.PerformClick()
+               Dim f = Forms.frmDarcyCap_DAQhome
+               f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False
+               f.cmdValidate.PerformClick()
+               Channel(1).Actif = True : Channel(1).Record = True
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Pump(1500)
+        Ui(Sub()
+               Assert.Equal(1.25, Channel(1).Value_SI, 3)
+               Dim pts = VAR_DataPoints(Channel(1).I_Data_Record)
+               Assert.True(pts.NbPoints >= 3)
+               Assert.Equal(1.25, pts.Values_SI(2, pts.NbPoints), 3)
+               Assert.False(RS232_Balance.PortOpen)
+               Forms.frmDarcyCap_DAQhome.cmdRecord_End.PerformClick()
+               Forms.frmDarcyCap_DAQhome.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
+    ' Writes an .xlsx (plain XML parts, inline strings, numbers as numbers) with one sheet per (name, rows).
+    Private Shared Sub Xlsx(file As String, ParamArray sheets As Tuple(Of String, String()())())
+        Dim x = Function(v As String) Security.SecurityElement.Escape(v)
+        Using z = IO.Compression.ZipFile.Open(file, IO.Compression.ZipArchiveMode.Create)
+            Dim put = Sub(n As String, c As String)
+                          Using w As New StreamWriter(z.CreateEntry(n).Open()) : w.Write("<?xml version=""1.0"" encoding=""UTF-8""?>" & c) : End Using
+                      End Sub
+            Const ns = "http://schemas.openxmlformats.org/"
+            put("[Content_Types].xml", "<Types xmlns=""" & ns & "package/2006/content-types""><Default Extension=""rels"" ContentType=""application/vnd.openxmlformats-package.relationships+xml""/><Default Extension=""xml"" ContentType=""application/xml""/><Override PartName=""/xl/workbook.xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.sheet.main+xml""/>" &
+                String.Concat(sheets.Select(Function(sh, i) "<Override PartName=""/xl/worksheets/sheet" & (i + 1) & ".xml"" ContentType=""application/vnd.openxmlformats-officedocument.spreadsheetml.worksheet+xml""/>")) & "</Types>")
+            put("_rels/.rels", "<Relationships xmlns=""" & ns & "package/2006/relationships""><Relationship Id=""r1"" Type=""" & ns & "officeDocument/2006/relationships/officeDocument"" Target=""xl/workbook.xml""/></Relationships>")
+            put("xl/workbook.xml", "<workbook xmlns=""" & ns & "spreadsheetml/2006/main"" xmlns:r=""" & ns & "officeDocument/2006/relationships""><sheets>" &
+                String.Concat(sheets.Select(Function(sh, i) "<sheet name=""" & x(sh.Item1) & """ sheetId=""" & (i + 1) & """ r:id=""r" & (i + 1) & """/>")) & "</sheets></workbook>")
+            put("xl/_rels/workbook.xml.rels", "<Relationships xmlns=""" & ns & "package/2006/relationships"">" &
+                String.Concat(sheets.Select(Function(sh, i) "<Relationship Id=""r" & (i + 1) & """ Type=""" & ns & "officeDocument/2006/relationships/worksheet"" Target=""worksheets/sheet" & (i + 1) & ".xml""/>")) & "</Relationships>")
+            For i = 0 To sheets.Length - 1
+                put("xl/worksheets/sheet" & (i + 1) & ".xml", "<worksheet xmlns=""" & ns & "spreadsheetml/2006/main""><sheetData>" &
+                    String.Concat(sheets(i).Item2.Select(Function(r, j) "<row r=""" & (j + 1) & """>" & String.Concat(r.Select(Function(c, k) If(c = "", "",
+                        "<c r=""" & ChrW(65 + k) & (j + 1) & """" & If(IsNumeric(c), "><v>" & c & "</v></c>", " t=""inlineStr""><is><t>" & x(c) & "</t></is></c>")))) & "</row>")) & "</sheetData></worksheet>")
+            Next
+        End Using
+    End Sub
+
+    Private Shared Function Sheet(name As String, ParamArray rows As String()()) As Tuple(Of String, String()())
+        Return Tuple.Create(name, rows)
+    End Function
+
+    ' Opens the import form with its options set as a user sets them.
+    Private Shared Function ImportForm(file As String, coreLab As Boolean) As frmGEN_Import_Excel
+        Dim f = Forms.frmGEN_Import_Excel
+        f.Show()
+        Ctl(Of CheckBox)(f, "chkOpenQUARIDORFile").Checked = False : Ctl(Of CheckBox)(f, "chkSaveLogFile").Checked = True
+        Ctl(Of CheckBox)(f, "CheckBoxCoreLabCentri").Checked = coreLab
+        f.Path_ExcelFile = file
+        Return f
+    End Function
+
+    ' A control of a form whose designer keeps it private, found by name.
+    Private Shared Function Ctl(Of T As Control)(f As Form, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ' Excel import, template format: the template maps the Data sheet's cells to the sample, fluids, the data points
+    ' (series 10, volume out against time) and the centrifuge's steps (block times); the project is saved beside the workbook with its log.
+    <Fact>
+    Public Sub ExcelImportsTemplateWorkbook()
+        LogIn()
+        Dim tpl = Path.Combine(Dir, "tpl.xlsx"), book = Path.Combine(Dir, "run1.xlsx")
+        Dim m = Function(cell As String, param As String) New String() {"x", "x", cell, param}
+        Xlsx(tpl, Sheet("template", m("Data", "sheet_data"), m("B:1", "GEN_Info.SampleName"), m("B:2", "sample.Length_SI"), m("C:2", "sample.UnitLength"),
+                        m("B:3", "RefFluid.Density_SI"), m("C:3", "RefFluid.Density_U"), m("B:4", "NonRefFluid.Density_SI"), m("C:4", "NonRefFluid.Density_U"),
+                        m("A:6", "VAR_DataPoints(10).UnitX"), m("B:6", "VAR_DataPoints(10).UnitY"), m("A:7", "VAR_DataPoints(10).X"), m("B:7", "VAR_DataPoints(10).Y"),
+                        m("D:6", "TPF_flow.BlocTime_UnitTime"), m("E:6", "TPF_flow.BlocTime_UnitSpeed"), m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_6_SI")))
+        Xlsx(book, Sheet("Data", {"sample", "plug A"}, {"length", "5", "cm"}, {"ref density", "1.1", "g/cm3"}, {"nonref density", "0.8", "g/cm3"},
+                         {"time", "vol out", "", "step end", "speed"}, {"s", "cm3", "", "s", "rpm"}, {"0", "0"}, {"100", "0.5"}, {"300", "0.7", "", "100", "1000"}, {"", "", "", "300", "2000"}))
+        Ui(Sub()
+               Dim f = ImportForm(book, False)
+               Ctl(Of TextBox)(f, "txtTemplateFilePath").Text = tpl
+               Ctl(Of CheckBox)(f, "chkSelectExperimentTypeManually").Checked = True
+               Ctl(Of ComboBox)(f, "cboSelectExpType").SelectedIndex = 2 : Ctl(Of ComboBox)(f, "cboSelectFlowType").SelectedIndex = 1
+               f.btnImport_Click(Nothing, EventArgs.Empty)
+           End Sub)
+        Assert.Equal("plug A", GEN_Info.SampleName)
+        Assert.Equal(0.05, Sample.Length_SI, 9)
+        Assert.Equal(1100, RefFluid.Density_SI, 6)
+        Assert.Equal(800, NonRefFluid.Density_SI, 6)
+        Assert.Equal("drainage", TPF_flow.DisplacementType)
+        With VAR_DataPoints(10)
+            Assert.Equal(3, .NbPoints)
+            Assert.Equal(300, .Values_SI(1, 3), 9)
+            Assert.Equal(0.0000007, .Values_SI(2, 3), 12)
+        End With
+        Assert.Equal(2, TPF_flow.BlocTime_Nb)
+        Assert.Equal(200, TPF_flow.BlocTime_1_NoCor_SI(2), 9)
+        Assert.Equal(2000 * Math.PI / 30, TPF_flow.BlocTime_6_SI(2), 6)
+        Assert.True(File.Exists(Path.Combine(Dir, "run1.cydx")))
+        Assert.Contains("Loaded 3 points for VAR_DataPoints(10).", File.ReadAllText(Path.Combine(Dir, "run1.log")))
+    End Sub
+
+    ' Excel import, CoreLab format: each sheet (one per sample) holds its parameters under "DATA LOG" and its
+    ' measurements under "Date" (its first row titles the columns); each becomes a project file beside the workbook, with the import's log.
+    <Fact>
+    Public Sub ExcelImportsCoreLabWorkbook()
+        LogIn()
+        GEN_Info.Control_version = 2024 ' as the login of a 2024 licence sets it (frmGEN_Main); the option needs it
+        Dim book = Path.Combine(Dir, "corelab.xlsx")
+        Dim p = Function(label As String, unit As String, value As String) New String() {label, unit, value}
+        Xlsx(book, Sheet("S1", {"Centrifuge report"}, {"DATA LOG"}, p("Start Date", "", "2024-03-01"), p("Start Time", "", "10:30:00"), p("Rotor Model", "", "R1"), p("Rotor S/N", "", "7"),
+                         p("Radius of Rotation", "cm", "8"), p("Calibration Factor", "", "1"), p("Sample Material", "", "sandstone"), p("cup #", "", "2"),
+                         p("Heavy Reference", "", "0"), p("R-Tube Name", "", "T"), p("R-Tube ID", "mm", "4"), p("Dry Weight", "g", "50"), p("Sample ID", "", "S-12"),
+                         p("Drainage/Imbib", "", "Drainage"), p("Sample Diameter", "cm", "3.8"), p("Sample Length", "cm", "5"), p("Pore Volume", "cm3", "10"),
+                         p("Heavy Fluid", "", "brine"), p("Heavy Fluid Density", "g/cm3", "1.05"), p("Light Fluid", "", "oil"), p("Light Fluid Density", "g/cm3", "0.85"),
+                         {"***"}, {"Date", "", "Time", "Speed", "", "", "", "Sat"}, {}, {"", "", "s", "rpm", "", "", "", "frac."},
+                         {"d1", "", "60", "1000", "", "", "", "0.9"}, {"d2", "", "120", "2000", "", "", "", "0.75"}))
+        Ui(Sub() ImportForm(book, True).btnImport_Click(Nothing, EventArgs.Empty))
+        Assert.Equal("S1", GEN_Info.SampleName)
+        Assert.Equal("S-12", GEN_Info.SampleNb)
+        Assert.Equal("drainage", TPF_flow.DisplacementType)
+        Assert.Equal(0.05, Sample.Length_SI, 9)
+        Assert.Equal(0.00001 / (0.05 * Math.PI * 0.019 ^ 2), Sample.Porosity_SI, 6)
+        Assert.Equal(1050, RefFluid.Density_SI, 6)
+        Assert.Equal("oil", NonRefFluid.Name)
+        Assert.Equal(2, VAR_DataPoints(10).NbPoints)
+        Assert.Equal(0.75, VAR_DataPoints(10).Values_SI(2, 2), 9)
+        Assert.Equal(2000 * Math.PI / 30, VAR_DataPoints(67).Values_SI(2, 2), 6)
+        Assert.True(File.Exists(Path.Combine(Dir, "corelab-S1.cydx")))
+        Assert.Contains("Saving QUARIDOR file", File.ReadAllText(Path.Combine(Dir, "corelab.log")))
+    End Sub
+
+    Private Shared Sub ClickValve(v As Control)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(v, {EventArgs.Empty})
     End Sub
 

@@ -274,10 +274,10 @@ Partial Friend Class frmDAQ_home_multi
                     '-----------------------------------
 
                     'dimension the graphname array (length is function of boardNumber)
-                    intFirstBoardAddress = DAQ.Total_NumberChannels * DAQ.NumberBoards + 1
+                    intFirstBoardAddress = 2 * DAQ.Total_NumberChannels + 1
                     'there is 9 channels plus apncontrol & display (also control-1-2-3 + disp-1-2-3 for darcy press!!!
                     ' therefore a constant defined later in "valeurs par defaut" sub is used
-                    intLastBoardAddress = DAQ.Total_NumberChannels * DAQ.NumberBoards + 2 * DAQ.NumberBoards
+                    intLastBoardAddress = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
 
                     'Counter of CP channels
                     Counter = 0
@@ -368,6 +368,7 @@ Partial Friend Class frmDAQ_home_multi
             DAQ.Total_NumberChannels = 9 * int_NbDevices
             DAQ.NumberBoards = int_NbDevices
             DAQ.Fonction_Nb = DAQ.Total_NumberChannels 'number of channels displayed
+            ReDim DAQ.Fonction_Name(0 To GEN_IndexMax) 'channel names, positions (the defaults below read them)
             DAQ.iDisplay_CP = 0
             DAQ.iRecord_CP = 0
 
@@ -379,8 +380,6 @@ Partial Friend Class frmDAQ_home_multi
 
 
             With DAQ
-                'channel names, positions
-                ReDim .Fonction_Name(0 To GEN_IndexMax)
                 ' Preserve keeps existing channel entries. Index 0 is not used, since channels are
                 ' numbered from 1.
                 ReDim Preserve Channel(0 To .Total_NumberChannels)
@@ -409,6 +408,9 @@ Partial Friend Class frmDAQ_home_multi
                         intFirstBoardAddress = 37
                         intLastBoardAddress = 40
 
+                    Case Else ' after the 18 slots of each board, as above
+                        intFirstBoardAddress = 2 * DAQ.Total_NumberChannels + 1
+                        intLastBoardAddress = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
                 End Select
 
                 'Counter of CP channels
