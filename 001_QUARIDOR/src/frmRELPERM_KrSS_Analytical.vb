@@ -64,7 +64,7 @@ Friend Class frmRELPERM_KrSS_Analytical
         GEN_Combo_Unit(cboSat_Unit, "saturation")
         GEN_Combo_Unit(cbo_SatInit_SatUnit, "saturation")
 
-        ' 71 is this form's Tag. The flag is cleared again on FormClosed.
+        ' 71 is this form's Tag. The flag is cleared again on FormClosing.
         Navigation.Feuille_Visible(71) = True
         Navigation.Flag_TestValidate = False
 
@@ -109,7 +109,7 @@ Friend Class frmRELPERM_KrSS_Analytical
 
     End Sub
 
-    Private Sub frmRELPERM_KrSS_Analytical_FormClosed(ByVal eventSender As Object, ByVal eventArgs As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmRELPERM_KrSS_Analytical_FormClosing(ByVal eventSender As Object, ByVal eventArgs As FormClosingEventArgs) Handles Me.FormClosing
 
         ' Closing always stores the current entries through Validate_Renamed.
         Navigation.Flag_TestValidate = True

@@ -155,7 +155,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
         GEN_Combo_Unit(cboBlocTime_Viscosity_Unit, ("viscosity"))
         GEN_Combo_Unit(cboBlocTime_C_Unit, ("concentration"))
         DefaultDataGridView(flextable)
-        ' Marks this form as open, and FormClosed clears the flag.
+        ' Marks this form as open, and FormClosing clears the flag.
         Navigation.Feuille_Visible(30) = True
         Navigation.Flag_TestValidate = False
         Dim Column As System.Windows.Forms.DataGridViewColumn
@@ -175,7 +175,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
             flextable.SetBounds(8, ContainerTop, Me.ClientRectangle.Width - 16, Me.ClientRectangle.Height - ContainerTop - 6)
         End If
     End Sub
-    Private Sub frmTPF_Exper_BlocTimes_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmTPF_Exper_BlocTimes_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Runs on every close, whether or not the validate button was pressed.
         Validate_Renamed()
         ' Bounds are saved only in the normal state, so minimised or maximised bounds are never
