@@ -1,3 +1,4 @@
+Option Compare Text
 Imports System.Drawing
 Imports System.Math
 Imports System.Windows.Forms

@@ -1020,6 +1020,8 @@ Erreur:
                     .beta_SI = CDbl(txtLogBeta_beta.Text)
                     CapPressure.LogBeta_So_SI = CDbl(txtLogBeta_So.Text) * fact
                     CapPressure.LogBeta_Amott_SI = CDbl(txtLogBeta_Amott.Text)
+                    ' With the Amott index as input, So is derived from it before it sets the curve.
+                    If optCrossOver(1).Checked Then Call Calculate_So()
 
                     ' Indice is pointed at this curve before So is normalised.
                     Indice = frmIndex
