@@ -215,4 +215,76 @@ Public Class TwoPhaseFlowTests
                Next
            End Sub)
     End Sub
+    ' The Kr window's modified Corey, LET and points models and the Pc window's LogBeta (no threshold with the
+    ' crossover from So or from the Amott index, threshold at Smax), each checked against its formula.
+    <Fact>
+    Public Sub KrAndPcModelsDrawnOnTheirGraphs()
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Ui(Sub() Forms.frmTPF_SampleFluids.Close()) ' (closed with the sample as it is, before the Pc changes)
+        Ui(Sub()
+               Dim curve = Function(i As Integer, x As Double) As Double
+                               Dim y As Double, ok As Boolean
+                               Indice = i : Calcul_Analytical(x, y, ok)
+                               Assert.True(ok, "curve " & i & " at " & x)
+                               Return y
+                           End Function
+               home.cmdKr.PerformClick()
+               With Forms.frmTPF_Kr_Home
+                   .cmdModCorey.PerformClick()
+                   .txtEndPoints_RefFluid_KrMax.Text = "0.5" : .txtModCorey_RefFluid_Alpha.Text = "2" : .txtModCorey_RefFluid_H.Text = "0.2" : .txtModCorey_RefFluid_V.Text = "1.5"
+                   .cmdCalculate.PerformClick()
+                   Dim k2 = 2 * 2 * (1 - 0.2) - 1.5 + 0.2, k1 = 1.5 - 0.2 - k2
+                   Assert.Equal(0.5 * (k1 / 4 * 0.3 ^ 4 + k2 / 2 * 0.3 ^ 2 + 0.2 * 0.3), curve(2, 0.3), 9)
+                   Assert.Equal(0.5, curve(2, 1), 9)
+                   ' The Kr graph's curve of the reference fluid ends at its Kr max.
+                   With VAR_GraphData_Ref(4)
+                       Assert.Equal(500, .Analytical_NbPoints)
+                       Assert.Equal(0.5, .Analytical_Value(2, 500), 9)
+                   End With
+                   .cmdLET.PerformClick()
+                   .txtEndPoints_RefFluid_KrMax.Text = "0.5" : .txtLET_RefFLuid_L.Text = "2" : .txtLET_RefFLuid_E.Text = "3" : .txtLET_RefFLuid_T.Text = "1.5"
+                   .cmdCalculate.PerformClick()
+                   Assert.Equal(0.5 * 0.3 ^ 2 / (0.3 ^ 2 + 3 * 0.7 ^ 1.5), curve(2, 0.3), 9)
+                   ' The data-points frame shows once the preferences ask for all options.
+                   Dim title = QUARIDOR.My.MyProject.Application.Info.Title
+                   SaveSetting(title, "Settings_v8", "ShowingLessOption", "False")
+                   .Actualise_Frames()
+                   .cmdDatapoints.PerformClick()
+                   SaveSetting(title, "Settings_v8", "ShowingLessOption", "True")
+               End With
+               Assert.Equal("points", RelPerm.Type)
+               With VAR_DataPoints(2)
+                   .NbPoints = 3 : ReDim .Values_SI(3, 3)
+                   For i = 1 To 3
+                       .Values_SI(1, i) = 0.2 + 0.3 * (i - 1) : .Values_SI(2, i) = 0.3 * (i - 1) : .Values_SI(3, i) = 1
+                   Next
+               End With
+               Indice = 2 : GEN_DataPoints_to_EditPoints()
+               Forms.frmTPF_DataPoints.cboFit_Type.Text = "linear"
+               Forms.frmTPF_DataPoints.cmdFit.PerformClick()
+               Assert.Equal(0.45, curve(2, 0.75), 6)
+               home.cmdPc.PerformClick()
+               With Forms.frmTPF_Pc_Home
+                   .cmdLogBeta.PerformClick()
+                   .txtSatMin.Text = "0.2" : .txtSatMax.Text = "0.8" : .cboLogbeta_Pressure_U.Text = "bar"
+                   .txtLogBeta_Po.Text = "0.1" : .txtLogBeta_beta.Text = "1" : .txtLogBeta_So.Text = "0.5"
+                   .cmdValidate_LogBeta.PerformClick()
+                   ' Po (1 - 0.5^b) / 2b (ln((1 - S^b) / S^b) - ln((1 - So^b) / So^b)) with S normalised on [0.2, 0.8].
+                   Assert.Equal(10000 * 0.25 * Math.Log(3), curve(1, 0.25), 6)
+                   Assert.Equal(0, curve(1, 0.5), 6)
+                   ._optCrossOver_1.Checked = True
+                   .txtLogBeta_Amott.Text = "0.25"
+                   .cmdValidate_LogBeta.PerformClick()
+                   Dim so = If(TPF_flow.DisplacementType = "imbibition", 0.35, 0.65)
+                   Assert.Equal(so, CapPressure.LogBeta_So_SI, 9)
+                   Assert.Equal(0, curve(1, (so - 0.2) / 0.6), 6)
+                   .optionLogBeta_Threshold_SMax.Checked = True
+                   .txtLogBeta_Po.Text = "0.1" : .txtLogBeta_Pt.Text = "0.05"
+                   .cmdValidate_LogBeta.PerformClick()
+                   Assert.Equal(5000 - 10000 * Math.Log(0.4), curve(1, 0.4), 6)
+               End With
+           End Sub)
+        Assert.Empty(Messages)
+    End Sub
 End Class
