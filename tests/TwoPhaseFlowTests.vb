@@ -287,4 +287,29 @@ Public Class TwoPhaseFlowTests
            End Sub)
         Assert.Empty(Messages)
     End Sub
+    ' The ASCII report of a simulated flood through the report's save dialog (answered by a timer with the
+    ' name it proposes in the project folder): sample, fluids, Kr model, block times and the simulated curves.
+    <Fact>
+    Public Sub AsciiReport()
+        Dim home = OpenTPF()
+        Simulate(home, 2)
+        Dim dir = Path.Combine(Path.GetTempPath(), "tpf_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Ui(Sub()
+               GEN_Info.Dir_Cyd = dir & Path.DirectorySeparatorChar : GEN_Info.FileReport = "report.txt"
+               Dim t As New Timer With {.Interval = 300}
+               AddHandler t.Tick, Sub()
+                                      Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.AcceptButton IsNot Nothing AndAlso f.GetType().FullName.Contains("Dialog"))
+                                      If dlg IsNot Nothing Then t.Stop() : CType(dlg.AcceptButton, Button).PerformClick()
+                                  End Sub
+               t.Start()
+               DialogAscii("save")
+           End Sub)
+        Dim text = IO.File.ReadAllText(Path.Combine(dir, "report.txt"))
+        IO.Directory.Delete(dir, True)
+        For Each part In {"length:" & vbTab & "5.000" & vbTab & "cm", "porosity:" & vbTab & "0.200", "viscosity:" & vbTab & "2.000" & vbTab & "cP",
+                          "Kr SIMULATION", "analytical type:" & vbTab & "Corey", "BT1" & vbTab & "20.000" & vbTab & "20.000" & vbTab & "60.000", "NONREF OUTLET VOLUME"}
+            Assert.Contains(part, text)
+        Next
+    End Sub
 End Class
