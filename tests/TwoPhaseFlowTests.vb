@@ -312,4 +312,39 @@ Public Class TwoPhaseFlowTests
             Assert.Contains(part, text)
         Next
     End Sub
+    ' JBN on the program's own water flood (Corey alpha 2, no Pc): from its fitted production and pressure-drop
+    ' tables and the breakthrough time, the JBN window gives Kr points near the Corey curves the flood was made with.
+    <Fact>
+    Public Sub JbnFromProductionAndPressure()
+        Dim home = OpenTPF()
+        Simulate(home, 2)
+        Messages.Clear()
+        Ui(Sub()
+               With TPF_Simul
+                   For Each i In {9, 11}
+                       VAR_DataPoints(i).NbPoints = .Result_NbPoints_Acquis
+                       ReDim VAR_DataPoints(i).Values_SI(3, .Result_NbPoints_Acquis)
+                       For k = 1 To .Result_NbPoints_Acquis
+                           VAR_DataPoints(i).Values_SI(1, k) = .Result_Time(k) : VAR_DataPoints(i).Values_SI(2, k) = .Result_vs_Time(i, k) : VAR_DataPoints(i).Values_SI(3, k) = 1
+                       Next
+                       Indice = i : GEN_DataPoints_to_EditPoints()
+                       VAR_InfoProperties(i).Analytical_Type = "linear" : GEN_CalculFit_Linear()
+                   Next
+                   Dim bt = Enumerable.Range(1, .Result_NbPoints_Acquis).First(Function(k) .Result_vs_Time(10, k) > 0.0000000001) - 1
+                   home.cmdAnalytical_RelPerm.PerformClick()
+                   Forms.frmRELPERM_KrUSS_JBN.txtBT_Time.Text = CStr(.Result_Time(bt) / 60)
+                   Forms.frmRELPERM_KrUSS_JBN.cmdValidate_Kr.PerformClick()
+               End With
+               Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error"))
+               Dim n = 0
+               For k = 1 To VAR_DataPoints(2).NbPoints - 1 ' (the last point stands on the end of the fitted tables)
+                   Dim sw = VAR_DataPoints(2).Values_SI(1, k)
+                   If sw < 0.5 OrElse sw > 0.7 Then Continue For
+                   n += 1
+                   Assert.InRange(VAR_DataPoints(2).Values_SI(2, k) - sw ^ 2, -0.05, 0.05)
+                   Assert.InRange(VAR_DataPoints(3).Values_SI(2, k) - (1 - sw) ^ 2, -0.05, 0.05)
+               Next
+               Assert.True(n > 8)
+           End Sub)
+    End Sub
 End Class
