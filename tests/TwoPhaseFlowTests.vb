@@ -347,4 +347,28 @@ Public Class TwoPhaseFlowTests
                Assert.True(n > 8)
            End Sub)
     End Sub
+    ' Closing the block-times and steady-state windows stores their tables as they stand (under Mono an MDI
+    ' child is disposed, its grid emptied, before FormClosed).
+    <Fact>
+    Public Sub ClosingTableWindowsKeepsTheirTables()
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Ui(Sub()
+               Forms.frmTPF_Exper_BlocTimes.Close()
+               Assert.Equal(1, TPF_flow.BlocTime_Nb)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type._optionExperimentType_1.PerformClick()
+               home.cmdAnalytical_RelPerm.PerformClick()
+               With Forms.frmRELPERM_KrSS_Analytical
+                   .txtNbSteps.Value = 2
+                   .flextable.Item(0, 1).Value = "0.5" : .flextable.Item(2, 1).Value = "2"
+                   .Close()
+               End With
+               Assert.Equal(2, KrSS.NbPoints)
+               Assert.Equal(0.5 / 1000 / 3600, KrSS.Values_Rate_SI(1, 2), 12)
+               Assert.False(Navigation.Feuille_Visible(71))
+           End Sub)
+        Assert.Empty(Messages)
+    End Sub
 End Class
