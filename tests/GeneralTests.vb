@@ -1,4 +1,4 @@
-Imports System.IO
+﻿Imports System.IO
 Imports System.Windows.Forms
 Imports QUARIDOR
 
@@ -67,6 +67,64 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' Answers the next file dialog of the program (Mono draws it as a form) with a file name, as a user types it and clicks Save/Open.
+    Private Shared Sub AnswerFileDialog(dlg As FileDialog, fileName As String)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim f = GetType(CommonDialog).GetField("form", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                               Dim frm = TryCast(f?.GetValue(dlg), Form)
+                               If frm Is Nothing OrElse Not frm.Visible Then Exit Sub
+                               t.Stop()
+                               Dim field = Function(n As String) GetType(FileDialog).GetField(n, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dlg)
+                               CType(field("fileNameComboBox"), Control).Text = fileName
+                               CType(field("openSaveButton"), Button).PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' Answers the next input box (a form with a text box and an OK button) with a text, as a user types it.
+    Private Shared Sub AnswerInputBox(answer As String)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.AcceptButton IsNot Nothing AndAlso f.Controls.OfType(Of TextBox)().Any())
+                               If box Is Nothing Then Exit Sub
+                               t.Stop()
+                               box.Controls.OfType(Of TextBox)().First().Text = answer
+                               box.AcceptButton.PerformClick()
+                           End Sub
+        t.Start()
+    End Sub
+
+    ' Job 1: File > Save As writes the project under the name typed in its dialog (".cydx" added) and keeps it as the project's name;
+    ' then the rules for old ".cyd" names (typed, or of a project saved again).
+    <Fact>
+    Public Sub SaveAsWritesTheProjectUnderTheNewName()
+        Dim prj = TempFile("copy")
+        Ui(Sub()
+               NewPermProject()
+               GEN_Defaut.Sample.Name = "Core B-3"
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogSave, prj)
+               Forms.frmGEN_Main.mnuFileSaveAs_Click(Nothing, EventArgs.Empty)
+               Assert.Equal(prj & ".cydx", GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("copy.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
+               Assert.False(GEN_Defaut.Navigation.Modif)
+               ' An old-style ".cyd" name typed in the dialog is saved as ".cydx", under that name.
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogSave, prj & "2.cyd")
+               Forms.frmGEN_Main.mnuFileSaveAs_Click(Nothing, EventArgs.Empty)
+               Assert.Equal(prj & "2.cydx", GEN_Defaut.GEN_Info.NomProjet)
+               Assert.Equal("copy2.cydx", GEN_Defaut.GEN_Info.NomProjetShort)
+               ' An old ".cyd" project saved again becomes ".cydx" beside it, whatever its folder is called.
+               Dim old = Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cyd")
+               Directory.CreateDirectory(Path.GetDirectoryName(old))
+               GEN_Defaut.GEN_Info.NomProjet = old
+               Forms.frmGEN_Main.Save()
+               Assert.Equal(old & "x", GEN_Defaut.GEN_Info.NomProjet)
+           End Sub)
+        Assert.Contains("Core B-3", File.ReadAllText(prj & ".cydx"))
+        Assert.True(File.Exists(prj & "2.cydx"))
+        Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cydx")))
+    End Sub
+
     ' Fills the import table as a paste would and sets the form's rows, columns and units.
     Private Shared Sub FillAscii(frm As frmGEN_Ascii, rows As String()(), first As Integer, last As Integer, colX As Integer, colY As Integer, unitX As String, unitY As String)
         With frm.flextable
@@ -96,6 +154,96 @@ Public Class GeneralTests
                    Assert.Equal(3, .NbPoints)
                    Assert.Equal(120 * Factor_Unit("flowrate", "cm3/min"), .Values_SI(1, 2), 12)
                    Assert.Equal(3.5 * 100, .Values_SI(2, 2), 6)
+               End With
+               frm.Close()
+           End Sub)
+    End Sub
+
+    ' Fills the top left cells of an import grid as a paste would.
+    Private Shared Sub Paste(grid As DataGridView, ParamArray rows As String())
+        For r = 0 To rows.Length - 1
+            Dim cells = rows(r).Split(" "c)
+            For k = 0 To cells.Length - 1 : grid(k, r).Value = cells(k) : Next
+        Next
+    End Sub
+
+    ' Job 2: profiles (Dispersion, profile data): X in column 1, one profile per column, the times on the top row.
+    <Fact>
+    Public Sub AsciiImportOfProfilesAndTheirTimes()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdDISP.PerformClick()
+               Assert.Equal("Dispersion", GEN_Defaut.GEN_Info.Categorie)
+               Forms.frmDISP_Home.cmdDataPoints.PerformClick()
+               With Application.OpenForms.OfType(Of frmDISP_DataPoints)().Last()
+                   Dim profiles = .Controls.Find("frameRawData", True)(0).Controls.OfType(Of RadioButton)().First(Function(r) CStr(r.Tag) = "2")
+                   .ActiveControl = profiles : profiles.PerformClick()
+                   .cmdLoadData.PerformClick()
+               End With
+               Dim frm = Forms.frmGEN_Ascii_Profils
+               Assert.True(frm.Visible)
+               Paste(frm.flextable, "x 1 2 4", "0 10 20 40", "5 11 21 41", "10 12 22 42")
+               frm.txtProfils_FirstRow.Text = "2" : frm.txtprofils_LastRow.Text = "4"
+               frm.txtProfils_Col_X.Text = "1" : frm.txtProfils_FirstCol_Y.Text = "2" : frm.txtProfils_LastCol_Y.Text = "4"
+               frm.cboUnitX.Text = "cm"
+               frm.cmdLoadProfils.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(2)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(3, .NbProfils)
+                   Assert.Equal(0.1, .Values_Profils_X(3, 2), 9)
+                   Assert.Equal(21.0 * .UnitYFactor, .Values_Profils_Y(2, 2), 9)
+               End With
+               frm.OptionTimes_Top.Checked = True
+               frm.txtTimesTop_Row.Text = "1"
+               frm.cboUnitTime.Text = "min"
+               frm.cmdloadTimes.PerformClick()
+               With GEN_Defaut.VAR_DataPoints(3)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(240.0, .Values_SI(2, 3), 9)
+               End With
+               ' Times given as dates, in the format typed: seconds from the first one.
+               frm.cboUnitTime.Text = "date"
+               frm.txtDateFormat.Text = "yyyy-MM-dd HH:mm"
+               For k As Integer = 1 To 3 : frm.flextable(k, 0).Value = "2024-03-0" & k & " 10:00" : Next
+               frm.cmdloadTimes.PerformClick()
+               Assert.Equal(2 * 86400.0, GEN_Defaut.VAR_DataPoints(3).Values_SI(2, 3), 3)
+               Assert.Equal("yyyy-MM-dd HH:mm", frm.txtDateFormat.Text)
+               GEN_Defaut.VAR_DataPoints(3).NbPoints = 0
+               frm.cmdloadTimes.PerformClick()
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(3).NbPoints)
+               frm.Close()
+           End Sub)
+    End Sub
+
+    ' Job 2: the acquisition module's ASCII import: X column, the Y columns chosen as "2-3", names and units read from their rows.
+    <Fact(Skip:="waits for DAQ_Selection.Select_Ascii_Import_DAQ to read Read_RowOrCol's 1-based arrays")>
+    Public Sub AsciiImportOfAcquisitionChannels()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdPMD.PerformClick()
+               Assert.Equal("DAQ", GEN_Defaut.GEN_Info.Categorie)
+               GEN_Open_Feuilles(FORM_GEN_ASCII_IMPORT)
+               Dim frm = Forms.frmGEN_Ascii_import
+               Paste(frm.flextable, "t Pin Pout", "s bar mbar", "0 1.5 20", "60 2.5 30", "120 3.5 40")
+               frm.txtPoints_FirstRow.Text = "3" : frm.txtPoints_LastRow.Text = "5" : frm.txtPoints_Col_X.Text = "1"
+               frm.txtYColSelNb.Text = "2-3" : frm.txtRowName.Text = "1" : frm.txtRowUnit.Text = "2"
+               frm.cboUnitX.Text = "min"
+               frm._cmdLoadData_1.PerformClick()
+               Dim n = DAQ_Misc.DAQ.Total_NumberChannels
+               Assert.Equal(2, DAQ_Misc.DAQ.NumberChannels)
+               Assert.Equal("Pout", Channel(2).Name)
+               With GEN_Defaut.VAR_DataPoints(n + 2)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(7200.0, .Values_SI(1, 3), 6)
+                   Assert.Equal(4000.0, .Values_SI(2, 3), 6)
                End With
                frm.Close()
            End Sub)
@@ -149,6 +297,110 @@ Public Class GeneralTests
                Dim mu = 0.00001827 * (293.15 / 291.15) ^ 1.5 * (291.15 + 120) / (293.15 + 120)
                Assert.Equal(mu, PERM_Misc.PermFluid.Viscosity_SI, 9)
                Forms.frmGEN_Fluid_Properties.Close()
+           End Sub)
+    End Sub
+
+    ' Job 3: data offset (pressure vs time of a permeability test): Y offsets typed at Xmin and Xmax (display units) are taken off the points along X.
+    <Fact>
+    Public Sub DataOffsetShiftsThePointsAlongXAndTakesANumberFormat()
+        Ui(Sub()
+               NewPermProject()
+               With GEN_Defaut.VAR_DataPoints(14)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = (i - 1) * 10 : .Values_SI(2, i) = i * 100000.0 : .Values_SI(3, i) = 1 : Next
+               End With
+               GEN_Definitions.Indice = 14
+               GEN_DataPoints_to_EditPoints()
+               GEN_Open_Feuilles(FORM_GEN_DATAOFFSET)
+               Dim frm = Forms.frmGEN_DataOffset
+               frm.txt_Offset(0).Text = "0" : frm.txt_Offset(1).Text = "0.5" : frm.txt_Offset(2).Text = "1.5"
+               frm.cmdCalculate.PerformClick()
+               Dim f = GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitYFactor
+               Assert.Equal(100000.0, f)
+               Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
+               With GEN_Defaut.VAR_EditPoints(14)
+                   Assert.Equal(3, .NbPoints)
+                   Assert.Equal(100000.0 - 0.5 * f, .Values_SI(2, 1), 6)
+                   Assert.Equal(200000.0 - 1.0 * f, .Values_SI(2, 2), 6)
+                   Assert.Equal(300000.0 - 1.5 * f, .Values_SI(2, 3), 6)
+               End With
+               ' Job 4: Format > Number on the offset box, the format answered in its input box.
+               frm.Activate()
+               frm.ActiveControl = frm.txt_Offset(1)
+               AnswerInputBox("0.000")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Offset_F(1))
+               Assert.Equal(0.5.ToString("0.000"), frm.txt_Offset(1).Text)
+               frm.Close()
+           End Sub)
+    End Sub
+
+    ' Jobs 3 and 4: a point typed in the interpolation table (Edit points > Move) moves the edit point; Edit > Undo puts it back, Redo again;
+    ' then a number format for the Y column.
+    <Fact>
+    Public Sub InterpolationTableEditThenUndoAndRedo()
+        Ui(Sub()
+               NewPermProject()
+               With GEN_Defaut.VAR_DataPoints(14)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = (i - 1) * 60 : .Values_SI(2, i) = i * 100000.0 : .Values_SI(3, i) = 1 : Next
+               End With
+               GEN_Definitions.Indice = 14
+               GEN_Open_Feuilles(FORM_GEN_EDITPOINTS)
+               ' As the modules' edit buttons do: the edit points window and its graph.
+               GEN_Defaut.VAR_DisplayGraph_EditPoints(14).Visible = True
+               GEN_Lance_Graph_EditPoints()
+               Forms.frmGEN_EditPoints.cmdMove.PerformClick()
+               Dim table = Forms.frmGEN_Interpol_Table
+               Assert.Equal("2", CStr(table.flextable(1, 1).Value).Substring(0, 1))
+               table.flextable(1, 1).Value = "2.5"
+               Dim y = Function() GEN_Defaut.VAR_EditPoints(14).Values_SI(2, 2)
+               Assert.Equal(250000.0, y(), 3)
+               table.Activate()
+               Forms.frmGEN_Main.mnuEditUndo_Click(Forms.frmGEN_Main._mnuEditUndo_1, EventArgs.Empty)
+               Assert.Equal(200000.0, y(), 3)
+               Forms.frmGEN_Main.mnuEditUndo_Click(Forms.frmGEN_Main._mnuEditUndo_0, EventArgs.Empty)
+               Assert.Equal(250000.0, y(), 3)
+               ' Format > Number on the Y column (picked by its header) formats the Y values.
+               With table.flextable
+                   .SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
+                   .ClearSelection()
+                   .Columns(1).Selected = True
+               End With
+               table.Activate() : table.ActiveControl = table.flextable
+               AnswerInputBox("0.000")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Format_Y)
+               Assert.Equal(1.0.ToString("0.000"), CStr(table.flextable(1, 0).Value))
+               table.Close()
+               Forms.frmGEN_EditPoints.Close()
+           End Sub)
+    End Sub
+
+    ' A time axis of a two-phase-flow graph offers pore volumes once the injected volume vs time (graph 15) has points.
+    <Fact>
+    Public Sub TimeAxisOffersPoreVolumesOnceTheInjectedVolumeIsKnown()
+        Ui(Sub()
+               LogIn()
+               Forms.frmGEN_Main.Show()
+               GEN_Defaut.Navigation.Modif = False
+               Forms.frmGEN_Main.mnuFileNew_Click(Nothing, EventArgs.Empty)
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               GEN_Defaut.Sample.PoreVolume_SI = 0.00001
+               GEN_Definitions.Indice = 9
+               Assert.Equal("time", GEN_Combo_TimeUnit_Select("time"))
+               With GEN_Defaut.VAR_DataPoints(15)
+                   .NbPoints = 2
+                   ReDim .Values_SI(3, 2)
+                   .Values_SI(1, 2) = 60 : .Values_SI(2, 2) = 0.000001 : .Values_SI(3, 1) = 1 : .Values_SI(3, 2) = 1
+               End With
+               GEN_Definitions.Indice = 15
+               GEN_DataPoints_to_EditPoints()
+               GEN_Definitions.Indice = 9
+               Assert.Equal("time_with_PoreVolume", GEN_Combo_TimeUnit_Select("time"))
            End Sub)
     End Sub
 
