@@ -23,6 +23,7 @@ Public Class TwoPhaseFlowTests
         Ui(Sub()
                CloseTPFForms()
                Forms.frmGEN_Main.Show()
+               TPF_CleanUp() ' the last project's TPF settings cleared, as File > New does
                Forms.frmGEN_Home.Show()
                Forms.frmGEN_Home.cmdTPF.PerformClick()
                home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
