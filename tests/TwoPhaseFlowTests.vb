@@ -23,6 +23,7 @@ Public Class TwoPhaseFlowTests
         Ui(Sub()
                CloseTPFForms()
                Forms.frmGEN_Main.Show()
+               TPF_CleanUp() ' the last project's TPF settings cleared, as File > New does
                Forms.frmGEN_Home.Show()
                Forms.frmGEN_Home.cmdTPF.PerformClick()
                home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
@@ -214,5 +215,161 @@ Public Class TwoPhaseFlowTests
                    Assert.Equal(KrSS.Values_Rate_SI(2, r) * darcy * 0.002, VAR_DataPoints(3).Values_SI(2, r), 6)
                Next
            End Sub)
+    End Sub
+    ' The Kr window's modified Corey, LET and points models and the Pc window's LogBeta (no threshold with the
+    ' crossover from So or from the Amott index, threshold at Smax), each checked against its formula.
+    <Fact>
+    Public Sub KrAndPcModelsDrawnOnTheirGraphs()
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Ui(Sub() Forms.frmTPF_SampleFluids.Close()) ' (closed with the sample as it is, before the Pc changes)
+        Ui(Sub()
+               Dim curve = Function(i As Integer, x As Double) As Double
+                               Dim y As Double, ok As Boolean
+                               Indice = i : Calcul_Analytical(x, y, ok)
+                               Assert.True(ok, "curve " & i & " at " & x)
+                               Return y
+                           End Function
+               home.cmdKr.PerformClick()
+               With Forms.frmTPF_Kr_Home
+                   .cmdModCorey.PerformClick()
+                   .txtEndPoints_RefFluid_KrMax.Text = "0.5" : .txtModCorey_RefFluid_Alpha.Text = "2" : .txtModCorey_RefFluid_H.Text = "0.2" : .txtModCorey_RefFluid_V.Text = "1.5"
+                   .cmdCalculate.PerformClick()
+                   Dim k2 = 2 * 2 * (1 - 0.2) - 1.5 + 0.2, k1 = 1.5 - 0.2 - k2
+                   Assert.Equal(0.5 * (k1 / 4 * 0.3 ^ 4 + k2 / 2 * 0.3 ^ 2 + 0.2 * 0.3), curve(2, 0.3), 9)
+                   Assert.Equal(0.5, curve(2, 1), 9)
+                   ' The Kr graph's curve of the reference fluid ends at its Kr max.
+                   With VAR_GraphData_Ref(4)
+                       Assert.Equal(500, .Analytical_NbPoints)
+                       Assert.Equal(0.5, .Analytical_Value(2, 500), 9)
+                   End With
+                   .cmdLET.PerformClick()
+                   .txtEndPoints_RefFluid_KrMax.Text = "0.5" : .txtLET_RefFLuid_L.Text = "2" : .txtLET_RefFLuid_E.Text = "3" : .txtLET_RefFLuid_T.Text = "1.5"
+                   .cmdCalculate.PerformClick()
+                   Assert.Equal(0.5 * 0.3 ^ 2 / (0.3 ^ 2 + 3 * 0.7 ^ 1.5), curve(2, 0.3), 9)
+                   ' The data-points frame shows once the preferences ask for all options.
+                   Dim title = QUARIDOR.My.MyProject.Application.Info.Title
+                   SaveSetting(title, "Settings_v8", "ShowingLessOption", "False")
+                   .Actualise_Frames()
+                   .cmdDatapoints.PerformClick()
+                   SaveSetting(title, "Settings_v8", "ShowingLessOption", "True")
+               End With
+               Assert.Equal("points", RelPerm.Type)
+               With VAR_DataPoints(2)
+                   .NbPoints = 3 : ReDim .Values_SI(3, 3)
+                   For i = 1 To 3
+                       .Values_SI(1, i) = 0.2 + 0.3 * (i - 1) : .Values_SI(2, i) = 0.3 * (i - 1) : .Values_SI(3, i) = 1
+                   Next
+               End With
+               Indice = 2 : GEN_DataPoints_to_EditPoints()
+               Forms.frmTPF_DataPoints.cboFit_Type.Text = "linear"
+               Forms.frmTPF_DataPoints.cmdFit.PerformClick()
+               Assert.Equal(0.45, curve(2, 0.75), 6)
+               home.cmdPc.PerformClick()
+               With Forms.frmTPF_Pc_Home
+                   .cmdLogBeta.PerformClick()
+                   .txtSatMin.Text = "0.2" : .txtSatMax.Text = "0.8" : .cboLogbeta_Pressure_U.Text = "bar"
+                   .txtLogBeta_Po.Text = "0.1" : .txtLogBeta_beta.Text = "1" : .txtLogBeta_So.Text = "0.5"
+                   .cmdValidate_LogBeta.PerformClick()
+                   ' Po (1 - 0.5^b) / 2b (ln((1 - S^b) / S^b) - ln((1 - So^b) / So^b)) with S normalised on [0.2, 0.8].
+                   Assert.Equal(10000 * 0.25 * Math.Log(3), curve(1, 0.25), 6)
+                   Assert.Equal(0, curve(1, 0.5), 6)
+                   ._optCrossOver_1.Checked = True
+                   .txtLogBeta_Amott.Text = "0.25"
+                   .cmdValidate_LogBeta.PerformClick()
+                   Dim so = If(TPF_flow.DisplacementType = "imbibition", 0.35, 0.65)
+                   Assert.Equal(so, CapPressure.LogBeta_So_SI, 9)
+                   Assert.Equal(0, curve(1, (so - 0.2) / 0.6), 6)
+                   .optionLogBeta_Threshold_SMax.Checked = True
+                   .txtLogBeta_Po.Text = "0.1" : .txtLogBeta_Pt.Text = "0.05"
+                   .cmdValidate_LogBeta.PerformClick()
+                   Assert.Equal(5000 - 10000 * Math.Log(0.4), curve(1, 0.4), 6)
+               End With
+           End Sub)
+        Assert.Empty(Messages)
+    End Sub
+    ' The ASCII report of a simulated flood through the report's save dialog (answered by a timer with the
+    ' name it proposes in the project folder): sample, fluids, Kr model, block times and the simulated curves.
+    <Fact>
+    Public Sub AsciiReport()
+        Dim home = OpenTPF()
+        Simulate(home, 2)
+        Dim dir = Path.Combine(Path.GetTempPath(), "tpf_" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(dir)
+        Ui(Sub()
+               GEN_Info.Dir_Cyd = dir & Path.DirectorySeparatorChar : GEN_Info.FileReport = "report.txt"
+               Dim t As New Timer With {.Interval = 300}
+               AddHandler t.Tick, Sub()
+                                      Dim dlg = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.AcceptButton IsNot Nothing AndAlso f.GetType().FullName.Contains("Dialog"))
+                                      If dlg IsNot Nothing Then t.Stop() : CType(dlg.AcceptButton, Button).PerformClick()
+                                  End Sub
+               t.Start()
+               DialogAscii("save")
+           End Sub)
+        Dim text = IO.File.ReadAllText(Path.Combine(dir, "report.txt"))
+        IO.Directory.Delete(dir, True)
+        For Each part In {"length:" & vbTab & "5.000" & vbTab & "cm", "porosity:" & vbTab & "0.200", "viscosity:" & vbTab & "2.000" & vbTab & "cP",
+                          "Kr SIMULATION", "analytical type:" & vbTab & "Corey", "BT1" & vbTab & "20.000" & vbTab & "20.000" & vbTab & "60.000", "NONREF OUTLET VOLUME"}
+            Assert.Contains(part, text)
+        Next
+    End Sub
+    ' JBN on the program's own water flood (Corey alpha 2, no Pc): from its fitted production and pressure-drop
+    ' tables and the breakthrough time, the JBN window gives Kr points near the Corey curves the flood was made with.
+    <Fact>
+    Public Sub JbnFromProductionAndPressure()
+        Dim home = OpenTPF()
+        Simulate(home, 2)
+        Messages.Clear()
+        Ui(Sub()
+               With TPF_Simul
+                   For Each i In {9, 11}
+                       VAR_DataPoints(i).NbPoints = .Result_NbPoints_Acquis
+                       ReDim VAR_DataPoints(i).Values_SI(3, .Result_NbPoints_Acquis)
+                       For k = 1 To .Result_NbPoints_Acquis
+                           VAR_DataPoints(i).Values_SI(1, k) = .Result_Time(k) : VAR_DataPoints(i).Values_SI(2, k) = .Result_vs_Time(i, k) : VAR_DataPoints(i).Values_SI(3, k) = 1
+                       Next
+                       Indice = i : GEN_DataPoints_to_EditPoints()
+                       VAR_InfoProperties(i).Analytical_Type = "linear" : GEN_CalculFit_Linear()
+                   Next
+                   Dim bt = Enumerable.Range(1, .Result_NbPoints_Acquis).First(Function(k) .Result_vs_Time(10, k) > 0.0000000001) - 1
+                   home.cmdAnalytical_RelPerm.PerformClick()
+                   Forms.frmRELPERM_KrUSS_JBN.txtBT_Time.Text = CStr(.Result_Time(bt) / 60)
+                   Forms.frmRELPERM_KrUSS_JBN.cmdValidate_Kr.PerformClick()
+               End With
+               Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error"))
+               Dim n = 0
+               For k = 1 To VAR_DataPoints(2).NbPoints - 1 ' (the last point stands on the end of the fitted tables)
+                   Dim sw = VAR_DataPoints(2).Values_SI(1, k)
+                   If sw < 0.5 OrElse sw > 0.7 Then Continue For
+                   n += 1
+                   Assert.InRange(VAR_DataPoints(2).Values_SI(2, k) - sw ^ 2, -0.05, 0.05)
+                   Assert.InRange(VAR_DataPoints(3).Values_SI(2, k) - (1 - sw) ^ 2, -0.05, 0.05)
+               Next
+               Assert.True(n > 8)
+           End Sub)
+    End Sub
+    ' Closing the block-times and steady-state windows stores their tables as they stand (under Mono an MDI
+    ' child is disposed, its grid emptied, before FormClosed).
+    <Fact>
+    Public Sub ClosingTableWindowsKeepsTheirTables()
+        Dim home = OpenTPF()
+        Messages.Clear()
+        Ui(Sub()
+               Forms.frmTPF_Exper_BlocTimes.Close()
+               Assert.Equal(1, TPF_flow.BlocTime_Nb)
+               Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type._optionExperimentType_1.PerformClick()
+               home.cmdAnalytical_RelPerm.PerformClick()
+               With Forms.frmRELPERM_KrSS_Analytical
+                   .txtNbSteps.Value = 2
+                   .flextable.Item(0, 1).Value = "0.5" : .flextable.Item(2, 1).Value = "2"
+                   .Close()
+               End With
+               Assert.Equal(2, KrSS.NbPoints)
+               Assert.Equal(0.5 / 1000 / 3600, KrSS.Values_Rate_SI(1, 2), 12)
+               Assert.False(Navigation.Feuille_Visible(71))
+           End Sub)
+        Assert.Empty(Messages)
     End Sub
 End Class
