@@ -290,7 +290,7 @@ Public Class ChartTests
                For i = 1 To 3 : Channel(i).Actif = True : Next
                Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
                Forms.frmDAQ_GraphTable_Selection_Multi.checkChannel_Display(DAQ.Total_NumberChannels + 1).CheckState = CheckState.Checked
-               Dim g = frmVAR_Graph_XY(19)
+               Dim g = frmVAR_Graph_XY(CShort(Forms.frmDAQ_GraphTable_Selection_Multi.checkChannel_Display(DAQ.Total_NumberChannels + 1).Tag))
                Assert.Equal(2, g.TChart.Axes.Custom.Count)
                Assert.Equal(3, g.Controls.OfType(Of PictureBox)().Count(Function(p) p.Visible))
                Raise(g.TChart, "DoubleClick", EventArgs.Empty)

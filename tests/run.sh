@@ -7,9 +7,15 @@ dotnet build QUARIDOR.sln -nologo -v:q -clp:ErrorsOnly || exit 1
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 run="mono"; [ -z "${DISPLAY:-}" ] && run="xvfb-run -a mono"
 log=$(mktemp)
-MONO_IOMAP=all timeout 3000 $run "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-  tests/bin/Debug/net48/QUARIDOR.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
-sum=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
+# libgdiplus sometimes aborts the whole Mono process (a double free in its own code): the run is made once more then.
+for attempt in 1 2; do
+  MONO_IOMAP=all timeout 3000 $run "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+    tests/bin/Debug/net48/QUARIDOR.Tests.dll -noshadow -parallel none "$@" 2>&1 | tee "$log"
+  sum=$(grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$log" | tail -1)
+  [ -n "$sum" ] && break
+  grep -q 'libgdiplus' "$log" || break
+  echo "the test process died in libgdiplus: run again"
+done
 [ -z "$sum" ] && { echo "0 passed, 1 failed"; exit 1; }
 read -r total errors failed skipped <<<"$(echo "$sum" | tr -dc '0-9 ,' | tr ',' ' ')"
 echo "$((total - errors - failed - skipped)) passed, $((errors + failed)) failed"
