@@ -17,7 +17,7 @@ Public Class TwoPhaseFlowTests
         Next
         Navigation.Flag_Initialization = False
     End Sub
-    Private Shared Function OpenTPF() As frmTPF_Home
+    Private Shared Function OpenTPF(Optional eor As Boolean = False) As frmTPF_Home
         LogIn()
         Dim home As frmTPF_Home = Nothing
         Ui(Sub()
@@ -25,7 +25,7 @@ Public Class TwoPhaseFlowTests
                Forms.frmGEN_Main.Show()
                TPF_CleanUp() ' the last project's TPF settings cleared, as File > New does
                Forms.frmGEN_Home.Show()
-               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               If eor Then Forms.frmGEN_Home.cmdTPF_EOR.PerformClick() Else Forms.frmGEN_Home.cmdTPF.PerformClick()
                home = Application.OpenForms.OfType(Of frmTPF_Home)().Last()
                home.cmdSampleFluids.PerformClick()
                With Forms.frmTPF_SampleFluids
@@ -50,12 +50,13 @@ Public Class TwoPhaseFlowTests
     End Function
 
     ' Runs the simulation with the solver at this place of the expert list, as Shift+Simulation offers it.
-    Private Shared Sub Simulate(home As frmTPF_Home, solver As Integer)
+    Private Shared Sub Simulate(home As frmTPF_Home, solver As Integer, Optional eor As Boolean = False)
         Ui(Sub()
                Navigation.Flag_KeyShift = 1
                home.cmdSimul.PerformClick()
                Forms.frmTPF_Numerical_Expert.txtNb_maille.Text = "10"
                Forms.frmTPF_Numerical_Expert.cboSolverType.SelectedIndex = solver
+               If eor Then Forms.frmTPF_Simulation.check_EOR_BT.CheckState = CheckState.Checked
                Forms.frmTPF_Simulation.cmdNum_Simul.PerformClick()
            End Sub)
     End Sub
@@ -371,5 +372,51 @@ Public Class TwoPhaseFlowTests
                Assert.False(Navigation.Feuille_Visible(71))
            End Sub)
         Assert.Empty(Messages)
+    End Sub
+    ' EOR low/high salinity from the TPF EOR button: brine of 30 g/l at connate water 0.2, 5 g/l injected for 2 min;
+    ' reference Kr S at low and S/2 at high salinity. The salinity falls from the inlet and the Kr blends by salinity.
+    <Fact>
+    Public Sub EorSimulationHsLs()
+        Dim home = OpenTPF(True)
+        Messages.Clear()
+        Ui(Sub()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.txtSatInit.Text = "0.2"
+               Forms.frmTPF_Exper_Type.CheckEOR_enabled.CheckState = CheckState.Checked ' (Mono raises CheckStateChanged only so)
+               Forms.frmTPF_Exper_Type.cmdEOR_parameters.PerformClick()
+               With Forms.frmTPF_Parameters_EOR
+                   .cboEOR_Type.Text = "Low and high salinity"
+                   .txtC_initial_Salinity.Text = "30" : .txtLS.Text = "5" : .txtHS.Text = "30"
+                   .Validate_Renamed()
+               End With
+               For Each i In {75, 76}
+                   VAR_DataPoints(i).NbPoints = 2 : ReDim VAR_DataPoints(i).Values_SI(3, 2)
+                   VAR_DataPoints(i).Values_SI(1, 2) = 1 : VAR_DataPoints(i).Values_SI(2, 2) = If(i = 75, 1, 0.5) : VAR_DataPoints(i).Values_SI(3, 1) = 1 : VAR_DataPoints(i).Values_SI(3, 2) = 1
+                   Indice = i : GEN_DataPoints_to_EditPoints()
+                   VAR_InfoProperties(i).Analytical_Type = "linear" : GEN_CalculFit_Linear()
+               Next
+               Forms.frmTPF_Exper_BlocTimes.Close()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   Dim col = .flextable.Columns.Cast(Of DataGridViewColumn)().First(Function(c) CStr(c.HeaderCell.Value) = "Salinity 1").Index
+                   .flextable.Item(0, 0).Value = "2" : .flextable.Item(col, 0).Value = "5"
+                   .Validate_Renamed()
+               End With
+           End Sub)
+        Simulate(home, 2, True)
+        Ui(Sub()
+               Assert.Empty(Messages)
+               TPF_EOR_Kr_HS_LS()
+               With TPF_EOR
+                   Dim n = TPF_Simul.Nb_Mailles, k = .Vect_Entree(6) / 5 ' (g/l to the simulator's scale)
+                   Assert.Equal(30, .Tab_Profil(6, n) / k, 6)
+                   Assert.InRange(.Tab_Profil(6, 1) / k, 5, 6)
+                   For i = 2 To n
+                       Assert.True(.Tab_Profil(6, i) >= .Tab_Profil(6, i - 1) - 0.000001)
+                       Dim hs = (.Tab_Profil(6, i) / k - 5) / 25
+                       Assert.Equal(TPF_Simul.Tab_Profil(19, i) * (1 - hs / 2), TPF_Simul.Tab_Profil(8, i), 3)
+                   Next
+               End With
+           End Sub)
     End Sub
 End Class

@@ -1685,7 +1685,7 @@ Module TPF_Definitions
         Pl = 11              'pressure of the non-reference fluid
         Pg = 12              'pressure of the reference fluid
         Q_Total_NonRef = 16  'IMPES rate of the non-reference fluid
-        Sat = 19
+        Sat = 18             'saturation in place (the solvers start column 19, the new one, from it)
         Sigma_F = 24         'scaling factor of the Pc curve (hysteresis alpha)
         Q_Total_Ref = 27     'IMPES rate of the reference fluid
         Sw_Min = 28

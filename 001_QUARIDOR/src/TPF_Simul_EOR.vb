@@ -190,7 +190,7 @@ Module TPF_Simul_EOR
             ' Calcul de la derniere maille Nb_Mailles
             I = .Nb_Mailles
             Float_C_gauche = loBackR(I) * TPF_EOR.Tab_Profil(3 + iC, I - 1) + (1 - loBackR(I)) * TPF_EOR.Tab_Profil(3 + iC, I)
-            Float_C_droite = loBackR(I + 1) * TPF_EOR.Tab_Profil(3 + iC, I) + (1 - loBackR(I + 1)) * .Vect_Sortie(3 + iC)
+            Float_C_droite = loBackR(I + 1) * TPF_EOR.Tab_Profil(3 + iC, I) + (1 - loBackR(I + 1)) * TPF_EOR.Vect_Sortie(3 + iC)
             VectF(I) = -((.Tab_Profil(35, I) * TPF_EOR.Fex(iC) * .Tab_Profil(2, I) / .Dt_Courant * (loDR(I + .Nb_Mailles + 1) * .Tab_Profil(19, I) * TPF_EOR.Tab_Profil(3 + iC, I) - .Tab_Profil(33, I) * .Tab_Profil(18, I) * TPF_EOR.Tab_Profil(4 + TPF_EOR.N_Species + iC, I)) _
                                          + (1 / Phi_eq - .Tab_Profil(35, I)) * .Tab_Profil(2, I) / .Dt_Courant * TPF_EOR.Rho_s * (TPF_EOR.Tab_Profil(5 + 2 * TPF_EOR.N_Species + iC, I) - TPF_EOR.Tab_Profil(6 + 3 * TPF_EOR.N_Species + iC, I)) _
                                          + loDR(I + 1) * .Vect_Sortie(21) * Float_C_droite) _
@@ -206,7 +206,7 @@ Module TPF_Simul_EOR
                 ' Cmax·b/(1+b·C)². Example: Cmax 2, b 1 and C 1 give 0.5.
                 Float_dCsdC = TPF_EOR.Cmax(iC) * TPF_EOR.b(iC) / (1 + TPF_EOR.b(iC) * TPF_EOR.Tab_Profil(3 + iC, I)) ^ 2
                 Jacobian(I, 2) = .Tab_Profil(2, I) / .Dt_Courant * (.Tab_Profil(35, I) * TPF_EOR.Fex(iC) * loDR(I + .Nb_Mailles + 1) * .Tab_Profil(19, I) + (1 / Phi_eq - .Tab_Profil(35, I)) * TPF_EOR.Rho_s * Float_dCsdC) + loDR(I + 1) * .Tab_Profil(21, I + 1) * loBackR(I + 1) - loDR(I) * .Tab_Profil(21, I) * (1 - loBackR(I))
-                Jacobian(I, 3) = loDR(I + 1) * .Tab_Profil(21, I + 1) * (1 - loBackR(I))
+                Jacobian(I, 3) = loDR(I + 1) * .Tab_Profil(21, I + 1) * (1 - loBackR(I + 1))
 
             Next I
 
