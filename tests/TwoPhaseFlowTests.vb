@@ -375,6 +375,7 @@ Public Class TwoPhaseFlowTests
     End Sub
     ' EOR low/high salinity from the TPF EOR button: brine of 30 g/l at connate water 0.2, 5 g/l injected for 2 min;
     ' reference Kr S at low and S/2 at high salinity. The salinity falls from the inlet and the Kr blends by salinity.
+    ' Then APS: polymer injected from the inlet reaches part of the plug only.
     <Fact>
     Public Sub EorSimulationHsLs()
         Dim home = OpenTPF(True)
@@ -416,6 +417,32 @@ Public Class TwoPhaseFlowTests
                        Dim hs = (.Tab_Profil(6, i) / k - 5) / 25
                        Assert.Equal(TPF_Simul.Tab_Profil(19, i) * (1 - hs / 2), TPF_Simul.Tab_Profil(8, i), 3)
                    Next
+               End With
+           End Sub)
+        ' APS on the same path: 1 g/l of polymer injected into a plug without polymer.
+        Ui(Sub()
+               Forms.frmTPF_Simulation.Close() : Forms.frmTPF_Numerical_Expert.Close()
+               Forms.frmTPF_Parameters_EOR.cboEOR_Type.Text = "Surfactant-Polymer"
+               Forms.frmTPF_Exper_BlocTimes.Close()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   Dim col = .flextable.Columns.Cast(Of DataGridViewColumn)().First(Function(c) CStr(c.HeaderCell.Value) = "C polymer").Index
+                   .flextable.Item(col, 0).Value = "1"
+                   .Validate_Renamed()
+               End With
+           End Sub)
+        Simulate(home, 2, True)
+        Ui(Sub()
+               Assert.Empty(Messages)
+               With TPF_EOR
+                   Dim n = TPF_Simul.Nb_Mailles
+                   Assert.Equal("APS", .EOR_Type)
+                   Assert.True(.C_Calcul(2) And Not .C_Calcul(3))
+                   Assert.Equal(.Vect_Entree(5), .Tab_Profil(5, 1), 2)
+                   For i = 2 To n
+                       Assert.True(.Tab_Profil(5, i) <= .Tab_Profil(5, i - 1) + 0.000001)
+                   Next
+                   Assert.InRange(.Tab_Profil(5, n), -0.000001, 0.000001)
                End With
            End Sub)
     End Sub
