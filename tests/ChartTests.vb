@@ -355,4 +355,37 @@ Public Class ChartTests
            End Sub)
         CloseProject()
     End Sub
+    ' Two Phase Flow with Corey Kr, at a start that reads the saved preferences (the display
+    ' template unfilled, as in a new process): the Kr graph ticked in the graph selection draws
+    ' both model curves, Kr ref and Kr non-ref, with the model's values.
+    <Fact>
+    Public Sub TwoPhaseFlowKrGraphDrawsTheModelCurves()
+        LogIn()
+        Messages.Clear()
+        Ui(Sub()
+               Forms.frmGEN_Main.Show()
+               GEN_DisplayGraph_Sauvegarde_XY = Nothing
+               GENOpen_GetSetting()
+               TPF_CleanUp()
+               Forms.frmGEN_Home.Show()
+               Forms.frmGEN_Home.cmdTPF.PerformClick()
+               Application.OpenForms.OfType(Of frmTPF_Home)().Last().cmdKr.PerformClick()
+               Forms.frmTPF_Kr_Home.cmdCorey.PerformClick()
+               Forms.frmTPF_Kr_Home.Close()
+               Forms.frmTPF_GraphTable_Selection.Show()
+               Forms.frmTPF_GraphTable_Selection.checkKr_S.CheckState = CheckState.Checked
+               Dim curves = frmVAR_Graph_XY(4).TChart.Series.Cast(Of Series)().Where(Function(c) c.Active AndAlso c.Count > 50).ToList()
+               Assert.Equal(2, curves.Count)
+               For k = 0 To 1
+                   Dim kr As Double, ok As Boolean, c = curves(k), i = c.Count \ 2
+                   Indice = k + 2 : Calcul_Analytical(c.XValues(i), kr, ok)
+                   Assert.Equal(kr, c.YValues(i), 6)
+               Next
+               Forms.frmTPF_GraphTable_Selection.Close()
+               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.GetType().Name Like "frmTPF*" OrElse w Is frmVAR_Graph_XY(4)).Reverse().ToList()
+                   f.Close()
+               Next
+           End Sub)
+        CloseProject()
+    End Sub
 End Class
