@@ -365,6 +365,8 @@ Public Class ChartTests
         Ui(Sub()
                Forms.frmGEN_Main.Show()
                GEN_DisplayGraph_Sauvegarde_XY = Nothing
+               ' The start's version (My.Application.Info: QUARIDOR.exe's when it runs; under the runner it may be the tests').
+               GEN_Info.Version = GetType(frmGEN_Main).Assembly.GetName().Version.Major
                GENOpen_GetSetting()
                TPF_CleanUp()
                Forms.frmGEN_Home.Show()
