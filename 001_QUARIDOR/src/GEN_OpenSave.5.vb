@@ -169,7 +169,7 @@ Partial Module GEN_OpenSave
                 a = balise & ".Memory"
                 GetData_Balise(a, .Memory, Nothing)
 
-                a = balise & ".TableFormat_X"
+                a = balise & ".TableFormat_Z"
                 GetData_Balise(a, .TableFormat_Z, Nothing)
 
             Else
