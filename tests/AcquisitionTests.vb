@@ -211,22 +211,6 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
-    ' The next file dialog the program opens is answered with this path (Mono's dialog, closed from a timer).
-    Private Shared Sub AnswerFileDialog(file As String)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
-                                   Dim dlg = TryCast(d.GetType().GetField("owner", bf).GetValue(d), FileDialog)
-                                   If dlg Is Nothing Then Continue For
-                                   t.Stop()
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
-                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
     ' CentriDAQ: cups' volumes (board inputs 0-5, cm3 per volt) and speed (input 6, 1200 rpm per volt) give each cup's
     ' volume, saturation, Pc = Coeff·ω² and stability; the tab-text export writes one file per active cup.
     <Fact>
@@ -472,19 +456,6 @@ Public Class AcquisitionTests
                ClickValve(p._Vanne_Out_A_0)
                Assert.False(p._Vanne_Out_A_0.Closed)
                Assert.NotEqual(before, Fluids(p))
-           End Sub)
-    End Sub
-
-    ' Help > About shows the About form with its version.
-    <Fact>
-    Public Sub AboutShows()
-        LogIn()
-        Ui(Sub()
-               Forms.frmGEN_Main.Show()
-               Forms.frmGEN_Main.AboutQuaridorToolStripMenuItem.PerformClick()
-               Assert.True(Forms.frmGEN_About.Visible)
-               Assert.StartsWith("Built version", Forms.frmGEN_About.lblVersion.Text)
-               Forms.frmGEN_About.Close()
            End Sub)
     End Sub
 

@@ -148,22 +148,6 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
-    ' The next file dialog is answered as a user would: file type (when given), file name, Save.
-    Private Shared Sub AnswerFileDialog(file As String, Optional type As Integer = -1)
-        Dim answer As New Timer With {.Interval = 100}
-        AddHandler answer.Tick, Sub()
-                                    Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
-                                    Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm")
-                                    If f Is Nothing Then Return
-                                    answer.Stop()
-                                    Dim dlg = CType(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
-                                    If type >= 0 Then CType(GetType(FileDialog).GetField("fileTypeComboBox", bf).GetValue(dlg), ComboBox).SelectedIndex = type
-                                    CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
-                                    GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
-                                End Sub
-        answer.Start()
-    End Sub
-
     ' A log axis cannot start at 0: a minimum of 0 typed for a log X axis puts the axis back on
     ' automatic (the data range, 1 to 6) instead of drawing it from 0.
     <Fact>

@@ -449,22 +449,6 @@ Public Class PermeabilityTests
         Pump(500) ' the windows' pending paints, before the runner unloads the test domain
     End Sub
 
-    ' The next file dialog the program opens is answered with this path, as a user picks it.
-    Private Shared Sub AnswerFileDialog(file As String)
-        Const bf = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
-                                   Dim dlg = TryCast(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
-                                   If dlg Is Nothing Then Continue For
-                                   t.Stop()
-                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
-                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
-                               Next
-                           End Sub
-        t.Start()
-    End Sub
-
     ' PDOS raw data: a logger file (ms, mbar) with 5 bar before the pulse at 10 s, then 1 bar rising to 2 bar,
     ' loaded from the raw data window; the pressure edit (its defaults: pulse found by a drop over 100 mbar,
     ' the point after it dropped, points averaged by time window) gives the decay as series 1, time from 0,

@@ -96,4 +96,22 @@ Friend Module TestSupport
         Dim disclaimer = Application.OpenForms.OfType(Of frmGEN_Disclaimer)().FirstOrDefault()
         If disclaimer IsNot Nothing AndAlso disclaimer.Visible Then disclaimer.cmdAccept.PerformClick()
     End Sub
+
+    ' The next file dialog the program opens (Mono draws it as a form) is answered as a user would: file type (when
+    ' given), file name, Open/Save. Call on the UI thread.
+    Public Sub AnswerFileDialog(file As String, Optional type As Integer = -1)
+        Const bf = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "DialogForm").ToList()
+                                   Dim dlg = TryCast(f.GetType().GetField("owner", bf).GetValue(f), FileDialog)
+                                   If dlg Is Nothing Then Continue For
+                                   t.Stop()
+                                   If type >= 0 Then CType(GetType(FileDialog).GetField("fileTypeComboBox", bf).GetValue(dlg), ComboBox).SelectedIndex = type
+                                   CType(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = file
+                                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", bf).Invoke(dlg, {Nothing, EventArgs.Empty})
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
 End Module
