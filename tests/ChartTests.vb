@@ -102,8 +102,16 @@ Public Class ChartTests
                g.Activate() : chart.Focus()
            End Sub)
         Messages.Clear()
-        Xdo("keydown shift")
-        Pump(300)
+        ' X sends the key to the window that has the focus, which may take a while to come.
+        Dim main As IntPtr, shift As Boolean
+        Ui(Sub() main = Forms.frmGEN_Main.Handle)
+        For i = 1 To 10
+            Xdo("windowfocus --sync " & main.ToInt64())
+            Xdo("keydown shift")
+            Pump(300)
+            Ui(Sub() shift = Control.ModifierKeys = Keys.Shift)
+            If shift Then Exit For
+        Next
         Ui(Sub() Mouse(chart, "Down", chart.Axes.Bottom.CalcXPosValue(3), chart.Axes.Left.CalcYPosValue(7)))
         Xdo("keyup shift")
         Pump(400)
