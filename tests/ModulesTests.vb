@@ -229,6 +229,20 @@ Public Class ModulesTests
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
+               ' a new project: the Coats-Smith fit straight after the initial values are typed, with no Run first
+               Home("cmdDISP")
+               Click(Forms.frmDISP_Home, "cmdSample")
+               SetText(OpenForm("frmDISP_Sample"), "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60")
+               Click(OpenForm("frmDISP_Sample"), "cmdValidate")
+               Click(Forms.frmDISP_Home, "cmdDataPoints")
+               Click(OpenForm("frmDISP_DataPoints"), "cmdLoadData")
+               LoadAscii(t, y, "min", "none")
+               Click(Forms.frmDISP_Home, "cmdCoatsSmith")
+               cs = OpenForm("frmDISP_Coats_Smith")
+               SetText(cs, "txtParam_Initial", "0.3", "txtParam_Initial_2", "1")
+               CType(cs.Controls.Find("check_Dispersivity", True)(0), CheckBox).Checked = True
+               Click(cs, "cmdCalculate")
+               Assert.InRange(DISP.Disp_CS.Final_SI, 0.0049, 0.0051)
            End Sub)
     End Sub
 

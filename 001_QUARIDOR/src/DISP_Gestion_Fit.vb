@@ -1264,6 +1264,12 @@ Fin:
 
             i = 0
 
+            ' Every SI is reset to its initial value, as a Run does: the variables not fitted are
+            ' simulated at the values typed, and SimtoOpt yields exactly 1 for the fitted ones.
+            .Disp_CS.SI = .Disp_CS.Initial_SI
+            .K_CS.SI = .K_CS.Initial_SI
+            .frac_CS.SI = .frac_CS.Initial_SI
+
             ' The order Disp_CS, K_CS, frac_CS fixes each variable's index in the optimizer
             ' vectors.
             If CBool(.Disp_CS.Fit) Then
@@ -1271,8 +1277,6 @@ Fin:
 
                 'Initial value and bounds of the variable
                 X_Init(i) = .Disp_CS.Initial_SI
-                ' SI is reset to the initial value so that SimtoOpt yields exactly 1.
-                .Disp_CS.SI = .Disp_CS.Initial_SI
                 lowBound(i) = 0.0#
                 upBound(i) = 10.0#
 
@@ -1287,7 +1291,6 @@ Fin:
 
                 'Initial value and bounds of the variable
                 X_Init(i) = .K_CS.Initial_SI
-                .K_CS.SI = .K_CS.Initial_SI
                 lowBound(i) = 0.0#
                 upBound(i) = 10.0#
 
@@ -1302,7 +1305,6 @@ Fin:
 
                 'Initial value and bounds of the variable
                 X_Init(i) = .frac_CS.Initial_SI
-                .frac_CS.SI = .frac_CS.Initial_SI
                 lowBound(i) = 0.0#
                 ' Bounds are in scaled units, value / initial value. 1/X_Init keeps the real
                 ' flowing fraction at 1 or below. For example, an initial 0.4 gives a scaled upper
