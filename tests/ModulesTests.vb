@@ -226,6 +226,9 @@ Public Class ModulesTests
                SetText(corr, "txt_To", "20", "txt_a", "0", "txt_b", "0.01")
                Click(corr, "cmdCalculation")
                Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
+               SetText(corr, "cboUnitTemperature", "Kelvin", "txt_To", "293.15")      ' the same T0 in Kelvin
+               Click(corr, "cmdCalculation")
+               Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)

@@ -60,10 +60,10 @@ Public Class frmDISP_Correction_Normalization
         'Temperature
         With DISP
             .Tcor_To_U = cboUnitTemperature.Text
-            ' Entered values are stored as factor times text, and Actualise_Frames divides by the
-            ' same factor to show them. With a factor of 2, an entry of 3 is stored as 6 and shown
-            ' again as 3.
-            .Tcor_To_SI = GEN_Units.Factor_Unit("temperature", .Tcor_To_U) * CDbl(txt_To.Text)
+            ' Entered values are stored as factor × (text + shift), and Actualise_Frames divides by
+            ' the same factor and takes the shift off to show them. For example, 293.15 Kelvin is
+            ' stored as 20 Celsius and shown again as 293.15.
+            .Tcor_To_SI = GEN_Units.Factor_Unit("temperature", .Tcor_To_U) * (CDbl(txt_To.Text) + Shift_Unit("temperature", .Tcor_To_U, 0))
             .Tcor_a = CDbl(txt_a.Text)
             .Tcor_b = CDbl(txt_b.Text)
         End With
@@ -135,7 +135,7 @@ Public Class frmDISP_Correction_Normalization
         'Temperature correction
         With DISP
             cboUnitTemperature.Text = .Tcor_To_U
-            Valeur = .Tcor_To_SI / Factor_Unit("temperature", .Tcor_To_U)
+            Valeur = .Tcor_To_SI / Factor_Unit("temperature", .Tcor_To_U) - Shift_Unit("temperature", .Tcor_To_U, 0)
             txt_To.Text = Valeur.ToString(.Tcor_To_F)
             txt_a.Text = .Tcor_a.ToString(.Tcor_a_F)
             txt_b.Text = .Tcor_b.ToString(.Tcor_b_F) '-----------------------------------------------------------------------------------------------------------
