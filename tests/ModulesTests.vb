@@ -128,6 +128,7 @@ Public Class ModulesTests
                Dim pc1 = pcRes("100")
                Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
+               Assert.DoesNotContain("error: missing or non numeric data", Said())
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
                Next
