@@ -128,6 +128,7 @@ Public Class ModulesTests
                Dim pc1 = pcRes("100")
                Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
+               Assert.DoesNotContain("error: missing or non numeric data", Said())
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
                Next
@@ -226,9 +227,26 @@ Public Class ModulesTests
                SetText(corr, "txt_To", "20", "txt_a", "0", "txt_b", "0.01")
                Click(corr, "cmdCalculation")
                Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
+               SetText(corr, "cboUnitTemperature", "Kelvin", "txt_To", "293.15")      ' the same T0 in Kelvin
+               Click(corr, "cmdCalculation")
+               Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
+               ' a new project: the Coats-Smith fit straight after the initial values are typed, with no Run first
+               Home("cmdDISP")
+               Click(Forms.frmDISP_Home, "cmdSample")
+               SetText(OpenForm("frmDISP_Sample"), "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60")
+               Click(OpenForm("frmDISP_Sample"), "cmdValidate")
+               Click(Forms.frmDISP_Home, "cmdDataPoints")
+               Click(OpenForm("frmDISP_DataPoints"), "cmdLoadData")
+               LoadAscii(t, y, "min", "none")
+               Click(Forms.frmDISP_Home, "cmdCoatsSmith")
+               cs = OpenForm("frmDISP_Coats_Smith")
+               SetText(cs, "txtParam_Initial", "0.3", "txtParam_Initial_2", "1")
+               CType(cs.Controls.Find("check_Dispersivity", True)(0), CheckBox).Checked = True
+               Click(cs, "cmdCalculate")
+               Assert.InRange(DISP.Disp_CS.Final_SI, 0.0049, 0.0051)
            End Sub)
     End Sub
 
