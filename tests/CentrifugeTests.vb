@@ -73,24 +73,30 @@ Public Class CentrifugeTests
                f.optionCalcul(0).PerformClick()
                f.cmdCalculPc_Sat.PerformClick()
                If check IsNot Nothing Then check()
-               f.cmdLoad_SatSpeed.PerformClick()
-               Forms.frmTPF_DataPoints.cmdModifyPoints.PerformClick()
-               With Forms.frmGEN_Ascii
-                   .cboUnitX.SelectedItem = "rd/s" : .cboUnitY.SelectedItem = "frac."
-                   .flextable.Rows.Clear()
-                   If .flextable.ColumnCount < 2 Then .flextable.ColumnCount = 2
-                   For i = 1 To PcCentri.HB_Average_Nb Step 37
-                       .flextable.Rows.Add(Math.Sqrt(PcCentri.HB_Average_Value(2, i) / PcCentri.Coeff).ToString("R"), PcCentri.HB_Average_Value(1, i).ToString("R"))
-                   Next
-                   .txtPoints_Col_X.Value = 1 : .txtPoints_Col_Y.Value = 2
-                   .txtPoints_FirstRow.Value = 1 : .txtPoints_LastRow.Value = .flextable.Rows.Count
-                   .cmdLoadData.PerformClick()
-                   .Close()
-               End With
-               Forms.frmTPF_DataPoints.Close()
-               f.cboFit_sat_Pc.Text = "Akima Interpolation"
-               f.cmdFit_Sat_Pc.PerformClick()
+               LoadSpeeds("rd/s", Enumerable.Range(0, (PcCentri.HB_Average_Nb + 36) \ 37).Select(Function(k) {Math.Sqrt(PcCentri.HB_Average_Value(2, 37 * k + 1) / PcCentri.Coeff), PcCentri.HB_Average_Value(1, 37 * k + 1)}))
            End Sub)
+    End Sub
+
+    ' Speeds (in the unit given) and average saturations loaded as speed data (table 30) through the data window
+    ' and the ASCII loader, then fitted.
+    Private Shared Sub LoadSpeeds(unit As String, rows As IEnumerable(Of Double()))
+        Forms.frmCentri_Pc_Home.cmdLoad_SatSpeed.PerformClick()
+        Forms.frmTPF_DataPoints.cmdModifyPoints.PerformClick()
+        With Forms.frmGEN_Ascii
+            .cboUnitX.SelectedItem = unit : .cboUnitY.SelectedItem = "frac."
+            .flextable.Rows.Clear()
+            If .flextable.ColumnCount < 2 Then .flextable.ColumnCount = 2
+            For Each r In rows
+                .flextable.Rows.Add(r(0).ToString("R"), r(1).ToString("R"))
+            Next
+            .txtPoints_Col_X.Value = 1 : .txtPoints_Col_Y.Value = 2
+            .txtPoints_FirstRow.Value = 1 : .txtPoints_LastRow.Value = .flextable.Rows.Count
+            .cmdLoadData.PerformClick()
+            .Close()
+        End With
+        Forms.frmTPF_DataPoints.Close()
+        Forms.frmCentri_Pc_Home.cboFit_sat_Pc.Text = "Akima Interpolation"
+        Forms.frmCentri_Pc_Home.cmdFit_Sat_Pc.PerformClick()
     End Sub
 
     ' The largest gap between the local curve accepted into table 1 and the known one.
@@ -398,6 +404,29 @@ Public Class CentrifugeTests
                For i = 1 To n
                    Assert.Equal(w(i - 1), TPF_flow.BlocTime_6_SI(i), 9)
                Next
+           End Sub)
+    End Sub
+
+    ' A cup at a 28 cm radius spun at 10 speeds from 600 to 4000 rpm (average S = 0.2 + 0.8 (600/rpm)^2): the
+    ' sampling of the fitted curve ends on its last Pc (not a rounding past it), and each method gives its curve.
+    <Fact>
+    Public Sub PcFromSpeedsUpTo4000Rpm()
+        Dim home = OpenCentri()
+        Ui(Sub()
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.txtCentri_InputRadius(0).Text = "28"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               home.cmd_PcCentri.PerformClick()
+               LoadSpeeds("rpm", {600.0, 800, 1000, 1250, 1500, 2000, 2500, 3000, 3500, 4000}.Select(Function(rpm) {rpm, 0.2 + 0.8 * (600 / rpm) ^ 2}))
+               Dim f = Forms.frmCentri_Pc_Home
+               Messages.Clear()
+               For m = 1 To 3
+                   f.optionCalcul(m).PerformClick()
+                   f.cmdCalculPc_Sat.PerformClick()
+                   f.cmdAccept.PerformClick()
+                   Assert.True(VAR_DataPoints(1).NbPoints > 10, PcCentri.Calcul_Type)
+               Next
+               Assert.Empty(Messages)
            End Sub)
     End Sub
 

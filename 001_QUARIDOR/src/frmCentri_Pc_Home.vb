@@ -578,7 +578,7 @@ Friend Class frmCentri_Pc_Home
                 .Forbes_Local_Value(2, i) = Pc_adim
                 .Forbes_Local_Value(3, i) = 1
 
-                Sw = GEN_Calcul_XAdim(Pc_adim)
+                Sw = Math.Abs(PcAdimSeuil - (i - 1) / (nbpoints - 1))
                 Call Calcul_Analytical(Sw, ss, Succes)
                 If Succes = False Then
                     Exit Sub
@@ -812,7 +812,7 @@ erreur:
                 Pc_adim = .P_seuil + (i - 1) * DPcAdim / (nbpoints - 1)
                 .HB_Local_Value(2, i) = Pc_adim
                 .HB_Local_Value(3, i) = 1
-                Sw = GEN_Calcul_XAdim(Pc_adim)
+                Sw = Math.Abs(S_SeuilAdim - (i - 1) / (nbpoints - 1))
                 Call Calcul_Analytical(Sw, Pc_seuil, Succes)
                 If Succes = False Then
                     Exit Sub
@@ -1118,7 +1118,7 @@ erreur:
 
             For j = 1 To nbpoints
                 sw = Sw_Seuil + (j - 1) * DSw / (nbpoints - 1)
-                Sw_Adim = GEN_Calcul_XAdim(sw)
+                Sw_Adim = (j - 1) / (nbpoints - 1)
                 Calcul_Analytical(Sw_Adim, Pc_adim, TPF_OpenSave.succes)
                 If TPF_OpenSave.succes = False Then
                     Exit Sub
