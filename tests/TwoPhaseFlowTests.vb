@@ -42,7 +42,6 @@ Public Class TwoPhaseFlowTests
                Forms.frmTPF_Kr_Home.cmdCorey.PerformClick()
                Forms.frmTPF_Kr_Home.Close()
                home.cmdPc.PerformClick()
-               Forms.frmTPF_Pc_Home.txtLogBeta_So.Text = "0.5" : Forms.frmTPF_Pc_Home.cmdValidate_LogBeta.PerformClick()
                Forms.frmTPF_Pc_Home.cmdNul.PerformClick()
                Forms.frmTPF_Pc_Home.Close()
            End Sub)
@@ -79,6 +78,7 @@ Public Class TwoPhaseFlowTests
         OpenTPF()
         Ui(Sub()
                Assert.Equal("power", RelPerm.Type)
+               Assert.Equal("linear", VAR_InfoProperties(1).Analytical_Type) ' (Pc = 0 kept as its window closed)
                Dim kr As Double, ok As Boolean
                Indice = 2 : Calcul_Analytical(0.5, kr, ok)
                Assert.True(ok)
