@@ -177,6 +177,52 @@ Public Class TwoPhaseFlowTests
            End Sub)
     End Sub
 
+    ' NCONF on three parameters at once: the water and oil Corey exponents and the water Kr max, from 1.6 / 2.8 / 0.6,
+    ' fitted on the oil production and the pressure drop of a flood made with 2.5 / 1.8 / 0.35 (a long narrow valley).
+    <Fact>
+    Public Sub HistoryMatchingThreeParametersNconf()
+        Dim home = OpenTPF()
+        Dim setKr = Sub(nw As String, no As String, krw As String)
+                        home.cmdKr.PerformClick()
+                        With Forms.frmTPF_Kr_Home
+                            .txtCoreyRefFluid_Alpha.Text = nw : .txtCoreyNonRefFluid_Alpha.Text = no : .txtEndPoints_RefFluid_KrMax.Text = krw
+                            .Validate_Renamed() : .Close()
+                        End With
+                    End Sub
+        Ui(Sub() setKr("2.5", "1.8", "0.35"))
+        Simulate(home, 2)
+        Ui(Sub()
+               For Each t In {9, 11}
+                   With VAR_DataPoints(t)
+                       .NbPoints = TPF_Simul.Result_NbPoints_Acquis : ReDim .Values_SI(3, .NbPoints)
+                       For i = 1 To .NbPoints
+                           .Values_SI(1, i) = TPF_Simul.Result_Time(i) : .Values_SI(2, i) = TPF_Simul.Result_vs_Time(t, i) : .Values_SI(3, i) = 1
+                       Next
+                   End With
+                   Indice = t : GEN_DataPoints_to_EditPoints()
+               Next
+               Forms.frmTPF_Simulation.Close() : Forms.frmTPF_Numerical_Expert.Close()
+               setKr("1.6", "2.8", "0.6")
+               Navigation.Flag_KeyShift = 1
+               home.cmdOptim.PerformClick()
+               Forms.frmTPF_Optim_Param.cboSolverType.SelectedIndex = 0
+               Forms.frmTPF_Optim_Home.cmdKr.PerformClick()
+               With Forms.frmTPF_Optim_Kr
+                   .checkRef_Power_Alpha_Fit.CheckState = CheckState.Checked : .checkNonRef_Power_Alpha_Fit.CheckState = CheckState.Checked : .checkRef_KrMax_Fit.CheckState = CheckState.Checked
+               End With
+               Forms.frmTPF_Optim_Home.cmdObjective.PerformClick()
+               For Each k In {0, 2} ' (tables 9 and 11)
+                   Forms.frmTPF_Optim_Objective.checkData(k).CheckState = CheckState.Checked
+                   Forms.frmTPF_Optim_Objective.checkData_Points(k).CheckState = CheckState.Checked
+               Next
+               Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
+               Assert.Equal("NCONF", TPF_Optim.Solver)
+               Assert.Equal(2.5, TPF_Optim.Ref_Power_Alpha_Final_SI, 1)
+               Assert.Equal(1.8, TPF_Optim.NonRef_Power_Alpha_Final_SI, 2)
+               Assert.Equal(0.35, TPF_Optim.Ref_KrMax_Final_SI, 2)
+           End Sub)
+    End Sub
+
     ' Stop, pressed while the fit runs, ends it before it reaches the known alpha.
     <Fact>
     Public Sub HistoryMatchingStop()

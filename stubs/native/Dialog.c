@@ -11,7 +11,10 @@
  *                 isev = 0 (1 when the start is not usable), Itest = why it ended (1 gradient, 2 function
  *                 change, 3 step, 4 iteration limit, 5 line search failed).
  * IBTYPE 1 lifts the lower bounds and 2 the upper ones; equal bounds hold a variable; MAXITN is the
- * iteration limit, ACC the tolerance, MAXFUN the function values allowed per line search.  The general
+ * iteration limit, ACC the tolerance, MAXFUN the function values allowed per line search.  The callers' gradients
+ * are forward differences, whose error (half the curvature times their step) can stop the search short of the
+ * minimum in a long narrow valley; when a search along them gains nothing, the run goes on from central
+ * differences it asks for itself (IDO = 1 at X +- h), and ends only when those gain nothing either.  The general
  * constraints (M, MEQUAL, G, DG, ...) are not used: every caller fits bounded parameters only.
  * The state between calls is kept here (one run at a time). */
 #include <math.h>
@@ -20,11 +23,11 @@
 
 #define MAXN 200
 static struct {
-    int n, phase, iter, nfev, nls, maxls, maxit, qn, stall;
+    int n, phase, iter, nfev, nls, maxls, maxit, qn, stall, central, k, after;
     double acc, f0, ft, alpha, gtd;
-    double lo[MAXN], hi[MAXN], x0[MAXN], g0[MAXN], d[MAXN], xt[MAXN], H[MAXN * MAXN];
+    double lo[MAXN], hi[MAXN], x0[MAXN], g0[MAXN], d[MAXN], xt[MAXN], H[MAXN * MAXN], gc[MAXN], fp[MAXN];
 } S;
-enum { PH_NONE, PH_F0, PH_G0, PH_LS, PH_G };
+enum { PH_NONE, PH_F0, PH_G0, PH_LS, PH_G, PH_CD };
 
 static double clampv(double v, int i) { return v < S.lo[i] ? S.lo[i] : (v > S.hi[i] ? S.hi[i] : v); }
 
@@ -66,6 +69,30 @@ static int direction(void) {
         S.qn = 0;
     }
     return 0;
+}
+
+/* probe k of the central differences around xb: X +- h along variable k/2, inside the bounds */
+static double step_cd(int i, const double *xb) { return 1e-2 * (xb[i] != 0 ? fabs(xb[i]) : 1); }
+static void probe(double *X, const double *xb) {
+    int i = S.k / 2;
+    memcpy(X, xb, sizeof(double) * S.n);
+    X[i] = clampv(xb[i] + (S.k % 2 ? -1 : 1) * step_cd(i, xb), i);
+}
+
+/* asks for the gradient at the point X holds (xb): from the caller (IDO = 2), or in central mode through 2n
+ * function values; then goes on in phase `after` */
+static void want_gradient(int *IDO, double *X, const double *xb, int after) {
+    S.after = after;
+    if (!S.central) { S.phase = after; *IDO = 2; return; }
+    S.k = 0; S.phase = PH_CD; probe(X, xb); *IDO = 1;
+}
+
+/* the run changes to central differences at x0 (once); returns 0 when it already uses them */
+static int go_central(int *IDO, double *X) {
+    if (S.central) return 0;
+    S.central = 1; S.stall = 0; S.qn = 0;
+    want_gradient(IDO, X, S.x0, PH_G0);
+    return 1;
 }
 
 static void trial(double *X) {
@@ -134,12 +161,26 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
         new_iteration(IDO, X, FVALUE, Nout1, Nout2, isev, Itest);
         return;
     }
+    const double *grad = DF;
+    if (S.phase == PH_CD) {                        /* F at a central-difference probe */
+        int i = S.k / 2;
+        const double *xb = S.after == PH_G ? S.xt : S.x0;
+        S.nfev++;
+        if (S.k % 2 == 0) S.fp[i] = *FVALUE;
+        else {
+            double h = clampv(xb[i] + step_cd(i, xb), i) - clampv(xb[i] - step_cd(i, xb), i);
+            S.gc[i] = h > 0 && isfinite(S.fp[i]) && isfinite(*FVALUE) ? (S.fp[i] - *FVALUE) / h : 0;
+        }
+        if (++S.k < 2 * n) { probe(X, xb); *IDO = 1; return; }
+        memcpy(X, xb, sizeof(double) * n);
+        grad = S.gc; S.phase = S.after;
+    }
     switch (S.phase) {
     case PH_F0:                                    /* F at the start moved inside the bounds */
-        S.f0 = *FVALUE; S.phase = PH_G0; *IDO = 2; return;
+        S.f0 = *FVALUE; want_gradient(IDO, X, S.x0, PH_G0); return;
     case PH_G0: {
         double xmax = 1, gmax = 0;
-        memcpy(S.g0, DF, sizeof(double) * n);
+        memcpy(S.g0, grad, sizeof(double) * n);
         for (int i = 0; i < n; i++) {
             if (fabs(S.x0[i]) > xmax) xmax = fabs(S.x0[i]);
             if (!held(i, S.x0, S.g0) && fabs(S.g0[i]) > gmax) gmax = fabs(S.g0[i]);
@@ -153,7 +194,7 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
         S.nfev++;
         for (int i = 0; i < n; i++) dec += S.g0[i] * (S.xt[i] - S.x0[i]);
         if (isfinite(f) && f <= S.f0 + 1e-4 * dec) {
-            S.ft = f; S.phase = PH_G; *IDO = 2; return;     /* accepted: ask for the gradient there */
+            S.ft = f; want_gradient(IDO, X, S.xt, PH_G); return;   /* accepted: ask for the gradient there */
         }
         S.nls++;
         if (S.nls >= S.maxls) {
@@ -166,7 +207,8 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
                 reset_H(gmax > 0 ? 0.1 * xmax / gmax : 1); S.qn = 0;
                 if (direction()) { S.alpha = 1; S.nls = 0; trial(X); *IDO = 1; return; }
             }
-            finish(IDO, X, FVALUE, Nout1, Nout2, isev, Itest, 5); return;
+            if (!go_central(IDO, X)) finish(IDO, X, FVALUE, Nout1, Nout2, isev, Itest, 5);
+            return;
         }
         double a = S.alpha, aq = 0.5 * a;
         if (isfinite(f)) {                         /* minimum of the quadratic through f0, slope, f */
@@ -183,7 +225,7 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
     case PH_G: {                                   /* gradient at the accepted point: BFGS update */
         double s[MAXN], y[MAXN], sy = 0, yy = 0, ss = 0, smax = 0, xmax = 1;
         for (int i = 0; i < n; i++) {
-            s[i] = S.xt[i] - S.x0[i]; y[i] = DF[i] - S.g0[i];
+            s[i] = S.xt[i] - S.x0[i]; y[i] = grad[i] - S.g0[i];
             sy += s[i] * y[i]; yy += y[i] * y[i]; ss += s[i] * s[i];
             if (fabs(s[i]) > smax) smax = fabs(s[i]);
             if (fabs(S.xt[i]) > xmax) xmax = fabs(S.xt[i]);
@@ -191,7 +233,7 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
         double fold = S.f0;
         S.iter++;
         memcpy(S.x0, S.xt, sizeof(double) * n);
-        memcpy(S.g0, DF, sizeof(double) * n);
+        memcpy(S.g0, grad, sizeof(double) * n);
         S.f0 = S.ft;
         if (sy > 1e-12 * sqrt(ss * yy)) {
             if (!S.qn) reset_H(sy / yy);
@@ -204,7 +246,7 @@ void OPTIMDIALOG(int *IDO, int *M, int *MEQUAL, int *N, int *IBTYPE, double *XLB
         }
         /* ends on a small change of the function (twice running) or of the variables */
         if (fold - S.f0 <= S.acc * fabs(fold)) S.stall++; else S.stall = 0;
-        if (S.stall >= 2) { finish(IDO, X, FVALUE, Nout1, Nout2, isev, Itest, 2); return; }
+        if (S.stall >= 2) { if (!go_central(IDO, X)) finish(IDO, X, FVALUE, Nout1, Nout2, isev, Itest, 2); return; }
         if (smax <= S.acc * 1e-3 * xmax) { finish(IDO, X, FVALUE, Nout1, Nout2, isev, Itest, 3); return; }
         new_iteration(IDO, X, FVALUE, Nout1, Nout2, isev, Itest);
         return;
