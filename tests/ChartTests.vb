@@ -23,12 +23,8 @@ Public Class ChartTests
                        .Values_SI(1, i) = i : .Values_SI(2, i) = 2 * i + 1 : .Values_SI(3, i) = i
                    Next
                End With
-               ' As the data import leaves them: the whole range, SI units.
+               ' As the data import leaves them: the whole range.
                VAR_EditPoints(1).LastPoint_Nb = 6
-               For i = 1 To GEN_IndexMax
-                   VAR_InfoGraph_XY(i).UnitXFactor = 1 : VAR_InfoGraph_XY(i).UnitYFactor = 1
-                   VAR_InfoGraph_EditPoints(i).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(i).UnitYFactor = 1
-               Next
                Select_Initialisation()
                Forms.frmTOOLS_LISS_GraphTable_Selection.Show()
                Forms.frmTOOLS_LISS_GraphTable_Selection.check_1.CheckState = CheckState.Unchecked
@@ -36,10 +32,10 @@ Public Class ChartTests
            End Sub)
     End Sub
 
-    ' Closes the project; no fault has escaped to the message loop meanwhile.
+    ' Closes the project; no fault has escaped to the message loop, no unit factor was missing meanwhile.
     Private Shared Sub CloseProject()
         Pump(200)
-        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("exception"))
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("exception") OrElse m.Contains("unit factor"))
         Ui(Sub()
                Navigation.Modif = False
                Forms.frmGEN_Main.mnuFileNew.PerformClick()

@@ -9,6 +9,7 @@ Public Class CurveFittingTests
     ' fitted linear, with the graph selection window open.
     Private Shared Function Project() As frmTOOLS_LISS_GraphTable_Selection
         LogIn()
+        Messages.Clear()
         Forms.frmGEN_Main.Show()
         Navigation.Modif = False
         Forms.frmGEN_Main.mnuFileNew.PerformClick()
@@ -22,11 +23,6 @@ Public Class CurveFittingTests
         VAR_DataPoints(1).NbPoints = 6 : VAR_DataPoints(1).Values_SI = v
         DataPoints_MinMax()
         GEN_DataPoints_to_EditPoints()
-        ' As the data import leaves them: SI units.
-        For i = 1 To GEN_IndexMax
-            VAR_InfoGraph_XY(i).UnitXFactor = 1 : VAR_InfoGraph_XY(i).UnitYFactor = 1
-            VAR_InfoGraph_EditPoints(i).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(i).UnitYFactor = 1
-        Next
         Select_Initialisation_LISS()
         Forms.frmTOOLS_LISS_Home.cmdFit.PerformClick()
         Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
@@ -72,7 +68,7 @@ Public Class CurveFittingTests
            End Sub)
     End Sub
 
-    ' Save and reopen: the points, the fit type, the reticle and the moment settings come back.
+    ' Save and reopen: the points, the fit type, the reticle and the moment settings come back, with no unit-factor message.
     <Fact>
     Public Sub SaveAndReopen()
         Ui(Sub()
@@ -91,6 +87,7 @@ Public Class CurveFittingTests
                Assert.Equal(6, VAR_DataPoints(1).NbPoints)
                Assert.Equal(13.0, VAR_DataPoints(1).Values_SI(2, 6))
                Assert.Equal("linear", VAR_InfoProperties(1).Analytical_Type)
+               Assert.DoesNotContain(Messages, Function(m) m.Contains("unit factor"))
                With Lissage
                    Assert.Equal({2.0, 4.0, 4.0}, {.Xmin_SI, .Xmax_SI, .Moment0})
                    Assert.False(.Xauto)

@@ -109,7 +109,6 @@ Public Class FitTests
         VAR_DataPoints(1).NbPoints = N : VAR_DataPoints(1).Values_SI = v
         DataPoints_MinMax()
         GEN_DataPoints_to_EditPoints()
-        VAR_InfoGraph_EditPoints(1).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(1).UnitYFactor = 1
     End Sub
 
     ' The fitted curve drawn for graph 1 runs through the points of the model.

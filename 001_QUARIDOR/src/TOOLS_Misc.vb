@@ -66,7 +66,9 @@ Module TOOLS_Misc
 
         For i = 1 To Math.Min(8, GEN_IndexMax)
             VAR_InfoGraph_XY(i).Title = Names(i)
+            VAR_InfoGraph_XY(i).UnitXFactor = 1 : VAR_InfoGraph_XY(i).UnitYFactor = 1
             VAR_InfoGraph_EditPoints(i).Title = Names(i)
+            VAR_InfoGraph_EditPoints(i).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(i).UnitYFactor = 1
             VAR_InfoProperties(i).Name = Names(i)
         Next
         VAR_InfoProperties(1).Analytical_Type = "linear"
