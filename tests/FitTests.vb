@@ -211,6 +211,27 @@ Public Class FitTests
            End Sub)
     End Sub
 
+    ' The parabolic window fits its own graph 1, even after another graph (dY/dLnX) was ticked:
+    ' 3 - t - t^2 / 2 with t = X / 2 is 3 - X / 2 - X^2 / 8.
+    <Fact>
+    Public Sub ParabolicWindowFitsItsOwnGraph()
+        Ui(Sub()
+               MakeData("parabolic", {3, -1, -0.5})
+               Select_Initialisation_LISS()
+               Dim home = Forms.frmTOOLS_LISS_Home
+               home.cboFit_Type.SelectedIndex = home.cboFit_Type.Items.IndexOf("parabolic")
+               home.cmdFit.PerformClick()
+               Dim f = Forms.frmGEN_Fit_Parabole
+               f.txtb0_Initial.Text = "1" : f.txtb1_Initial.Text = "0" : f.txtb2_Initial.Text = "0"
+               f.checkb0_Fit.Checked = True : f.checkb1_Fit.Checked = True : f.checkb2_Fit.Checked = True
+               Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
+               Forms.frmTOOLS_LISS_GraphTable_Selection.check_4.CheckState = Windows.Forms.CheckState.Checked
+               f.cmdCalculate.PerformClick()
+               Assert.Equal({"3.000", "-5.00E-01", "-1.25E-01"}, {f.txtb0_Final.Text, f.txtb1_Final.Text, f.txtb2_Final.Text})
+               f.Close() : home.Close()
+           End Sub)
+    End Sub
+
     ' A cubic B-spline reproduces a smooth decreasing curve under its default monotony constraint,
     ' and a given first value binds the curve there.
     <Fact>

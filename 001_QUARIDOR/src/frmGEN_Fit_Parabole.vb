@@ -17,6 +17,7 @@ Friend Class frmGEN_Fit_Parabole
 	
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
 		
+		Indice = frmIndex
 		' Re-reads the text boxes first, so the fit starts from what is on screen.
 		Validate_Renamed()
 		
