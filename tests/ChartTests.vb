@@ -144,6 +144,30 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' In the settings window a graph title typed, then Tab, is applied with no message, and so is an
+    ' X title typed, then Shift+Tab (Mono validated the focused box on each activation of the window,
+    ' until the stack overflowed).
+    <Fact>
+    Public Sub GraphTitleTypedThenTabIsApplied()
+        CurveFittingGraph()
+        Dim chart = frmVAR_Graph_XY(1).TChart
+        Ui(Sub()
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Dim f = Forms.frmGEN_DisplayGraph_XY
+               f.SSTab1.SelectedIndex = 2
+               f.txtGraphTitle.Focus()
+               f.txtGraphTitle.Text = "Linear fit"
+               f.SelectNextControl(f.txtGraphTitle, True, True, True, True)
+               Assert.StartsWith("Linear fit", chart.Header.Text)
+               f.txtXTitle.Text = "time"
+               f.SelectNextControl(f.txtXTitle, False, True, True, True)
+               Assert.StartsWith("time", chart.Axes.Bottom.Title.Text)
+               f.Close()
+           End Sub)
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error"))
+        CloseProject()
+    End Sub
+
     ' A log axis cannot start at 0: a minimum of 0 typed for a log X axis puts the axis back on
     ' automatic (the data range, 1 to 6) instead of drawing it from 0.
     <Fact>

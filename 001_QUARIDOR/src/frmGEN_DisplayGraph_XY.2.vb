@@ -226,6 +226,7 @@ fin:    CommonDialog_Font.Dispose()
 
     Private Sub txtGraphTitle_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtGraphTitle.Validating
 
+        If Navigation.Flag_ActualiseFrames Then Exit Sub
         Dim Cancel As Boolean = eventArgs.Cancel
         Validate_General()
         ' Validate_General does not receive eventArgs. Cancel is left as it was found.

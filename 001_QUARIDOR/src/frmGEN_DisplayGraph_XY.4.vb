@@ -297,7 +297,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         End If
 
         Flag_Series = False
-        Me.Activate()
+        Navigation.Flag_ActualiseFrames = True : Me.Activate() : Navigation.Flag_ActualiseFrames = False
 
 
     End Sub
