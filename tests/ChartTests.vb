@@ -81,7 +81,7 @@ Public Class ChartTests
     Public Sub GraphZoomsUndoesAndShowsAPointOnShiftClick()
         CurveFittingGraph()
         Dim g = frmVAR_Graph_XY(1)
-        Dim chart = g.TChart
+        Dim chart = g.TChart, at As Drawing.Point
         Ui(Sub()
                Dim bx = chart.Axes.Bottom, ly = chart.Axes.Left
                Dim x0 = bx.CalcXPosValue(2), y0 = ly.CalcYPosValue(12), x1 = bx.CalcXPosValue(4), y1 = ly.CalcYPosValue(4)
@@ -96,8 +96,11 @@ Public Class ChartTests
                Assert.DoesNotContain("zoom", g.Text)
                Assert.Equal({1.0, 6.0, 3.0, 13.0}, {bx.Minimum, bx.Maximum, ly.Minimum, ly.Maximum})
                g.Activate() : chart.Focus()
+               at = chart.PointToScreen(New Drawing.Point(chart.Width \ 2, chart.Height \ 2))
            End Sub)
         Messages.Clear()
+        ' The key goes to the window under the pointer (no window manager here).
+        Xdo($"mousemove {at.X} {at.Y}")
         Xdo("keydown shift")
         Pump(300)
         Ui(Sub() Mouse(chart, "Down", chart.Axes.Bottom.CalcXPosValue(3), chart.Axes.Left.CalcYPosValue(7)))
