@@ -23,12 +23,8 @@ Public Class ChartTests
                        .Values_SI(1, i) = i : .Values_SI(2, i) = 2 * i + 1 : .Values_SI(3, i) = i
                    Next
                End With
-               ' As the data import leaves them: the whole range, SI units.
+               ' As the data import leaves them: the whole range.
                VAR_EditPoints(1).LastPoint_Nb = 6
-               For i = 1 To GEN_IndexMax
-                   VAR_InfoGraph_XY(i).UnitXFactor = 1 : VAR_InfoGraph_XY(i).UnitYFactor = 1
-                   VAR_InfoGraph_EditPoints(i).UnitXFactor = 1 : VAR_InfoGraph_EditPoints(i).UnitYFactor = 1
-               Next
                Select_Initialisation()
                Forms.frmTOOLS_LISS_GraphTable_Selection.Show()
                Forms.frmTOOLS_LISS_GraphTable_Selection.check_1.CheckState = CheckState.Unchecked
@@ -36,10 +32,10 @@ Public Class ChartTests
            End Sub)
     End Sub
 
-    ' Closes the project; no fault has escaped to the message loop meanwhile.
+    ' Closes the project; no fault has escaped to the message loop, no unit factor was missing meanwhile.
     Private Shared Sub CloseProject()
         Pump(200)
-        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("exception"))
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("exception") OrElse m.Contains("unit factor"))
         Ui(Sub()
                Navigation.Modif = False
                Forms.frmGEN_Main.mnuFileNew.PerformClick()
@@ -85,7 +81,7 @@ Public Class ChartTests
     Public Sub GraphZoomsUndoesAndShowsAPointOnShiftClick()
         CurveFittingGraph()
         Dim g = frmVAR_Graph_XY(1)
-        Dim chart = g.TChart
+        Dim chart = g.TChart, at As Drawing.Point
         Ui(Sub()
                Dim bx = chart.Axes.Bottom, ly = chart.Axes.Left
                Dim x0 = bx.CalcXPosValue(2), y0 = ly.CalcYPosValue(12), x1 = bx.CalcXPosValue(4), y1 = ly.CalcYPosValue(4)
@@ -100,13 +96,13 @@ Public Class ChartTests
                Assert.DoesNotContain("zoom", g.Text)
                Assert.Equal({1.0, 6.0, 3.0, 13.0}, {bx.Minimum, bx.Maximum, ly.Minimum, ly.Maximum})
                g.Activate() : chart.Focus()
+               at = chart.PointToScreen(New Drawing.Point(chart.Width \ 2, chart.Height \ 2))
            End Sub)
         Messages.Clear()
-        ' X sends the key to the window that has the focus, which may take a while to come.
-        Dim main As IntPtr, shift As Boolean
-        Ui(Sub() main = Forms.frmGEN_Main.Handle)
+        ' The key goes to the window under the pointer (no window manager here), which may take a while to see it.
+        Xdo($"mousemove {at.X} {at.Y}")
+        Dim shift As Boolean
         For i = 1 To 10
-            Xdo("windowfocus --sync " & main.ToInt64())
             Xdo("keydown shift")
             Pump(300)
             Ui(Sub() shift = Control.ModifierKeys = Keys.Shift)
@@ -153,6 +149,30 @@ Public Class ChartTests
                Assert.StartsWith("Linear fit", chart.Header.Text)
                f.Close()
            End Sub)
+        CloseProject()
+    End Sub
+
+    ' In the settings window a graph title typed, then Tab, is applied with no message, and so is an
+    ' X title typed, then Shift+Tab (Mono validated the focused box on each activation of the window,
+    ' until the stack overflowed).
+    <Fact>
+    Public Sub GraphTitleTypedThenTabIsApplied()
+        CurveFittingGraph()
+        Dim chart = frmVAR_Graph_XY(1).TChart
+        Ui(Sub()
+               Raise(chart, "DoubleClick", EventArgs.Empty)
+               Dim f = Forms.frmGEN_DisplayGraph_XY
+               f.SSTab1.SelectedIndex = 2
+               f.txtGraphTitle.Focus()
+               f.txtGraphTitle.Text = "Linear fit"
+               f.SelectNextControl(f.txtGraphTitle, True, True, True, True)
+               Assert.StartsWith("Linear fit", chart.Header.Text)
+               f.txtXTitle.Text = "time"
+               f.SelectNextControl(f.txtXTitle, False, True, True, True)
+               Assert.StartsWith("time", chart.Axes.Bottom.Title.Text)
+               f.Close()
+           End Sub)
+        Assert.DoesNotContain(Messages, Function(m) m.StartsWith("error"))
         CloseProject()
     End Sub
 
