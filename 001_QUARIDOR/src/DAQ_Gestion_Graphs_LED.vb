@@ -751,7 +751,7 @@ Error_Handler:
                 If form.Name = "frmGEN_Graph_XY" Then
                     If form.frmIndex = Indice Then
                         form.close()
-                        frmVAR_Graph_XY(Indice).Dispose()
+                        form.Dispose()
                         frmVAR_Graph_XY(Indice) = Nothing
                         Exit For
                     End If
