@@ -438,6 +438,29 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' ATAP panel: the gas meter (channel 9, counter 1 of the board, 1 cm3/h per count/s) shows the counter's rate.
+    <Fact>
+    Public Sub AtapGasMeterShowsCounterRate()
+        LogIn()
+        Board("CTR 0 1 0")
+        Home("cmdATAP")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(CDbl(Ctl(Of TextBox)(Forms.frmATAP_Panel, "txtGasometr").Text), 360, 440)
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
     ' LabCon panel: the same rig rules on its own form.
     <Fact>
     Public Sub LabConPanelValvesFollowPortAndClicks()

@@ -353,6 +353,7 @@ Module DAQ_DAQ
         If loVar_Loop.T_start_CTR > 0.0# And Not LectureFinal Then Exit Sub
 
         For Each Lo_FF In DAQ_Misc.DAQ.iCTR
+            If Lo_FF = 0 Then Continue For ' slot 0 is unused: counter channels are listed from 1
 
             If DAQ_Misc.DAQ.Demo = 0 Then
 				LoRetour = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_FF).BoardNb, 1, LoVal32)
@@ -843,6 +844,7 @@ Module DAQ_DAQ
 		If UBound(DAQ_Misc.DAQ.iCTR) = 0 Then Exit Sub
 
 		For Each Lo_FF In DAQ_Misc.DAQ.iCTR
+			If Lo_FF = 0 Then Continue For ' slot 0 is unused
 
 			If DAQ_Misc.DAQ.Demo = 0 Then
 				LoRet = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_FF).BoardNb, 1, LoVal32)
