@@ -247,6 +247,14 @@ Public Class AcquisitionTests
                    Assert.Equal(0.5 * 200 * (0.15 ^ 2 - 0.1 ^ 2) * w ^ 2, .Pc_SI(0), 0)
                    Assert.Equal(Color.LightGreen, .Stab_Color(0))
                End With
+           End Sub)
+        Board("AI 0 0 3.25", "AI 0 1 0", "AI 0 6 2.5") ' cup 1 jumps 0.075 PV (threshold 0.01): not stable, then steady again
+        Pump(700)
+        Ui(Sub() Assert.Equal(Color.Red, CentriDAQ_Data.Stab_Color(0)))
+        Assert.EndsWith(" 1", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+        Board("AI 0 0 2.5", "AI 0 1 0", "AI 0 6 2.5")
+        Pump(1500)
+        Ui(Sub()
                Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
                AnswerFileDialog(rpt)
                Forms.frmCentri_DAQ_Home.cmdExcel.PerformClick()

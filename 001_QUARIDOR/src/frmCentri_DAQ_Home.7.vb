@@ -280,10 +280,11 @@ Partial Friend Class frmCentri_DAQ_Home
 								End If
 								NbPts = NbPts + 1
 								Tmp = GEN_Defaut.VAR_EditPoints(68 + Idx).Values_SI(2, Jdx) - TPF_Centri_DAQ_Misc.CentriDAQ_Data.Xinit_SI(Idx)
-								' Converts displacement to a fraction of pore volume. For example,
+								' Converts the reading to a fraction of pore volume (X_Factor_Vol: the
+								' tube's section for CentriVinci, 1 for CentriDAQ's volumes). For example,
 								' a 0.01 m tube moved 0.002 m gives 1.571e-7 m3, which is 0.0157
 								' of a 1e-5 m3 pore volume.
-								Tmp = Tmp * 3.14159265358979 * TPF_Defaut.TPF_Flow_CentriDAQ(Idx).Centri_TubeDiameter_SI ^ 2 / (4 * PoreVol)
+								Tmp = Tmp * X_Factor_Vol(Idx) / PoreVol
 								MeanVol(0) = MeanVol(0) + Tmp
 							Next
 							' Exit For leaves the whole cup loop, so any later cups stay red on
@@ -312,7 +313,7 @@ Partial Friend Class frmCentri_DAQ_Home
 								End If
 								NbPts = NbPts + 1
 								Tmp = GEN_Defaut.VAR_EditPoints(68 + Idx).Values_SI(2, Jdx) - TPF_Centri_DAQ_Misc.CentriDAQ_Data.Xinit_SI(Idx)
-								Tmp = Tmp * 3.14159265358979 * TPF_Defaut.TPF_Flow_CentriDAQ(Idx).Centri_TubeDiameter_SI ^ 2 / (4 * PoreVol)
+								Tmp = Tmp * X_Factor_Vol(Idx) / PoreVol
 								MeanVol(1) = MeanVol(1) + Tmp
 							Next
 							If NbPts = 0 Then
