@@ -264,6 +264,7 @@ Public Class AcquisitionTests
         Dim rows = File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")).Where(Function(l) l.Split(ControlChars.Tab).Length = 9 AndAlso IsNumeric(l.Split(ControlChars.Tab)(0))).ToList()
         Assert.True(rows.Count >= 3)
         Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
+        Assert.Contains(vbTab & " max radius:  " & vbTab & "15.00" & vbTab & "cm", File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")))
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
     End Sub
 

@@ -101,6 +101,7 @@ Partial Friend Class frmCentri_DAQ_Home
 				GEN_Info = GEN_Info_CentriDAQ(i)
 				
 				TPF_flow = TPF_Flow_CentriDAQ(i)
+				PcCentri_Calcul_Parameters(Msg) ' the header prints the radii the Pc column uses
 				
 				
 				' existing path
