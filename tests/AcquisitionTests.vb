@@ -247,6 +247,14 @@ Public Class AcquisitionTests
                    Assert.Equal(0.5 * 200 * (0.15 ^ 2 - 0.1 ^ 2) * w ^ 2, .Pc_SI(0), 0)
                    Assert.Equal(Color.LightGreen, .Stab_Color(0))
                End With
+           End Sub)
+        Board("AI 0 0 3.25", "AI 0 1 0", "AI 0 6 2.5") ' cup 1 jumps 0.075 PV (threshold 0.01): not stable, then steady again
+        Pump(700)
+        Ui(Sub() Assert.Equal(Color.Red, CentriDAQ_Data.Stab_Color(0)))
+        Assert.EndsWith(" 1", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+        Board("AI 0 0 2.5", "AI 0 1 0", "AI 0 6 2.5")
+        Pump(1500)
+        Ui(Sub()
                Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
                AnswerFileDialog(rpt)
                Forms.frmCentri_DAQ_Home.cmdExcel.PerformClick()
@@ -256,6 +264,7 @@ Public Class AcquisitionTests
         Dim rows = File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")).Where(Function(l) l.Split(ControlChars.Tab).Length = 9 AndAlso IsNumeric(l.Split(ControlChars.Tab)(0))).ToList()
         Assert.True(rows.Count >= 3)
         Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
+        Assert.Contains(vbTab & " max radius:  " & vbTab & "15.00" & vbTab & "cm", File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")))
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
     End Sub
 
@@ -435,6 +444,29 @@ Public Class AcquisitionTests
                ClickValve(p._Vanne_In_A_0)
                Assert.False(p._Vanne_In_A_0.Closed)
                Assert.NotEqual(before, Fluids(p))
+           End Sub)
+    End Sub
+
+    ' ATAP panel: the gas meter (channel 9, counter 1 of the board, 1 cm3/h per count/s) shows the counter's rate.
+    <Fact>
+    Public Sub AtapGasMeterShowsCounterRate()
+        LogIn()
+        Board("CTR 0 1 0")
+        Home("cmdATAP")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(CDbl(Ctl(Of TextBox)(Forms.frmATAP_Panel, "txtGasometr").Text), 360, 440)
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home.cmdStop.PerformClick()
            End Sub)
     End Sub
 
