@@ -37,6 +37,18 @@ Public Class PermeabilityTests
         f.Close()
     End Sub
 
+    ' Reopening the sample window and typing a new length keeps the diameter as typed (section from it).
+    <Fact>
+    Public Sub PermSampleReopened()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               SampleAndGas()
+               Press(Forms.frmPERM_Home.cmdSample)
+               Type(Forms.frmPERM_Sample.txtSampleLength, "7")
+               Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
+           End Sub)
+    End Sub
+
     Private Shared Sub OpenHome(button As String)
         LogIn()
         Ui(Sub()

@@ -153,6 +153,7 @@ Friend Class frmPERM_Sample
 	
 	Private Sub txtSampleGeometry_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtSampleGeometry_0.Validating, _txtSampleGeometry_1.Validating, _txtSampleGeometry_2.Validating
 		Dim Index As Short = GetIndex(eventSender)
+		If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 		If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
 		Validate_Renamed()
 	End Sub
@@ -162,6 +163,7 @@ Friend Class frmPERM_Sample
 	End Sub
 	
 	Private Sub txtSampleLength_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtSampleLength.Validating
+		If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 		If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
 		Validate_Renamed()
 	End Sub
@@ -171,6 +173,7 @@ Friend Class frmPERM_Sample
 	End Sub
 	
 	Private Sub txtSampleporosity_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtSamplePorosity.Validating
+		If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 		If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
 		Validate_Renamed()
 	End Sub
