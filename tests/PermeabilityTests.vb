@@ -91,6 +91,9 @@ Public Class PermeabilityTests
                    d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
                Next
                Press(d.cmdValidate)
+               d.Close()
+               Assert.Equal(5, Permeability.Number_Of_Points)
+               Press(h.cmdDataPoints) : d = Forms.frmPERM_DataPoints_SS
                Press(h.cmdCalcul)
                Dim c = Forms.frmPERM_Calcul_SS
                Assert.True(c.checkK_Fit.Checked)

@@ -129,13 +129,13 @@ Partial Friend Class frmPERM_DataPoints_SS
             .ClipboardCopyMode = Windows.Forms.DataGridViewClipboardCopyMode.EnableWithoutHeaderText
         End With
 
-        ' This flag marks the form as open and FormClosed clears it, so the two must stay paired.
+        ' This flag marks the form as open and FormClosing clears it, so the two must stay paired.
         GEN_Defaut.Navigation.Feuille_Visible(52) = True
         GEN_Defaut.Navigation.Flag_TestValidate = False
         GEN_Defaut.Navigation.FlagCallMoteur = True
     End Sub
 
-    Private Sub frmPERM_DataPoints_SS_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmPERM_DataPoints_SS_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The flag is set before Validate_Renamed runs so that the call sees it as True. Load sets
         ' it back to False.
         GEN_Defaut.Navigation.Flag_TestValidate = True
