@@ -521,7 +521,7 @@ Public Class PermeabilityTests
                Press(h.cmdReport)
            End Sub)
         Dim text = IO.File.ReadAllText(file)
-        Assert.Contains("length:" & vbTab & "5" & vbTab & "cm", text)
+        Assert.Contains("length:" & vbTab & "5.000" & vbTab & "cm", text)
         Assert.Contains("type:" & vbTab & "Steady-State", text)
         Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
         ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
