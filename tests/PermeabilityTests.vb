@@ -174,12 +174,15 @@ Public Class PermeabilityTests
         Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
     End Sub
 
-    ' PDOS: Sim runs the pressure decay model.
+    ' PDOS: the Numerical window opens on the stored values; Sim runs the pressure decay model.
     <Fact>
     Public Sub PdosSimulation()
         OpenHome("cmdPDOS")
         Ui(Sub()
                PdosSetUp()
+               Dim p0 = PDOS.Pressure_Init_SI
+               Forms.frmGEN_Main.mnuNumerical.PerformClick()
+               Assert.Equal(1.0, PDOS.Pressure_Init_SI / p0, 9)
                Press(Forms.frmPDOS_Home.cmdsim)
                ' Gas flows from the grains into the cell: the cell pressure rises and levels off at equilibrium.
                With PDOS

@@ -147,8 +147,9 @@ ErrHandler:
     Public Sub Select_MnuNumerical_PDOS()
 
         Navigation.Flag_Initialization = True : frmPDOS_Parameters.Show()
-        Navigation.Flag_Initialization = False : frmPDOS_Parameters.Activate()
-        frmPDOS_Parameters.Actualise_Frames()
+        ' Refreshed before it is activated (Mono validates the activated child's first box).
+        Navigation.Flag_Initialization = False : frmPDOS_Parameters.Actualise_Frames()
+        frmPDOS_Parameters.Activate()
         frmPDOS_Parameters.Validate_Renamed()
         ' Frames are refreshed again so they show the result of validation.
         frmPDOS_Parameters.Actualise_Frames()

@@ -95,7 +95,7 @@ Friend Class frmPDOS_Parameters
     Private Sub cboPressure_InitFrom_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPressure_InitFrom.SelectedIndexChanged
         ' The guard flags keep programmatic changes made during initialisation or by
         ' Actualise_Frames from storing half-filled values. The Validating handlers below check
-        ' only Flag_ActualiseFrames.
+        ' only Flag_ActualiseFrames, but the theoretical pressure units' ones (validated as the window shows) both.
         If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
@@ -116,10 +116,12 @@ Friend Class frmPDOS_Parameters
         Validate_Renamed()
     End Sub
     Private Sub cboUnit_P_Eq_Theo_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles cboUnit_P_Eq_Theo.Validating
+        If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
     Private Sub cboUnit_P_Init_Theo_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles cboUnit_P_Init_Theo.Validating
+        If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
