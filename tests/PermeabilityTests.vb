@@ -197,8 +197,8 @@ Public Class PermeabilityTests
     End Sub
 
     ' PDOS fit: the decay simulated with K 0.1 µD and φ 0.1 goes in as the measured series 1 (as the raw data
-    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back (grains: the
-    ' decay depends on K/φ only, so φ stays fixed).
+    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back, and from
+    ' K 0.05 µD and φ 0.15 it finds both (the grains' number follows φ), which accepted and run give the data.
     <Fact>
     Public Sub PdosFit()
         OpenHome("cmdPDOS")
@@ -206,6 +206,7 @@ Public Class PermeabilityTests
                PdosSetUp()
                Dim h = Forms.frmPDOS_Home
                Press(h.cmdsim)
+               Dim pEnd = PDOS.Result_Pressure(PDOS.Result_Nb)
                With PDOS
                    Dim n = .Result_Nb, v(3, n) As Double
                    For i = 1 To n
@@ -224,6 +225,12 @@ Public Class PermeabilityTests
                Type(h.txtKH_Initial, "0.05")
                Press(h.cmdRun)
                Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
+               Press(h.checkPhi_Fit) : Type(h.txtPhi_Initial, "0.15")
+               Press(h.cmdRun)
+               Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
+               Assert.Equal(0.1, PDOS.Phi_SI, 4)
+               Press(h.cmdAccept) : Press(h.cmdsim)
+               Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
            End Sub)
     End Sub
     ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.

@@ -364,6 +364,9 @@ Erreur_Stop:
                 End If
                 If .Phi_Fit Then
                     i = i + 1
+                    ' Grains: their mass fixes the solid volume, so their number, and with it the cell volume
+                    ' each grain has (Adim_Vol_Ext plus the grain), follow 1 - phi as in frmPDOS_Home.Validate_Renamed.
+                    If GEN_Defaut.Sample.Granular Then .Adim_Vol_Ext = ((.Adim_Vol_Ext * .Length_Ref ^ 3 + GEN_Defaut.Sample.Sample_Vol_SI) * (1 - Var(i) * .X_Init(i)) / (1 - .Phi_SI) - GEN_Defaut.Sample.Sample_Vol_SI) / .Length_Ref ^ 3
                     .Phi_SI = Var(i) * .X_Init(i)
                 End If
             ElseIf EchangeTo = "OpttoVar" Then
