@@ -37,6 +37,18 @@ Public Class PermeabilityTests
         f.Close()
     End Sub
 
+    ' Reopening the sample window and typing a new length keeps the diameter as typed (section from it).
+    <Fact>
+    Public Sub PermSampleReopened()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               SampleAndGas()
+               Press(Forms.frmPERM_Home.cmdSample)
+               Type(Forms.frmPERM_Sample.txtSampleLength, "7")
+               Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
+           End Sub)
+    End Sub
+
     Private Shared Sub OpenHome(button As String)
         LogIn()
         Ui(Sub()
@@ -79,6 +91,9 @@ Public Class PermeabilityTests
                    d.flextable.Item(3, i).Value = GasFlow(0.0000000000001, 0, 50000.0 * (1 + i)).ToString("R")
                Next
                Press(d.cmdValidate)
+               d.Close()
+               Assert.Equal(5, Permeability.Number_Of_Points)
+               Press(h.cmdDataPoints) : d = Forms.frmPERM_DataPoints_SS
                Press(h.cmdCalcul)
                Dim c = Forms.frmPERM_Calcul_SS
                Assert.True(c.checkK_Fit.Checked)
@@ -159,12 +174,15 @@ Public Class PermeabilityTests
         Type(h.txtVolumeExt, "10") : h.cboUnitKH.Text = "microdarcy" : Type(h.txtKH_Initial, "0.1") : Type(h.txtPhi_Initial, "0.1") : Type(h.txtPressureSat, "5")
     End Sub
 
-    ' PDOS: Sim runs the pressure decay model.
+    ' PDOS: the Numerical window opens on the stored values; Sim runs the pressure decay model.
     <Fact>
     Public Sub PdosSimulation()
         OpenHome("cmdPDOS")
         Ui(Sub()
                PdosSetUp()
+               Dim p0 = PDOS.Pressure_Init_SI
+               Forms.frmGEN_Main.mnuNumerical.PerformClick()
+               Assert.Equal(1.0, PDOS.Pressure_Init_SI / p0, 9)
                Press(Forms.frmPDOS_Home.cmdsim)
                ' Gas flows from the grains into the cell: the cell pressure rises and levels off at equilibrium.
                With PDOS
@@ -179,8 +197,8 @@ Public Class PermeabilityTests
     End Sub
 
     ' PDOS fit: the decay simulated with K 0.1 µD and φ 0.1 goes in as the measured series 1 (as the raw data
-    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back (grains: the
-    ' decay depends on K/φ only, so φ stays fixed).
+    ' window's finish puts it, linear fit, starting at 0 s); from K 0.05 µD, Run finds K back, and from
+    ' K 0.05 µD and φ 0.15 it finds both (the grains' number follows φ), which accepted and run give the data.
     <Fact>
     Public Sub PdosFit()
         OpenHome("cmdPDOS")
@@ -188,6 +206,7 @@ Public Class PermeabilityTests
                PdosSetUp()
                Dim h = Forms.frmPDOS_Home
                Press(h.cmdsim)
+               Dim pEnd = PDOS.Result_Pressure(PDOS.Result_Nb)
                With PDOS
                    Dim n = .Result_Nb, v(3, n) As Double
                    For i = 1 To n
@@ -206,6 +225,12 @@ Public Class PermeabilityTests
                Type(h.txtKH_Initial, "0.05")
                Press(h.cmdRun)
                Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
+               Press(h.checkPhi_Fit) : Type(h.txtPhi_Initial, "0.15")
+               Press(h.cmdRun)
+               Assert.Equal(1.0, PDOS.KH_SI / (0.1 * 9.869233E-19), 3)
+               Assert.Equal(0.1, PDOS.Phi_SI, 4)
+               Press(h.cmdAccept) : Press(h.cmdsim)
+               Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
            End Sub)
     End Sub
     ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
@@ -506,7 +531,7 @@ Public Class PermeabilityTests
                Press(h.cmdReport)
            End Sub)
         Dim text = IO.File.ReadAllText(file)
-        Assert.Contains("length:" & vbTab & "5" & vbTab & "cm", text)
+        Assert.Contains("length:" & vbTab & "5.000" & vbTab & "cm", text)
         Assert.Contains("type:" & vbTab & "Steady-State", text)
         Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
         ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
