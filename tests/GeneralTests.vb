@@ -47,6 +47,9 @@ Public Class GeneralTests
                    ReDim .Values_SI(3, 3)
                    For i = 1 To 3 : .Values_SI(1, i) = i * 10 : .Values_SI(2, i) = i * 0.5 : Next
                End With
+               ' A splines fit of the points: knots and coefficients come back with the project (issue 18 item 2).
+               GEN_Defaut.VAR_InfoProperties(1).Analytical_Type = "splines"
+               With GEN_Defaut.VAR_splinesfit(1) : .NbNoeuds = 2 : .XNoeuds = {0.0, 10, 30} : .NbCoef = 3 : .Coef = {0.0, 0.4843, -1.25, 7.5} : End With
                GEN_Defaut.GEN_Info.NomProjet = prj
                Forms.frmGEN_Main.Save()
            End Sub)
@@ -54,7 +57,7 @@ Public Class GeneralTests
         Ui(Sub()
                GEN_Defaut.Sample.Name = "other"
                PERM_Misc.PermFluid.Type_Fluid = "gas" : PERM_Misc.PermFluid.Viscosity_SI = 0.00002
-               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0
+               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0 : GEN_Defaut.VAR_splinesfit(1).Coef = Nothing
                Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
                Assert.Equal("Core A-12", GEN_Defaut.Sample.Name)
@@ -64,6 +67,8 @@ Public Class GeneralTests
                Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
                Assert.Equal(30.0, GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 6)
                Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
+               Assert.Equal({0.0, 10, 30}, GEN_Defaut.VAR_splinesfit(1).XNoeuds)
+               Assert.Equal({0.0, 0.4843, -1.25, 7.5}, GEN_Defaut.VAR_splinesfit(1).Coef)
            End Sub)
     End Sub
 

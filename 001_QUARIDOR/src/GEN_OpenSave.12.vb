@@ -56,14 +56,16 @@ Module GEN_OpenSave
         i = 1
         a = balise & ".NbNoeuds" : GetData_Balise(a, SplinesFit.NbNoeuds, Nothing)
         ' ReDim gives indices 0 to NbNoeuds, and reading starts at i = 1. With NbNoeuds = 5 the
-        ' knots land in XNoeuds(1) to XNoeuds(5) and element 0 stays unused. The list is read
-        ' under the same key as its count. A zero count leaves the old array as it was.
-        If Not SplinesFit.NbNoeuds = 0 Then ReDim SplinesFit.XNoeuds(SplinesFit.NbNoeuds) : GetNum_balise(a, SplinesFit.XNoeuds, i)
+        ' knots land in XNoeuds(1) to XNoeuds(5) and element 0 stays unused. Each knot is read
+        ' under its own key, as it is saved. A zero count leaves the old array as it was.
+        If Not SplinesFit.NbNoeuds = 0 Then ReDim SplinesFit.XNoeuds(SplinesFit.NbNoeuds)
+        For i = 1 To SplinesFit.NbNoeuds : a = balise & ".XNoeuds(" & CStr(i) & ")" : GetData_Balise(a, SplinesFit.XNoeuds(i), Nothing) : Next i
         i = 1
         a = balise & ".NbCoef" : GetData_Balise(a, SplinesFit.NbCoef, Nothing)
         ' Same layout as the knots: values go to Coef(1) to Coef(NbCoef) with element 0 unused,
         ' and a zero count leaves Coef unchanged.
-        If Not SplinesFit.NbCoef = 0 Then ReDim SplinesFit.Coef(SplinesFit.NbCoef) : GetNum_balise(a, SplinesFit.Coef, i)
+        If Not SplinesFit.NbCoef = 0 Then ReDim SplinesFit.Coef(SplinesFit.NbCoef)
+        For i = 1 To SplinesFit.NbCoef : a = balise & ".Coef(" & CStr(i) & ")" : GetData_Balise(a, SplinesFit.Coef(i), Nothing) : Next i
 
     End Sub
 
