@@ -259,7 +259,14 @@ Public Class GeneralTests
     Public Sub SampleInfoAndFluidFormulas()
         Ui(Sub()
                NewPermProject()
+               GEN_Defaut.GEN_Info.Client = "Stored Co"
+               SyncLock Messages : Messages.Clear() : End SyncLock
                GEN_Open_Feuilles(FORM_GEN_EDITINFO)
+               Application.DoEvents()
+               ' The window opens on the stored client, without validating its designer text (issue 18 item 1).
+               Assert.Equal("Stored Co", GEN_Defaut.GEN_Info.Client)
+               Assert.Equal("Stored Co", Forms.frmGEN_Infos.txtClient.Text)
+               Assert.Empty(Messages)
                With Forms.frmGEN_Infos
                    .txtClient.Text = "Talrivik Oil"
                    .txtWell.Text = "W-7"

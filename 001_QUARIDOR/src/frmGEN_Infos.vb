@@ -138,12 +138,9 @@ Friend Class frmGEN_Infos
 	Private Sub cmdvalidate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValidate.Click
 		Validate_Renamed()
 	End Sub
-    ''' <summary>
-    ''' The Validating handlers check only the refresh flag, unlike Deactivate, which also checks
-    ''' initialization.
-    ''' </summary>
     Private Sub txtClient_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtClient.Validating
         ' Ne pas actualiser si initialisaiton
+        If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         Validate_Renamed()
     End Sub
