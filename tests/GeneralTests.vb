@@ -367,6 +367,7 @@ Public Class GeneralTests
                Forms.frmGEN_EditPoints.cmdMove.PerformClick()
                Dim table = Forms.frmGEN_Interpol_Table
                Assert.Equal("2", CStr(table.flextable(1, 1).Value).Substring(0, 1))
+               Assert.Equal({"1", "2", "3"}, Column(table.flextable, 1).Select(Function(v) v.Substring(0, 1)))
                table.flextable(1, 1).Value = "2.5"
                Dim y = Function() GEN_Defaut.VAR_EditPoints(14).Values_SI(2, 2)
                Assert.Equal(250000.0, y(), 3)

@@ -59,6 +59,8 @@ Friend Class frmGEN_Interpol_Table
         Text = "Edit Points Cor " + VAR_InfoProperties(frmIndex).Name
 
         ReDim Modified_row(1)
+        ' Each point has its own row: the table takes no new points.
+        flextable.AllowUserToAddRows = False
 
         ' Same index is cleared in FormClosed.
         Navigation.Feuille_Visible(81) = True     'feuille visible
