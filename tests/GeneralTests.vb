@@ -364,6 +364,8 @@ Public Class GeneralTests
                ' As the modules' edit buttons do: the edit points window and its graph.
                GEN_Defaut.VAR_DisplayGraph_EditPoints(14).Visible = True
                GEN_Lance_Graph_EditPoints()
+               ' The Move frame lies inside the window (issue 18 item 5).
+               Assert.InRange(Forms.frmGEN_EditPoints.frameMovePoint.Bottom, 0, Forms.frmGEN_EditPoints.ClientSize.Height)
                Forms.frmGEN_EditPoints.cmdMove.PerformClick()
                Dim table = Forms.frmGEN_Interpol_Table
                Assert.Equal("2", CStr(table.flextable(1, 1).Value).Substring(0, 1))

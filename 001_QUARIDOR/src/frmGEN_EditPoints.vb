@@ -96,12 +96,11 @@ Friend Class frmGEN_EditPoints
         Array.Copy(CtrlArray, lblFrameExp, lblFrameExp.Length)
 
         ' The position is saved in the registry through GetSetting and SaveSetting, and the size
-        ' is always fixed. A window that would open outside the main window is moved back inside
-        ' it.
+        ' is fixed to hold the frames, as the font scales them, down to the Move frame. A window
+        ' that would open outside the main window is moved back inside it.
         Me.Left = CSng(GetSetting(My.Application.Info.Title, "Settings_v8", "Var_EditPoints(indice)Left", 313))
         Me.Top = CSng(GetSetting(My.Application.Info.Title, "Settings_v8", "Var_EditPoints(indice)Top", 0))
-        Me.Width = 197
-        Me.Height = 631
+        Me.ClientSize = New System.Drawing.Size(frameMovePoint.Right + 6, frameMovePoint.Bottom + 3)
         If Me.Top + 166 > GEN_Info.Main_Height Then Me.Top = 20
         If Me.Left + 66 > GEN_Info.Main_Width Then Me.Left = 66
 
