@@ -156,7 +156,7 @@ Friend Class frmGEN_DataOffset
 		Validate_Renamed()
 	End Sub
 
-	Private Sub txt_Offset_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
+	Private Sub txt_Offset_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txt_Offset_0.Validating, _txt_Offset_1.Validating, _txt_Offset_2.Validating
 		Dim ctlID As Short = CType(getIndex(eventSender), Short)
 
 
