@@ -130,6 +130,26 @@ Public Class GeneralTests
         Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cydx")))
     End Sub
 
+    ' Issue 18 item 7: File > Open of a text file that is not a project is refused, and the open project keeps its name (Save writes its own file).
+    <Fact>
+    Public Sub RefusedOpenKeepsTheProjectName()
+        Dim prj = TempFile("own.cydx")
+        Dim txt = Path.Combine(Path.GetDirectoryName(prj), "notes.txt")
+        File.WriteAllText(txt, "not a project" & vbCrLf)
+        Ui(Sub()
+               NewPermProject()
+               GEN_Defaut.GEN_Info.NomProjet = prj
+               Forms.frmGEN_Main.Save()
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
+               Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
+               Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
+               Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               Forms.frmGEN_Main.Save()
+           End Sub)
+        Assert.False(File.Exists(txt & ".cydx"))
+    End Sub
+
     ' Fills the import table as a paste would and sets the form's rows, columns and units.
     Private Shared Sub FillAscii(frm As frmGEN_Ascii, rows As String()(), first As Integer, last As Integer, colX As Integer, colY As Integer, unitX As String, unitY As String)
         With frm.flextable

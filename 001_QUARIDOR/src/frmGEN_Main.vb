@@ -1515,9 +1515,12 @@ ErrorHandler:
             GEN_Defaut.Navigation.Modif = False
         End If
 
+        Dim Info_Old As GEN_Definitions.GEN_Info_Def = GEN_Defaut.GEN_Info
         DialogOpenSave(bTrouve, "open_quaridor")
         If bTrouve = True Then
             Ouverture()
+            ' A refused file leaves the open project its own name and folder.
+            If GEN_Defaut.Navigation.Flag_Stop Then GEN_Defaut.GEN_Info.NomProjet = Info_Old.NomProjet : GEN_Defaut.GEN_Info.NomProjetShort = Info_Old.NomProjetShort : GEN_Defaut.GEN_Info.Dir_Cyd = Info_Old.Dir_Cyd
         End If
         GEN_Defaut.Navigation.Flag_ErrMessageDone = False
         Exit Sub
