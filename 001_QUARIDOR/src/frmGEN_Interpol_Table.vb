@@ -131,6 +131,11 @@ Friend Class frmGEN_Interpol_Table
         grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
         grid.Rows(e.RowIndex).Selected = True
     End Sub
+    Private Sub flextable_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles flextable.MouseClick
+        ' Mono raises no RowHeaderMouseClick: a click on a row header is passed on as one.
+        Dim hit As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.RowHeader Then flextable_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+    End Sub
 
     Private Sub flextable_MouseUpEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles flextable.MouseUp
         If eventArgs.Button = Windows.Forms.MouseButtons.Right Then

@@ -911,9 +911,10 @@ ErrorHandler:
             End If
 
             iColCurrentCell = grid.Rows.Count
-            iRowCurrentCell = grid.CurrentCell.RowIndex
-            ' The selected rows are taken as a block that starts at the current row. Example:
-            ' current row 3 with 2 rows selected inserts at 5 for "after" and at 3 for "before".
+            iRowCurrentCell = grid.SelectedRows.Cast(Of DataGridViewRow).Min(Function(r) r.Index)
+            ' The selected rows are taken as a block that starts at the first selected row (the
+            ' current cell may lie elsewhere, or be none). Example: row 3 with 2 rows selected
+            ' inserts at 5 for "after" and at 3 for "before".
             iRowLastCell = (iRowCurrentCell + grid.SelectedRows.Count) - 1
 
             If (grid.AreAllCellsSelected(False)) Then
@@ -1258,7 +1259,13 @@ label_Exit:
             For Each Row As DataGridViewRow In grid.SelectedRows
                 ' SelectedRows builds its own collection, so removing rows inside the loop does
                 ' not upset the iteration.
-                grid.Rows.Remove(Row)
+                If grid.DataSource Is Nothing Then
+                    grid.Rows.Remove(Row)
+                Else
+                    ' A grid bound after a paste loses the line from its DataTable, as EditAddLine
+                    ' inserts there (Mono's Rows.Remove misses the table).
+                    CType(grid.DataSource, DataTable).Rows.RemoveAt(Row.Index)
+                End If
                 FlagRenumberRows = True
             Next Row
 
