@@ -347,12 +347,12 @@ Public Class GeneralTests
                GEN_Open_Feuilles(FORM_GEN_DATAOFFSET)
                Dim frm = Forms.frmGEN_DataOffset
                Dim f = GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitYFactor
+               Assert.Equal(100000.0, f)
                ' An offset typed in a box and left is taken (issue 18 item 6).
                frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "0.5" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
                frm.txt_Offset(0).Text = "0" : frm.txt_Offset(2).Text = "1.5"
                frm.cmdCalculate.PerformClick()
-               Assert.Equal(100000.0, f)
                With GEN_Defaut.VAR_EditPoints(14)
                    Assert.Equal(3, .NbPoints)
                    Assert.Equal(100000.0 - 0.5 * f, .Values_SI(2, 1), 6)
