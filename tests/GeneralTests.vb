@@ -47,6 +47,9 @@ Public Class GeneralTests
                    ReDim .Values_SI(3, 3)
                    For i = 1 To 3 : .Values_SI(1, i) = i * 10 : .Values_SI(2, i) = i * 0.5 : Next
                End With
+               ' A splines fit of the points: knots and coefficients come back with the project (issue 18 item 2).
+               GEN_Defaut.VAR_InfoProperties(1).Analytical_Type = "splines"
+               With GEN_Defaut.VAR_splinesfit(1) : .NbNoeuds = 2 : .XNoeuds = {0.0, 10, 30} : .NbCoef = 3 : .Coef = {0.0, 0.4843, -1.25, 7.5} : End With
                GEN_Defaut.GEN_Info.NomProjet = prj
                Forms.frmGEN_Main.Save()
            End Sub)
@@ -54,7 +57,7 @@ Public Class GeneralTests
         Ui(Sub()
                GEN_Defaut.Sample.Name = "other"
                PERM_Misc.PermFluid.Type_Fluid = "gas" : PERM_Misc.PermFluid.Viscosity_SI = 0.00002
-               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0
+               GEN_Defaut.VAR_DataPoints(1).NbPoints = 0 : GEN_Defaut.VAR_splinesfit(1).Coef = Nothing
                Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
                Assert.Equal("Core A-12", GEN_Defaut.Sample.Name)
@@ -64,6 +67,8 @@ Public Class GeneralTests
                Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)
                Assert.Equal(30.0, GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 3), 6)
                Assert.Equal(1.5, GEN_Defaut.VAR_DataPoints(1).Values_SI(2, 3), 6)
+               Assert.Equal({0.0, 10, 30}, GEN_Defaut.VAR_splinesfit(1).XNoeuds)
+               Assert.Equal({0.0, 0.4843, -1.25, 7.5}, GEN_Defaut.VAR_splinesfit(1).Coef)
            End Sub)
     End Sub
 
@@ -123,6 +128,26 @@ Public Class GeneralTests
         Assert.Contains("Core B-3", File.ReadAllText(prj & ".cydx"))
         Assert.True(File.Exists(prj & "2.cydx"))
         Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cydx")))
+    End Sub
+
+    ' Issue 18 item 7: File > Open of a text file that is not a project is refused, and the open project keeps its name (Save writes its own file).
+    <Fact>
+    Public Sub RefusedOpenKeepsTheProjectName()
+        Dim prj = TempFile("own.cydx")
+        Dim txt = Path.Combine(Path.GetDirectoryName(prj), "notes.txt")
+        File.WriteAllText(txt, "not a project" & vbCrLf)
+        Ui(Sub()
+               NewPermProject()
+               GEN_Defaut.GEN_Info.NomProjet = prj
+               Forms.frmGEN_Main.Save()
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
+               Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
+               Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
+               Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               Forms.frmGEN_Main.Save()
+           End Sub)
+        Assert.False(File.Exists(txt & ".cydx"))
     End Sub
 
     ' Fills the import table as a paste would and sets the form's rows, columns and units.
@@ -254,7 +279,14 @@ Public Class GeneralTests
     Public Sub SampleInfoAndFluidFormulas()
         Ui(Sub()
                NewPermProject()
+               GEN_Defaut.GEN_Info.Client = "Stored Co"
+               SyncLock Messages : Messages.Clear() : End SyncLock
                GEN_Open_Feuilles(FORM_GEN_EDITINFO)
+               Application.DoEvents()
+               ' The window opens on the stored client, without validating its designer text (issue 18 item 1).
+               Assert.Equal("Stored Co", GEN_Defaut.GEN_Info.Client)
+               Assert.Equal("Stored Co", Forms.frmGEN_Infos.txtClient.Text)
+               Assert.Empty(Messages)
                With Forms.frmGEN_Infos
                    .txtClient.Text = "Talrivik Oil"
                    .txtWell.Text = "W-7"
@@ -314,11 +346,13 @@ Public Class GeneralTests
                GEN_DataPoints_to_EditPoints()
                GEN_Open_Feuilles(FORM_GEN_DATAOFFSET)
                Dim frm = Forms.frmGEN_DataOffset
-               frm.txt_Offset(0).Text = "0" : frm.txt_Offset(1).Text = "0.5" : frm.txt_Offset(2).Text = "1.5"
-               frm.cmdCalculate.PerformClick()
                Dim f = GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitYFactor
                Assert.Equal(100000.0, f)
+               ' An offset typed in a box and left is taken (issue 18 item 6).
+               frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "0.5" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
+               frm.txt_Offset(0).Text = "0" : frm.txt_Offset(2).Text = "1.5"
+               frm.cmdCalculate.PerformClick()
                With GEN_Defaut.VAR_EditPoints(14)
                    Assert.Equal(3, .NbPoints)
                    Assert.Equal(100000.0 - 0.5 * f, .Values_SI(2, 1), 6)
@@ -352,9 +386,12 @@ Public Class GeneralTests
                ' As the modules' edit buttons do: the edit points window and its graph.
                GEN_Defaut.VAR_DisplayGraph_EditPoints(14).Visible = True
                GEN_Lance_Graph_EditPoints()
+               ' The Move frame lies inside the window (issue 18 item 5).
+               Assert.InRange(Forms.frmGEN_EditPoints.frameMovePoint.Bottom, 0, Forms.frmGEN_EditPoints.ClientSize.Height)
                Forms.frmGEN_EditPoints.cmdMove.PerformClick()
                Dim table = Forms.frmGEN_Interpol_Table
                Assert.Equal("2", CStr(table.flextable(1, 1).Value).Substring(0, 1))
+               Assert.Equal({"1", "2", "3"}, Column(table.flextable, 1).Select(Function(v) v.Substring(0, 1)))
                table.flextable(1, 1).Value = "2.5"
                Dim y = Function() GEN_Defaut.VAR_EditPoints(14).Values_SI(2, 2)
                Assert.Equal(250000.0, y(), 3)
@@ -446,10 +483,14 @@ Public Class GeneralTests
                frm.Activate()
                frm.ActiveControl = grid
                Assert.Same(frm, main.ActiveMdiChild)
-               ' Rows are picked by their headers, as flextable_RowHeaderMouseClick does.
-               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
-               grid.ClearSelection()
-               grid.Rows(0).Selected = True
+               ' Rows are picked by a left click on their headers (issue 18 item 3).
+               Dim clickHeader = Sub(r As Integer)
+                                     Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, grid.GetRowDisplayRectangle(r, False).Top + 5, 0)
+                                     For Each what In {"MouseDown", "MouseUp", "MouseClick"}
+                                         GetType(DataGridView).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(grid, {e})
+                                     Next
+                                 End Sub
+               clickHeader(0)
                main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"2", "3"}, Column(grid, 0))
 
@@ -462,12 +503,19 @@ Public Class GeneralTests
                Assert.Equal({"2", "2"}, Column(grid, 0))
                Assert.Equal({"120", "120"}, Column(grid, 1))
 
-               grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
-               grid.ClearSelection()
-               grid.CurrentCell = grid(0, 0)
-               grid.Rows(0).Selected = True
+               ' On the grid the paste bound to a table: a line inserted after the one picked, then the picked one removed;
+               ' the loaded points follow.
+               clickHeader(0)
                main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"2", "", "2"}, Column(grid, 0))
+               grid(0, 1).Value = "5" : grid(1, 1).Value = "300"
+               clickHeader(0)
+               main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
+               Assert.Equal({"5", "2"}, Column(grid, 0))
+               frm.txtPoints_LastRow.Text = "2"
+               frm.cmdLoadData.PerformClick()
+               Assert.Equal(2, GEN_Defaut.VAR_DataPoints(1).NbPoints)
+               Assert.Equal(5.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 1), 12)
                frm.Close()
            End Sub)
     End Sub

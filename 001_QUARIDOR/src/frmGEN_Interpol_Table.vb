@@ -59,6 +59,8 @@ Friend Class frmGEN_Interpol_Table
         Text = "Edit Points Cor " + VAR_InfoProperties(frmIndex).Name
 
         ReDim Modified_row(1)
+        ' Each point has its own row: the table takes no new points.
+        flextable.AllowUserToAddRows = False
 
         ' Same index is cleared in FormClosed.
         Navigation.Feuille_Visible(81) = True     'feuille visible
@@ -128,6 +130,11 @@ Friend Class frmGEN_Interpol_Table
         grid.ClearSelection()
         grid.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
         grid.Rows(e.RowIndex).Selected = True
+    End Sub
+    Private Sub flextable_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles flextable.MouseClick
+        ' Mono raises no RowHeaderMouseClick: a click on a row header is passed on as one.
+        Dim hit As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.RowHeader Then flextable_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
     End Sub
 
     Private Sub flextable_MouseUpEvent(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles flextable.MouseUp
