@@ -145,6 +145,9 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
                Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list
+               Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
+               Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
                Forms.frmGEN_Main.Save()
            End Sub)
         Assert.False(File.Exists(txt & ".cydx"))
@@ -351,6 +354,8 @@ Public Class GeneralTests
                ' An offset typed in a box and left is taken (issue 18 item 6).
                frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "0.5" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
+               frm.CheckNegVal(1).CheckState = CheckState.Checked                ' so is a ticked "delete negative Y"
+               Assert.True(GEN_Defaut.VAR_DataPoints(14).NegVal(1))
                frm.txt_Offset(0).Text = "0" : frm.txt_Offset(2).Text = "1.5"
                frm.cmdCalculate.PerformClick()
                With GEN_Defaut.VAR_EditPoints(14)

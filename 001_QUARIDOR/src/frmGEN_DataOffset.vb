@@ -141,7 +141,7 @@ Friend Class frmGEN_DataOffset
 		Navigation.Feuille_Visible(94) = False
 	End Sub
 
-	Private Sub CheckNegVal_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub CheckNegVal_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _CheckNegVal_0.CheckStateChanged, _CheckNegVal_1.CheckStateChanged
 		Dim ctlID As Short
 
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
