@@ -114,4 +114,21 @@ Public Class CurveFittingTests
                Assert.Equal({1.0, 0.0, 6.0, 0.0}, Ends(3))
            End Sub)
     End Sub
+
+    ' Another fit type chosen while a fit window is open: Fit opens that type's window (under Mono
+    ' closing the splines or Pc LET window validated its boxes, which set the type back to its own).
+    <Fact>
+    Public Sub AnotherFitTypeAfterSplines()
+        Ui(Sub()
+               Project()
+               Dim home = Forms.frmTOOLS_LISS_Home
+               For Each k In {"splines", "Pc LET", "power"}
+                   home.cboFit_Type.SelectedIndex = home.cboFit_Type.Items.IndexOf(k)
+                   home.cmdFit.PerformClick()
+               Next
+               Assert.Equal("power", VAR_InfoProperties(1).Analytical_Type)
+               Assert.True(Forms.frmGEN_Fit_Power.Visible)
+               Assert.False(Navigation.Feuille_Visible(14) Or Navigation.Feuille_Visible(102))
+           End Sub)
+    End Sub
 End Class

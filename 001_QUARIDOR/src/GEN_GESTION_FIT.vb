@@ -3186,6 +3186,8 @@ SortieFonction:
     Public Sub GEN_EffaceFeuille_Fit()
 
         'Detruit les feuilles de Fit
+        ' Under Mono closing a window validates its boxes, which must not bring its own fit type back.
+        GEN_Defaut.Navigation.Flag_Initialization = True : GEN_Defaut.Navigation.Flag_ActualiseFrames = True
 
         If GEN_Defaut.Navigation.Feuille_Visible(14) = True Then frmGEN_Fit_Splines.Close()
         If GEN_Defaut.Navigation.Feuille_Visible(15) = True Then frmGEN_Fit_Power.Close()
@@ -3205,6 +3207,7 @@ SortieFonction:
         If GEN_Defaut.Navigation.Feuille_Visible(82) = True Then frmGEN_Fit_Splines_Multi.Close()
 
         If GEN_Defaut.Navigation.Feuille_Visible(102) = True Then frmGEN_Fit_PcLET.Close()
+        GEN_Defaut.Navigation.Flag_Initialization = False : GEN_Defaut.Navigation.Flag_ActualiseFrames = False
 
     End Sub
 
