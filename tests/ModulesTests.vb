@@ -129,6 +129,10 @@ Public Class ModulesTests
                Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
                Assert.DoesNotContain("error: missing or non numeric data", Said())
+               ' a porosity with more digits than the window shows is kept as the window stays open
+               Forms.frmPUR_Home.txttotalVolume.Text = "2.1" : Click(Forms.frmPUR_Home, "cmdValidate")
+               Assert.Equal(Purcell_Porosity(), PUR_Misc.Purcell.PUR_Perm_Porosity_SI)
+               Forms.frmPUR_Home.txttotalVolume.Text = "2" : Click(Forms.frmPUR_Home, "cmdValidate")
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
                Next

@@ -300,6 +300,7 @@ Friend Class frmPUR_Permeability
 	Private Sub txtPerm_Porosity_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtPerm_Porosity.Validating
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		If Navigation.Flag_Initialization = True Then Exit Sub
+		If Navigation.Moteur = True Then Exit Sub
 		Validate_Renamed()
 	End Sub
 	
