@@ -136,6 +136,8 @@ Public Class ModulesTests
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
                Next
+               GEN_Defaut.GEN_Info.Client = "Stored Co" : Click(Forms.frmPUR_Home, "cmdInfos")     ' the information window opens on it, with no message
+               Assert.True("Stored Co" = GEN_Defaut.GEN_Info.Client AndAlso Not Said().Contains("reference number"), GEN_Defaut.GEN_Info.Client & ": " & Said())
            End Sub)
         Assert.True(Purcell_Porosity() > 0, String.Join("|", TestSupport.Messages))
         Ui(Sub()
@@ -267,6 +269,8 @@ Public Class ModulesTests
         Ui(Sub()
                Home("cmdCuttings")
                Assert.Equal("Cuttings", GEN_Info.Categorie)
+               GEN_Defaut.GEN_Info.Client = "Stored Co" : Click(Forms.frmDarcyLog_Home, "cmdInfos")
+               Assert.True("Stored Co" = GEN_Defaut.GEN_Info.Client AndAlso Not Said().Contains("reference number"), GEN_Defaut.GEN_Info.Client & ": " & Said())
                Click(Forms.frmDarcyLog_Home, "cmdExperiment_Data")
                For Each source In {"optionLabjack", "optionCampbell"}
                    Navigation.Modif = False

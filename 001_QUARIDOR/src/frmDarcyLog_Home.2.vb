@@ -435,8 +435,9 @@ Partial Friend Class frmDarcyLog_Home
         GEN_Defaut.navigation.Flag_Initialization = True
         frmGEN_Infos.Show()
         GEN_Defaut.navigation.Flag_Initialization = False
-        frmGEN_Infos.Activate()
+        ' Refreshed before it is activated (Mono validates the activated child's first box).
         frmGEN_Infos.Actualise_Frames()
+        frmGEN_Infos.Activate()
 
         Call Actualise_Frames()
 

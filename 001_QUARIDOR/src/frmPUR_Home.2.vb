@@ -295,8 +295,9 @@ Partial Friend Class frmPUR_Home
         Navigation.Flag_Initialization = True
         frmGEN_Infos.Show()
         Navigation.Flag_Initialization = False
-        frmGEN_Infos.Activate()
+        ' Refreshed before it is activated (Mono validates the activated child's first box).
         frmGEN_Infos.Actualise_Frames()
+        frmGEN_Infos.Activate()
 
         Me.Actualise_Frames()
     End Sub
