@@ -207,7 +207,6 @@ Error_Renamed:
     Private Sub txtParam_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txt_dt.Validating, txt_tmax.Validating, txt_nMesh.Validating, txt_nPoints.Validating, txtParam_Initial_2.Validating, txtParam_Initial_1.Validating, txtParam_Initial.Validating
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
-        If Navigation.Moteur Then Exit Sub
         Validate_Renamed()
     End Sub
 
