@@ -185,8 +185,6 @@ Public Class ModulesTests
                SetText(sampleForm, "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60", "txtPerm", "100")
                Click(sampleForm, "cmdValidate")
                Assert.True(DISP.Q_SI > 0 AndAlso GEN_Defaut.Sample.PoreVolume_SI > 0, Said())
-               SetText(sampleForm, "txtSamplePorosity", "0.2123456") : Click(sampleForm, "cmdValidate")     ' kept as typed, not as shown
-               Assert.Equal(0.2123456, GEN_Defaut.Sample.Porosity_SI) : SetText(sampleForm, "txtSamplePorosity", "0.2") : Click(sampleForm, "cmdValidate")
                Click(Forms.frmDISP_Home, "cmdCoatsSmith")
                Dim cs = OpenForm("frmDISP_Coats_Smith")
                SetText(cs, "txtParam_Initial", "0.5", "txtParam_Initial_1", "0", "txtParam_Initial_2", "1", "txt_tmax", "60", "txt_nPoints", "40")

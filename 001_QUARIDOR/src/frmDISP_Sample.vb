@@ -96,7 +96,6 @@ Public Class frmDISP_Sample
     Private Sub txtSampleLength_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSampleGeometry_0.Validating, txtSampleGeometry_1.Validating, txtSampleGeometry_2.Validating, txtSampleLength.Validating, txtSamplePorosity.Validating, cboUnitLength.Validating, txt_Dm.Validating, txtPerm.Validating
         If GEN_Defaut.Navigation.Flag_ActualiseFrames = True Then Exit Sub
         If GEN_Defaut.Navigation.Flag_Initialization = True Then Exit Sub
-        If GEN_Defaut.Navigation.Moteur = True Then Exit Sub
         Call Validate_Renamed()
     End Sub
 #End Region
