@@ -129,9 +129,15 @@ Public Class ModulesTests
                Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
                Click(Forms.frmPUR_Home, "cmdPerm")
                Assert.DoesNotContain("error: missing or non numeric data", Said())
+               ' a porosity with more digits than the window shows is kept as the window stays open
+               Forms.frmPUR_Home.txttotalVolume.Text = "2.1" : Click(Forms.frmPUR_Home, "cmdValidate")
+               Assert.Equal(Purcell_Porosity(), PUR_Misc.Purcell.PUR_Perm_Porosity_SI)
+               Forms.frmPUR_Home.txttotalVolume.Text = "2" : Click(Forms.frmPUR_Home, "cmdValidate")
                For Each b In {"cmdFit", "cmdCalculateSwanson", "cmdcalculate_Thomeer", "cmdFit_Fractal"}
                    Click(Forms.frmPUR_Permeability, b)
                Next
+               GEN_Defaut.GEN_Info.Client = "Stored Co" : Click(Forms.frmPUR_Home, "cmdInfos")     ' the information window opens on it, with no message
+               Assert.True("Stored Co" = GEN_Defaut.GEN_Info.Client AndAlso Not Said().Contains("reference number"), GEN_Defaut.GEN_Info.Client & ": " & Said())
            End Sub)
         Assert.True(Purcell_Porosity() > 0, String.Join("|", TestSupport.Messages))
         Ui(Sub()
@@ -260,6 +266,8 @@ Public Class ModulesTests
         Ui(Sub()
                Home("cmdCuttings")
                Assert.Equal("Cuttings", GEN_Info.Categorie)
+               GEN_Defaut.GEN_Info.Client = "Stored Co" : Click(Forms.frmDarcyLog_Home, "cmdInfos")
+               Assert.True("Stored Co" = GEN_Defaut.GEN_Info.Client AndAlso Not Said().Contains("reference number"), GEN_Defaut.GEN_Info.Client & ": " & Said())
                Click(Forms.frmDarcyLog_Home, "cmdExperiment_Data")
                For Each source In {"optionLabjack", "optionCampbell"}
                    Navigation.Modif = False
