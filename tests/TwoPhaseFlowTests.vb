@@ -312,6 +312,8 @@ Public Class TwoPhaseFlowTests
                Forms.frmTPF_DataPoints.cboFit_Type.Text = "linear"
                Forms.frmTPF_DataPoints.cmdFit.PerformClick()
                Assert.Equal(0.45, curve(2, 0.75), 6)
+               Forms.frmTPF_Kr_Home.Close() ' (Mono validates its hidden end-point boxes: the points' range stays)
+               Assert.Equal(0.2, VAR_InfoProperties(2).LowerX_Values_SI, 9)
                home.cmdPc.PerformClick()
                With Forms.frmTPF_Pc_Home
                    .cmdLogBeta.PerformClick()

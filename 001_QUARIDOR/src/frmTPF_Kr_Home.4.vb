@@ -12,6 +12,9 @@ Partial Friend Class frmTPF_Kr_Home
         ' Under Resume Next, a CDbl failure on empty or nonnumeric text skips only that
         ' assignment, so the field keeps its previous value and no message is shown.
         On Error Resume Next
+        ' With no model of this window chosen (data points, JBN, steady state) the end-point boxes are
+        ' hidden; Mono validates them all as the window closes, which must not store their texts.
+        If Not frameEndPoints.Visible Then Exit Sub
 
         'Navigation
         Navigation.Modif = True
