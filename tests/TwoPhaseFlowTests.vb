@@ -337,6 +337,35 @@ Public Class TwoPhaseFlowTests
            End Sub)
         Assert.Empty(Messages)
     End Sub
+    ' A Pc fitted on data points stays as the Pc window closes (Mono validates its hidden log(X^beta) boxes then);
+    ' the sample window then closes with the edit-points graph open.
+    <Fact>
+    Public Sub PcFittedOnPointsKeptAsItsWindowCloses()
+        Dim home = OpenTPF()
+        Ui(Sub()
+               Dim title = QUARIDOR.My.MyProject.Application.Info.Title
+               SaveSetting(title, "Settings_v8", "ShowingLessOption", "False")
+               home.cmdPc.PerformClick()
+               Forms.frmTPF_Pc_Home.cmdDatapoints.PerformClick()
+               SaveSetting(title, "Settings_v8", "ShowingLessOption", "True")
+               With VAR_DataPoints(1)
+                   .NbPoints = 3 : ReDim .Values_SI(3, 3)
+                   For i = 1 To 3
+                       .Values_SI(1, i) = 0.2 + 0.3 * (i - 1) : .Values_SI(2, i) = 2000 - 1000 * i : .Values_SI(3, i) = 1
+                   Next
+               End With
+               Indice = 1 : GEN_DataPoints_to_EditPoints()
+               Forms.frmTPF_DataPoints.cboFit_Type.Text = "linear"
+               Forms.frmTPF_DataPoints.cmdFit.PerformClick()
+               Forms.frmTPF_Pc_Home.Close()
+               Dim y As Double, ok As Boolean
+               Indice = 1 : Calcul_Analytical(0.5, y, ok)
+               Assert.Equal("linear", VAR_InfoProperties(1).Analytical_Type)
+               Assert.Equal(0, y, 6)
+               Forms.frmTPF_SampleFluids.Close() ' (with the edit-points graph open)
+               Assert.Equal(0.05, Sample.Length_SI, 9)
+           End Sub)
+    End Sub
     ' The ASCII report of a simulated flood through the report's save dialog (answered by a timer with the
     ' name it proposes in the project folder): sample, fluids, Kr model, block times and the simulated curves.
     <Fact>

@@ -965,9 +965,9 @@ Erreur:
         Dim fact, PressureF As Double
 
 		OK = False		
-        ' With Pc = 0 chosen the log(X^beta) boxes are hidden; Mono validates them all as the window
-        ' closes, which must not bring the log(X^beta) type back.
-        If CapPressure.Nul Then Exit Sub
+        ' With Pc = 0 or a fit on data points chosen the log(X^beta) boxes are hidden; Mono validates them
+        ' all as the window closes, which must not bring the log(X^beta) type back.
+        If Not frameLogBeta.Visible Then Exit Sub
 
         On Error GoTo Erreur
 

@@ -10,6 +10,9 @@ Partial Friend Class frmTPF_SampleFluids
 		Dim Interm As String
 		Dim change_permeability_distribution As Boolean
 		
+		' Under Mono the engine's activation of a graph window deactivates this window again while its own
+		' Select_Moteur runs (Retour_SampleFluids raised): that re-entry looped until the stack overflowed.
+		If Navigation.Retour_SampleFluids Then Exit Sub
 		On Error GoTo Erreur_detectee
 		
 		change_permeability_distribution = False
