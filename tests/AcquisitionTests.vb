@@ -470,6 +470,34 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' PMD with two channels set to "counter" in the config window: each gets the rate of its counter (400 counts/s).
+    <Fact>
+    Public Sub PmdTwoCounterChannelsEachGetARate()
+        LogIn()
+        Board("CTR 0 1 0")
+        Home("cmdPMD")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home
+               f.cmdConfig.PerformClick()
+               For Each i In {1, 2} : Forms.frmDAQ_Config_8.check_Channel(i).CheckState = CheckState.Checked : Forms.frmDAQ_Config_8.cbo_Channel(i).SelectedIndex = 8 : Next
+               Forms.frmDAQ_Config_8.cmdValidate.PerformClick()
+               For Each i In {1, 2} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(Channel(1).Value_SI, 360, 440)
+               Assert.InRange(Channel(2).Value_SI, 360, 440)
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
     ' LabCon panel: the same rig rules on its own form.
     <Fact>
     Public Sub LabConPanelValvesFollowPortAndClicks()

@@ -352,6 +352,8 @@ Module DAQ_DAQ
         ' it.
         If loVar_Loop.T_start_CTR > 0.0# And Not LectureFinal Then Exit Sub
 
+        ' All counters are read at one time: each compares with the start time the interval opened at.
+        Dim Lo_T_start As Double = loVar_Loop.T_start_CTR
         For Each Lo_FF In DAQ_Misc.DAQ.iCTR
             If Lo_FF = 0 Then Continue For ' slot 0 is unused: counter channels are listed from 1
 
@@ -377,7 +379,7 @@ Module DAQ_DAQ
             End If
 
             ' Voltage() doubles as storage for the start count of counter channels.
-            If loVar_Loop.T_start_CTR = 0.0# Then
+            If Lo_T_start = 0.0# Then
                 loVar_Loop.Voltage(Lo_FF) = LoVal32
                 loVar_Loop.T_start_CTR = loVar_Loop.T_SI
             Else
@@ -385,10 +387,10 @@ Module DAQ_DAQ
                     With DAQ_Misc.Channel(Lo_FF)
                         ' Zero elapsed time is skipped without resetting T_start_CTR, so the next
                         ' final read computes over the longer interval.
-                        If Not (loVar_Loop.T_SI - loVar_Loop.T_start_CTR = 0.0#) Then
+                        If Not (loVar_Loop.T_SI - Lo_T_start = 0.0#) Then
                             ' Rate = Cal_a * counts / seconds + Cal_b, e.g. 500 counts over 10 s
                             ' with Cal_a 0.002 gives 0.1 + Cal_b.
-                            .Value_SI = .Cal_a_SI * (LoVal32 - loVar_Loop.Voltage(Lo_FF)) / (loVar_Loop.T_SI - loVar_Loop.T_start_CTR) + .Cal_b_SI
+                            .Value_SI = .Cal_a_SI * (LoVal32 - loVar_Loop.Voltage(Lo_FF)) / (loVar_Loop.T_SI - Lo_T_start) + .Cal_b_SI
                             loVar_Loop.T_start_CTR = 0.0#
                         End If
                     End With

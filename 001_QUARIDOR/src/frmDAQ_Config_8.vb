@@ -1186,7 +1186,7 @@ Partial Friend Class frmDAQ_Config_8
                         DAQ.NumberChannels = DAQ.NumberChannels + 1
                         If .ConfigIndex = 8 Then
                             i = UBound(DAQ.iCTR)
-                            ReDim DAQ.iCTR(i + 1)
+                            ReDim Preserve DAQ.iCTR(i + 1)
                             DAQ.iCTR(i + 1) = numControle
                         End If
                     Else
