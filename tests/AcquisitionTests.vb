@@ -498,6 +498,39 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' PMD_Multi: board 0's and board 3's channel 9 set to "counter", one board's config window after the other: each
+    ' channel gets the rate of its own board's counter (400 and 200 counts/s).
+    <Fact>
+    Public Sub MultiBoardCountersOfTwoBoardsEachGetARate()
+        LogIn()
+        Board("CTR 0 1 0", "CTR 3 1 0")
+        Home("cmdPMD_Multi")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home_multi
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdValidate.PerformClick()
+               For Each b In {0, 1}
+                   f.ComboBoxDAQBoard.SelectedIndex = b : f.cmdConfig.PerformClick()
+                   Dim c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
+                   c.check_Channel(9).CheckState = CheckState.Checked : c.cbo_Channel(9).SelectedIndex = 8 : c.cmdValidate.PerformClick()
+               Next
+               For Each i In {9, 18} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Dim n = (Date.Now - t0).TotalSeconds
+            Board("CTR 0 1 " & CInt(n * 400), "CTR 3 1 " & CInt(n * 200)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(Channel(9).Value_SI, 360, 440)
+               Assert.InRange(Channel(18).Value_SI, 180, 220)
+               Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
     ' LabCon panel: the same rig rules on its own form.
     <Fact>
     Public Sub LabConPanelValvesFollowPortAndClicks()

@@ -1127,8 +1127,12 @@ L0:
         ReDim DAQ.iDisplay_Array(Count - 1)
         Array.Copy(NewChannels, DAQ.iDisplay_Array, Count)
 
-        ' Element 0 is never filled. Channels with ConfigIndex 8 are appended from index 1.
+        ' Element 0 is never filled. Other boards' counters are kept; this board's channels with ConfigIndex 8 are appended.
+        Dim OtherCTR() As Integer = DAQ.iCTR
         ReDim DAQ.iCTR(0)
+        For Each k In OtherCTR
+            If k > 0 And (k < lowChannel Or k > hiChannel) Then ReDim Preserve DAQ.iCTR(UBound(DAQ.iCTR) + 1) : DAQ.iCTR(UBound(DAQ.iCTR)) = k
+        Next
 
         index_Channel = 0
 
