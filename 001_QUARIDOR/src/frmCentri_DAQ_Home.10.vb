@@ -168,6 +168,7 @@ Partial Class frmCentri_DAQ_Home
                             ' Cleared for every cup so one cup's error does not block the next.
                             Error2 = Nothing
                             PcCentri_Calcul_Parameters(Error2)
+                            TPF_Flow_CentriDAQ(I) = TPF_flow ' the cup keeps the radii its Pc uses
                             If Error2 = vbNullString Then
                                 DAQ_Centri_calcul_Pc(.Speed_SI, .Pc_SI(I))
                             End If

@@ -177,6 +177,7 @@ Partial Friend Class frmCentri_DAQ_Home
 						End If
 
 						TPF_Fonctions.PcCentri_Calcul_Parameters(Msg_Err)
+						TPF_Defaut.TPF_Flow_CentriDAQ(Idx) = TPF_Defaut.TPF_flow ' the cup keeps the radii its Pc uses
 						' A parameter error pauses acquisition and stops the timer, and the
 						' remaining cups are not processed.
 						If Msg_Err <> "" Then
