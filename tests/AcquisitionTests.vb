@@ -273,6 +273,23 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' CentriDAQ: a cup's information window opens (Mono validates its boxes as it is activated) and keeps what is typed for that cup.
+    <Fact>
+    Public Sub CentriDaqCupInformationKeepsTypedClient()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Ui(Sub()
+               CentriDAQ_Data.Godet_Active(1) = True : Forms.frmCentri_DAQ_Home.txtDAQ_SampleNb.Value = 2
+               Forms.frmCentri_DAQ_Home.cmdDaq_Infos.PerformClick()
+           End Sub)
+        Pump(300)
+        Ui(Sub()
+               Forms.frmGEN_Infos.txtClient.Text = "Talrivik Oil" : Forms.frmGEN_Infos.cmdValidate.PerformClick()
+               Forms.frmGEN_Infos.Close()
+               Assert.Equal("Talrivik Oil", GEN_Info_CentriDAQ(1).Client)
+           End Sub)
+    End Sub
+
     ' DarcyCap: sample, fluids and plates typed on its home form are validated; its acquisition records the board's
     ' channels (input 1 by default); the serial balance is not opened here.
     <Fact>

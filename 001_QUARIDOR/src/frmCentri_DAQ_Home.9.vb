@@ -142,7 +142,6 @@ Partial Friend Class frmCentri_DAQ_Home
                 TPF_flow = TPF_Flow_CentriDAQ(Indice_loc)
             End If
 
-            Navigation.Retour_Gen_Info = False
             Navigation.Retour_SampleFluids = False
             Navigation.Retour_centriExperiment = False
         End If
