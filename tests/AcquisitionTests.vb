@@ -290,6 +290,20 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' CentriDAQ with the speed typed rather than acquired: a speed typed and left is taken (3000 rpm).
+    <Fact>
+    Public Sub CentriDaqTypedSpeedIsTakenOnLeavingTheBox()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Ui(Sub()
+               Dim f = Forms.frmCentri_DAQ_Home
+               f._OptionSpeed_0.Checked = True
+               f.txtspeed.Text = "3000"
+               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtspeed, {New System.ComponentModel.CancelEventArgs()})
+               Assert.Equal(3000 * Factor_Unit("speed", CentriDAQ_Data.Speed_U), CentriDAQ_Data.Speed_SI, 6)
+           End Sub)
+    End Sub
+
     ' DarcyCap: sample, fluids and plates typed on its home form are validated; its acquisition records the board's
     ' channels (input 1 by default); the serial balance is not opened here.
     <Fact>

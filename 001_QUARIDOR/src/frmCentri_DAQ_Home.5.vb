@@ -395,7 +395,7 @@ Partial Friend Class frmCentri_DAQ_Home
 
     End Sub
 
-    Private Sub txtSpeed_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
+    Private Sub txtSpeed_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtspeed.Validating
 
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 
