@@ -534,6 +534,22 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' PMD's config window: a calibration offset typed for channel 1 or 2 and left is taken (0.5 V → 0.5 in SI for volts).
+    <Fact>
+    Public Sub PmdConfigTakesATypedOffsetOnLeavingTheBox()
+        LogIn()
+        Home("cmdPMD")
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdConfig.PerformClick()
+               For Each i In {1, 2}
+                   Forms.frmDAQ_Config_8.txt_Cal_b(i).Text = "0.5"
+                   GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmDAQ_Config_8.txt_Cal_b(i), {New System.ComponentModel.CancelEventArgs()})
+                   Assert.Equal(0.5, Channel(i).Cal_b_SI, 9)
+               Next
+               Forms.frmDAQ_Config_8.Close()
+           End Sub)
+    End Sub
+
     ' PMD_Multi: board 0's and board 3's channel 9 set to "counter", one board's config window after the other: each
     ' channel gets the rate of its own board's counter (400 and 200 counts/s).
     <Fact>

@@ -683,7 +683,7 @@ Partial Friend Class frmDAQ_Config_8
         SelectAllText(Me.ActiveControl)
 
     End Sub
-    Private Sub txt_Cal_b_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtCalc_a_b_1.Validating
+    Private Sub txt_Cal_b_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txt_Cal_b_1.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Call Validate_Renamed()
