@@ -323,6 +323,8 @@ Public Class AcquisitionTests
                Assert.Equal(1050, RefFluid.Density_SI, 6)
                Assert.Equal(0.005, TPF_flow.PorousPlate_Length_SI(0), 9)
                Assert.Equal(0.12, DarcyCap.FluidHeight_Inlet_SI, 9)
+               h.cmdInfos.PerformClick() : Application.DoEvents() ' the information window (Mono validates it as it opens) keeps the sample's name
+               Assert.Equal("plug 7", Sample.Name) : Forms.frmGEN_Infos.Close()
                h.cmdData_Acquisition.PerformClick()
                Dim f = Forms.frmDarcyCap_DAQhome
                f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"

@@ -388,6 +388,7 @@ Partial Public Class frmDarcyCap_Home
 
         With Sample
             .Name = txtSample_Name.Text
+            GEN_Info.SampleName = .Name ' the information window and the graph titles read it there
             .UnitLength = cboUnitLength.Text
             ' Validation always resets the heterogeneity to homogeneous, whatever it was before.
             TPF_Simul.Heterogeneity = "homogeneous"
