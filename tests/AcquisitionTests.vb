@@ -582,6 +582,7 @@ Public Class AcquisitionTests
                Assert.InRange(Channel(18).Value_SI, 180, 220)
                Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
                Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+               Forms.frmDAQ_home_multi.Close()
            End Sub)
     End Sub
 
