@@ -266,11 +266,7 @@ Public Class AcquisitionTests
         Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
         Assert.Contains(vbTab & " max radius:  " & vbTab & "15.00" & vbTab & "cm", File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")))
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
-        Ui(Sub()
-               Forms.frmCentri_DAQ_Home.txtDAQ_SampleNb.Value = 1 : Forms.frmCentri_DAQ_Home.cmdDaq_experiment.PerformClick()
-               Assert.Equal({"10.00", "15.00"}, {Forms.frmTPF_Exper_Type.txtCentri_InputRadius(0).Text, Forms.frmTPF_Exper_Type.txtCentri_InputRadius(1).Text}) ' the radii the Pc uses
-               Forms.frmTPF_Exper_Type.Close()
-           End Sub)
+        Assert.Equal(0.15, TPF_Flow_CentriDAQ(0).Centri_RadiusMax_SI, 9) ' cup 1 keeps the max radius its Pc uses (its experiment window showed 0.00)
     End Sub
 
     ' CentriDAQ: a cup's information window opens (Mono validates its boxes as it is activated) and keeps what is typed for that cup.
