@@ -266,6 +266,38 @@ Public Class AcquisitionTests
         Assert.Equal(0.75, CDbl(rows.Last().Split(ControlChars.Tab)(7)), 3)
         Assert.Contains(vbTab & " max radius:  " & vbTab & "15.00" & vbTab & "cm", File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")))
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
+        Assert.Equal(0.15, TPF_Flow_CentriDAQ(0).Centri_RadiusMax_SI, 9) ' cup 1 keeps the max radius its Pc uses (its experiment window showed 0.00)
+    End Sub
+
+    ' CentriDAQ: a cup's information window opens (Mono validates its boxes as it is activated) and keeps what is typed for that cup.
+    <Fact>
+    Public Sub CentriDaqCupInformationKeepsTypedClient()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Ui(Sub()
+               CentriDAQ_Data.Godet_Active(1) = True : Forms.frmCentri_DAQ_Home.txtDAQ_SampleNb.Value = 2
+               Forms.frmCentri_DAQ_Home.cmdDaq_Infos.PerformClick()
+           End Sub)
+        Pump(300)
+        Ui(Sub()
+               Forms.frmGEN_Infos.txtClient.Text = "Talrivik Oil" : Forms.frmGEN_Infos.cmdValidate.PerformClick()
+               Forms.frmGEN_Infos.Close()
+               Assert.Equal("Talrivik Oil", GEN_Info_CentriDAQ(1).Client)
+           End Sub)
+    End Sub
+
+    ' CentriDAQ with the speed typed rather than acquired: a speed typed and left is taken (3000 rpm).
+    <Fact>
+    Public Sub CentriDaqTypedSpeedIsTakenOnLeavingTheBox()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Ui(Sub()
+               Dim f = Forms.frmCentri_DAQ_Home
+               f._OptionSpeed_0.Checked = True
+               f.txtspeed.Text = "3000"
+               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtspeed, {New System.ComponentModel.CancelEventArgs()})
+               Assert.Equal(3000 * Factor_Unit("speed", CentriDAQ_Data.Speed_U), CentriDAQ_Data.Speed_SI, 6)
+           End Sub)
     End Sub
 
     ' DarcyCap: sample, fluids and plates typed on its home form are validated; its acquisition records the board's
@@ -287,6 +319,8 @@ Public Class AcquisitionTests
                Assert.Equal(1050, RefFluid.Density_SI, 6)
                Assert.Equal(0.005, TPF_flow.PorousPlate_Length_SI(0), 9)
                Assert.Equal(0.12, DarcyCap.FluidHeight_Inlet_SI, 9)
+               h.cmdInfos.PerformClick() : Application.DoEvents() ' the information window (Mono validates it as it opens) keeps the sample's name
+               Assert.Equal("plug 7", Sample.Name) : Forms.frmGEN_Infos.Close()
                h.cmdData_Acquisition.PerformClick()
                Dim f = Forms.frmDarcyCap_DAQhome
                f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
@@ -467,6 +501,84 @@ Public Class AcquisitionTests
                Assert.InRange(CDbl(Ctl(Of TextBox)(Forms.frmATAP_Panel, "txtGasometr").Text), 360, 440)
                Forms.frmDAQ_home.cmdRecord_End.PerformClick()
                Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
+    ' PMD with two channels set to "counter" in the config window: each gets the rate of its counter (400 counts/s).
+    <Fact>
+    Public Sub PmdTwoCounterChannelsEachGetARate()
+        LogIn()
+        Board("CTR 0 1 0")
+        Home("cmdPMD")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home
+               f.cmdConfig.PerformClick()
+               For Each i In {1, 2} : Forms.frmDAQ_Config_8.check_Channel(i).CheckState = CheckState.Checked : Forms.frmDAQ_Config_8.cbo_Channel(i).SelectedIndex = 8 : Next
+               Forms.frmDAQ_Config_8.cmdValidate.PerformClick()
+               For Each i In {1, 2} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(Channel(1).Value_SI, 360, 440)
+               Assert.InRange(Channel(2).Value_SI, 360, 440)
+               Forms.frmDAQ_home.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home.cmdStop.PerformClick()
+           End Sub)
+    End Sub
+
+    ' PMD's config window: a calibration offset typed for channel 1 or 2 and left is taken (0.5 V → 0.5 in SI for volts).
+    <Fact>
+    Public Sub PmdConfigTakesATypedOffsetOnLeavingTheBox()
+        LogIn()
+        Home("cmdPMD")
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdConfig.PerformClick()
+               For Each i In {1, 2}
+                   Forms.frmDAQ_Config_8.txt_Cal_b(i).Text = "0.5"
+                   GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmDAQ_Config_8.txt_Cal_b(i), {New System.ComponentModel.CancelEventArgs()})
+                   Assert.Equal(0.5, Channel(i).Cal_b_SI, 9)
+               Next
+               Forms.frmDAQ_Config_8.Close()
+           End Sub)
+    End Sub
+
+    ' PMD_Multi: board 0's and board 3's channel 9 set to "counter", one board's config window after the other: each
+    ' channel gets the rate of its own board's counter (400 and 200 counts/s).
+    <Fact>
+    Public Sub MultiBoardCountersOfTwoBoardsEachGetARate()
+        LogIn()
+        Board("CTR 0 1 0", "CTR 3 1 0")
+        Home("cmdPMD_Multi")
+        Ui(Sub()
+               Dim f = Forms.frmDAQ_home_multi
+               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               f.cmdValidate.PerformClick()
+               For Each b In {0, 1}
+                   f.ComboBoxDAQBoard.SelectedIndex = b : f.cmdConfig.PerformClick()
+                   Dim c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
+                   c.check_Channel(9).CheckState = CheckState.Checked : c.cbo_Channel(9).SelectedIndex = 8 : c.cmdValidate.PerformClick()
+               Next
+               For Each i In {9, 18} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
+               f.cmdRecord_Record.PerformClick()
+           End Sub)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Dim n = (Date.Now - t0).TotalSeconds
+            Board("CTR 0 1 " & CInt(n * 400), "CTR 3 1 " & CInt(n * 200)) : Pump(50)
+        Loop
+        Ui(Sub()
+               Assert.InRange(Channel(9).Value_SI, 360, 440)
+               Assert.InRange(Channel(18).Value_SI, 180, 220)
+               Forms.frmDAQ_home_multi.cmdRecord_End.PerformClick()
+               Forms.frmDAQ_home_multi.cmdStop.PerformClick()
+               Forms.frmDAQ_home_multi.Close()
            End Sub)
     End Sub
 

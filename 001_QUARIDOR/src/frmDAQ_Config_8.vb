@@ -683,7 +683,7 @@ Partial Friend Class frmDAQ_Config_8
         SelectAllText(Me.ActiveControl)
 
     End Sub
-    Private Sub txt_Cal_b_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtCalc_a_b_1.Validating
+    Private Sub txt_Cal_b_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txt_Cal_b_1.Validating
         Dim Index As Short = GEN_Fonctions.getIndex(eventSender)
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         Call Validate_Renamed()
@@ -1186,7 +1186,7 @@ Partial Friend Class frmDAQ_Config_8
                         DAQ.NumberChannels = DAQ.NumberChannels + 1
                         If .ConfigIndex = 8 Then
                             i = UBound(DAQ.iCTR)
-                            ReDim DAQ.iCTR(i + 1)
+                            ReDim Preserve DAQ.iCTR(i + 1)
                             DAQ.iCTR(i + 1) = numControle
                         End If
                     Else
