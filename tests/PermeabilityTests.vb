@@ -433,16 +433,19 @@ Public Class PermeabilityTests
                Assert.True(v.Visible)
                If v.check_Dead_Volume_Auto(1).Checked Then Press(v.check_Dead_Volume_Auto(1))
                Type(v.txtVol(1), "12")
-               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.002") : Type(v.txtDead_Volume(1), "1.5")
+               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.02") : Type(v.txtDead_Volume(1), "1.5")
                With Permeability_USS
                    Assert.Equal(0.000012, .Vol_Saved_SI(2, 1), 12)
                    Assert.Equal(0.000007, .Vol_Saved_SI(1, 1), 12)
-                   Assert.Equal(0.00000002, .ComprCell_SI, 15)
+                   Assert.Equal(0.0000002, .ComprCell_SI, 15)
                    Assert.Equal(0.0000015, .Dead_Volume_SI(1), 12)
                    .Vol_Saved_SI(2, 4) = 0.00003
                End With
                v.Actualise_Frames()
                Assert.Equal(30.0, CDbl(v.txtVol(5).Text), 6)
+               ' Closed and reopened, the window keeps what it shows.
+               v.Close() : Press(e.cmdDead_Saved_Vol_Compr) : v = Forms.frmPERM_DarcyPress_Volume_Compr
+               Assert.Equal(50.0, Permeability_USS.Vol_Saved_SI(2, 2) * 1000000.0, 9)
                ' Disk 2 cm across, 0.5 cm thick, 100 mD measured; tubings 1 mm x 10 cm and 2 mm x 20 cm.
                Press(e.cmdCorrFritte)
                Dim t = Forms.frmPERM_Tubing_Correction_USS

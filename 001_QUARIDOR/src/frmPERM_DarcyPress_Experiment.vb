@@ -214,8 +214,8 @@ Friend Class frmPERM_DarcyPress_Experiment
         GEN_Defaut.Navigation.Flag_Initialization = True
         frmPERM_DarcyPress_Volume_Compr.Show()
         GEN_Defaut.Navigation.Flag_Initialization = False
-        frmPERM_DarcyPress_Volume_Compr.Activate()
         frmPERM_DarcyPress_Volume_Compr.Actualise_Frames()
+        frmPERM_DarcyPress_Volume_Compr.Activate()
     End Sub
     ''' <summary>
     ''' cmdvalidate has CausesValidation off, so clicking it does not raise the text boxes'

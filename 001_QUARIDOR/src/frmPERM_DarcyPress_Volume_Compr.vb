@@ -181,7 +181,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
         ' Cancel is written back unchanged, so leaving the field is never blocked, whatever
         ' Validate_Renamed does.
         Dim Cancel As Boolean = eventArgs.Cancel
-        If GEN_Defaut.Navigation.Flag_ActualiseFrames Then
+        If GEN_Defaut.Navigation.Flag_Initialization Or GEN_Defaut.Navigation.Flag_ActualiseFrames Then
         Else
             Call Validate_Renamed()
         End If
@@ -196,6 +196,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
     Private Sub txtComprV_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtComprV_2.Validating, _txtComprV_1.Validating
         Dim Index As Short = GetIndex(eventSender)
 
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Call Validate_Renamed()
     End Sub
@@ -209,6 +210,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
     Private Sub txtDead_Volume_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtDead_Volume_1.Validating, _txtDead_Volume_2.Validating
         Dim Index As Short = GetIndex(eventSender)
 
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Call Validate_Renamed()
 
@@ -223,6 +225,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
     Private Sub txtVol_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtVol_5.Validating, _txtVol_4.Validating, _txtVol_3.Validating, _txtVol_2.Validating, _txtVol_1.Validating
         Dim Index As Short = GetIndex(eventSender)
 
+        If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         Call Validate_Renamed()
     End Sub
