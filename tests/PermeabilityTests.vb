@@ -313,6 +313,9 @@ Public Class PermeabilityTests
         OpenHome("cmdPERM")
         Ui(Sub()
                UssSetUp()
+               ' Closed and reopened, the data points window keeps the pressures.
+               Forms.frmPERM_DataPoints_USS.Close() : Press(Forms.frmPERM_Home.cmdDataPoints)
+               Assert.Equal({100000.0, 500000.0}, {Permeability_USS.Pressure_SI(0), Permeability_USS.Pressure_SI(1)})
                Press(Forms.frmPERM_Calcul_USS.cmdSimDirect)
                ' Gas crosses the sample: downstream pressure rises towards the upstream one, always below it.
                With Permeability_USS

@@ -484,6 +484,7 @@ err_gest:
 		
 		' Validating fires every time focus leaves, changed or not, and Cancel is never set, so
 		' focus always moves on.
+		If Navigation.Flag_Initialization = True Then Exit Sub
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		'changement de valeur de texte
 		Call Validate_Renamed()
@@ -496,6 +497,7 @@ err_gest:
 	
 	
 	Private Sub txtComprCell_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtComprCell.Validating
+		If Navigation.Flag_Initialization = True Then Exit Sub
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Call Validate_Renamed()
 	End Sub
@@ -511,6 +513,7 @@ err_gest:
 	Private Sub txtComprV_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtComprV_2.Validating, _txtComprV_1.Validating
 		Dim NumPoint As Short = GetIndex(eventSender)
 		
+		If Navigation.Flag_Initialization = True Then Exit Sub
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Call Validate_Renamed()
 	End Sub
@@ -525,6 +528,7 @@ err_gest:
 	Private Sub txtDead_Volume_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _TxtDead_Volume_1.Validating, _TxtDead_Volume_2.Validating
 		Dim NumPoint As Short = GetIndex(eventSender)
 		
+		If Navigation.Flag_Initialization = True Then Exit Sub
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Call Validate_Renamed()
 	End Sub
@@ -539,6 +543,7 @@ err_gest:
 	Private Sub txtVol_USS_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtVol_USS_1.Validating, _txtVol_USS_2.Validating
 		Dim NumPoint As Short = GetIndex(eventSender)
 		
+		If Navigation.Flag_Initialization = True Then Exit Sub
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		Call Validate_Renamed()
 	End Sub
