@@ -542,6 +542,8 @@ Public Class PermeabilityTests
         Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
         ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
         Assert.Matches("\t0\.625\t[0-9.]+\t0\.625\t", text)
+        ' The gas experiment's graphs, gas permeability to K vs 1/P, not the liquid one.
+        Assert.Contains("KLINKENBERG CORRECTION", text) : Assert.DoesNotContain("LIQUID PERMEABILITY", text)
     End Sub
 
     ' DarcyPress pressure edit: the raw P down and P up (series 17 and 18, 0 to 60 s) cut to the window

@@ -384,9 +384,6 @@ EH:
                         Call PERM_Calcul_GraphData_XY()
                 End Select
 
-                ' Indice picks the calculation above. From here it is the loop position K, so slot
-                ' K is exported.
-                Indice = K
                 Call GEN_Calcul_GraphData_RawData(VAR_InfoGraph_XY(Indice))
                 Call GEN_Data_To_AsciiVar(Indice, .AsciiNbRows, .AsciiNbCols, .ligne, TempSeparate, VAR_GraphData(Indice))
                 With VAR_InfoGraph_XY(Indice)
