@@ -46,6 +46,9 @@ Public Class PermeabilityTests
                Press(Forms.frmPERM_Home.cmdSample)
                Type(Forms.frmPERM_Sample.txtSampleLength, "7")
                Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
+               ' Closing the home (its hidden DarcyPress panel validated under Mono) keeps the sample.
+               Forms.frmPERM_Home.Close()
+               Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
            End Sub)
     End Sub
 

@@ -10,6 +10,8 @@ Partial Friend Class frmPERM_Home
         ' A value that fails to convert skips only that statement, so its SI field keeps its
         ' previous value and the rest still runs.
         On Error Resume Next
+        ' As in Validate_Renamed, only a shown panel is read (Mono validates its hidden boxes as the home closes).
+        If Not FrameDarcyPressPanel.Visible Then Exit Sub
 
         GEN_Info.SampleName = Me.txtSample_Name.Text
 
