@@ -46,6 +46,9 @@ Public Class PermeabilityTests
                Press(Forms.frmPERM_Home.cmdSample)
                Type(Forms.frmPERM_Sample.txtSampleLength, "7")
                Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
+               ' Closing the home (its hidden DarcyPress panel validated under Mono) keeps the sample.
+               Forms.frmPERM_Home.Close()
+               Assert.Equal({0.07, 0.04}, {Sample.Length_SI, Math.Round(Sample.Diameter_SI, 10)})
            End Sub)
     End Sub
 
@@ -313,6 +316,9 @@ Public Class PermeabilityTests
         OpenHome("cmdPERM")
         Ui(Sub()
                UssSetUp()
+               ' Closed and reopened, the data points window keeps the pressures.
+               Forms.frmPERM_DataPoints_USS.Close() : Press(Forms.frmPERM_Home.cmdDataPoints)
+               Assert.Equal({100000.0, 500000.0}, {Permeability_USS.Pressure_SI(0), Permeability_USS.Pressure_SI(1)})
                Press(Forms.frmPERM_Calcul_USS.cmdSimDirect)
                ' Gas crosses the sample: downstream pressure rises towards the upstream one, always below it.
                With Permeability_USS
@@ -433,16 +439,19 @@ Public Class PermeabilityTests
                Assert.True(v.Visible)
                If v.check_Dead_Volume_Auto(1).Checked Then Press(v.check_Dead_Volume_Auto(1))
                Type(v.txtVol(1), "12")
-               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.002") : Type(v.txtDead_Volume(1), "1.5")
+               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.02") : Type(v.txtDead_Volume(1), "1.5")
                With Permeability_USS
                    Assert.Equal(0.000012, .Vol_Saved_SI(2, 1), 12)
                    Assert.Equal(0.000007, .Vol_Saved_SI(1, 1), 12)
-                   Assert.Equal(0.00000002, .ComprCell_SI, 15)
+                   Assert.Equal(0.0000002, .ComprCell_SI, 15)
                    Assert.Equal(0.0000015, .Dead_Volume_SI(1), 12)
                    .Vol_Saved_SI(2, 4) = 0.00003
                End With
                v.Actualise_Frames()
                Assert.Equal(30.0, CDbl(v.txtVol(5).Text), 6)
+               ' Closed and reopened, the window keeps what it shows.
+               v.Close() : Press(e.cmdDead_Saved_Vol_Compr) : v = Forms.frmPERM_DarcyPress_Volume_Compr
+               Assert.Equal(50.0, Permeability_USS.Vol_Saved_SI(2, 2) * 1000000.0, 9)
                ' Disk 2 cm across, 0.5 cm thick, 100 mD measured; tubings 1 mm x 10 cm and 2 mm x 20 cm.
                Press(e.cmdCorrFritte)
                Dim t = Forms.frmPERM_Tubing_Correction_USS
@@ -536,6 +545,8 @@ Public Class PermeabilityTests
         Assert.Contains("permeability:" & vbTab & "101.325" & vbTab & "mdarcy", text)
         ' Gas table: the first point's (Pin² - Pout²)/2Pout is 0.625 bar for 0.5 bar over 1 bar.
         Assert.Matches("\t0\.625\t[0-9.]+\t0\.625\t", text)
+        ' The gas experiment's graphs, gas permeability to K vs 1/P, not the liquid one.
+        Assert.Contains("KLINKENBERG CORRECTION", text) : Assert.DoesNotContain("LIQUID PERMEABILITY", text)
     End Sub
 
     ' DarcyPress pressure edit: the raw P down and P up (series 17 and 18, 0 to 60 s) cut to the window
