@@ -280,9 +280,9 @@ Public Class AcquisitionTests
            End Sub)
         Pump(300)
         Ui(Sub()
-               Forms.frmGEN_Infos.txtClient.Text = "Talrivik Oil" : Forms.frmGEN_Infos.cmdValidate.PerformClick()
+               Forms.frmGEN_Infos.txtClient.Text = "North Field Oil" : Forms.frmGEN_Infos.cmdValidate.PerformClick()
                Forms.frmGEN_Infos.Close()
-               Assert.Equal("Talrivik Oil", GEN_Info_CentriDAQ(1).Client)
+               Assert.Equal("North Field Oil", GEN_Info_CentriDAQ(1).Client)
            End Sub)
     End Sub
 

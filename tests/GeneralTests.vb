@@ -291,13 +291,13 @@ Public Class GeneralTests
                Assert.Equal("Stored Co", Forms.frmGEN_Infos.txtClient.Text)
                Assert.Empty(Messages)
                With Forms.frmGEN_Infos
-                   .txtClient.Text = "Talrivik Oil"
+                   .txtClient.Text = "North Field Oil"
                    .txtWell.Text = "W-7"
                    .txtSampleName.Text = "plug 12"
                    .txtSeries_Reference.Text = "42"
                    .cmdValidate.PerformClick()
                End With
-               Assert.Equal("Talrivik Oil", GEN_Defaut.GEN_Info.Client)
+               Assert.Equal("North Field Oil", GEN_Defaut.GEN_Info.Client)
                Assert.Equal("W-7", GEN_Defaut.GEN_Info.Well)
                Assert.Equal(42, GEN_Defaut.GEN_Info.Series_Reference)
                Assert.Equal("plug 12", GEN_Defaut.Sample.Name)
