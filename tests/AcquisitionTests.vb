@@ -18,6 +18,20 @@ Public Class AcquisitionTests
     Private Shared Sub Board(ParamArray lines As String())
         File.WriteAllLines(Path.Combine(Dir, "board.txt"), lines)
     End Sub
+    ' A DAQ home's (frmDAQ_home or frmDAQ_home_multi) periods set to 1 s, with no averaging and no ASCII file.
+    Private Shared Sub OneSecondPeriods(f As Object)
+        f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
+        f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+    End Sub
+    ' For 3.5 s counter 1 of board 0 climbs rate0 counts/s and, when rate3 is given, counter 1 of board 3 rate3.
+    Private Shared Sub ClimbCounters(rate0 As Integer, Optional rate3 As Integer = 0)
+        Dim t0 = Date.Now
+        Do While (Date.Now - t0).TotalSeconds < 3.5
+            Dim n = (Date.Now - t0).TotalSeconds
+            If rate3 > 0 Then Board("CTR 0 1 " & CInt(n * rate0), "CTR 3 1 " & CInt(n * rate3)) Else Board("CTR 0 1 " & CInt(n * rate0))
+            Pump(50)
+        Loop
+    End Sub
 
     ' Opens the home screen and clicks one of its buttons (the ATAP and CentriDAQ buttons are hidden by its designer:
     ' their click handler is run as a click would).
@@ -489,14 +503,10 @@ Public Class AcquisitionTests
         Home("cmdATAP")
         Ui(Sub()
                Dim f = Forms.frmDAQ_home
-               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
-               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               OneSecondPeriods(f)
                f.cmdRecord_Record.PerformClick()
            End Sub)
-        Dim t0 = Date.Now
-        Do While (Date.Now - t0).TotalSeconds < 3.5
-            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
-        Loop
+        ClimbCounters(400)
         Ui(Sub()
                Assert.InRange(CDbl(Ctl(Of TextBox)(Forms.frmATAP_Panel, "txtGasometr").Text), 360, 440)
                Forms.frmDAQ_home.cmdRecord_End.PerformClick()
@@ -516,14 +526,10 @@ Public Class AcquisitionTests
                For Each i In {1, 2} : Forms.frmDAQ_Config_8.check_Channel(i).CheckState = CheckState.Checked : Forms.frmDAQ_Config_8.cbo_Channel(i).SelectedIndex = 8 : Next
                Forms.frmDAQ_Config_8.cmdValidate.PerformClick()
                For Each i In {1, 2} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
-               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
-               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               OneSecondPeriods(f)
                f.cmdRecord_Record.PerformClick()
            End Sub)
-        Dim t0 = Date.Now
-        Do While (Date.Now - t0).TotalSeconds < 3.5
-            Board("CTR 0 1 " & CInt((Date.Now - t0).TotalSeconds * 400)) : Pump(50)
-        Loop
+        ClimbCounters(400)
         Ui(Sub()
                Assert.InRange(Channel(1).Value_SI, 360, 440)
                Assert.InRange(Channel(2).Value_SI, 360, 440)
@@ -557,8 +563,7 @@ Public Class AcquisitionTests
         Home("cmdPMD_Multi")
         Ui(Sub()
                Dim f = Forms.frmDAQ_home_multi
-               f.txtPeriod_asked.Text = "1" : f.txtPeriod_Record.Text = "1" : f.txtDAQAverage.Text = "1"
-               f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False : f.CheckSave_Ascii.Checked = False
+               OneSecondPeriods(f)
                f.cmdValidate.PerformClick()
                For Each b In {0, 1}
                    f.ComboBoxDAQBoard.SelectedIndex = b : f.cmdConfig.PerformClick()
@@ -568,11 +573,7 @@ Public Class AcquisitionTests
                For Each i In {9, 18} : Channel(i).Cal_a_SI = 1 : Channel(i).Cal_b_SI = 0 : Next
                f.cmdRecord_Record.PerformClick()
            End Sub)
-        Dim t0 = Date.Now
-        Do While (Date.Now - t0).TotalSeconds < 3.5
-            Dim n = (Date.Now - t0).TotalSeconds
-            Board("CTR 0 1 " & CInt(n * 400), "CTR 3 1 " & CInt(n * 200)) : Pump(50)
-        Loop
+        ClimbCounters(400, 200)
         Ui(Sub()
                Assert.InRange(Channel(9).Value_SI, 360, 440)
                Assert.InRange(Channel(18).Value_SI, 180, 220)
