@@ -358,4 +358,10 @@ Suite:
 
     End Sub
 
+    ' Mono raises no RowHeaderMouseClick: a click on a table's row header is passed on to the table's handler.
+    Public Sub GEN_PassRowHeaderClick(ByVal sender As Object, ByVal e As MouseEventArgs, ByVal handler As Action(Of Object, DataGridViewCellMouseEventArgs))
+        Dim hit As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
+        If hit.Type = DataGridViewHitTestType.RowHeader Then handler(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+    End Sub
+
 End Module

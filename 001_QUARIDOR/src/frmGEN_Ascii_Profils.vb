@@ -309,9 +309,7 @@ Friend Class frmGEN_Ascii_Profils
 
     End Sub
     Private Sub flextable_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles flextable.MouseClick
-        ' Mono raises no RowHeaderMouseClick: a click on a row header is passed on as one.
-        Dim hit As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
-        If hit.Type = DataGridViewHitTestType.RowHeader Then flextable_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+        GEN_PassRowHeaderClick(sender, e, AddressOf flextable_RowHeaderMouseClick)
     End Sub
 
     Public Sub mnuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles popUp.MouseUp

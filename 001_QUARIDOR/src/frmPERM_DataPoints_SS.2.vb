@@ -50,9 +50,7 @@ Partial Friend Class frmPERM_DataPoints_SS
         abs_DataGridView.Rows(e.RowIndex).Selected = True
     End Sub
     Private Sub flextable_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles flextable.MouseClick
-        ' Mono raises no RowHeaderMouseClick: a click on a row header is passed on as one.
-        Dim hit As DataGridView.HitTestInfo = CType(sender, DataGridView).HitTest(e.X, e.Y)
-        If hit.Type = DataGridViewHitTestType.RowHeader Then flextable_RowHeaderMouseClick(sender, New DataGridViewCellMouseEventArgs(-1, hit.RowIndex, e.X, e.Y, e))
+        GEN_PassRowHeaderClick(sender, e, AddressOf flextable_RowHeaderMouseClick)
     End Sub
 
     ''' <summary>
