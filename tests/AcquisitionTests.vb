@@ -382,8 +382,9 @@ Public Class AcquisitionTests
         Return Tuple.Create(name, rows)
     End Function
 
-    ' Opens the import form with its options set as a user sets them.
+    ' Opens the import form, from the main window as File > Import does, with its options set as a user sets them.
     Private Shared Function ImportForm(file As String, coreLab As Boolean) As frmGEN_Import_Excel
+        Forms.frmGEN_Main.Show()
         Dim f = Forms.frmGEN_Import_Excel
         f.Show()
         Ctl(Of CheckBox)(f, "chkOpenQUARIDORFile").Checked = False : Ctl(Of CheckBox)(f, "chkSaveLogFile").Checked = True
@@ -416,6 +417,7 @@ Public Class AcquisitionTests
                Ctl(Of CheckBox)(f, "chkSelectExperimentTypeManually").Checked = True
                Ctl(Of ComboBox)(f, "cboSelectExpType").SelectedIndex = 2 : Ctl(Of ComboBox)(f, "cboSelectFlowType").SelectedIndex = 1
                f.btnImport_Click(Nothing, EventArgs.Empty)
+               f.Close()
            End Sub)
         Assert.Equal("plug A", GEN_Info.SampleName)
         Assert.Equal(0.05, Sample.Length_SI, 9)
@@ -449,7 +451,11 @@ Public Class AcquisitionTests
                          p("Heavy Fluid", "", "brine"), p("Heavy Fluid Density", "g/cm3", "1.05"), p("Light Fluid", "", "oil"), p("Light Fluid Density", "g/cm3", "0.85"),
                          {"***"}, {"Date", "", "Time", "Speed", "", "", "", "Sat"}, {}, {"", "", "s", "rpm", "", "", "", "frac."},
                          {"d1", "", "60", "1000", "", "", "", "0.9"}, {"d2", "", "120", "2000", "", "", "", "0.75"}))
-        Ui(Sub() ImportForm(book, True).btnImport_Click(Nothing, EventArgs.Empty))
+        Ui(Sub()
+               Dim f = ImportForm(book, True)
+               f.btnImport_Click(Nothing, EventArgs.Empty)
+               f.Close()
+           End Sub)
         Assert.Equal("S1", GEN_Info.SampleName)
         Assert.Equal("S-12", GEN_Info.SampleNb)
         Assert.Equal("drainage", TPF_flow.DisplacementType)

@@ -69,7 +69,9 @@ Friend Module TestSupport
                                       done.Set()
                                   End Try
                               End Sub)
-        If Not done.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not end")
+        If Not done.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not end; open windows: " &
+            String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name & If(f.Visible, "", " (hidden)") & If(f.Enabled, "", " (disabled)") & If(f.Modal, " (modal)", ""))) &
+            "; active " & If(Form.ActiveForm Is Nothing, "none", Form.ActiveForm.Name & " " & Form.ActiveForm.GetType().Name & If(Form.ActiveForm.Modal, " (modal)", "")))
         If failure IsNot Nothing Then Throw New Exception("on the UI thread: " & failure.Message, failure)
     End Sub
 
