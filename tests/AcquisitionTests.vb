@@ -6,6 +6,7 @@ Imports QUARIDOR
 ' The acquisition jobs (PMD, multi-board, rig panels, centrifuge, DarcyCap, Excel import), run on the stand-ins:
 ' the board reads the file named by QUARIDOR_DAQ_FILE, the centrifuge QUARIDOR_CENTRI_FILE.
 Public Class AcquisitionTests
+    Implements IDisposable
     Private Shared ReadOnly Dir As String = Path.Combine(Path.GetTempPath(), "quaridor_daq_" & Process.GetCurrentProcess().Id)
 
     Shared Sub New()
@@ -13,6 +14,14 @@ Public Class AcquisitionTests
         Environment.SetEnvironmentVariable("QUARIDOR_DAQ_FILE", Path.Combine(Dir, "board.txt"))
         Environment.SetEnvironmentVariable("QUARIDOR_CENTRI_FILE", Path.Combine(Dir, "centri.txt"))
         Environment.SetEnvironmentVariable("QUARIDOR_CENTRI_STAB_FILE", Path.Combine(Dir, "stab.txt"))
+    End Sub
+
+    ' The centrifuge acquisition window is closed after each test: its scan timer would go on copying a cup's
+    ' settings into whatever project the next tests open.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui(Sub()
+               For Each f In Application.OpenForms.OfType(Of frmCentri_DAQ_Home)().ToList() : f.Close() : Next
+           End Sub)
     End Sub
 
     Private Shared Sub Board(ParamArray lines As String())
