@@ -317,8 +317,7 @@ Public Class AcquisitionTests
         Ui(Sub()
                Dim f = Forms.frmCentri_DAQ_Home
                f._OptionSpeed_0.Checked = True
-               f.txtspeed.Text = "3000"
-               GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtspeed, {New System.ComponentModel.CancelEventArgs()})
+               Type(f.txtspeed, "3000")
                Assert.Equal(3000 * Factor_Unit("speed", CentriDAQ_Data.Speed_U), CentriDAQ_Data.Speed_SI, 6)
            End Sub)
     End Sub
@@ -561,8 +560,7 @@ Public Class AcquisitionTests
         Ui(Sub()
                Forms.frmDAQ_home.cmdConfig.PerformClick()
                For Each i In {1, 2}
-                   Forms.frmDAQ_Config_8.txt_Cal_b(i).Text = "0.5"
-                   GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Forms.frmDAQ_Config_8.txt_Cal_b(i), {New System.ComponentModel.CancelEventArgs()})
+                   Type(Forms.frmDAQ_Config_8.txt_Cal_b(i), "0.5")
                    Assert.Equal(0.5, Channel(i).Cal_b_SI, 9)
                Next
                Forms.frmDAQ_Config_8.Close()

@@ -12,12 +12,6 @@ Public Class PermeabilityTests
         t.GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
     End Sub
 
-    ' A user's typing into a box and leaving it.
-    Private Shared Sub Type(c As Control, text As String)
-        c.Text = text
-        GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
-    End Sub
-
     ' Sample 5 cm long, 4 cm across, porosity 0.2; a gas of 0.018 cP (the home's sample frame and the fluid form).
     Private Shared Sub SampleAndGas()
         Dim h = Forms.frmPERM_Home

@@ -70,8 +70,7 @@ Friend Module TestSupport
                                   End Try
                               End Sub)
         If Not done.WaitOne(seconds * 1000) Then Throw New TimeoutException("UI action did not end; open windows: " &
-            String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name & If(f.Visible, "", " (hidden)") & If(f.Enabled, "", " (disabled)") & If(f.Modal, " (modal)", ""))) &
-            "; active " & If(Form.ActiveForm Is Nothing, "none", Form.ActiveForm.Name & " " & Form.ActiveForm.GetType().Name & If(Form.ActiveForm.Modal, " (modal)", "")))
+            String.Join(", ", Application.OpenForms.Cast(Of Form)().Select(Function(f) f.Name & If(f.Visible, "", " (hidden)") & If(f.Enabled, "", " (disabled)"))))
         If failure IsNot Nothing Then Throw New Exception("on the UI thread: " & failure.Message, failure)
     End Sub
 
@@ -84,6 +83,12 @@ Friend Module TestSupport
                    Thread.Sleep(10)
                Loop
            End Sub)
+    End Sub
+
+    ' A user's typing into a box and leaving it.
+    Public Sub Type(c As Control, text As String)
+        c.Text = text
+        GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
     End Sub
 
     Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
