@@ -147,8 +147,9 @@ Module DISP_OpenSave
 
             If GEN_FlagOpenSave.SplinesFit(Rep) = True Then Call GENOpen_SplinesFit(VAR_splinesfit(Rep), "DISP_SplinesFit_" & Rep)
 
-            ' The linear fit is not read from the file: saving writes only its flag, so it is
-            ' rebuilt here from the loaded data. Indice must be set to Rep first, because
+            ' The linear fit is not read from the file: saving writes only its flag. The edit
+            ' points have no values yet (saved without them), so Select_Initialisation_DISP makes
+            ' it again once they are rebuilt. Indice must be set to Rep first, because
             ' GEN_CalculFit_Fit works on that shared index.
             If GEN_FlagOpenSave.SplinesFit_Linear(Rep) = True Then
                 Indice = Rep

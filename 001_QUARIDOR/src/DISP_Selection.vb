@@ -20,6 +20,8 @@ Module DISP_Selection
         For Indice_Loop = 1 To GEN_IndexMax
             Indice = Indice_Loop
             If VAR_DataPoints(Indice).NbPoints > 0 Then Open_Actualisation_EditPoints()
+            ' Edit points are saved without their values: a linear fit is made once they are rebuilt.
+            If VAR_InfoProperties(Indice).Analytical_Type = "linear" Then GEN_CalculFit_Fit()
         Next
         DISP_Moteur()
     End Sub
