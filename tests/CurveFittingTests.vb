@@ -115,6 +115,19 @@ Public Class CurveFittingTests
            End Sub)
     End Sub
 
+    ' The home's information button opens the window on the stored client, with no message.
+    <Fact>
+    Public Sub InformationWindowOpensOnTheStoredClient()
+        Ui(Sub()
+               Project()
+               GEN_Info.Client = "Stored Co" : Messages.Clear()
+               Forms.frmTOOLS_LISS_Home.cmdInfos.PerformClick() : Application.DoEvents()
+               Assert.Equal({"Stored Co", "Stored Co"}, {GEN_Info.Client, Forms.frmGEN_Infos.txtClient.Text})
+               Assert.Empty(Messages)
+               Forms.frmGEN_Infos.Close()
+           End Sub)
+    End Sub
+
     ' Another fit type chosen while a fit window is open: Fit opens that type's window (under Mono
     ' closing the splines or Pc LET window validated its boxes, which set the type back to its own).
     <Fact>

@@ -138,8 +138,9 @@ Friend Class frmTOOLS_LISS_Home
         frmGEN_Infos.Show()
         Navigation.Flag_Initialization = False
 
-        frmGEN_Infos.Activate()
+        ' Refreshed before it is activated (Mono validates the activated child's first box).
         frmGEN_Infos.Actualise_Frames()
+        frmGEN_Infos.Activate()
 
         Actualise_Frames()
 
