@@ -66,7 +66,7 @@ Public Class ChartTests
         GetType(Control).GetMethod("On" & what, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {e})
     End Sub
     ' The chart's left-button mouse events at a point of the chart.
-    Private Shared Sub Mouse(chart As Control, what As String, x As Integer, y As Integer)
+    Friend Shared Sub Mouse(chart As Control, what As String, x As Integer, y As Integer)
         Raise(chart, "Mouse" & what, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0))
     End Sub
     Private Shared Sub Xdo(args As String)

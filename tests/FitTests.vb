@@ -212,7 +212,9 @@ Public Class FitTests
     End Sub
 
     ' The parabolic window fits its own graph 1, even after another graph (dY/dLnX) was ticked:
-    ' 3 - t - t^2 / 2 with t = X / 2 is 3 - X / 2 - X^2 / 8.
+    ' 3 - t - t^2 / 2 with t = X / 2 is 3 - X / 2 - X^2 / 8. Its Accept and Validate too act on
+    ' graph 1 while dY/dLnX is current: with b2 held, the point at X = 1 dragged up by 1 in the
+    ' point editor refits graph 1 as 3.048 - X / 2 - X^2 / 8, which the window shows.
     <Fact>
     Public Sub ParabolicWindowFitsItsOwnGraph()
         Ui(Sub()
@@ -225,10 +227,23 @@ Public Class FitTests
                f.txtb0_Initial.Text = "1" : f.txtb1_Initial.Text = "0" : f.txtb2_Initial.Text = "0"
                f.checkb0_Fit.Checked = True : f.checkb1_Fit.Checked = True : f.checkb2_Fit.Checked = True
                Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
-               Forms.frmTOOLS_LISS_GraphTable_Selection.check_4.CheckState = Windows.Forms.CheckState.Checked
+               Dim check_4 = Forms.frmTOOLS_LISS_GraphTable_Selection.check_4
+               check_4.CheckState = Windows.Forms.CheckState.Checked
                f.cmdCalculate.PerformClick()
                Assert.Equal({"3.000", "-5.00E-01", "-1.25E-01"}, {f.txtb0_Final.Text, f.txtb1_Final.Text, f.txtb2_Final.Text})
-               f.Close() : home.Close()
+               check_4.CheckState = Windows.Forms.CheckState.Unchecked
+               f.cmdAccept.PerformClick()
+               Assert.Equal({"3.000", "-5.00E-01", "-1.25E-01"}, {f.txtb0_Initial.Text, f.txtb1_Initial.Text, f.txtb2_Initial.Text})
+               check_4.CheckState = Windows.Forms.CheckState.Checked
+               f.checkb2_Fit.Checked = False : f.cmdValidate.PerformClick()
+               home.cmdEditPoints.PerformClick() : Forms.frmGEN_EditPoints.cmdMove.PerformClick()
+               Dim chart = frmVAR_Graph_EditPoints(1).TChart, x = chart.Axes.Bottom.CalcXPosValue(1)
+               ChartTests.Mouse(chart, "Down", x, chart.Axes.Left.CalcYPosValue(2.375))
+               ChartTests.Mouse(chart, "Move", x, chart.Axes.Left.CalcYPosValue(3.375))
+               ChartTests.Mouse(chart, "Up", x, chart.Axes.Left.CalcYPosValue(3.375))
+               Assert.Equal(3.048, Val(f.txtb0_Final.Text), 2)
+               Assert.Equal({"-5.00E-01", "-1.25E-01"}, {f.txtb1_Final.Text, f.txtb2_Final.Text})
+               Forms.frmGEN_EditPoints.Close() : f.Close() : home.Close()
            End Sub)
     End Sub
 

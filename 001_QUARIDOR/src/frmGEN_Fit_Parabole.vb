@@ -48,15 +48,6 @@ Friend Class frmGEN_Fit_Parabole
 		Select_Moteur()
 		Navigation.Fit_Asked = False
 		
-		With VAR_ParaboleFit(Indice)
-			' Inverse of the conversion above: a0=4, a1=6, a2=4 with x_min=1, x_Amp=2 gives back
-			' b0=2, b1=1, b2=1. Coefficients not marked for fitting keep the b value set in
-			' Validate_Renamed.
-			If .a0_Fit = True Then b0 = .a0_SI - .a1_SI * x_min_SI / x_Amp_SI + .a2_SI * x_min_SI * x_min_SI / (x_Amp_SI * x_Amp_SI)
-			If .a1_Fit = True Then b1 = .a1_SI / x_Amp_SI - 2 * .a2_SI * x_min_SI / (x_Amp_SI * x_Amp_SI)
-			If .a2_Fit = True Then b2 = .a2_SI / (x_Amp_SI * x_Amp_SI)
-		End With
-		
 		Call Actualise_Frames()
 		
 	End Sub
@@ -183,6 +174,12 @@ Friend Class frmGEN_Fit_Parabole
 			
 			If x_Amp < 0.000000000000000000000000000001 Then Exit Sub
 			
+			' The results are those of the fit that is drawn, inverse of the conversion in
+			' cmdCalculate_Click: a0=4, a1=6, a2=4 with x_min=1, x_Amp=2 gives back b0=2, b1=1, b2=1.
+			b0 = .a0_SI - .a1_SI * x_min / x_Amp + .a2_SI * x_min * x_min / (x_Amp * x_Amp)
+			b1 = .a1_SI / x_Amp - 2 * .a2_SI * x_min / (x_Amp * x_Amp)
+			b2 = .a2_SI / (x_Amp * x_Amp)
+			
 			' A True Boolean converts to -1, so negating it gives 1, which is Checked.
 			checkb0_Fit.CheckState = -CShort(.a0_Fit)
 			checkb1_Fit.CheckState = -CShort(.a1_Fit)
@@ -242,6 +239,7 @@ Friend Class frmGEN_Fit_Parabole
 		Dim OK As Boolean
 		Dim Message As String
 		
+		Indice = frmIndex
 		OK = False
 		On Error GoTo Validate_Error
 		ListViewCache.Active = False
@@ -319,6 +317,7 @@ Validate_Error:
 	End Sub
 	Private Sub cmdAccept_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAccept.Click
 		
+		Indice = frmIndex
 		' The fitted results become the new starting values, and the stored fit coefficients are
 		' reset to match.
 		b0_Initial = b0
