@@ -567,6 +567,23 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' PMD's config window: an offset typed in channel 1's calibration box and left by a click into its slope box (Focus
+    ' moves the focus as the click does, and Mono validates the box left) is taken once, and the clicked box has the focus.
+    <Fact>
+    Public Sub PmdConfigTakesAnOffsetLeftByAClick()
+        LogIn()
+        Home("cmdPMD")
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdConfig.PerformClick()
+               Dim c = Forms.frmDAQ_Config_8
+               c.txt_Cal_b(1).Focus() : c.txt_Cal_b(1).Text = "0.7"
+               c.txt_Cal_a(1).Focus()
+               Assert.Equal(0.7, Channel(1).Cal_b_SI, 9)
+               Assert.Same(c.txt_Cal_a(1), c.ActiveControl)
+               c.Close()
+           End Sub)
+    End Sub
+
     ' PMD_Multi: board 0's and board 3's channel 9 set to "counter", one board's config window after the other: each
     ' channel gets the rate of its own board's counter (400 and 200 counts/s).
     <Fact>

@@ -228,7 +228,11 @@ Partial Friend Class frmDAQ_home
                     Navigation.Flag_Initialization = True
                     frmDAQ_Config_8.Show()
                     Navigation.Flag_Initialization = False
+                    ' Activating an MDI child validates its active box again (Mono): the flag keeps that
+                    ' validation from coming back here.
+                    Navigation.Flag_ActualiseFrames = True
                     frmDAQ_Config_8.Activate()
+                    Navigation.Flag_ActualiseFrames = False
                 End If
             Case 62
                 If Navigation.Feuille_Visible(62) Then
