@@ -362,6 +362,27 @@ Public Class PermeabilityTests
                Assert.Equal(0.2, Permeability_USS.Phi_SI, 3)
            End Sub)
     End Sub
+
+    ' Transient (USS): compressibilities of 0.0025 1/bar typed for reservoir 1 and the cell in the data points
+    ' window, then another box left (the window re-reads every box), are kept, shown so and written in the report.
+    <Fact>
+    Public Sub TransientCompressibilitiesTypedAreKeptAndReported()
+        OpenHome("cmdPERM")
+        Dim file = Path.Combine(TempDir(), "report.txt")
+        Ui(Sub()
+               UssSetUp()
+               Dim d = Forms.frmPERM_DataPoints_USS
+               Type(d.txtComprV(1), "0.0025") : Type(d.txtComprCell, "0.0025") : Type(d.txtVol_USS(1), "10")
+               Assert.Equal(0.000000025, Permeability_USS.ComprV_SI(1), 15) : Assert.Equal(0.000000025, Permeability_USS.ComprCell_SI, 15)
+               Assert.Equal({0.0025, 0.0025}, {CDbl(d.txtComprV(1).Text), CDbl(d.txtComprCell.Text)})
+               GEN_Info.FileReport = ""
+               AnswerFileDialog(file)
+               Press(Forms.frmPERM_Home.cmdReport)
+           End Sub)
+        Dim text = IO.File.ReadAllText(file)
+        Assert.Contains(vbTab & "C V1" & vbTab & "2.50E-03" & vbTab & "1/bar", text)
+        Assert.Contains(vbTab & "C cell" & vbTab & "2.50E-03" & vbTab & "1/bar", text)
+    End Sub
     ' Save and reopen a PERM project: sample, gas, data points, Klinkenberg correlation and the USS set-up
     ' come back as they were saved.
     <Fact>
@@ -433,11 +454,11 @@ Public Class PermeabilityTests
                Assert.True(v.Visible)
                If v.check_Dead_Volume_Auto(1).Checked Then Press(v.check_Dead_Volume_Auto(1))
                Type(v.txtVol(1), "12")
-               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.02") : Type(v.txtDead_Volume(1), "1.5")
+               Type(v.txtVol(4), "7") : Type(v.txtComprCell, "0.0025") : Type(v.txtDead_Volume(1), "1.5")
                With Permeability_USS
                    Assert.Equal(0.000012, .Vol_Saved_SI(2, 1), 12)
                    Assert.Equal(0.000007, .Vol_Saved_SI(1, 1), 12)
-                   Assert.Equal(0.0000002, .ComprCell_SI, 15)
+                   Assert.Equal(0.000000025, .ComprCell_SI, 15)
                    Assert.Equal(0.0000015, .Dead_Volume_SI(1), 12)
                    .Vol_Saved_SI(2, 4) = 0.00003
                End With

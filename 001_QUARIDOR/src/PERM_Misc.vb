@@ -1942,7 +1942,7 @@ Fin:
                 .Dead_Volume_F(Ind) = "0.000"
                 .Dead_Volume_U(Ind) = "cm3"
                 .ComprV_SI(Ind) = 0
-                .ComprV_F(Ind) = "0.00"
+                .ComprV_F(Ind) = "0.00E+00"
                 .ComprV_U(Ind) = "1/bar"
 
                 For i = 1 To 4
@@ -2017,7 +2017,7 @@ Fin:
             .Estimated_Reynolds = 0
             .Estimated_Reynolds_F = "0.00e+00"
             .ComprCell_SI = 0
-            .ComprCell_F = "0.00"
+            .ComprCell_F = "0.00E+00"
             .ComprCell_U = "1/bar"
             .GridBase = 1.3
             .GridBase_F = "0.0"
