@@ -371,6 +371,11 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
                Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Offset_F(1))
                Assert.Equal(0.5.ToString("0.000"), frm.txt_Offset(1).Text)
+               ' A word typed in the box and left gives the program's message and keeps the stored offset (issue 26 item 1).
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "abc" : frm.ActiveControl = frm.txt_Offset(2)
+               Assert.Contains("error: missing or non numeric data", Messages)
+               Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
                frm.Close()
            End Sub)
     End Sub

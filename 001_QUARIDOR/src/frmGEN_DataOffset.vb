@@ -350,6 +350,7 @@ Friend Class frmGEN_DataOffset
 		Dim info As String = ""
 		'-----------------------------------------------------------------
 
+		On Error GoTo Error_Renamed
 		Indice = frmIndex
 		'=================================================================
 
@@ -378,7 +379,7 @@ Friend Class frmGEN_DataOffset
 
 			For ctlId = 0 To 2
 				' Text must convert to Double under the current culture; with Option Strict Off
-				' this conversion is implicit.
+				' this conversion is implicit, and text that does not convert jumps to the message.
 				UserValue = txt_Offset(ctlId).Text
 				' Display to SI: Offset_SI = UnitFactor * (text + UnitShift). With factor 3600 and
 				' shift 0, typing 2 stores 7200.
@@ -390,8 +391,10 @@ Friend Class frmGEN_DataOffset
 			Actualise_Frames()
 		End With
 		'=================================================================
+		Exit Sub
 
-
+Error_Renamed:
+		MsgBox("error: missing or non numeric data")
 	End Sub
 
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
