@@ -145,8 +145,10 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
                Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
-               GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list
+               GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list, named (issue 26 item 4)
+               SyncLock Messages : Messages.Clear() : End SyncLock
                Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
+               Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
                Forms.frmGEN_Main.Save()
            End Sub)

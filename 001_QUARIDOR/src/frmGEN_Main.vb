@@ -766,6 +766,7 @@ Friend Class frmGEN_Main
         'Open project
         Dim Info_Old As GEN_Definitions.GEN_Info_Def = GEN_Defaut.GEN_Info
         GEN_Defaut.GEN_Info.NomProjet = ProjectOld
+        GEN_Defaut.GEN_Info.NomProjetShort = IO.Path.GetFileName(ProjectOld)
         Ouverture()
         ' A refused file leaves the open project its own name and folder.
         If GEN_Defaut.Navigation.Flag_Stop Then GEN_Defaut.GEN_Info.NomProjet = Info_Old.NomProjet : GEN_Defaut.GEN_Info.NomProjetShort = Info_Old.NomProjetShort : GEN_Defaut.GEN_Info.Dir_Cyd = Info_Old.Dir_Cyd : Exit Sub
