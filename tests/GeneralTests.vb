@@ -496,13 +496,7 @@ Public Class GeneralTests
                frm.ActiveControl = grid
                Assert.Same(frm, main.ActiveMdiChild)
                ' Rows are picked by a left click on their headers (issue 18 item 3).
-               Dim clickHeader = Sub(r As Integer)
-                                     Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, grid.GetRowDisplayRectangle(r, False).Top + 5, 0)
-                                     For Each what In {"MouseDown", "MouseUp", "MouseClick"}
-                                         GetType(DataGridView).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(grid, {e})
-                                     Next
-                                 End Sub
-               clickHeader(0)
+               ClickRowHeader(grid, 0)
                main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"2", "3"}, Column(grid, 0))
 
@@ -517,11 +511,11 @@ Public Class GeneralTests
 
                ' On the grid the paste bound to a table: a line inserted after the one picked, then the picked one removed;
                ' the loaded points follow.
-               clickHeader(0)
+               ClickRowHeader(grid, 0)
                main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"2", "", "2"}, Column(grid, 0))
                grid(0, 1).Value = "5" : grid(1, 1).Value = "300"
-               clickHeader(0)
+               ClickRowHeader(grid, 0)
                main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"5", "2"}, Column(grid, 0))
                frm.txtPoints_LastRow.Text = "2"

@@ -133,6 +133,30 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' Issue 26 item 3: in the table bound by a paste, a line inserted (Edit > Insert line after) and left blank is no
+    ' point, as in an unbound table; a line typed into it is taken.
+    <Fact>
+    Public Sub BlankLineInsertedAfterAPasteIsNoPoint()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               SampleAndGas()
+               Press(Forms.frmPERM_Home.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS, main = Forms.frmGEN_Main
+               For i = 0 To 3 : d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i) : d.flextable.Item(3, i).Value = CStr(1 + i) : Next
+               Press(d.cmdValidate)
+               d.Activate() : d.ActiveControl = d.flextable : d.flextable.CurrentCell = d.flextable(2, 4)
+               Clipboard.SetText("2.5" & vbTab & "5" & vbCrLf & "3" & vbTab & "6")
+               main.mnuEditPaste_Click(Nothing, EventArgs.Empty)
+               ClickRowHeader(d.flextable, 0)
+               main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
+               Press(d.cmdValidate)
+               Assert.Equal({1.0E+100, 1.0E+100, 100000.0}, {Permeability.Data_DP_SI(2), Permeability.Data_Qvol_SI(2), Permeability.Data_DP_SI(3)})
+               d.flextable(2, 1).Value = "0.7" : d.flextable(3, 1).Value = "1.5"
+               Press(d.cmdValidate)
+               Assert.Equal(70000.0, Permeability.Data_DP_SI(2), 6) : Assert.Equal(1.5, Permeability.Data_Qvol_SI(2) * 1000000.0, 9)
+           End Sub)
+    End Sub
+
     ' Klinkenberg correlation (home's button): from Kg, P and φ, each correlation gives K∞ and b with
     ' Kg = K∞ (1 + b/P), K∞ below Kg.
     <Fact>

@@ -91,6 +91,14 @@ Friend Module TestSupport
         GetType(Control).GetMethod("OnValidating", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {New System.ComponentModel.CancelEventArgs()})
     End Sub
 
+    ' A user's left click on a grid row's header (the table windows take it from MouseClick).
+    Public Sub ClickRowHeader(grid As DataGridView, r As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, grid.GetRowDisplayRectangle(r, False).Top + 5, 0)
+        For Each what In {"MouseDown", "MouseUp", "MouseClick"}
+            GetType(DataGridView).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(grid, {e})
+        Next
+    End Sub
+
     Private Sub CloseMessageBoxes(sender As Object, e As EventArgs)
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToList()
             Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
