@@ -151,6 +151,8 @@ Public Class PermeabilityTests
                main.MnuEditInserLigneafter_Click(Nothing, EventArgs.Empty)
                Press(d.cmdValidate)
                Assert.Equal({1.0E+100, 1.0E+100, 100000.0}, {Permeability.Data_DP_SI(2), Permeability.Data_Qvol_SI(2), Permeability.Data_DP_SI(3)})
+               Press(d.cmdValidate)      ' the table shown again from the stored points still has the line blank
+               Assert.Equal({1.0E+100, 1.0E+100, 100000.0}, {Permeability.Data_DP_SI(2), Permeability.Data_Qvol_SI(2), Permeability.Data_DP_SI(3)})
                d.flextable(2, 1).Value = "0.7" : d.flextable(3, 1).Value = "1.5"
                Press(d.cmdValidate)
                Assert.Equal(70000.0, Permeability.Data_DP_SI(2), 6) : Assert.Equal(1.5, Permeability.Data_Qvol_SI(2) * 1000000.0, 9)

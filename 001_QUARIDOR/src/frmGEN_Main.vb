@@ -935,11 +935,9 @@ ErrorHandler:
                 grid.Rows.Insert(iRowInsert)
             Else
                 ' For a bound grid, the new row goes into the DataTable at the same position
-                ' instead of into the grid, with empty texts: the tables read a DBNull cell as
-                ' the value read before it, an empty one as blank, as in an unbound grid.
+                ' instead of into the grid.
                 Dim dt As DataTable = CType(grid.DataSource, DataTable)
                 Dim row As DataRow = dt.NewRow()
-                row.ItemArray = Enumerable.Repeat("", dt.Columns.Count).ToArray()
                 dt.Rows.InsertAt(row, iRowInsert)
             End If
 

@@ -290,12 +290,13 @@ Partial Friend Class frmPERM_DataPoints_SS
                 ' These optional blocks must stay in the same order as the grid columns: Pin,
                 ' Pout, DP, Qmass, Qvol, PQ, Patm, Tin, Tout, then symbols and comments. N
                 ' advances only for columns that are present, so a reordered block would read the
-                ' wrong column.
+                ' wrong column. A blank cell of a grid bound after a paste holds DBNull, which
+                ' & "" reads as blank.
                 If PERM_Misc.Permeability.Data_Pin_Col Then
                     N = N + 1
                     PERM_Misc.Permeability.Data_Pin_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Pin_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("pressure", PERM_Misc.Permeability.Data_Pin_U)
                         Else
@@ -308,7 +309,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Pout_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Pout_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("pressure", PERM_Misc.Permeability.Data_Pout_U)
                         Else
@@ -321,7 +322,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_DP_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_DP_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("pressure", PERM_Misc.Permeability.Data_DP_U)
                         Else
@@ -334,7 +335,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Qmass_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Qmass_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("flowrate_m", PERM_Misc.Permeability.Data_Qmass_U)
                         Else
@@ -347,7 +348,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Qvol_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Qvol_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("flowrate", PERM_Misc.Permeability.Data_Qvol_U)
                         Else
@@ -360,7 +361,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_PQ_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_PQ_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("pressure", PERM_Misc.Permeability.Data_PQ_U)
                         Else
@@ -373,7 +374,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Patm_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Patm_SI(i) = CDbl(temp) * GEN_Units.Factor_Unit("pressure", PERM_Misc.Permeability.Data_Patm_U)
                         Else
@@ -386,7 +387,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Tin_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Tin_SI(i) = GEN_Units.Factor_Unit("temperature", PERM_Misc.Permeability.Data_Tin_U) * (CDbl(temp) + GEN_Units.Shift_Unit("temperature", PERM_Misc.Permeability.Data_Tin_U, 0))
                         Else
@@ -399,7 +400,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                     N = N + 1
                     PERM_Misc.Permeability.Data_Tout_ColWidth = .Columns(N).Width
                     For i = 1 To Number_Of_Points
-                        temp = .Item(N, i - 1).Value
+                        temp = .Item(N, i - 1).Value & ""
                         If GEN_Fonctions.loIsNumeric(temp) Then
                             PERM_Misc.Permeability.Data_Tout_SI(i) = GEN_Units.Factor_Unit("temperature", PERM_Misc.Permeability.Data_Tout_U) * (CDbl(temp) + GEN_Units.Shift_Unit("temperature", PERM_Misc.Permeability.Data_Tout_U, 0))
                         Else
@@ -420,7 +421,7 @@ Partial Friend Class frmPERM_DataPoints_SS
                 N = N + 1
                 PERM_Misc.Permeability.Data_Comments_ColWidth = .Columns(N).Width
                 For i = 1 To Number_Of_Points
-                    PERM_Misc.Permeability.Data_Comments(i) = .Item(N, i - 1).Value
+                    PERM_Misc.Permeability.Data_Comments(i) = .Item(N, i - 1).Value & ""
                 Next i
 
                 ' These settings restore the grid modes that were changed before reading.

@@ -101,7 +101,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                 ' nettoyage des data grid
                 For LocCol = 1 To flextable.Columns.Count - 1
                     With flextable.Item(LocCol - 1, LocRow - 1)
-                        Dim v1 As String = .Value
+                        Dim v1 As String = .Value & ""
                         Dim v2 As Boolean = loIsNumeric(v1)
                         .Value = v1
                         If Not v2 Then
@@ -268,7 +268,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                         ' Grid column 0 holds time, and columns 1 and 2 hold the two rates or
                         ' pressures.
                         With flextable.Item(1 + i, j - 1)
-                            Dim v1 As String = .Value
+                            Dim v1 As String = .Value & ""
                             Dim v2 As Boolean = loIsNumeric(v1)
                             .Value = v1
                             If v2 Then
@@ -314,7 +314,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                         ' The IFT and two viscosity columns are the last three grid columns, and
                         ' both viscosities share one unit.
                         With flextable.Item(flextable.Columns.Count - 3 + i, j - 1)
-                            Dim v1 As String = .Value
+                            Dim v1 As String = .Value & ""
                             Dim v2 As Boolean = loIsNumeric(v1)
                             .Value = v1
                             If v2 Then LocArray(j) = CDbl(flextable.Item(flextable.Columns.Count - 3 + i, j - 1).Value) * LocMult(0)
@@ -347,7 +347,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                         ' Example: with 10 columns and N_Species = 2, species 0 to 2 read columns
                         ' 7, 8 and 9.
                         With flextable.Item(flextable.Columns.Count - (TPF_EOR.N_Species + 1) + i, j - 1)
-                            Dim v1 As String = .Value
+                            Dim v1 As String = .Value & ""
                             Dim v2 As Boolean = loIsNumeric(v1)
                             .Value = v1
                             If v2 Then LocArray(j) = CDbl(flextable.Item(flextable.Columns.Count - (TPF_EOR.N_Species + 1) + i, j - 1).Value) * LocMult(0)
