@@ -177,32 +177,47 @@ Public Class TwoPhaseFlowTests
            End Sub)
     End Sub
 
-    ' NCONF on three parameters at once: the water and oil Corey exponents and the water Kr max, from 1.6 / 2.8 / 0.6,
-    ' fitted on the oil production and the pressure drop of a flood made with 2.5 / 1.8 / 0.35 (a long narrow valley).
-    <Fact>
-    Public Sub HistoryMatchingThreeParametersNconf()
+    ' NCONF on three parameters at once: the water and oil Corey exponents and the water Kr max, fitted on the oil
+    ' production and the pressure drop of a flood (long narrow valleys), from starts on either side: from 1.6 / 2.8 /
+    ' 0.6 on a flood made with 2.5 / 1.8 / 0.35; on issue 28's flood made with 3.0 / 2.2 / 0.5, Sw 0.22-0.72 and kro max
+    ' 0.8, taken every third point, whose objective has its minimum at 3.06-3.08 / 2.194-2.195 / 0.5045-0.506, where
+    ' BCNLS ends from either side (8e-7 there against 4e-6 at the flood's values).
+    <Theory>
+    <InlineData("2.5 1.8 0.35", "", 1, "1.6 2.8 0.6", "2.5 1.8 0.35")>
+    <InlineData("3.0 2.2 0.5", "0.22 0.72 0.8", 3, "1.8 3.4 0.8", "3.07 2.195 0.505")>
+    <InlineData("3.0 2.2 0.5", "0.22 0.72 0.8", 3, "4.2 1.5 0.3", "3.07 2.195 0.505")>
+    Public Sub HistoryMatchingThreeParametersNconf(flood As String, ends As String, every As Integer, start As String, minimum As String)
         Dim home = OpenTPF()
-        Dim setKr = Sub(nw As String, no As String, krw As String)
+        Dim setKr = Sub(values As String)
+                        Dim v = values.Split(" "c), e = ends.Split(" "c)
                         home.cmdKr.PerformClick()
                         With Forms.frmTPF_Kr_Home
-                            .txtCoreyRefFluid_Alpha.Text = nw : .txtCoreyNonRefFluid_Alpha.Text = no : .txtEndPoints_RefFluid_KrMax.Text = krw
+                            .txtCoreyRefFluid_Alpha.Text = v(0) : .txtCoreyNonRefFluid_Alpha.Text = v(1) : .txtEndPoints_RefFluid_KrMax.Text = v(2)
+                            If ends <> "" Then .txtEndPoints_SatMin.Text = e(0) : .txtEndPoints_SatMax.Text = e(1) : .txtEndPoints_NonRefFluid_KrMax.Text = e(2)
                             .Validate_Renamed() : .Close()
                         End With
                     End Sub
-        Ui(Sub() setKr("2.5", "1.8", "0.35"))
+        Ui(Sub()
+               setKr(flood)
+               If ends <> "" Then ' (the flood starts at the Kr window's Sw min, and the simulation takes its Sw range)
+                   home.cmdExper_type.PerformClick() : Forms.frmTPF_Exper_Type.txtSatInit.Text = ends.Split(" "c)(0) : Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+                   home.cmdSimul.PerformClick() : Forms.frmTPF_Simulation.cboEndPoints_Type.Text = "from Kr"
+               End If
+           End Sub)
         Simulate(home, 2)
         Ui(Sub()
                For Each t In {9, 11}
                    With VAR_DataPoints(t)
-                       .NbPoints = TPF_Simul.Result_NbPoints_Acquis : ReDim .Values_SI(3, .NbPoints)
+                       .NbPoints = (TPF_Simul.Result_NbPoints_Acquis + every - 1) \ every : ReDim .Values_SI(3, .NbPoints)
                        For i = 1 To .NbPoints
-                           .Values_SI(1, i) = TPF_Simul.Result_Time(i) : .Values_SI(2, i) = TPF_Simul.Result_vs_Time(t, i) : .Values_SI(3, i) = 1
+                           Dim k = 1 + (i - 1) * every
+                           .Values_SI(1, i) = TPF_Simul.Result_Time(k) : .Values_SI(2, i) = TPF_Simul.Result_vs_Time(t, k) : .Values_SI(3, i) = 1
                        Next
                    End With
                    Indice = t : GEN_DataPoints_to_EditPoints()
                Next
                Forms.frmTPF_Simulation.Close() : Forms.frmTPF_Numerical_Expert.Close()
-               setKr("1.6", "2.8", "0.6")
+               setKr(start)
                Navigation.Flag_KeyShift = 1
                home.cmdOptim.PerformClick()
                Forms.frmTPF_Optim_Param.cboSolverType.SelectedIndex = 0
@@ -217,9 +232,10 @@ Public Class TwoPhaseFlowTests
                Next
                Forms.frmTPF_Optim_Home.cmdRunFit.PerformClick()
                Assert.Equal("NCONF", TPF_Optim.Solver)
-               Assert.Equal(2.5, TPF_Optim.Ref_Power_Alpha_Final_SI, 1)
-               Assert.Equal(1.8, TPF_Optim.NonRef_Power_Alpha_Final_SI, 2)
-               Assert.Equal(0.35, TPF_Optim.Ref_KrMax_Final_SI, 2)
+               Dim m = minimum.Split(" "c)
+               Assert.Equal(CDbl(m(0)), TPF_Optim.Ref_Power_Alpha_Final_SI, 0.05)
+               Assert.Equal(CDbl(m(1)), TPF_Optim.NonRef_Power_Alpha_Final_SI, 0.005)
+               Assert.Equal(CDbl(m(2)), TPF_Optim.Ref_KrMax_Final_SI, 0.005)
            End Sub)
     End Sub
 
