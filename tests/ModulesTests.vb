@@ -238,6 +238,9 @@ Public Class ModulesTests
                Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                SaveAndReopen(Path.Combine(Dir, "disp.cydx"))
                Assert.Equal(t.Length, VAR_DataPoints(1).NbPoints)
+               Click(Forms.frmDISP_Home, "cmdCorrection")
+               Click(OpenForm("frmDISP_Correction_Normalization"), "cmdCalculation")      ' the reopened project corrects with its temperatures
+               Assert.Equal(before - 0.01 / (DISP.Norm_Ymax_SI - DISP.Norm_Ymin_SI), VAR_DataPoints(15).Values_SI(2, 10), 9)
                Assert.InRange(DISP.Dispersivity.Initial_SI, 0.0045, 0.0056)
                ' a new project: the Coats-Smith fit straight after the initial values are typed, with no Run first
                Home("cmdDISP")
