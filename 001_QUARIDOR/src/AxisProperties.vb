@@ -233,7 +233,7 @@ cancel_Renamed:
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim tmp As Boolean
 
-        tmp = loIsNumeric(txtMax.Text)
+        tmp = loIsNumeric(txtMax.Text) Or (unit = "date" And IsDate(txtMax.Text))
         If Not tmp Then
             txtMax.Text = txtMax_Save
             Refresh()
@@ -252,8 +252,8 @@ cancel_Renamed:
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim tmp As Boolean
 
-        ' The Min setter also accepts IsDate values, but this check calls only loIsNumeric.
-        tmp = loIsNumeric(txtMin.Text)
+        ' Like the Min setter, this check also accepts IsDate values, but only on a date axis.
+        tmp = loIsNumeric(txtMin.Text) Or (unit = "date" And IsDate(txtMin.Text))
         If Not tmp Then
             txtMin.Text = txtMin_Save
             Refresh()
