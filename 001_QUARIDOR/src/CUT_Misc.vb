@@ -188,9 +188,9 @@ Module CUT_Misc
         ''' <summary>
         ''' Builds a copy field by field through reflection. The new instance is kept boxed as
         ''' ValueType so that SetValue changes that box; on an unboxed local it would change a
-        ''' temporary copy and the result would be lost. Primitive fields are copied as values. Any
+        ''' temporary copy and the result would be lost. Value-type fields are copied as values. Any
         ''' other field that is not Nothing has its own Clone called late-bound, so arrays are
-        ''' duplicated instead of shared, and any non-primitive field type added here must have a
+        ''' duplicated instead of shared, and any reference field type added here must have a
         ''' Clone method. Fields that are Nothing stay Nothing in the copy.
         ''' </summary>
         Function Clone() As Object Implements System.ICloneable.Clone
@@ -206,7 +206,7 @@ Module CUT_Misc
                 'Si le champ est initialise 
                 If (Not (Field.GetValue(Me) Is Nothing)) Then
                     'Si le champ a une valeur alors il est copie dans  l'instance du nouveau Type 
-                    NouvelleInstance.GetType().GetField(Field.Name).SetValue(NouvelleInstance, If(Field.FieldType.IsPrimitive, Field.GetValue(Me), Field.GetValue(Me).Clone()))
+                    NouvelleInstance.GetType().GetField(Field.Name).SetValue(NouvelleInstance, If(Field.FieldType.IsValueType, Field.GetValue(Me), Field.GetValue(Me).Clone()))
                 End If
             Next i
             'Retour de la Copie lors du Cast 
@@ -794,14 +794,15 @@ Module CUT_Misc
 
     Public Sub CUTRESOLUTION_VB()
 
-        ' Any runtime error from here on, including a failure to load the native library, is
-        ' skipped and execution carries on at the next line. Flag_Succes therefore stays False
-        ' unless the successful end is reached.
+        ' A runtime error while changing to the application folder is skipped. Any later error,
+        ' including a failure to load the native library, jumps to fin. Flag_Succes therefore
+        ' stays False unless the successful end is reached.
         On Error Resume Next
         Navigation.Flag_Succes = False
         '----------
         ChDrive(My.Application.Info.DirectoryPath)
         ChDir(My.Application.Info.DirectoryPath)
+        On Error GoTo fin
         '---------
         Dim N_cuttings, Nb_Sortie, Pb_Exp, Nb_Pression As Integer
 
