@@ -388,6 +388,8 @@ Module CUT_OpenSave
             loWriteLine(1, balise & ".Manip_Average_10", .Manip_Average_10, c)
             loWriteLine(1, balise & ".Manip_Average_100", .Manip_Average_100, c)
             '-------
+            loWriteLine(1, balise & ".ressort_Ref_Data", .Ressort_Ref_Data, c)
+            '-------
             loWriteLine(1, balise & ".Ressort_a0", .Ressort_a0, c)
             loWriteLine(1, balise & ".Ressort_a0_F", .Ressort_a0_F, c)
             loWriteLine(1, balise & ".Ressort_a1", .Ressort_a1, c)
