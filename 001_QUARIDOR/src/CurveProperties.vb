@@ -122,9 +122,9 @@ Partial Public Class CurveProperties
             End If
         ElseIf ctlName = "txtSymSize" Then
             If GetParent(eventSender).GetType().ToString = "QUARIDOR.frmGEN_DisplayGraph_XY" Then
-                frmGEN_DisplayGraph_XY.CurveProperties_SymStyleClick(Me, Nothing)
+                frmGEN_DisplayGraph_XY.CurveProperties_SymSizeValidate(Me, Nothing)
             ElseIf GetParent(eventSender).GetType().ToString = "QUARIDOR.frmGEN_DisplayGraph_EditPoints" Then
-                frmGEN_DisplayGraph_EditPoints.CurveProperties_SymStyleClick(Me, Nothing)
+                frmGEN_DisplayGraph_EditPoints.CurveProperties_SymSizeValidate(Me, Nothing)
             End If
         End If
     End Sub
@@ -316,6 +316,7 @@ Partial Public Class CurveProperties
         e.DrawBackground()
         Dim fnt As New Font(ff, sz, FontStyle.Bold)
         e.Graphics.DrawString(shapes(e.Index), fnt, brush, New RectangleF(rec.X, rec.Y, rec.Width, rec.Height))
+        fnt.Dispose()
         e.DrawFocusRectangle()
     End Sub
 
