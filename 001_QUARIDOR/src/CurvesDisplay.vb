@@ -239,7 +239,7 @@ Friend Class CurvesDisplay
         With FrameCurvesDisplay
             ' Keeps the frame one pixel narrower and shorter than the control, e.g. 227 by 33 at
             ' the 228 by 34 design size.
-            .SetBounds(.Top, .Left, Me.Width - 1, Me.Height - 1)
+            .SetBounds(.Left, .Top, Me.Width - 1, Me.Height - 1)
         End With
         
         ' scroll contained control included
