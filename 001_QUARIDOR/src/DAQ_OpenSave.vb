@@ -217,7 +217,7 @@ Module DAQ_OpenSave
       '******************************************************************************
       ' Get Trailing time information
       '******************************************************************************
-      GEN_Info.Date_Temps_Zero = DateTime.Parse(CStr(a), french, System.Globalization.DateTimeStyles.AdjustToUniversal)
+      GEN_Info.Date_Temps_Zero = DateTime.FromOADate(CDbl(a))
       ' Stored in seconds. Example: 45000.5 days gives 3,888,043,200 s.
       .Record_Temps_Zero = CDbl(a) * 3600 * 24
 
@@ -312,6 +312,7 @@ Module DAQ_OpenSave
     ' Element 0 stays 0. Active channels with ConfigIndex 8 are appended in ascending channel
     ' order from element 1 onward.
     DAQ.iCTR = New Integer() {0}
+    Nb_Channel_Read = 0
     For I = 1 To DAQ.Total_NumberChannels
       With Channel(I)
 
