@@ -28,6 +28,7 @@ Module DAQ_Selection
         Dim Units() As String = Nothing
         Dim Unit As String
         Dim Unit_type As String
+        Dim NbPoints_Import As Integer
 
         With Import_Ascii.Datapoints_Renamed
             ' Nothing is changed when the import has no points or no columns.
@@ -100,8 +101,10 @@ Module DAQ_Selection
                 If Import_Ascii.nY(1) = 0 Then GoTo label_next
 
                 '
+                NbPoints_Import = .NbPoints
                 For Indice = DAQ.Total_NumberChannels + 1 + k To DAQ.Total_NumberChannels + DAQ.NumberChannels
                     With Import_Ascii.Datapoints_Renamed
+                        .NbPoints = NbPoints_Import
 
                         If .NbProfils > 1 Then
                             ReDim Data(.NbPoints)
@@ -140,6 +143,11 @@ Module DAQ_Selection
                         ' Cas1 : X est une date
                         If .UnitX = "date" Then
                             For i = 1 To .NbPoints
+                                If Not GEN_Fonctions.loIsNumeric(Data(i)) Then
+                                    ReDim Preserve .Values_SI(3, i - 1)
+                                    .NbPoints = i - 1
+                                    Exit For
+                                End If
                                 ' Dates go through their OLE Automation day number before the X
                                 ' factor and shift are applied.
                                 .Values_SI(1, i) = .UnitXFactor * (CDate(Format(Data_Start(i), .Format_X)).ToOADate() + .UnitXshift)
@@ -195,16 +203,24 @@ Module DAQ_Selection
                         VAR_DisplayGraph_XY(Indice).TableFormat_X = .Format_X
                         ' Bounds come from the last and first points, not from a search, so they
                         ' match the data only if X is in order.
-                        VAR_DisplayGraph_XY(Indice).MaxX_SI = .Values_SI(1, .NbPoints)
-                        VAR_DisplayGraph_XY(Indice).MinX_SI = .Values_SI(1, 1)
+                        If .NbPoints > 0 Then
+                            VAR_DisplayGraph_XY(Indice).MaxX_SI = .Values_SI(1, .NbPoints)
+                            VAR_DisplayGraph_XY(Indice).MinX_SI = .Values_SI(1, 1)
+                        End If
                         VAR_InfoGraph_XY(Indice).UnitX_type = .UnitX_type
                         VAR_InfoGraph_XY(Indice).UnitX = .UnitX
 
                         VAR_DisplayGraph_XY(Indice).YFormat = .Format_Y
                         VAR_DisplayGraph_XY(Indice).MaxY_F = .Format_Y
                         VAR_DisplayGraph_XY(Indice).MinY_F = .Format_Y
-                        VAR_DisplayGraph_XY(Indice).MaxY_SI = .Values_SI(2, .NbPoints)
-                        VAR_DisplayGraph_XY(Indice).MinY_SI = .Values_SI(2, 1)
+                        If .NbPoints > 0 Then
+                            VAR_DisplayGraph_XY(Indice).MaxY_SI = .Values_SI(2, 1)
+                            VAR_DisplayGraph_XY(Indice).MinY_SI = .Values_SI(2, 1)
+                        End If
+                        For i = 2 To .NbPoints
+                            If .Values_SI(2, i) > VAR_DisplayGraph_XY(Indice).MaxY_SI Then VAR_DisplayGraph_XY(Indice).MaxY_SI = .Values_SI(2, i)
+                            If .Values_SI(2, i) < VAR_DisplayGraph_XY(Indice).MinY_SI Then VAR_DisplayGraph_XY(Indice).MinY_SI = .Values_SI(2, i)
+                        Next i
                         VAR_InfoGraph_XY(Indice).UnitY_type = .UnitY_type
                         VAR_InfoGraph_XY(Indice).UnitY = .UnitY
                         '
@@ -265,8 +281,10 @@ label_next:
                     .TableFormat_X = .XFormat
                     .MaxX_F = VAR_DisplayGraph_XY(DAQ.Total_NumberChannels + 1).XFormat
                     .MinX_F = VAR_DisplayGraph_XY(DAQ.Total_NumberChannels + 1).XFormat
-                    .MaxX_SI = VAR_DataPoints(DAQ.Total_NumberChannels + 1).Values_SI(1, VAR_DataPoints(DAQ.Total_NumberChannels + 1).NbPoints)
-                    .MinX_SI = VAR_DataPoints(DAQ.Total_NumberChannels + 1).Values_SI(1, 1)
+                    If VAR_DataPoints(DAQ.Total_NumberChannels + 1).NbPoints > 0 Then
+                        .MaxX_SI = VAR_DataPoints(DAQ.Total_NumberChannels + 1).Values_SI(1, VAR_DataPoints(DAQ.Total_NumberChannels + 1).NbPoints)
+                        .MinX_SI = VAR_DataPoints(DAQ.Total_NumberChannels + 1).Values_SI(1, 1)
+                    End If
                     With VAR_InfoGraph_XY(Indice)
 
                         .UnitX_type = VAR_InfoGraph_XY(DAQ.Total_NumberChannels + 1).UnitX_type
