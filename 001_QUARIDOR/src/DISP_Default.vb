@@ -106,7 +106,7 @@ Module DISP_Default
             End With
 
             'Save default value of GEN_DisplayGraph_Sauvegarde_EditPoints
-            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints
+            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints.Clone()
             With VAR_DisplayGraph_EditPoints(i)
                 VAR_DisplayGraph_EditPoints(i).Var_Nb = 0  'forced due to a bug in which after working on effluent, the value goes to 5 instead of remain 0
                 VAR_DisplayGraph_EditPoints(i).Reticule = False
