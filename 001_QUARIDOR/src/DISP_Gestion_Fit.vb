@@ -279,8 +279,11 @@ Module DISP_Gestion_Fit
         End Select
 
         Cursor.Current = Cursors.Default
+        Exit Sub
 
 ErrorHandler:
+        Cursor.Current = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.OkOnly)
 
     End Sub
 
@@ -430,7 +433,7 @@ ErrorHandler:
 
                     If .Dispersivity.SI = 0 Then
                         If X_SI < Velocity * t_SI Then
-                            DISP_Calcul_Analytical_Deriv_Time = 1.0#
+                            DISP_Calcul_Analytical_Deriv_Time = 0.0#
                         Else
                             DISP_Calcul_Analytical_Deriv_Time = 0.0#
                         End If
@@ -458,7 +461,7 @@ ErrorHandler:
 
                     If .Dispersivity.SI = 0 Then
                         If X_SI < Velocity * t_SI Then
-                            DISP_Calcul_Analytical_Deriv_Time = 1.0#
+                            DISP_Calcul_Analytical_Deriv_Time = 0.0#
                         Else
                             DISP_Calcul_Analytical_Deriv_Time = 0.0#
                         End If
@@ -537,6 +540,7 @@ ErrorHandler:
         Dim DeltaXs() As Double
         Dim Position() As Double
         Dim Flux() As Double
+        Dim Flux_before() As Double
         Dim C_after() As Double
         Dim C_before() As Double
         Dim C_CS() As Double
@@ -623,6 +627,7 @@ ErrorHandler:
         ReDim DeltaXs(n + 1)
         ReDim Position(n + 1)
         ReDim Flux(n + 1)
+        ReDim Flux_before(n + 1)
         ReDim C_after(n + 1)
         ReDim C_before(n + 1)
         ReDim C_CS(n + 1)
@@ -658,6 +663,8 @@ ErrorHandler:
 
                     tcorrect = VAR_DataPoints(3).Values_SI(2, d) / DISP.t_ref - tb
                     If HvalTime1(j) = tcorrect Then
+                        ReDim Preserve DISP.Result_Time_Index_for_Prof(d - 1)
+                        DISP.Result_Time_Index_for_Prof(d - 1) = e
                         d = d + 1
                     ElseIf HvalTime1(j) > tcorrect Then
                         Do While HvalTime1(j) > VAR_DataPoints(3).Values_SI(2, d) / DISP.t_ref - tb
@@ -817,6 +824,7 @@ ErrorHandler:
                     If TimeTot >= Val_Timt(m) Then
                         For j = 1 To n + 1
                             FluxOut_before = C_before(j) - BP * (C_before(j) - C_before(j - 1)) / DeltaXs(j)
+                            Flux_before(j) = FluxOut_before
                             Flux(j) = C_after(j) - BP * (C_after(j) - C_after(j - 1)) / DeltaXs(j)
                         Next j
 
@@ -826,7 +834,7 @@ ErrorHandler:
                                 ' Position using the last step's dC/dt, to match a measurement
                                 ' time that grows with x.
                                 .Result_C_Prof(j, m) = C_after(j) + (C_after(j) - C_before(j)) / DeltaT * TimeCorr * Position(j)
-                                .Result_F_Prof(j, m) = Flux(j) + (Flux(j) - FluxOut_before) / DeltaT * TimeCorr * Position(j)
+                                .Result_F_Prof(j, m) = Flux(j) + (Flux(j) - Flux_before(j)) / DeltaT * TimeCorr * Position(j)
                             Next j
 
                             .Result_Time(m) = TimeTot * .t_ref
@@ -869,7 +877,7 @@ ErrorHandler:
             With DISP
                 ' Keeps only the m-1 times fully saved before the exception, so every Result array
                 ' has the same count.
-                If m < .Result_NbPoints Then
+                If m <= .Result_NbPoints Then
                     .Result_NbPoints = m - 1
                     ReDim Preserve .Result_Time(.Result_NbPoints)
                     ReDim Preserve .Result_vs_Time(3, .Result_NbPoints)
@@ -1061,8 +1069,10 @@ Appel:
 
                     '-- Compute the simulation
                     DISP_Coast_and_Smith_Simulation()
-                    ' NbF is refreshed because a failed or cancelled simulation truncates
-                    ' Result_NbPoints.
+                    ' A failed or cancelled simulation truncates Result_NbPoints. The dll keeps
+                    ' the point count it started with, so the fit then ends. Profile times
+                    ' merged into the save times make the count larger, and NbF follows it.
+                    If DISP.Result_NbPoints < NbF Then GoTo Fin
                     NbF = DISP.Result_NbPoints
                     System.Windows.Forms.Application.DoEvents()
                     If GEN_Defaut.Navigation.Flag_OptimStop Then GoTo Fin
@@ -1079,6 +1089,7 @@ Appel:
                         '-- on memorise la meilleure erreur
                         BestErr = ErrX
                         BestX = CType(XSim.Clone, Double())
+                        FlagImproveFit = True
 
                         For i = 1 To N_X
                             PasOptim = "OpttoVar"
@@ -1236,7 +1247,7 @@ sortie:
         End If
 
 Fin:
-        If BestX IsNot Nothing Then
+        If BestX IsNot Nothing AndAlso FlagImproveFit Then
             For i = 1 To N_X
                 PasOptim = "OpttoVar"
                 Call Optim_DISP_Exchange(PasOptim, BestX, IndiceVariable, i, Retour)
