@@ -609,10 +609,9 @@ Module DISP_Gestion_Graphs
             '
             '   Discretized function
             '
-            If ((NbPoints * VAR_EditPoints(4).NbPoints) <= 0) Then Exit Sub
+            If (VAR_EditPoints(4).NbPoints <= 0) Then Exit Sub
 
-            ' NbPoints is still 0 unless the normalization block ran, so the exit above leaves the
-            ' backup curve unbuilt whenever normalization is off or VAR_EditPoints(4) is empty.
+            ' The exit above leaves the backup curve unbuilt whenever VAR_EditPoints(4) is empty.
             If (lsNbCurves > 1) Then
                 ' Several profiles take their point count from the raw flux or concentration data;
                 ' a single curve takes it from the Cai edit points.
@@ -1070,10 +1069,11 @@ Module DISP_Gestion_Graphs
                                 lsY = DISP_Calcul_Analytical(lsX, lsCA, Valid_Y)
 
                                 .Simulation_Value_X(i, j) = lsX * Xfactor - Xshift
-                                .Simulation_Value_Y(i, j) = lsY * Yfactor - Yshift
-                                ' Every point gets code 1 here, including points whose model value
-                                ' was not valid.
-                                .Simulation_Value_Code(i, j) = 1
+                                If (Valid_Y = True) Then
+                                    .Simulation_Value_Y(i, j) = lsY * Yfactor - Yshift
+                                    ' Only points whose model value is valid get code 1.
+                                    .Simulation_Value_Code(i, j) = 1
+                                End If
 
                             Next
 
@@ -1781,14 +1781,14 @@ LABEL_V_O:
                 If Xactual <= 1 Then
                     Call Calcul_Analytical_Deriv(1, Xactual, Y, Y_Analytical)
                     '----------------------
-                    If (Y_Analytical = True) Then
+                    If (Y_Analytical = True) AndAlso Not (SolutionType = "Flux" AndAlso X = 0) Then
                         M = M + 1
                         ReDim Preserve loData(3, M)
                         loData(1, M) = X * Xfactor_ - Xshift_
 
                         If SolutionType = "Flux" Then
-                            ' Flux values are divided by X; at X = 0 the Double division gives an
-                            ' infinite or NaN value.
+                            ' Flux values are divided by X, so a flux point at X = 0 is not
+                            ' kept.
                             loData(2, M) = -DISP.Yfactor * Y / X * lsXstep
                         Else        ' Concentration
                             loData(2, M) = -DISP.Yfactor * Y * lsXstep
