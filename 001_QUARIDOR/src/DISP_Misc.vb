@@ -264,6 +264,7 @@ Debut:
 
 
         ' The effluent copies are already made, so a missing profile set does not block them.
+        Indice = indice_save
         If VAR_DataPoints(2).NbPoints = 0 Then Exit Sub
 
         If VAR_DataPoints(2).NbProfils = 0 Then Exit Sub
