@@ -134,7 +134,7 @@ Module DTB_Misc
         Dim PermeabilityRange As String
 
         ''' <summary>
-        ''' Same reflection copy as DataBase_def.Clone: primitives are copied, other fields that are
+        ''' Same reflection copy as DataBase_def.Clone, except that all value types are copied, other fields that are
         ''' not Nothing are cloned, and fields that are Nothing stay Nothing.
         ''' </summary>
         Public Function Clone() As Object Implements ICloneable.Clone
@@ -144,7 +144,7 @@ Module DTB_Misc
             For Each fI As System.Reflection.FieldInfo In myField
                 Dim eValue As Object = fI.GetValue(Me)
                 If Not (eValue Is Nothing) Then
-                    CopyValueObj.GetType().GetField(fI.Name).SetValue(CopyValueObj, If(fI.FieldType.IsPrimitive, fI.GetValue(Me), eValue.Clone()))
+                    CopyValueObj.GetType().GetField(fI.Name).SetValue(CopyValueObj, If(fI.FieldType.IsValueType, fI.GetValue(Me), eValue.Clone()))
                 End If
             Next
             Return CopyValueObj
