@@ -47,7 +47,7 @@ Module DarcyCap_Gestion_Graph
                 End If
                 If .UnitY = "Reynolds" Then
                     .UnitYFactor = Factor_Unit(.UnitY_type, .UnitY)
-                    .UnitYshift = Shift_Unit(.UnitY_type, .UnitX, 0)
+                    .UnitYshift = Shift_Unit(.UnitY_type, .UnitY, 0)
                 End If
             End With
 
