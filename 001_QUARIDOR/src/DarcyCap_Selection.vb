@@ -26,7 +26,7 @@ Module DarcyCap_Selection
             ' A positive Values_SI(3, 1) is the linked graph index; the link is written both ways
             ' when data are first copied.
             If VAR_DataPoints(i_Data).Values_SI(3, 1) > 0 Then
-                Indice = CInt(VAR_DataPoints(i_Data).Values_SI(3, 1))
+                ind = CInt(VAR_DataPoints(i_Data).Values_SI(3, 1))
             Else
                 '*ICodeMesure
                 s_Measure = Channel(ch).TypeMeasure
