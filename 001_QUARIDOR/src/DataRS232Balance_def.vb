@@ -18,14 +18,14 @@ Public Class DataRS232Balance_def
 
         mass.Replace("/", "")
         ' Mass is the first space-separated token without its first character and slashes, e.g.
-        ' "+12.5 g" gives 12.5; any failure gives 0, like a true zero.
+        ' "+12.5 g" gives 12.5; any failure gives NaN, so it is not taken for a true zero.
         Try
             Dim s_Mass_str = mass.Split(" ")
             Dim s_Acq_Mass_num = s_Mass_str(0).Remove(0, 1)
             Dim s_Acq_Mass_num_1 = s_Acq_Mass_num.Replace("/", "")
             Acq_Mass_num = CDbl(s_Acq_Mass_num_1)
         Catch ex As Exception
-            Acq_Mass_num = 0
+            Acq_Mass_num = Double.NaN
         End Try
 
     End Sub
