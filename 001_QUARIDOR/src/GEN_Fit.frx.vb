@@ -270,8 +270,8 @@ Partial Friend Class frmGEN_Fit_PcLET
             .Satmax_Initial_SI = .Satmax_SI
 
             ' The property's lower and upper X values follow the fitted Smin and Smax.
-            VAR_InfoProperties(Indice).LowerX_Values_SI = .Satmin_SI
-            VAR_InfoProperties(Indice).LargerX_Values_SI = .Satmax_SI
+            VAR_InfoProperties(frmIndex).LowerX_Values_SI = .Satmin_SI
+            VAR_InfoProperties(frmIndex).LargerX_Values_SI = .Satmax_SI
         End With
 
         Actualise_Frames()
