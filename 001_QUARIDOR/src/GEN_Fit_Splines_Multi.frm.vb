@@ -359,7 +359,7 @@ Friend Class frmGEN_Fit_Splines_Multi
             ' Indice is saved and restored around the support form's refresh, so this form's slot
             ' is current afterwards.
             J = Indice
-            VAR_splinesfit(Indice) = VAR_splines_Multi(frmIndex, I_Row).Clone
+            VAR_splinesfit(Indice) = VAR_splines_Multi(frmIndex, I_Row + 1).Clone
             frmGEN_Fit_Splines.Actualise_Frames()
             frmGEN_Fit_Splines.lblTitle.Text = "All Block Times"
             Indice = J
