@@ -329,7 +329,7 @@ Partial Public Module GEN_Fonctions
                 ' At least two block times are needed to form one block.
                 If GEN_Info.BlocTimes_Nb - 1 <= 0 Then Exit Sub
 
-                j = 1
+                j = 0
                 For ii = 1 To GEN_Info.BlocTimes_Nb - 1
 
                     x1 = VAR_splines_Multi(Indice, ii).FirstX_Values_SI
@@ -346,6 +346,8 @@ Partial Public Module GEN_Fonctions
 
                     End If
                 Next
+
+                If j = 0 Then Exit Sub
 
                 With VAR_splines_Multi(Indice, j)
 
