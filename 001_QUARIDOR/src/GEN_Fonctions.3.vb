@@ -257,7 +257,7 @@ Partial Public Module GEN_Fonctions
                 Call GEN_CubicSplinesCalculDer(NDeriv, Z, Y, Splines.NbPoints - 1, Splines.XNoeuds, Splines.Coef_2D, 0)
 
             Case "Splines Multi-Step"
-                Dim IndexSplines As Integer = 1
+                Dim IndexSplines As Integer = 0
                 Dim XReal As Double = GEN_Calcul_XReal(Z)
                 Dim Lo As Double, Hi As Double
 
@@ -274,6 +274,8 @@ Partial Public Module GEN_Fonctions
                     End If
 
                 Next I
+
+                If IndexSplines = 0 Then Exit Sub
 
                 With VAR_splines_Multi(K, IndexSplines)
                     If .NbCoef < 2 Then Exit Sub
@@ -337,6 +339,7 @@ L1:
         Dim J As Integer, N As Integer
         Dim Y(1) As Double
         Dim X(1) As Double
+        Dim Seeded As Boolean = False
 
         success = False
         N = VAR_DisplayGraph_XY(Indice).Analytical_NbPoints
@@ -351,9 +354,10 @@ L1:
 
             ' The first accepted point only seeds the previous point, so it adds a zero-width
             ' trapezoid.
-            If J = 1 Then
+            If Not Seeded Then
                 X(1) = X(0)
                 Y(1) = Y(0)
+                Seeded = True
             End If
 
             G = G + 0.5 * (X(0) - X(1)) * (Y(0) + Y(1))
@@ -420,7 +424,7 @@ L1:
         ' A decimal point after the second character is read as a misplaced separator and
         ' rewritten as "0." plus the decimals. For example, "00.000" becomes "0.000".
         If J > 2 Then
-            chaine = "0." & Right(chaine, Lenchaine - J)
+            chaine = "0." & Right(chaine, Len(chaine) - J)
         End If
 
     End Sub
@@ -435,7 +439,7 @@ L1:
 
         With VAR_DataPoints(Indice)
             .Xmin = 1.0E+200
-            .Xmax = 1.0E-30
+            .Xmax = -1.0E+200
 
             For J As Integer = 1 To VAR_DataPoints(Indice).NbPoints
                 If .Values_SI(1, J) < .Xmin Then .Xmin = .Values_SI(1, J)
@@ -641,6 +645,8 @@ L1:
                 n_mot = n_mot + 1
                 ReDim Preserve mot(n_mot)
                 mot(n_mot) = t
+                t = ""
+                a = ""
             End If
             ' The last character always closes the current field, even without a separator.
             If c = L Then
