@@ -186,7 +186,7 @@ Partial Public Module GEN_Fonctions
 
     Sub GEN_Data_Offsets_Calculation(ByRef loIndice As Int32)
 
-        Dim loIndice_Y As Int16
+        Dim loIndice_Y As Int32
         Dim loIndice_Z As Int32
         Dim loDeltaX As Double
         Dim loDeltaY As Double
@@ -279,6 +279,7 @@ Suite:
         Next loIndice_Y
 
         With VAR_EditPoints_Cor(loIndice)
+            If .NbPoints = 0 Then Exit Sub
             .FirstPoint_Nb = 1
             .LastPoint_Nb = .NbPoints
             .LowerX_Values_SI = .Values_SI(1, .FirstPoint_Nb)
@@ -348,6 +349,7 @@ Suite:
         End If
 
         With VAR_EditPoints_Cor(loIndice)
+            If .NbPoints = 0 Then Exit Sub
             .FirstPoint_Nb = 1
             .LastPoint_Nb = .NbPoints
             .LowerX_Values_SI = .Values_SI(1, .FirstPoint_Nb)
