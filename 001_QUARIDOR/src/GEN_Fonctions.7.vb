@@ -709,6 +709,7 @@ Partial Public Module GEN_Fonctions
 L0:
         ' Only the screen number is reported. The error's own description is not shown, so the
         ' cause has to be found by other means.
+        Navigation.Flag_Initialization = False
         MsgBox("Error opeing form " & FeuilleNumber.ToString)
     End Sub
 
