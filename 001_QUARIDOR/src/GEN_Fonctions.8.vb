@@ -290,8 +290,8 @@ Partial Public Module GEN_Fonctions
 
         Message$ = "" : last_letter$ = "" : defaultDBName = ""
 
-        ' From here on, every error is ignored and execution continues. The only check comes just
-        ' after the DLL test, through Err.Number.
+        ' Until the DLL test, every error is ignored and execution continues. The only check comes
+        ' just after the DLL test, through Err.Number.
         On Error Resume Next
 
         ' change the directory to where the mdb's are stored
@@ -316,6 +316,7 @@ Err_Splash:
         End If
 
         FileClose(1)
+        On Error GoTo Err_Chargment_GEN
 
         ' Try to look for a database in [User]/appdata/TALRIVIK/QUARIDOR/DataBase.cyd
         userDB_Path = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
@@ -533,6 +534,8 @@ Suite_k:
                 Vec_X(i) = Vec_X(i) - ((Mat_A(i, M + 1 + d) * Vec_X(i + d)) / Mat_A(i, M + 1))
             Next d
 
+            Vec_X(i) = (1 - Omega) * Term_non_nul + Omega * Vec_X(i)
+
             ' Delta is the L1 change over this sweep and Norme_Vec is the L1 norm of the new
             ' vector. Both are reset at entry, so each call reports only its own sweep.
             Delta = Delta + Math.Abs(Vec_X(i) - Term_non_nul)
@@ -562,14 +565,16 @@ Suite_k:
             Indice = k
             If VAR_DataPoints(Indice).UnitX = "date" Then
                 If Min_T0 = 0 Then
-                    Min_T0 = VAR_DataPoints(Indice).UnitXshift
+                    Min_T0 = Math.Abs(VAR_DataPoints(Indice).UnitXshift)
+                    GEN_Info.Date_Temps_Zero = Date.FromOADate(Min_T0)
+                    Flag_t0_Actualise = True
                 Else
                     If VAR_DataPoints(Indice).UnitXshift <> 0 _
                       And Math.Abs(VAR_DataPoints(Indice).UnitXshift) < Min_T0 Then
 
                         Min_T0 = Math.Abs(VAR_DataPoints(Indice).UnitXshift)
                         GEN_Info.Date_Temps_Zero = _
-                          DateTime.ParseExact(Min_T0, FormatDate, System.Globalization.CultureInfo.InvariantCulture)
+                          Date.FromOADate(Min_T0)
                         Flag_t0_Actualise = True
                     End If
                 End If
