@@ -141,7 +141,7 @@ Partial Public Module GEN_Fonctions
                             TRowIndex = TRowIndex - 1
 
 
-                            With .Item(curCol, lastrow + TRowIndex)
+                            With .Item(curCol + TColIndex, lastrow + TRowIndex)
 
                                 'update current Cell
                                 lbOK = loIsNumeric(.Value)
@@ -170,11 +170,15 @@ Partial Public Module GEN_Fonctions
                     Do
                         TColIndex = TColIndex + 1
 
-                        With .Item(TColIndex, NewFirstRow)
+                        If TColIndex < .ColumnCount Then
+                            With .Item(TColIndex, NewFirstRow)
 
-                            'update current Cell
-                            lbOK = loIsNumeric(.Value)
-                        End With
+                                'update current Cell
+                                lbOK = loIsNumeric(.Value)
+                            End With
+                        Else
+                            lbOK = False
+                        End If
 
                     Loop While TColIndex <= .ColumnCount And lbOK = True
                     lastColIndex = TColIndex - 1
