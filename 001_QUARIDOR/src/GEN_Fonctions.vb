@@ -171,6 +171,19 @@ Partial Public Module GEN_Fonctions
                 ' both types empty.
                 Case "calculated-calculated", "-"
                     .Values_SI(3, 1) = .FirstPoint_Nb + 0.25
+                Case "value-value"
+                    If .Values_SI(1, 1) > LowerX Then
+                        .NbPoints += 1
+                        ReDim Preserve .Values_SI(3, .NbPoints)
+                        For i = .NbPoints To 2 Step -1
+                            .Values_SI(1, i) = .Values_SI(1, i - 1)
+                            .Values_SI(2, i) = .Values_SI(2, i - 1)
+                            .Values_SI(3, i) = .Values_SI(3, i - 1)
+                        Next i
+                    End If
+                    .Values_SI(1, 1) = LowerX
+                    .Values_SI(2, 1) = LowerY
+                    .Values_SI(3, 1) = .FirstPoint_Nb - 0.25
                 Case "value-calculated"
                     .Values_SI(1, 1) = LowerX
                     .Values_SI(3, 1) = .FirstPoint_Nb - 0.5
@@ -516,7 +529,7 @@ Error_Management:
             For i = 1 To n
                 V_O(i, k + 1) = Vec_Res(i)
                 For j = 0 To k
-                    V_O(i, k + 1) = V_O(i, k) - Supp_Beta(j) * V_O(i, j)
+                    V_O(i, k + 1) = V_O(i, k + 1) - Supp_Beta(j) * V_O(i, j)
                 Next j
                 ' The norm is the mean of the squared residuals, with no square root. For example,
                 ' n = 4 with all residuals 0.1 gives 0.01, and Tol is compared against that.
