@@ -1415,32 +1415,32 @@ ErrorHandler:
 
         If IsNothing(frmVAR_Graph_XY(Indice)) Then Exit Sub
 
-        ' Stops at the first listed series whose Y total fails IsNumeric.
-        If IsNumeric(frmVAR_Graph_XY(Indice).Line6.YValues.Total) = False Then
+        ' Stops at the first listed series whose Y total is not a number or is infinite.
+        If Double.IsNaN(frmVAR_Graph_XY(Indice).Line6.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line6.YValues.Total) Then
             NotANumberFound = True
         Else
-            If IsNumeric(frmVAR_Graph_XY(Indice).Line7.YValues.Total) = False Then
+            If Double.IsNaN(frmVAR_Graph_XY(Indice).Line7.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line7.YValues.Total) Then
                 NotANumberFound = True
             Else
-                If IsNumeric(frmVAR_Graph_XY(Indice).Line8.YValues.Total) = False Then
+                If Double.IsNaN(frmVAR_Graph_XY(Indice).Line8.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line8.YValues.Total) Then
                     NotANumberFound = True
                 Else
-                    If IsNumeric(frmVAR_Graph_XY(Indice).Line9.YValues.Total) = False Then
+                    If Double.IsNaN(frmVAR_Graph_XY(Indice).Line9.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line9.YValues.Total) Then
                         NotANumberFound = True
                     Else
-                        If IsNumeric(frmVAR_Graph_XY(Indice).Line10.YValues.Total) = False Then
+                        If Double.IsNaN(frmVAR_Graph_XY(Indice).Line10.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line10.YValues.Total) Then
                             NotANumberFound = True
                         Else
-                            If IsNumeric(frmVAR_Graph_XY(Indice).Line11.YValues.Total) = False Then
+                            If Double.IsNaN(frmVAR_Graph_XY(Indice).Line11.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line11.YValues.Total) Then
                                 NotANumberFound = True
                             Else
-                                If IsNumeric(frmVAR_Graph_XY(Indice).Line15.YValues.Total) = False Then
+                                If Double.IsNaN(frmVAR_Graph_XY(Indice).Line15.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line15.YValues.Total) Then
                                     NotANumberFound = True
                                 Else
-                                    If IsNumeric(frmVAR_Graph_XY(Indice).Line16.YValues.Total) = False Then
+                                    If Double.IsNaN(frmVAR_Graph_XY(Indice).Line16.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line16.YValues.Total) Then
                                         NotANumberFound = True
                                     Else
-                                        If IsNumeric(frmVAR_Graph_XY(Indice).Line17.YValues.Total) = False Then
+                                        If Double.IsNaN(frmVAR_Graph_XY(Indice).Line17.YValues.Total) OrElse Double.IsInfinity(frmVAR_Graph_XY(Indice).Line17.YValues.Total) Then
                                             NotANumberFound = True
                                         Else
                                         End If
@@ -1466,10 +1466,10 @@ ErrorHandler:
         If IsNothing(frmVAR_Graph_EditPoints(Indice)) Then Exit Sub
 
         ' Both the plain total and the absolute total of Line5 are checked.
-        If IsNumeric(frmVAR_Graph_EditPoints(Indice).Line5.YValues.Total) = False Then
+        If Double.IsNaN(frmVAR_Graph_EditPoints(Indice).Line5.YValues.Total) Then
             NotANumberFound = True
         Else
-            If IsNumeric(frmVAR_Graph_EditPoints(Indice).Line5.YValues.TotalABS) = False Then
+            If Double.IsNaN(frmVAR_Graph_EditPoints(Indice).Line5.YValues.TotalABS) Then
                 NotANumberFound = True
             Else
             End If
