@@ -237,7 +237,11 @@ Public Module GEN_Gestion_Interpolation
                 dYdX_Euler(i) = (Y(i + 1) - Y(i)) / h(i)
             Next i
             'One-Sidded
-            dYdX(1) = ((2.0# * h(1) + h(2)) * dYdX_Euler(1) - h(1) * dYdX_Euler(2)) / (h(1) + h(2))
+            If Npt = 2 Then
+                dYdX(1) = dYdX_Euler(1)
+            Else
+                dYdX(1) = ((2.0# * h(1) + h(2)) * dYdX_Euler(1) - h(1) * dYdX_Euler(2)) / (h(1) + h(2))
+            End If
             If dYdX(1) * dYdX_Euler(1) < 0.0# Then
                 dYdX(1) = 0.0#
             ElseIf dYdX_Euler(1) * dYdX_Euler(2) < 0.0# And Math.Abs(dYdX(1)) > Math.Abs(3.0# * dYdX_Euler(1)) Then
@@ -262,6 +266,8 @@ Public Module GEN_Gestion_Interpolation
                 ' The last interval is passed as if it were the first, so the same end rule
                 ' applies mirrored.
                 dYdX(Npt) = dEndPoint(h(Npt - 1), h(Npt - 2), dYdX_Euler(Npt - 1), dYdX_Euler(Npt - 2))
+            Else
+                dYdX(Npt) = dYdX_Euler(1)
             End If
         End If
     End Sub
