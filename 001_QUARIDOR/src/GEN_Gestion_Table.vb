@@ -69,7 +69,7 @@ Module GEN_Gestion_Table
             With VAR_GraphData(Indice)
                 ' The corrected curve is sized by EditPoints_Cor_NbPoints_QVol.
                 n = .EditPoints_Cor_NbPoints_QVol
-                GEN_GraphData_To_Tabel(n, .EditPoints_Cor_Value, formatX, header, Succes)
+                GEN_GraphData_To_Tabel(n, .EditPoints_Cor_Value, formatX, header, Succes, -0.5)
                 If Succes Then
                     Suffix = " Editpoints_Cor " & VAR_DisplayGraph_EditPoints(Indice).LabelTable_3
                     Suffix = Replace_Table_Suffix(Suffix)
