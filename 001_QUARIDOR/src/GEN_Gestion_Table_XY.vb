@@ -117,11 +117,11 @@ Partial Module GEN_Gestion_Table
 
                         If .NbPoints > 0 Then
 
-                            For k = 1 To (.NbCurves)
+                            .NbPoints = .Simulation_NbPoints
+                            ReDim .Value(.NbPoints, 2 * .NbCurves)
+                            ReDim .Code(.NbPoints, 2 * .NbCurves)
 
-                                .NbPoints = .Simulation_NbPoints
-                                ReDim .Value(.NbPoints, 2 * .NbCurves)
-                                ReDim .Code(.NbPoints, 2 * .NbCurves)
+                            For k = 1 To (.NbCurves)
 
                                 iX = 2 * (k - 1) + 1
                                 iY = 2 * k
@@ -165,9 +165,9 @@ Partial Module GEN_Gestion_Table
                                 ' Three columns per curve: time, value and the third Optimized
                                 ' row.
                                 iX = 3 * (k - 1) + 1
-                                iY = 3 * k
+                                iY = 3 * k - 1
 
-                                For j = 1 To .NbPoints
+                                For j = 1 To .Optimized_NbPoints
 
                                     .Value(j, iX) = .Optimized_Value(1, j)
                                     .Value(j, iY) = .Optimized_Value(2, j)
