@@ -421,8 +421,9 @@ Module GEN_GraphXY_Tool
                 GEN_CalculFit_Fit()
             Case Is = 4, 54
                 ' The global index doubles as the loop variable, so both displays 2 and 3 are
-                ' restored. Afterwards it is left at 4, even when it was 54, and Select_Moteur
+                ' restored. Afterwards it is set back to its value on entry, and Select_Moteur
                 ' runs with that value.
+                Dim Indice_Save As Integer = GEN_Definitions.Indice
                 For GEN_Definitions.Indice = 2 To 3
 
                     VAR_EditPoints(GEN_Definitions.Indice) = _
@@ -433,6 +434,7 @@ Module GEN_GraphXY_Tool
                     End With
                     GEN_CalculFit_Fit()
                 Next GEN_Definitions.Indice
+                GEN_Definitions.Indice = Indice_Save
         End Select
 
         ' The flag and the engine call run for every index, including ones the Select above does
