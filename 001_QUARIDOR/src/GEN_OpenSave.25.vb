@@ -115,9 +115,11 @@ Partial Module GEN_OpenSave
         End If
 
         ' Lines that are empty or start with a tab get loCellVide at their start. The tab case
-        ' must run first, because the second Replace adds new line starts.
+        ' must run first, because the empty-line Replace adds new line starts. That one runs
+        ' twice: Replace skips overlapping matches, so one pass fills every other empty line.
         balise = Replace(balise, vbCrLf & vbTab, vbCrLf & loCellVide & vbTab)
-        balise = Replace(balise, vbCrLf & vbCrLf, vbCrLf & loCellVide & vbCrLf & loCellVide)
+        balise = Replace(balise, vbCrLf & vbCrLf, vbCrLf & loCellVide & vbCrLf)
+        balise = Replace(balise, vbCrLf & vbCrLf, vbCrLf & loCellVide & vbCrLf)
 
         Print(iFile, balise)
 
