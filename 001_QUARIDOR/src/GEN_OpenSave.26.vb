@@ -61,7 +61,7 @@ Partial Module GEN_OpenSave
                 If Value < 10 ^ -30 Then Value = 1
                 Facteur = .Permeability_Abs_SI / Value
                 balise(n_balise) = "absolute perm.:" & vbTab & Format(Facteur, .Permeability_Abs_F) &
-                vbTab & .UnitPermeability
+                vbTab & .Permeability_Abs_U
             Else
                 n_balise += 1
                 ReDim Preserve balise(n_balise)
@@ -235,6 +235,7 @@ Partial Module GEN_OpenSave
                         results = sr.ReadFields
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                         ErrorMSG = ErrorMSG & vbCrLf & "Line " & ex.Message & "is not valid and was skipped."
+                        Continue While
                     End Try
 
                     For i As Integer = 0 To 2
@@ -402,20 +403,20 @@ Partial Module GEN_OpenSave
         On Error Resume Next
 
         ' X(0) or X(0,0) is read only for its type: Boolean goes to label 4, Double to label 5,
-        ' and anything else is parsed with Val. A slot holding Nothing raises, which is skipped,
+        ' and anything else is parsed with Val. A slot holding Nothing matches neither type,
         ' so Val is used.
         Select Case n
             Case 1
-                If F_bool.GetType Is X(0).GetType Then GoTo 4
+                If X(0) IsNot Nothing AndAlso F_bool.GetType Is X(0).GetType Then GoTo 4
             Case 2, 3
-                If F_bool.GetType Is X(0, 0).GetType Then GoTo 4
+                If X(0, 0) IsNot Nothing AndAlso F_bool.GetType Is X(0, 0).GetType Then GoTo 4
         End Select
 
         Select Case n
             Case 1
-                If F_double.GetType Is X(0).GetType Then GoTo 5
+                If X(0) IsNot Nothing AndAlso F_double.GetType Is X(0).GetType Then GoTo 5
             Case 2, 3
-                If F_double.GetType Is X(0, 0).GetType Then GoTo 5
+                If X(0, 0) IsNot Nothing AndAlso F_double.GetType Is X(0, 0).GetType Then GoTo 5
         End Select
 
         ' not boolean not double
