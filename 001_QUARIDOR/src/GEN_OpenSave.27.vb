@@ -34,6 +34,7 @@ Partial Module GEN_OpenSave
    Public Sub Open_Vect_Obj_As_String(ByRef Vect As Object, ByRef loBalise As String)
       Dim loData(0) As String
       Dim i As Integer
+      Dim d As Double
 
       GetData_Balise(loBalise, loData(0), vbNullString)
 
@@ -44,10 +45,12 @@ Partial Module GEN_OpenSave
          ReDim Vect(UBound(loData))
 
          ' The first token decides the whole list: all Doubles if it is numeric, otherwise all
-         ' strings.
+         ' strings. Numbers are saved in the invariant culture; a file saved before that holds
+         ' them in the culture of its machine, which is read as before.
          If loIsNumeric(loData(0)) Then
             For i = LBound(loData) To UBound(loData)
-               Vect(i) = Double.Parse(loData(i))
+               If Not Double.TryParse(loData(i), NumberStyles.Float, CultureInfo.InvariantCulture, d) Then d = Double.Parse(loData(i))
+               Vect(i) = d
             Next
          Else
             For i = LBound(loData) To UBound(loData)
@@ -129,7 +132,7 @@ Partial Module GEN_OpenSave
 
 
       For i = LBound(Vect) To UBound(Vect)
-         loTempData(i) = Vect(i)
+         loTempData(i) = Convert.ToString(Vect(i), CultureInfo.InvariantCulture)
       Next i
 
       loWriteLine(1, loBalise, Join(loTempData, " "), "")
@@ -236,8 +239,8 @@ Partial Module GEN_OpenSave
       tmpString = Replace(tmpString, "&", "")
       tmpString = Replace(tmpString, "%", "")
       tmpString = Replace(tmpString, "$", "")
-      tmpString = Replace(tmpString, "\n", "")
-      tmpString = Replace(tmpString, "\r", "")
+      tmpString = Replace(tmpString, vbLf, "")
+      tmpString = Replace(tmpString, vbCr, "")
       FileName = tmpString
    End Sub
 
