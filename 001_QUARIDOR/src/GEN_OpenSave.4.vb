@@ -167,16 +167,20 @@ Partial Module GEN_OpenSave
         GetData_Balise(balise & ".MinY_SI", displaygraph.MinY_SI, Nothing)
         GetData_Balise(balise & ".MaxY_SI", displaygraph.MaxY_SI, Nothing)
 
-        ' The reads use i, an Object, so each one overwrites the last value. Under Option Strict
-        ' Off the comparisons and assignments below are late-bound.
+        ' The reads share i, an Object, cleared before each read so that an absent key leaves
+        ' its format as it was. Under Option Strict Off the comparisons and assignments below
+        ' are late-bound.
         GetData_Balise(balise & ".MinX_F", i, Nothing)
         If i <> vbNullString Then displaygraph.MinX_F = i
+        i = Nothing
         GetData_Balise(balise & ".MaxX_F", i, Nothing)
-        If i <> Chr(0) Then displaygraph.MaxX_F = i
+        If i IsNot Nothing Then displaygraph.MaxX_F = i
+        i = Nothing
         GetData_Balise(balise & ".MinY_F", i, Nothing)
-        If i <> Chr(0) Then displaygraph.MinY_F = i
+        If i IsNot Nothing Then displaygraph.MinY_F = i
+        i = Nothing
         GetData_Balise(balise & ".MaxY_F", i, Nothing)
-        If i <> Chr(0) Then displaygraph.MaxY_F = i
+        If i IsNot Nothing Then displaygraph.MaxY_F = i
 
         ' From here on, single colors follow the same rule: an absent key keeps the existing
         ' color, a file older than version 7 is read as a Win32 integer, and a newer file goes
