@@ -58,8 +58,8 @@ Partial Module GEN_OpenSave
         bal_all = balise & ".LargerY_Values_SI"
         GetData_Balise(bal_all, EditPoints.LargerY_Values_SI, Nothing)
 
-        bal_all = balise & ".LargerX_value_F"
-        GetData_Balise(bal_all, EditPoints.LargerX_Value_F, Nothing)
+        bal_all = balise & ".LargerY_Value_F"
+        GetData_Balise(bal_all, EditPoints.LargerY_Value_F, Nothing)
 
         bal_all = balise & ".NbPoints"
         GetData_Balise(bal_all, EditPoints.NbPoints, Nothing)
