@@ -260,6 +260,7 @@ Partial Module GEN_OpenSave
         LogbetaFit.Pt_Initial_SI = LogbetaFit.Pt_SI
         LogbetaFit.PoSmax_Initial_SI = LogbetaFit.PoSmax_SI
         LogbetaFit.PoSmin_Initial_SI = LogbetaFit.PoSmin_SI
+        LogbetaFit.Po_Initial_SI = LogbetaFit.Po_SI
         LogbetaFit.So_Initial_SI = LogbetaFit.So_SI
         LogbetaFit.Smin_Initial_SI = LogbetaFit.Smin_SI
         LogbetaFit.Smax_Initial_SI = LogbetaFit.Smax_SI
