@@ -263,6 +263,8 @@ Module GEN_Units
                 Factor_inverse_Section = 10 ^ 2
             Case "1/m2"
                 Factor_inverse_Section = 1.0#
+            Case "1/km2"
+                Factor_inverse_Section = 0.000001
             Case "1/inch2"
                 Factor_inverse_Section = 1# / 0.00064516
             Case "1/foot2"
@@ -360,7 +362,7 @@ Module GEN_Units
     Function Factor_Permeability(ByRef unit As String) As Double
         Select Case unit
             Case "femtodarcy"
-                Factor_Permeability = 9.86923300000141E-25
+                Factor_Permeability = 9.86923300000141E-28
 
             Case "darcy"
                 ' One darcy is about 9.869e-13 m2. The mdarcy, microdarcy and nanodarcy rows each
@@ -478,6 +480,8 @@ Module GEN_Units
                 Factor_Section = 10 ^ -2
             Case "m2"
                 Factor_Section = 1.0#
+            Case "km2"
+                Factor_Section = 1000000.0#
             Case "inch2"
                 ' This is 0.0254 squared, in m2.
                 Factor_Section = 0.00064516
@@ -730,7 +734,7 @@ Module GEN_Units
     '-------------------------------------------------------------------------------------------------------------------------------------------
     Public Function Get_Unit(ByRef Unittype As String, Optional ByRef SI As Boolean = False) As String
         ' This gives the default unit for each type: SI when SI is True, the display unit
-        ' otherwise. time, inverse_time, temperature, IFT, diffusion, voltage, intensity and the
+        ' otherwise. time, inverse_time, temperature, IFT, voltage, intensity and the
         ' fraction types return the same unit either way. A type not listed, such as "depth" or
         ' "mass_fraction", gives "none".
         Select Case Unittype
@@ -791,7 +795,7 @@ Module GEN_Units
             Case "inverse_concentration"
                 If SI Then Get_Unit = "m3/Kg" Else Get_Unit = "l/g"
             Case "diffusion"
-                Get_Unit = "cm2/s"
+                If SI Then Get_Unit = "m2/s" Else Get_Unit = "cm2/s"
             Case Else
                 Get_Unit = "none"
         End Select
@@ -916,6 +920,8 @@ Module GEN_Units
                 Get_UnitType = "volume"
             Case "ohm", "mohm"
                 Get_UnitType = "resistance"
+            Case "Kg/Kg", "mg/kg", "micro g/g"
+                Get_UnitType = "mass_fraction"
             Case "Kg/m3", "Kg/Kg", "g/l", "mg/cm3", "micro g/micro l", "ppm", "mg/l", "micro g/ml", "mg/kg", "micro g/g"
                 Get_UnitType = "concentration"
             Case "m3/Kg", "l/g", "cm3/mg", "micro l/micro g", "cm3/g", "1/ppm", "l/mg", "ml/micro g"
@@ -1293,7 +1299,7 @@ Module GEN_Units
                 Factor_inverse_Concentration = 1
             Case "micro l/micro g"
                 Factor_inverse_Concentration = 1
-            Case "l/mg"
+            Case "l/mg", "1/ppm"
                 Factor_inverse_Concentration = 1000
             Case "ml/micro g"
                 Factor_inverse_Concentration = 1000
