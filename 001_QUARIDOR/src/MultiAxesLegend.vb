@@ -81,9 +81,11 @@ Public Class MultiAxesLegend
         ' A hidden axis hides the box. Nothing in this handler shows it again.
         If Axis.Visible() = False Then
             _legend.Visible = False
+            myPen.Dispose()
             Exit Sub
         Else
             g.DrawRectangle(myPen, New Rectangle(0, 0, _legend.Width, _legend.Height))
+            myPen.Dispose()
             If IsNothing(serieLine) Then Exit Sub
 
             If serieLine.LinePen.Visible = True Then
@@ -91,6 +93,7 @@ Public Class MultiAxesLegend
                 myPen.DashStyle = serieLine.LinePen.Style
                 ' The line is drawn 12 px down, across almost the full 35 px width.
                 g.DrawLine(myPen, New Point(3, 12), New Point(32, 12))
+                myPen.Dispose()
             End If
             If CType(Serie, CustomPoint).Pointer.Visible = True Then
                 ' Font size 15 is used unless a case below sets its own.
@@ -170,6 +173,8 @@ Public Class MultiAxesLegend
                 myBrushPoint = New SolidBrush(CType(Serie, CustomPoint).Pointer.Color)
                 myFont = New Font(myFontFamily, charEmployedSize, FontStyle.Bold)
                 g.DrawString(InCodeChar, myFont, myBrushPoint, New RectangleF(MyRect.X + AddLeft, MyRect.Y + AddTop, MyRect.Width + AddWidth, MyRect.Height + AddHeight))
+                myFont.Dispose()
+                myBrushPoint.Dispose()
             End If
         End If
     End Sub
