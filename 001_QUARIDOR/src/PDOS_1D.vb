@@ -97,9 +97,9 @@ Module PDOS_1D
                     'dF(ir1)/dp(mm1)
                     Jacob(ir1, 1) = VSommeHL * coeff_f(3, kk) + coeff_f(6, kk) * (Fct_dAdP(P_mil_mm1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL + coeff_f(6, kk) * VSommeHL_mm1))
                     'dF(ir1)/dp(mip1)
-                    Jacob(ir1, 5) = VSommeHL * coeff_f(1, kk) + coeff_f(1, kk) * (Fct_dAdP(P_mil_mp1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL + coeff_f(6, kk) * VSommeHL_mm1))
+                    Jacob(ir1, 5) = VSommeHL * coeff_f(1, kk) + coeff_f(4, kk) * (Fct_dAdP(P_mil_mp1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL + coeff_f(6, kk) * VSommeHL_mm1))
                     'dF(ir1)/dp(mi)
-                    Jacob(ir1, 3) = VSommeHL * coeff_f(2, kk) + .Vect_PDOS(ir1, 8) * (coeff_f(1, kk) * P_mil_mp1 + coeff_f(2, kk) * P_mil + coeff_f(3, kk) * P_mil_mm1) + coeff_f(5, kk) * (.Vect_PDOS(ir1, 8) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL + coeff_f(6, kk) * VSommeHL_mm1)) - Phi_H * .Vect_PDOS(ir1, 3) / .PDOS_Dt - Tx_Echange * VSommeHL_mil
+                    Jacob(ir1, 3) = VSommeHL * coeff_f(2, kk) + .Vect_PDOS(ir1, 8) * (coeff_f(1, kk) * P_mil_mp1 + coeff_f(2, kk) * P_mil + coeff_f(3, kk) * P_mil_mm1) + coeff_f(5, kk) * (.Vect_PDOS(ir1, 8) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL + coeff_f(6, kk) * VSommeHL_mm1)) - Phi_H * .Vect_PDOS(ir1, 4) / .PDOS_Dt - Tx_Echange * VSommeHL_mil
                     ' The last cell uses itself as downstream neighbour (no-flow end), so the
                     ' derivative with respect to that neighbour is folded into the diagonal.
                     If kk = .NbMaille_k Then
@@ -141,11 +141,11 @@ Module PDOS_1D
                         'dF(ir2)/dp(mm1)
                         Jacob(ir2, 1) = VSommeHL_mil * coeff_f(3, kk) + coeff_f(6, kk) * (Fct_dAdP(P_mil_mm1, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil_1 + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mil + coeff_f(6, kk) * VSommeHL_mm1))
                         'dF(ir2)/dp(mip1)
-                        Jacob(ir2, 5) = VSommeHL_mil * coeff_f(1, kk) + coeff_f(1, kk) * (Fct_dAdP(P_mil_mp1, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil_1 + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mil + coeff_f(6, kk) * VSommeHL_mm1))
+                        Jacob(ir2, 5) = VSommeHL_mil * coeff_f(1, kk) + coeff_f(4, kk) * (Fct_dAdP(P_mil_mp1, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil_1 + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mil + coeff_f(6, kk) * VSommeHL_mm1))
                         'dF(ir2)/dp(mi1/2)
                         Jacob(ir2, 2) = Tx_Echange * VSommeHL_mil
                         'dF(ir2)/dp(mi)
-                        Jacob(ir2, 3) = VSommeHL_mil * coeff_f(2, kk) + .Vect_PDOS(ir2, 8) * (coeff_f(1, kk) * P_mil_mp1 + coeff_f(2, kk) * P_mil_1 + coeff_f(3, kk) * P_mil_mm1) + coeff_f(5, kk) * (.Vect_PDOS(ir2, 8) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil_1 + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mil + coeff_f(6, kk) * VSommeHL_mm1)) - Phi_L * .Vect_PDOS(ir2, 3) / .PDOS_Dt - Tx_Echange * VSommeHL_mil + Tx_Echange * (P_mil - P_mil_1) * .Vect_PDOS(ir2, 8)
+                        Jacob(ir2, 3) = VSommeHL_mil * coeff_f(2, kk) + .Vect_PDOS(ir2, 8) * (coeff_f(1, kk) * P_mil_mp1 + coeff_f(2, kk) * P_mil_1 + coeff_f(3, kk) * P_mil_mm1) + coeff_f(5, kk) * (.Vect_PDOS(ir2, 8) * (coeff_f(4, kk) * P_mil_mp1 + coeff_f(5, kk) * P_mil_1 + coeff_f(6, kk) * P_mil_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mil + coeff_f(6, kk) * VSommeHL_mm1)) - Phi_L * .Vect_PDOS(ir2, 4) / .PDOS_Dt - Tx_Echange * VSommeHL_mil + Tx_Echange * (P_mil - P_mil_1) * .Vect_PDOS(ir2, 8)
 
                         If kk = .NbMaille_k Then
                             Jacob(ir2, 3) = Jacob(ir2, 3) + Jacob(ir2, 5)
@@ -161,7 +161,7 @@ Module PDOS_1D
                         'dF(ir2)/dp(mi1/2)
                         Jacob(ir2, 2) = Tx_Echange * VSommeHL_mil
                         'dF(ir2)/dp(mi)
-                        Jacob(ir2, 3) = -Phi_L * .Vect_PDOS(ir2, 4) / .PDOS_Dt - Tx_Echange * (VSommeHL_mil + (P_mil - P_mil_1) * .Vect_PDOS(ir2, 8))
+                        Jacob(ir2, 3) = -Phi_L * .Vect_PDOS(ir2, 4) / .PDOS_Dt - Tx_Echange * (VSommeHL_mil - (P_mil - P_mil_1) * .Vect_PDOS(ir2, 8))
                     End If
                 End If
             Next
@@ -236,7 +236,7 @@ Module PDOS_1D
                     'dF(kk)/dp(mm1)
                     Jacob(kk, 1) = VSommeHL_mi * coeff_f(3, kk) + coeff_f(6, kk) * (Fct_dAdP(P_mm1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mp1 + coeff_f(5, kk) * P_mi + coeff_f(6, kk) * P_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mi + coeff_f(6, kk) * VSommeHL_mm1))
                     'dF(kk)/dP(mip1)
-                    Jacob(kk, 3) = VSommeHL_mi * coeff_f(1, kk) + coeff_f(1, kk) * (Fct_dAdP(P_mp1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mp1 + coeff_f(5, kk) * P_mi + coeff_f(6, kk) * P_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mi + coeff_f(6, kk) * VSommeHL_mm1))
+                    Jacob(kk, 3) = VSommeHL_mi * coeff_f(1, kk) + coeff_f(4, kk) * (Fct_dAdP(P_mp1, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) * (coeff_f(4, kk) * P_mp1 + coeff_f(5, kk) * P_mi + coeff_f(6, kk) * P_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mi + coeff_f(6, kk) * VSommeHL_mm1))
                     'dF(kk)/dP(mi)
                     Jacob(kk, 2) = VSommeHL_mi * coeff_f(2, kk) + .Vect_PDOS(kk, 8) * (coeff_f(1, kk) * P_mp1 + coeff_f(2, kk) * P_mi + coeff_f(3, kk) * P_mm1) + coeff_f(5, kk) * (.Vect_PDOS(kk, 8) * (coeff_f(4, kk) * P_mp1 + coeff_f(5, kk) * P_mi + coeff_f(6, kk) * P_mm1) + (coeff_f(4, kk) * VSommeHL_mp1 + coeff_f(5, kk) * VSommeHL_mi + coeff_f(6, kk) * VSommeHL_mm1)) - Phi_H * Fct_dRhodP(P_mi) / .PDOS_Dt
                     ' The last cell mirrors itself, so the above-diagonal derivative is folded
