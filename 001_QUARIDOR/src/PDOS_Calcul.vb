@@ -51,7 +51,7 @@ Module PDOS_Calcul
                         Delta = 0
                         Vec_X(i) = (Vec_b(i) - Mat_A(i, M + 2) * Vec_X(i + 1) - Mat_A(i, M + 3) * Vec_X(i + 2) - Mat_A(i, 2 * M + 1) * Vec_X(i + M)) / Mat_A(i, M + 1)
                     ElseIf i > 1 And i <= M Then 'i=1 must not select
-                        Vec_X(i) = (Vec_b(i) - Mat_A(i, M + 2) * Vec_X(i + 1) - Mat_A(i, M + 3) * Vec_X(i + 2) - Mat_A(i, 2 * M + 1) * Vec_X(i + M)) / Mat_A(i, M + 1)
+                        Vec_X(i) = (Vec_b(i) - Mat_A(i, M - 1) * Vec_X(i - 2) - Mat_A(i, M + 2) * Vec_X(i + 1) - Mat_A(i, M + 3) * Vec_X(i + 2) - Mat_A(i, 2 * M + 1) * Vec_X(i + M)) / Mat_A(i, M + 1)
                     ElseIf i >= M + 1 And i <= (PDOS_Numerical.P_Nb - M) Then
                         Vec_X(i) = (Vec_b(i) - Mat_A(i, 1) * Vec_X(i - M) - Mat_A(i, M - 1) * Vec_X(i - 2) - Mat_A(i, M + 2) * Vec_X(i + 1) - Mat_A(i, M + 3) * Vec_X(i + 2) - Mat_A(i, 2 * M + 1) * Vec_X(i + M)) / Mat_A(i, M + 1)
                     ElseIf i > (PDOS_Numerical.P_Nb - M) And i <= (PDOS_Numerical.P_Nb - 2) Then
@@ -395,9 +395,9 @@ Module PDOS_Calcul
             End If
 
             ' QUARIDOR ++++ 5.0.1.6
-            If .NbMaille_z > .NbMaille_r And .NbMaille_z > .NbMaille_y Then
+            If .NbMaille_z >= .NbMaille_r And .NbMaille_z >= .NbMaille_y Then
                 NbMailleMax = .NbMaille_z
-            ElseIf .NbMaille_r > .NbMaille_y And .NbMaille_r > .NbMaille_z Then
+            ElseIf .NbMaille_r >= .NbMaille_y And .NbMaille_r >= .NbMaille_z Then
                 NbMailleMax = .NbMaille_r
             Else
                 NbMailleMax = .NbMaille_y
@@ -1163,7 +1163,7 @@ Fin_Test_Stabilite:
 
 
 
-                ReDim .P_Prem_Passage_Prof(UBound(.P_Prof))
+                ReDim Preserve .P_Prem_Passage_Prof(UBound(.P_Prof))
                 'QUARIDOR +++ 7.0.1.3
 
                 'QUARIDOR +++ 7.4.0.2           
