@@ -228,6 +228,10 @@ Module PDOS_Cylindre_Infini
                     Jacob(ir, 2) = ZH * (coeff_f(1 + 1, ir) + coeff_f(4 + 1, ir) / .PDOS_R(ir)) + .Vect_PDOS(ir, 7 + 1) * (coeff_f(0 + 1, ir) * PHp1 + coeff_f(1 + 1, ir) * PH + coeff_f(2 + 1, ir) * PHm1 + 1 / .PDOS_R(ir) * (coeff_f(3 + 1, ir) * PHp1 + coeff_f(4 + 1, ir) * PH + coeff_f(5 + 1, ir) * PHm1)) + coeff_f(4 + 1, ir) * (coeff_f(3 + 1, ir) * PHp1 + coeff_f(4 + 1, ir) * PH + coeff_f(5 + 1, ir) * PHm1 + (coeff_f(3 + 1, ir) * ZHp1 + coeff_f(4 + 1, ir) * ZH + coeff_f(5 + 1, ir) * ZHm1)) - Phi_H * .Vect_PDOS(ir, 4) / .PDOS_Dt
 
                     If Flag_Norme_J Then
+                        Drp = coeff_f(0 + 1, ir)
+                        Ar = coeff_f(1 + 1, ir)
+                        Drm = coeff_f(2 + 1, ir)
+                        Dr = 1 / coeff_f(3 + 1, ir)
                         Jdd = 2 * Ar * .Vect_PDOS(ir, 7 + 1) + (Drp * PHp1 + Ar * PH + Drm * PHm1 + 1 / .PDOS_R(ir) * (PHp1 - PHm1) / Dr) * (.Vect_PDOS(ir, 7 + 1) - Fct_dAdP(PH + Math.Sqrt(.Precision), PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH) - Phi_H / .PDOS_Dt * (Fct_dRhodP(PH) - Fct_dRhodP(PH + Math.Sqrt(.Precision)))) / Math.Sqrt(.Precision) ^ 2
                     End If
 
