@@ -785,6 +785,7 @@ Module PDOS_OpenSave
                 .LOGXFIT(I) = False
                 .LogbetaFit(I) = False
                 .BIEXPFIT(I) = False
+                .Biexp_multi(I) = False
                 .PARABOLEFIT(I) = False
                 .HyperbolicFit(I) = False
 
