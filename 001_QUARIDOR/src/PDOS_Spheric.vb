@@ -274,7 +274,7 @@ Module PDOS_Spheric
                 masse = masse + PDOS_Numerical.PDOS_R(iu) ^ 2 * PDOS_Numerical.PDOS_Dr(iu) * PDOS_Numerical.Vect_PDOS(iu, 3)
             Next
         Else
-            For iu = 1 To PDOS_Numerical.NbMaille_r
+            For iu = 1 To PDOS_Numerical.NbMaille_i
                 ' Dual medium: each shell weights the low level by Fraction_SI and the high level
                 ' by 1 - Fraction_SI.
                 masse = masse + PDOS_Numerical.PDOS_R(iu) ^ 2 * PDOS_Numerical.PDOS_Dr(iu) * ((1 - PDOS.Fraction_SI) * PDOS_Numerical.Vect_PDOS(2 * iu - 1, 3) + PDOS.Fraction_SI * PDOS_Numerical.Vect_PDOS(2 * iu, 3))
