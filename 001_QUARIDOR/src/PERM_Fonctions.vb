@@ -277,7 +277,7 @@ Module PERM_Fonctions
                     ' Starting guess for F = Kinf/Kg, with b evaluated at Kg instead of Kinf.
                     F = 1 / (1 + .b_SI(i) / .P_SI)
                     FPrim = (K_Correl(i) / .P_SI * .Kg_SI ^ b_Correl(i))
-                    While Erreur_Rel > Eps
+                    While Math.Abs(Erreur_Rel) > Eps
 
                         ' Newton iteration on F + FPrim * F^(b_Correl + 1) - 1 = 0, which is Kg =
                         ' Kinf * (1 + b/P) divided by Kg. Delta_P is its derivative.
