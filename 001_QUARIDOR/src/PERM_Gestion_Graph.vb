@@ -59,9 +59,9 @@ Module PERM_Gestion_Graph
                 End If
                 LargeurX = XMax - XMin
                 ' An empty or inverted manual range exits after the graph data was erased. Nothing
-                ' is plotted, and Indice is not set back.
+                ' is plotted, and Indice is set back at Pas_certaines_valeurs.
                 If LargeurX < 0.000000000000000000000000000001 Then
-                    Exit Sub
+                    GoTo Pas_certaines_valeurs
                 End If
                 Dim MinX_Graph, MaxX_Graph As Double
                 ' Min starts high and max starts at 0, so the first accepted point sets both.
@@ -963,7 +963,7 @@ L0:      'PARTIE FAUTIVE
                 End If
                 LargeurX = XMax - XMin
                 If LargeurX < 0.000000000000000000000000000001 Then
-                    Exit Sub
+                    GoTo Pas_de_points
                 End If
                 With VAR_GraphData(Indice_Backup)
                     'Controle et mise en forme des points de mesure
@@ -1170,7 +1170,7 @@ L0:      'PARTIE FAUTIVE
             End If
             If .UnitY = "Reynolds" Then
                 .UnitYFactor = Factor_Unit(.UnitY_type, .UnitY)
-                .UnitYshift = Shift_Unit(.UnitY_type, .UnitX, 0)
+                .UnitYshift = Shift_Unit(.UnitY_type, .UnitY, 0)
             End If
         End With
         ' The title is rebuilt unless the user edited it. Nothing is replaced by "" before
