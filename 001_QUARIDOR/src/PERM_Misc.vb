@@ -630,7 +630,7 @@ Erreur:
 
         succes = True
 
-        ' Mean of the two gauge pressures. Zero is rejected because the gas branch divides by it.
+        ' Mean of the two gauge pressures. Zero is rejected.
         Pm = 0.5 * (Pin + Pout)
 
         If Math.Abs(Pm) < 0.000000000000000000000000000001 Then GoTo Erreur
@@ -660,15 +660,15 @@ Erreur:
 
             Case "liquid"
 
-                Pin = Pm + 0.5 * Y - Patm
-                Pout = Pm - 0.5 * Y - Patm
+                Pin = Pm + 0.5 * Y
+                Pout = Pm - 0.5 * Y
 
             Case "gas"
 
-                ' Pin² − Pout² = 2·Pm·(Pin − Pout), so the gas pressure difference is Y·Pq/Pm,
-                ' placed half above and half below Pm.
-                Pin = Pm + 0.5 * Y * Pq / Pm - Patm
-                Pout = Pm - 0.5 * Y * Pq / Pm - Patm
+                ' In absolute pressures Pin² − Pout² = 2·Pm·(Pin − Pout), so the gas pressure
+                ' difference is Y·Pq/Pm with Pq and Pm absolute, placed half above and half below Pm.
+                Pin = Pm + 0.5 * Y * (Pq + Patm) / (Pm + Patm)
+                Pout = Pm - 0.5 * Y * (Pq + Patm) / (Pm + Patm)
 
         End Select
 
@@ -930,10 +930,10 @@ Erreur:
             SommeEcart2YX = SommeEcart2YX / NbPtsAVerifier
             ' Dividing the mean squared deviation by the product of the means makes Ecart
             ' dimensionless. Example: means of 1e5 Pa and a 1e3 Pa miss at every point give 1e6 /
-            ' 1e10 = 1e-4. A product at or below 1e-30, including means of opposite sign, leaves
-            ' Ecart unchanged.
+            ' 1e10 = 1e-4. A product at or below 1e-30, including means of opposite sign, sets
+            ' Ecart to 1e99.
             If (Xmoy_SI * Ymoy_SI) < 0.000000000000000000000000000001 Then
-                SommeEcart2YX = 10 ^ 99
+                .Ecart = 10 ^ 99
             Else
                 .Ecart = SommeEcart2YX / (Xmoy_SI * Ymoy_SI)
             End If
