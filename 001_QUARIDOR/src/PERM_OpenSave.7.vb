@@ -468,7 +468,7 @@ Partial Module PERM_OpenSave
 
    Private Sub PERMSaveAscii_Simulation(ByRef balise() As String)
 
-      ReDim balise(7)
+      ReDim balise(8)
 
       Dim nb As String
       Dim z As Short
@@ -553,7 +553,7 @@ Partial Module PERM_OpenSave
                ' Without active bounds, the interval runs from 0 to the full simulated duration.
                P_Str(0) = "0"
                unit_p = "time"
-               n = Factor_Unit(unit_p, .Duration_U)
+               n = Factor_Unit(unit_p, .Borne_Cout_U)
                Val = .Duration_SI / n
                P_Str(1) = Format(Val, .Duration_F)
             End If
