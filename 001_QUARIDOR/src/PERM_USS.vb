@@ -1072,9 +1072,9 @@ ExitSimul:
                 ElseIf .P_Fit(3) Then
                     'both pressures are fitted
                     c = .K_In
-                    ' This picks the smaller of Borne_Min(1) and Borne_Min(2). For example 0.1 and
-                    ' 0.2 give 0.1.
-                    If Min < Borne_Min(1) Or Min < Borne_Min(2) Then Min = -(Borne_Min(1) < Borne_Min(2)) * Borne_Min(1) - (Borne_Min(1) >= Borne_Min(2)) * Borne_Min(2)
+                    ' A start before both data starts is raised to the smaller of Borne_Min(1) and
+                    ' Borne_Min(2), for example 0.1 and 0.2 give 0.1. A start after either is kept.
+                    If Min < Borne_Min(1) And Min < Borne_Min(2) Then Min = -(Borne_Min(1) < Borne_Min(2)) * Borne_Min(1) - (Borne_Min(1) >= Borne_Min(2)) * Borne_Min(2)
                     ' CType(True, Integer) is -1, so the larger bound gets a factor of 0 and Max
                     ' becomes the smaller of Borne_Max(1) and Borne_Max(2). For example 0.9 and
                     ' 0.8 give 0.8.
