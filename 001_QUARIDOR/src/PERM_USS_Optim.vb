@@ -172,8 +172,8 @@ Module PERM_USS_Optim
                     Call Optim_USS_Fonction_Cout(ActualCout, Ecart)
                     Gradient(NbVarFit) = (ActualCout - Cout) / DeltaV(NbVarFit)
 
-                    ' Only Var is restored here. The simulation values stay perturbed until
-                    ' USS_Exchange("OpttoSim") at 218 writes all of Var back.
+                    ' Only Var is restored here. Adim_Perm is restored after the retry below,
+                    ' before the other probes run.
                     Var(NbVarFit) = VarInit(NbVarFit)
 
                     ' On the first pass, when K's gradient is positive but the inlet curve is
@@ -190,6 +190,7 @@ Module PERM_USS_Optim
                         End If
                         Var(NbVarFit) = VarInit(NbVarFit)
                     End If
+                    .Adim_Perm = Var(NbVarFit) * .X_Init(NbVarFit)
 
                 End If
                 If Permeability.beta_Fit Then
@@ -212,6 +213,7 @@ Module PERM_USS_Optim
                     Gradient(NbVarFit) = (ActualCout - Cout) / DeltaV(NbVarFit)
 
                     Var(NbVarFit) = VarInit(NbVarFit)
+                    .Adim_Beta = Var(NbVarFit) * .X_Init(NbVarFit)
                 End If
                 If Permeability.b_Fit Then
                     NbVarFit = NbVarFit + 1
@@ -1044,7 +1046,7 @@ FinError_:
                 j = 1
                 For i = Borne(0) To Borne(1) 'aux bornes de i IN et OUT ou DELTA
                     k = 1
-                    If k = .Optimized_NbPoints(i) Then Continue For
+                    If .Optimized_NbPoints(i) = 0 Then Continue For
                     For ii = 1 To VAR_EditPoints(6 + i).NbPoints
                         If ((VAR_EditPoints(6 + i).Values_SI(1, ii) >= .Borne_Cout_SI(1)) And (VAR_EditPoints(6 + i).Values_SI(1, ii) <= .Borne_Cout_SI(2))) Then
                             Pa = VAR_EditPoints(6 + i).Values_SI(2, ii)
