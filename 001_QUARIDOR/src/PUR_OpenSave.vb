@@ -1303,7 +1303,7 @@ Err_vbac:
                 balise(I) = Balise_Title_Val_Unit(vbTab, "sample mass:", .SampleMass_U, .SampleMass_F, .SampleMass_SI)
                 I = I + 1
                 ReDim Preserve balise(I)
-                balise(I) = Balise_Title_Val_Unit(vbTab, "total volume:", .BulkDensity_U, .BulkDensity_F, .BulkDensity_SI)
+                balise(I) = Balise_Title_Val_Unit(vbTab, "bulk density:", .BulkDensity_U, .BulkDensity_F, .BulkDensity_SI)
             End If
             ' This entry is left Nothing and prints as a blank line between the mercury values and
             ' the Leverett part.
@@ -1487,6 +1487,9 @@ Err_vbac:
             I = I + 1
             ReDim Preserve balise(I)
             balise(I) = "K sandstone:" & vbTab & vbTab
+            I = I + 1
+            ReDim Preserve balise(I)
+            balise(I) = "K gasperm:" & vbTab & vbTab
         End If
     End Sub
 
@@ -1597,10 +1600,10 @@ Err_vbac:
             balise(I) = "Swi:" & vbTab & vbTab
             I = I + 1
             ReDim Preserve balise(I)
-            balise(I) = "permeability:" & vbTab & vbTab
+            balise(I) = "porosity:" & vbTab & vbTab
             I = I + 1
             ReDim Preserve balise(I)
-            balise(I) = "porosity:" & vbTab & vbTab
+            balise(I) = "permeability:" & vbTab & vbTab
         End If
 
 
