@@ -43,6 +43,7 @@ Module TOOLS_OpenSave
                 .MODPOWERFIT(I) = False
                 .LETFIT(I) = False
                 .LOGXFIT(I) = False
+                .LogbetaFit(I) = False
                 .BIEXPFIT(I) = False
                 .Biexp_multi(I) = False
                 .PARABOLEFIT(I) = False
