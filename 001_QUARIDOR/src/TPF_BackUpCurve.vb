@@ -131,6 +131,7 @@ Module TPF_BackUpCurve
                                 ' set nb curves = nb time steps
                                 nb_courbes = TPF_BackUp.Result_NbPoints_Acquis
                                 If nb_courbes = 0 Then Exit Sub
+                                If i >= 184 AndAlso TPF_BackUp.Result_CProf Is Nothing Then Exit Sub
                                 ' Each profile has two more points than Nb_Mailles, and
                                 ' Result_Space and the profile arrays are read at indices 1 to n +
                                 ' 2. There is one curve per acquired time step.
@@ -175,7 +176,6 @@ Module TPF_BackUpCurve
                                                     ' Graphs 184 to 189 read the first index of
                                                     ' Result_CProf as 0 to 5.
                                                     YValue = .Result_CProf(i - 184, k, j)
-                                                    If TPF_BackUp.Result_CProf Is Nothing Then Exit Sub
                                             End Select
                                         End With
                                         .CurveBackUp_Value_Y(k, j) = YValue / UnitYfactor - Y
@@ -291,16 +291,16 @@ Module TPF_BackUpCurve
                         ' const 04-08-16
                         tempTime = TPF_BackUp.Result_Time(j)
                         ' GEN_Calcul_XAdim and Calcul_Analytical run with Indice set to 15. If
-                        ' Calcul_Analytical reports failure, the routine exits before the restore,
-                        ' leaving Indice at 15 with the counts already set.
+                        ' Calcul_Analytical reports failure, the routine exits after the restore,
+                        ' with the counts already set.
                         iSave = Indice
                         Indice = 15
                         tempPoreVolumes = GEN_Calcul_XAdim(tempTime)
                         Dim timeFromPoreVolumes As Double
                         Dim success As Boolean
                         Calcul_Analytical(tempPoreVolumes, timeFromPoreVolumes, success)
-                        If Not success Then Exit Sub
                         Indice = iSave
+                        If Not success Then Exit Sub
                         ' This axis uses neither UnitXfactor nor the X shift. X is the analytical
                         ' time divided by Sample.PoreVolume_SI, while Y still gets Y and Ty.
                         .CurveBackUp_Value_X(j, 1) = timeFromPoreVolumes / Sample.PoreVolume_SI
@@ -330,6 +330,7 @@ Module TPF_BackUpCurve
                                 ' set nb curves = nb time steps
                                 nb_courbes = TPF_BackUp.Result_NbPoints_Acquis
                                 If nb_courbes = 0 Then Exit Sub
+                                If i >= 184 AndAlso TPF_BackUp.Result_CProf Is Nothing Then Exit Sub
                                 .CurveBackUp_NbPoints = n + 2
                                 .CurveBackUp_NbCurves = nb_courbes
 
