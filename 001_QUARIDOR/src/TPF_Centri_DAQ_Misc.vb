@@ -114,19 +114,18 @@ Module TPF_Centri_DAQ_Misc
                 Open_Vect_Obj_As_String(b, balise + ".Speed_Cor_SI_" + CStr(i))
                 If IsArray(b) Then
                     ' ReDim Preserve can change only the last dimension, so all six rows share one
-                    ' column count, set by the sample loaded last. For example, if sample 0 has 10
-                    ' values and sample 2 has 5, row 0 is cut to its first 5. If a later vector is
-                    ' longer, earlier rows are padded with zeros.
-                    ReDim Preserve .Speed_Cor_SI(0 To 5, 0 To UBound(b))
+                    ' column count, set by the longest vector loaded. Shorter rows are padded with
+                    ' zeros.
+                    If .Speed_Cor_SI Is Nothing OrElse UBound(b) > UBound(.Speed_Cor_SI, 2) Then ReDim Preserve .Speed_Cor_SI(0 To 5, 0 To UBound(b))
                     For j = 0 To UBound(.Speed_Cor_SI, 2)
-                        .Speed_Cor_SI(i, j) = b(j)
+                        .Speed_Cor_SI(i, j) = If(j <= UBound(b), b(j), 0)
                     Next
-                    ' The dX vector is read only when a speed vector exists, and its width is set
-                    ' independently by this vector.
+                    ' The dX vector is read only when a speed vector exists, and its width grows
+                    ' independently with this vector.
                     Open_Vect_Obj_As_String(b, balise + ".dX_Cor_SI_" + CStr(i))
-                    ReDim Preserve .dX_Cor_SI(0 To 5, 0 To UBound(b))
+                    If .dX_Cor_SI Is Nothing OrElse UBound(b) > UBound(.dX_Cor_SI, 2) Then ReDim Preserve .dX_Cor_SI(0 To 5, 0 To UBound(b))
                     For j = 0 To UBound(.dX_Cor_SI, 2)
-                        .dX_Cor_SI(i, j) = b(j)
+                        .dX_Cor_SI(i, j) = If(j <= UBound(b), b(j), 0)
                     Next
                     ' Flag_Cor marks the rows that hold loaded data. Only flagged rows are written
                     ' back by CentriDAQ_Save_Data.
@@ -694,17 +693,20 @@ Module TPF_Centri_DAQ_Misc
     End Sub
 
     ''' <summary>
-    ''' Only names, measures, units and display series are set here. Calibration fields,
-    ''' ConfigIndex, Gain and DAQ.NumberChannels keep what they held; NumberChannels stays 8 from
+    ''' Names, measures, units, display series, ConfigIndex, Gain and calibration fields are set
+    ''' here. DAQ.NumberChannels keeps what it held; it stays 8 from
     ''' Default_CentriDAQ_DAQ.
     ''' </summary>
     Private Sub Default_CentriVinci_Channel()
 
         Dim i As Integer
+        Dim j As Integer
 
         ReDim Channel(8)
         For i = 1 To 8
             With Channel(i)
+                .ConfigIndex = i - 1
+                .Gain = 1
                 .BoardNb = 0
                 .Record = False
                 .Value_SI = 0
@@ -739,6 +741,29 @@ Module TPF_Centri_DAQ_Misc
             .I_Data_Display = 102
             .Actif = False
         End With
+
+        For i = 1 To 8
+            With Channel(i)
+
+                .Initialize()
+
+                .Display = .Actif
+                .Cal_Unit = .Value_U
+                .ConfigIndex = i - 1
+                .Cal_a = 1
+                .Cal_a_F = "0.000"
+                .Cal_a_SI = .Cal_a * Factor_Unit(.TypeMeasure, .Cal_Unit)
+                .Cal_b = 0
+                .Cal_b_F = "0.000"
+                .Cal_b_SI = .Cal_b * Factor_Unit(.TypeMeasure, .Cal_Unit)
+
+                For j = 0 To 1
+                    .Cal_MinMax(j) = j
+                    .Cal_MinMax_F(j) = "0.000"
+                Next
+
+            End With
+        Next
 
     End Sub
 
