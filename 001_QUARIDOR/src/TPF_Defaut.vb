@@ -681,7 +681,7 @@ Module TPF_Defaut
             ReDim .C_initial_SI(.N_Species)
             ReDim .C_initial_F(.N_Species)
             ReDim .C_initial_U(.N_Species)
-            For k = 0 To 2
+            For k = 0 To .N_Species
                 .C_initial_F(k) = "0.000"
                 .C_initial_U(k) = "g/l"
             Next
