@@ -152,6 +152,8 @@ Partial Public Module TPF_Fonctions
                 End If
             Next
 
+            If Err.Number <> 0 Then .NbPoints = 0 : MsgBox(Err.Description, MsgBoxStyle.OkOnly, "error") : Exit Sub
+
             ' Set 60 has points only if a source set was found above.
             If .NbPoints > 0 Then
 
