@@ -168,7 +168,7 @@ Partial Public Module TPF_Fonctions
                         Case "imbibition"
                             messagetext = messagetext & " data for non-reference fluid are used for calculation"
                             If (JBN_CalculKr.TestPoints_VolNonRef And JBN_CalculKr.TestPoints_VolRef) Then JBN_CalculKr.TestPoints_VolRef = False
-                            If (JBN_CalculKr.TestPoints_QNonRef And JBN_CalculKr.TestPoints_VolRef) Then JBN_CalculKr.TestPoints_QRef = False
+                            If (JBN_CalculKr.TestPoints_QNonRef And JBN_CalculKr.TestPoints_VolRef) Then JBN_CalculKr.TestPoints_VolRef = False
                             If (JBN_CalculKr.TestPoints_VolNonRef And JBN_CalculKr.TestPoints_QRef) Then JBN_CalculKr.TestPoints_VolRef = False
                             If (JBN_CalculKr.TestPoints_QNonRef And JBN_CalculKr.TestPoints_QRef) Then JBN_CalculKr.TestPoints_QRef = False
                     End Select
@@ -366,6 +366,9 @@ Partial Public Module TPF_Fonctions
         ReDim VAR_DataPoints(42).Values_SI(3, 1)
         ReDim VAR_DataPoints(43).Values_SI(3, 1)
         ReDim VAR_DataPoints(44).Values_SI(3, 1)
+        VAR_DataPoints(42).NbPoints = 0
+        VAR_DataPoints(43).NbPoints = 0
+        VAR_DataPoints(44).NbPoints = 0
         Npts = 0
 
         ' VB identifiers ignore case, so deltaT and DeltaT are the same variable. It holds the
