@@ -321,8 +321,8 @@ L1:
                     .Centri_RadiusMin_SI = .Centri_RadiusMax_SI - GEN_Defaut.Sample.Length_SI - .Centri_Plaque_SI
                     .Centri_Radius_SI = 0.5 * (.Centri_RadiusMin_SI + .Centri_RadiusMax_SI)
                 Case "Ravg"
-                    .Centri_RadiusMin_SI = .Centri_Radius_SI - 0.5 * GEN_Defaut.Sample.Length_SI - .Centri_Plaque_SI
-                    .Centri_RadiusMax_SI = .Centri_Radius_SI + 0.5 * GEN_Defaut.Sample.Length_SI + .Centri_Plaque_SI
+                    .Centri_RadiusMin_SI = .Centri_Radius_SI - 0.5 * (GEN_Defaut.Sample.Length_SI + .Centri_Plaque_SI)
+                    .Centri_RadiusMax_SI = .Centri_Radius_SI + 0.5 * (GEN_Defaut.Sample.Length_SI + .Centri_Plaque_SI)
             End Select
             If .Centri_RadiusMin_SI < 10 ^ -10 Then Message = "error: centri minimum radius cannot be =<0 " : Exit Sub
             If .Centri_RadiusMax_SI < 10 ^ -10 Then Message = "error: centri maximum radius cannot be =<0 " : Exit Sub
@@ -461,7 +461,7 @@ L1:
             End With
             Indice = 28
             Call GEN_DataPoints_to_EditPoints()
-        ElseIf coeff > 0 Then
+        ElseIf coeff <> 0 Then
             With GEN_Defaut.VAR_DataPoints(28)
                 If .NbPoints > 0 Then
                     For indice2 = 1 To .NbPoints
