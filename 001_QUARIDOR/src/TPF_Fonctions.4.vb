@@ -148,8 +148,8 @@ Evaluation_H:
                 PSIG = 2 * PcCentri.E * X_0 * (1 - Sqrt(1 - PcCentri.B * Plow / Preal)) / PcCentri.B
 
                 'Recherche du Tronçon Adequat
-                Ic = PcCentri.NPoly
-                ' Ic keeps NPoly when Predim is below every break point. Otherwise it is the last
+                Ic = 1
+                ' Ic keeps 1 when Predim is below every break point. Otherwise it is the last
                 ' piece starting at or below Predim.
                 For K = 1 To PcCentri.NPoly
                     If Predim >= PcCentri.PBreak(K) Then Ic = K
