@@ -538,7 +538,7 @@ L1:
 
                 Case Is = "PorousPlate"
                     For sI = 1 To TPF_flow.BlocTime_Nb
-                        TPress = Math.Abs(TPF_flow.Cor_BT_Pin(sI) - TPF_flow.Cor_BT_Pout(sI))
+                        TPress += Math.Abs(TPF_flow.Cor_BT_Pin(sI) - TPF_flow.Cor_BT_Pout(sI))
                     Next sI
 
                 Case Is = "centri", "gravity"
