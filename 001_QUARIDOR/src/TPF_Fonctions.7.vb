@@ -48,16 +48,13 @@ Partial Public Module TPF_Fonctions
                         For i = 1 To .NbPoints
                             sum_w = sum_w + .Values_SI(1, i)
                         Next i
-                        ' If all weights are zero, the routine ends here, before the permeability
-                        ' average is computed. Porosity_Average_SI keeps the Porosity_SI value set
+                        ' If all weights are zero, the porosity weighting is skipped, and
+                        ' Porosity_Average_SI keeps the Porosity_SI value set
                         ' above.
-                        If sum_w = 0 Then
-                            Exit Sub
-                        End If
                     End If
 
                     'Calcul de la porosity
-                    If .NbPoints > 0 Then
+                    If .NbPoints > 0 AndAlso sum_w <> 0 Then
                         For i = 1 To .NbPoints
                             wk = .Values_SI(1, i) / sum_w
                             sum_wpk = sum_wpk + (.Values_SI(2, i) * wk)
@@ -135,6 +132,7 @@ Partial Public Module TPF_Fonctions
                             sum_w = sum_w + .Values_SI(1, i)
                         Next i
                         If sum_w = 0 Then
+                            Indice = Old_Indice
                             Exit Sub
                         End If
                     End If
@@ -282,7 +280,7 @@ Partial Public Module TPF_Fonctions
                     .Permeability_SI = .Permeability_Average_SI
 
                     If InStr(TPF_flow.Pc_PermPhi_Type, "block", CompareMethod.Text) > 0 Then
-                        If VAR_DataPoints(96).NbPoints And VAR_DataPoints(97).NbPoints Then
+                        If VAR_DataPoints(96).NbPoints > 0 AndAlso VAR_DataPoints(97).NbPoints > 0 Then
                             ' Pc_PermPhi_Type of the form "block N" becomes the index N by
                             ' implicit conversion. N then selects that block's porosity and
                             ' permeability for Pc.
