@@ -29,10 +29,10 @@ Partial Public Module TPF_Fonctions
             .Fonction_Name(16) = "RateIn " & RefFluid.Name
             .Fonction_Name(17) = "RateIn " & NonRefFluid.Name
             .Fonction_Name(18) = "RateIn"
-            .Fonction_Name(19) = "Pressure " & RefFluid.Name
+            .Fonction_Name(19) = "PressureOut " & RefFluid.Name
             .Fonction_Name(20) = "PressureOut " & NonRefFluid.Name
             .Fonction_Name(21) = "PressureOut"
-            .Fonction_Name(22) = "Pressure " & RefFluid.Name
+            .Fonction_Name(22) = "PressureIn " & RefFluid.Name
             .Fonction_Name(23) = "PressureIn " & NonRefFluid.Name
             .Fonction_Name(24) = "PressureIn"
             .Fonction_Name(25) = "RateOut " & RefFluid.Name
@@ -245,7 +245,8 @@ Partial Public Module TPF_Fonctions
         Dim j As Integer
 
         ' Saturations come in fixed pairs (36/37, 39/40, 32/38), and Indice is switched to the
-        ' partner slot; any other index leaves without changing anything.
+        ' partner slot; slot 111 is rebuilt in place from 36, and any other index leaves without
+        ' changing anything.
         Select Case IndiceInitial
 
             Case 36, 39
@@ -259,6 +260,9 @@ Partial Public Module TPF_Fonctions
 
             Case 38
                 Indice = IndiceInitial - 6
+
+            Case 111
+                Indice = IndiceInitial
 
             Case Else
                 Exit Sub
@@ -292,6 +296,7 @@ Partial Public Module TPF_Fonctions
 
             Case 111
 
+                VAR_DataPoints(IndiceInitial) = VAR_DataPoints(36).Clone
                 With VAR_DataPoints(IndiceInitial)
 
                     For j = 1 To .NbProfils
