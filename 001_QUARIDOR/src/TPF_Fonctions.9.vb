@@ -103,6 +103,8 @@ Partial Public Module TPF_Fonctions
                             ' Leaving here skips the reset of Modif_SampleFluids, so the flag
                             ' stays True and the next run of the engine retries the sample and
                             ' fluid step.
+                            GEN_Defaut.Navigation.Moteur = False
+                            Cursor.Current = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -141,6 +143,8 @@ Partial Public Module TPF_Fonctions
                         If PcCentri.AskedCalculation = True Then
                             If Warning_Message <> "" Then
                                 MsgBox(Warning_Message)
+                                GEN_Defaut.Navigation.Moteur = False
+                                Cursor.Current = Cursors.Default
                                 Exit Sub
                             End If
                         End If
@@ -613,6 +617,7 @@ Partial Public Module TPF_Fonctions
                 t_xAdim = GEN_Calcul_XAdim(Q_value)
 
                 Phi_cumule = 0
+                Warning_Message = ""
                 Call GEN_Fonctions.Calcul_Analytical_Integration(Phi_cumule, t_xAdim, t_SI, Warning_Message)
                 ' When the analytical integration reports a warning, the numerical integration is
                 ' used for this point.
