@@ -35,7 +35,7 @@ Partial Public Module TPF_Fonctions
             End If
             If .Feuille_Visible(36) Then
                 Navigation.Flag_Initialization = True
-                frmCentri_Pc_Home.Show()
+                frmCentri_Pc_Advanced.Show()
                 Navigation.Flag_Initialization = False
                 frmCentri_Pc_Advanced.Actualise_Frames()
                 Indice = Indice_Sauve
@@ -63,7 +63,7 @@ Partial Public Module TPF_Fonctions
                 frmCentri_Pc_Home.Close()
             End If
             If .Feuille_Visible(36) Then
-                frmCentri_Pc_Home.Close()
+                frmCentri_Pc_Advanced.Close()
             End If
             If .Feuille_Visible(85) Then
                 frmCentri_Kr_Home.Close()
@@ -172,12 +172,14 @@ Partial Public Module TPF_Fonctions
             ' grow the last dimension.
             VAR_DataPoints(2).Values_SI = New Double(3, 1) {}
             VAR_DataPoints(3).Values_SI = New Double(3, 1) {}
+            VAR_DataPoints(2).NbPoints = 0
+            VAR_DataPoints(3).NbPoints = 0
 
 
             Indice = 42
             For I = 1 To VAR_DataPoints(Indice).NbPoints
 
-                TpsAdim = VAR_DataPoints(Indice).Values_SI(1, I)
+                TpsAdim = VAR_DataPoints(42).Values_SI(1, I)
                 Indice = 42
                 XAdim = GEN_Calcul_XAdim(TpsAdim)
                 ' Times that map outside the dimensionless range 0 to 1 give no point.
