@@ -386,6 +386,7 @@ LagTime_Out_Pas_Calculer:
         Dim t_Adim As Double
         Dim InverseOK As Boolean
         Dim ListeParamIndep() As Double
+        Dim nRow As Integer
 
 
         If GEN_Defaut.VAR_EditPoints_Cor(67).NbPoints = 0 Then
@@ -466,12 +467,14 @@ LagTime_Out_Pas_Calculer:
                         Omega = .Values_SI(2, iPt)                      'Vitesse de regulation de pression
                     End If
 
+                    nRow = nRow + 1
                     For i = 0 To 2
-                        ' Each output is resized to exactly iPt rows. ReDim Preserve cuts any
-                        ' earlier content beyond that, and all three outputs get the same time.
-                        GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).NbPoints = iPt
-                        ReDim Preserve GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).Values_SI(3, iPt)
-                        GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).Values_SI(1, iPt) = t
+                        ' Each output is resized to exactly nRow rows, the rows written so far.
+                        ' ReDim Preserve cuts any earlier content beyond that, and all three
+                        ' outputs get the same time.
+                        GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).NbPoints = nRow
+                        ReDim Preserve GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).Values_SI(3, nRow)
+                        GEN_Defaut.VAR_EditPoints_Cor(indiceVar(i)).Values_SI(1, nRow) = t
                     Next i
 
                     ' This is the pressure at the plate radius: the external pressure plus 0.5 rho
@@ -482,9 +485,9 @@ LagTime_Out_Pas_Calculer:
                         ' (Rplaque^2 - r^2). So deltaP = 0.5 rho omega^2 (r_in^2 - r_out^2). With
                         ' rho 1000 kg/m3, omega 100 rad/s, Rmin 0.1 m and Rmax 0.15 m, "top" gives
                         ' -62500 Pa.
-                        GEN_Defaut.VAR_EditPoints_Cor(65 + i).Values_SI(2, iPt) = Pressure_In_SI - 0.5 * Omega ^ 2 * DensiteFluide * (R_Plaque_SI ^ 2 - tabProp_SI(i) ^ 2)
+                        GEN_Defaut.VAR_EditPoints_Cor(65 + i).Values_SI(2, nRow) = Pressure_In_SI - 0.5 * Omega ^ 2 * DensiteFluide * (R_Plaque_SI ^ 2 - tabProp_SI(i) ^ 2)
                     Next i
-                    GEN_Defaut.VAR_EditPoints_Cor(9).Values_SI(2, iPt) = GEN_Defaut.VAR_EditPoints_Cor(65).Values_SI(2, iPt) - GEN_Defaut.VAR_EditPoints_Cor(66).Values_SI(2, iPt)
+                    GEN_Defaut.VAR_EditPoints_Cor(9).Values_SI(2, nRow) = GEN_Defaut.VAR_EditPoints_Cor(65).Values_SI(2, nRow) - GEN_Defaut.VAR_EditPoints_Cor(66).Values_SI(2, nRow)
 
                 Next iPt
 
@@ -1260,15 +1263,16 @@ Sortie_Erreur:
                 'Calcul du volume (iVolBal)
                 NbPts = GEN_Defaut.VAR_EditPoints_Cor(iVol).NbPoints
                 For iPt = 1 To NbPts
-                    'Ajout du point du volume (iVolBal)
-                    .NbPoints = .NbPoints + 1
-                    ReDim Preserve .Values_SI(3, .NbPoints)
-                    .Values_SI(1, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(1, .NbPoints)    'temps identique
                     ' Indice switches to iVol + 3 inside the loop; the bounds above were read with
                     ' Indice at iVol.
                     Indice = iVol + 3
-                    Call Calcul_Analytical(GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(1, .NbPoints), VolAnaly_SI, InverseOK)
-                    .Values_SI(2, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(2, .NbPoints) - VolAnaly_SI
+                    Call Calcul_Analytical(GEN_Calcul_XAdim(GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(1, iPt)), VolAnaly_SI, InverseOK)
+                    If Not InverseOK Then Continue For
+                    'Ajout du point du volume (iVolBal)
+                    .NbPoints = .NbPoints + 1
+                    ReDim Preserve .Values_SI(3, .NbPoints)
+                    .Values_SI(1, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(1, iPt)    'temps identique
+                    .Values_SI(2, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVol).Values_SI(2, iPt) - VolAnaly_SI
                 Next
 
                 'Recuperation des bornes 
@@ -1326,13 +1330,14 @@ Sortie_Erreur:
                     'Calcul du volume (iVol)
                     NbPts = GEN_Defaut.VAR_EditPoints_Cor(iVolBal).NbPoints
                     For iPt = 1 To NbPts
+                        Indice = iVol + 3
+                        Call Calcul_Analytical(GEN_Calcul_XAdim(GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(1, iPt)), VolAnaly_SI, InverseOK)
+                        If Not InverseOK Then Continue For
                         'Ajout du point du volume (iVol)
                         .NbPoints = .NbPoints + 1
                         ReDim Preserve .Values_SI(3, .NbPoints)
-                        Indice = iVol + 3
-                        Call Calcul_Analytical(GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(1, .NbPoints), VolAnaly_SI, InverseOK)
-                        .Values_SI(1, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(1, .NbPoints)    'temps identique
-                        .Values_SI(2, .NbPoints) = VolAnaly_SI + GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(2, .NbPoints)
+                        .Values_SI(1, .NbPoints) = GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(1, iPt)    'temps identique
+                        .Values_SI(2, .NbPoints) = VolAnaly_SI + GEN_Defaut.VAR_EditPoints_Cor(iVolBal).Values_SI(2, iPt)
                     Next
 
                     'Recuperation des bornes 
@@ -2508,5 +2513,7 @@ Sortie_Erreur:
 
             End If
         Next iCorIndices
+        'Redefinir l'indice
+        GEN_Definitions.Indice = iniIndice
     End Sub
 End Module
