@@ -404,6 +404,7 @@ GR_Suivant:
                 If (Krggas < 0) Then GoTo GR_Suivant
 
                 Indice = 3
+                XAdim = GEN_Calcul_XAdim(Xcurrent)
                 Call Calcul_Analytical(XAdim, Krgco, Valid_XY)
                 '---------------------------------------------------------
                 ' Si Valid_XY est "false" alors on n'affiche pas le point 
@@ -492,6 +493,7 @@ GR_Suivant:
                     If (Krggas < 0) Then GoTo GR_Suivant2
 
                     Indice = 3
+                    XAdim = GEN_Calcul_XAdim(Xcurrent)
                     Call Calcul_Analytical(XAdim, Krgco, Valid_XY)
                     '---------------------------------------------------------
                     ' Si Valid_XY est "false" alors on n'affiche pas le point 
@@ -656,8 +658,8 @@ GR_Sortie:
         With VAR_DisplayGraph_XY(Save_indice)
 
             If .AutoX = True Then
-                MinX = 1 - MinY - SwImmo
-                MaxX = 1 - MaxY - SwImmo
+                MinX = 1 - MaxY - SwImmo
+                MaxX = 1 - MinY - SwImmo
             Else
                 MinX = .MinX_SI
                 MaxX = .MaxX_SI
@@ -698,11 +700,11 @@ GR_Sortie:
             If Pas = NbPoints Then Ycurrent = MaxY
 
             'Calcul des coordonnées du point dans le repère actif SI
-            If Ycurrent < MinX Then
+            If (1 - Ycurrent - SwImmo) < MinX Then
                 GoTo GR_Suivant
             End If
 
-            If Ycurrent > MaxX Then
+            If (1 - Ycurrent - SwImmo) > MaxX Then
                 GoTo GR_Suivant
             End If
 
