@@ -91,7 +91,7 @@ Partial Module TPF_Gestion_Graphs
                     NbPoints = .DataPoints_NbPoints
                     If NbPoints > 0 Then
                         For j = 1 To NbPoints
-                            .EditPoints_Value(2, j) = 1 - .EditPoints_Value(2, j) - TPF_flow.SatImmobile_SI
+                            .DataPoints_Value(2, j) = 1 - .DataPoints_Value(2, j) - TPF_flow.SatImmobile_SI
                         Next
                     End If
 
@@ -138,7 +138,7 @@ Partial Module TPF_Gestion_Graphs
                     NbPoints = .DataPoints_NbPoints
                     If NbPoints > 0 Then
                         For j = 1 To NbPoints
-                            .EditPoints_Value(2, j) = .EditPoints_Value(2, j) + TPF_flow.SatImmobile_SI
+                            .DataPoints_Value(2, j) = .DataPoints_Value(2, j) + TPF_flow.SatImmobile_SI
                         Next
                     End If
 
@@ -182,7 +182,7 @@ Partial Module TPF_Gestion_Graphs
                     NbPoints = .DataPoints_NbPoints
                     If NbPoints > 0 Then
                         For j = 1 To NbPoints
-                            .EditPoints_Value(2, j) = 1 - .EditPoints_Value(2, j) - TPF_flow.SatImmobile_SI
+                            .DataPoints_Value(2, j) = 1 - .DataPoints_Value(2, j) - TPF_flow.SatImmobile_SI
                         Next
                     End If
 
