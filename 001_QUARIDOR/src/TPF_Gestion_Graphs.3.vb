@@ -295,13 +295,13 @@ Partial Module TPF_Gestion_Graphs
             deltax = Math.Abs((indice_G = 51) * (1 - Sw_r) * unit)
 
             If indice_G = 109 Then 'Sw à Pc=0 pour méthode unsteady state
-                unit = 1 / .UnitXFactor
+                unit = 1 / If(.UnitXFactor > 1.0E-30, .UnitXFactor, 1)
                 deltax = Sw_r * unit
             End If
 
             'adimensional 7 graph Pc/So/Sg HS et LS EOR
             If indice_G > 201 And indice_G < 272 Then
-                unit = 1 / .UnitXFactor
+                unit = 1 / If(.UnitXFactor > 1.0E-30, .UnitXFactor, 1)
                 deltax = Sw_r * unit
             End If
         End With
