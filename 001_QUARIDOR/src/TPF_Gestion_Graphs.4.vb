@@ -93,8 +93,9 @@ Partial Module TPF_Gestion_Graphs
             If .AutoX Then
                 ' In auto mode the bounds go through the same expression that filters the samples
                 ' below. For graph 92 it leaves them unchanged.
+                Dim LowerX_Before As Double = LowerX
                 LowerX = -VAR_Ord_To_Pc(0) * LowerX - VAR_Ord_To_Pc(1) * (1 - LargerX - SatImmobile)
-                LargerX = -VAR_Ord_To_Pc(0) * LargerX - VAR_Ord_To_Pc(1) * (1 - LowerX - SatImmobile)
+                LargerX = -VAR_Ord_To_Pc(0) * LargerX - VAR_Ord_To_Pc(1) * (1 - LowerX_Before - SatImmobile)
             Else
                 LowerX = .MinX_SI
                 LargerX = .MaxX_SI
@@ -344,8 +345,12 @@ FinSimulation:
 
         With GEN_Defaut.VAR_DisplayGraph_XY(Index)
             If .AutoX Then
-                LowerX = LowerX_Values_SI_prov
-                LargerX = LargerX_Values_SI_prov
+                LowerX = GEN_Defaut.VAR_InfoProperties(1).LowerX_Values_SI
+                LargerX = GEN_Defaut.VAR_InfoProperties(1).LargerX_Values_SI
+                For J = 94 To 95
+                    If GEN_Defaut.VAR_InfoProperties(J).LowerX_Values_SI < LowerX Then LowerX = GEN_Defaut.VAR_InfoProperties(J).LowerX_Values_SI
+                    If GEN_Defaut.VAR_InfoProperties(J).LargerX_Values_SI > LargerX Then LargerX = GEN_Defaut.VAR_InfoProperties(J).LargerX_Values_SI
+                Next J
             Else
                 LowerX = .MinX_SI
                 LargerX = .MaxX_SI
