@@ -77,7 +77,7 @@ Partial Module TPF_Gestion_Graphs
                 Case VariablesDistrib.LogFlowRateVsTime_adim, VariablesDistrib.RelPermDrainage
                     ' Offsets y by InitialFlow: shown y = Divise_Y * (value - InitialFlow) -
                     ' UnitYshift. With InitialFlow 0.2 and value 0.5, the shown y is 0.3.
-                    Shift_V_y = -Divise_Y * InitialFlow + Shift_V_y
+                    Shift_V_y = Divise_Y * InitialFlow + Shift_V_y
                     Divise_Y = Divise_Y
 
             End Select
@@ -239,8 +239,8 @@ Partial Module TPF_Gestion_Graphs
                         ' at that position. Dividing by PoreVolume_SI expresses it in pore
                         ' volumes, e.g. 4.0 over 8.0 gives 0.5.
                         Call Calcul_Analytical(xa, result_x, Ok_Format)
-                        If Ok_Format = False Then Exit For
                         Indice = Indice_prev
+                        If Ok_Format = False Then Exit For
 
                         ' Step 3 : switch from IS units to the user units
                         .EditPoints_Value(1, kb) = result_x / GEN_Defaut.Sample.PoreVolume_SI
@@ -357,7 +357,7 @@ Partial Module TPF_Gestion_Graphs
                             xa = GEN_Calcul_XAdim(GEN_Info.BlocTimes_T(kb))
                             If xa < 0.0 Then xa = 0.0 'expected pb of calibration on exp values 
                             Call Calcul_Analytical(xa, result_x, Ok_Format)
-                            If Ok_Format = False Then xa = 0.0
+                            If Ok_Format = False Then result_x = 0.0
                             Indice = Indice_prev
                             'local definition of GraphData 
                             .BlocTimes_Value(kb, 0) = result_x / GEN_Defaut.Sample.PoreVolume_SI
@@ -498,7 +498,10 @@ Partial Module TPF_Gestion_Graphs
                         ' property, the x value from D_DistribDimTau, so each stored pair refers
                         ' to one position.
                         Call Calcul_Analytical(xp, result_x, Ok_Format)
-                        If Ok_Format = False Then Exit For
+                        If Ok_Format = False Then
+                            Indice = Indice_prev
+                            Exit For
+                        End If
 
                         GEN_GraphData_prov.Analytical_Value(1, GEN_GraphData_prov.Analytical_NbPoints) = result_x / GEN_Defaut.Sample.PoreVolume_SI
 
@@ -544,8 +547,8 @@ Partial Module TPF_Gestion_Graphs
                         xa = GEN_Calcul_XAdim(xg)
 
                         Call Calcul_Analytical(xa, result_x, Ok_Format)
-                        If Ok_Format = False Then Exit For
                         Indice = Indice_prev
+                        If Ok_Format = False Then Exit For
 
                         GEN_GraphData_prov.Knots_Value(1, kb) = result_x / GEN_Defaut.Sample.PoreVolume_SI
                         GEN_GraphData_prov.Knots_Value(2, kb) = 0.0
@@ -576,8 +579,8 @@ Partial Module TPF_Gestion_Graphs
                         xa = GEN_Calcul_XAdim(xg)
 
                         Call Calcul_Analytical(xa, result_x, Ok_Format)
-                        If Ok_Format = False Then Exit For
                         Indice = Indice_prev
+                        If Ok_Format = False Then Exit For
 
                         GEN_GraphData_prov.Knots_Value(1, kb) = result_x / GEN_Defaut.Sample.PoreVolume_SI
                         ' Splines knots sit at y = 0 in display units, i.e. 0 - Shift_V_y. Linear
