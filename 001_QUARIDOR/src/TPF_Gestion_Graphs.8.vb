@@ -142,7 +142,7 @@ Partial Module TPF_Gestion_Graphs
 
         ls = Xmax - Xmin
 
-        ' An empty or inverted window falls back to 0..1, so ls, later a divisor, is never zero.
+        ' An empty or inverted window falls back to 0..1, so ls is never zero.
         If (ls < 0.000000000000000000000000000001) Then
             Xmin = 0.0#
             Xmax = 1.0#
@@ -204,6 +204,7 @@ Partial Module TPF_Gestion_Graphs
 
                     indice = 3
 
+                    sattest = GEN_Calcul_XAdim(sw)
                     Calcul_Analytical(sattest, relpermo, IsOK)
 
                     If (IsOK = False) Then
@@ -249,7 +250,7 @@ Partial Module TPF_Gestion_Graphs
         End With
 
         ' With fewer than three stored points the tangent search is skipped, and sw_min, sw1, fw
-        ' and sw2 stay 0 but are still written as edit points.
+        ' and sw2 stay 0, so no tangent is shown.
         If (i < 3) Then
             'nothing to do
         Else
@@ -310,6 +311,7 @@ Partial Module TPF_Gestion_Graphs
 
                                 indice = 3
 
+                                sattest = GEN_Calcul_XAdim(sw)
                                 Calcul_Analytical(sattest, relpermo, IsOK)
 
                                 If (IsOK = False) Then
@@ -364,7 +366,7 @@ Partial Module TPF_Gestion_Graphs
         With VAR_GraphData(indice_gr)
             ' The three edit points draw the tangent: (sw_min, 0), the tangency point (sw1, fw)
             ' and (sw2, 1). X gets the unit factor but not the shift.
-            .EditPoints_NbPoints = 3
+            .EditPoints_NbPoints = If(Found, 3, 0)
             ReDim .EditPoints_Value(3, 3)
 
             ' point 1
@@ -435,7 +437,7 @@ Partial Module TPF_Gestion_Graphs
 
             ' The production curve runs from the tangency point sw1 to the last stored saturation
             ' sw_max.
-            For j = 1 To n_points
+            For j = 1 To If(Found, n_points, 0)
 
                 sw = sw1 + (j - 1) * (sw_max - sw1) / (n_points - 1)
 
@@ -444,9 +446,9 @@ Partial Module TPF_Gestion_Graphs
                 sattest = GEN_Calcul_XAdim(sw)
                 Calcul_Analytical(sattest, relpermw, IsOK)
                 Calcul_Analytical_Deriv(1, sattest, dPcwSw, IsOK)
-                ' This uses the same viscosity weight as qw. Both derivatives are divided by the
-                ' same |ls|, so their ratio to qw and qt stays consistent.
-                dPcwSw = nrunit * dPcwSw / Math.Abs(ls)
+                ' This uses the same viscosity weight as qw. Each derivative is taken in its own
+                ' property's dimensionless saturation, so it is divided by that property's range.
+                dPcwSw = nrunit * dPcwSw / Math.Abs(VAR_InfoProperties(2).LargerX_Values_SI - VAR_InfoProperties(2).LowerX_Values_SI)
 
                 If (IsOK = False) Then
                     Continue For
@@ -458,10 +460,11 @@ Partial Module TPF_Gestion_Graphs
 
                 indice = 3
 
+                sattest = GEN_Calcul_XAdim(sw)
                 Calcul_Analytical(sattest, relpermo, IsOK)
                 Calcul_Analytical_Deriv(1, sattest, dPcoSw, IsOK)
                 ' Adding dPcwSw makes this the derivative of qt, not of the oil term alone.
-                dPcoSw = runit * dPcoSw / Math.Abs(ls) + dPcwSw
+                dPcoSw = runit * dPcoSw / Math.Abs(VAR_InfoProperties(3).LargerX_Values_SI - VAR_InfoProperties(3).LowerX_Values_SI) + dPcwSw
 
                 If (IsOK = False) Then
                     Continue For
