@@ -87,9 +87,9 @@ Partial Module TPF_Gestion_Graphs
 
             dfactorY = 1.0#
             ' The Pc_Sl_SI window replaces both sign and offset, giving X = (Sl + SatImmobile) /
-            ' UnitXFactor. This division expects a nonzero UnitXFactor.
+            ' UnitXFactor. An unusable UnitXFactor falls back to 1.
             If frmIndex = GEN_Definitions.ToEnu.Pc_Sl_SI Then
-                dfactorX = 1.0# / .UnitXFactor
+                dfactorX = If(.UnitXFactor > 1.0E-30, 1.0# / .UnitXFactor, 1.0#)
                 dOffSetX = SLToShow * dfactorX
             End If
 
@@ -505,6 +505,7 @@ ENDIT:
 
             lowervaluex = VAR_InfoProperties(Indice).LowerX_Values_SI
             largervaluex = VAR_InfoProperties(Indice).LargerX_Values_SI
+            valuemin = largervaluex - lowervaluex
 
 
             ' -- kr
@@ -649,7 +650,7 @@ NEXTPART:
             Next j
             Select Case Indice
                 Case GEN_Definitions.ToEnu.CurveOnEdit_Ref
-                    With VAR_GraphData_Ref(Indice)
+                    With VAR_GraphData_Ref(frmIndex)
                         .Simulation_NbPoints = nbpoints_Analytical
                         .Simulation_NbCurves = 1
                         .Simulation_Value_X = DisplaySimulation.Clone
@@ -658,7 +659,7 @@ NEXTPART:
                     End With
 
                 Case GEN_Definitions.ToEnu.CurveBackUp_Ref
-                    With VAR_GraphData_Ref(Indice)
+                    With VAR_GraphData_Ref(frmIndex)
                         .CurveBackUp_NbPoints = nbpoints_Analytical
                         .CurveBackUp_NbCurves = 1
                         .CurveBackUp_Value_X = DisplaySimulation.Clone
@@ -667,7 +668,7 @@ NEXTPART:
                     End With
 
                 Case GEN_Definitions.ToEnu.CurveOnEdit_NonRef
-                    With VAR_GraphData_NonRef(Indice)
+                    With VAR_GraphData_NonRef(frmIndex)
                         .Simulation_NbPoints = nbpoints_Analytical
                         .Simulation_NbCurves = 1
                         .Simulation_Value_X = DisplaySimulation.Clone
@@ -676,7 +677,7 @@ NEXTPART:
                     End With
 
                 Case GEN_Definitions.ToEnu.CurveBackUp_NonRef
-                    With VAR_GraphData_NonRef(Indice)
+                    With VAR_GraphData_NonRef(frmIndex)
                         .CurveBackUp_NbPoints = nbpoints_Analytical
                         .CurveBackUp_NbCurves = 1
                         .CurveBackUp_Value_X = DisplaySimulation.Clone
