@@ -170,7 +170,7 @@ Partial Module TPF_OpenSave
                 Case "SDM_Neg"
                     balise(0) = RefFluid.Name & " rate (" & .BlocTime_UnitRate & ")" & Chr(9)
                 Case "spontaneous", "gravity"
-                    balise(0) = Chr(9) & Chr(9)
+                    balise(0) = Chr(9)
                 Case "centri"
                     balise(0) = " speed (" & .BlocTime_UnitSpeed & ")" & Chr(9)
                 Case "PorousPlate"
