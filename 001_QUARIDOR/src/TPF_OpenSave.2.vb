@@ -162,7 +162,7 @@ Partial Module TPF_OpenSave
     ''' data, graphs and fits by index, then sub-category data, then the compatibility fixes.
     ''' </summary>
     Public Sub TPFOpen_Open()
-        On Error Resume Next
+        On Error GoTo Err
 
         TPFOpen_TwoPhaseFlow()
 
