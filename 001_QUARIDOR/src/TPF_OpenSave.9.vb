@@ -96,9 +96,8 @@ Partial Module TPF_OpenSave
 
     Public Sub TPFSaveAscii()
         Dim VAR_SAV_Ascii() As Ascii_Param
-        ' With On Error Resume Next, a failing step leaves its lines as they were and the export
-        ' carries on.
-        On Error Resume Next
+        ' A failing step raises its error to the caller, and the export stops.
+        On Error GoTo 0
 
         ' This is the filler put into empty cells just before the report is printed.
         Dim ligne As String = " "
