@@ -16,10 +16,12 @@ Partial Module TPF_Optimisation
         Inf = TPF_Optim.Low_Customized(Indice_Table)
         Sup = TPF_Optim.Up_Customized(Indice_Table)
         If VAR_InfoProperties(2).Analytical_Type = "Kr LET" Then
-            ' For "Kr LET" the custom bounds are read 6 entries further on in the tables, whatever
-            ' the index.
-            Inf = TPF_Optim.Low_Customized(Indice_Table + 6)
-            Sup = TPF_Optim.Up_Customized(Indice_Table + 6)
+            ' For "Kr LET" the custom bounds of indices 7 to 12 are read 6 entries further on in
+            ' the tables.
+            If Indice_Table > 6 And Indice_Table < 13 Then
+                Inf = TPF_Optim.Low_Customized(Indice_Table + 6)
+                Sup = TPF_Optim.Up_Customized(Indice_Table + 6)
+            End If
         End If
         Select Case Indice_Table
             Case 1 'SaturatedWaterSaturation_OP
@@ -104,8 +106,8 @@ Partial Module TPF_Optimisation
             XLB(i) = TPF_Optim.Low_Customized(Indice_Table)
             XUB(i) = TPF_Optim.Up_Customized(Indice_Table)
             If VAR_InfoProperties(2).Analytical_Type = "Kr LET" Then
-                ' Unlike Calcul_Bornes, the LET shift of 6 table entries applies here only to
-                ' indices 7 to 12.
+                ' As in Calcul_Bornes, the LET shift of 6 table entries applies only to indices
+                ' 7 to 12.
                 If Indice_Table > 6 And Indice_Table < 13 Then
                     XLB(i) = TPF_Optim.Low_Customized(Indice_Table + 6)
                     XUB(i) = TPF_Optim.Up_Customized(Indice_Table + 6)
