@@ -406,7 +406,7 @@ Partial Module TPF_Optimisation
                         ElseIf TPF_Defaut.TPF_Optim.Ref_Table(1) = 2 Then
                             'Y=Kr(Sw) >0
                             MCON = MCON + 1
-                            c(MCON, 2) = 1
+                            c(MCON, 1) = 1
                             c(MCON, j) = -1
                             IRTYPE(MCON) = 2
                             BL(MCON) = 0.0
