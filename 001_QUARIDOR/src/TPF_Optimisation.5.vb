@@ -97,11 +97,11 @@ Suite_BT:
                 ' Block ends are cumulative: bt_fin is the sum of BlocTime_1_SI(1..bt_actif).
                 ' Example: block lengths 3600 and 7200 give ends 3600 and 10800. Points after the
                 ' last block end are skipped.
-                If Temps_Exp > bt_fin Then
+                Do While Temps_Exp > bt_fin
                     bt_actif = bt_actif + 1
                     If bt_actif > TPF_Defaut.TPF_flow.BlocTime_Nb Then GoTo Suivant_BT
                     bt_fin += TPF_Defaut.TPF_flow.BlocTime_1_SI(bt_actif)
-                End If
+                Loop
 
                 ' Optim_On_BT is indexed by flow block, not by experimental time.
                 If Not .Optim_On_All_BT Then
