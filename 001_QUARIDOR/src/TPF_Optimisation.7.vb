@@ -129,7 +129,7 @@ Partial Module TPF_Optimisation
                             .Pc_LogBeta_Po_Initial_SI = VAR_LogBetaFit(1).Po_SI
                             .Pc_LogBeta_Beta_Initial_SI = VAR_LogBetaFit(1).beta_SI
                             Indice = 1
-                            .Pc_LogBeta_So_Final_SI = GEN_Calcul_XReal((VAR_LogBetaFit(1).So_Adim))
+                            .Pc_LogBeta_So_Initial_SI = GEN_Calcul_XReal((VAR_LogBetaFit(1).So_Adim))
                             .Pc_LogBeta_Po_Final_SI = VAR_LogBetaFit(1).Po_SI
                             .Pc_LogBeta_Beta_Final_SI = VAR_LogBetaFit(1).beta_SI
                             Indice = 1
@@ -148,6 +148,18 @@ Partial Module TPF_Optimisation
                     .PcLET_Spontaneous_L_Initial_SI = VAR_Pc_LETFit(1).Spontaneous_L_SI
                     .PcLET_Spontaneous_E_Initial_SI = VAR_Pc_LETFit(1).Spontaneous_E_SI
                     .PcLET_Spontaneous_T_Initial_SI = VAR_Pc_LETFit(1).Spontaneous_T_SI
+
+                    .PcLET_Pmax_Final_SI = VAR_Pc_LETFit(1).Pmax_SI
+                    .PcLET_Pt_Final_SI = VAR_Pc_LETFit(1).Pt_SI
+                    .PcLET_Pmin_Final_SI = VAR_Pc_LETFit(1).Pmin_SI
+
+                    .PcLET_Forced_L_Final_SI = VAR_Pc_LETFit(1).Forced_L_SI
+                    .PcLET_Forced_E_Final_SI = VAR_Pc_LETFit(1).Forced_E_SI
+                    .PcLET_Forced_T_Final_SI = VAR_Pc_LETFit(1).Forced_T_SI
+
+                    .PcLET_Spontaneous_L_Final_SI = VAR_Pc_LETFit(1).Spontaneous_L_SI
+                    .PcLET_Spontaneous_E_Final_SI = VAR_Pc_LETFit(1).Spontaneous_E_SI
+                    .PcLET_Spontaneous_T_Final_SI = VAR_Pc_LETFit(1).Spontaneous_T_SI
 
                 Case "Splines Interpolation", "Akima Interpolation", "Hermite Interpolation"
                     ' Pc points go into row 1 of both arrays, kept apart from the Kr rows 2 and 3.
