@@ -276,7 +276,7 @@ Partial Module TPF_Optimisation
                         '---------------------------------DSNLS----------------------------------------------------------------
                         For h = 2 To d
                             If (Ref_Contrainte(h) = -1) Then
-                                fd_jac(h, j) = forward(j) - fvec_dsnls(j)
+                                fd_jac(h, j) = forward(h) - fvec_dsnls(h)
                             End If
                         Next h
                         '-------------------------------------------------------------------------------------------------
@@ -346,7 +346,7 @@ Partial Module TPF_Optimisation
 
             If c = 2 Then GoTo 20
 
-            ' This is reached only when c is not 0, 1 or 2, meaning the solver has finished. A
+            ' This is reached only when c is neither 1 nor 2, meaning the solver has finished. A
             ' bound counts as reached within an absolute 1e-10.
             Dim flag_bounds_atteinte As Boolean = False
             For k = 1 To i
@@ -374,8 +374,13 @@ Partial Module TPF_Optimisation
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
 
         Exit Sub
-' The handler only resets the cursor. succes stays False as set at the start.
+' The handler reports the error, restores the parameters saved in memory slot 3 and resets the
+' cursor. succes stays False as set at the start.
 errHandler:
+        MsgBox("error: optimization loop " + Err.Description)
+        TPF_Defaut.TPF_Optim.Memory_Index = 3
+        Memory_to_Final()
+        Memory_to_Simul(flag_simul)
 
 
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
@@ -619,7 +624,7 @@ errHandler:
                 ' The fit stops after MaxFunction evaluations in a row without strict improvement.
                 ' The counter is incremented before it is tested, so MaxFunction = 0 never
                 ' triggers this stop.
-                If nb_occurences = TPF_Defaut.TPF_Optim.MaxFunction Then Idf_Valeur = "fit cannot be improved" : GoTo 20
+                If nb_occurences > 0 And nb_occurences = TPF_Defaut.TPF_Optim.MaxFunction Then Idf_Valeur = "fit cannot be improved" : GoTo 20
             Else
                 nb_occurences += 1
                 If nb_occurences = TPF_Defaut.TPF_Optim.MaxFunction Then Idf_Valeur = "fit cannot be improved" : GoTo 20
@@ -733,8 +738,13 @@ errHandler:
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         Exit Sub
 
-' The handler only resets the cursor. succes stays False as set at the start.
+' The handler reports the error, restores the parameters saved in memory slot 3 and resets the
+' cursor. succes stays False as set at the start.
 errHandler:
+        MsgBox("error: optimization loop " + Err.Description)
+        TPF_Defaut.TPF_Optim.Memory_Index = 3
+        Memory_to_Final()
+        Memory_to_Simul(flag_simul)
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         Exit Sub
     End Sub
