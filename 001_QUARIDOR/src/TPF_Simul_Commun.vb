@@ -82,7 +82,7 @@ Module TPF_Simul_Commun
                     ' Total rate from the pressure balance between inlet and outlet; a negative
                     ' result is clamped to zero. Example: D1=5, A2=1, B1=2, C1=1, A1=2, D2=1, D3=0
                     ' gives (5-1+2+1)/3 = 2.33.
-                    x3 = (D1 - A2 + B1 + C1) / (A1 + D2 - D3)
+                    x3 = (D1 - A2 + B1 + C1) / (A1 + D2 + D3)
                     If x3 < 0.0# Then x3 = 0.0#
                     .Q_Total_t_plus = x3
                     
