@@ -888,7 +888,7 @@ Sortie:
                 Case "E_Qn0Pr"
                     If PotRo(1) >= 0 Then
                         .Vect_Entree(8) = .Vect_Entree(7) + .Vect_Entree(8)
-                        .Vect_Entree(13) = .Vect_Entree(13) + .Vect_Entree(14)
+                        .Vect_Entree(14) = .Vect_Entree(13) + .Vect_Entree(14)
                     End If
             End Select
 
@@ -1501,7 +1501,7 @@ retry_2:
                 ' The norms are taken once per call from the accepted state, before any retry.
                 Norm_P = 0 : Norm_S = 0 : Norm_C = 0
                 For I = 1 To .Nb_Mailles
-                    Norm_P += Math.Abs(.Tab_Profil(31 + (1 - Kp), I))
+                    Norm_P += Math.Abs(.Tab_Profil(31, I))
                     Norm_S += Math.Abs(.Tab_Profil(18, I))
                 Next
 
