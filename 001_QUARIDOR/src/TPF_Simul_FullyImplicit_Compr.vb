@@ -684,11 +684,11 @@ Module TPF_Simul_FullyImplicit_Compr
             Next i
             .Vect_Entree(31) = .Vect_Sortie(31)
 
-            .Vect_Entree(12 - Kp) = .Vect_Entree(31) - (1 - Kp) * .Vect_Entree(9)
+            .Vect_Entree(12 - Kp) = .Vect_Entree(31)
             For i = 1 To .Nb_Mailles
-                .Tab_Profil(12 - Kp, i) = .Tab_Profil(31, i) - (1 - Kp) * .Tab_Profil(9, i)
+                .Tab_Profil(12 - Kp, i) = .Tab_Profil(31, i)
             Next i
-            .Vect_Sortie(12 - Kp) = .Vect_Sortie(31) - (1 - Kp) * .Vect_Sortie(9)
+            .Vect_Sortie(12 - Kp) = .Vect_Sortie(31)
 
             .Vect_Entree(11 + Kp) = .Vect_Entree(12 - Kp) + (-1) ^ Kp * .Vect_Entree(9)
             For i = 1 To .Nb_Mailles
@@ -874,7 +874,7 @@ end_paramSrne_Compr:
 
                     If PotRo(1) >= 0 Then
                         .Vect_Entree(8) = .Vect_Entree(7) + .Vect_Entree(8)
-                        .Vect_Entree(13) = .Vect_Entree(13) + .Vect_Entree(14)
+                        .Vect_Entree(14) = .Vect_Entree(13) + .Vect_Entree(14)
                     End If
 
             End Select
@@ -1140,7 +1140,7 @@ Restart:
                     FullyImplicit_Compr_Calcul_Qin_dP()
                     inr = inr + 1
                     If inr > 10 Then
-                        GoTo Fin
+                        GoTo Fin_Cap
                     Else
                         Norm_DP = Norm_DS
                     End If
@@ -1156,6 +1156,7 @@ Fin:        'Si convergence obtenue
             If TPF_EOR.Simul_EOR Then
                 TPF_EOR_Calcul_C()
             End If
+Fin_Cap:
             FullyImplicit_Compr_Rho_Compr()
             FullyImplicit_Compr_Calcul_Centri_Force()
             FullyImplicit_Compr_Parametres_S()
@@ -1313,7 +1314,7 @@ Restart:
                     ' Ten iterations is a hard cap; the state reached is then accepted as the
                     ' result of the step.
                     If inr > 10 Then
-                        GoTo Fin
+                        GoTo Fin_Cap
                     Else
                         Norm_DP = Norm_DS
                     End If
@@ -1328,6 +1329,7 @@ Fin:        'Si convergence obtenue
             ' On a normal exit the last correction from FullyImplicit_Compr_Calcul_DP_DS has not
             ' yet been passed to FullyImplicit_Calcul_P_S.
             FullyImplicit_Calcul_P_S(Kp, VectX)
+Fin_Cap:
             FullyImplicit_Compr_Rho_Compr()
             FullyImplicit_Compr_Calcul_Centri_Force()
             FullyImplicit_Compr_Parametres_S()
