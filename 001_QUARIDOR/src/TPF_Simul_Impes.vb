@@ -562,7 +562,7 @@ Module TPF_Simul_Impes
 
                     ' Total flow is the driving difference divided by the summed resistances. The
                     ' viscosity ratio converts the non-ref side resistance.
-                    Test_Q1_Simpson = (pe - PS + Pert1 + Q_nr_r) / (Alfa1 + UP - Uext1)
+                    Test_Q1_Simpson = (pe - PS + Pert1 + Q_nr_r) / (Alfa1 + UP + Uext1)
 
                     'Pour lever blocage en entree
                     If Test_Q1_Simpson < bbe Then
@@ -706,7 +706,7 @@ Module TPF_Simul_Impes
                         .Flag_Antiblocage_n = True
                     End If
 
-                Case "E_PrQn0", "E_QrQn0"
+                Case "E_Qn0Pr", "E_Qn0Qr"
                     If .Vect_Entree(8) < 0.001 Then
                         .Vect_Entree(8) = 0.001
                         .Flag_Antiblocage_r = True
@@ -1485,6 +1485,7 @@ Module TPF_Simul_Impes
             ' The outlet face stores its downstream blended flow, and the inlet face its upstream
             ' one. Column 21 is built from these.
             .Vect_Sortie(20) = VC_ip1
+            .Tab_Profil(20, I) = VC_i
 
             If TPF_Defaut.TPF_Numerical.CutOff_sat Then
                 If SatInt > 1 Then
