@@ -2086,7 +2086,7 @@ suite:
 
             End If
 
-            If TPF_flow.ExperimentType = "" Then TPF_flow.ExperimentType = "drainage"
+            If TPF_flow.DisplacementType = "" Then TPF_flow.DisplacementType = "drainage"
             ' A crossing at an end of the grid fixes SPc0 directly: 0 when no point has Pc >= 0,
             ' and 1 when every point does. Drainage also zeroes the first Pc value in the first
             ' case. Imbibition also zeroes the last Pc value in the second case.
@@ -2406,7 +2406,11 @@ on_a_le_sPc0:
                                 End If
 
                             Next i
-                            TPF_Simul.S_sortie_hybrid = 0.5 * (LambdaG(ibt, indHybrid(ibt)) + LambdaG(ibt, indHybrid(ibt) - 1))
+                            If indHybrid(ibt) = 0 Then
+                                TPF_Simul.S_sortie_hybrid = LambdaG(ibt, 1)
+                            Else
+                                TPF_Simul.S_sortie_hybrid = 0.5 * (LambdaG(ibt, indHybrid(ibt)) + LambdaG(ibt, indHybrid(ibt) - 1))
+                            End If
 
                     End Select
 
