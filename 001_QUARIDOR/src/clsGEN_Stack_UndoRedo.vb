@@ -203,7 +203,9 @@ Friend Class clsGEN_Stack_UndoRedo
             Case "double()"
                 ' le fichier est un tableau
                 nCols = UBound(CType(loVarStack, System.Array)) - 1
-                nRows = UBound(CType(loVarStack, System.Array), 2) - 1
+                If CType(loVarStack, System.Array).Rank > 1 Then
+                    nRows = UBound(CType(loVarStack, System.Array), 2) - 1
+                End If
             ' Other types leave nCols and nRows at 0, so the selection is the single cell.
             Case Else
                 ' not supported yet
@@ -254,7 +256,9 @@ Friend Class clsGEN_Stack_UndoRedo
             Case "double()"
                 ' le fichier est un tableau
                 nCols = UBound(CType(loVarStack, System.Array)) - 1
-                nRows = UBound(CType(loVarStack, System.Array), 2) - 1
+                If CType(loVarStack, System.Array).Rank > 1 Then
+                    nRows = UBound(CType(loVarStack, System.Array), 2) - 1
+                End If
             Case Else
                 ' not supported yet
         End Select
