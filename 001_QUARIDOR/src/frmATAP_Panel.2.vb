@@ -156,9 +156,10 @@ Partial Friend Class frmATAP_Panel
 			TimerATAP.Interval = 1000
 			OptionPanelType(1).Text = "From acquisition board"
 		End If
-		' The 1 converts to True, so the board option is selected even when no board answered.
-		ReadVanneFromCard = 1
+		' The board option is selected only when a board answered; otherwise the manual option is.
+		ReadVanneFromCard = IIf(Rep, 0, 1)
 		OptionPanelType(1).Checked = ReadVanneFromCard
+		OptionPanelType(0).Checked = Not OptionPanelType(1).Checked
 
 		AddHandler _Vanne_In_A_0.VanneClicked, AddressOf Actualise_Tubing_Proxy
 		AddHandler _Vanne_In_A_1.VanneClicked, AddressOf Actualise_Tubing_Proxy
