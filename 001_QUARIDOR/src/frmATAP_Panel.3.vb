@@ -99,7 +99,7 @@ Partial Friend Class frmATAP_Panel
                         .Tag = .Tag & vbTab & Connection(J)
                     End With
                     If InStr(Connection(J), "Vanne_In_A" & CStr(I), CompareMethod.Text) = 0 Then
-                        For K = 5 To 6 Step 1
+                        For K = 4 To 5 Step 1
                             With Tubing(K + I * 7)
                                 .Tag = .Tag & vbTab & Connection(J)
                             End With
