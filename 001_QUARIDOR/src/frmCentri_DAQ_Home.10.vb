@@ -85,8 +85,7 @@ Partial Class frmCentri_DAQ_Home
         With DAQ
             .Period_Display_U = cboUnit_Period.Text
             If .Period_Display_U = "" Then .Period_Display_U = "s"
-            Value_SI = Double.Parse(txtPeriod_asked.Text)
-            .Period_Display_SI = Value_SI * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtPeriod_asked.Text, Value_SI) Then .Period_Display_SI = Value_SI * Factor_Unit("time", .Period_Display_U)
             If FrameAveraging.Visible Then
                 .DAQ_AverageNb = CInt(txtDAQAverage.Text)
                 ' CBool of a CheckState is True for both Checked and Indeterminate.
@@ -94,8 +93,7 @@ Partial Class frmCentri_DAQ_Home
                 .Period_Average_U = cboUnit_Period_Average.Text
                 .Period_CTR_DAQ = CBool(CheckPeriod_Avgerage_CTR.CheckState)
                 If .Period_Average_U = "" Then .Period_Average_U = "s"
-                Value_SI = Double.Parse(txtPeriod_Average.Text)
-                .Period_Average_SI = Value_SI * Factor_Unit("time", .Period_Average_U)
+                If Double.TryParse(txtPeriod_Average.Text, Value_SI) Then .Period_Average_SI = Value_SI * Factor_Unit("time", .Period_Average_U)
             End If
             ' Timer interval is in milliseconds and capped at 60000, for example 2.5 s gives 2500.
             ' A period of zero makes the Timer reject the interval, and the previous interval then
@@ -107,8 +105,7 @@ Partial Class frmCentri_DAQ_Home
             End If
 
             .TimeWindow = CBool(checkTimeWindow.CheckState)
-            Value_SI = Double.Parse(txtTimeWindow.Text)
-            .TimeWindow_SI = Value_SI * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtTimeWindow.Text, Value_SI) Then .TimeWindow_SI = Value_SI * Factor_Unit("time", .Period_Display_U)
 
             .RecordTime_U = cboUnit_Duration.Text
             If .RecordTime_U = "" Then .RecordTime_U = "s"
@@ -147,8 +144,7 @@ Partial Class frmCentri_DAQ_Home
                     End If
 
                 Else
-                    Value_SI = Double.Parse(txtDAQ_xInit(I).Text)
-                    .Xinit_SI(I) = Value_SI * Factor_Unit(X_Unit_Type, .X_U)
+                    If Double.TryParse(txtDAQ_xInit(I).Text, Value_SI) Then .Xinit_SI(I) = Value_SI * Factor_Unit(X_Unit_Type, .X_U)
                 End If
             Next
 
@@ -177,16 +173,13 @@ Partial Class frmCentri_DAQ_Home
                 End If
             End If
 
-            Value_SI = Double.Parse(TxtStabilization.Text)
-            .Stabilization_SI = Value_SI * Factor_Unit("saturation", .Sat_U)
+            If Double.TryParse(TxtStabilization.Text, Value_SI) Then .Stabilization_SI = Value_SI * Factor_Unit("saturation", .Sat_U)
 
-            Value_SI = Double.Parse(txtStab_Duree.Text)
-            .Stab_Duree_SI = Value_SI * Factor_Unit("time", .Stab_Duree_U)
+            If Double.TryParse(txtStab_Duree.Text, Value_SI) Then .Stab_Duree_SI = Value_SI * Factor_Unit("time", .Stab_Duree_U)
 
             .Recording_Auto_U = cboUnit_Autorecord.Text
             If .Recording_Auto_U = "" Then .Recording_Auto_U = "min"
-            Value_SI = Double.Parse(TxtAutoRecord.Text)
-            .Recording_Auto_SI = Value_SI * Factor_Unit("time", .Recording_Auto_U)
+            If Double.TryParse(TxtAutoRecord.Text, Value_SI) Then .Recording_Auto_SI = Value_SI * Factor_Unit("time", .Recording_Auto_U)
 
         End With
 
