@@ -99,8 +99,8 @@ Partial Friend Class frmCentri_DAQ_Home
         For Each ctl In Controls
             If (TypeOf ctl Is ComboBox) Then
                 With CType(ctl, ComboBox)
-                    If .Items(0) = "ms" Then .Items(0).Remove()
-                    If .Items(.Items.Count - 1) = "date" Then .Items(.Items.Count - 1).Remove()
+                    If .Items(0) = "ms" Then .Items.RemoveAt(0)
+                    If .Items(.Items.Count - 1) = "date" Then .Items.RemoveAt(.Items.Count - 1)
                 End With
             End If
             If (TypeOf ctl Is GroupBox) Then
