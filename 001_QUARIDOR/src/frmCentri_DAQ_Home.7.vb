@@ -275,7 +275,7 @@ Partial Friend Class frmCentri_DAQ_Home
 							End If
 							For Jdx = DAQ_Misc.DAQ.Display_Nb To 1 Step -1
 								iLast = Jdx
-								Tmp = GEN_Defaut.VAR_EditPoints(68).Values_SI(1, Jdx)
+								Tmp = GEN_Defaut.VAR_EditPoints(68 + Idx).Values_SI(1, Jdx)
 								If DAQ_Misc.DAQ.RecordTime_SI - Tmp > .Stab_Duree_SI Then
 									Exit For
 								End If
@@ -288,14 +288,14 @@ Partial Friend Class frmCentri_DAQ_Home
 								Tmp = Tmp * X_Factor_Vol(Idx) / PoreVol
 								MeanVol(0) = MeanVol(0) + Tmp
 							Next
-							' Exit For leaves the whole cup loop, so any later cups stay red on
+							' Continue For skips to the next cup, so this cup stays red on
 							' this scan.
 							If NbPts = 0 Then
-								Exit For
+								Continue For
 							End If
 							MeanVol(0) = MeanVol(0) / NbPts
 							If iLast < 2 Then
-								Exit For
+								Continue For
 							End If
 
 							NbPts = 0
@@ -308,7 +308,7 @@ Partial Friend Class frmCentri_DAQ_Home
 							' The older window starts at iLast, the first point outside
 							' Stab_Duree_SI, and reaches back to twice that duration.
 							For Jdx = iLast To 1 Step -1
-								Tmp = GEN_Defaut.VAR_EditPoints(68).Values_SI(1, Jdx)
+								Tmp = GEN_Defaut.VAR_EditPoints(68 + Idx).Values_SI(1, Jdx)
 								If DAQ_Misc.DAQ.RecordTime_SI - Tmp > 2 * .Stab_Duree_SI Then
 									Exit For
 								End If
@@ -318,7 +318,7 @@ Partial Friend Class frmCentri_DAQ_Home
 								MeanVol(1) = MeanVol(1) + Tmp
 							Next
 							If NbPts = 0 Then
-								Exit For
+								Continue For
 							End If
 							MeanVol(1) = MeanVol(1) / NbPts
 
