@@ -75,11 +75,11 @@ Partial Friend Class frmCentri_DAQ_Home
 		
 		
 		' Strip the extension and its dot from the chosen path. For "C:\r\test.xls", Point becomes
-		' 3 and then 13-3-1 = 9, giving "C:\r\test". With no dot the whole file name and its
-		' separator go, so "C:\r\test" gives "C:\r".
-		Point = Len(FileName)
+		' 3 and then 13-3-1 = 9, giving "C:\r\test". With no dot the path is kept whole, so
+		' "C:\r\test" stays "C:\r\test".
+		Point = -1
 		If InStrRev(FileName, ".") > 0 Then
-			Point = Point - InStrRev(FileName, ".")
+			Point = Len(FileName) - InStrRev(FileName, ".")
 		End If
 		
 		Point = Len(Dname) - Point - 1
@@ -131,6 +131,7 @@ Partial Friend Class frmCentri_DAQ_Home
 				
 				' Handle 1 is reused for every holder, so it is closed before each open.
 				FileClose(1)
+				Err.Clear()
 				FileOpen(1, FileName, OpenMode.Output)
 				If Err.Number <> 0 Then
 					Msg = "error number: " & CStr(Err.Number) & vbCrLf & vbCrLf
@@ -276,6 +277,7 @@ Partial Friend Class frmCentri_DAQ_Home
 				
 				If Msg <> "" Then
 					MsgBox(Msg)
+					FileClose(1)
 					Exit Sub
 				End If
 				For Point = 1 To PointFinal
