@@ -68,17 +68,20 @@ Partial Friend Class frmCentri_DAQ_Home
                             ReDim Preserve Tsav(NbPoints)
                             Xsav(NbPoints) = VAR_DataPoints(Indice).Values_SI(1, Indice_loc)
                             Ysav(NbPoints) = VAR_DataPoints(Indice).Values_SI(2, Indice_loc)
+                            Tsav(NbPoints) = VAR_DataPoints(67).Values_SI(2, Indice_loc)
                         End If
                     Next
                     VAR_DataPoints(Indice).NbPoints = NbPoints
                     VAR_DataPoints(67).NbPoints = NbPoints
                     ' ReDim without Preserve discards the old values. This is why the kept points
-                    ' were copied to Xsav/Ysav first.
+                    ' and their speeds in series 67 were copied to Xsav/Ysav/Tsav first.
                     ReDim VAR_DataPoints(Indice).Values_SI(3, NbPoints)
                     ReDim VAR_DataPoints(67).Values_SI(3, NbPoints)
                     For Indice_loc = 1 To NbPoints
                         VAR_DataPoints(Indice).Values_SI(1, Indice_loc) = Xsav(Indice_loc)
                         VAR_DataPoints(Indice).Values_SI(2, Indice_loc) = Ysav(Indice_loc)
+                        VAR_DataPoints(67).Values_SI(1, Indice_loc) = Xsav(Indice_loc)
+                        VAR_DataPoints(67).Values_SI(2, Indice_loc) = Tsav(Indice_loc)
                     Next
 
                     Call GEN_DataPoints_to_EditPoints()
@@ -545,7 +548,7 @@ OtherGodet:
         'sauvegarde du travail dans le repertoire temp
         'On sauvegarde les save files et save CC
 
-        On Error Resume Next
+        On Error GoTo Erreur
 
         'reset 
         GEN_Info.SaveStringFile = New System.Text.StringBuilder()
@@ -616,6 +619,8 @@ Erreur:
             MsgBox("impossible to open the Temp file for automatic recording")
         End If
         FileClose(1)
+        DAQ.Display_Pause = False
+        tmrScan.Enabled = True
         Cursor.Current = System.Windows.Forms.Cursors.Default
         FrameFile_recording.BackColor = BackgroundColor_save
         Exit Sub
