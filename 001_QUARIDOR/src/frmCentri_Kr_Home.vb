@@ -203,11 +203,16 @@ Friend Class frmCentri_Kr_Home
     Private Sub Kr_Hagoort_Coef_To_PowerFit()
         Dim flag_sw As Boolean
         flag_sw = False
-        ' If a box does not parse, that assignment is skipped and the previous value stays.
+        ' If a box does not parse, the user is told and nothing is changed.
+        Dim kro, n As Double
+        If Not Double.TryParse(Me.txtHagoortKro.Text, kro) OrElse Not Double.TryParse(Me.txtHagoortN.Text, n) Then
+            MsgBox("Invalid coefficient value.")
+            Exit Sub
+        End If
         On Error Resume Next
         With Me
-            VAR_PowerFit(2).YMax_SI = Double.Parse(Me.txtHagoortKro.Text)
-            VAR_PowerFit(2).Alpha_SI = Double.Parse(Me.txtHagoortN.Text)
+            VAR_PowerFit(2).YMax_SI = kro
+            VAR_PowerFit(2).Alpha_SI = n
             VAR_PowerFit(2).Complementary = False
             VAR_InfoProperties(2).Analytical_Type = "power"
             VAR_DisplayGraph_XY(4).Visible = True
@@ -217,7 +222,7 @@ Friend Class frmCentri_Kr_Home
     Public Sub Validate_Renamed()
         With Me
             With KrCentri
-                .Calcul_NbPoints = CDbl(Me.txtNbPoints_Kr.Text)
+                If IsNumeric(Me.txtNbPoints_Kr.Text) Then .Calcul_NbPoints = CDbl(Me.txtNbPoints_Kr.Text)
                 .Hagoort_Kr_FirstPoint = Me.cboFirstPoint.Text
                 If .Hagoort_Kr_FirstPoint = "user defined" Then .Hagoort_Kr_FirstPoint_SI = Double.Parse(Me.txtFirstPoint.Text)
                 ' Checked (1) becomes -1, which is True; Unchecked (0) becomes False.
