@@ -63,8 +63,8 @@ Friend Class frmCentri_Pc_Advanced
 
         Call UpdateFrameFont(Me)
 
-        ' Every load resets the correction method to "power", replacing a stored "parabolic".
-        PcCentri.Splines_Correction_method = "power" 'Default: use a power fit
+        ' Every load sets the correction method to "power" unless "parabolic" is stored.
+        If PcCentri.Splines_Correction_method <> "parabolic" Then PcCentri.Splines_Correction_method = "power" 'Default: use a power fit
         ' Index 36 matches the form's Tag and the Feuille_Focus value used in Validate_Renamed.
         Navigation.Feuille_Visible(36) = True
     End Sub
