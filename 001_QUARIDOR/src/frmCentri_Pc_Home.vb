@@ -1559,8 +1559,8 @@ erreur:
             End If
             MinArray(2) = 0
             MaxArray(2) = 1
-            MinArray(3) = 0.1
-            MaxArray(3) = -0.1
+            MinArray(3) = -0.1
+            MaxArray(3) = 0.1
             ' The spline is built once from the starting values so the first graph is drawn before
             ' iterating.
             PcCentri_CalculForbes_Local_Splines()
