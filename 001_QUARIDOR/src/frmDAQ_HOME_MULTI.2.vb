@@ -186,6 +186,10 @@ Partial Friend Class frmDAQ_home_multi
             ULStat = cbErrHandling(0, 0)
         End If
 
+        Do While dllLoader.IsBusy
+            Application.DoEvents()
+        Loop
+
         'Look for DAQ boards, activate channels, understand if multiple, check demo/live
         DAQ_CheckBoards()
 
@@ -209,6 +213,7 @@ Partial Friend Class frmDAQ_home_multi
         Dim intLastBoardAddress As Integer = 0
         Dim Counter As Integer = 0
         Dim foundBoard1608FS As Boolean = False
+        Dim layoutKept As Boolean = False
         Dim stFooter As String
 
 
@@ -340,6 +345,7 @@ Partial Friend Class frmDAQ_home_multi
                         VAR_InfoGraph_XY(i).Title = DAQ.Fonction_Name(i)
                         VAR_InfoProperties(i).Name = DAQ.Fonction_Name(i)
                     Next
+                    layoutKept = True
 
                 Else
                     Dim stTitle As String
@@ -355,12 +361,13 @@ Partial Friend Class frmDAQ_home_multi
 
                     Dim response = MessageBox.Show(stContent, stTitle, style)
 
-                    ' Answering No leaves the current file's layout untouched and skips everything
-                    ' below.
-                    If response = DialogResult.No Then Exit Sub
+                    ' Answering No leaves the current file's layout untouched and skips the
+                    ' default setup below; the boards found are still listed.
+                    If response = DialogResult.No Then layoutKept = True
                 End If
             End If
 
+            If Not layoutKept Then
             ' implementing multi-channel configuration valeur par défaut 
 
             GEN_IndexMax = 20 * int_NbDevices
@@ -471,6 +478,7 @@ Partial Friend Class frmDAQ_home_multi
                 Default_InfoProperties()
 
             End With
+            End If
         End If
         '-------
 
