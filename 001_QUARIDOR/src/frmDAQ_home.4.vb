@@ -66,7 +66,7 @@ Partial Friend Class frmDAQ_home
 
                             DAQ.Demo = 0
 
-                            lblDisplay_Warning.Visible = False
+                            lblDisplay_Warning.Visible = True
 
                             lblDisplay_Warning.BackColor = System.Drawing.Color.Red
                             lblDisplay_Warning.Height = 26
@@ -334,6 +334,8 @@ Partial Friend Class frmDAQ_home
 
         Dim code As Integer
         Dim MyDirInfo As DirectoryInfo
+        Dim oldFilename As String = DAQ.Filename
+        Dim oldFileNameShort As String = DAQ.FileNameShort
 
         With GEN_Info
             ChDrive(.Dir_DAQ)
@@ -405,9 +407,13 @@ Partial Friend Class frmDAQ_home
             ' DefaultButton2 makes No the default, so pressing Enter does not overwrite.
             Select Case MsgBox("the file already exist, do you want to replace it?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "open a new file ")
                 Case MsgBoxResult.No
+                    DAQ.Filename = oldFilename
+                    DAQ.FileNameShort = oldFileNameShort
                     Exit Sub
                 Case MsgBoxResult.Yes
                 Case MsgBoxResult.Cancel
+                    DAQ.Filename = oldFilename
+                    DAQ.FileNameShort = oldFileNameShort
                     Exit Sub
             End Select
         End If
@@ -619,15 +625,17 @@ Partial Friend Class frmDAQ_home
             ' An empty unit box defaults to seconds for each period.
             If .Period_Average_U = "" Then .Period_Average_U = "s"
 
-            unit_factor = Double.Parse(txtPeriod_Average.Text)
-            .Period_Average_SI = unit_factor * Factor_Unit("time", .Period_Average_U)
+            If Double.TryParse(txtPeriod_Average.Text, unit_factor) Then
+                .Period_Average_SI = unit_factor * Factor_Unit("time", .Period_Average_U)
+            End If
 
 
             .Period_Display_U = Me.cboUnit_Period.Text
             If .Period_Display_U = "" Then .Period_Display_U = "s"
 
-            unit_factor = Double.Parse(txtPeriod_asked.Text)
-            .Period_Display_SI = unit_factor * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtPeriod_asked.Text, unit_factor) Then
+                .Period_Display_SI = unit_factor * Factor_Unit("time", .Period_Display_U)
+            End If
 
 
             'Modif INDEPENDENT RECORD PERIOD
@@ -635,8 +643,9 @@ Partial Friend Class frmDAQ_home
             .Period_Record_U = Me.cboUnit_Period_Record.Text
             If .Period_Record_U = "" Then .Period_Record_U = "s"
 
-            unit_factor = Double.Parse(txtPeriod_Record.Text)
-            .Period_Record_SI = unit_factor * Factor_Unit("time", .Period_Record_U)
+            If Double.TryParse(txtPeriod_Record.Text, unit_factor) Then
+                .Period_Record_SI = unit_factor * Factor_Unit("time", .Period_Record_U)
+            End If
 
 
             'Modif INDEPENDENT RECORD PERIOD
@@ -644,9 +653,10 @@ Partial Friend Class frmDAQ_home
 
             .TimeWindow = checkTimeWindow.CheckState
 
-            unit_factor = Double.Parse(txtTimeWindow.Text)
             ' The time window is read in the display period's unit, not a unit of its own.
-            .TimeWindow_SI = unit_factor * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtTimeWindow.Text, unit_factor) Then
+                .TimeWindow_SI = unit_factor * Factor_Unit("time", .Period_Display_U)
+            End If
 
 
             .Record_Period_Auto = CheckPeriodAuto.CheckState
