@@ -166,7 +166,7 @@ Partial Friend Class frmDAQ_home_multi
 
         End With
 
-        lblDisplay_Warning.Visible = False
+        lblDisplay_Warning.Visible = (DAQ.Demo = 1)
         If DAQ.Demo = 1 Then
             lblDisplay_Warning.Height = 20
             lblDisplay_Warning.Text = labelInfo_Demo
@@ -465,7 +465,7 @@ Partial Friend Class frmDAQ_home_multi
                             If ErrCode <> 0 Then
                                 MsgBox("error: no PMD acquisition board detected." & "error code" & ErrCode & vbCr & vbLf & "Demo mode available with Instacal")
                                 DAQ.Demo = 0
-                                lblDisplay_Warning.Visible = False
+                                lblDisplay_Warning.Visible = True
                                 lblDisplay_Warning.BackColor = Color.Red
                                 lblDisplay_Warning.Height = 26
                                 lblDisplay_Warning.Text = labelInfo_NoPMD
