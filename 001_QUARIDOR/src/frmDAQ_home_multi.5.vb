@@ -18,6 +18,8 @@ Partial Friend Class frmDAQ_home_multi
         Dim Style As Object
         Dim Title As Object
         Dim Dir As String
+        Dim oldFilename As String = DAQ.Filename
+        Dim oldFileNameShort As String = DAQ.FileNameShort
         With GEN_Info
 
             ChDrive(.Dir_DAQ)
@@ -70,8 +72,12 @@ Continue_DAQ_Charargest:
             Select Case Response
                 Case MsgBoxResult.Yes
                 Case MsgBoxResult.No
+                    DAQ.Filename = oldFilename
+                    DAQ.FileNameShort = oldFileNameShort
                     Exit Sub
                 Case MsgBoxResult.Cancel
+                    DAQ.Filename = oldFilename
+                    DAQ.FileNameShort = oldFileNameShort
                     Exit Sub
             End Select
 
@@ -106,6 +112,12 @@ ShowError:
         ' When the active channel count has changed, the panel keeps only the template checkbox
         ' and all other boxes are rebuilt below.
         If NbChannel <> DAQ.NumberChannels Then
+
+            If CheckChannel IsNot Nothing Then
+                For i = 1 To UBound(CheckChannel)
+                    If CheckChannel(i) IsNot Nothing AndAlso CheckChannel(i) IsNot _CheckChannel_1 Then CheckChannel(i).Dispose()
+                Next
+            End If
 
             ReDim CheckChannel(1)
 
@@ -345,32 +357,37 @@ ShowError:
 
             ' An empty unit falls back to seconds; the display and record periods do the same.
             If .Period_Average_U = "" Then .Period_Average_U = "s"
+            Err.Clear()
             X = CDbl(txtPeriod_Average.Text)
-            .Period_Average_SI = X * Factor_Unit("time", .Period_Average_U)
+            If Err.Number = 0 Then .Period_Average_SI = X * Factor_Unit("time", .Period_Average_U) Else Err_Found = True
 
             'DISPLAY
             .Period_Display_U = cboUnit_Period.Text
             If .Period_Display_U = "" Then .Period_Display_U = "s"
 
+            Err.Clear()
             X = CDbl(txtPeriod_asked.Text)
-            .Period_Display_SI = X * Factor_Unit("time", .Period_Display_U)
+            If Err.Number = 0 Then .Period_Display_SI = X * Factor_Unit("time", .Period_Display_U) Else Err_Found = True
 
 
             '   RECORD
             .Period_Record_U = cboUnit_Period_Record.Text
             If .Period_Record_U = "" Then .Period_Record_U = "s"
 
+            Err.Clear()
             X = CDbl(txtPeriod_Record.Text)
-            .Period_Record_SI = X * Factor_Unit("time", .Period_Record_U)
+            If Err.Number = 0 Then .Period_Record_SI = X * Factor_Unit("time", .Period_Record_U) Else Err_Found = True
 
 
             'TIME WINDOW
             .TimeWindow = CBool(checkTimeWindow.CheckState)
 
 
+            Err.Clear()
             X = CDbl(txtTimeWindow.Text)
             ' The time window has no unit box of its own and uses the display unit.
-            .TimeWindow_SI = X * Factor_Unit("time", .Period_Display_U)
+            If Err.Number = 0 Then .TimeWindow_SI = X * Factor_Unit("time", .Period_Display_U) Else Err_Found = True
+            Err.Clear()
 
             .Record_Period_Auto = CBool(CheckPeriodAuto.CheckState)
             .Record_Period_Loop = .Record_Period_Auto
@@ -403,6 +420,8 @@ ShowError:
 
 
         DAQ.Display_Pause = Flag_Save_DAQ_Display_Pause
+
+        If Err_Found Then MsgBox("invalid period value, the previous value is kept")
 
         Actualise_Format()
 
