@@ -121,7 +121,7 @@ Public Class frmDISP_Coats_Smith
         Dim Err As String = ""
         On Error GoTo Error_Renamed
         ' Validate_Renamed throws on unparsable text. The jump then reaches Error_Renamed with Err
-        ' still empty, so the click ends with no message.
+        ' still empty, so the error description is shown instead.
         Validate_Renamed()
         With DISP
             .L_ref = Sample.Length_SI
@@ -184,7 +184,11 @@ Public Class frmDISP_Coats_Smith
         End With
         Exit Sub
 Error_Renamed:
+        If Err = "" Then Err = Microsoft.VisualBasic.Information.Err().Description
         If Err <> "" Then MsgBox(Err)
+        cmdRun.Enabled = True
+        cmdCalculate.Enabled = True
+        cmdAccept.Enabled = True
     End Sub
 
     Private Sub cmdStop_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdStop.Click
@@ -207,10 +211,16 @@ Error_Renamed:
     Private Sub txtParam_Initial_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txt_dt.Validating, txt_tmax.Validating, txt_nMesh.Validating, txt_nPoints.Validating, txtParam_Initial_2.Validating, txtParam_Initial_1.Validating, txtParam_Initial.Validating
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
-        Validate_Renamed()
+        Try
+            Validate_Renamed()
+        Catch ex As FormatException
+            MsgBox(ex.Message)
+        Catch ex As OverflowException
+            MsgBox(ex.Message)
+        End Try
     End Sub
 
-    Private Sub txtParam_Initial_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_dt.Enter, txt_tmax.Enter, txt_nMesh.Enter, txt_nPoints.Enter, txtParam_Initial_2.Enter, txtParam_Initial.Enter, txtParam_Initial.Enter
+    Private Sub txtParam_Initial_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txt_dt.Enter, txt_tmax.Enter, txt_nMesh.Enter, txt_nPoints.Enter, txtParam_Initial_2.Enter, txtParam_Initial_1.Enter, txtParam_Initial.Enter
         SelectAllText(ActiveControl)
     End Sub
     Public Sub Actualise_Format()
