@@ -434,8 +434,8 @@ ERR_cmdRemove_Click:
         ' does the work.
         If sender.checked Then
 
-            If loIsNumeric(ActiveControl.Tag) Then _
-                Indice = ActiveControl.Tag
+            If loIsNumeric(sender.Tag) Then _
+                Indice = sender.Tag
 
             ' Graphs for every data type are hidden, not only the old one, so no stale graph stays
             ' shown.
@@ -475,7 +475,7 @@ ERR_cmdRemove_Click:
             End If
 
             ' Closes every open form whose name contains "_Fit_", compared without regard to case.
-            For Each f As Form In Application.OpenForms
+            For Each f As Form In New System.Collections.ArrayList(Application.OpenForms)
                 If InStr(f.Name, "_Fit_", CompareMethod.Text) > 0 Then
                     f.Close()
                 End If
