@@ -121,13 +121,13 @@ Public Class frmDISP_Models
                 Analytiqe_Inverse = "Hydrodynamic dispersion"
         End Select
 
+        Navigation.Feuille_Visible(77) = False
         For Index = Application.OpenForms.Count - 1 To 0 Step -1
             With Application.OpenForms
-                If .Item(Index).Name = Analytiqe_Inverse Then
+                If .Item(Index).Text = Analytiqe_Inverse Then
+                    Navigation.Feuille_Visible(77) = True
                     Exit For
                 End If
-
-                Navigation.Feuille_Visible(77) = False
             End With
         Next Index
     End Sub
@@ -227,8 +227,9 @@ Public Class frmDISP_Models
         Exit Sub
 
 LocalError:
-        ' Runtime errors also land here with Erreur empty, so they are dropped without any
-        ' message.
+        ' Runtime errors also land here with Erreur empty, so their description is shown
+        ' instead.
+        If Erreur = "" Then Erreur = Err.Description
         If Erreur <> "" Then MsgBox(Erreur)
 
     End Sub
