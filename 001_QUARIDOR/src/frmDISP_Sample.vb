@@ -200,7 +200,7 @@ Public Class frmDISP_Sample
             If (GEN_Defaut.Sample.Section_SI * GEN_Defaut.Sample.Porosity_SI) > 0 Then
                 Result = (.Q_SI / GEN_Defaut.Sample.Section_SI) / GEN_Defaut.Sample.Porosity_SI
             End If
-            If .Dm_SI > 0 Then
+            If .Dm_SI > 0 And (GEN_Defaut.Sample.Section_SI * GEN_Defaut.Sample.Porosity_SI) > 0 Then
                 ' Pe = u·√k / Dm. With Q 1e-8 m³/s, A 1e-3 m², φ 0.2, k 1e-12 m², Dm 1e-9 m²/s: u
                 ' = 5e-5 m/s, Pe = 5e-5 × 1e-6 / 1e-9 = 0.05.
                 Result = Result * Math.Sqrt(GEN_Defaut.Sample.Permeability_SI) / .Dm_SI
@@ -305,15 +305,15 @@ Public Class frmDISP_Sample
             End If
             ' Longueur de reference
             .L_ref = GEN_Defaut.Sample.Length_SI
+            ' Debit d'injection
+            .Q_U = cboUnitFlowRate.Text                                                 ' Unite flow rate
+            .Q_SI = GEN_Units.Factor_Unit("flowrate", .Q_U) * CDbl(txtFlowRate.Text)    ' Debit de la pompe en SI
             ' Temps de reference
             If (.Q_SI > 0) Then
                 ' t_ref = L·A·φ / Q, the time to inject one pore volume: 3.93e-5 m³ at 1e-8 m³/s
                 ' gives 3930 s.
                 .t_ref = (GEN_Defaut.Sample.Length_SI * GEN_Defaut.Sample.Section_SI * GEN_Defaut.Sample.Porosity_SI / .Q_SI)
             End If
-            ' Debit d'injection
-            .Q_U = cboUnitFlowRate.Text                                                 ' Unite flow rate
-            .Q_SI = GEN_Units.Factor_Unit("flowrate", .Q_U) * CDbl(txtFlowRate.Text)    ' Debit de la pompe en SI
             ' The same SI flow rate is also stored as Time_VP_Rate.
             GEN_Defaut.GEN_Info.Time_VP_Rate = .Q_SI
 
