@@ -268,7 +268,7 @@ Public Class frmDISP_Stratified
 
         'Dispersion numer parameters
         With DISP
-            .beta_Strati = CDbl(txt_beta_Strati.Text)
+            If IsNumeric(txt_beta_Strati.Text) Then .beta_Strati = CDbl(txt_beta_Strati.Text)
         End With
 
 
