@@ -4,6 +4,9 @@ Option Explicit On
 Friend Class frmDTB_Home
 	Inherits System.Windows.Forms.Form
 
+	' File index (1-based) of each entry of DataBase.Records_Names.
+	Private Records_DataBase_Index() As Integer
+
 	<System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
@@ -72,9 +75,9 @@ Friend Class frmDTB_Home
         ' Cancel is passed back unchanged, so closing is never refused here.
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-        ' The visibility flag is cleared only for CloseReason.None. Any other reason leaves it
-        ' set.
-        If UnloadMode = System.Windows.Forms.CloseReason.None Then
+        ' The visibility flag is cleared for CloseReason.None and UserClosing. Any other reason
+        ' leaves it set.
+        If UnloadMode = System.Windows.Forms.CloseReason.None Or UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
             Navigation.Feuille_Visible(35) = False
         End If
         eventArgs.Cancel = Cancel
@@ -104,7 +107,7 @@ Friend Class frmDTB_Home
 
     Private Sub DTB_OpenFile()
 
-        On Error Resume Next
+        On Error GoTo Err_Open
 
         Dim Error_Number As Integer
         Dim Datafile As Object
@@ -207,9 +210,10 @@ Friend Class frmDTB_Home
             GetFile_Balise(Demand)
 
 
-            ' By this point the file is already counted and its names stored. Leaving here keeps
-            ' it in the arrays without refreshing the list box.
+            ' By this point the file is already counted and its names stored. Leaving here takes
+            ' the count back, so the file is neither listed nor read.
             If Navigation.SuccesGetData = False Then
+                .Nb_DataBases = .Nb_DataBases - 1
                 Exit Sub
             End If
 
@@ -240,6 +244,7 @@ Friend Class frmDTB_Home
         Exit Sub
 
 Err_Open:
+        FileClose(1)
         If Err.Number = 32755 Then
             Exit Sub
         End If
@@ -464,15 +469,14 @@ Next_Records_2:
             End If
 
 
-            For Nb_DataBases = 1 To .Nb_DataBases
+            Extract_Record_Names()
+            ReDim Records(.Records_Nb)
 
-                Extract_Record_Names()
+            For Nb_DataBases = 1 To .Nb_DataBases
 
                 If .Records_Nb = 0 Then
                     GoTo Next_DataBases
                 End If
-
-                ReDim Records(.Records_Nb)
 
                 GEN_Info.FileGetData = .List_DataBases(Nb_DataBases)
 
@@ -480,6 +484,10 @@ Next_Records_2:
 
 
                     With Records(Nb_Records)
+
+                        If Records_DataBase_Index(Nb_Records) <> Nb_DataBases Then
+                            GoTo Next_Records
+                        End If
 
                         GetFile_Balise((DataBase.Records_Names(Nb_Records)))
 
@@ -604,12 +612,14 @@ Next_DataBases:
         With DataBase
 
             ReDim .Records_Names(1)
+            ReDim Records_DataBase_Index(1)
             .Records_Nb = 0
 
             For Nb_DataBases = 1 To .Nb_DataBases
                 'Ouverture du fichier
                 FileClose(1)
                 FileOpen(1, .List_DataBases(Nb_DataBases), OpenMode.Input)
+                Balisename = "GEN_Info"
 
                 ' The file is read as triples: record name, field name, value. A name is counted
                 ' when it differs from the previous triple's name and does not start with
@@ -621,14 +631,16 @@ Next_DataBases:
                     Input(1, Demand)
                     Input(1, Balise_Data)
 
-                    ' Balisename is not reset between files. A file whose first record has the
-                    ' same name as the previous file's last record adds no new entry.
+                    ' Balisename is reset for each file, so a file's first record always adds a
+                    ' new entry.
                     If FileName <> Balisename Then
                         If (Strings.Left(FileName, 8) <> "GEN_Info") Then
                             Balisename = FileName
                             .Records_Nb = .Records_Nb + 1
                             ReDim Preserve .Records_Names(.Records_Nb)
                             .Records_Names(.Records_Nb) = FileName
+                            ReDim Preserve Records_DataBase_Index(.Records_Nb)
+                            Records_DataBase_Index(.Records_Nb) = Nb_DataBases
                         End If
                     End If
                 Loop
