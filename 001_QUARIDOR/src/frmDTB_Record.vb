@@ -144,9 +144,9 @@ Friend Class frmDTB_Record
             ChDir(.DTB_current_Dir)
             A = Err.Number
             If Err.Number Then
+                Err.Clear()
                 ChDrive(.DTB_local_Dir)
                 ChDir(.DTB_local_Dir)
-                Err.Clear()
             End If
             A = Err.Number
             If Err.Number Then
