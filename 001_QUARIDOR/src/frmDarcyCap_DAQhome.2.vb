@@ -140,6 +140,10 @@ Partial Friend Class frmDarcyCap_DAQhome
             nResult = DAQ_Misc.cbDeclareRevision(l)
             nResult = DAQ_Misc.cbErrHandling(0, 0)
 		End If
+		' The board check below waits until the worker has declared the revision and error handling.
+		Do While dllLoader.IsBusy
+			Application.DoEvents()
+		Loop
 		
 		
 		LoSucces = False
@@ -229,7 +233,7 @@ L1:
 
         ' Errors are absorbed here, so they never reach e.Error in RunWorkerCompleted.
         On Error Resume Next
-        Dim nRev, nError As Long
+        Dim nRev As Single, nError As Long
         nRev = 5.55
         nRev = DAQ_Misc.cbDeclareRevision(nRev)
         nError = DAQ_Misc.cbErrHandling(0, 0)
