@@ -60,7 +60,7 @@ Partial Friend Class frmDarcyCap_DAQhome
                                "error code" & CStr(lError) & vbNewLine &
                                "Demo mode available with Instacal")
                         DAQ.Demo = 0
-                        lblDisplay_Warning.Visible = False
+                        lblDisplay_Warning.Visible = True
                         lblDisplay_Warning.BackColor = System.Drawing.Color.Red
                         lblDisplay_Warning.Height = 26
                         lblDisplay_Warning.Text = labelInfo_NoPMD
@@ -261,6 +261,8 @@ Partial Friend Class frmDarcyCap_DAQhome
             ChDir(.Dir_DAQ)
         End With
         Dim sTemp As String
+        Dim oldFilename As String = DAQ.Filename
+        Dim oldFileNameShort As String = DAQ.FileNameShort
         ' The ChDrive and ChDir error is taken here and cleared, so the next Err.Number test only
         ' reflects the dialog.
         Dim lError As Integer = Err.Number
@@ -312,13 +314,17 @@ Partial Friend Class frmDarcyCap_DAQhome
         Select Case sTemp
             Case ""
             Case Else
-                ' DefaultButton2 makes No the default answer. DAQ.Filename and Dir_DAQ are already
-                ' updated at this point; No and Cancel only skip the label and frame refresh.
+                ' DefaultButton2 makes No the default answer. Dir_DAQ is already updated at this
+                ' point; No and Cancel put the previous record file back.
                 Select Case MsgBox("the file already exist, do you want to replace it?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "open a new file ")
                     Case MsgBoxResult.Yes
                     Case MsgBoxResult.No
+                        DAQ.Filename = oldFilename
+                        DAQ.FileNameShort = oldFileNameShort
                         Exit Sub
                     Case MsgBoxResult.Cancel
+                        DAQ.Filename = oldFilename
+                        DAQ.FileNameShort = oldFileNameShort
                         Exit Sub
                 End Select
         End Select
@@ -341,6 +347,14 @@ Partial Friend Class frmDarcyCap_DAQhome
         If Not NbChannel = DAQ.NumberChannels Then
             ' Slots 1 to NumberChannels are used and slot 0 stays empty. Clear removes every
             ' control in FrameData, including the checkboxes created earlier.
+            If CheckChannel IsNot Nothing Then
+                For case_Board = 2 To UBound(CheckChannel)
+                    If CheckChannel(case_Board) IsNot Nothing AndAlso CheckChannel(case_Board) IsNot _CheckChannel_1 Then
+                        RemoveHandler CheckChannel(case_Board).CheckStateChanged, AddressOf CheckChannel_CheckStateChanged
+                        CheckChannel(case_Board).Dispose()
+                    End If
+                Next case_Board
+            End If
             ReDim CheckChannel(DAQ.NumberChannels)
 
             FrameData.Controls.Clear()
@@ -492,22 +506,34 @@ Partial Friend Class frmDarcyCap_DAQhome
             .Period_CTR_DAQ = CBool(CheckPeriod_Avgerage_CTR.CheckState)
             ' An empty unit falls back to seconds before the SI factor is applied.
             If .Period_Average_U = "" Then .Period_Average_U = "s"
-            x_ = Double.Parse(txtPeriod_Average.Text)
-            .Period_Average_SI = x_ * Factor_Unit("time", .Period_Average_U)
+            If Double.TryParse(txtPeriod_Average.Text, x_) Then
+                .Period_Average_SI = x_ * Factor_Unit("time", .Period_Average_U)
+            Else
+                MsgBox("invalid value: " & txtPeriod_Average.Text)
+            End If
             .Period_Display_U = cboUnit_Period.Text
             If .Period_Display_U = "" Then .Period_Display_U = "s"
-            x_ = Double.Parse(txtPeriod_asked.Text)
-            .Period_Display_SI = x_ * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtPeriod_asked.Text, x_) Then
+                .Period_Display_SI = x_ * Factor_Unit("time", .Period_Display_U)
+            Else
+                MsgBox("invalid value: " & txtPeriod_asked.Text)
+            End If
 
             .Period_Record_U = cboUnit_Period_Record.Text
             If .Period_Record_U = "" Then .Period_Record_U = "s"
-            x_ = Double.Parse(txtPeriod_Record.Text)
-            .Period_Record_SI = x_ * Factor_Unit("time", .Period_Record_U)
+            If Double.TryParse(txtPeriod_Record.Text, x_) Then
+                .Period_Record_SI = x_ * Factor_Unit("time", .Period_Record_U)
+            Else
+                MsgBox("invalid value: " & txtPeriod_Record.Text)
+            End If
 
             .TimeWindow = CBool(checkTimeWindow.CheckState)
-            x_ = Double.Parse(txtTimeWindow.Text)
             ' The time window is entered in the display period unit.
-            .TimeWindow_SI = x_ * Factor_Unit("time", .Period_Display_U)
+            If Double.TryParse(txtTimeWindow.Text, x_) Then
+                .TimeWindow_SI = x_ * Factor_Unit("time", .Period_Display_U)
+            Else
+                MsgBox("invalid value: " & txtTimeWindow.Text)
+            End If
 
             .Record_Period_Auto = CBool(CheckPeriodAuto.CheckState)
             .Record_Period_Loop = .Record_Period_Auto
