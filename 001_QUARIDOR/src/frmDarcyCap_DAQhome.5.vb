@@ -122,9 +122,9 @@ Partial Friend Class frmDarcyCap_DAQhome
             End If
         End If
 
-' Reached after every read, not only on error, so the output buffer is always discarded. Any
+' Reached after every read, not only on error, so the input buffer is always discarded. Any
 ' exception from ReadLine or CDbl jumps here and skips storing the weight.
 ErrorHandler:
-        If SerialPortRS232.IsOpen Then SerialPortRS232.DiscardOutBuffer()
+        If SerialPortRS232.IsOpen Then SerialPortRS232.DiscardInBuffer()
     End Sub
 End Class
