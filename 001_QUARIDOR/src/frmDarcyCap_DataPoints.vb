@@ -534,7 +534,9 @@ Fin_RawData_Channel:
 			GEN_Defaut.VAR_DisplayGraph_EditPoints(i).Visible = False
 		Next i
 		'ferme tous les frames
-		For	Each obj In System.Windows.Forms.Application.OpenForms
+		Dim lesForms(System.Windows.Forms.Application.OpenForms.Count - 1) As System.Windows.Forms.Form
+		CType(System.Windows.Forms.Application.OpenForms, System.Collections.ICollection).CopyTo(lesForms, 0)
+		For	Each obj In lesForms
 			If InStr(obj.Name, "_Fit_") > 0 Then
 				obj.Close()
 			End If
