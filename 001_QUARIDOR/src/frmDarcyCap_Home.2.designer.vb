@@ -274,7 +274,7 @@ Partial Class frmDarcyCap_Home
 		Me.ComboBoxWetMass.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ComboBoxWetMass.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ComboBoxWetMass.ForeColor = System.Drawing.SystemColors.WindowText
-		Me.ComboBoxWetMass.Items.AddRange(New Object() {"darcy", "mdarcy", "m2"})
+		Me.ComboBoxWetMass.Items.AddRange(New Object() {"g", "kg"})
 		Me.ComboBoxWetMass.Location = New System.Drawing.Point(203, 223)
 		Me.ComboBoxWetMass.Name = "ComboBoxWetMass"
 		Me.ComboBoxWetMass.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -315,7 +315,7 @@ Partial Class frmDarcyCap_Home
 		Me.ComboBoxDryMass.Cursor = System.Windows.Forms.Cursors.Default
 		Me.ComboBoxDryMass.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
 		Me.ComboBoxDryMass.ForeColor = System.Drawing.SystemColors.WindowText
-		Me.ComboBoxDryMass.Items.AddRange(New Object() {"darcy", "mdarcy", "m2"})
+		Me.ComboBoxDryMass.Items.AddRange(New Object() {"g", "kg"})
 		Me.ComboBoxDryMass.Location = New System.Drawing.Point(203, 196)
 		Me.ComboBoxDryMass.Name = "ComboBoxDryMass"
 		Me.ComboBoxDryMass.RightToLeft = System.Windows.Forms.RightToLeft.No
