@@ -69,6 +69,7 @@ Partial Public Class frmDarcyCap_Home
             ' AccessibleDescription carries the display format string of the value, not
             ' descriptive text.
             txtRefFluidViscosity.AccessibleDescription = .Viscosity_F
+            If .Density_U = "" Then .Density_U = "g/cm3"
             txtRefFluidDensity.Text = Format(.Density_SI / Factor_Unit("density", .Density_U), .Density_F)
             txtRefFluidDensity.AccessibleDescription = .Density_F
             If .Viscosity_U = "" Then .Viscosity_U = "cp"
@@ -85,8 +86,10 @@ Partial Public Class frmDarcyCap_Home
             If .Name = "nonref" Then .Name = "oil"
             If .Name = "nonref fluid" Then .Name = "oil"
             cboInjectedFluid.Text = .Name
+            If .Viscosity_U = "" Then .Viscosity_U = "cp"
             txtNonRefFluidViscosity.Text = Format(.Viscosity_SI / Factor_Unit("viscosity", .Viscosity_U), .Viscosity_F)
             txtNonRefFluidViscosity.AccessibleDescription = .Viscosity_F
+            If .Density_U = "" Then .Density_U = "g/cm3"
             txtNonRefFluidDensity.Text = Format(.Density_SI / Factor_Unit("density", .Density_U), .Density_F)
             txtNonRefFluidDensity.AccessibleDescription = .Density_F
             If .Viscosity_U = "" Then .Viscosity_U = "cp"
@@ -333,14 +336,22 @@ Partial Public Class frmDarcyCap_Home
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         If Navigation.Flag_Initialization = True Then Exit Sub
         Dim Index As Short = CShort(getIndex(eventSender))
-        Validate_Form()
+        Try
+            Validate_Form()
+        Catch ex As InvalidCastException
+            MsgBox(" WARNING : invalid numeric value - please check the entered values")
+        End Try
     End Sub
 
     Private Sub txtPorousPlate_Perm_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles _txtPorousPlate_Perm_1.Validating, _txtPorousPlate_Perm_0.Validating
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         If Navigation.Flag_Initialization = True Then Exit Sub
         Dim Index As Short = CShort(getIndex(eventSender))
-        Validate_Form()
+        Try
+            Validate_Form()
+        Catch ex As InvalidCastException
+            MsgBox(" WARNING : invalid numeric value - please check the entered values")
+        End Try
     End Sub
 
 #End Region
