@@ -363,7 +363,7 @@ L4:
                 For i = 1 To NbPoints
                     ' Evenly spaced from MinX to MaxX. Example: MinX 0, MaxX 98 and 99 points give
                     ' X = 0, 1, ..., 98.
-                    X = MinX + (i - 1) * (MaxX - MinX) / (NbPoints - 1)
+                    X = MinX + (i - 1) * (MaxX - MinX) / Math.Max(NbPoints - 1, 1)
                     ' Reset before GEN_Calcul_XAdim, which reads Indice.
                     Indice = tempi_Sample
                     Dim xadim As Double = GEN_Calcul_XAdim(X)
@@ -484,13 +484,21 @@ L3:
         ' filling the controls in code does not trigger validation.
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
-        Validate_Form()
+        Try
+            Validate_Form()
+        Catch ex As InvalidCastException
+            MsgBox(" WARNING : invalid numeric value - please check the entered values")
+        End Try
     End Sub
 
     Private Sub ValidateFormWhenLeaving(ByVal sender As Object, ByVal e As EventArgs) Handles txtSample_Name.Leave
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
-        Validate_Form()
+        Try
+            Validate_Form()
+        Catch ex As InvalidCastException
+            MsgBox(" WARNING : invalid numeric value - please check the entered values")
+        End Try
     End Sub
 
 
