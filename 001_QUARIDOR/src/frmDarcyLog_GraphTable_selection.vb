@@ -214,6 +214,7 @@ Friend Class frmDarcyLog_GraphTable_selection
         If Cuttings.Manip_P_Comp_SI < 1.0E-30 Then
             MsgBox("error: experimental initial pressure is not defined, pressure cannot be calculated")
             VAR_DisplayGraph_XY(Indice).Visible = False
+            Actualise_Frames()
         Else
             VAR_DisplayGraph_XY(Indice).Visible = (check_3.CheckState)
             Affiche_Graph_XY()
