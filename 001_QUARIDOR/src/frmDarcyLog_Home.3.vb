@@ -561,6 +561,7 @@ Check_Indice_2:
                 F_Adim = VAR_DataPoints(4).Values_SI(2, i)
                 Inter = Inter + .CorDiss_C_SI * F_Adim * Inter_dT
                 VAR_DataPoints(1).Values_SI(2, i) = F_Adim - Inter
+                VAR_DataPoints(1).Values_SI(3, i) = VAR_DataPoints(4).Values_SI(3, i)
             Next i
 
             'resulting graph data
