@@ -237,7 +237,9 @@ Partial Class frmDarcyLog_Home
             If Cuttings.Sg0_Fit Then
 
                 Cuttings.K_SI = X0(1) * Cuttings.K_Initial_SI
-                Cuttings.Sg0_SI = X0(2) * (1 + Cout_Param)
+                Dim Sg0_Step As Double = X0(2) * Cout_Param
+                If Sg0_Step = 0 Then Sg0_Step = Cout_Param
+                Cuttings.Sg0_SI = X0(2) + Sg0_Step
                 Cuttings.VG_HorsCuttings_SI = X0(3) * Cuttings.VG_HorsCuttings_Initial_SI
                 CUT_Initialise_VecteurPression() : CUT_Initalise_Vecteurs()
                 CUTRESOLUTION_VB()
@@ -258,7 +260,7 @@ Partial Class frmDarcyLog_Home
                     Cout_SW_plus = Cout_SW_plus + (Y_Analytic - Cuttings.Volume(2, j)) ^ 2
                 Next j
                 Cout_SW_plus = 0.5 * Cout_SW_plus * CUT_Numerical.Fit_Scalefactor
-                X(2) = (Cout_SW_plus - Cout) / (X0(2) * Cout_Param)
+                X(2) = (Cout_SW_plus - Cout) / Sg0_Step
             Else
                 X(2) = 0
             End If
@@ -455,9 +457,9 @@ Partial Class frmDarcyLog_Home
             Temperature = Double.Parse(txtDuration.Text)
             .Duration_SI = Temperature * Factor_Unit("time", .Duration_U)
 
-            ' CInt rounds and throws on non-numeric text. The density option may overwrite this
-            ' count.
-            .NbCuttings = CInt(txtNbCuttings.Text)
+            ' CInt rounds and throws on non-numeric text. In density mode the count box is not
+            ' read.
+            If optionNbCuttings_Density.Checked = False Then .NbCuttings = CInt(txtNbCuttings.Text)
             Cuttings.Calc_NbCuttings = "count"
             If optionNbCuttings_Density.Checked = True Then
                 Cuttings.Calc_NbCuttings = "density"
