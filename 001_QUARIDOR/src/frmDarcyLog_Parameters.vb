@@ -247,6 +247,8 @@ Friend Class frmDarcyLog_Parameters
         With Cuttings
             .Ressort_Ref_Data = txtRessort_Ref_Data.Text
             'calcul des valeurs en SI
+            .Ressort_Volume_U = Me.cboUnit_Ressort_Volume.Text
+            .Ressort_Pressure_U = Me.cboUnit_Ressort_Pressure.Text
             Cutting_Factor = Factor_Unit("volume", .Ressort_Volume_U)
             Temp_Factor = Factor_Unit("pressure", .Ressort_Pressure_U)
             Temp_Res = CDbl(Me.txt_a0.Text)
@@ -300,10 +302,10 @@ Friend Class frmDarcyLog_Parameters
         Actualise_Frames()
 ' A successful run also falls through to this label, with Err.Number at 0.
 error_handler:
-        ' Only error 380 is reported. Any other error ends the method silently, and the fields
+        ' Errors 380 and 13 are reported. Any other error ends the method silently, and the fields
         ' assigned before the failing conversion remain stored.
         If Err.Number Then
-            If Err.Number = 380 Then
+            If Err.Number = 380 Or Err.Number = 13 Then
                 MsgBox("error: cuttings parameters not registered")
             End If
         End If
@@ -504,8 +506,8 @@ error_handler:
         Validate_Renamed()
     End Sub
     ''' <summary>
-    ''' The conversion in Validate_Renamed uses Cuttings.Ressort_Volume_U, and the redraw then sets
-    ''' the combo back to that stored unit.
+    ''' Validate_Renamed stores the unit now selected and reads the coefficients in it; the redraw
+    ''' then shows them in that unit.
     ''' </summary>
     Private Sub cboUnit_Ressort_Volume_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUnit_Ressort_Volume.TextChanged
         'controle des unités
