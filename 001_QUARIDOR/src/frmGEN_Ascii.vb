@@ -718,7 +718,6 @@ Friend Class frmGEN_Ascii
                 cmdLoadData.Top = frameUnits.Top + frameUnits.Height + 4
             End If
 
-            cmdLoadData.Top = frameUnits.Top + frameUnits.Height + 4
             chkShowFilters.Top = cmdLoadData.Top + cmdLoadData.Height + 4
             FrameHome.Height = chkShowFilters.Top + chkShowFilters.Height + 8
 
@@ -1144,6 +1143,14 @@ L0:
                     End If
 
                 Next i
+                If .NbPoints Mod 2 = 0 Then
+                    l = l + 1
+                    ReDim Preserve TempData(3, l)
+                    TempData(1, l) = .Values_SI(1, .NbPoints)
+                    TempData(2, l) = .Values_SI(2, .NbPoints)
+                    TempData(3, l) = 1#
+                    txtRemaining.Text = l
+                End If
                 ' The next loop reads these thinned points, so each loop can roughly halve the
                 ' count again.
                 .NbPoints = l
@@ -1189,6 +1196,7 @@ L0:
         flextable.Rows.Clear()
         flextable.Columns.Clear()
         flextable.ColumnCount = GEN_Ascii_Param.AsciiNbCols
+        If GEN_Ascii_Param.AsciiNbRows > flextable.RowCount Then flextable.RowCount = GEN_Ascii_Param.AsciiNbRows
 
         ' --- nombre de colonne ---
         Dim temp = GEN_Ascii_Param.AsciiNbCols
@@ -1534,7 +1542,7 @@ L3:
 L4:
 
         If UnEnteredDataFound Then
-            MsgBox("error: nonnumeric or missing data: row " & (txtPoints_FirstRow.Value + i).ToString() & ".")
+            MsgBox("error: nonnumeric or missing data: row " & (txtPoints_FirstRow.Value + i - 1).ToString() & ".")
         Else
             MsgBox("error: nonnumeric or missing data.")
         End If
@@ -1577,8 +1585,9 @@ L4:
                 .Format_X = txtDateFormat.Text
                 Dim testDate As Date = Today
 
-                testDate = Convert.ToDateTime(Format(Today, .Format_X))
-                If Not IsDate(testDate) Then
+                ' A format is kept when it reads back the text it writes, as LoadData reads the
+                ' table with it.
+                If Not Date.TryParseExact(Today.ToString(.Format_X, System.Globalization.CultureInfo.InvariantCulture), .Format_X, System.Globalization.CultureInfo.InvariantCulture, System.Globalization.DateTimeStyles.None, testDate) Then
                     .Format_X = localDateTimeFormat()
                     txtDateFormat.Text = localDateTimeFormat()
                 End If
