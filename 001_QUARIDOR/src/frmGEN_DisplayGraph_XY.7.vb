@@ -35,7 +35,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         Dim j As Integer
         'AxisProperties
         If VAR_DisplayGraph_XY(frmIndex).NbAxesY > 1 Then 'There's more than one Y axis, so we must display the tabs
-            Dim tabs(VAR_DisplayGraph_XY(frmIndex).NbAxesY - 1) As TabPage
+            Dim tabs(VAR_DisplayGraph_XY(frmIndex).NbAxesY - 2) As TabPage
             ' Fills indices 0 to NbAxesY-2, so NbAxesY = 3 creates two new pages.
             For j = 0 To VAR_DisplayGraph_XY(frmIndex).NbAxesY - 2
                 tabs(j) = New TabPage
@@ -68,7 +68,9 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                 SSTabAxeY.TabPages(j).Text = Str(j)
 
                 ' AxisProperties(0) and (1) already exist. From index 2 on, the array grows by one
-                ' per tab and ReDim Preserve keeps the earlier entries.
+                ' per tab and ReDim Preserve keeps the earlier entries. AxisProperties(0) is the X
+                ' axis and AxisProperties(k) the Y axis of tab k-1, so the loop runs one past the
+                ' last tab to make the last Y axis's entry; the caption line is skipped there.
                 If j > 1 Then
                     ReDim Preserve AxisProperties(j)
                     AxisProperties(j) = New AxisProperties
@@ -80,7 +82,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
             _SSTabAxeY_TabPage0.Height = SSTabAxeY.TabPages(SSTabAxeY.TabPages.Count - 1).Bottom + AxisProperties(1).Top + AxisProperties(1).Height + 5
             FrameAxesGrids.Top = SSTabAxeY.Bottom + 5
             CheckEchangeAxe.Top = FrameAxesGrids.Bottom + 5
-            lblAxesFormatNb.Height = CheckEchangeAxe.Bottom + 5
+            lblAxesFormatNb.Top = CheckEchangeAxe.Bottom + 5
 
         Else
             FlagActivateAxisTab = False
@@ -494,7 +496,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                 Return i
             End If
         Next
-        Return 1
+        Return -1
     End Function
 
     'Sets all the firstTime variables of each CurveProperties to "False"
