@@ -515,7 +515,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
             Exit Sub
         End If
         With CommonDialog_Color
-            .Color = txtBackColor.BackColor
+            .Color = txtPanelColor.BackColor
             .CustomColors = New Integer() {16645846, 12779006, 16711680, 255, 10326885}
             If .ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then
                 Exit Sub
