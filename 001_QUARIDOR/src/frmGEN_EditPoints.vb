@@ -217,6 +217,7 @@ Friend Class frmGEN_EditPoints
             End If
         End With
 
+        Indice = frmIndex 'vrai index
         If VAR_DisplayGraph_EditPoints(Indice).Visible Then
             VAR_DisplayGraph_EditPoints(Indice).Visible = False
             A = Indice
@@ -260,7 +261,9 @@ Friend Class frmGEN_EditPoints
 	
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-		' The current Indice is used here. CYD_Calculate resets it to frmIndex.
+		' Indice is set to this window's curve here, and CYD_Calculate sets it again.
+		Indice = frmIndex 'vrai index
+		If Indice = 0 Then Exit Sub
 		If VAR_DisplayGraph_EditPoints(Indice).Visible = False Then
 			VAR_DisplayGraph_EditPoints(Indice).Visible = True
 			GEN_Lance_Graph_EditPoints()
@@ -334,13 +337,14 @@ Friend Class frmGEN_EditPoints
 
         Stack_BackUp = New clsGEN_Stack_UndoRedo
         ' The undo records are copied one by one by moving Istack, and the user's position in the
-        ' stack is restored afterwards.
+        ' stack is restored afterwards. Write_Record stores a record just after the pointer, so
+        ' the pointer is put before slot i to keep each record at its own place.
         With Stack
             If .Nstack > 0 Then
                 Dim IStack_non_moved As Short = .Istack
                 For i = 1 To .Nstack
                     .Istack = i
-                    Stack_BackUp.Istack = i
+                    Stack_BackUp.Istack = i - 1
                     Stack_BackUp.col = .col
                     Stack_BackUp.row = .row
                     Stack_BackUp.KeyAscii = .KeyAscii
@@ -349,6 +353,7 @@ Friend Class frmGEN_EditPoints
                     Stack_BackUp.Write_Record()
                 Next i
                 .Istack = IStack_non_moved
+                Stack_BackUp.Istack = IStack_non_moved
             End If
 
         End With
@@ -484,9 +489,10 @@ Friend Class frmGEN_EditPoints
         ' The backed-up undo records are written back over the same positions in Stack.
         With Stack_BackUp
             If .Nstack > 0 Then
+                Dim IStack_non_moved As Short = .Istack
                 For i As Short = 1 To .Nstack
                     .Istack = i
-                    Stack.Istack = i
+                    Stack.Istack = i - 1
                     Stack.col = .col
                     Stack.row = .row
                     Stack.KeyAscii = .KeyAscii
@@ -494,6 +500,7 @@ Friend Class frmGEN_EditPoints
                     Stack.VarStack = .VarStack
                     Stack.Write_Record()
                 Next i
+                Stack.Istack = IStack_non_moved
 
             End If
         End With
@@ -585,11 +592,19 @@ Friend Class frmGEN_EditPoints
     End Sub
 	Private Sub txtLargerX_Value_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLargerX_Value.Validating
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
-		Validate_Renamed()
+		Try
+			Validate_Renamed()
+		Catch ex As InvalidCastException
+			Call MsgBox("error: missing or non numeric data")
+		End Try
 	End Sub
 	Private Sub txtLargerY_Value_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLargerY_value.Validating
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
-		Validate_Renamed()
+		Try
+			Validate_Renamed()
+		Catch ex As InvalidCastException
+			Call MsgBox("error: missing or non numeric data")
+		End Try
 	End Sub
 	Private Sub txtlastPoint_Nb_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLastPoint_Nb.Validating
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
@@ -597,11 +612,19 @@ Friend Class frmGEN_EditPoints
 	End Sub
 	Private Sub txtLowerX_Value_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLowerX_Value.Validating
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
-		Validate_Renamed()
+		Try
+			Validate_Renamed()
+		Catch ex As InvalidCastException
+			Call MsgBox("error: missing or non numeric data")
+		End Try
 	End Sub
 	Private Sub txtLowerY_Value_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLowerY_Value.Validating
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
-		Validate_Renamed()
+		Try
+			Validate_Renamed()
+		Catch ex As InvalidCastException
+			Call MsgBox("error: missing or non numeric data")
+		End Try
 	End Sub
 	
 	''' <summary>
@@ -699,7 +722,7 @@ Friend Class frmGEN_EditPoints
         With VAR_EditPoints(Indice)
             SumEndPoints_Values_SI = 0
             For iend = 1 To 2
-                SumEndPoints_Values_SI = Math.Abs(EndPoints_Values_SI(1, iend)) + Math.Abs(EndPoints_Values_SI(2, iend))
+                SumEndPoints_Values_SI = SumEndPoints_Values_SI + Math.Abs(EndPoints_Values_SI(1, iend)) + Math.Abs(EndPoints_Values_SI(2, iend))
             Next iend
             If SumEndPoints_Values_SI = 0 Then
                 EndPoints_Values_SI(1, 1) = .LowerX_Values_SI
@@ -1131,7 +1154,7 @@ L0:     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Defau
             Dim Analytical_Ex As Boolean
 
 
-            Dim XMaxChart_SI, XMinChart_SI, XAdim_SI As Double
+            Dim XMaxChart_SI, XMinChart_SI, XAdim_SI, XChart_SI As Double
             If VAR_InfoProperties(frmIndex).Analytical_Type = "" Then Exit Sub
             ' With AutoX the curve spans the stored lower and larger X. Otherwise it spans the
             ' chart's own X limits.
@@ -1156,10 +1179,10 @@ L0:     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Defau
             For i = 1 To Analytical_NbPoints
                 ' The samples are evenly spaced and include both ends: 99 samples over 0 to 9.8
                 ' are 0.1 apart.
-                XAdim_SI = XMinChart_SI + (i - 1) * (XMaxChart_SI - XMinChart_SI) / (Analytical_NbPoints - 1)
+                XChart_SI = XMinChart_SI + (i - 1) * (XMaxChart_SI - XMinChart_SI) / (Analytical_NbPoints - 1)
                 ' Indice is set to this form's curve before every GEN_Calcul_XAdim call.
                 Indice = frmIndex
-                XAdim_SI = GEN_Calcul_XAdim(XAdim_SI)
+                XAdim_SI = GEN_Calcul_XAdim(XChart_SI)
                 ' Only samples whose result is within [0, 1] and for which Calcul_Analytical
                 ' reports a value are kept. The result may therefore have fewer than
                 ' Analytical_NbPoints rows.
@@ -1173,9 +1196,9 @@ L0:     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Defau
                 End If
                 .Analytical_NbPoints = .Analytical_NbPoints + 1
                 ReDim Preserve .Analytical_Value(3, .Analytical_NbPoints)
-                ' The X stored is the value returned by GEN_Calcul_XAdim, converted with the
+                ' The X stored is the chart X of the sample, converted with the
                 ' factor and shift passed in.
-                .Analytical_Value(1, .Analytical_NbPoints) = XAdim_SI / Xfactor - Xshift
+                .Analytical_Value(1, .Analytical_NbPoints) = XChart_SI / Xfactor - Xshift
                 .Analytical_Value(2, .Analytical_NbPoints) = Analytical_Value_SI / Yfactor - Yshift
                 .Analytical_Value(3, .Analytical_NbPoints) = 1
             Next i
