@@ -15,6 +15,7 @@ Friend Class frmGEN_Fit_BiExp
 
     Dim Flag_Reset_Initialized As Boolean
     Dim Flag_Modif_To_Be_Saved As Boolean
+    Dim Flag_Validation_Error As Boolean
 	
 	''' <summary>
 	''' Puts back the initial values the form opened with, not the last validated ones.
@@ -133,7 +134,7 @@ Friend Class frmGEN_Fit_BiExp
 		Navigation.Feuille_Visible(26) = True
     End Sub
 
-    Private Sub frmGEN_Fit_BiExp_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub frmGEN_Fit_BiExp_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         Indice = frmIndex
     End Sub
 
@@ -252,6 +253,7 @@ Friend Class frmGEN_Fit_BiExp
             TimeRange = VAR_InfoProperties(Indice).LargerX_Values_SI - VAR_InfoProperties(Indice).LowerX_Values_SI
             ' With an x range of zero or below, the tau boxes are left as they were.
             If TimeRange < 1.0E-30 Then
+                Navigation.Flag_ActualiseFrames = False
                 Exit Sub
             End If
 
@@ -313,6 +315,7 @@ Friend Class frmGEN_Fit_BiExp
 		' sequence have already been stored by then.
 		On Error GoTo Error1
 		Flag_Erreur = False
+		Flag_Validation_Error = False
 		Navigation.Modif = True
         If Indice = 0 Then
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -342,17 +345,18 @@ Friend Class frmGEN_Fit_BiExp
         With VAR_BiExpFit(Indice)
             '--- decoding of the frames values
             .Yo_Fit = Me.checkYo_Fit.CheckState
-            ' Stored SI value is factor * text + shift. For example, text 3 with factor 0.5 and
-            ' shift 1 stores 2.5.
-            .Yo_Initial_SI = UnitYFactor * CDbl(Me.txtYo_Initial.Text) + UnitYshift
+            ' Stored SI value is factor * (text + shift). For example, text 3 with factor 0.5 and
+            ' shift 1 stores 2.
+            .Yo_Initial_SI = UnitYFactor * (CDbl(Me.txtYo_Initial.Text) + UnitYshift)
             .Yinf_Fit = Me.checkYinf_Fit.CheckState
-            .Yinf_Initial_SI = UnitYFactor * CDbl(Me.txtYinf_Initial.Text) + UnitYshift
+            .Yinf_Initial_SI = UnitYFactor * (CDbl(Me.txtYinf_Initial.Text) + UnitYshift)
             .Alpha_Fit = Me.checkAlpha_Fit.CheckState
             .Alpha_Initial_SI = CDbl(Me.txtAlpha_Initial.Text)
 
             TimeRange = VAR_InfoProperties(Indice).LargerX_Values_SI - VAR_InfoProperties(Indice).LowerX_Values_SI
             If TimeRange < 1.0E-30 Then
                 Flag_Erreur = True
+                Flag_Validation_Error = True
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 Exit Sub
             End If
@@ -360,13 +364,14 @@ Friend Class frmGEN_Fit_BiExp
             .Tau1_Fit = Me.checkTau1_Fit.CheckState
             ' Converts back to a fraction of the x range. For example, text 10 with factor 1 over
             ' a range of 30 stores 1/3.
-            .Tau1_Initial_SI = CDbl(Me.txtTau1_Initial.Text) * UnitXFactor / TimeRange
+            .Tau1_Initial_SI = (CDbl(Me.txtTau1_Initial.Text) + UnitXshift) * UnitXFactor / TimeRange
             .Tau2_Fit = Me.checkTau2_Fit.CheckState
-            .Tau2_Initial_SI = CDbl(Me.txtTau2_Initial.Text) * UnitXFactor / TimeRange
+            .Tau2_Initial_SI = (CDbl(Me.txtTau2_Initial.Text) + UnitXshift) * UnitXFactor / TimeRange
             ' When Yo and Yinf are equal, this exits after the initial values are stored but
             ' before the working copy, format save and refresh.
             If Math.Abs(.Yinf_Initial_SI - .Yo_Initial_SI) < 0.000000000000000000000000000001 Then
                 MsgBox(" Yo and Yinf must be different")
+                Flag_Validation_Error = True
                 Exit Sub
             End If
 
@@ -405,6 +410,7 @@ Friend Class frmGEN_Fit_BiExp
 Error1:
 		
 		MsgBox("error: missing or nonnumeric data")
+		Flag_Validation_Error = True
 
 	End Sub
 	
@@ -425,6 +431,7 @@ Error1:
 	
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
 		Validate_Renamed()
+		If Flag_Validation_Error Then Exit Sub
 		' Fit_Asked is raised only for the duration of the engine call.
 		Navigation.Fit_Asked = True
 		Select_Moteur()
