@@ -514,7 +514,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
 		
 	End Sub
 	
-	Private Sub frmGEN_Fit_BiExp_Multi_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+	Private Sub frmGEN_Fit_BiExp_Multi_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
 		' Indice is set back to this form's data set whenever the form gets focus.
 		' Validate_Renamed and Actualise_Frames do nothing while Indice points at another set.
 		Indice = frmIndex
@@ -681,11 +681,13 @@ Friend Class frmGEN_Fit_BiExp_Multi
             Nb_Steps = .Nb_Steps
 
             If Nb_Steps < 0 Then
+                Navigation.Flag_ActualiseFrames = False
                 Exit Sub
             End If
 
             Call Validate_X_Step(XstepSucces)
             If XstepSucces = False Then
+                Navigation.Flag_ActualiseFrames = False
                 Exit Sub
             End If
 
@@ -734,6 +736,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
                 Array.Copy(.Alpha_Initial_SI, Alpha_Reset_SI, .Alpha_Initial_SI.Length)
                 Array.Copy(.Tau1_Initial_SI, tau1_Reset_SI, .Tau1_Initial_SI.Length)
                 Array.Copy(.Tau2_Initial_SI, Tau2_Reset_SI, .Tau2_Initial_SI.Length)
+                Flag_Reset_Initialized = True
             End If
 
             Y_Total_SI = 0
@@ -750,6 +753,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
                 Call Value_Y_End_Xstep(CheckDecision)
 
                 If CheckDecision = False Then
+                    Navigation.Flag_ActualiseFrames = False
                     Exit Sub
                 End If
                 For I_time = 1 To Nb_Steps
@@ -757,6 +761,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
                     X_Gap_SI = GEN_Calcul_XReal(.X_Step(I_time + 1)) - GEN_Calcul_XReal(.X_Step(I_time))
 
                     If X_Gap_SI < 1.0E-30 Then
+                        Navigation.Flag_ActualiseFrames = False
                         Exit Sub
                     End If
 
@@ -789,12 +794,13 @@ Friend Class frmGEN_Fit_BiExp_Multi
                     X_Gap_SI = GEN_Calcul_XReal(.X_Step(I_time + 1)) - GEN_Calcul_XReal(.X_Step(I_time))
 
                     If X_Gap_SI < 1.0E-30 Then
+                        Navigation.Flag_ActualiseFrames = False
                         Exit Sub
                     End If
 
-                    BiExpMultiParam(I_time - 1).Yo = Format(.Yo_SI(I_time) / Facteur_Opposable_en_Y, .Yo_F)
+                    BiExpMultiParam(I_time - 1).Yo = Format((.Yo_SI(I_time) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yo_F)
 
-                    BiExpMultiParam(I_time - 1).Yinf = Format(.Yinf_SI(I_time) / Facteur_Opposable_en_Y, .Yinf_F)
+                    BiExpMultiParam(I_time - 1).Yinf = Format((.Yinf_SI(I_time) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yinf_F)
 
                     BiExpMultiParam(I_time - 1).Alpha = Format(.Alpha_SI(I_time), .Alpha_F)
 
@@ -887,6 +893,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
         Dim Index As Integer
         On Error Resume Next
         If TypeOf Me.ActiveControl Is ControlBiExpMulti Then
+            Index = findIndexOfCOntrolBiExpMulti(Me.ActiveControl, BiExpMultiParam)
             With VAR_BiExp_Multi(Indice)
                 .X_F = BiExpMultiParam(Index).TxtTime_F
                 .Yo_F = BiExpMultiParam(Index).TxtYo_F
@@ -983,7 +990,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
 			Else
 				' From the second block end onwards, each end must not be lower than the one
 				' before it.
-				For I_time = 3 To Nb_Steps_SauvePo
+				For I_time = 3 To Nb_Steps_SauvePo + 1
 					If .X_Step(I_time) < .X_Step(I_time - 1) Then
 						Message_Error = "Final time of blocks must be increasing. Please check block time values"
 						GoTo Erreur_infos_insuffisantes
@@ -1288,16 +1295,16 @@ Erreur_infos_insuffisantes:
                 If loIsNumeric(BiExpMultiParam(I_time - 1).Tau1) Then
                     time_SI = BiExpMultiParam(I_time - 1).Tau1
                     ' A tau is stored as a fraction of its block's width in real X units. For
-                    ' example, with unit factor 1, a block 2 wide and an entered tau of 0.5 are
-                    ' stored as 0.25.
-                    .Tau1_SI(I_time) = time_SI * factX_SI / X_Gap_SI
+                    ' example, with unit factor 1, no unit shift, a block 2 wide and an entered
+                    ' tau of 0.5 are stored as 0.25.
+                    .Tau1_SI(I_time) = (time_SI + decalX_SI) * factX_SI / X_Gap_SI
                     .Tau1_Initial_SI(I_time) = .Tau1_SI(I_time)
                 End If
 
 
                 If loIsNumeric(BiExpMultiParam(I_time - 1).Tau2) Then
                     time_SI = BiExpMultiParam(I_time - 1).Tau2
-                    .Tau2_SI(I_time) = time_SI * factX_SI / X_Gap_SI
+                    .Tau2_SI(I_time) = (time_SI + decalX_SI) * factX_SI / X_Gap_SI
                     .Tau2_Initial_SI(I_time) = .Tau2_SI(I_time)
                 End If
 
@@ -1538,6 +1545,8 @@ Test_Point:
                         .Y_Step(I_time) = Y_SI
                     Else
                         Message_Error = "error in calculation"
+                        VAR_InfoProperties(Indice).Analytical_Type = "biExp Multi-Step"
+                        MsgBox(Message_Error)
                         Exit Sub
                     End If
 
@@ -1597,6 +1606,8 @@ Test_Point:
 	Private Sub Actualise_Control_BiExp()
 		Dim I_time As Integer
 		
+		' The blocks are rebuilt, so the reset buffers are taken again at the next refresh.
+		Flag_Reset_Initialized = False
 		With VAR_BiExp_Multi(Indice)
 			
             ' There is one block fewer than there are block times, e.g. 4 block times give 3
