@@ -5,7 +5,7 @@ Friend Class frmGEN_Fit_Hyperbolic
 	Inherits System.Windows.Forms.Form
 	Dim frmIndex As Integer 'd'index au cas ou on a chargé plus de parametres
 	
-	Private Sub frmGEN_Fit_Hyperbolic_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+	Private Sub frmGEN_Fit_Hyperbolic_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
 		' Indice is shared by all windows. Gaining focus makes it point back to the data set this
 		' window was loaded with.
 		Indice = frmIndex
@@ -458,18 +458,18 @@ Friend Class frmGEN_Fit_Hyperbolic
 			' nonzero value counts. It gives False only for Unchecked.
 			.a_Fit = -checkHyper_a_Fit.CheckState
 			valsng = CDbl(txtHyper_a_Initial.Text)
-			.a_Initial_SI = UnitXFactor * valsng + UnitXshift
+			.a_Initial_SI = UnitXFactor * (valsng + UnitXshift)
 			
 			.b_Fit = -checkHyper_b_Fit.CheckState
 			valsng = CDbl(txtHyper_b_Initial.Text)
-			.b_Initial_SI = UnitYFactor * valsng + UnitYshift
+			.b_Initial_SI = UnitYFactor * (valsng + UnitYshift)
 			
 			.c_Fit = -checkHyper_c_Fit.CheckState
 			valsng = CDbl(txtHyper_c_Initial.Text)
             ' c is stored as UnitXFactor ^ alpha * UnitYFactor * value. With UnitXFactor 2,
             ' UnitYFactor 3, alpha 1 and text 5, c_Initial_SI is 30. The alpha used is the one
-            ' already stored, because alpha is read on the lines below.
-            .c_Initial_SI = ((UnitXFactor ^ .Alpha_Initial_SI) * UnitYFactor) * valsng
+            ' typed in the alpha box, the same one Actualise_Frames shows c with.
+            .c_Initial_SI = ((UnitXFactor ^ CDbl(txtHyper_alpha_Initial.Text)) * UnitYFactor) * valsng
 			
 			.Alpha_Fit = -CheckHyper_alpha_Fit.CheckState
 			.Alpha_Initial_SI = CDbl(txtHyper_alpha_Initial.Text)
