@@ -6,9 +6,10 @@ Friend Class frmGEN_Fit_LET
 	Inherits System.Windows.Forms.Form
 	
     Private frmIndex As Integer
+	Private Validate_OK As Boolean
 	Public Picture2() As PictureBox
 
-	Private Sub frmGEN_Fit_LET_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+	Private Sub frmGEN_Fit_LET_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
 		
 		' Shared routines act on the global Indice, so focusing this window makes them use its own
 		' record.
@@ -133,10 +134,10 @@ Friend Class frmGEN_Fit_LET
 	End Sub
 	
 	Private Sub cmdCalculate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
-		' CYD_Calculate reads only VAR_LETFit, so it runs even when validation failed, using the
-		' values stored before.
+		' CYD_Calculate reads only VAR_LETFit, so it runs only when validation has stored every
+		' entered value.
 		Call Validate_Renamed()
-		Call CYD_Calculate()
+		If Validate_OK Then Call CYD_Calculate()
 	End Sub
 	
 	Private Sub cmdvalidate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValidate.Click
@@ -305,6 +306,7 @@ Friend Class frmGEN_Fit_LET
         Dim txt_warning As String
         Dim Flag_Valide As Boolean = False
         txt_warning = ""
+		Validate_OK = False
 		
 		' Any CDbl failure on empty or nonnumeric text jumps to ErrorHandler. Fields assigned
 		' before the failing line keep their new values, and Navigation.Modif is already set.
@@ -347,9 +349,9 @@ Friend Class frmGEN_Fit_LET
 			.E_Initial_SI = Value_HOLD
 			.YMax_Fit = CBool(checkYMax_Fit.CheckState)
 			Value_HOLD = CDbl(txtYMax_Initial.Text)
-			' The stored value is UnitYFactor * entry + UnitYShift, e.g. entry 80, factor 0.01,
+			' The stored value is UnitYFactor * (entry + UnitYShift), e.g. entry 80, factor 0.01,
 			' shift 0 gives 0.8.
-			.YMax_Initial_SI = Unit_Y_Factor * Value_HOLD + Unit_Y_shift
+			.YMax_Initial_SI = Unit_Y_Factor * (Value_HOLD + Unit_Y_shift)
 			' passage en valeur intrinsèque
 			.L_Fit = CBool(checkL_Fit.CheckState)
 			Value_HOLD = CDbl(txtL_initial.Text)
@@ -371,6 +373,7 @@ Friend Class frmGEN_Fit_LET
 		' mise à jour des cadres
 		Call Actualise_Format()
 		Call Actualise_Frames()
+		Validate_OK = True
 		Exit Sub
 		
 ErrorHandler:  
