@@ -162,6 +162,25 @@ Public Class FitTests
            End Sub)
     End Sub
 
+    ' A first point typed in X and Y (Edit points, lower bound "value-value") is the first edit
+    ' point; the data points before it are left out.
+    <Fact>
+    Public Sub TypedFirstPointIsTheFirstEditPoint()
+        Ui(Sub()
+               MakeData("parabolic", {3, -1, -0.5})
+               With VAR_EditPoints(1)
+                   .LowerX_Type = "value" : .LowerY_Type = "value"
+                   .LowerX_Values_SI = 0.05 : .LowerY_Values_SI = 4
+               End With
+               Actualisation_EditPoints()
+               With VAR_EditPoints(1)
+                   Assert.Equal(N, .NbPoints)
+                   Assert.Equal({0.05, 4.0}, {.Values_SI(1, 1), .Values_SI(2, 1)})
+                   Assert.Equal(0.1, .Values_SI(1, 2), 9)
+               End With
+           End Sub)
+    End Sub
+
     ' A held parameter keeps its value (even a wrong one) while the free ones fit the rest; a free
     ' parameter whose best value lies outside its bounds stops at the bound.
     <Fact>

@@ -378,6 +378,18 @@ Public Class GeneralTests
                frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "abc" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Contains("error: missing or non numeric data", Messages)
                Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
+               ' A long record, more than 32767 points, takes the offsets as well (negative Y still deleted).
+               With GEN_Defaut.VAR_DataPoints(14)
+                   .NbPoints = 40000
+                   ReDim .Values_SI(3, 40000)
+                   For i = 1 To 40000 : .Values_SI(1, i) = i : .Values_SI(2, i) = If(i > 39990, 1000000.0, -1000000.0) : .Values_SI(3, i) = 1 : Next
+                   .Xmin = 1 : .Xmax = 40000
+               End With
+               GEN_Data_Offsets_Calculation(14)
+               With GEN_Defaut.VAR_EditPoints_Cor(14)
+                   Assert.Equal(10, .NbPoints)
+                   Assert.Equal(1000000.0 - 1.5 * f, .Values_SI(2, 10), 6)
+               End With
                frm.Close()
            End Sub)
     End Sub
