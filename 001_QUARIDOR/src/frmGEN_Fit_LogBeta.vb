@@ -350,8 +350,8 @@ Friend Class frmGEN_Fit_LogBeta
 			.Smin_Initial_SI = .Smin_SI
 			.Smax_Initial_SI = .Smax_SI
 		End With
-		VAR_InfoProperties(Indice).LowerX_Values_SI = VAR_LogBetaFit(frmIndex).Smin_SI
-		VAR_InfoProperties(Indice).LargerX_Values_SI = VAR_LogBetaFit(frmIndex).Smax_SI
+		VAR_InfoProperties(frmIndex).LowerX_Values_SI = VAR_LogBetaFit(frmIndex).Smin_SI
+		VAR_InfoProperties(frmIndex).LargerX_Values_SI = VAR_LogBetaFit(frmIndex).Smax_SI
 		
 		' So_Adim is recomputed because So_Initial_SI has just changed.
 		VAR_LogBetaFit(frmIndex).So_Adim = GEN_Calcul_XAdim(VAR_LogBetaFit(frmIndex).So_SI) 'Adimensionnal So_SI
