@@ -69,7 +69,7 @@ Friend Class frmGEN_Fit_LogX
 
     End Sub
 
-    Private Sub frmGEN_Fit_LogX_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub frmGEN_Fit_LogX_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         GEN_Definitions.Indice = frmIndex
     End Sub
 
