@@ -10,7 +10,7 @@ Partial Friend Class frmGEN_Fit_Splines
     ''' global Indice equals this value.
     ''' </summary>
     Dim frmIndex As Integer 'index to know if indice has changed
-    Private Sub frmGEN_Fit_Splines_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmGEN_Fit_Splines_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
 
         ' When this window gets focus, the global index is set back to this form's graph.
         Indice = frmIndex ' windows has changed
