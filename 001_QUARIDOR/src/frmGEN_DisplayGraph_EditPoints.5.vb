@@ -350,7 +350,7 @@ errLabel:
 
     ''' <summary>
     ''' The comparison is by reference, so an equal but distinct object does not match. When no
-    ''' element matches, the result is 1.
+    ''' element matches, the result is -1.
     ''' </summary>
     Public Function findIndexInArray(ByVal obj As Object, ByVal tab() As Object) As Integer
         For i = 0 To tab.Length - 1
@@ -358,7 +358,7 @@ errLabel:
                 Return i
             End If
         Next
-        Return 1
+        Return -1
     End Function
 
     ''' <summary>
