@@ -987,6 +987,7 @@ next1:
         ' The grid is reset to the table size from GEN_Ascii_Param, with 1-based column names and
         ' row headers.
         flextable.ColumnCount = GEN_Ascii_Param.AsciiNbCols
+        If GEN_Ascii_Param.AsciiNbRows > flextable.RowCount Then flextable.RowCount = GEN_Ascii_Param.AsciiNbRows
 		Dim i As Integer
 		For i = 1 To GEN_Ascii_Param.AsciiNbCols
             flextable.Columns.Item(i - 1).Name = i.ToString
