@@ -288,6 +288,35 @@ Public Class ChartTests
         CloseProject()
     End Sub
 
+    ' Two drags of edit point 3 (7 to 9, then 9 to 11) kept by calculate: a move started and
+    ' cancelled leaves the undo records and position as they were, so Undo takes back the second
+    ' drag, and after one more cancelled move, the first.
+    <Fact>
+    Public Sub CancelledMoveKeepsTheUndoPosition()
+        CurveFittingGraph()
+        Ui(Sub()
+               Forms.frmTOOLS_LISS_Home.cmdEditPoints.PerformClick()
+               Dim ed = Forms.frmGEN_EditPoints
+               ed.cmdMove.PerformClick()
+               Dim chart = frmVAR_Graph_EditPoints(1).TChart
+               For Each y In {9.0, 11.0}
+                   Dim x = chart.Axes.Bottom.CalcXPosValue(3)
+                   Mouse(chart, "Down", x, chart.Axes.Left.CalcYPosValue(y - 2))
+                   Mouse(chart, "Move", x, chart.Axes.Left.CalcYPosValue(y))
+                   Mouse(chart, "Up", x, chart.Axes.Left.CalcYPosValue(y))
+               Next
+               Assert.Equal(11, VAR_EditPoints(1).Values_SI(2, 3), 1)
+               ed.cmdCalculate.PerformClick()
+               For Each y In {9.0, 7.0}
+                   ed.cmdMove.PerformClick()
+                   ed.cmdresetMove.PerformClick()
+                   Forms.frmGEN_Main._mnuEditUndo_1.PerformClick()
+                   Assert.Equal(y, VAR_EditPoints(1).Values_SI(2, 3), 1)
+               Next
+           End Sub)
+        CloseProject()
+    End Sub
+
     ' PMD_Multi: the board's panel graph, ticked in the graph selection, has one Y axis per active
     ' channel (two custom axes beside the left one), each marked with its legend box; its settings
     ' window has one axis tab per Y axis.
@@ -307,6 +336,7 @@ Public Class ChartTests
                Assert.Equal(3, g.Controls.OfType(Of PictureBox)().Count(Function(p) p.Visible))
                Raise(g.TChart, "DoubleClick", EventArgs.Empty)
                Assert.Equal(3, Forms.frmGEN_DisplayGraph_XY.SSTabAxeY.TabPages.Count)
+               Assert.Equal(4, Forms.frmGEN_DisplayGraph_XY.AxisProperties.Length)     ' the X axis and one per Y axis
                Forms.frmGEN_DisplayGraph_XY.Close()
                Forms.frmDAQ_GraphTable_Selection_Multi.Close()
            End Sub)

@@ -560,6 +560,7 @@ Public Class GeneralTests
         Pump(400)
         SyncLock Messages
             Assert.Contains(Messages, Function(m) m.StartsWith("error: nonnumeric or missing data: row"))
+            Assert.Contains("error: nonnumeric or missing data: row 2.", Messages)      ' the row of "1,2.x"
         End SyncLock
         Ui(Sub()
                Assert.Equal(3, GEN_Defaut.VAR_DataPoints(1).NbPoints)

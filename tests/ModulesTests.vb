@@ -402,6 +402,24 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
+    ' A bi-exponential fit's display formats, final alpha included, come back from the saved file.
+    <Fact>
+    Public Sub BiExpFitFormatsAreSavedAndReopened()
+        Ui(Sub()
+               Home("cmdDISP")
+               VAR_InfoProperties(1).Analytical_Type = "bi-exponential"
+               VAR_InfoProperties(1).LowerX_Values_SI = 0 : VAR_InfoProperties(1).LargerX_Values_SI = 10
+               With VAR_BiExpFit(1)
+                   .Yo_SI = 1 : .Yinf_SI = 2 : .Alpha_Initial_F = "0.0" : .Alpha_Final_F = "0.0000"
+               End With
+               GEN_Info.NomProjet = Path.Combine(Dir, "biexp.cydx")
+               Select_Save()
+               VAR_BiExpFit(1).Alpha_Initial_F = "" : VAR_BiExpFit(1).Alpha_Final_F = ""
+               Select_Open()
+               Assert.Equal({"0.0", "0.0000"}, {VAR_BiExpFit(1).Alpha_Initial_F, VAR_BiExpFit(1).Alpha_Final_F})
+           End Sub)
+    End Sub
+
     ' Cuttings runs refuse an initial Sg0 above 0.99, a fit with nothing to fit, and a run before
     ' the volumes are calculated; each refusal ends the run.
     <Fact>
