@@ -182,9 +182,12 @@ Public Class ModulesTests
                Assert.Equal("Dispersion", GEN_Info.Categorie)
                Click(Forms.frmDISP_Home, "cmdSample")
                Dim sampleForm = OpenForm("frmDISP_Sample")
-               SetText(sampleForm, "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtFlowRate", "60", "txtPerm", "100")
+               SetText(sampleForm, "txtSampleLength", "10", "txtSamplePorosity", "0.2", "txtSampleGeometry_0", "4", "txtPerm", "100")
+               sampleForm.ActiveControl = sampleForm.Controls.Find("txtFlowRate", True)(0)        ' the flow rate typed last
+               SetText(sampleForm, "txtFlowRate", "60")
                Click(sampleForm, "cmdValidate")
                Assert.True(DISP.Q_SI > 0 AndAlso GEN_Defaut.Sample.PoreVolume_SI > 0, Said())
+               Assert.Equal(GEN_Defaut.Sample.PoreVolume_SI / DISP.Q_SI, DISP.t_ref, 6)      ' the reference time of the flow rate just typed
                Click(Forms.frmDISP_Home, "cmdCoatsSmith")
                Dim cs = OpenForm("frmDISP_Coats_Smith")
                SetText(cs, "txtParam_Initial", "0.5", "txtParam_Initial_1", "0", "txtParam_Initial_2", "1", "txt_tmax", "60", "txt_nPoints", "40")
@@ -362,7 +365,8 @@ Public Class ModulesTests
 
     ' Database: two cuttings projects recorded into a new index file chosen in the record window; the
     ' index opened in the database window, filtered by experimentator, one record removed (the index
-    ' is saved), then the other experiment opened from the reopened index.
+    ' is saved), then the other experiment opened from the reopened index; last the index and a copy
+    ' of it opened together.
     <Fact>
     Public Sub DataBase()
         Dim index = Path.Combine(Dir, "index.cydx")
@@ -399,6 +403,20 @@ Public Class ModulesTests
                Click(Forms.frmDTB_Home, "cmdOpen_Manip")
                Assert.Equal("Cuttings", GEN_Info.Categorie)
                Assert.Equal("S_Ann", GEN_Info.SampleName)
+           End Sub)
+        ' two index files open at once (a copy of the first): the records of both are read
+        Dim index2 = Path.Combine(Dir, "index2.cydx")
+        File.Copy(index, index2)
+        Ui(Sub()
+               Home("cmdDTB")
+               For Each f In {index, index2}
+                   AnswerFileDialog(f)
+                   Click(Forms.frmDTB_Home, "cmdDTB_Open")
+               Next
+               Assert.True(2 = DTB_Misc.DataBase.Records_Nb, Said())
+               Assert.Equal({1, 2}, {DTB_Misc.Records(1).Database_index, DTB_Misc.Records(2).Database_index})
+               Click(Forms.frmDTB_Home, "cmdFind")
+               Assert.Equal(2, Forms.frmDTB_Home.listSearch_Result.Items.Count)
            End Sub)
     End Sub
 
