@@ -262,7 +262,8 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
-    ' Cuttings: a pressure decay read from LabJack and Campbell logger files; saved and reopened.
+    ' Cuttings: a pressure decay read from LabJack and Campbell logger files; saved and reopened with the spring
+    ' calibration reference.
     <Fact>
     Public Sub Cuttings()
         Dim rows = Enumerable.Range(0, 200).Select(Function(i) New With {.t = i * 3.0, .p = 1 + 4 * Math.Exp(-i * 3.0 / 150)}).ToList()
@@ -284,8 +285,10 @@ Public Class ModulesTests
                    Assert.Equal(rows(199).t, VAR_DataPoints(2).Values_SI(1, 200), 6)
                    Assert.Equal(rows(199).p * 100000.0, VAR_DataPoints(2).Values_SI(2, 200), 3)
                Next
+               CUT_Misc.Cuttings.Ressort_Ref_Data = "spring 12"
                SaveAndReopen(Path.Combine(Dir, "cut.cydx"))
                Assert.Equal(rows.Count, VAR_DataPoints(2).NbPoints)
+               Assert.Equal("spring 12", CUT_Misc.Cuttings.Ressort_Ref_Data)
            End Sub)
     End Sub
 

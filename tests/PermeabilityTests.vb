@@ -256,6 +256,21 @@ Public Class PermeabilityTests
                Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
            End Sub)
     End Sub
+    ' PDOS grid of a cylinder meshed with as many radial as axial cells (10 and 10): the two rim cells take
+    ' 1/40 and 1/20 of the length and every cell width is positive.
+    <Fact>
+    Public Sub PdosCylinderGrid()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               Sample.Geometrie = "cylindrical" : Sample.Length_SI = 0.05 : PDOS.Length_Ref = 0.05 : PDOS.Adim_Rayon = 0.4
+               PDOS_Numerical.NbMaille_r = 10 : PDOS_Numerical.NbMaille_z = 10 : PDOS_Numerical.NbMaille_y = 1
+               PDOS_Gestion_DrDyDz()
+               With PDOS_Numerical
+                   Assert.Equal({0.025, 0.05}, {.PDOS_Dz(1), .PDOS_Dz(2)})
+                   Assert.True(.PDOS_Dz.Skip(1).Concat(.PDOS_Dr.Skip(1)).All(Function(d) d > 0))
+               End With
+           End Sub)
+    End Sub
     ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
     <Fact>
     Public Sub SaveAndReopenPdosProject()
@@ -401,6 +416,10 @@ Public Class PermeabilityTests
                Type(d.txtComprV(1), "0.0025") : Type(d.txtComprCell, "0.0025") : Type(d.txtVol_USS(1), "10")
                Assert.Equal(0.000000025, Permeability_USS.ComprV_SI(1), 15) : Assert.Equal(0.000000025, Permeability_USS.ComprCell_SI, 15)
                Assert.Equal({0.0025, 0.0025}, {CDbl(d.txtComprV(1).Text), CDbl(d.txtComprCell.Text)})
+               ' Output times on a log scale (base 2) are written in the simulation block.
+               If Not Forms.frmPERM_Parameters_USS.checkLogScale.Checked Then Press(Forms.frmPERM_Parameters_USS.checkLogScale)
+               Type(Forms.frmPERM_Parameters_USS.txtBase, "2")
+               Assert.True(Simul_Output.LogScale)
                GEN_Info.FileReport = ""
                AnswerFileDialog(file)
                Press(Forms.frmPERM_Home.cmdReport)
@@ -408,6 +427,7 @@ Public Class PermeabilityTests
         Dim text = IO.File.ReadAllText(file)
         Assert.Contains(vbTab & "C V1" & vbTab & "2.50E-03" & vbTab & "1/bar", text)
         Assert.Contains(vbTab & "C cell" & vbTab & "2.50E-03" & vbTab & "1/bar", text)
+        Assert.Contains("log scale base" & vbTab & "2", text)
     End Sub
     ' Save and reopen a PERM project: sample, gas, data points, Klinkenberg correlation and the USS set-up
     ' come back as they were saved.
