@@ -22,7 +22,7 @@ Friend Class frmGEN_Fit_Splines_Multi
     '   BLOC LIE AU FORMFIT
     '   ---------------------------------------------------------------------------------------------------------
 
-    Private Sub frmGEN_Fit_Splines_Multi_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub frmGEN_Fit_Splines_Multi_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
         ' Shared routines act on the global slot Indice, so focus points it back at this form's
         ' curve.
         Indice = frmIndex
