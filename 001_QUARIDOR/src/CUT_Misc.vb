@@ -553,8 +553,8 @@ Module CUT_Misc
     Private Sub CUT_Default_DisplayGraph()
         Dim i As Integer
         For i = 1 To GEN_IndexMax
-            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY
-            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints
+            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY.Clone()
+            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints.Clone()
             VAR_DisplayGraph_XY(i).Reticule = False
             VAR_DisplayGraph_EditPoints(i).Reticule = False
             VAR_DisplayGraph_XY(i).Visible = False

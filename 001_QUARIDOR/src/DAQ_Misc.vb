@@ -764,7 +764,7 @@ Module DAQ_Misc
         ' Every graph slot starts from the saved template and hidden; the code below then turns on
         ' only what each layout needs.
         For i = 1 To GEN_IndexMax
-            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY
+            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY.Clone()
             With VAR_DisplayGraph_XY(i)
                 .Visible = False
                 .CheckReticule_Visible = False

@@ -1152,10 +1152,10 @@ Fin:
 
         For i = 1 To GEN_IndexMax
 
-            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY
+            VAR_DisplayGraph_XY(i) = GEN_DisplayGraph_Sauvegarde_XY.Clone()
             VAR_DisplayGraph_XY(i).Visible = False
 
-            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints
+            VAR_DisplayGraph_EditPoints(i) = GEN_DisplayGraph_Sauvegarde_EditPoints.Clone()
             VAR_DisplayGraph_EditPoints(i).Var_Nb = 0
 
             VAR_DisplayGraph_XY(i).Reticule = False
