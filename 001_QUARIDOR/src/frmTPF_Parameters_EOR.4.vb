@@ -429,7 +429,9 @@ Partial Friend Class frmTPF_Parameters_EOR
         ' Feuille_Visible(18) is the open flag checked before closing frmGEN_EditPoints.
         If Navigation.Feuille_Visible(18) = True Then frmGEN_EditPoints.Close()
         'Supprime TOUTES les courbes de ajustement (même celles des autres expériences)
-        For Each Frm In Application.OpenForms
+        Dim lesForms(Application.OpenForms.Count - 1) As System.Windows.Forms.Form
+        CType(Application.OpenForms, System.Collections.ICollection).CopyTo(lesForms, 0)
+        For Each Frm In lesForms
             ' Under Option Compare Text, InStr ignores case, so any open form whose name contains
             ' "_fit_" in any case is closed, including fit windows of other experiments.
             If InStr(Frm.Name, "_Fit_") > 0 Then Frm.Close()
