@@ -123,6 +123,15 @@ Public Class AcquisitionTests
                Forms.frmDAQ_home_multi.cmdStop.PerformClick()
            End Sub)
         Assert.True(File.ReadAllLines(rec).Count(Function(l) l.Contains("-1.25")) >= 3)
+        ' Opened again on the same two boards, the window keeps the channels' layout.
+        Ui(Sub()
+               Channel(1).Name = "Pin"
+               Forms.frmDAQ_home_multi.Close()
+               Forms.frmDAQ_home_multi.Show()
+               Assert.Equal("Pin", Channel(1).Name)
+               Assert.Equal({"0", "3"}, Forms.frmDAQ_home_multi.ComboBoxDAQBoard.Items.Cast(Of String)().ToArray())
+               Forms.frmDAQ_home_multi.Close()
+           End Sub)
     End Sub
 
     ' PMD_Multi's layout for other board counts, one new project after the other: three boards get their control panels

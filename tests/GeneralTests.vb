@@ -275,6 +275,13 @@ Public Class GeneralTests
                    Assert.Equal(7200.0, .Values_SI(1, 3), 6)
                    Assert.Equal(4000.0, .Values_SI(2, 3), 6)
                End With
+               ' A blank cell ends only its own column's curve, and a curve's Y range is its smallest to largest value.
+               Paste(frm.flextable, "t Pin Pout", "s bar mbar", "0 1.5 20", "60  30", "120 3.5 10")
+               frm._cmdLoadData_1.PerformClick()
+               Assert.Equal(1, GEN_Defaut.VAR_DataPoints(n + 1).NbPoints)
+               Assert.Equal(3, GEN_Defaut.VAR_DataPoints(n + 2).NbPoints)
+               Assert.Equal(3000.0, GEN_Defaut.VAR_DisplayGraph_XY(n + 2).MaxY_SI, 6)
+               Assert.Equal(1000.0, GEN_Defaut.VAR_DisplayGraph_XY(n + 2).MinY_SI, 6)
                frm.Close()
            End Sub)
     End Sub
