@@ -463,9 +463,9 @@ Partial Friend Class frmDAQ_home
                 cmdRecord_End.BackColor = Color.Lime
             End If
 
-            ' Both warnings are hidden on every full refresh. Actualise_Frames_DAQ_Loop shows them
-            ' again while memory stays full.
-            lblDisplay_Warning.Visible = False
+            ' The record warning is hidden on every full refresh, the display warning too unless in
+            ' demo mode. Actualise_Frames_DAQ_Loop shows them again while memory stays full.
+            lblDisplay_Warning.Visible = (DAQ.Demo = 1)
             If DAQ.Demo = 1 Then
                 lblDisplay_Warning.Height = 20
                 lblDisplay_Warning.Text = labelInfo_Demo
