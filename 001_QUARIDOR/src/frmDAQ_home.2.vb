@@ -464,9 +464,8 @@ Partial Friend Class frmDAQ_home
     Private Sub cmdDisplay_Reset_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDisplay_Reset.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
 
-        ' The warning is hidden on every press. In demo mode only its height and text are set
-        ' here.
-        lblDisplay_Warning.Visible = False
+        ' The warning is hidden on every press, except the demo warning in demo mode.
+        lblDisplay_Warning.Visible = (DAQ.Demo = 1)
         If DAQ.Demo = 1 Then
             lblDisplay_Warning.Height = 20
             lblDisplay_Warning.Text = labelInfo_Demo

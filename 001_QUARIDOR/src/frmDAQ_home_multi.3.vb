@@ -248,7 +248,7 @@ Suite:
     Private Sub cmdDisplay_Reset_Click( eventSender As Object, eventArgs As EventArgs) Handles cmdDisplay_Reset.Click
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         '
-        lblDisplay_Warning.Visible = False
+        lblDisplay_Warning.Visible = (DAQ.Demo = 1)
         If DAQ.Demo = 1 Then
             lblDisplay_Warning.Height = 20
             lblDisplay_Warning.Text = labelInfo_Demo
