@@ -417,7 +417,7 @@ Partial Module TPF_Gestion_Graphs
                 End If
 
                 For iPoint = 1 To NbPoints
-                    x = minx + (iPoint - 1) * lx / (NbPoints - 1)
+                    x = minx + (iPoint - 1) * lx / Math.Max(NbPoints - 1, 1)
 
                     ' abscisse adimensionnelle
                     xadim = GEN_Calcul_XAdim(x)

@@ -141,7 +141,7 @@ L2:             Next i
                 For i = 1 To NbPoints
                     ' Evenly spaced abscissas from Minx to Maxx inclusive. Example: 0 to 10 with
                     ' 99 points gives a step of 10/98.
-                    Dim m_x As Double = Minx + (i - 1) * (Maxx - Minx) / (NbPoints - 1)
+                    Dim m_x As Double = Minx + (i - 1) * (Maxx - Minx) / Math.Max(NbPoints - 1, 1)
                     Indice = Indice
                     x = GEN_Calcul_XAdim(m_x) ' calcule abscisse adimensionnelle X selon parametres associes a la courbe selectionnee
                     ' Only points whose dimensionless abscissa lies in [0, 1] are evaluated.
