@@ -299,6 +299,14 @@ Public Class AcquisitionTests
         Assert.Contains(vbTab & " max radius:  " & vbTab & "15.00" & vbTab & "cm", File.ReadAllLines(Path.Combine(Dir, "centri_Sample_1.xls")))
         Assert.False(File.Exists(Path.Combine(Dir, "centri_Sample_3.xls")))
         Assert.Equal(0.15, TPF_Flow_CentriDAQ(0).Centri_RadiusMax_SI, 9) ' cup 1 keeps the max radius its Pc uses (its experiment window showed 0.00)
+        ' A report name typed without an extension (one that the dialog keeps as typed) names the cups' files after it.
+        Ui(Sub()
+               Forms.frmGEN_Main.dlgCommonDialogSave.AddExtension = False
+               AnswerFileDialog(Path.Combine(Dir, "centri_run"), 0)
+               Forms.frmCentri_DAQ_Home.cmdExcel.PerformClick()
+               Forms.frmGEN_Main.dlgCommonDialogSave.AddExtension = True
+           End Sub)
+        Assert.True(File.Exists(Path.Combine(Dir, "centri_run_Sample_1.xls")))
     End Sub
 
     ' CentriDAQ: a cup's information window opens (Mono validates its boxes as it is activated) and keeps what is typed for that cup.

@@ -181,6 +181,9 @@ Public Class CentrifugeTests
                Calcul_Analytical(0.5, kr, ok)
                Assert.True(ok)
                Assert.Equal(0.25, kr, 9)
+               ' A point count cleared and left keeps the count it had.
+               Type(Forms.frmCentri_Kr_Home.txtNbPoints_Kr, "")
+               Assert.Equal(100, KrCentri.Calcul_NbPoints)
            End Sub)
     End Sub
 
@@ -285,6 +288,12 @@ Public Class CentrifugeTests
                        Assert.InRange(average - .Values_SI(2, i), -0.003, 0.003)
                    Next
                End With
+               ' The parabolic correction, once chosen, stays as the window opens again.
+               f.cmdParameters.PerformClick()
+               Forms.frmCentri_Pc_Advanced.Optionparabola.Checked = True
+               Forms.frmCentri_Pc_Advanced.Close()
+               f.cmdParameters.PerformClick()
+               Assert.Equal("parabolic", PcCentri.Splines_Correction_method)
            End Sub)
     End Sub
 
