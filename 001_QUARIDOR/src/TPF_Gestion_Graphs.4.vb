@@ -165,7 +165,7 @@ Partial Module TPF_Gestion_Graphs
                 '
                 For I = 1 To NbPoints
                     'valeur de x en unit SI
-                    I_x = LowerX_Values_SI_prov + (I - 1) * Delta_X_Values_SI_prov / (NbPoints - 1)
+                    I_x = LowerX_Values_SI_prov + (I - 1) * Delta_X_Values_SI_prov / Math.Max(NbPoints - 1, 1)
 
                     '  'VALEUR D'ABSCISSE REGLE A LA DERNIERE MINUTE LE 09 04 97
                     ' regler si pb d'affichage inverse
@@ -218,7 +218,7 @@ FinValue:
                 For I = 1 To NbPoints
                     ' The simulation is sampled evenly on the dimensionless axis from 0 to 1; with
                     ' 50 points the step is 1/49.
-                    UX_point_Real = CDbl(I - 1) / (NbPoints - 1)
+                    UX_point_Real = CDbl(I - 1) / Math.Max(NbPoints - 1, 1)
                     GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
                     If Boolean_Accurate_XYZ Then
                         I_x = GEN_Fonctions.GEN_Calcul_XReal(UX_point_Real)
