@@ -298,7 +298,8 @@ Public Class CentrifugeTests
     End Sub
 
     ' Rules of the speed data: Pc = Coeff w^2 with Coeff = drho (Rplate^2 - Rmin^2)/2 (top); a new radius rescales
-    ' the Pc of the loaded speeds; an Accept needs a calculation of the chosen method; a footbath stops it.
+    ' the Pc of the loaded speeds; an Accept needs a calculation of the chosen method; a footbath stops it; an
+    ' average radius puts Rmin and Rmax half the plug and plate (5.5 cm) on either side, as Rmin or Rmax input does.
     <Fact>
     Public Sub PcRulesOfSpeedDataAndRefusals()
         Dim home = OpenCentri()
@@ -322,12 +323,18 @@ Public Class CentrifugeTests
                f.cmdCalculPc_Sat.PerformClick()
                Assert.Equal(1, Messages.Count)
                Assert.StartsWith("Sorry: Pc calculation is not working with a footbath", Messages(0))
+               Forms.frmTPF_Exper_Type._optionR_InputRadius_2.Checked = True
+               Forms.frmTPF_Exper_Type.txtCentri_InputRadius(2).Text = "15"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Assert.Equal(0.1225, TPF_flow.Centri_RadiusMin_SI, 9)
+               Assert.Equal(0.1775, TPF_flow.Centri_RadiusMax_SI, 9)
            End Sub)
     End Sub
 
     ' The imbibition branches (bottom, Pc < 0): known curve Sw = 0.3 down to -5 kPa, then 0.8 - 0.5 (5000/Pc)^2.
     ' From Pc(S) gives the implied average; Forbes gives back the local curve, HB comes near it, and splines
-    ' warn until the reversed log scale is chosen, then give it back as well.
+    ' warn until the reversed log scale is chosen, then give it back as well. A new radius rescales the Pc of the
+    ' loaded speeds here too, where Coeff < 0.
     <Fact>
     Public Sub PcImbibitionByEachMethod()
         Dim home = OpenCentri()
@@ -365,6 +372,13 @@ Public Class CentrifugeTests
                Assert.Equal("", f.txtWarningCenter.Text)
                Assert.InRange(AcceptedError(), 0, 0.01)
                Assert.Empty(Messages)
+               home.cmdExper_type.PerformClick()
+               Forms.frmTPF_Exper_Type.txtCentri_InputRadius(0).Text = "20"
+               Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
+               Assert.Equal(-0.5 * 200 * (0.25 ^ 2 - 0.2 ^ 2), PcCentri.Coeff, 9)
+               For i = 1 To VAR_DataPoints(30).NbPoints
+                   Assert.Equal(PcCentri.Coeff * VAR_DataPoints(30).Values_SI(1, i) ^ 2, VAR_DataPoints(28).Values_SI(1, i), 6)
+               Next
            End Sub)
     End Sub
 
