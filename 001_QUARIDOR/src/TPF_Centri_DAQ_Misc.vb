@@ -473,6 +473,39 @@ Module TPF_Centri_DAQ_Misc
         End With
 
 
+        Default_CentriDAQ_Calibration()
+
+        DAQ.NumberChannels = 0
+        j = 0
+        ' Total_NumberChannels must not exceed 8, because Channel only goes up to index 8. With
+        ' these defaults six holders and speed are active, so NumberChannels ends at 7.
+        Dim a As Short = DAQ.Total_NumberChannels
+
+        For i = 1 To a
+            With Channel(i)
+                If .Actif Then
+                    DAQ.NumberChannels += 1
+                    If .ConfigIndex = 8 Then
+                        ' DAQ.iCTR must already exist, because its upper bound is taken here.
+                        ' Default_CentriDAQ_DAQ sizes it to one slot.
+                        j = UBound(DAQ.iCTR)
+                        ReDim DAQ.iCTR(0 To j + 1)
+                        DAQ.iCTR(j + 1) = i
+                    End If
+                End If
+            End With
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Calibration defaults of the eight channels, once names, measures and units are set.
+    ''' </summary>
+    Private Sub Default_CentriDAQ_Calibration()
+
+        Dim i As Short
+        Dim j As Short
+
         For i = 1 To 8
             With Channel(i)
 
@@ -495,27 +528,6 @@ Module TPF_Centri_DAQ_Misc
                     .Cal_MinMax_F(j) = "0.000"
                 Next
 
-            End With
-        Next
-
-        DAQ.NumberChannels = 0
-        j = 0
-        ' Total_NumberChannels must not exceed 8, because Channel only goes up to index 8. With
-        ' these defaults six holders and speed are active, so NumberChannels ends at 7.
-        Dim a As Short = DAQ.Total_NumberChannels
-
-        For i = 1 To a
-            With Channel(i)
-                If .Actif Then
-                    DAQ.NumberChannels += 1
-                    If .ConfigIndex = 8 Then
-                        ' DAQ.iCTR must already exist, because its upper bound is taken here.
-                        ' Default_CentriDAQ_DAQ sizes it to one slot.
-                        j = UBound(DAQ.iCTR)
-                        ReDim DAQ.iCTR(0 To j + 1)
-                        DAQ.iCTR(j + 1) = i
-                    End If
-                End If
             End With
         Next
 
@@ -700,7 +712,6 @@ Module TPF_Centri_DAQ_Misc
     Private Sub Default_CentriVinci_Channel()
 
         Dim i As Integer
-        Dim j As Integer
 
         ReDim Channel(8)
         For i = 1 To 8
@@ -742,28 +753,7 @@ Module TPF_Centri_DAQ_Misc
             .Actif = False
         End With
 
-        For i = 1 To 8
-            With Channel(i)
-
-                .Initialize()
-
-                .Display = .Actif
-                .Cal_Unit = .Value_U
-                .ConfigIndex = i - 1
-                .Cal_a = 1
-                .Cal_a_F = "0.000"
-                .Cal_a_SI = .Cal_a * Factor_Unit(.TypeMeasure, .Cal_Unit)
-                .Cal_b = 0
-                .Cal_b_F = "0.000"
-                .Cal_b_SI = .Cal_b * Factor_Unit(.TypeMeasure, .Cal_Unit)
-
-                For j = 0 To 1
-                    .Cal_MinMax(j) = j
-                    .Cal_MinMax_F(j) = "0.000"
-                Next
-
-            End With
-        Next
+        Default_CentriDAQ_Calibration()
 
     End Sub
 
