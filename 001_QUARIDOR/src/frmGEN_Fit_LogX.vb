@@ -222,17 +222,17 @@ Friend Class frmGEN_Fit_LogX
             '------- Epsilon ---------------
             .Eps_Fit = CBool(-Me.checkEps_Fit.CheckState)
             currentValue = CDbl(Me.txtEps_Initial.Text)
-            ' SI = factor * entered + shift. For example, 5 with factor 0.1 and shift 0 stores
+            ' SI = factor * (entered + shift). For example, 5 with factor 0.1 and shift 0 stores
             ' 0.5.
-            .Eps_Initial_SI = Unit_X_Factor * currentValue + Unit_X_Shift
+            .Eps_Initial_SI = Unit_X_Factor * (currentValue + Unit_X_Shift)
             '------- a ----------------------
             .a_Fit = CBool(-Me.checkA_Fit.CheckState)
             currentValue = CDbl(Me.txtA_Initial.Text)
-            .a_Initial_SI = Unit_Y_Factor * currentValue + Unit_Y_Shift
+            .a_Initial_SI = Unit_Y_Factor * (currentValue + Unit_Y_Shift)
             '------- b ---------------------
             .b_Fit = CBool(-Me.checkB_Fit.CheckState)
             currentValue = CDbl(Me.txtB_Initial.Text)
-            .b_Initial_SI = Unit_Y_Factor * currentValue + Unit_Y_Shift
+            .b_Initial_SI = Unit_Y_Factor * (currentValue + Unit_Y_Shift)
             '-----------------
             If .Eps_Initial_SI < 0.000000000000000000000000000001 Then
                 MsgBox(" epsilon  must be larger than 10-30")
@@ -272,7 +272,8 @@ Friend Class frmGEN_Fit_LogX
         '--------------------------------------------------------------------------------
 Error_Renamed:
 
-        MsgBox("error: missing or nonnumeric data")
+        GEN_Defaut.Navigation.Fit_Asked = False
+        MsgBox("error: " & Err.Description)
         Exit Sub
     End Sub
 
