@@ -15,7 +15,7 @@ Friend Class frmGEN_Fit_ModPower
         ' The flag is raised while the radio button is set from the record, so handlers that test
         ' it, such as CheckAll, ignore the change.
         Navigation.Flag_ActualiseFrames = True
-        optionComplementary.Checked = VAR_ModPowerFit(Indice).Complementary
+        optionComplementary.Checked = VAR_ModPowerFit(frmIndex).Complementary
         Navigation.Flag_ActualiseFrames = False
     End Sub
 
@@ -295,7 +295,7 @@ erreur_calcul:
             Valeur = CDbl(txtAlpha_Initial.Text) : .Alpha_Initial_SI = Valeur
 
             .YMax_Fit = checkYMax_Fit.CheckState
-            Valeur = CDbl(txtYMax_Initial.Text) : .YMax_Initial_SI = UnitY * Valeur + Unit0Y
+            Valeur = CDbl(txtYMax_Initial.Text) : .YMax_Initial_SI = UnitY * (Valeur + Unit0Y)
 
             .H_Fit = checkH_Fit.CheckState
             Valeur = CDbl(txtH_initial.Text) : .H_Initial_SI = Valeur / UnitX
