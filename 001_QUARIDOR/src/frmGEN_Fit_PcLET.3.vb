@@ -104,10 +104,6 @@ Partial Friend Class frmGEN_Fit_PcLET
                     FramePcLET_PMin.Enabled = True
                     FramePcLET_Sws.Enabled = True
             End Select
-            .Satmin_SI = VAR_EditPoints(Indice).LowerX_Values_SI
-            .Satmax_SI = VAR_EditPoints(Indice).LargerX_Values_SI
-            .Satmin_Initial_SI = VAR_EditPoints(Indice).LowerX_Values_SI
-            .Satmax_Initial_SI = VAR_EditPoints(Indice).LargerX_Values_SI
             ' A VB True converts to -1, so negating it gives 1 (Checked); False gives 0
             ' (Unchecked).
             CheckPcLET_Smin_Fit.CheckState = -CInt(.Satmin_Fit)
@@ -129,9 +125,6 @@ Partial Friend Class frmGEN_Fit_PcLET
             Factor = .Satmax_Initial_SI / factor_unitX - Shift_UnitX
             txtPcLET_Smax_Initial.Text = VB.Format(Factor, .Satmax_Initial_F)
             txtPcLET_Smax_Initial.AccessibleDescription = .Satmax_Initial_F
-
-            Factor_UnitY = VAR_InfoGraph_EditPoints(Indice).UnitYFactor
-            Shift_UnitY = VAR_InfoGraph_EditPoints(Indice).UnitYshift
 
             CheckPcLET_PMax_Fit.CheckState = -CInt(.Pmax_Fit)
             Factor = .Pmax_Initial_SI / Factor_UnitY - Shift_UnitY
@@ -395,33 +388,33 @@ Partial Friend Class frmGEN_Fit_PcLET
 
             'LET parameters
             Factor = txtPcLET_PMax_Initial.Text
-            ' SI value = factor × entered value + shift.
-            .Pmax_Initial_SI = Factor_UnitY * Factor + Shift_UnitY
+            ' SI value = factor × (entered value + shift).
+            .Pmax_Initial_SI = Factor_UnitY * (Factor + Shift_UnitY)
             .Pmax_SI = .Pmax_Initial_SI
             ' Any non-zero CheckState, including Indeterminate, converts to True.
             .Pmax_Fit = CheckPcLET_PMax_Fit.CheckState
 
             'LET parameters
             Factor = txtPcLET_PMin_Initial.Text
-            .Pmin_Initial_SI = Factor_UnitY * Factor + Shift_UnitY
+            .Pmin_Initial_SI = Factor_UnitY * (Factor + Shift_UnitY)
             .Pmin_SI = .Pmin_Initial_SI
             .Pmin_Fit = CheckPcLET_PMin_Fit.CheckState
 
             'LET parameters
             Factor = txtPcLET_PThreshold_Initial.Text
-            .Pt_Initial_SI = Factor_UnitY * Factor + Shift_UnitY
+            .Pt_Initial_SI = Factor_UnitY * (Factor + Shift_UnitY)
             .Pt_SI = .Pt_Initial_SI
             .Pt_Fit = CheckPcLET_PThreshold_Fit.CheckState
 
             'LET parameters
             Factor = txtPcLET_Smin_Initial.Text
-            .Satmin_Initial_SI = factor_unitX * Factor + Shift_UnitX
+            .Satmin_Initial_SI = factor_unitX * (Factor + Shift_UnitX)
             .Satmin_SI = .Satmin_Initial_SI
             .Satmin_Fit = CheckPcLET_Smin_Fit.CheckState
 
             'LET parameters
             Factor = txtPcLET_Smax_Initial.Text
-            .Satmax_Initial_SI = factor_unitX * Factor + Shift_UnitX
+            .Satmax_Initial_SI = factor_unitX * (Factor + Shift_UnitX)
             .Satmax_SI = .Satmax_Initial_SI
             .Satmax_Fit = CheckPcLET_Smax_Fit.CheckState
 
