@@ -461,11 +461,11 @@ EventExitSub:
         '
         ' __________________________________________________
         ' actualisation des cadres de dialogue
-        Navigation.Flag_ActualiseFrames = True
         ' Indice 0 means no graph is selected. A different Indice means another graph's window is
         ' current, so this form is not refreshed.
         If Indice = 0 Then Exit Sub
         If Indice <> frmIndex Then Exit Sub
+        Navigation.Flag_ActualiseFrames = True
         ' -----------------------------------
         ' resultats pour affichage
         ' -----------------------------------
@@ -969,8 +969,8 @@ FinFOnction:
             If optionMonotonuous.Checked Then .TypeContrainte = "monotonuous"
             If optionMaximum.Checked Then .TypeContrainte = "maximum"
             If optionMinimum.Checked Then .TypeContrainte = "minimum"
-            .MinMax_X_Given = CDbl(txtMiniMaxi_X.Text)
-            .MinMax_Y_Given = CDbl(txtMiniMaxi_Y.Text)
+            .MinMax_X_Given = (CDbl(txtMiniMaxi_X.Text) + UnitXshift) * UnitXFactor
+            .MinMax_Y_Given = (CDbl(txtMiniMaxi_Y.Text) + UnitYShift) * UnitYFactor
             .TypeSlope = cboSlope.Text
             .TypeCurvature = cboCurvature.Text
             .Check_Curvature = CBool(-checkCurvature.CheckState)
@@ -988,9 +988,9 @@ FinFOnction:
                     Case "data"
                     Case "value"
                         Value_tmp = CDbl(txtFirstPointValue.Text)
-                        ' Entered value to SI: factor * value + shift. With factor 1000 and shift
+                        ' Entered value to SI: factor * (value + shift). With factor 1000 and shift
                         ' 0, 2.5 is stored as 2500.
-                        .FirstPoint_Value_Given = UnitYFactor * Value_tmp + UnitYshift
+                        .FirstPoint_Value_Given = UnitYFactor * (Value_tmp + UnitYshift)
                 End Select
             End If
             Value_tmp = CDbl(Me.txtFirstPointDeriv.Text)
@@ -1009,7 +1009,7 @@ FinFOnction:
                     Case "data"
                     Case "value"
                         Value_tmp = CDbl(Me.txtlastpointValue.Text)
-                        .LastPoint_Value_Given = UnitYFactor * Value_tmp + UnitYshift
+                        .LastPoint_Value_Given = UnitYFactor * (Value_tmp + UnitYshift)
                 End Select
             End If
             Value_tmp = CDbl(Me.txtLastPointDeriv.Text)
