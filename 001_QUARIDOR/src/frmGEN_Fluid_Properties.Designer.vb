@@ -297,7 +297,7 @@
         Me.cboGas_UnitTemperature.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboGas_UnitTemperature.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboGas_UnitTemperature.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboGas_UnitTemperature.Items.AddRange(New Object() {"Pa", "kPa", "khPa", "bar", "mbar", "psi"})
+        Me.cboGas_UnitTemperature.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboGas_UnitTemperature.Location = New System.Drawing.Point(216, 256)
         Me.cboGas_UnitTemperature.Name = "cboGas_UnitTemperature"
         Me.cboGas_UnitTemperature.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -519,7 +519,7 @@
         Me.cboLiquid_UnitTemperature.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboLiquid_UnitTemperature.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboLiquid_UnitTemperature.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboLiquid_UnitTemperature.Items.AddRange(New Object() {"Pa", "kPa", "khPa", "bar", "mbar", "psi"})
+        Me.cboLiquid_UnitTemperature.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboLiquid_UnitTemperature.Location = New System.Drawing.Point(200, 200)
         Me.cboLiquid_UnitTemperature.Name = "cboLiquid_UnitTemperature"
         Me.cboLiquid_UnitTemperature.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -585,7 +585,7 @@
         Me.cboLiquid_UnitCompressibility.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboLiquid_UnitCompressibility.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboLiquid_UnitCompressibility.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboLiquid_UnitCompressibility.Items.AddRange(New Object() {"Kg/m3", "g/cm3", "g/m3"})
+        Me.cboLiquid_UnitCompressibility.Items.AddRange(New Object() {"1/Pa", "1/bar", "1/psi"})
         Me.cboLiquid_UnitCompressibility.Location = New System.Drawing.Point(200, 104)
         Me.cboLiquid_UnitCompressibility.Name = "cboLiquid_UnitCompressibility"
         Me.cboLiquid_UnitCompressibility.RightToLeft = System.Windows.Forms.RightToLeft.No
