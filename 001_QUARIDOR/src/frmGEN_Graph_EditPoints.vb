@@ -250,10 +250,12 @@ Public Class frmGEN_Graph_EditPoints
         If eventArgs.CloseReason = CloseReason.UserClosing And VAR_DisplayGraph_EditPoints(frmIndex).Visible Then
             VAR_DisplayGraph_EditPoints(frmIndex).Visible = False
             frmGEN_DisplayGraph_EditPoints.Close()
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+            If Me.WindowState <> FormWindowState.Minimized Then
+                VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
+                VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
+                VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
+                VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+            End If
             Shift = Navigation.Flag_KeyShift
             ' KeyDown stores 2 when Ctrl alone is held; KeyUp resets it to 0.
             Select Case Shift
@@ -1041,9 +1043,9 @@ L0:
                         StackInfo(2, J) = VAR_EditPoints(frmIndex).Values_SI(2, IndexSer)
                         StackInfo(3, J) = VAR_EditPoints(frmIndex).Values_SI(3, IndexSer)
                     Else
-                        ' The scan stops at the first point that is outside and lies right of the
-                        ' release X, so it relies on rows ascending in screen X.
-                        If (XCenter - eventArgs.X) > 0.0# Then Exit For
+                        ' When data X is horizontal, rows ascend in screen X, so the scan stops at
+                        ' the first point that is outside and lies right of the release X.
+                        If iX = 0 And (XCenter - eventArgs.X) > 0.0# Then Exit For
                     End If
 L3:
                 Next IndexSer
@@ -1901,6 +1903,7 @@ L0:
         Dim MaxTcx As Double
         Dim AnalitX As Double
         Dim Tcx As Double
+        Dim TcxAdim As Double
         Dim DeltaTcx As Double
         Dim N_pas As Integer
         Dim Appel_Physi_ok As Boolean
@@ -1933,11 +1936,11 @@ L0:
             For IK = 1 To N_pas
                 Tcx = MinTcx + (IK - 1) * (MaxTcx - MinTcx) / (N_pas - 1)
                 Indice = ithis
-                Tcx = GEN_Calcul_XAdim(Tcx)
+                TcxAdim = GEN_Calcul_XAdim(Tcx)
                 ' Samples outside 0 to 1 after GEN_Calcul_XAdim, or rejected by Calcul_Analytical,
                 ' are skipped.
-                If Tcx < 0.0# Or Tcx > 1.0# Then GoTo L1
-                Call Calcul_Analytical(Tcx, AnalitX, Appel_Physi_ok)
+                If TcxAdim < 0.0# Or TcxAdim > 1.0# Then GoTo L1
+                Call Calcul_Analytical(TcxAdim, AnalitX, Appel_Physi_ok)
                 If Not Appel_Physi_ok Then GoTo L1
                 .Analytical_NbPoints = .Analytical_NbPoints + 1
                 ReDim Preserve .Analytical_Value(3, .Analytical_NbPoints)
@@ -1970,8 +1973,8 @@ L1:
 
     ''' <summary>
     ''' Keeps a dragged point strictly between its neighbours in X. Crossing a neighbour switches
-    ''' the tool to vertical-only and sets X to 1% of that neighbour's X away from it: a left
-    ''' neighbour at 50 gives 50.5.
+    ''' the tool to vertical-only and sets X to 1% of the gap between the neighbours away from the
+    ''' crossed one: neighbours at 50 and 100 give 50.5.
     ''' </summary>
     Private Sub DragPoint1_Drag(ByVal sender As Steema.TeeChart.Tools.DragPoint, ByVal index As Integer) Handles DragPoint1.Drag
         'Si moins de deux point - on ne touche à rien
@@ -1989,10 +1992,10 @@ L1:
             Else
                 If sender.Series.Item(index).X <= sender.Series.Item(index - 1).X Then
                     sender.Style = Tools.DragPointStyles.Y
-                    sender.Series.Item(index).X = sender.Series.Item(index - 1).X + sender.Series.Item(index - 1).X / 100
+                    sender.Series.Item(index).X = sender.Series.Item(index - 1).X + (sender.Series.Item(index + 1).X - sender.Series.Item(index - 1).X) / 100
                 ElseIf sender.Series.Item(index).X >= sender.Series.Item(index + 1).X Then
                     sender.Style = Tools.DragPointStyles.Y
-                    sender.Series.Item(index).X = sender.Series.Item(index + 1).X - sender.Series.Item(index + 1).X / 100
+                    sender.Series.Item(index).X = sender.Series.Item(index + 1).X - (sender.Series.Item(index + 1).X - sender.Series.Item(index - 1).X) / 100
                 Else
                     sender.Style = Tools.DragPointStyles.Both
                 End If
