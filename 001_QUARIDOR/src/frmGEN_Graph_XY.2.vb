@@ -798,7 +798,12 @@ L0:
         Dim Icurve As Integer
         Dim I As Integer
 
-        Dim TchartTemp As Styles.Line = New Styles.Line
+        Dim TchartTemp As Styles.Series
+        If Me.iX = 0 Then
+            TchartTemp = New Styles.Bar
+        Else
+            TchartTemp = New Styles.HorizBar
+        End If
         ' Icurve is still 0 here, so the new series is cloned from series 0.
         TchartTemp.Assign(Me.TChart.Series(Icurve))
 
