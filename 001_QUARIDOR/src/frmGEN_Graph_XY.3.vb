@@ -97,10 +97,12 @@ Partial Public Class frmGEN_Graph_XY
         ' refreshed even if later formats match.
         FlagActuLabels = FlagActuLabels Or Not (f = AxeX_F)
 
-        ReDim AxeY_F(VAR_DisplayGraph_XY(frmIndex).NbAxesY - 1)
+        ReDim Preserve AxeY_F(VAR_DisplayGraph_XY(frmIndex).NbAxesY - 1)
         For iAxisx = 0 To VAR_DisplayGraph_XY(frmIndex).NbAxesY - 1
             f = AxeY_F(iAxisx)
-            With TChart.Axes.Left
+            Dim yAxis As Axis = TChart.Axes.Left
+            If iAxisx > 0 AndAlso iAxisx <= UBound(AxisIndice) Then yAxis = TChart.Axes.Custom(AxisIndice(iAxisx))
+            With yAxis
                 If .IsDateTime Then
                     AxeY_F(iAxisx) = .Labels.DateTimeFormat
                 Else
@@ -395,7 +397,7 @@ SortieProcedure:
             ' The single point at the top end carries the reticule mark.
             .Series(3).Add(Val_Renamed(iX), Val_Renamed(iY), "", Color_Red)
             If iX = 1 Then
-                .Series(3).Marks.Style = MarksStyles.XValue
+                .Series(3).Marks.Style = MarksStyles.Value
             Else
                 .Series(3).Marks.Style = MarksStyles.XValue
             End If
