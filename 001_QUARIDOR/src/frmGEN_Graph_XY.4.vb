@@ -129,7 +129,7 @@ erreur:
                         End If
 
                         nSerie = SeriesIndice(5, 2)
-                        TChart.Series(nSerie).Clear()
+                        If iPoint = 1 Then TChart.Series(nSerie).Clear()
                         ' The marker series is drawn without its connecting line.
                         Dim SerieLine As Styles.Line = CType(TChart.Series(nSerie), Styles.Line)
                         SerieLine.LinePen.Visible = False
