@@ -264,8 +264,10 @@ resume_reticule:
 
     End Sub
     Private Sub frmGEN_Graph_XY_Deactivate(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Deactivate
-        GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmLeft = Me.Left : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmTop = Me.Top
-        GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmHeight = Me.Height : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmWidth = Me.Width
+        If Not Me.WindowState = FormWindowState.Minimized And Not Me.WindowState = FormWindowState.Maximized Then
+            GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmLeft = Me.Left : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmTop = Me.Top
+            GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmHeight = Me.Height : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmWidth = Me.Width
+        End If
     End Sub
     Private Sub frmGEN_Graph_XY_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
