@@ -126,6 +126,9 @@ Partial Public Class frmGEN_Import_Excel
         Return True
 
 ErrorImportJallaRelTrucFileNotFound:
+        ErrMessageMain = "Error importing Excel File: " & Path_ExcelFile & vbNewLine & Err.Description.ToString
+        ImportLog.AppendLine(ErrMessageMain)
+        Call UpdateTextBoxProcessLog()
 
         If chkSaveLogFile.Checked Then
             'save log file
