@@ -72,6 +72,9 @@ Partial Public Class frmGEN_Import_Excel
 
                 dataExcel.Add(dataTable)
 
+                ReleaseObject(usedRangeWorkSheet)
+                ReleaseObject(excelWorksheet)
+
                 ImportLog.AppendLine("Done")
                 UpdateTextBoxProcessLog()
 
@@ -262,11 +265,10 @@ Partial Public Class frmGEN_Import_Excel
             For Each row As DataRow In myExcelSchema.Rows
                 SheetNameTemp = row!TABLE_NAME.ToString()
                 SheetNameTemp = Replace(SheetNameTemp, "'", "")
-                ' Quotes are stripped only for this test. Contains is a case-sensitive substring
-                ' match that Option Compare Text does not affect, so "Data" also picks "RawData$",
-                ' and the first match wins. The raw TABLE_NAME, quotes included, goes into the
+                ' Quotes are stripped only for this test. The sheet name must match exactly, with
+                ' or without its trailing "$". The raw TABLE_NAME, quotes included, goes into the
                 ' query; with no match, the name is queried as passed.
-                If SheetNameTemp.EndsWith("$") And SheetNameTemp.Contains(SheetName) Then
+                If SheetNameTemp.EndsWith("$") And (SheetNameTemp = SheetName & "$" Or SheetNameTemp = SheetName) Then
                     SheetName = row!TABLE_NAME.ToString()
                     Exit For
                 End If
@@ -283,6 +285,7 @@ Partial Public Class frmGEN_Import_Excel
 ErrHandl:
         valueResult = "Error reading Excel File: " & FilePath & vbCrLf & "Excel sheet not found" & vbCrLf & Err.Description.ToString
         ErrMessage = valueResult
+        If myConnection IsNot Nothing Then myConnection.Dispose()
 
         Exit Sub
     End Sub
@@ -432,7 +435,7 @@ ErrHandl:
         End Select
 
         Select Case prjSubCategory
-            Case "UnSteady-State (1 fluid)"
+            Case "unsteady-state(1fluid)"
                 GEN_Defaut.GEN_Info.SousCategorie = "RelPerm_USS"
                 GEN_Selection_FULL.Select_ValeursParDefault()
                 GEN_Defaut.GEN_Info.SousCategorie = "Two Phase Flow"
@@ -447,7 +450,7 @@ ErrHandl:
                 GEN_Selection_FULL.Select_ValeursParDefault()
                 GEN_Defaut.GEN_Info.SousCategorie = "Two Phase Flow"
                 TPF_Defaut.TPF_flow.ExperimentType = "KrUSS"
-            Case "Steady-State (2 fluids)"
+            Case "steady-state(2fluids)"
                 GEN_Defaut.GEN_Info.SousCategorie = "RelPerm_SS"
                 GEN_Selection_FULL.Select_ValeursParDefault()
                 GEN_Defaut.GEN_Info.SousCategorie = "Two Phase Flow"
