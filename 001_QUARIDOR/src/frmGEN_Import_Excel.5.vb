@@ -103,9 +103,9 @@ Partial Public Class frmGEN_Import_Excel
         Dim maxExcelLines = dtExcelFileProfile.Rows.Count
         ' A referenced row past the end of the sheet goes to L12, which ends the routine, so the
         ' initial profile is not read either.
-        If xProfiles_Start_Line > maxExcelLines Or xProfiles_Unit_Line > maxExcelLines _
-            Or ySaturation_Start_Line > maxExcelLines Or ySaturation_Unit_Line > maxExcelLines _
-            Or timeProfiles_Start_Line > maxExcelLines Or timeProfiles_Unit_Line > maxExcelLines Then
+        If xProfiles_Start_Line >= maxExcelLines Or xProfiles_Unit_Line >= maxExcelLines _
+            Or ySaturation_Start_Line >= maxExcelLines Or ySaturation_Unit_Line >= maxExcelLines _
+            Or timeProfiles_Start_Line >= maxExcelLines Or timeProfiles_Unit_Line >= maxExcelLines Then
             ErrorMessage = "Error importing Profile. Reference to non existing data in Profile Sheet"
             GoTo L12
         End If
@@ -142,6 +142,7 @@ Partial Public Class frmGEN_Import_Excel
                         ErrorMessage = ("Error importing Y Unit VAR_DataPoints(36): " & StrUnit)
                     End If
                 End If
+                .UnitYFactor = Factor_Unit("saturation", .UnitY)
 
                 ' Read Length Unit
                 StrUnit = dtExcelFileProfile.Rows(xProfiles_Unit_Line)(xProfiles_Unit_Column).ToString
@@ -149,7 +150,7 @@ Partial Public Class frmGEN_Import_Excel
                     ErrorMessage = "Error importing Length Unit for Profile"
                 Else
                     Call VerifyUnit(StrUnit)
-                    If Get_UnitType(StrUnit, 0) = .UnitX_type Then
+                    If Get_UnitType(StrUnit, 0) = "length" Then
                         .UnitX = StrUnit
                         .UnitX_type = "length"
                         .UnitXFactor = Factor_Unit(.UnitX_type, .UnitX)
@@ -237,6 +238,13 @@ Partial Public Class frmGEN_Import_Excel
         End With
 ' Reached after the saturation profiles, or early when they are missing or fail.
 L7:
+        On Error GoTo -1
+        On Error GoTo L12
+        If ErrorMessage <> "" Then
+            ImportLog.AppendLine(ErrorMessage)
+            UpdateTextBoxProcessLog()
+            ErrorMessage = ""
+        End If
 
         Dim xProfileInit_Start_Line As Integer = -1
         Dim xProfileInit_Start_Column As Integer = -1
@@ -355,8 +363,8 @@ L7:
         End With
 
 L12:
-        ' ErrorMessage is written to the log only when execution reaches L12. A message set
-        ' earlier, on a path that continues past L7 and then exits normally, is never shown.
+        ' ErrorMessage is written to the log when execution reaches L7 or L12. A message set
+        ' after L7, on a path that then exits normally, is never shown.
         If ErrorMessage <> "" Then
             ImportLog.AppendLine(ErrorMessage)
             UpdateTextBoxProcessLog()
