@@ -189,8 +189,8 @@ L2:
                         LitPress = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime2_SI + BI - 1)(ExcelFileColumnIndexBloctime2_SI)))
                         LitRate = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime3_SI + BI - 1)(ExcelFileColumnIndexBloctime3_SI)))
 
-                        .BlocTime_3_SI(BI) = LitPress * LitFlow
-                        .BlocTime_2_SI(BI) = LitRate * LitFlow
+                        .BlocTime_2_SI(BI) = LitPress * LitFlow
+                        .BlocTime_3_SI(BI) = LitRate * LitFlow
                     Next
 
                     If .BlocTime_Incremental = True Then
@@ -209,6 +209,8 @@ L2:
                         ' from zero.
                         LitTime = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime1_nocor_SI + BI - 1)(ExcelFileColumnIndexBloctime1_nocor_SI)))
                         .BlocTime_1_NoCor_SI(BI) = LitTime * LitTimeFactor
+                        .BlocTime_1_Cor_SI(BI) = LitTime * LitTimeFactor
+                        .BlocTime_1_SI(BI) = LitTime * LitTimeFactor
 
                         For BI = 2 To .BlocTime_Nb
                             LitTime = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime1_nocor_SI + BI - 1)(ExcelFileColumnIndexBloctime1_nocor_SI))) _
@@ -440,15 +442,15 @@ L7:
                                 Dim Index As Integer
                                 ' Index is the last column of Values_SI, so the final X value is
                                 ' taken.
-                                Index = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI.GetLength(1) - 1
-                                If Not IsNothing(.BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)) Then
+                                Index = GEN_Defaut.VAR_DataPoints(i).Values_SI.GetLength(1) - 1
+                                If Not IsNothing(.BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)) Then
 
-                                    .Duration_SI = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                    .BlocTime_1_NoCor_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                    .BlocTime_1_Cor_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                    .BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                    .BT_Time_U = GEN_Defaut.VAR_DataPoints(ListIndice(0)).UnitX
-                                    .BlocTime_UnitTime = GEN_Defaut.VAR_DataPoints(ListIndice(0)).UnitX
+                                    .Duration_SI = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                    .BlocTime_1_NoCor_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                    .BlocTime_1_Cor_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                    .BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                    .BT_Time_U = GEN_Defaut.VAR_DataPoints(i).UnitX
+                                    .BlocTime_UnitTime = GEN_Defaut.VAR_DataPoints(i).UnitX
 
                                 End If
 
