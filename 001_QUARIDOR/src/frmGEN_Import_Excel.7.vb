@@ -180,17 +180,20 @@ End_Sub:    ImportLog.AppendLine("Error loading data points.")
         Temp_Profile = 0
         Temp_InitialProfile = 0
 
-        ' Because of On Error Resume Next, a reference beyond the sheet or any failing statement
-        ' is skipped and the loop goes on.
+        ' Because of On Error Resume Next, any failing statement is skipped and the loop goes on.
+        ' A reference that does not parse skips its row; one beyond the Data sheet reads as empty.
         For Each row As DataRow In dtTemplateFile.Rows
             If row(2).ToString.Contains(":") Then 'on est à la ligne comportant la référence excel
                 TempString = row(2).ToString 'première colonne
+                Err.Clear()
                 GetLocationInExcelSheet(TempString, LineNumber, ColumnNumber)
+                If Err.Number <> 0 Then Continue For
 
                 ' Rows with a negative position are skipped without a log entry.
                 If LineNumber < 0 Then Continue For
                 If ColumnNumber < 0 Then Continue For
 
+                cellValue = ""
                 cellValue = dtExcelFileData.Rows(LineNumber).Item(ColumnNumber).ToString
                 If IsNothing(cellValue) Then
                     cellValue = ""
@@ -345,11 +348,11 @@ End_Sub:    ImportLog.AppendLine("Error loading data points.")
         For i = 0 To VarData.GetLength(1) - 1
             If VarData(0, i) = TempDataPointUnit Then
                 TempDataPointUnitValue = VarData(1, i)
+                done = True
                 Exit For
             End If
         Next
         VerifyUnit(TempDataPointUnitValue)
-        done = True
         FindUnitInVarData = TempDataPointUnitValue
         Exit Function
     End Function
@@ -454,7 +457,7 @@ End_Fct:    done = False
     End Sub
 
     ''' <summary>
-    ''' loParameter must be the exact public field name; an unknown name returns silently. A failed
+    ''' loParameter must be the exact public field name; an unknown name throws. A failed
     ''' CType conversion throws, and the caller handles it.
     ''' </summary>
     Public Sub Match_Data(ByRef tempValue As ValueType, ByRef loParameter As String, loValue As String)
@@ -462,7 +465,7 @@ End_Fct:    done = False
 
         ' on set la valeur du champs qui correspond
         loField = tempValue.GetType().GetField(loParameter, System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.Instance)
-        If IsNothing(loField) Then Exit Sub
+        If IsNothing(loField) Then Throw New System.MissingFieldException(loParameter)
 
         If loField.Name = loParameter Then
             Dim IntValue As Integer
@@ -486,19 +489,19 @@ End_Fct:    done = False
                     Case "String"
                         loField.SetValue(tempValue, loValue.ToString)
 
-                    Case "Short"
+                    Case "Short", "Int16"
                         Dim DefaultShortValue As Short
                         'EDIT since the control could be hidden in ImportQUARIDORParameterLoad, copy control in object
                         DefaultShortValue = CType(loValue, Short)
 
                         loField.SetValue(tempValue, DefaultShortValue)
 
-                    Case "Date"
+                    Case "Date", "DateTime"
                         Dim loDefaultDateValue As Date
                         loDefaultDateValue = CType(loValue, Date)
                         loField.SetValue(tempValue, loDefaultDateValue)
 
-                    Case "Integer"
+                    Case "Integer", "Int32"
                         Dim loDefaultValue As Integer
                         loDefaultValue = CType(loValue, Integer)
 
@@ -580,6 +583,7 @@ End_Fct:    done = False
                             End If
 
                             ImportLog.AppendLine("Error: Corresponding unit not found for " + loField.Name.ToString)
+                            Throw New System.MissingFieldException(loField.Name.ToString)
 
                         Else
 
@@ -621,7 +625,7 @@ End_Fct:    done = False
         loValue = Replace(loValue, "inches", "inch")
         loValue = Replace(loValue, "ft", "foot")
         loValue = Replace(loValue, "microns", "micron")
-        loValue = Replace(loValue, "mD", "mdarcy")
+        If InStr(loValue, "mdarcy") = 0 Then loValue = Replace(loValue, "mD", "mdarcy")
         loValue = Replace(loValue, "cc", "cm3")
         loValue = Replace(loValue, "meters", "m")
         loValue = Replace(loValue, "meter", "m")
