@@ -793,7 +793,7 @@ Partial Class frmGEN_Infos
         Me.cboApplied_Stress.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboApplied_Stress.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboApplied_Stress.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboApplied_Stress.Items.AddRange(New Object() {"micron", "mm", "cm", "m", "inch", "foot"})
+        Me.cboApplied_Stress.Items.AddRange(New Object() {"psi", "bar", "kPa", "MPa"})
         Me.cboApplied_Stress.Location = New System.Drawing.Point(348, 625)
         Me.cboApplied_Stress.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.cboApplied_Stress.Name = "cboApplied_Stress"
@@ -807,7 +807,7 @@ Partial Class frmGEN_Infos
         Me.cboExp_Temp.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboExp_Temp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboExp_Temp.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboExp_Temp.Items.AddRange(New Object() {"micron", "mm", "cm", "m", "inch", "foot"})
+        Me.cboExp_Temp.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboExp_Temp.Location = New System.Drawing.Point(348, 666)
         Me.cboExp_Temp.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
         Me.cboExp_Temp.Name = "cboExp_Temp"
