@@ -14,6 +14,10 @@ Friend Class frmGEN_Infos
     ''' keep the window open.
     ''' </summary>
     Private cancelClose As Boolean = False
+    ''' <summary>
+    ''' True while an error box from Validate_Renamed is open, so Deactivate does not validate again.
+    ''' </summary>
+    Private showingError As Boolean = False
 	''' <summary>
 	''' Leaving the window saves its fields, except while frames are being refreshed or during
 	''' initialization.
@@ -22,6 +26,7 @@ Friend Class frmGEN_Infos
 		' Ne pas actualiser si initialisaiton
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
 		If Navigation.Flag_Initialization Then Exit Sub
+		If showingError Then Exit Sub
 		Validate_Renamed()
 	End Sub
 	Private Sub frmGEN_Infos_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -301,10 +306,10 @@ Friend Class frmGEN_Infos
 
                 Case "foot-inch"
                     Saux = .Depth_from_SI / Factor_Unit("length", "foot")
-                    ' The foot part is taken from the formatted value, so it follows the displayed
-                    ' precision. For example, 10.5 ft with "0.0" gives 10 ft and the remainder
+                    ' The foot part is the whole number of feet and the remainder goes to
+                    ' inches. For example, 10.5 ft with "0.0" gives 10 ft and the remainder
                     ' gives 6 in.
-                    Depth_foot = Int(CDbl(Format(Saux, .Depth_from_F)))
+                    Depth_foot = Int(Saux)
                     Depth_inch = (Saux - Depth_foot) * 12
                     txtDepth_from(0).Text = Format(Depth_foot, .Depth_from_F)
                     ' AccessibleDescription holds the format string of each box; Actualise_Format
@@ -314,7 +319,7 @@ Friend Class frmGEN_Infos
                     txtDepth_from(1).AccessibleDescription = .Depth_from_F
 
                     Saux = .Depth_to_SI / Factor_Unit("length", "foot")
-                    Depth_foot = Int(CDbl(Format(Saux, .Depth_to_F)))
+                    Depth_foot = Int(Saux)
                     Depth_inch = (Saux - Depth_foot) * 12
                     txtDepth_To(0).Text = Format(Depth_foot, .Depth_to_F)
                     txtDepth_To(0).AccessibleDescription = .Depth_to_F
@@ -360,6 +365,11 @@ Friend Class frmGEN_Infos
         Validate_Renamed()
 
     End Sub
+    Private Sub Show_Error(ByVal msg As String)
+        showingError = True
+        MsgBox(msg)
+        showingError = False
+    End Sub
     ''' <summary>
     ''' Copies every field back into GEN_Info, converting numbers to SI. It stops at the first field
     ''' that is not numeric, so fields after it keep their old values. Each check that passes clears
@@ -386,7 +396,7 @@ Friend Class frmGEN_Infos
 
             If Not loIsNumeric(txtSeries_Reference.Text) Then
                 txtSeries_Reference.ForeColor = System.Drawing.Color.Red
-                MsgBox("error: reference number must be an integer")
+                Show_Error("error: reference number must be an integer")
                 cancelClose = True
                 Exit Sub
             Else
@@ -423,7 +433,7 @@ Friend Class frmGEN_Infos
                         If Not loIsNumeric(txtDepth_from(Ind).Text) Or Not loIsNumeric(txtDepth_To(Ind).Text) Then
                             txtDepth_from(Ind).ForeColor = System.Drawing.Color.Red
                             txtDepth_To(Ind).ForeColor = System.Drawing.Color.Red
-                            MsgBox("error: depth must be an integer")
+                            Show_Error("error: depth must be an integer")
                             cancelClose = True
                             Exit Sub
                         Else
@@ -446,7 +456,7 @@ Friend Class frmGEN_Infos
                     If Not loIsNumeric(txtDepth_from(0).Text) Or Not loIsNumeric(txtDepth_To(0).Text) Then
                         txtDepth_from(0).ForeColor = System.Drawing.Color.Red
                         txtDepth_To(0).ForeColor = System.Drawing.Color.Red
-                        MsgBox("error: depth must be an integer")
+                        Show_Error("error: depth must be an integer")
                         cancelClose = True
                         Exit Sub
                     Else
@@ -464,7 +474,7 @@ Friend Class frmGEN_Infos
 
             If Not loIsNumeric(txtApplied_Stress.Text) Then
                 txtApplied_Stress.ForeColor = System.Drawing.Color.Red
-                MsgBox("error: applied stress must be a number")
+                Show_Error("error: applied stress must be a number")
                 cancelClose = True
                 Exit Sub
             Else
@@ -477,7 +487,7 @@ Friend Class frmGEN_Infos
 
             If Not loIsNumeric(txtExp_Temp.Text) Then
                 txtExp_Temp.ForeColor = System.Drawing.Color.Red
-                MsgBox("error: experimental temperature must be a number")
+                Show_Error("error: experimental temperature must be a number")
                 cancelClose = True
                 Exit Sub
             Else
