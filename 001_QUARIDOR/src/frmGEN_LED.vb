@@ -8,6 +8,8 @@ Public Class frmGEN_LED
     Inherits System.Windows.Forms.Form
 
   Public frmIndex As Integer
+    Private captionFont As System.Drawing.Font
+    Private displayFont As System.Drawing.Font
     Private Declare Function LockWindowUpdate Lib "user32" (ByVal hwnd As Integer) As Integer
     <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
         MyBase.New()
@@ -264,10 +266,16 @@ Public Class frmGEN_LED
         ' This skips the caption when its width would not be positive.
         If 0.85 * XX - cboValue_Unit.Width > 0 Then
             lblCaption.SetBounds(0.05 * XX, 0.05 * YY, 0.85 * XX - cboValue_Unit.Width, 0.2 * YY)
-            lblCaption.Font = New System.Drawing.Font(lblCaption.Font.FontFamily, CSng(newFontSize), lblCaption.Font.Style)
+            Dim oldCaptionFont As System.Drawing.Font = captionFont
+            captionFont = New System.Drawing.Font(lblCaption.Font.FontFamily, CSng(newFontSize), lblCaption.Font.Style)
+            lblCaption.Font = captionFont
+            If oldCaptionFont IsNot Nothing Then oldCaptionFont.Dispose()
         End If
 
-        txtDisplay.Font = New System.Drawing.Font(txtDisplay.Font.FontFamily, CSng(4 * newFontSize), txtDisplay.Font.Style)
+        Dim oldDisplayFont As System.Drawing.Font = displayFont
+        displayFont = New System.Drawing.Font(txtDisplay.Font.FontFamily, CSng(4 * newFontSize), txtDisplay.Font.Style)
+        txtDisplay.Font = displayFont
+        If oldDisplayFont IsNot Nothing Then oldDisplayFont.Dispose()
         txtDisplay.SetBounds(0, 0.43 * YY, XX, txtDisplay.Height)
 
             With cboValue_Unit
@@ -277,6 +285,8 @@ Public Class frmGEN_LED
 
                 End If
             End With
+
+        Me.ResumeLayout()
 
     End Sub
 End Class
