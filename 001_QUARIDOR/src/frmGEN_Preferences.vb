@@ -252,7 +252,7 @@ Friend Class frmGEN_Preferences
             ' Converts the stored seconds back to the chosen unit. If Factor_Unit gives 60 for
             ' "min", 300 s shows as 5.
             Dim loDouble As Double = .AutoSaveInterval_SI / Factor_Unit("time", .AutoSaveInterval_U)
-            text_AutoSave.Text = Format(Math.Round(loDouble), "0")
+            text_AutoSave.Text = CStr(loDouble)
 
 
         End With
@@ -276,6 +276,10 @@ Friend Class frmGEN_Preferences
             If .AutoSaveFlag = False Then GoTo Pas_lautosave
 
             .AutosaveKeepFile = Check_AutoSaveKeepFile.CheckState
+            If Not IsNumeric(text_AutoSave.Text) Then
+                MsgBox("The autosave interval must be a number.", MsgBoxStyle.Exclamation)
+                GoTo Pas_lautosave
+            End If
             lnFactor = CDbl(text_AutoSave.Text) * Factor_Unit("time", (cboUnit_AutoSave.Text))
 
 
