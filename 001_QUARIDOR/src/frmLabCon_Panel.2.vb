@@ -170,6 +170,7 @@ Partial Class frmLabCon_Panel
             End With
 
         End If
+        DAQ_Misc.VAR_DisplaySetUpPanel.Visible = False
         GEN_Defaut.Navigation.Feuille_Visible(99) = False
 
         SaveFontSize = 0
@@ -200,12 +201,14 @@ Partial Class frmLabCon_Panel
         ' Select Case compares the names case-insensitively under Option Compare Text.
         With Me.ActiveControl
             Select Case .Name
-                Case "txtPompe"
-                    ' Ind is never assigned and stays 0, so this writes Channel(1) and the txtP
-                    ' case writes Channel(3). The format comes from the control's
+                Case "_txtPompe_0", "_txtPompe_1"
+                    ' Ind is the control's index in its array, so the first pump writes Channel(1)
+                    ' and the txtP case starts at Channel(3). The format comes from the control's
                     ' AccessibleDescription.
+                    Ind = CShort(Array.IndexOf(txtPompe, Me.ActiveControl))
                     DAQ_Misc.Channel(Ind + 1).Value_F = .AccessibleDescription
-                Case "txtP"
+                Case "_txtP_0", "_txtP_1"
+                    Ind = CShort(Array.IndexOf(txtP, Me.ActiveControl))
                     DAQ_Misc.Channel(Ind + 3).Value_F = .AccessibleDescription
                 Case "txtSeparateur"
                     DAQ_Misc.Channel(5).Value_F = .AccessibleDescription
