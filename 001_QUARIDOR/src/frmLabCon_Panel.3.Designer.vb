@@ -121,7 +121,7 @@ Partial Class frmLabCon_Panel
         Me.ShapeContainer3.Location = New System.Drawing.Point(0, 13)
         Me.ShapeContainer3.Margin = New System.Windows.Forms.Padding(0)
         Me.ShapeContainer3.Name = "ShapeContainer3"
-        Me.ShapeContainer3.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me._Line1Pump_1, Me._Shape5Pump_1, Me._Shape4Pump_1, Me._Shape3Pump_1, Me._Shape2Pump_1})
+        Me.ShapeContainer3.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me._Line2Pump_1, Me._Line1Pump_1, Me._Shape5Pump_1, Me._Shape4Pump_1, Me._Shape3Pump_1, Me._Shape2Pump_1})
         Me.ShapeContainer3.Size = New System.Drawing.Size(117, 52)
         Me.ShapeContainer3.TabIndex = 0
         Me.ShapeContainer3.TabStop = False
@@ -178,7 +178,7 @@ Partial Class frmLabCon_Panel
         Me.ShapeContainer2.Location = New System.Drawing.Point(0, 13)
         Me.ShapeContainer2.Margin = New System.Windows.Forms.Padding(0)
         Me.ShapeContainer2.Name = "ShapeContainer2"
-        Me.ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me._Shape2Pump_0, Me._Shape3Pump_0, Me._Shape4Pump_0, Me._Shape5Pump_0, Me._Line1Pump_0, Me._Line2Pump_0, Me._Line2Pump_1})
+        Me.ShapeContainer2.Shapes.AddRange(New Microsoft.VisualBasic.PowerPacks.Shape() {Me._Shape2Pump_0, Me._Shape3Pump_0, Me._Shape4Pump_0, Me._Shape5Pump_0, Me._Line1Pump_0, Me._Line2Pump_0})
         Me.ShapeContainer2.Size = New System.Drawing.Size(117, 52)
         Me.ShapeContainer2.TabIndex = 0
         Me.ShapeContainer2.TabStop = False
