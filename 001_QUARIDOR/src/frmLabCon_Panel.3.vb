@@ -90,12 +90,12 @@ Partial Friend Class frmLabCon_Panel
                                 ' A tube's FluidsNb sums fluid codes: 1 for inlet index 0 and 2
                                 ' for inlet index 1, so 3 means both. This check stops a second
                                 ' path of the fluid the tube already holds from adding it again.
-                                If .FluidsNb <> N1_Vb + 1 Then
+                                If (.FluidsNb And (N1_Vb + 1)) = 0 Then
                                     .FluidsNb = .FluidsNb + N1_Vb + 1
                                 End If
                             End If
                             If InStr(SFlag(I), "Vanne_In_A" + CStr(N1_Vb)) > 0 Then
-                                If .FluidsNb <> N1_Vb + 1 Then
+                                If (.FluidsNb And (N1_Vb + 1)) = 0 Then
                                     .FluidsNb = .FluidsNb + N1_Vb + 1
                                 End If
                             End If
