@@ -493,6 +493,7 @@ Partial Friend Class frmPDOS_Home
 
         If VAR_DataPoints(Indice).NbPoints = 0 Then
             MsgBox("error: no pressure data to edit")
+            Exit Sub
         End If
 
         NAVIGATION.Flag_Initialization = True
@@ -557,10 +558,13 @@ Partial Friend Class frmPDOS_Home
         PDOS_Optim.PDOS_Optim_Loop_BCNLS(OptimLoopFlag)
 
 
-        ' This checks the flag that closing the form sets.
-        If NAVIGATION.Flag_OptimStop Then Return
-
         PDOS_Numerical.Flag_ShowSimCurve = FlagSimCurve_Save
+
+        ' This checks the flag that closing the form sets.
+        If NAVIGATION.Flag_OptimStop Then
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            Return
+        End If
 
         ' The pressure versus time graph is made visible before the final simulation, so the
         ' fitted result is plotted.
