@@ -226,6 +226,7 @@ Partial Class frmPDOS_Home
             txtPressureSat.Text = Format(Coeff, .Pressure_Sat_F)
             txtPressureSat.AccessibleDescription = .Pressure_Sat_F
 
+            checkKlinkenberg.CheckState = -.Klinkenberg
             Select Case (.Milieu_Model)
                 Case "simple"
                     cboMilieu_Model.Text = cboMilieu_Model.Items(0)
@@ -271,8 +272,8 @@ Partial Class frmPDOS_Home
 
             End Select
 
-            ' Frame visibility follows the model's Klinkenberg flag, while the heights above
-            ' followed the checkbox.
+            ' Frame visibility follows the model's Klinkenberg flag, as do the heights above
+            ' through the checkbox set from it.
             If .Klinkenberg = True Then
                 FrameKlinkenberg.Visible = True
             Else
