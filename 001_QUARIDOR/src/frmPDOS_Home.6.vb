@@ -38,17 +38,17 @@ Partial Friend Class frmPDOS_Home
 
             .Mass_U = cboUnitGranular_Mass.Text
             If .Mass_U = "" Then .Mass_U = "g"
-            ' The granular mass, density and diameter boxes are parsed for every geometry. A blank
-            ' one sends a non-granular sample to the error handler too.
-            .Mass_SI = Factor_Unit("mass", .Mass_U) * CDbl(txtGranular_Mass.Text)
+            ' The granular mass, density and diameter boxes are parsed only for a granular sample.
+            ' A non-granular sample keeps the previously stored values.
+            If .Granular Then .Mass_SI = Factor_Unit("mass", .Mass_U) * CDbl(txtGranular_Mass.Text)
 
             .Grain_Density_U = cboUnitGranular_GrainDensity.Text
             If .Grain_Density_U = "" Then .Grain_Density_U = "g/cm3"
-            .Grain_Density_SI = Factor_Unit("density", .Grain_Density_U) * CDbl(txtGranular_GrainDensity.Text)
+            If .Granular Then .Grain_Density_SI = Factor_Unit("density", .Grain_Density_U) * CDbl(txtGranular_GrainDensity.Text)
 
             .Mean_Diameter_U = cboUnitGranular_MeanDiameter.Text
             If .Mean_Diameter_U = "" Then .Mean_Diameter_U = "mm"
-            .Mean_Diameter_SI = Factor_Unit("length", .Mean_Diameter_U) * CDbl(txtGranular_MeanDiameter.Text)
+            If .Granular Then .Mean_Diameter_SI = Factor_Unit("length", .Mean_Diameter_U) * CDbl(txtGranular_MeanDiameter.Text)
 
             ' Only the rectangular branch keeps this value. The spherical and other branches
             ' overwrite Diameter_SI with their own diameter.
