@@ -383,7 +383,7 @@ Friend Class frmPDOS_Parameters
             ' A stored base of 1.0001 or less is replaced by 2, so the box always shows a value
             ' that Validate_Renamed accepts.
             If .Base < 1.0001 Then .Base = 2
-            txtBase.Text = Format(.Base, "0.00")
+            txtBase.Text = Format(.Base, "0.00##############")
             ChecklogScale_reverse.CheckState = -CInt(.Logscale_Reverse)
         End With
         Navigation.Flag_ActualiseFrames = False
