@@ -391,6 +391,7 @@ Friend Class frmPDOS_Pressure_Edit
                 txtAverage_nb(i).Text = Format(.Manip_Average_Nb(i), "0")
                 Valeur = .Manip_Average_Tmax(i) / Factor_Unit("time", .Manip_Average_Tmax_U)
                 txtAverage_Tps(i).Text = Format(Valeur, .Manip_Average_F(i))
+                txtAverage_Tps(i).AccessibleDescription = .Manip_Average_F(i)
 
                 ' Each window's lower limit is the previous window's upper limit. A window whose
                 ' upper limit is not above the previous one is empty, so its point count is
@@ -727,9 +728,8 @@ AvantBoucle:
 
             With VAR_DataPoints(indice)
 
-                ' Pressure_Sat_SI is written by cmdPressure_Click only after Calcul_Pressure
-                ' returns, so this correction uses the value from the previous calculation.
-                Av1_Press(1) = PDOS.Pressure_Sat_SI - PDOS.Manip_P_Atm_SI
+                ' This correction uses the pre-pulse pressure computed above in this calculation.
+                Av1_Press(1) = Pressure_Avt_Dp
                 Cell_CompConstant = 0.00192
                 Cell_CompOffSetPressure = 3.5
 
