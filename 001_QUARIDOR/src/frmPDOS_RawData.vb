@@ -250,7 +250,7 @@ Friend Class frmPDOS_RawData
 
                     ' Pairs are (2,3), (4,5) and so on, compared on pressure (row 2) only; point 1
                     ' is always copied as is, and with an even NbPoints the last point falls
-                    ' outside every pair.
+                    ' outside every pair and is copied as is after the loop.
                     For b = 2 To .NbPoints - 1 Step 2
                         ' balayage du tableau
                         temps_precedent = .Values_SI(2, b + 1) - .Values_SI(2, b)
@@ -286,6 +286,13 @@ Friend Class frmPDOS_RawData
                         ' Lets the stop button's click be processed while this loop runs.
                         System.Windows.Forms.Application.DoEvents()
                     Next b
+                    If .NbPoints Mod 2 = 0 Then
+                        i = i + 1
+                        ReDim Preserve Tab_Tps_tmp(i)
+                        ReDim Preserve Tab_Val_tmp(i)
+                        Tab_Tps_tmp(i) = .Values_SI(1, .NbPoints)
+                        Tab_Val_tmp(i) = .Values_SI(2, .NbPoints)
+                    End If
                     .NbPoints = i
                     ' ReDim without Preserve clears the array, so every kept point is rewritten
                     ' here and its flag in row 3 is reset to 1.
@@ -379,6 +386,7 @@ end_point:
             Col_Tot = PDOS.Manip_Col_Total
             If Col_Tot < 2 Then
                 MsgBox("needs at least  2 columns, seconds, min and pressure")
+                FileClose(1)
                 Exit Sub
             End If
             ReDim NCol(Col_Tot)
@@ -429,16 +437,17 @@ Suivant:
         Exit Sub
 
 ErrorHandler: 
+		FileClose(1)
 		Cursor.Current = System.Windows.Forms.Cursors.Default
 		If Err.Number <> 32755 Then
 			Select Case Err.Number
 				' Error 53 is "file not found" and 13 is "type mismatch".
 				Case &H35
-                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                    MsgBox("cannot open: " & GEN_Info.FileAsciiShort)
                 Case &HD
                     MsgBox("non compatible format ")
                 Case Else
-                    MsgBox("problem with file format " & GEN_Info.NomProjetShort)
+                    MsgBox("problem with file format " & GEN_Info.FileAsciiShort)
             End Select
 		End If
 		
@@ -457,8 +466,8 @@ ErrorHandler:
 			.Manip_Col_Total = CInt(txtCol_Total.Text)
 			.Manip_Col_P = CInt(txtCol_P.Text)
 			.Manip_Col_S = CInt(txtCol_s.Text)
-			' Only the pressure column is checked against the total.
-			If .Manip_Col_P > .Manip_Col_Total Then
+			' The pressure and time columns are checked against the total.
+			If .Manip_Col_P > .Manip_Col_Total Or .Manip_Col_S > .Manip_Col_Total Then
 				MsgBox("error: data column cannot be larger than total number of columns")
 				Exit Sub
 			End If
