@@ -897,8 +897,7 @@ LabelError:
             .Offset_Fit = checkoffset_Fit.CheckState
 
             .K_U = cboUnit_K.Text
-            value = CType(txtK_Initial.Text, System.Double)
-            .K_Initial_SI = value * GEN_Units.Factor_Unit("permeability", .K_U)
+            .K_Initial_SI = CType(txtK_Initial.Text, System.Double) * GEN_Units.Factor_Unit("permeability", .K_U)
             .K_Fit = checkK_Fit.CheckState
 
             ' Beta and b are read only when their frame is on. Otherwise they are zeroed and
