@@ -652,7 +652,10 @@ Friend Class frmPERM_Calcul_USS
 		If Navigation.Flag_Optim Then
 			Dim FlagAccept As Boolean
 			PERM_USS_Optim.Optim_USS_Loop_BCNLS(FlagAccept)
-			If Not FlagAccept Then Exit Sub
+			If Not FlagAccept Then
+				Permeability_USS.Nb_Maille = Nb_Maille_Old
+				Exit Sub
+			End If
 		Else
 			
 			With Permeability_USS
