@@ -198,9 +198,9 @@ Friend Class frmPERM_DarcyPress_DataPoints
 
 		If ChoixMsgBox2 = MsgBoxResult.Cancel Then Exit Sub
 
-		VAR_DataPoints(GEN_Definitions.Indice).Initialize()
-
 		IndexBuddyGraph = CShort(VAR_DataPoints(GEN_Definitions.Indice).Values_SI(3, 1))
+
+		VAR_DataPoints(GEN_Definitions.Indice).Initialize()
 
 		' A back-link is cleared only on records beyond the fixed indices, and only if it still
 		' points to this series.
@@ -321,7 +321,7 @@ ErrorHandler:
             End With
         Next ii
 
-        For Each loControl In Me.Controls
+        For Each loControl In Me.FramePressures.Controls
             If TypeOf loControl Is System.Windows.Forms.RadioButton Then
                 With loControl
                     If loIsNumeric(.Tag) Then
@@ -465,7 +465,7 @@ ActualiseFrame_Exit0:
     Private Sub Recherche_Indice()
         Dim loControl As System.Windows.Forms.Control
 
-        For Each loControl In Me.Controls
+        For Each loControl In Me.FramePressures.Controls
             If TypeOf loControl Is System.Windows.Forms.RadioButton Then
                 With CType(loControl, System.Windows.Forms.RadioButton)
                     If .Checked And loIsNumeric(loControl.Tag) Then
