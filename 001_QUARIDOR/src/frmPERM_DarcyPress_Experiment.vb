@@ -374,7 +374,7 @@ Friend Class frmPERM_DarcyPress_Experiment
             For NumMaxF = 1 To 4
                 Select Case .Type_Pressure(NumMaxF)
                     Case "from_file"
-                        txt_Pressure(NumMaxF).Enabled = (-1)
+                        txt_Pressure(NumMaxF).Enabled = (0)
                         cboUnit_Pressure(NumMaxF).Enabled = True
                     Case Else
                         txt_Pressure(NumMaxF).Enabled = True
