@@ -357,8 +357,8 @@ Partial Friend Class frmPERM_DataPoints_SS
             txtPatm_Constant.AccessibleDescription = .Data_Patm_F
 
             ' Unlike the pressures, Patm has no measured switch. Its column appears whenever it is
-            ' not constant.
-            If Not .Data_Patm_Constant Then
+            ' not constant, and a liquid always counts as constant.
+            If Not .Data_Patm_Constant And PermFluid.Type_Fluid <> "liquid" Then
                 .Data_Patm_Col = True
                 txtPatm_Constant.Enabled = False
             Else
