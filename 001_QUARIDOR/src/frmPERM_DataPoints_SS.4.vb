@@ -45,13 +45,13 @@ Partial Friend Class frmPERM_DataPoints_SS
                     .Data_Qmass_U = cboUnit_Qmass.Text
                     ' A user Qmax is converted only when the default is switched off. Otherwise
                     ' Calcul_Qmax_SI keeps its existing value.
-                    If .Calcul_Qmax_Default = False Then
+                    If .Calcul_Qmax_Default = False And GEN_Fonctions.loIsNumeric(txtQmax.Text) Then
                         dTemp = CDbl(txtQmax.Text)
                         .Calcul_Qmax_SI = dTemp * GEN_Units.Factor_Unit("flowrate_m", .Data_Qmass_U)
                     End If
                 Case "volume"
                     .Data_Qvol_U = cboUnit_Qvol.Text
-                    If .Calcul_Qmax_Default = False Then
+                    If .Calcul_Qmax_Default = False And GEN_Fonctions.loIsNumeric(txtQmax.Text) Then
                         dTemp = CDbl(txtQmax.Text)
                         .Calcul_Qmax_SI = dTemp * GEN_Units.Factor_Unit("flowrate", .Data_Qvol_U)
                     End If
