@@ -324,9 +324,9 @@ EventExitSub:
             MsgForm = "format for numbers?"
             DefaultForm = " ex: 0.000 or 0.00E+00"
             ' If no selected header matched, OldFormat is still Nothing and the prompt starts
-            ' empty. InputBox returns an empty string on Cancel, and that string is still written
-            ' below.
+            ' empty. InputBox returns an empty string on Cancel, and then no format is changed.
             FormatNumbers = InputBox(DefaultForm, MsgForm, OldFormat)
+            If FormatNumbers = "" Then Exit Sub
             ' Every recognised selected column gets the same format. Unlike the first loop, this
             ' one does not stop at the first match.
             For Each Col As DataGridViewColumn In flextable.SelectedColumns
