@@ -59,7 +59,7 @@ Partial Friend Class frmPERM_DataPoints_USS
                 optionPressures(Indice - 14).Checked = True
                 If cboRawData_Channel.Visible And VAR_DataPoints(Indice).NbPoints > 0 Then
                     For i = 0 To cboRawData_Channel.Items.Count - 1
-                        If VAR_DataPoints(Indice).Values_SI(3, 1) = CDbl(cboRawData_Channel.Items(i)) Then
+                        If VAR_DataPoints(Indice).Values_SI(3, 1) = Asc(Microsoft.VisualBasic.Right(CStr(cboRawData_Channel.Items(i)), 1)) - 65 + 21 Then
                             cboRawData_Channel.SelectedIndex = i
                             Exit For
                         End If
@@ -227,7 +227,7 @@ Partial Friend Class frmPERM_DataPoints_USS
     Private Sub RawData_Channel()
         Dim Channel, NbPoints As Integer
 
-        Channel = CInt(cboRawData_Channel.Items(cboRawData_Channel.SelectedIndex))
+        Channel = Asc(Microsoft.VisualBasic.Right(CStr(cboRawData_Channel.Items(cboRawData_Channel.SelectedIndex)), 1)) - 65 + 21
         NbPoints = VAR_DataPoints(Channel).NbPoints
 
         ' An empty series is only filled if the chosen channel has points.
