@@ -230,7 +230,7 @@ Partial Friend Class frmPERM_DataPoints_USS
 	End Sub
 	
 	
-	Private Sub cboUnit_Pressure_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Pressure_0.SelectedIndexChanged, _cboUnit_Pressure_1.SelectedIndexChanged, _cboUnit_Pressure_2.SelectedIndexChanged, _cboUnit_Pressure_3.SelectedIndexChanged
+	Private Sub cboUnit_Pressure_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Pressure_0.SelectedIndexChanged, _cboUnit_Pressure_1.SelectedIndexChanged, _cboUnit_Pressure_2.SelectedIndexChanged, _cboUnit_Pressure_3.SelectedIndexChanged, _cboUnit_Pressure_4.SelectedIndexChanged
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		If Navigation.Flag_Initialization = True Then Exit Sub
 		Call Validate_Renamed()
