@@ -244,7 +244,9 @@ Friend Class frmPERM_GraphTable_Selection
         On Error Resume Next
 
         Dim O_Legend(2), i_Main As Short
-        Dim i_Graph_XY(), i_Graph_LED() As Integer, i_Forms() As Integer
+        ' Each list starts with one slot, so with no window of a kind the saved array holds a single
+        ' 0, the empty value that the save and the layout buttons expect.
+        Dim i_Graph_XY(0) As Integer, i_Graph_LED(0) As Integer, i_Forms(0) As Integer
         Dim oFreeForm As System.Windows.Forms.Form
 
         For Each oFreeForm In System.Windows.Forms.Application.OpenForms
