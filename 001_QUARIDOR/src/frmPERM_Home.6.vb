@@ -7,9 +7,9 @@ Partial Friend Class frmPERM_Home
 
     Private Sub Validate_DarcyPressPanel()
 
-        ' A value that fails to convert skips only that statement, so its SI field keeps its
-        ' previous value and the rest still runs.
-        On Error Resume Next
+        ' A value that fails to convert stops the validation with a warning, and the sheets
+        ' are not refreshed.
+        On Error GoTo Validate_Error
         ' As in Validate_Renamed, only a shown panel is read (Mono validates its hidden boxes as the home closes).
         If Not FrameDarcyPressPanel.Visible Then Exit Sub
 
@@ -131,6 +131,10 @@ Partial Friend Class frmPERM_Home
 
         ' The sheets are refreshed only after every value above has been stored.
         Call PERM_Actualisation_Feuilles()
+        Exit Sub
+
+Validate_Error:
+        MsgBox(" WARNING: invalid numeric value - sheets not updated")
 
     End Sub
 
