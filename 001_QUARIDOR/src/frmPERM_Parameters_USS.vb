@@ -60,7 +60,7 @@ Friend Class frmPERM_Parameters_USS
         Select Case UnloadMode
             Case System.Windows.Forms.CloseReason.UserClosing
 
-                Navigation.Feuille_Visible(79) = False
+                Navigation.Feuille_Visible(88) = False
 
                 Select Case Navigation.Flag_KeyShift
                     ' A value of 2 means Control alone was held while the user closed the form. In
@@ -537,12 +537,13 @@ Friend Class frmPERM_Parameters_USS
             Duration_SI = CDbl(txtUSS_precision.Text)
             If Duration_SI <> .Precision Then
                 .Precision_F = "0.0E+00"
-                Duration_SI = CDbl(.Precision_F)
+                Duration_SI = .Precision
                 txtUSS_precision.Text = Format$(Duration_SI, .Precision_F)
                 txtUSS_precision.AccessibleDescription = .Precision_F
             End If
 
 
+            .Accuracy = CDbl(txtAccuracy.Text)
             .Nb_Maille = CInt(txtUSS_Nb_mailles.Text)
             .UniformGrid = CheckUniformGrid.CheckState
             .GridBase = CDbl(txtUSS_GridBase.Text)
@@ -557,6 +558,7 @@ Friend Class frmPERM_Parameters_USS
                 If .NbPoints_Opt_Tot <= 0 Then .NbPoints_Opt_Tot = 100
             End If
 
+            .Param_Limit = CDbl(txtOptimParamBorne.Text)
             .Borne_Cout_Active = CheckOptim_Borne.CheckState
             .Borne_Cout_U = cboUnit_Optim_Borne.Text
             If .Borne_Cout_Active = True Then
