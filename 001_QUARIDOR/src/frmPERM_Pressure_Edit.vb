@@ -472,11 +472,12 @@ Friend Class frmPERM_Pressure_Edit
             valeur = .Manip_Coeff_Atm_SI
             Txt_Coeff_Atm.Text = Format(valeur, .Manip_Coeff_Atm_F)
             Txt_Coeff_Atm.AccessibleDescription = .Manip_Coeff_Atm_F
+            Dim Final_A_Zero As Boolean = (.Manip_Temps_Final_SI = 0)
             For numero = 0 To 1
                 nb_points_total(numero) = VAR_DataPoints(numero + 17).NbPoints
                 ' The final time is filled in only when it is zero, using the later of the two
                 ' channels' last times.
-                If nb_points_total(numero) > 0 And .Manip_Temps_Final_SI = 0 Then
+                If nb_points_total(numero) > 0 And Final_A_Zero Then
                     valeur = VAR_DataPoints(numero + 17).Values_SI(1, nb_points_total(numero))
                     If .Manip_Temps_Final_SI < valeur Then
                         .Manip_Temps_Final_SI = valeur
