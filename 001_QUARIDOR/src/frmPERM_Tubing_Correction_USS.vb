@@ -272,11 +272,15 @@ Friend Class frmPERM_Tubing_Correction_USS
             ' Resistance = 1E-13 give 5E13 - 1E13 = 4E13, so the corrected value is 1.25 times the
             ' measured one. If the tubing terms equal or exceed 1/Perm, the divisor is zero or
             ' negative.
+            If 1 / Perm - Value <= 0 Then
+                Comment = "please check the tubing dimensions and the measured permeability."
+                GoTo Read_Error
+            End If
             .Fritte_Perm_Corr_SI = .Fritte_Length_SI / Surface(0) / (1 / Perm - Value)
             Call Actualise_Frames()
         End With
         Exit Sub
-' Only the two checks above set Comment. Any other runtime error leaves the sub without a message,
+' Only the checks above set Comment. Any other runtime error leaves the sub without a message,
 ' and the corrected value stays unchanged.
 Read_Error:
         If Comment <> "" Then MsgBox(Comment)
@@ -320,6 +324,7 @@ Read_Error:
 Read_Error:
         If Err.Number = 13 Then
             MsgBox("error: missing or non numeric data")
+            Value = 0
         End If
         Resume Next
     End Sub
