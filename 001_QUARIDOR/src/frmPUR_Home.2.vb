@@ -234,7 +234,7 @@ Partial Friend Class frmPUR_Home
         Navigation.Flag_ModifGraph_TeeChart = False
         Select Case Purcell.Display_CurveType
             ' Indice selects the same 14/15/16 slots used by the fit type and the fit.
-            Case "intrusion"
+            Case "intrusion", ""
                 Indice = 14
             Case "extrusion"
                 Indice = 15
