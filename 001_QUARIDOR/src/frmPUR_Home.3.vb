@@ -379,13 +379,13 @@ Error_RoutineI:
 
             Select Case Err.Number
                 Case 53
-                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                    MsgBox("cannot open: " & GEN_Info.FileAsciiShort)
 
                 Case 13
                     MsgBox("non compatible format ")
 
                 Case Else
-                    MsgBox("problem with file " & GEN_Info.NomProjetShort)
+                    MsgBox("problem with file " & GEN_Info.FileAsciiShort)
             End Select
         End If
     End Sub
