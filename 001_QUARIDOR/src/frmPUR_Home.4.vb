@@ -263,7 +263,7 @@ Partial Friend Class frmPUR_Home
                             ReDim Preserve .Optimized_Value(3, .Analytical_NbPoints)
 
                             If DensityDifference_inNewtons <> 0.0# Then
-                                .Optimized_Value(1, .Optimized_NbPoints) = Permeability_ratio / (9.81 * DensityDifference_inNewtons) / VAR_InfoGraph_XY(21).UnitYFactor - VAR_InfoGraph_XY(21).UnitYshift
+                                .Optimized_Value(1, .Optimized_NbPoints) = Permeability_ratio / (9.81 * DensityDifference_inNewtons) / VAR_InfoGraph_XY(21).UnitXFactor - VAR_InfoGraph_XY(21).UnitXshift
                             End If
                             .Optimized_Value(2, .Optimized_NbPoints) = Y_Graph / VAR_InfoGraph_XY(31).UnitYFactor - VAR_InfoGraph_XY(31).UnitYshift
                             .Optimized_Value(3, .Optimized_NbPoints) = 1.0#
