@@ -317,6 +317,8 @@ ErrorHandler:
 				.MinRadius_SI = .CoefIFT / Minimum_Pressure
             End If
 
+Mean_Radius:
+
             ' Determination of mean radius
 
             ' intrusion mercure
@@ -464,12 +466,13 @@ Suite:
 
             Exit Sub
 
-' Reached only through the jumps in the radius range step. Because it sits after Exit Sub, falling
-' back to the default radii also skips the mean radius and porosity work.
+' Reached only through the jumps in the radius range step. After the default radii are set, the
+' mean radius and porosity work still runs.
 Default_Ranges:
 
             Purcell.MaxRadius_SI = 0.001
             Purcell.MinRadius_SI = 0.000000001
+            GoTo Mean_Radius
 
         End With
 Suite2:
