@@ -96,7 +96,7 @@ Partial Class frmPUR_Home
             ' replaces it.
             If frmVAR_Graph_XY(Indice) Is Nothing Then frmVAR_Graph_XY(Indice) = New frmGEN_Graph_XY
 
-            If frmVAR_Graph_XY(Indice).frmIndex <> Indice Then
+            If frmVAR_Graph_XY(Indice).frmIndex <> Indice OrElse frmVAR_Graph_XY(Indice).IsDisposed = True Then
                 If frmVAR_Graph_XY(Indice).IsDisposed = True Then
                     frmVAR_Graph_XY(Indice) = New frmGEN_Graph_XY
                 End If
