@@ -322,7 +322,7 @@ Partial Class frmPUR_Pc
         Me.cboUnitNonRefFluidViscosity.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboUnitNonRefFluidViscosity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboUnitNonRefFluidViscosity.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboUnitNonRefFluidViscosity.Items.AddRange(New Object() {"Kg/m3", "g/cm3", "g/m3"})
+        Me.cboUnitNonRefFluidViscosity.Items.AddRange(New Object() {"Pa.s", "cP", "mPa.s"})
         Me.cboUnitNonRefFluidViscosity.Location = New System.Drawing.Point(160, 158)
         Me.cboUnitNonRefFluidViscosity.Name = "cboUnitNonRefFluidViscosity"
         Me.cboUnitNonRefFluidViscosity.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -349,7 +349,7 @@ Partial Class frmPUR_Pc
         Me.cboUnitRefFluidViscosity.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboUnitRefFluidViscosity.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboUnitRefFluidViscosity.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboUnitRefFluidViscosity.Items.AddRange(New Object() {"Kg/m3", "g/cm3", "g/m3"})
+        Me.cboUnitRefFluidViscosity.Items.AddRange(New Object() {"Pa.s", "cP", "mPa.s"})
         Me.cboUnitRefFluidViscosity.Location = New System.Drawing.Point(160, 72)
         Me.cboUnitRefFluidViscosity.Name = "cboUnitRefFluidViscosity"
         Me.cboUnitRefFluidViscosity.RightToLeft = System.Windows.Forms.RightToLeft.No
