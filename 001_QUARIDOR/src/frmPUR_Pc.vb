@@ -651,6 +651,7 @@ L_modif_ref:
 			.Viscosity_U = cboUnitNonRefFluidViscosity.Text
 			.Viscosity_SI = Factor_Unit("viscosity", .Viscosity_U) * Double.Parse(txtNonRefFluidViscosity.Text)
 		End With
+		Calcul_Fluids()
 		
 		' Format strings are copied back before the engine runs, so results are formatted the
 		' way the boxes show them.
