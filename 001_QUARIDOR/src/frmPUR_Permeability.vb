@@ -415,7 +415,7 @@ Friend Class frmPUR_Permeability
                     .PUR_Perm_PcIntervalMax_SI = 10 ^ Value_Format
                 End If
                 If .PUR_Perm_PcIntervalMax_SI > 1000000 Then
-                    .PUR_Perm_PcIntervalMin_SI = 1000000
+                    .PUR_Perm_PcIntervalMax_SI = 1000000
                 End If
             End If
             If .PUR_Perm_PcInterval_U = "" Then .PUR_Perm_PcInterval_U = "bar."
