@@ -216,7 +216,7 @@ Friend Class frmPUR_Type_Of_Curve
 			txtLastPoint_Intrusion_V.Text = Format(V, Purcell.LastPoint_Intrusion_F)
 			
 			If CheckBoxFromIntrusionFirstAndLastPoints.Checked = True Then
-				txtmaxVolume.Text = Format(V, Purcell.FirstPoint_Intrusion_F)
+				txtmaxVolume.Text = Format(V, Purcell.MaxPoreVolume_F)
 			End If
 		End If
 	End Sub
@@ -259,13 +259,13 @@ Friend Class frmPUR_Type_Of_Curve
 		If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
 		If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 		
-		If Purcell.FirstPoint_Intrusion > 0 Then
+		If Purcell.FirstPoint_2ndIntrusion > 0 Then
 
             factor = Factor_Unit("volume", Purcell.PoreVolume_U)
 
             V = VAR_DataPoints(2).Values_SI(2, CType(txtFirstPoint_2ndIntrusion.Value, Integer)) / factor
 
-            txtFirstPoint_2ndIntrusion_V.Text = Format(V, Purcell.FirstPoint_Intrusion_F)
+            txtFirstPoint_2ndIntrusion_V.Text = Format(V, Purcell.FirstPoint_2ndIntrusion_F)
         End If
 	End Sub
 	
@@ -275,13 +275,13 @@ Friend Class frmPUR_Type_Of_Curve
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 
-        If Purcell.LastPoint_Intrusion > 0 Then
+        If Purcell.LastPoint_2ndIntrusion > 0 Then
 			
 			factor = Factor_Unit("volume", Purcell.PoreVolume_U)
 			
 			V = VAR_DataPoints(2).Values_SI(2, CType(txtLastPoint_2ndIntrusion.Value, Integer)) / factor
 			
-			txtLastPoint_2ndIntrusion_V.Text = Format(V, Purcell.LastPoint_Intrusion_F)
+			txtLastPoint_2ndIntrusion_V.Text = Format(V, Purcell.LastPoint_2ndIntrusion_F)
 		End If
 	End Sub
 	
@@ -461,9 +461,8 @@ Active_Frames_Exit:
 		
 		GEN_Defaut.Navigation.Modif = True
 		
-		' From here on, any runtime error is passed over and execution goes on with the next
-		' statement.
-		On Error Resume Next
+		' From here on, any runtime error stops the calculation and shows a message.
+		On Error GoTo Lance_Calcul_Error
 		System.Windows.Forms.Cursor.Current = Cursors.Default
 		With Purcell
 			' NbPoints holds the volume span here, not a count of points.
@@ -555,6 +554,10 @@ Lance_Calcul_Next:
             ' This runs once after all three curves, even when every curve was skipped.
             Call frmPUR_Home.PUR_Moteur()
         End With
+        Exit Sub
+
+Lance_Calcul_Error:
+        MsgBox("error: calculation stopped")
     End Sub
 	
     ''' <summary>
@@ -632,6 +635,7 @@ Lance_Calcul_Next:
 		Exit Sub
 		
 Cancel_Validate: 
+		GEN_Defaut.Navigation.Flag_ActualiseFrames = False
 		MsgBox("error: missing or non numeric data")
 	End Sub
 
