@@ -364,12 +364,12 @@ TheEnd:
         Select Case Indice
             Case 2
                 vtempon = GEN_Defaut.VAR_EditPoints(2).LowerX_Values_SI - GEN_Defaut.VAR_EditPoints(3).LowerX_Values_SI
-                If Math.Abs(vtempon) < 0.001 Then
+                If Math.Abs(vtempon) >= 0.001 Then
                     MsgBox("end points must be the same for the two fluids")
                 End If
             Case 3
                 vtempon = GEN_Defaut.VAR_EditPoints(2).LargerX_Values_SI - GEN_Defaut.VAR_EditPoints(3).LargerX_Values_SI
-                If Math.Abs(vtempon) < 0.001 Then
+                If Math.Abs(vtempon) >= 0.001 Then
                     MsgBox("end points must be the same for the two fluids")
                 End If
         End Select
