@@ -387,9 +387,9 @@ L0:
                                     Exit Sub
                                 End If
                             Else
-                                ' On the first sample the step has zero width, so nothing is
+                                ' On the first stored sample the step has zero width, so nothing is
                                 ' added.
-                                If n = 1 Then
+                                If .Analytical_NbPoints = 0 Then
                                     Old_x = x
                                     Integration_n_m1 = Analytical_Y
                                 End If
@@ -443,9 +443,6 @@ L0:
             VAR_GraphData_NonRef(Err_Numeric) = VAR_GraphData(Err_Numeric).Clone
 
             Indice = Err_Numeric
-            If Err_Analytical Then
-                MsgBox("curves are not defined in the given interval")
-            End If
         End With
 
         Exit Sub
