@@ -103,7 +103,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	End Sub
 	
 	Private Sub load_data()
-        On Error Resume Next
+        On Error GoTo LOAD_DATA_Error
         Dim I As Integer
 
         Dim dummy As Integer
@@ -175,6 +175,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	
 	Private Sub txtNbCols_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtNbCols.Leave
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
+        If Not IsNumeric(txtNbCols.Text) Then Exit Sub
         Map.Nb_Col = CInt(txtNbCols.Text)
         Call Actualise_Frames()
 
@@ -408,6 +409,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	Private Sub export()
         On Error Resume Next
         On Error Resume Next
+        GEN_Defaut.Navigation.Flag_Misc = False
 
         Dim dlgCommonDialog_Save As SaveFileDialog = Me.dlgCommonDialog_Save
 
@@ -438,6 +440,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	
 	Private Sub cmdExport_K_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExport_K.Click
 		Call export()
+        If Not GEN_Defaut.Navigation.Flag_Misc Then Exit Sub
 
         TChart1.Export.SaveToJPEGFile(Map.File_Output, False, TeeChart.EJPEGPerformance.jpegBestQuality, 100, 750, 300)
         lblFileLength.Text = Str(FileLen(Map.File_Output))
