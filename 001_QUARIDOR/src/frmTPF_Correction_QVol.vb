@@ -137,6 +137,7 @@ Friend Class frmTPF_Correction_QVol
         Navigation.Modif = True
         ' Pushes the current control values into TPF_flow before the calculation reads them.
         Call Validate_Renamed()
+        Cursor.Current = Cursors.WaitCursor
 
         'Init variables
         VAR_DataPoints_Added(Indice).NbPoints = 0
@@ -304,8 +305,9 @@ Friend Class frmTPF_Correction_QVol
 
             'correction_outlet_dead_volume
             .Cor_Outlet_DeadVolume_U = cboCoroutlet_DeadVolume_Unit.Text
+            Err.Clear()
             tmp = CDbl(txtCorOutlet_DeadVolume.Text)
-            .Cor_Outlet_DeadVolume_SI = tmp * Factor_Unit("volume", .Cor_Outlet_DeadVolume_U)
+            If Err.Number = 0 Then .Cor_Outlet_DeadVolume_SI = tmp * Factor_Unit("volume", .Cor_Outlet_DeadVolume_U)
 
             Select Case cboInitialFluid_outlet.SelectedIndex
                 Case 0
