@@ -24,6 +24,8 @@ Partial Friend Class frmTPF_DataPoints
                 Case 96, 97
                     If TPF_Defaut.TPF_flow.ExperimentType = "PorousPlate" Then
                         Message = "Cannot be loaded/viewed/removed in Porous Plate experiment."
+                        System.Windows.Forms.MessageBox.Show(Message)
+                        Exit Sub
                     End If
 			End Select
 		
