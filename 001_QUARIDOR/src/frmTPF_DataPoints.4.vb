@@ -28,7 +28,7 @@ Partial Friend Class frmTPF_DataPoints
             ' Values 202 to 271 stand for one part each: 202 plus the part number minus one, so
             ' part 3 gives 204. The single Pc multi option carries tag 202, and cboPcMulti.Text
             ' must hold a part number from 1 up.
-            If Indice = 202 Then
+            If Indice = 202 And GEN_Fonctions.loIsNumeric(cboPcMulti.Text) Then
                 Indice = Indice + CInt(cboPcMulti.Text) - 1
             End If
             Validate_DataType()
@@ -320,7 +320,7 @@ Error_routine:
                                     ' options nested two or more groups deep.
                                     If Indice > 201 And Indice < 272 Then
                                         CType(c3, RadioButton).Checked = (CInt(c3.Tag) = 202)
-                                        cboPcMulti.SelectedIndex = Indice - 202
+                                        If Indice - 202 < cboPcMulti.Items.Count Then cboPcMulti.SelectedIndex = Indice - 202
                                     Else
                                         CType(c3, RadioButton).Checked = (CInt(c3.Tag) = Indice)
                                     End If
@@ -332,7 +332,7 @@ Error_routine:
                                         If loIsNumeric(c4.Tag) Then
                                             If Indice > 201 And Indice < 272 Then
                                                 CType(c4, RadioButton).Checked = (CInt(c4.Tag) = 202)
-                                                cboPcMulti.SelectedIndex = Indice - 202
+                                                If Indice - 202 < cboPcMulti.Items.Count Then cboPcMulti.SelectedIndex = Indice - 202
                                             Else
                                                 CType(c4, RadioButton).Checked = (CInt(c4.Tag) = Indice)
                                             End If
