@@ -88,6 +88,8 @@ Partial Friend Class frmTPF_DataPoints
             Case 96, 97
                 If TPF_flow.ExperimentType = "PorousPlate" Then
                     Message = "Cannot be loaded/viewed/removed in Porous Plate experiment."
+                    MsgBox(Message)
+                    Exit Sub
                 End If
         End Select
 
