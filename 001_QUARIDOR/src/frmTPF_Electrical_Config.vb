@@ -450,7 +450,8 @@ EventExitSub:
             Next i
             TPF_Defaut.TPF_flow.RI_Temperature = Not (Not (checkTemperature.CheckState))
 
-            ' When the checked law differs from RI_law, only the law index changes. The text boxes
+            ' When the checked law differs from RI_law, only the law index and the boxes' stored
+            ' formats change. The text boxes
             ' still show the previous law's parameters, and reading them here would overwrite the
             ' new law's stored values. The three parameters are read back only when the law is
             ' unchanged.
@@ -458,6 +459,9 @@ EventExitSub:
                 If OptionLaw(i).Checked Then
                     If Not (.RI_law = i) Then
                         .RI_law = i
+                        For sav_law = 0 To 2
+                            txtParam(sav_law).AccessibleDescription = .RI_Param_F(.RI_law, sav_law)
+                        Next sav_law
                     Else
                         For sav_law = 0 To 2
                             .RI_Param(.RI_law, sav_law) = CDbl(txtParam(sav_law).Text)
@@ -575,8 +579,8 @@ EventExitSub:
         tt = 160
         If GEN_Defaut.VAR_EditPoints(tt).NbPoints > 0 Then
             With VAR_DataPoints(Indice)
-                .Values_SI = VAR_DataPoints(tt).Values_SI.Clone
-                .NbPoints = VAR_DataPoints(tt).NbPoints
+                .Values_SI = VAR_EditPoints(tt).Values_SI.Clone
+                .NbPoints = VAR_EditPoints(tt).NbPoints
                 Call GEN_DataPoints_to_EditPoints()
             End With
         End If
