@@ -155,11 +155,11 @@ Partial Class frmTPF_Exper_BlocTimes
 				j = flextable.RowCount
 				If j > .BlocTime_Nb Then
 					For i = j - 1 To .BlocTime_Nb Step -1
-						dt0.Rows.Remove(dt0.Rows(i - 1))
+						dt0.Rows.Remove(dt0.Rows(i))
 					Next
 				Else
 					If j < .BlocTime_Nb Then
-						For i = j To .BlocTime_Nb
+						For i = j To .BlocTime_Nb - 1
 							dt0.Rows.Add(New Object() {Nothing})
 						Next
 					End If
