@@ -471,6 +471,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
 		If Navigation.Flag_ActualiseFrames = True Then Exit Sub
 		
 		TPF_Defaut.TPF_flow.IFT_U = cboUnit_IFT.Text
+		If Not loIsNumeric(txtIFT.Text) Then Exit Sub
 		Value = CDbl(txtIFT.Text)
 		TPF_Defaut.TPF_flow.IFT_SI = Value * Factor_Unit("IFT", TPF_Defaut.TPF_flow.IFT_U)
 		
@@ -511,7 +512,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
             ' Math.Cos takes radians, so Theta_SI must hold radians.
             If System.Math.Abs(System.Math.Cos(TPF_Defaut.TPF_flow.Theta_SI)) <= 0.0000000001 Then
                 Local_Msg = Local_Msg & "The contact angle cannot be 90 degree for calculation of the Bond number -- division by zero" & vbCrLf
-            End If
+            Else
             With TPF_Defaut.TPF_flow
                 For i = 1 To .BlocTime_Nb
                     ' BlocTime_6_SI squared times Centri_Radius_SI takes the place of g in the
@@ -519,6 +520,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                     .BondNumber_SI(i) = System.Math.Abs(Sample.Permeability_Abs_SI * System.Math.Pow(.BlocTime_6_SI(i), 2) * .Centri_Radius_SI * (RefFluid.Density_SI - NonRefFluid.Density_SI) / (.IFT_SI * System.Math.Cos(.Theta_SI)))
                 Next i
             End With
+            End If
         End If
 	End Sub
 	
