@@ -73,6 +73,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
         ' TPF_flow.
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         TPF_flow.Theta_U = cboUnit_Theta.Text
+        If Not loIsNumeric(txtTheta.Text) Then Exit Sub
         Value = CDbl(txtTheta.Text)
 
         TPF_flow.Theta_SI = Value * Factor_Unit("angle", TPF_flow.Theta_U)
@@ -228,8 +229,8 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                         current = New StepInfo() With {
                     .StartTime = VAR_DataPoints(varIndex).Values_SI(1, i + 1),
                     .StartRPM = recognizedVar,
-                    .DataPointsCount = 1,
-                    .RPM_Sum = recognizedVar
+                    .DataPointsCount = 0,
+                    .RPM_Sum = 0
                 }
                         newStepFlag = False
                     End If
