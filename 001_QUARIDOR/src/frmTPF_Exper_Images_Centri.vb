@@ -24,10 +24,15 @@ Friend Class frmTPF_Exper_Images_Centri
         Dim haut, gauche, hautnr, gauchenr As Integer
         Dim bm As Bitmap
         Dim g As Graphics
+        Dim police As New Font("Arial", 10)
+        Dim police12 As New Font("Arial", 12)
+        Dim ancienne As Image
         With TPF_Defaut.TPF_flow
             ' Reset first, so an unmatched type shows the blank picture rather than the previous
             ' diagram.
+            ancienne = PictCentri.Image
             PictCentri.Image = PictBlanc.Image
+            If ancienne IsNot Nothing AndAlso ancienne IsNot PictBlanc.Image Then ancienne.Dispose()
             Select Case .CentriType
                 Case "horizontal"
                     bm = New Bitmap(PictCentri.Width, PictCentri.Height)
@@ -36,7 +41,8 @@ Friend Class frmTPF_Exper_Images_Centri
                     PictCentri.DrawToBitmap(bm, PictCentri.ClientRectangle)
                     g = Graphics.FromImage(bm)
                     'Color Label to bitmap
-                    g.DrawString("the two fluids have the same densities", New Font("Arial", 12), New SolidBrush(Color.Black), New PointF(10, 60))
+                    g.DrawString("the two fluids have the same densities", police12, Brushes.Black, New PointF(10, 60))
+                    g.Dispose()
                     PictCentri.Image = bm
                     bm = Nothing
 
@@ -58,10 +64,11 @@ Friend Class frmTPF_Exper_Images_Centri
                             PictCentri.SizeMode = PictureBoxSizeMode.StretchImage
                             g = Graphics.FromImage(bm)
                             'Color Label to bitmap
-                            g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauche, haut))
+                            g.DrawString(GEN_Defaut.RefFluid.Name, police, Brushes.Black, New PointF(gauche, haut))
                             ' The fluid names come from GEN_Defaut at the time of the call, so
                             ' this method must run again after a fluid is renamed.
-                            g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauchenr, hautnr))
+                            g.DrawString(GEN_Defaut.NonRefFluid.Name, police, Brushes.Black, New PointF(gauchenr, hautnr))
+                            g.Dispose()
                             PictCentri.Image = bm
                             bm = Nothing
 
@@ -75,8 +82,9 @@ Friend Class frmTPF_Exper_Images_Centri
                             PictCentri.SizeMode = PictureBoxSizeMode.StretchImage
                             g = Graphics.FromImage(bm)
                             'Color Label to bitmap
-                            g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauche, haut))
-                            g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauchenr, hautnr))
+                            g.DrawString(GEN_Defaut.RefFluid.Name, police, Brushes.Black, New PointF(gauche, haut))
+                            g.DrawString(GEN_Defaut.NonRefFluid.Name, police, Brushes.Black, New PointF(gauchenr, hautnr))
+                            g.Dispose()
                             PictCentri.Image = bm
                             bm = Nothing
                     End Select
@@ -93,8 +101,9 @@ Friend Class frmTPF_Exper_Images_Centri
                             PictCentri.SizeMode = PictureBoxSizeMode.StretchImage
                             g = Graphics.FromImage(bm)
                             'Color Label to bitmap
-                            g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauche, haut))
-                            g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauchenr, hautnr))
+                            g.DrawString(GEN_Defaut.RefFluid.Name, police, Brushes.Black, New PointF(gauche, haut))
+                            g.DrawString(GEN_Defaut.NonRefFluid.Name, police, Brushes.Black, New PointF(gauchenr, hautnr))
+                            g.Dispose()
                             PictCentri.Image = bm
                             bm = Nothing
 
@@ -108,13 +117,16 @@ Friend Class frmTPF_Exper_Images_Centri
                             PictCentri.SizeMode = PictureBoxSizeMode.StretchImage
                             g = Graphics.FromImage(bm)
                             'Color Label to bitmap
-                            g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauche, haut))
-                            g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New PointF(gauchenr, hautnr))
+                            g.DrawString(GEN_Defaut.RefFluid.Name, police, Brushes.Black, New PointF(gauche, haut))
+                            g.DrawString(GEN_Defaut.NonRefFluid.Name, police, Brushes.Black, New PointF(gauchenr, hautnr))
+                            g.Dispose()
                             PictCentri.Image = bm
                             bm = Nothing
                     End Select
             End Select
         End With
+        police.Dispose()
+        police12.Dispose()
     End Sub
 
 
