@@ -28,7 +28,10 @@ Friend Class frmTPF_Exper_Images_Gravity
                     PictGravity.DrawToBitmap(vl_bitmap, PictGravity.ClientRectangle)
                     vl_g = Graphics.FromImage(vl_bitmap)
 
-                    vl_g.DrawString("the two fluids have the same densities", New Font("Arial", 12), New SolidBrush(Color.Black), New Point(10, 60))
+                    Using vl_font As New Font("Arial", 12)
+                        vl_g.DrawString("the two fluids have the same densities", vl_font, Brushes.Black, New Point(10, 60))
+                    End Using
+                    vl_g.Dispose()
                     PictGravity.Image = vl_bitmap
                     vl_bitmap = Nothing
 
@@ -54,8 +57,11 @@ Friend Class frmTPF_Exper_Images_Gravity
                             pictGravity_D_T.DrawToBitmap(vl_bitmap, pictGravity_D_T.ClientRectangle)
                             g = Graphics.FromImage(vl_bitmap)
 
-                            g.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl1, Ylbl1))
-                            g.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl2, Ylbl2))
+                            Using vl_font As New Font("Arial", 10)
+                                g.DrawString(RefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl1, Ylbl1))
+                                g.DrawString(NonRefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl2, Ylbl2))
+                            End Using
+                            g.Dispose()
                             ' The template panels are 305 by 153 like PictGravity, so stretching
                             ' changes the scale very little.
                             PictGravity.SizeMode = PictureBoxSizeMode.StretchImage
@@ -75,8 +81,11 @@ Friend Class frmTPF_Exper_Images_Gravity
                             pictGravity_I_T.DrawToBitmap(vl_bitmap, pictGravity_I_T.ClientRectangle)
                             g = Graphics.FromImage(vl_bitmap)
 
-                            g.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl1, Ylbl1))
-                            g.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl2, Ylbl2))
+                            Using vl_font As New Font("Arial", 10)
+                                g.DrawString(RefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl1, Ylbl1))
+                                g.DrawString(NonRefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl2, Ylbl2))
+                            End Using
+                            g.Dispose()
                             PictGravity.SizeMode = PictureBoxSizeMode.StretchImage
 
                             PictGravity.Image = vl_bitmap
@@ -104,8 +113,11 @@ Friend Class frmTPF_Exper_Images_Gravity
                             pictGravity_D_B.DrawToBitmap(vl_bitmap, pictGravity_D_B.ClientRectangle)
                             g = Graphics.FromImage(vl_bitmap)
 
-                            g.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl1, Ylbl1))
-                            g.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl2, Ylbl2))
+                            Using vl_font As New Font("Arial", 10)
+                                g.DrawString(RefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl1, Ylbl1))
+                                g.DrawString(NonRefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl2, Ylbl2))
+                            End Using
+                            g.Dispose()
                             PictGravity.SizeMode = PictureBoxSizeMode.StretchImage
 
                             PictGravity.Image = vl_bitmap
@@ -123,8 +135,11 @@ Friend Class frmTPF_Exper_Images_Gravity
                             pictGravity_I_B.DrawToBitmap(vl_bitmap, pictGravity_I_B.ClientRectangle)
                             g = Graphics.FromImage(vl_bitmap)
 
-                            g.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl1, Ylbl1))
-                            g.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(Xlbl2, Ylbl2))
+                            Using vl_font As New Font("Arial", 10)
+                                g.DrawString(RefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl1, Ylbl1))
+                                g.DrawString(NonRefFluid.Name, vl_font, Brushes.Black, New Point(Xlbl2, Ylbl2))
+                            End Using
+                            g.Dispose()
                             PictGravity.SizeMode = PictureBoxSizeMode.StretchImage
 
                             PictGravity.Image = vl_bitmap
