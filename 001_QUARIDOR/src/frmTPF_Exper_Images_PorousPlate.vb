@@ -18,7 +18,9 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
             ' Reset to the blank image first, so an unmatched GravityType or DisplacementType
             ' leaves the blank picture rather than the previous one. Under Option Compare Text the
             ' case labels match regardless of letter case.
+            Dim OldImage As System.Drawing.Image = PictPorousPlate.Image
             PictPorousPlate.Image = PictBlanc.Image
+            If OldImage IsNot Nothing AndAlso OldImage IsNot PictBlanc.Image Then OldImage.Dispose()
             Select Case .GravityType
                 Case "horizontal"
                     Select Case .DisplacementType
@@ -39,8 +41,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             ' Names are drawn in 10-point Arial at the label's top-left corner. A
                             ' long name is not clipped to the label's width and can run past the
                             ' bitmap edge.
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             PictPorousPlate.Image = BtmpTxt
                             ' Only the local reference is dropped. PictPorousPlate.Image still
@@ -55,8 +60,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             pictPorousPlate_I_H.DrawToBitmap(BtmpTxt, pictPorousPlate_I_H.ClientRectangle)
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             GrphTxt = Graphics.FromImage(BtmpTxt)
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.Image = BtmpTxt
                             BtmpTxt = Nothing
                     End Select
@@ -74,8 +82,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             pictPorousPlate_D_T.DrawToBitmap(BtmpTxt, pictPorousPlate_D_T.ClientRectangle)
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             GrphTxt = Graphics.FromImage(BtmpTxt)
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.Image = BtmpTxt
                             BtmpTxt = Nothing
                         Case "imbibition"
@@ -87,8 +98,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             pictPorousPlate_I_T.DrawToBitmap(BtmpTxt, pictPorousPlate_I_T.ClientRectangle)
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             GrphTxt = Graphics.FromImage(BtmpTxt)
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.Image = BtmpTxt
                             BtmpTxt = Nothing
                     End Select
@@ -103,8 +117,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             PictPorousPlate_D_B.DrawToBitmap(BtmpTxt, PictPorousPlate_D_B.ClientRectangle)
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             GrphTxt = Graphics.FromImage(BtmpTxt)
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.Image = BtmpTxt
                             BtmpTxt = Nothing
                         ' This panel's name starts with a lowercase "pict"; references must use
@@ -118,8 +135,11 @@ Partial Friend Class frmTPF_Exper_Images_PorousPlate
                             pictporousPlate_I_B.DrawToBitmap(BtmpTxt, pictporousPlate_I_B.ClientRectangle)
                             PictPorousPlate.SizeMode = PictureBoxSizeMode.StretchImage
                             GrphTxt = Graphics.FromImage(BtmpTxt)
-                            GrphTxt.DrawString(RefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XRef, YRef))
-                            GrphTxt.DrawString(NonRefFluid.Name, New System.Drawing.Font("Arial", 10), New SolidBrush(Color.Black), New Point(XNonRef, YNonRef))
+                            Using TxtFont As New System.Drawing.Font("Arial", 10), TxtBrush As New SolidBrush(Color.Black)
+                                GrphTxt.DrawString(RefFluid.Name, TxtFont, TxtBrush, New Point(XRef, YRef))
+                                GrphTxt.DrawString(NonRefFluid.Name, TxtFont, TxtBrush, New Point(XNonRef, YNonRef))
+                            End Using
+                            GrphTxt.Dispose()
                             PictPorousPlate.Image = BtmpTxt
                             BtmpTxt = Nothing
                     End Select
