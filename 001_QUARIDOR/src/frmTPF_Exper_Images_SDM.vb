@@ -53,17 +53,22 @@ Friend Class frmTPF_Exper_Images_SDM
             objGraphics.DrawImage(PictCell.Image, 102, 0, 102, 153)
             objGraphics.DrawImage(PictOut.Image, 204, 0, 102, 153)
 
-            objGraphics.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Drawing.Color.Black), New System.Drawing.Point(230, 16))
-            objGraphics.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Drawing.Color.Black), New System.Drawing.Point(40, 90))
+            Using fnt As New Font("Arial", 10), brs As New SolidBrush(Drawing.Color.Black)
+                objGraphics.DrawString(GEN_Defaut.RefFluid.Name, fnt, brs, New System.Drawing.Point(230, 16))
+                objGraphics.DrawString(GEN_Defaut.NonRefFluid.Name, fnt, brs, New System.Drawing.Point(40, 90))
+            End Using
 
             ' Valve marks straddle the inlet/cell joint near x = 102 and the cell/outlet joint
             ' near x = 204.
             objGraphics.DrawImage(pictVanne.Image, 98, 71, 12, 12)
             objGraphics.DrawImage(pictVanne.Image, 202, 36, 12, 12)
             objGraphics.DrawImage(pictVanne.Image, 202, 91, 12, 12)
+            objGraphics.Dispose()
 
 
+            Dim OldImage As System.Drawing.Image = PictBoxSDM.Image
             PictBoxSDM.Image = MyBitmap
+            If OldImage IsNot Nothing Then OldImage.Dispose()
             MyBitmap = Nothing
 
         End With
@@ -107,14 +112,19 @@ Friend Class frmTPF_Exper_Images_SDM
 
 
             ' In this direction the two fluid labels are swapped relative to Affiche_SDM_Pos.
-            objGraphics.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Drawing.Color.Black), New System.Drawing.Point(230, 16))
-            objGraphics.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(Drawing.Color.Black), New System.Drawing.Point(40, 90))
+            Using fnt As New Font("Arial", 10), brs As New SolidBrush(Drawing.Color.Black)
+                objGraphics.DrawString(GEN_Defaut.NonRefFluid.Name, fnt, brs, New System.Drawing.Point(230, 16))
+                objGraphics.DrawString(GEN_Defaut.RefFluid.Name, fnt, brs, New System.Drawing.Point(40, 90))
+            End Using
 
             objGraphics.DrawImage(pictVanne.Image, 98, 71, 12, 12)
             objGraphics.DrawImage(pictVanne.Image, 202, 36, 12, 12)
             objGraphics.DrawImage(pictVanne.Image, 202, 91, 12, 12)
+            objGraphics.Dispose()
 
+            Dim OldImage As System.Drawing.Image = PictBoxSDM.Image
             PictBoxSDM.Image = MyBitmap
+            If OldImage IsNot Nothing Then OldImage.Dispose()
             MyBitmap = Nothing
         End With
 
