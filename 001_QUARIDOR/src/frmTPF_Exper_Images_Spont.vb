@@ -46,7 +46,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             grph = Graphics.FromImage(bm)
                             ' Drainage cases label the non-reference fluid at the lblNonRefFluid
                             ' position.
-                            grph.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X2, Y2))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(NonRefFluid.Name, fnt, brsh, New Point(X2, Y2))
+                            End Using
+                            grph.Dispose()
                             ' The bitmap with the drawn name replaces the plain template shown a
                             ' few lines above.
                             PictSpontaneous.Image = bm
@@ -57,7 +60,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             pict_D_T.DrawToBitmap(bm, pict_D_T.ClientRectangle)
                             PictSpontaneous.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
                             grph = Graphics.FromImage(bm)
-                            grph.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X2, Y2))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(NonRefFluid.Name, fnt, brsh, New Point(X2, Y2))
+                            End Using
+                            grph.Dispose()
                             PictSpontaneous.Image = bm
                             bm = Nothing
                         Case "bottom"
@@ -66,7 +72,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             pict_D_B.DrawToBitmap(bm, pict_D_B.ClientRectangle)
                             PictSpontaneous.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
                             grph = Graphics.FromImage(bm)
-                            grph.DrawString(NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X2, Y2))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(NonRefFluid.Name, fnt, brsh, New Point(X2, Y2))
+                            End Using
+                            grph.Dispose()
                             PictSpontaneous.Image = bm
                             bm = Nothing
                     End Select
@@ -80,7 +89,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             grph = Graphics.FromImage(bm)
                             ' Imbibition cases label the reference fluid at the lblRefFluid
                             ' position.
-                            grph.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X3, Y3))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(RefFluid.Name, fnt, brsh, New Point(X3, Y3))
+                            End Using
+                            grph.Dispose()
                             PictSpontaneous.Image = bm
                             bm = Nothing
                         Case "top"
@@ -89,7 +101,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             pict_I_T.DrawToBitmap(bm, pict_I_T.ClientRectangle)
                             PictSpontaneous.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
                             grph = Graphics.FromImage(bm)
-                            grph.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X3, Y3))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(RefFluid.Name, fnt, brsh, New Point(X3, Y3))
+                            End Using
+                            grph.Dispose()
                             PictSpontaneous.Image = bm
                             bm = Nothing
                         Case "bottom"
@@ -98,7 +113,10 @@ Partial Friend Class frmTPF_Exper_Images_Spont
                             pict_I_B.DrawToBitmap(bm, pict_I_B.ClientRectangle)
                             PictSpontaneous.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
                             grph = Graphics.FromImage(bm)
-                            grph.DrawString(RefFluid.Name, New Font("Arial", 10), New SolidBrush(Color.Black), New Point(X3, Y3))
+                            Using fnt As New Font("Arial", 10), brsh As New SolidBrush(Color.Black)
+                                grph.DrawString(RefFluid.Name, fnt, brsh, New Point(X3, Y3))
+                            End Using
+                            grph.Dispose()
                             PictSpontaneous.Image = bm
                             bm = Nothing
                     End Select
