@@ -89,10 +89,10 @@ Partial Friend Class frmTPF_Exper_Type
             ' two.
             Temp = Split(Trim(File_Text), vbCr)
             nb_cor = UBound(Temp)
-            If Temp(nb_cor) = vbNullString Then
+            While nb_cor > 0 AndAlso Temp(nb_cor) = vbNullString
                 nb_cor = nb_cor - 1
                 ReDim Preserve Temp(nb_cor)
-            End If
+            End While
 
             ReDim Tableau(0)
 
@@ -152,9 +152,20 @@ Read_Values:
                 For i = 0 To nb_cor
 
                     Tableau = Split(Trim(Temp(i)), Separateur, 2)
+                    If UBound(Tableau) <> 1 OrElse Not (IsNumeric(Tableau(0)) AndAlso IsNumeric(Tableau(1))) Then
+                        Err_Message = "Wrong file format: must be 2 columns" & vbCrLf _
+                            & " separated by either tab, coma or space."
+                        GoTo DisplayErrorMessage
+                    End If
 
                     .Speed_Cor_SI(.Godet_Nb, i) = CDbl(Tableau(0)) * UF(0)
                     .dX_Cor_SI(.Godet_Nb, i) = CDbl(Tableau(1)) * UF(1)
+                Next i
+
+                ' Slots past the end of a shorter file repeat the last entry.
+                For i = nb_cor + 1 To UBound(.Speed_Cor_SI, 2)
+                    .Speed_Cor_SI(.Godet_Nb, i) = .Speed_Cor_SI(.Godet_Nb, nb_cor)
+                    .dX_Cor_SI(.Godet_Nb, i) = .dX_Cor_SI(.Godet_Nb, nb_cor)
                 Next i
 
                 ' The flag is set only after every row has been read.
@@ -248,8 +259,8 @@ DisplayErrorMessage:
         ' If this changes the selection, the handler runs again and takes the no-calibration
         ' branch for this row.
         cboCentri_DAQ_Cor_Files.SelectedIndex = 0
-        ' ReDim without Preserve clears Flag_Cor for all six rows, not only the current one.
-        ReDim CentriDAQ_Data.Flag_Cor(5)
+        ' Only the current row's flag is cleared; the other rows keep their calibration.
+        CentriDAQ_Data.Flag_Cor(CentriDAQ_Data.Godet_Nb) = False
         Actualise_Frames()
 
     End Sub
