@@ -67,9 +67,9 @@ Partial Friend Class frmTPF_Exper_Type
                     .Centri_TubeDiameter_SI = CDbl(txtCentri_DAQ_TubeDiameter.Text) * Factor_Unit("length", .Centri_TubeDiameter_U)
 
                 Case "PorousPlate"
-                    ' Validate_PorousPlate uses On Error Resume Next, so a bad entry there never
-                    ' reaches Message_Error. The failing assignment is skipped and the field keeps
-                    ' its previous value.
+                    ' Validate_PorousPlate has no handler of its own, so a bad entry there
+                    ' reaches Message_Error. Fields already assigned there keep their new
+                    ' values.
                     Validate_PorousPlate()
 
             End Select
@@ -165,7 +165,7 @@ Message_Error:
 
 		Dim jj As Short
 
-		On Error Resume Next
+		On Error GoTo 0
 
         ' This is set before any conversion runs, so it is stored even if a later entry is not
         ' numeric.
