@@ -84,8 +84,10 @@ Friend Class frmTPF_Exper_images_Kr
             g.DrawImage(Me.PictIn.Image, 0, 0, 102, 153)
             g.DrawImage(Me.pictCell.Image, 102, 0, 102, 153)
             g.DrawImage(Me.pictOut.Image, 102 * 2, 0, 102, 153)
-            g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(System.Drawing.Color.Black), New PointF(30, 25))
-            g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(System.Drawing.Color.Black), New PointF(30, 110))
+            Using fnt As New Font("Arial", 10), br As New SolidBrush(System.Drawing.Color.Black)
+                g.DrawString(GEN_Defaut.RefFluid.Name, fnt, br, New PointF(30, 25))
+                g.DrawString(GEN_Defaut.NonRefFluid.Name, fnt, br, New PointF(30, 110))
+            End Using
 
             'dessine la vanne du Fluide ref (vanne ouverte)
             g.DrawImage(Me.pictVanne.Image, 98, 71, 14, 14)
@@ -93,7 +95,10 @@ Friend Class frmTPF_Exper_images_Kr
             'dessine la vanne du Fluide non ref (vanne ouverte)
             g.DrawImage(Me.pictVanne.Image, 202, 71, 14, 14)
 
+            g.Dispose()
+            Dim oldImg As Image = Me.PictBoxKr.Image
             Me.PictBoxKr.Image = bmp
+            If oldImg IsNot Nothing Then oldImg.Dispose()
             bmp = Nothing
         End With
     End Sub
@@ -161,11 +166,15 @@ Friend Class frmTPF_Exper_images_Kr
             Select Case .DisplacementType
                 Case "drainage", "cycle"
                     'l'image de l'entree prend la  couleur du Fluide NW
-                    g.DrawString(GEN_Defaut.NonRefFluid.Name, New Font("Arial", 10), New SolidBrush(System.Drawing.Color.Black), New PointF(30, 90))
+                    Using fnt As New Font("Arial", 10), br As New SolidBrush(System.Drawing.Color.Black)
+                        g.DrawString(GEN_Defaut.NonRefFluid.Name, fnt, br, New PointF(30, 90))
+                    End Using
 
                 Case "imbibition"
                     'l'image de l'entree prend la  couleur du Fluide Wt
-                    g.DrawString(GEN_Defaut.RefFluid.Name, New Font("Arial", 10), New SolidBrush(System.Drawing.Color.Black), New PointF(30, 90))
+                    Using fnt As New Font("Arial", 10), br As New SolidBrush(System.Drawing.Color.Black)
+                        g.DrawString(GEN_Defaut.RefFluid.Name, fnt, br, New PointF(30, 90))
+                    End Using
             End Select
 
             'dessine la vanne du Fluide ref (vanne ouverte)
@@ -174,7 +183,10 @@ Friend Class frmTPF_Exper_images_Kr
             'dessine la vanne du Fluide non ref (vanne ouverte)
             g.DrawImage(Me.pictVanne.Image, 202, 71, 14, 14)
 
+            g.Dispose()
+            Dim oldImg As Image = Me.PictBoxKr.Image
             Me.PictBoxKr.Image = bmp
+            If oldImg IsNot Nothing Then oldImg.Dispose()
             bmp = Nothing
         End With
 
