@@ -317,8 +317,8 @@ Partial Friend Class frmTPF_GraphTable_Selection
         Dim Index As Short = getIndex(eventSender)
         VAR_DisplayGraph_XY(92 + Index).Visible = checkPcHysteresis(Index).CheckState
 
-        ' Indice is not assigned in this handler. Affiche_Graph_XY runs with whatever value Indice
-        ' already holds.
+        ' Indice is set to the toggled entry, so Affiche_Graph_XY redraws that graph.
+        Indice = 92 + Index
         Affiche_Graph_XY()
 
     End Sub
