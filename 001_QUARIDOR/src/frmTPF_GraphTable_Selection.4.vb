@@ -348,11 +348,19 @@ Partial Friend Class frmTPF_GraphTable_Selection
 
             ' The composite boxes are rebuilt from scratch on every call. Box 0 reuses the
             ' designer control and the others are created new.
+            If CheckPcMulti IsNot Nothing Then
+                For compt = 0 To CheckPcMulti.Length - 1
+                    If CheckPcMulti(compt) IsNot Nothing AndAlso CheckPcMulti(compt) IsNot _CheckPcMulti_0 Then
+                        CheckPcMulti(compt).Dispose()
+                    End If
+                Next compt
+            End If
             FramePcComposite.Controls.Clear()
             ReDim CheckPcMulti(NumberOfComposite - 1)
             CheckPcMulti(0) = _CheckPcMulti_0
             FramePcComposite.Controls.Add(CheckPcMulti(0))
 
+            RemoveHandler CheckPcMulti(0).CheckStateChanged, AddressOf CheckPcMulti_CheckStateChanged
             AddHandler CheckPcMulti(0).CheckStateChanged, AddressOf CheckPcMulti_CheckStateChanged
             FramePcComposite.Controls.Add(CheckPcMulti(0))
             For compt = 1 To NumberOfComposite - 1
