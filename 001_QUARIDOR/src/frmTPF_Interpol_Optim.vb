@@ -398,6 +398,7 @@ Friend Class frmTPF_Interpol_Optim
             Dim prompt As String = "format for numbers?"
             Dim message As String = " ex: 0.000 or 0.00E+00"
             Dim Input_Format As String = InputBox(message, prompt, Format)
+            If Input_Format = "" Then Input_Format = Format
             Select Case Local_Indice
                 Case 1 : .Format_X = Input_Format
                 Case 2 : .Format_Y = Input_Format
@@ -858,7 +859,7 @@ EndWith1:
         i = 0
         Do
             With VAR_EditPoints(frmIndex)
-                If .NbPoints = 0 Then Exit Sub
+                If .NbPoints = 0 Then GoTo invalidcell
                 For Aug = 1 To flexTable(i).RowCount
                     ' Grid cells are in display units. Example: Y shown as 2.5 with UnitYFactor
                     ' 1000 is stored as 2500.
@@ -953,7 +954,7 @@ EndWith1:
             If Flag_Calculate = 0 Then
                 NbPts_Optim = 0
             Else
-                If total_Num_OptimPoints <> NbPts_Optim Then
+                If total_Num_OptimPoints <> NbPts_Optim OrElse UBound(TPF_Optim.OptimPoints_Initial_SI, 2) < Flag_Calculate OrElse UBound(TPF_Optim.OptimPoints_Final_SI, 2) < Flag_Calculate Then
                     NbPts_Optim = total_Num_OptimPoints
                     ReDim Preserve TPF_Optim.OptimPoints_Initial_SI(3, Flag_Calculate)
                     ReDim Preserve TPF_Optim.OptimPoints_Final_SI(3, Flag_Calculate)
@@ -1019,6 +1020,7 @@ invalidcell:
             debut_lig = .SelectedCells(0).RowIndex
         End With
 
+        If frmIndex = 3 Then frmIndex = SaveFrmIndex
         Indice = Old_Indice
 
     End Sub
@@ -1062,7 +1064,7 @@ invalidcell:
         Next
         ' The comparison is against the old value formatted with the Y format, so retyping the
         ' same displayed text records nothing.
-        If flexTable(TableIndex)(1, e.RowIndex).Value <> Format(Old_Values(2, NbPoints), VAR_DataPoints(frmIndex + TableIndex).Format_Y) Then
+        If flexTable(TableIndex)(1, e.RowIndex).Value <> Format(Old_Values(2, NbPoints) / VAR_DataPoints(frmIndex + TableIndex).UnitYFactor, VAR_DataPoints(frmIndex + TableIndex).Format_Y) Then
             With Stack
                 .Tag = "table_" & CStr(TableIndex)
                 .VarStack = Old_Values.Clone()
