@@ -9,8 +9,8 @@ Partial Friend Class frmTPF_Kr_Home
     Public Sub Validate_Renamed()
         Dim Cancel As Boolean = False
 
-        ' Under Resume Next, a CDbl failure on empty or nonnumeric text skips only that
-        ' assignment, so the field keeps its previous value and no message is shown.
+        ' Under Resume Next, errors outside the saturation range conversions are skipped; a CDbl
+        ' failure on those conversions goes to the handler, which shows a message.
         On Error Resume Next
         ' With no model of this window chosen (data points, JBN, steady state) the end-point boxes are
         ' hidden; Mono validates them all as the window closes, which must not store their texts.
@@ -25,10 +25,12 @@ Partial Friend Class frmTPF_Kr_Home
 
         ' Index 2 holds the reference fluid and index 3 the non-reference fluid; both share the
         ' same saturation range.
+        On Error GoTo Err_Validate
         VAR_InfoProperties(2).LowerX_Values_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMin.Text)
         VAR_InfoProperties(2).LargerX_Values_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
         VAR_InfoProperties(3).LowerX_Values_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMin.Text)
         VAR_InfoProperties(3).LargerX_Values_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
+        On Error Resume Next
 
         ' Option Compare Text makes these string cases match regardless of letter case.
         Select Case RelPerm.Type
@@ -58,14 +60,17 @@ Partial Friend Class frmTPF_Kr_Home
         Call Actualise_Frames()
 
         Exit Sub
+
+Err_Validate:
+        MsgBox("error : nonnumeric or missing data")
+        Exit Sub
     End Sub
 
     Public Sub Validate_Corey()
         Dim Cancel As Boolean = False
 
-        ' Each field converts on its own, so a bad entry leaves only that field stale while the
-        ' others still update.
-        On Error Resume Next
+        ' The first bad entry stops the update and a message is shown.
+        On Error GoTo Err_Validate
 
         VAR_PowerFit(2).YMax_SI = CDbl(Me.txtEndPoints_RefFluid_KrMax.Text)
         VAR_PowerFit(3).YMax_SI = CDbl(Me.txtEndPoints_NonRefFluid_KrMax.Text)
@@ -81,14 +86,16 @@ Partial Friend Class frmTPF_Kr_Home
         VAR_PowerFit(2).SatMax_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
         VAR_PowerFit(3).SatMin_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMin.Text)
         VAR_PowerFit(3).SatMax_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
+        Exit Sub
 
-
+Err_Validate:
+        MsgBox("error : nonnumeric or missing data")
     End Sub
 
     Public Sub Validate_ModCorey()
         Dim Cancel As Boolean = False
 
-        On Error Resume Next
+        On Error GoTo Err_Validate
 
         With VAR_ModPowerFit(2)
 
@@ -111,13 +118,16 @@ Partial Friend Class frmTPF_Kr_Home
             .SatMin_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMin.Text)
             .SatMax_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
         End With
+        Exit Sub
 
+Err_Validate:
+        MsgBox("error : nonnumeric or missing data")
     End Sub
 
     Public Sub Validate_LET()
         Dim Cancel As Boolean = False
 
-        On Error Resume Next
+        On Error GoTo Err_Validate
 
         With VAR_LETFit(2)
 
@@ -140,6 +150,10 @@ Partial Friend Class frmTPF_Kr_Home
             .SatMax_SI = Factor_Unit("saturation", RelPerm.Sat_U) * CDbl(Me.txtEndPoints_SatMax.Text)
             .Complementary = True
         End With
+        Exit Sub
+
+Err_Validate:
+        MsgBox("error : nonnumeric or missing data")
     End Sub
 
     Public Sub Validate_New()
