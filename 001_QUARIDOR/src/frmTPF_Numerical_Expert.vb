@@ -347,6 +347,7 @@ Friend Class frmTPF_Numerical_Expert
                 TPF_Numerical = TPF_Numerical_Customized.Clone
             Case Else
                 MsgBox("error: numerical type not defined")
+                Navigation.Flag_ActualiseFrames = False
                 Exit Sub
         End Select
 
@@ -440,9 +441,9 @@ Friend Class frmTPF_Numerical_Expert
 
     End Function
     ''' <summary>
-    ''' Any failed conversion, such as empty or non-numeric text, jumps to lb_Err and leaves
-    ''' silently. Fields assigned before the failing line keep their new values, later ones are not
-    ''' read, and no refresh or reclassification happens.
+    ''' Any failed conversion, such as empty or non-numeric text, jumps to lb_Err, which shows a
+    ''' message and refills the boxes from the active snapshot, so fields assigned before the
+    ''' failing line are reverted. No reclassification happens.
     ''' </summary>
     Sub Validate_Renamed()
         Dim ret As Boolean = False
@@ -500,7 +501,8 @@ Friend Class frmTPF_Numerical_Expert
         If Navigation.Feuille_Visible(70) Then Call frmTPF_Simulation.Actualise_Frames()
         Exit Sub
 lb_Err:
-
+        MsgBox("Invalid numerical value: " & Err.Description)
+        Call Actualise_Frames()
     End Sub
 #End Region
 
