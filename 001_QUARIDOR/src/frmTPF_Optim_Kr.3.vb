@@ -116,7 +116,7 @@ Partial Friend Class frmTPF_Optim_Kr
         ' * Output            : None                                                *
         ' ***************************************************************************
 
-        On Error Resume Next
+        On Error GoTo InvalidInput
 
         ' *****************
         ' * Local Variables *
@@ -132,8 +132,8 @@ Partial Friend Class frmTPF_Optim_Kr
 
         res = False
 
-        ' Under On Error Resume Next, text that CDbl cannot convert skips that assignment and the
-        ' previous value is kept; Modif is set regardless.
+        ' Text that CDbl cannot convert stops validation with a warning before the values are
+        ' pushed to the simulation; Modif is set regardless.
         Navigation.Modif = True
 
         If VAR_InfoProperties(2).Analytical_Type = "LET" Then
@@ -205,6 +205,7 @@ Partial Friend Class frmTPF_Optim_Kr
 
             End Select
 
+            On Error Resume Next
 
             ' ********************************
             ' * Verification des bornes basses *
@@ -252,5 +253,9 @@ Partial Friend Class frmTPF_Optim_Kr
                 End If
             End If
         End With
+        Exit Sub
+
+InvalidInput:
+        VB.MsgBox("Please enter a numeric value in every field.", VB.MsgBoxStyle.Exclamation)
     End Sub
 End Class
