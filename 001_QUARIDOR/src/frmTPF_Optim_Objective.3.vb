@@ -69,10 +69,10 @@ Partial Friend Class frmTPF_Optim_Objective
         If Not (FrameBlocTimeParam_Nb = TPF_flow.BlocTime_Nb) Then
 
             ' Only boxes 1 and up are disposed, because box 0 is the designer's and is reused.
-            ' They are disposed only when the frame is shown, as hidden boxes were never built.
-            If ((FrameBlocTimeParam_Nb - 1) >= 1) And (FrameFitOnBT.Visible = True) Then
+            ' Boxes that were never built are skipped.
+            If ((FrameBlocTimeParam_Nb - 1) >= 1) Then
                 For i = 1 To FrameBlocTimeParam_Nb - 1
-                    CheckFitOnBT(i).Dispose()
+                    If i <= UBound(CheckFitOnBT) AndAlso CheckFitOnBT(i) IsNot Nothing Then CheckFitOnBT(i).Dispose()
                 Next
                 ' CheckFitOnBT runs 0 to BlocTime_Nb-1, while Optim_On_BT runs 1 to BlocTime_Nb.
                 ' With 3 blocks, box 2 maps to Optim_On_BT(3).
