@@ -187,7 +187,16 @@ Friend Class frmTPF_Optim_Param
         On Error Resume Next
         With TPF_Optim
             ' Any edit drops the default flag, so the checkbox shows unchecked after the refresh.
-            .Parameters_default = False
+            If Me.txtMaxIter.Text <> Format(.MaxIter, "0") Or _
+               Me.txtMaxFunction.Text <> Format(.MaxFunction, "0") Or _
+               Me.txtAccuracy.Text <> Format(.Accuracy, .Accuracy_F) Or _
+               Me.txtScaleFactor.Text <> Format(.Fit_Scalefactor, .Fit_Scalefactor_F) Or _
+               Me.txtgradient.Text <> Format(.Gradient, .Gradient_F) Or _
+               Me.txtCT_NbPoints.Text <> Format(.CT_NbPoints, "0") Or _
+               (cboSolverType.SelectedIndex = 0 And .Solver <> "NCONF") Or _
+               (cboSolverType.SelectedIndex = 1 And .Solver <> "BCNLS") Then
+                .Parameters_default = False
+            End If
             .MaxIter = CInt(Me.txtMaxIter.Text)
             .MaxFunction = CInt(Me.txtMaxFunction.Text)
             .Accuracy = CDbl(Me.txtAccuracy.Text)
