@@ -20,10 +20,10 @@ Partial Friend Class frmTPF_Optim_Pc
         'largeur frames
         Dim W_Frame As Integer
         Dim W_Label As Integer
-        ' FrameLogBeta.Visible is read here before the Select below sets it, so the width follows
-        ' the frame shown by the previous call.
+        ' The width follows the current analytical type, which the Select below also uses to
+        ' choose the frame.
         If checkDisplayBounds.CheckState = CheckState.Checked Then
-            If FrameLogBeta.Visible = True Then
+            If VAR_InfoProperties(1).Analytical_Type = "log(X^beta)" Then
                 ' The LogBeta frame is narrower than the LET frame when bounds are shown. Without
                 ' bounds both use 277 and 257.
                 W_Frame = 382
