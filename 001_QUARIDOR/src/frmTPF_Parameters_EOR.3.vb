@@ -223,13 +223,13 @@ Partial Friend Class frmTPF_Parameters_EOR
         End If
     End Sub
 
-    Private Sub cboLS_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboCmax_Alkali_U.SelectedIndexChanged
+    Private Sub cboLS_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboLS_U.SelectedIndexChanged
         If Not Navigation.Flag_ActualiseFrames Then
             Validate_Renamed()
         End If
     End Sub
 
-    Private Sub cboHS_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboC_initial_Salinity_U.SelectedIndexChanged, cboCmax_Alkali_U.SelectedIndexChanged
+    Private Sub cboHS_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboC_initial_Salinity_U.SelectedIndexChanged, cboHS_U.SelectedIndexChanged
         If Not Navigation.Flag_ActualiseFrames Then
             Validate_Renamed()
         End If
