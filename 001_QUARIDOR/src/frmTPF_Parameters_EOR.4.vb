@@ -282,7 +282,7 @@ Partial Friend Class frmTPF_Parameters_EOR
         eventArgs.Cancel = Cancel
     End Sub
 
-    Private Sub txtHS_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtCmax_Surfactant.Validating, txtC_initial_Salinity.Validating
+    Private Sub txtHS_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtHS.Validating, txtC_initial_Salinity.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         If Navigation.Flag_ActualiseFrames Then
             'Pas d'update automatique des frames
@@ -292,7 +292,7 @@ Partial Friend Class frmTPF_Parameters_EOR
         eventArgs.Cancel = Cancel
     End Sub
 
-    Private Sub txtLS_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtCmax_Surfactant.Validating
+    Private Sub txtLS_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles txtLS.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
         If Navigation.Flag_ActualiseFrames Then
             'Pas d'update automatique des frames
@@ -371,7 +371,7 @@ Partial Friend Class frmTPF_Parameters_EOR
 
             'Masse volumique roche /fluide
             .Rho_s_U = cboRock_Density_U.Text
-            ValConvert = Factor_Unit("concentration", .Rho_s_U)
+            ValConvert = Factor_Unit("density", .Rho_s_U)
             .Rho_s_SI = (txtRock_Density.Text) * ValConvert
             'PC_IFT = PC_IFT_ref en surfactante
             .Pc_IFT_U = cboPc_IFT_U.Text
