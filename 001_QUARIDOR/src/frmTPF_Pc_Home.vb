@@ -5,6 +5,8 @@ Friend Class frmTPF_Pc_Home
 	Public lblLogBeta() As System.Windows.Forms.Label
 	Public optCrossOver() As System.Windows.Forms.RadioButton
 	Public optionPcType() As System.Windows.Forms.RadioButton
+	Private New_Cancelled As Boolean
+	Private LogBeta_Error As Boolean
 	
 	Private Sub frmTPF_Pc_Home_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 		Dim KeyCode As Short = eventArgs.KeyCode
@@ -163,6 +165,7 @@ Friend Class frmTPF_Pc_Home
 	
 	Private Sub cmdcentri_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCentri.Click
 		Call Validate_New()
+		If New_Cancelled Then Exit Sub
 		CapPressure.Nul = False
 		' A centrifuge curve always goes to slot 1.
 		Indice = 1
@@ -182,6 +185,7 @@ Friend Class frmTPF_Pc_Home
 	
 	Private Sub cmdDatapoints_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDatapoints.Click
 		Call Validate_New()
+		If New_Cancelled Then Exit Sub
 		CapPressure.Nul = False
 		Indice = frmIndex
 		Navigation.Flag_Initialization = True
@@ -201,6 +205,7 @@ Friend Class frmTPF_Pc_Home
 	
 	Private Sub cmdLogBeta_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLogBeta.Click
 		Call Validate_New()
+		If New_Cancelled Then Exit Sub
 		CapPressure.Nul = False
 		Indice = frmIndex
 		VAR_InfoProperties(frmIndex).Analytical_Type = "log(X^beta)"
@@ -212,6 +217,7 @@ Friend Class frmTPF_Pc_Home
 	
     Private Sub cmdLET_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPcEst.Click
 		Call Validate_New()
+		If New_Cancelled Then Exit Sub
 		CapPressure.Nul = False
 		Indice = frmIndex
 		VAR_InfoProperties(frmIndex).Analytical_Type = "Pc(LET)"
@@ -225,6 +231,7 @@ Friend Class frmTPF_Pc_Home
 	Private Sub cmdNul_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNul.Click
 
         Call Validate_New()
+        If New_Cancelled Then Exit Sub
         Indice = 1
         frmIndex = Indice
 
@@ -600,7 +607,7 @@ Friend Class frmTPF_Pc_Home
 
                     frameLET.Visible = True
                     FrameEndPoints.Visible = True
-                    Hauteur = frameLET.Top + frameLET.Height + 40
+                    Hauteur = frameLogBeta.Top + frameLET.Height + 40
 
                     ' The LET frame takes the place of the log-beta frame, and both are 505 wide,
                     ' so the width below uses frameLogBeta.
@@ -861,6 +868,7 @@ Erreur:
 		
 		VAR_InfoProperties(frmIndex).Analytical_Type = "log(X^beta)"
 		
+		If LogBeta_Error Then Exit Sub
 		With VAR_LogBetaFit(frmIndex)
             ' These checks only warn. A negative Po is reset to 0, and the end points and engine
             ' below still run.
@@ -935,14 +943,17 @@ Erreur:
 		' validated.
 		ans = 35
 		str_add = "start a new Pc curve "
+		New_Cancelled = False
 		If CapPressure.Validated = True Then
 			
 			ans = MsgBox(str_Msg, CInt(ans), str_add)
 			
 			Select Case ans
 				Case MsgBoxResult.No
+					New_Cancelled = True
 					Exit Sub
 				Case MsgBoxResult.Cancel
+					New_Cancelled = True
 					Exit Sub
 				Case Else
 			End Select
@@ -971,6 +982,7 @@ Erreur:
 
         On Error GoTo Erreur
 
+        LogBeta_Error = False
         ' The threshold defaults to none, and a checked Smin or Smax option overrides it.
         VAR_LogBetaFit(frmIndex).Threshold = "nothreshold"
 		
@@ -1047,6 +1059,7 @@ Erreur:
         Exit Sub
 Erreur: 
 
+        LogBeta_Error = True
         MsgBox("error: non-numeric or missing data")
     End Sub
 End Class
