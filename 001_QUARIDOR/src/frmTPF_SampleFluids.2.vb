@@ -216,6 +216,7 @@ Partial Friend Class frmTPF_SampleFluids
                 pX = .Viscosity_SI / Factor_Unit("viscosity", .Viscosity_U)
                 txtRefFluidViscosity.Text = Format(pX, .Viscosity_F)
                 txtRefFluidViscosity.AccessibleDescription = .Viscosity_F
+                If .Density_U = "" Then .Density_U = "g/cm3"
                 pX = .Density_SI / Factor_Unit("density", .Density_U)
                 txtRefFluidDensity.Text = Format(pX, .Density_F)
                 txtRefFluidDensity.AccessibleDescription = .Density_F
@@ -232,10 +233,12 @@ Partial Friend Class frmTPF_SampleFluids
                 If .Name = "" Then .Name = "nonref"
                 If .Name = "nonref fluid" Then .Name = "nonref"
                 cboNonRefFluid.Text = .Name
+                If .Viscosity_U = "" Then .Viscosity_U = "cp"
                 pX = .Viscosity_SI / Factor_Unit("viscosity", .Viscosity_U)
                 txtNonRefFluidViscosity.Text = Format(pX, .Viscosity_F)
                 txtNonRefFluidViscosity.AccessibleDescription = .Viscosity_F
 
+                If .Density_U = "" Then .Density_U = "g/cm3"
                 pX = .Density_SI / Factor_Unit("density", .Density_U)
                 txtNonRefFluidDensity.Text = Format(pX, .Density_F)
                 txtNonRefFluidDensity.AccessibleDescription = .Density_F
