@@ -160,7 +160,7 @@ Partial Friend Class frmTPF_SampleFluids
 				value = CDbl(txtSamplePermeability(1).Text)
 				.Pc_Perm_SI = Factor_Unit("permeability", .Pc_Perm_U) * value
 			ElseIf InStr(.Pc_PermPhi_Type, "block", CompareMethod.Text) > 0 Then 
-				If (VAR_DataPoints(96).NbPoints And VAR_DataPoints(97).NbPoints) <> 0 Then
+				If VAR_DataPoints(96).NbPoints <> 0 And VAR_DataPoints(97).NbPoints <> 0 Then
 					' For example, "block 3" gives column index 3 in both data sets.
 					Interm = CStr(CShort(Replace(.Pc_PermPhi_Type, "block ", "", 1, , CompareMethod.Text)))
 					.Pc_Phi_SI = VAR_DataPoints(96).Values_SI(2, CInt(Interm))
