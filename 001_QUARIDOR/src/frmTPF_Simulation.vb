@@ -341,7 +341,7 @@ Friend Class frmTPF_Simulation
         ' False selects continuous running; cmdStartStep_Click sets True for step mode.
         Navigation.Flag_Simul_StepPause = False
 
-        If CheckIfRescalingEndPoints() Then Exit Sub
+        If CheckIfRescalingEndPoints() Then GoTo cmdNum_Simul_Click_Exit
 
         ' Forces initialise_simul to rebuild the Kr/Pc vectors.
         TPF_Simul.Modif = True
@@ -393,12 +393,14 @@ cmdNum_Simul_Click_Error:
 		' False makes the run wait at the first step until cmdStep_Click sets it.
 		Navigation.Flag_Simul_StepContinue = False
 		cmdStep.BackColor = System.Drawing.Color.Lime
-		Select Case TPF_Numerical.Solver
-			Case "impes_incomp"
-				Call TPF_Simulation_Direct_IMPES()
-			Case "semiimpl_incomp", "fully_implicit_incomp", "fully_implicit"
-				Call TPF_Simulation_Direct()
-		End Select
+		If TPF_Simul.Validated Then
+			Select Case TPF_Numerical.Solver
+				Case "impes_incomp"
+					Call TPF_Simulation_Direct_IMPES()
+				Case "semiimpl_incomp", "fully_implicit_incomp", "fully_implicit"
+					Call TPF_Simulation_Direct()
+			End Select
+		End If
 
 		System.Windows.Forms.Cursor.Current = Cursors.Default
 
@@ -1036,6 +1038,7 @@ suite_initialise:
 							Case 0 ' no data
 								MsgBox(("error: experimental data is selectionned to display simulation results, but no valid data is selectionned"))
 								.Temps_Result_Type = "bloctimes"
+								GoTo fin_initialise
 							Case 1 ' Qnw
 								Indice = 11
 							Case 2 ' Qw
@@ -1211,7 +1214,7 @@ fin_initialise:
 				val = val + TPF_flow.BlocTime_1_Cor_SI(i)
 			Next
 
-			If val < 0.0000000001 Then
+			If val < 0.0000000001 And .Duration_Cor_From_BT Then
 				MsgBox("Total time from block times is zero or very small. Please check block times.")
 				.Duration_Cor_From_BT = 0
 			End If
