@@ -595,9 +595,9 @@ Friend Class frmGEN_Fit_LogBeta
 		Dim Po_f As Double
 				
 		Message = "" 
-		Navigation.Flag_ActualiseFrames = TRUE 
 		If Indice = 0 Then Exit Sub
 		If Indice <> frmIndex Then Exit Sub
+		Navigation.Flag_ActualiseFrames = TRUE 
 		
 		Message = "error in unit factor, " & "will continue with 1 check the definition of units" 
 		With VAR_InfoGraph_EditPoints(Indice)
@@ -643,7 +643,7 @@ Friend Class frmGEN_Fit_LogBeta
                 ' range. If no point does, or NbPoints is 0, the Po values stay 0.
                 For i = 1 To VAR_EditPoints(Indice).NbPoints 'calculs des valeurs initiales de po  
                     If VAR_EditPoints(Indice).Values_SI(1, i) > 0.5 * (.Smin_Initial_SI + .Smax_Initial_SI) Then
-                        .Po_Initial_SI = Abs((VAR_EditPoints(Indice).Values_SI(2, i) - VAR_EditPoints(Indice).Values_SI(1, 1)) / _
+                        .Po_Initial_SI = Abs((VAR_EditPoints(Indice).Values_SI(2, i) - VAR_EditPoints(Indice).Values_SI(2, 1)) / _
                                              (VAR_EditPoints(Indice).Values_SI(1, i) - .Smin_Initial_SI) * _
                                              (.Smax_Initial_SI - .Smin_Initial_SI))
                         Exit For
