@@ -474,6 +474,7 @@ Err_:
         ' Validation runs before the type is read, so the model routines see the values the user
         ' just entered.
         Call Validate_Renamed()
+        If Validate_Error Then Exit Sub
         Select Case RelPerm.Type
             Case "power"
                 Call Calculate_Corey(succes)

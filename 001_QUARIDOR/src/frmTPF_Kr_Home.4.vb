@@ -5,9 +5,12 @@ Option Explicit On
 Partial Friend Class frmTPF_Kr_Home
     Inherits System.Windows.Forms.Form
 
+    Private Validate_Error As Boolean
+
     'validation des données
     Public Sub Validate_Renamed()
         Dim Cancel As Boolean = False
+        Validate_Error = False
 
         ' Under Resume Next, errors outside the saturation range conversions are skipped; a CDbl
         ' failure on those conversions goes to the handler, which shows a message.
@@ -62,6 +65,7 @@ Partial Friend Class frmTPF_Kr_Home
         Exit Sub
 
 Err_Validate:
+        Validate_Error = True
         MsgBox("error : nonnumeric or missing data")
         Exit Sub
     End Sub
@@ -89,6 +93,7 @@ Err_Validate:
         Exit Sub
 
 Err_Validate:
+        Validate_Error = True
         MsgBox("error : nonnumeric or missing data")
     End Sub
 
@@ -121,6 +126,7 @@ Err_Validate:
         Exit Sub
 
 Err_Validate:
+        Validate_Error = True
         MsgBox("error : nonnumeric or missing data")
     End Sub
 
@@ -153,6 +159,7 @@ Err_Validate:
         Exit Sub
 
 Err_Validate:
+        Validate_Error = True
         MsgBox("error : nonnumeric or missing data")
     End Sub
 
