@@ -440,6 +440,7 @@ Friend Class frmTPF_Interpol_Optim
             Dim prompt As String = "format for numbers?"
             Dim message As String = " ex: 0.000 or 0.00E+00"
             Dim Input_Format As String = InputBox(message, prompt, Format)
+            If Input_Format = "" Then Input_Format = Format
             Select Case FirstColumn + 1
                 Case 1 : .Format_X = Input_Format
                 Case 2 : .Format_Y = Input_Format
