@@ -216,6 +216,7 @@ Friend Class frmGEN_Interpol_Table
 
 
             sFormat = InputBox(cDefault, cMessage, oldformat)
+            If sFormat = "" Then sFormat = oldformat
 
             Select Case Local_Indice
                 Case 1
@@ -263,6 +264,7 @@ Friend Class frmGEN_Interpol_Table
 
 
             sFormat = InputBox(cDefault, cMessage, oldformat)
+            If sFormat = "" Then sFormat = oldformat
 
             Select Case i
                 Case 1
