@@ -490,6 +490,7 @@ Friend Class frmGEN_Ascii
         InputTitle = "format for numbers?"
         MsgFormat = " ex: 0.000 or 0.00E+00"
         ReturnValue = InputBox(MsgFormat, InputTitle, DefaultFormat)
+        If ReturnValue = "" Then ReturnValue = DefaultFormat
         With VAR_DataPoints(frmIndex)
             Select Case Selection_Type
                 Case 1
