@@ -65,7 +65,7 @@ Partial Friend Class frmTPF_Optim_Pc
                     Factor_Sat = Factor_Unit("saturation", .Sat_U)
                     ' Rajout pour eviter toute erreur de geometrie
                     If Factor_Sat < 0.000000000000000000000000000001 Then
-                        CapPressure.Sat_U = "frac." : Factor_Sat = 1
+                        .Sat_U = "frac." : Factor_Sat = 1
                     End If
 
 
