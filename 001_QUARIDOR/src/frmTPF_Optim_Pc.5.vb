@@ -22,9 +22,9 @@ Partial Friend Class frmTPF_Optim_Pc
         Dim Validation As Boolean
         Dim Flag_First_Here As Boolean
 
-        ' Any failing step is skipped, not raised. Non-numeric text in a box leaves that field
-        ' with its previous value, and the method carries on.
-        On Error Resume Next
+        ' Text that does not convert to a number stops validation with a warning before the
+        ' values are pushed to the simulation.
+        On Error GoTo InvalidInput
 
         ' The data is marked as modified before anything else, even if the method exits early.
         Navigation.Modif = True
@@ -103,15 +103,17 @@ Partial Friend Class frmTPF_Optim_Pc
                     .PcLET_Forced_T_Fit = -checkPcLET_Tforced.CheckState
                     .PcLET_Forced_T_Initial_SI = txtPcLET_TForced_Initial.Text
                     .PcLET_Spontaneous_L_Fit = -checkPcLET_Lspon.CheckState
-                    .PcLET_Spontaneous_L_Initial_SI = txtPcLET_LSpon_Initial.Text
+                    ' For primary drainage Actualise_Frames clears the Pmin and spontaneous boxes,
+                    ' so their stored values are kept.
+                    If VAR_Pc_LETFit(1).LET_Type <> "primary_drainage" Then .PcLET_Spontaneous_L_Initial_SI = txtPcLET_LSpon_Initial.Text
                     .PcLET_Spontaneous_E_Fit = -checkPcLET_Espon.CheckState
-                    .PcLET_Spontaneous_E_Initial_SI = txtPcLET_ESpon_Initial.Text
+                    If VAR_Pc_LETFit(1).LET_Type <> "primary_drainage" Then .PcLET_Spontaneous_E_Initial_SI = txtPcLET_ESpon_Initial.Text
                     .PcLET_Spontaneous_T_Fit = -checkPcLET_Tspon.CheckState
-                    .PcLET_Spontaneous_T_Initial_SI = txtPcLET_TSpon_Initial.Text
+                    If VAR_Pc_LETFit(1).LET_Type <> "primary_drainage" Then .PcLET_Spontaneous_T_Initial_SI = txtPcLET_TSpon_Initial.Text
                     .PcLET_Pmax_Fit = -checkPcLET_Pmax.CheckState
                     .PcLET_Pmax_Initial_SI = Factor * txtPcLET_Pmax_Initial.Text
                     .PcLET_Pmin_Fit = -checkPcLET_Pmin.CheckState
-                    .PcLET_Pmin_Initial_SI = Factor * txtPcLET_Pmin_Initial.Text
+                    If VAR_Pc_LETFit(1).LET_Type <> "primary_drainage" Then .PcLET_Pmin_Initial_SI = Factor * txtPcLET_Pmin_Initial.Text
                     .PcLET_Pt_Fit = -checkPcLET_Pt.CheckState
                     .PcLET_Pt_Initial_SI = Factor * txtPcLET_Pt_Initial.Text
 
@@ -167,6 +169,7 @@ Partial Friend Class frmTPF_Optim_Pc
                     End If
             End Select
 
+            On Error Resume Next
 
             .Memory_Index = 2
             Initial_To_Memory()
@@ -183,7 +186,10 @@ Partial Friend Class frmTPF_Optim_Pc
             Indice = 1
             If VAR_DisplayGraph_XY(Indice).Visible Then TPF_Lance_Graph_XY()
         End With
+        Exit Sub
 
+InvalidInput:
+        VB.MsgBox("Please enter a numeric value in every field.", VB.MsgBoxStyle.Exclamation)
     End Sub
 
 End Class
