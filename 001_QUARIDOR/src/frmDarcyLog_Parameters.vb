@@ -153,6 +153,7 @@ Friend Class frmDarcyLog_Parameters
             Case Else
                 MsgBox("error: numerical type not defined")
                 ' An unknown type shows a message and leaves every numerical field as it was.
+                Navigation.Flag_ActualiseFrames = False
                 Exit Sub
         End Select
         With CUT_Numerical
