@@ -75,7 +75,7 @@ Public Class TwoPhaseFlowTests
 
     <Fact>
     Public Sub KrCoreyAndNoPc()
-        OpenTPF()
+        Dim home = OpenTPF()
         Ui(Sub()
                Assert.Equal("power", RelPerm.Type)
                Assert.Equal("linear", VAR_InfoProperties(1).Analytical_Type) ' (Pc = 0 kept as its window closed)
@@ -83,6 +83,18 @@ Public Class TwoPhaseFlowTests
                Indice = 2 : Calcul_Analytical(0.5, kr, ok)
                Assert.True(ok)
                Assert.InRange(kr, 0.0, 1.0)
+               ' An emptied Sw min or exponent box is refused with a message; the stored values stay.
+               Messages.Clear()
+               Dim low = VAR_InfoProperties(2).LowerX_Values_SI, alpha = VAR_PowerFit(2).Alpha_SI
+               home.cmdKr.PerformClick()
+               With Forms.frmTPF_Kr_Home
+                   Dim was = .txtEndPoints_SatMin.Text
+                   Type(.txtEndPoints_SatMin, "")
+                   Type(.txtEndPoints_SatMin, was) : Type(.txtCoreyRefFluid_Alpha, "")
+               End With
+               Assert.Equal({"error : nonnumeric or missing data", "error : nonnumeric or missing data"}, Messages)
+               Assert.Equal(low, VAR_InfoProperties(2).LowerX_Values_SI)
+               Assert.Equal(alpha, VAR_PowerFit(2).Alpha_SI)
            End Sub)
     End Sub
 
@@ -108,6 +120,10 @@ Public Class TwoPhaseFlowTests
                    Assert.True(.Result_vs_Time(11, n) > 0)
                    Assert.True(.Tab_Profil(TPF_Var.Sat, 1) > .Tab_Profil(TPF_Var.Sat, .Nb_Mailles))
                End With
+               ' An emptied box is refused with a message and refilled from the stored set.
+               Type(Forms.frmTPF_Numerical_Expert.txtNb_maille, "")
+               Assert.Contains(Messages, Function(m) m.StartsWith("Invalid numerical value"))
+               Assert.Equal(Format(TPF_Numerical.Nb_Maille, "0"), Forms.frmTPF_Numerical_Expert.txtNb_maille.Text)
            End Sub)
     End Sub
 
@@ -173,6 +189,18 @@ Public Class TwoPhaseFlowTests
                Assert.Equal(2, TPF_Optim.Ref_Power_Alpha_Final_SI, 2)
                Assert.Equal(3, TPF_Optim.Ref_Power_Alpha_Initial_SI)
                Forms.frmTPF_Optim_Home.cmdAccept.PerformClick()
+               Assert.Equal(TPF_Optim.Ref_Power_Alpha_Final_SI, TPF_Optim.Ref_Power_Alpha_Initial_SI)
+               ' Leaving an unchanged box keeps the defaults ticked; a start that is no number is refused with a message.
+               Forms.frmTPF_Optim_Param.checkDefault.CheckState = CheckState.Checked
+               Type(Forms.frmTPF_Optim_Param.txtMaxIter, Forms.frmTPF_Optim_Param.txtMaxIter.Text)
+               Assert.True(TPF_Optim.Parameters_default)
+               Messages.Clear()
+               With Forms.frmTPF_Optim_Kr
+                   Dim was = .txtRef_Power_Alpha_Initial.Text
+                   Type(.txtRef_Power_Alpha_Initial, "x")
+                   .txtRef_Power_Alpha_Initial.Text = was
+               End With
+               Assert.Equal({"Please enter a numeric value in every field."}, Messages)
                Assert.Equal(TPF_Optim.Ref_Power_Alpha_Final_SI, TPF_Optim.Ref_Power_Alpha_Initial_SI)
            End Sub)
     End Sub
