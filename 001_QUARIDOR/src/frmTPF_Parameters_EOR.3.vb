@@ -96,7 +96,7 @@ Partial Friend Class frmTPF_Parameters_EOR
 
             If .Rho_s_U = "" Then .Rho_s_U = "g/l"
             cboRock_Density_U.Text = .Rho_s_U
-            txtRock_Density.Text = VB.Format(.Rho_s_SI / Factor_Unit("concentration", .Rho_s_U), .Rho_s_F)
+            txtRock_Density.Text = VB.Format(.Rho_s_SI / Factor_Unit("density", .Rho_s_U), .Rho_s_F)
             txtRock_Density.AccessibleDescription = .Rho_s_F
 
             If .Pc_IFT_U = "" Then .Pc_IFT_U = "mN/m"
