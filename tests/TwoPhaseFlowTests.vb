@@ -565,6 +565,13 @@ Public Class TwoPhaseFlowTests
                    Next
                    Assert.InRange(.Tab_Profil(5, n), -0.000001, 0.000001)
                End With
+               ' The salinity units and a rock density in g/m3 are taken as chosen.
+               With Forms.frmTPF_Parameters_EOR
+                   .cboLS_U.Text = "mg/l" : .cboHS_U.Text = "mg/l"
+                   Assert.Equal(0.005, TPF_EOR.LS_SI, 9) : Assert.Equal(0.03, TPF_EOR.HS_SI, 9)
+                   .cboRock_Density_U.Text = "g/m3" : .txtRock_Density.Text = "2650000" : .Validate_Renamed()
+                   Assert.Equal(2650, TPF_EOR.Rho_s_SI, 6) : Assert.Equal(2650000, CDbl(.txtRock_Density.Text), 3)
+               End With
            End Sub)
     End Sub
 End Class
