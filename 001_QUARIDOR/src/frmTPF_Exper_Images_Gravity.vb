@@ -15,7 +15,9 @@ Friend Class frmTPF_Exper_Images_Gravity
             ' Reset to the blank image first. Any GravityType or DisplacementType not listed below
             ' leaves PictGravity blank, and the horizontal case captures this blank as its
             ' background.
+            Dim vl_old As System.Drawing.Image = PictGravity.Image
             PictGravity.Image = PictBlanc.Image
+            If vl_old IsNot Nothing AndAlso vl_old IsNot PictBlanc.Image Then vl_old.Dispose()
 
             Select Case .GravityType
                 Case "horizontal"
