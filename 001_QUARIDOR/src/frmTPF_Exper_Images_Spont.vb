@@ -29,7 +29,9 @@ Partial Friend Class frmTPF_Exper_Images_Spont
         Dim grph As Graphics
         With TPF_flow
             ' Clears whatever a previous call showed before a template is chosen.
+            Dim OldImage As Image = PictSpontaneous.Image
             PictSpontaneous.Image = PictBlanc.Image
+            If OldImage IsNot Nothing AndAlso OldImage IsNot PictBlanc.Image Then OldImage.Dispose()
             ' Option Compare Text makes these string cases ignore letter case. If either value
             ' matches no case, the blank image set above stays on screen.
             Select Case .DisplacementType
