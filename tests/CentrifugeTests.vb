@@ -427,6 +427,29 @@ Public Class CentrifugeTests
                For i = 1 To n
                    Assert.Equal(w(i - 1), TPF_flow.BlocTime_6_SI(i), 9)
                Next
+               ' A 90 degree contact angle gives no Bond numbers, only the message; block times from speed data
+               ' (table 67: 1000 rpm, one sample at 1950, then 2000) count the sample that opens a step once.
+               home.cmdSampleFluids.PerformClick()
+               Forms.frmTPF_SampleFluids._txtSamplePermeability_2.Text = "100" : Forms.frmTPF_SampleFluids.Validate_Renamed()
+               Messages.Clear()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .CheckBondNumber.CheckState = CheckState.Checked
+                   .txtIFT.Text = "30" : .txtTheta.Text = "90"
+                   .Validate_Renamed()
+                   Assert.Contains(Messages, Function(m) m.Contains("contact angle cannot be 90 degree"))
+                   Assert.Equal(0, TPF_flow.BondNumber_SI(1))
+                   With VAR_DataPoints(67)
+                       .NbPoints = 20 : ReDim .Values_SI(3, 20)
+                       For i = 0 To 20
+                           .Values_SI(1, i) = 60 * i : .Values_SI(2, i) = If(i < 10, 1000, If(i = 10, 1950, 2000)) * Math.PI / 30
+                       Next
+                   End With
+                   .BtnGetBTFromSpeed.PerformClick()
+                   VAR_DataPoints(67).NbPoints = 0
+                   Assert.Equal(2, .flextable.RowCount)
+                   Assert.Equal("2000.0", .flextable.Item(1, 1).Value)
+               End With
            End Sub)
     End Sub
 
