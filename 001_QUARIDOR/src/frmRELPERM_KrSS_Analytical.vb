@@ -468,10 +468,10 @@ ControlError:
                 If NbRowsGrid > Nb_ligne Then
                     For indice = NbRowsGrid - 1 To Nb_ligne Step -1
                         ' here we remove the row from the DataTable
-                        DataGrid.Rows.Remove(DataGrid.Rows(indice - 1))
+                        DataGrid.Rows.Remove(DataGrid.Rows(indice))
                     Next
                 ElseIf NbRowsGrid < Nb_ligne Then
-                    For indice = NbRowsGrid To Nb_ligne
+                    For indice = NbRowsGrid To Nb_ligne - 1
                         DataGrid.Rows.Add(New Object(0) {})
                     Next
                 End If
