@@ -70,6 +70,14 @@ Public Class TwoPhaseFlowTests
                Assert.Equal(Math.PI * 0.019 ^ 2 * 0.05 * 0.2, Sample.PoreVolume_SI, 9)
                home.cmdExper_type.PerformClick()
                Assert.Same(Forms.frmTPF_Exper_images_Kr.PictBoxKr.Image, Forms.frmTPF_Exper_Type.pictAffichage.Image)
+               ' A porous plate length that is not a number is refused with the message.
+               With Forms.frmTPF_Exper_Type
+                   ._optionExperimentType_8.PerformClick()
+                   Messages.Clear()
+                   ._txtPorousPlate_L_0.Text = "x"
+                   .cmdValidate.PerformClick()
+                   Assert.Contains("error: non numeric data", Messages)
+               End With
            End Sub)
     End Sub
 
