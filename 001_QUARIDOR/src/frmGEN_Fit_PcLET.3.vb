@@ -22,15 +22,15 @@ Partial Friend Class frmGEN_Fit_PcLET
 
         Message = ""
 
-		' Stays True while the controls are filled, and is lowered just before Actualise_Check_Box
-		' runs.
-		Navigation.Flag_ActualiseFrames = True
         If Indice = 0 Then
             Exit Sub
         End If
         If Indice <> frmIndex Then
             Exit Sub
         End If
+		' Stays True while the controls are filled, and is lowered just before Actualise_Check_Box
+		' runs.
+		Navigation.Flag_ActualiseFrames = True
 
 		Message = "error in unit factor, will continue with 1 check" & " the definition of units"
         With VAR_InfoGraph_EditPoints(Indice)
