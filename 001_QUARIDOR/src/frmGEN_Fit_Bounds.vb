@@ -66,8 +66,8 @@ Friend Class frmGEN_Fit_Bounds
     Sub Actualise_Frames()
         ' Set while the boxes are refilled so their Leave handlers skip Validate_Renamed instead
         ' of reading half-updated text.
-        Navigation.Flag_ActualiseFrames = True
         If Indice = 0 Then Exit Sub
+        Navigation.Flag_ActualiseFrames = True
         ' The frame is hidden for every model type but "log(1-X/X)". Option Compare Text makes
         ' these string cases ignore letter case.
         frameLoxXFit.Visible = False
