@@ -907,26 +907,26 @@ except:
             ' previous values.
             If optionLogBeta_Threshold_SMax.Checked Then
                 .Threshold = "threshold_Smax"
-                .PoSmax_Initial_SI = ratio_y * Xo_Initial_SI + shift_y
+                .PoSmax_Initial_SI = ratio_y * (Xo_Initial_SI + shift_y)
                 .PoSmax_SI = .PoSmax_Initial_SI
                 .PoSmax_Fit = CBool(CheckLogBeta_Po_Fit.CheckState)
 
             ElseIf optionLogBeta_Threshold_SMin.Checked Then
                 .Threshold = "threshold_Smin"
-                .PoSmin_Initial_SI = ratio_y * Xo_Initial_SI + shift_y
+                .PoSmin_Initial_SI = ratio_y * (Xo_Initial_SI + shift_y)
                 .PoSmin_SI = .PoSmin_Initial_SI
                 .PoSmin_Fit = CBool(CheckLogBeta_Po_Fit.CheckState)
 
             ElseIf optionLogBeta_NoThreshold.Checked Then
                 .Threshold = "nothreshold"
-                .Po_Initial_SI = ratio_y * Xo_Initial_SI + shift_y
+                .Po_Initial_SI = ratio_y * (Xo_Initial_SI + shift_y)
                 .Po_SI = .Po_Initial_SI
                 .Po_Fit = CBool(CheckLogBeta_Po_Fit.CheckState)
             End If
 
             ' pt
             Xo_Initial_SI = txtLogBeta_Pt_Initial.Text
-            .Pt_Initial_SI = ratio_y * Xo_Initial_SI + shift_y
+            .Pt_Initial_SI = ratio_y * (Xo_Initial_SI + shift_y)
             .Pt_SI = .Pt_Initial_SI
             .Pt_Fit = CBool(CheckLogBeta_Pt_Fit.CheckState)
 
@@ -939,20 +939,20 @@ except:
 
             ' So
             Xo_Initial_SI = txtLogBeta_So_Initial.Text
-            .So_Initial_SI = ratio_x * Xo_Initial_SI + shift_x
+            .So_Initial_SI = ratio_x * (Xo_Initial_SI + shift_x)
             .So_SI = .So_Initial_SI
             .So_Fit = CBool(CheckLogBeta_So_Fit.CheckState)
             .So_Adim = GEN_Calcul_XAdim(.So_SI) 'Adimensionnal So_SI
 
             ' Xmin
             Xo_Initial_SI = txtLogBeta_Smin_Initial.Text
-            .Smin_Initial_SI = ratio_x * Xo_Initial_SI + shift_x
+            .Smin_Initial_SI = ratio_x * (Xo_Initial_SI + shift_x)
             .Smin_SI = .Smin_Initial_SI
             .Smin_Fit = CBool(CheckLogBeta_Smin_Fit.CheckState)
 
             ' Xmax
             Xo_Initial_SI = txtLogBeta_Smax_Initial.Text
-            .Smax_Initial_SI = ratio_x * Xo_Initial_SI + shift_x
+            .Smax_Initial_SI = ratio_x * (Xo_Initial_SI + shift_x)
             .Smax_SI = .Smax_Initial_SI
             .Smax_Fit = CBool(CheckLogBeta_Smax_Fit.CheckState)
 
