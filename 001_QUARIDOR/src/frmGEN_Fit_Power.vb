@@ -288,9 +288,9 @@ Friend Class frmGEN_Fit_Power
          .YMax_Fit = CBool(-checkYMax_Fit.CheckState)
          '
          .Alpha_Initial_SI = CDbl(txtAlpha_Initial.Text)
-         ' Converts the entered a from display units to SI as text × factor + shift. For example,
+         ' Converts the entered a from display units to SI as (text + shift) × factor. For example,
          ' factor 1000, shift 0 and text 2 give 2000.
-         .YMax_Initial_SI = CDbl(txtYMax_Initial.Text) * xmul + xshift
+         .YMax_Initial_SI = (CDbl(txtYMax_Initial.Text) + xshift) * xmul
          '
          ' par defaut la valeur de fit = valeur initiale pour rester avec cette valeur
          ' si on valide meme sans faire le fit
