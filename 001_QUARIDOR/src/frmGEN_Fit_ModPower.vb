@@ -19,7 +19,7 @@ Friend Class frmGEN_Fit_ModPower
         Navigation.Flag_ActualiseFrames = False
     End Sub
 
-    Private Sub frmGEN_Fit_ModPower_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmGEN_Fit_ModPower_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
         ' Restores the global Indice to this form's record, so later handlers act on this form and
         ' not on another open fit window.
         Indice = frmIndex
