@@ -9,13 +9,13 @@ Friend Class frmGEN_Fit_Power
 
          '
          Navigation.Flag_ActualiseFrames = True
-         optionComplementary.Checked = VAR_PowerFit(Indice).Complementary
+         optionComplementary.Checked = VAR_PowerFit(frmIndex).Complementary
          Navigation.Flag_ActualiseFrames = False
          '
 
    End Sub
 
-   Private Sub frmGEN_Fit_Power_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus
+   Private Sub frmGEN_Fit_Power_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.GotFocus, Me.Activated
 
       ' Indice is shared by all windows. Most methods here exit unless it equals this window's
       ' index.
