@@ -85,7 +85,7 @@ Friend Class frmGEN_Fit_LogBeta
 	Private Sub frmGEN_Fit_LogBeta_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
 		
 		Navigation.Flag_ActualiseFrames = TRUE
-		Select Case VAR_LogBetaFit(Indice).Threshold
+		Select Case VAR_LogBetaFit(frmIndex).Threshold
 			Case "threshold_Smax"
 				With optionLogBeta_Threshold_SMax
 					.Checked = TRUE
