@@ -112,7 +112,7 @@ Partial Friend Class frmGEN_Fit_PcLET
 
         ' Option Compare Text makes these matches case-insensitive. A LET_Type that matches no
         ' case leaves all three options as they were.
-        Select Case VAR_Pc_LETFit(Indice).LET_Type
+        Select Case VAR_Pc_LETFit(frmIndex).LET_Type
             Case "primary_drainage"
                 optionLET_PrimaryDrainage.Checked = True
             Case "imbibition"
