@@ -232,10 +232,12 @@ Public Class frmGEN_Graph_EditPoints
     ''' it.
     ''' </summary>
     Private Sub frmGEN_Graph_EditPoints_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.LostFocus
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+        If Me.WindowState <> FormWindowState.Minimized Then
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+        End If
     End Sub
 
     Private Sub frmGEN_Graph_EditPoints_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -308,10 +310,12 @@ Public Class frmGEN_Graph_EditPoints
         frmGEN_Main.mnuFilePrint.Tag = "E" & frmIndex
     End Sub
     Private Sub tChart_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TChart.Leave
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
-        VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+        If Me.WindowState <> FormWindowState.Minimized Then
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
+            VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
+        End If
         frmGEN_Main.mnuFilePrint.Enabled = False
     End Sub
     ''' <summary>
