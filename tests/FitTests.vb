@@ -230,6 +230,33 @@ Public Class FitTests
            End Sub)
     End Sub
 
+    ' A fit window keeps the unit rule of the graphs, SI = factor * (value + shift): with Y factor
+    ' 2 and shift 1, an Ymax of 3 typed in the modified power window is stored as 8 and shown again
+    ' as 3. A fit window's refresh while no graph or another graph is current leaves the refresh flag down.
+    <Fact>
+    Public Sub FitWindowsKeepUnitsAndTheRefreshFlag()
+        Ui(Sub()
+               MakeData("modified Power", {1.5, 2, 0.3, 1.2})
+               Select_Initialisation_LISS()
+               Dim home = Forms.frmTOOLS_LISS_Home
+               home.cboFit_Type.SelectedIndex = home.cboFit_Type.Items.IndexOf("modified Power")
+               home.cmdFit.PerformClick()
+               Dim f = Forms.frmGEN_Fit_ModPower
+               VAR_InfoGraph_EditPoints(1).UnitYFactor = 2 : VAR_InfoGraph_EditPoints(1).UnitYshift = 1
+               f.txtYMax_Initial.Text = "3"
+               Indice = 1 : f.Validate_Renamed()
+               Assert.Equal(8.0, VAR_ModPowerFit(1).YMax_Initial_SI, 9)
+               Assert.Equal(3.0, Val(f.txtYMax_Initial.Text), 9)
+               f.Close() : home.Close()
+               For Each refresh As Action In {Sub() Forms.frmGEN_Fit_Splines.Actualise_Frames(), Sub() Forms.frmGEN_Fit_LogBeta.Actualise_Frames(), Sub() Forms.frmGEN_Fit_PcLET.Actualise_Frames()}
+                   Indice = 0 : Navigation.Flag_ActualiseFrames = False
+                   refresh()
+                   Assert.False(Navigation.Flag_ActualiseFrames)
+               Next
+               Indice = 1
+           End Sub)
+    End Sub
+
     ' The parabolic window fits its own graph 1, even after another graph (dY/dLnX) was ticked:
     ' 3 - t - t^2 / 2 with t = X / 2 is 3 - X / 2 - X^2 / 8. Its Accept and Validate too act on
     ' graph 1 while dY/dLnX is current: with b2 held, the point at X = 1 dragged up by 1 in the
