@@ -465,11 +465,11 @@ ErrorHandler:
             Select Case Err.Number
                 ' 53 is the runtime's file-not-found code and 13 its type-mismatch code.
                 Case 53
-                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                    MsgBox("cannot open: " & GEN_Info.FileAsciiShort)
                 Case 13
                     MsgBox("non compatible format ")
                 Case Else
-                    MsgBox("problem with file format " & GEN_Info.NomProjetShort)
+                    MsgBox("problem with file format " & GEN_Info.FileAsciiShort)
             End Select
         End If
     End Sub
@@ -608,11 +608,11 @@ ErrorHandler:
         If Err.Number <> 32755 Then
             Select Case Err.Number
                 Case 53
-                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                    MsgBox("cannot open: " & GEN_Info.FileAsciiShort)
                 Case 13
                     MsgBox("non compatible format ")
                 Case Else
-                    MsgBox("problem with file " & GEN_Info.NomProjetShort)
+                    MsgBox("problem with file " & GEN_Info.FileAsciiShort)
             End Select
         End If
     End Sub
@@ -684,11 +684,11 @@ ErrorHandler:
         If Err.Number <> 32755 Then
             Select Case Err.Number
                 Case 53
-                    MsgBox("cannot open: " & GEN_Info.NomProjetShort)
+                    MsgBox("cannot open: " & GEN_Info.FileAsciiShort)
                 Case 13
                     MsgBox("non compatible format ")
                 Case Else
-                    MsgBox("problem with file " & GEN_Info.NomProjetShort)
+                    MsgBox("problem with file " & GEN_Info.FileAsciiShort)
             End Select
         End If
     End Sub
