@@ -516,7 +516,7 @@ label0:
 		If Err.Number <> 32755 Then
 			Select Case Err.Number
 				Case 53
-					Txt = "cannot open: " & GEN_Info.NomProjetShort
+					Txt = "cannot open: " & GEN_Info.FileAsciiShort
 				Case 13, 62
 					Txt = "non compatible format "
 				Case Else
