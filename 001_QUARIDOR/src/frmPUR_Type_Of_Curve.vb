@@ -194,7 +194,7 @@ Friend Class frmPUR_Type_Of_Curve
 			
 			' In from-intrusion mode the minimum volume follows the first intrusion point.
 			If CheckBoxFromIntrusionFirstAndLastPoints.Checked = True Then
-				txtminVolume.Text = Format(V, Purcell.FirstPoint_Intrusion_F)
+				txtminVolume.Text = Format(V, Purcell.MinPoreVolume_F)
 			End If
 		End If
 		
