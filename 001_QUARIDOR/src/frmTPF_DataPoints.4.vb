@@ -281,7 +281,7 @@ Error_routine:
 
         ' Turns the shared Pc multi tag into the value for the chosen part, as the option handler
         ' does.
-        If Indice = 202 Then
+        If Indice = 202 And GEN_Fonctions.loIsNumeric(cboPcMulti.Text) Then
             Indice = Indice + CInt(cboPcMulti.Text) - 1
         End If
 
