@@ -168,6 +168,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	
 	Private Sub txtNb_TextLines_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtNb_TextLines.Leave
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
+        If Not IsNumeric(txtNb_TextLines.Text) Then Exit Sub
         Map.Nb_TextLines = CInt(txtNb_TextLines.Text)
         Call Actualise_Frames()
 
@@ -183,6 +184,7 @@ Partial Friend Class frmTOOLS_MAP_Home
 	
 	Private Sub txtNbRows_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtNbRows.Leave
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
+        If Not IsNumeric(txtNbRows.Text) Then Exit Sub
         Map.Nb_Row = CInt(txtNbRows.Text)
         Call Actualise_Frames()
 
