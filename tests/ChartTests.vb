@@ -225,7 +225,8 @@ Public Class ChartTests
 
     ' 2D Maps: two Campbell files (a header line, then "row, column, value" records of a 3 x 2 grid)
     ' exported as an animation: one numbered JPEG frame per file, each drawing its own grid
-    ' (grey levels: the lowest value black, the highest white).
+    ' (grey levels: the lowest value black, the highest white). A third file asked for is missing:
+    ' that is reported and the animation ends; an emptied column box is ignored.
     <Fact>
     Public Sub MapWritesOneJpegFramePerCampbellFile()
         LogIn()
@@ -241,13 +242,14 @@ Public Class ChartTests
                Forms.frmGEN_Home.cmdMap.PerformClick()
                GEN_Info.Dir_Ascii = dir & Path.DirectorySeparatorChar
                With Forms.frmTOOLS_MAP_Home
-                   For Each t In {(.txtNbCols, "3"), (.txtNbRows, "2"), (.txtNb_TextLines, "1")}
+                   For Each t In {(.txtNbCols, ""), (.txtNbCols, "3"), (.txtNbRows, "2"), (.txtNb_TextLines, "1")}
                        t.Item1.Text = t.Item2 : Raise(t.Item1, "Leave", EventArgs.Empty)
                    Next
-                   .txtNbFiles.Text = "2" : .txtFirstFile_Name.Text = "camp" : .txtIncrement.Text = "1" : .txtFirstFile_Nb.Text = "1"
+                   .txtNbFiles.Text = "3" : .txtFirstFile_Name.Text = "camp" : .txtIncrement.Text = "1" : .txtFirstFile_Nb.Text = "1"
                    AnswerFileDialog(Path.Combine(dir, "frame"))
                    .cmdExport.PerformClick()
                    Assert.Equal(6, .TChart1.Series(0).Count)
+                   Assert.Contains(Messages, Function(m) m.StartsWith("error in loading file"))
                    .Close()
                End With
            End Sub)

@@ -65,6 +65,10 @@ Public Class CurveFittingTests
                    Assert.Equal(130 / 42, .Average, 3)
                End With
                Assert.Equal(Lissage.Average.ToString("0.000"), s.txtAverage.Text)
+               ' The numerical integral over a reticle that starts before the data starts at 0 on the first sample with data.
+               Type(s.txtXMin, "0") : Type(s.txtXMax, "6")
+               s.CheckIntegral_num.CheckState = CheckState.Checked
+               Assert.True(Ends(8)(0) > 1 AndAlso Ends(8)(1) = 0, String.Join(" ", Ends(8)))
            End Sub)
     End Sub
 

@@ -127,6 +127,9 @@ Public Class ModulesTests
                            End Function
                Dim pc1 = pcRes("100")
                Assert.True(pc1 > 0) : Assert.Equal(pc1 / 2, pcRes("400"), 6)
+               ' the same fluid on both sides is refused: a warning, and both names back to the placeholders
+               Forms.frmPUR_Pc.cboRefFluid.Text = "oil" : Forms.frmPUR_Pc.cboNonRefFluid.Text = "oil"
+               Assert.True(Said().Contains("the two fluids are identical") AndAlso NonRefFluid.Name = "nonref", Said())
                Click(Forms.frmPUR_Home, "cmdPerm")
                Assert.DoesNotContain("error: missing or non numeric data", Said())
                ' a porosity with more digits than the window shows is kept as the window stays open
