@@ -159,7 +159,7 @@ Friend Class frmCentri_Pc_Advanced
             ' A base of 1.0001 or less is replaced by 2 in the data only. The text box keeps its
             ' previous text.
             If (.Splines_Base > 1.0001) Then
-                txtBase.Text = Format(.Splines_Base, "0.00")
+                txtBase.Text = Format(.Splines_Base, "0.00##############")
             Else
                 .Splines_Base = 2.0#
             End If

@@ -507,7 +507,7 @@ EventExitSub:
             ' A base of 1.0001 or less is reset to 2 in the record. The text box keeps its
             ' previous text.
             If .Base > 1.0001 Then
-                txtBase.Text = Format(.Base, "0.00")
+                txtBase.Text = Format(.Base, "0.00##############")
             Else
                 .Base = 2.0
             End If

@@ -474,7 +474,7 @@ Friend Class frmPERM_Parameters_USS
                 ' Validate_Renamed rejects them from the text box.
                 If .Base < 1.0001 Then .Base = 2
 
-                txtBase.Text = Format$(.Base, "0.00")
+                txtBase.Text = Format$(.Base, "0.00##############")
 
                 ChecklogScale_reverse.CheckState = -CInt(.Logscale_Reverse)
 

@@ -214,7 +214,7 @@ Partial Friend Class frmTPF_Optim_Objective
 			If .Base < 1.0001 Then 
 				.Base = 2
 			End If
-			txtBase.Text = Format(.Base, "0.00")
+			txtBase.Text = Format(.Base, "0.00##############")
 			ChecklogScale_reverse.CheckState = -CInt(.Logscale_Reverse)
 		End With
 		

@@ -724,7 +724,7 @@ cmdNum_Simul_Click_Error:
 			' Uses the same 1.0001 threshold as Validate_Renamed, so a stored base of 1 or less is
 			' shown as 2.
 			If .Base < 1.0001 Then .Base = 2
-			txtBase.Text = Format(.Base, "0.00")
+			txtBase.Text = Format(.Base, "0.00##############")
 			ChecklogScale_reverse.CheckState = -CInt(.Logscale_Reverse)
 		End With
 
