@@ -461,6 +461,7 @@ Suite:
         Exit Sub
 ErrorHandler:
         Cursor.Current = Cursors.Default
+        FileClose(1)
         If Err.Number <> 32755 Then
             Select Case Err.Number
                 ' 53 is the runtime's file-not-found code and 13 its type-mismatch code.
