@@ -342,7 +342,7 @@ error_remove:
 		
 		'display radio buttons
 		' validates options
-		For	Each obj In Me.Controls
+		For	Each obj In FramePressures.Controls
 			If TypeOf obj Is System.Windows.Forms.RadioButton Then
 				If loIsNumeric(obj.Tag) Then
 					If Indice = CInt(obj.Tag) Then
@@ -497,7 +497,7 @@ Fin_RawData_Channel:
 		
 		Dim obj As Control
 		
-		For	Each obj In Me.Controls
+		For	Each obj In FramePressures.Controls
 			If TypeOf obj Is System.Windows.Forms.RadioButton Then
 				Dim optionPressures As RadioButton = obj
 				Dim checkedvalue = optionPressures.Checked
