@@ -340,6 +340,7 @@ Friend Class frmRELPERM_KrSS_Analytical
         Title = " ex: 0.000 or 0.00E+00"  ' Set title.
         Help = False    ' Set Help button.
         Response = InputBox(Title, msg, Format)    ' Get user response.
+        If Response = "" Then Exit Sub
 
         With KrSS
             For Indice1 = Indice1 To Indice2
