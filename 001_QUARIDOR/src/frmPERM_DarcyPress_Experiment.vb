@@ -177,7 +177,7 @@ Friend Class frmPERM_DarcyPress_Experiment
         End If
         GEN_Defaut.Navigation.Feuille_Visible(95) = False
     End Sub
-    Private Sub cboUnit_Pressure_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Pressure_0.SelectedIndexChanged, _cboUnit_Pressure_1.SelectedIndexChanged, _cboUnit_Pressure_2.SelectedIndexChanged
+    Private Sub cboUnit_Pressure_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Pressure_0.SelectedIndexChanged, _cboUnit_Pressure_1.SelectedIndexChanged, _cboUnit_Pressure_2.SelectedIndexChanged, _cboUnit_Pressure_3.SelectedIndexChanged, _cboUnit_Pressure_4.SelectedIndexChanged
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
         If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
         Dim Index As Short = GetIndex(eventSender)
