@@ -904,8 +904,7 @@ LabelError:
             ' excluded from the fit.
             If .Inertia Then
                 .beta_U = cboUnit_Beta.Text
-                value = CType(txtbeta_Initial.Text, System.Double)
-                .beta_Initial_SI = value * GEN_Units.Factor_Unit("inverse_length", .beta_U)
+                .beta_Initial_SI = CType(txtbeta_Initial.Text, System.Double) * GEN_Units.Factor_Unit("inverse_length", .beta_U)
                 .beta_Fit = checkbeta_Fit.CheckState
             Else
                 .beta_Initial_SI = 0
@@ -914,8 +913,7 @@ LabelError:
 
             If .Klinkenberg Then
                 .b_U = cboUnit_b.Text
-                value = CType(txtb_Initial.Text, System.Double)
-                .b_Initial_SI = value * GEN_Units.Factor_Unit("pressure", .b_U)
+                .b_Initial_SI = CType(txtb_Initial.Text, System.Double) * GEN_Units.Factor_Unit("pressure", .b_U)
                 .b_Fit = Checkb_fit.CheckState
             Else
                 .b_Initial_SI = 0
@@ -968,10 +966,8 @@ LabelError:
                 ' division stays finite.
                 .Tubing_Poiseuille = 0
                 For counter = 1 To .Tubing_Nb
-                    value = CType(txtTubing_Diameter(counter).Text, System.Double)
-                    .Tubing_Diameter_SI(counter) = value * GEN_Units.Factor_Unit("length", .Tubing_Diameter_U)
-                    value = CType(txtTubing_Length(counter).Text, System.Double)
-                    .Tubing_Length_SI(counter) = value * GEN_Units.Factor_Unit("length", .Tubing_Length_U)
+                    .Tubing_Diameter_SI(counter) = CType(txtTubing_Diameter(counter).Text, System.Double) * GEN_Units.Factor_Unit("length", .Tubing_Diameter_U)
+                    .Tubing_Length_SI(counter) = CType(txtTubing_Length(counter).Text, System.Double) * GEN_Units.Factor_Unit("length", .Tubing_Length_U)
 
                     If .Tubing_Diameter_SI(counter) > 1.0E-10 Then
                         .Tubing_Poiseuille = .Tubing_Poiseuille + .Tubing_Length_SI(counter) / .Tubing_Diameter_SI(counter) ^ 4
