@@ -420,6 +420,8 @@ Public Class PermeabilityTests
                If Not Forms.frmPERM_Parameters_USS.checkLogScale.Checked Then Press(Forms.frmPERM_Parameters_USS.checkLogScale)
                Type(Forms.frmPERM_Parameters_USS.txtBase, "2")
                Assert.True(Simul_Output.LogScale)
+               Type(Forms.frmPERM_Parameters_USS.txtAccuracy, "1.0E-06") : Type(Forms.frmPERM_Parameters_USS.txtOptimParamBorne, "20")
+               Assert.Equal({0.000001, 20.0}, {Permeability_USS.Accuracy, Permeability_USS.Param_Limit})
                GEN_Info.FileReport = ""
                AnswerFileDialog(file)
                Press(Forms.frmPERM_Home.cmdReport)
@@ -540,6 +542,15 @@ Public Class PermeabilityTests
                    Assert.Equal(rec, CInt(.Values_SI(3, 1)))
                End With
                Assert.Equal(17, CInt(VAR_DataPoints(rec).Values_SI(3, 1)))
+               ' The window shows the current series (P up, 8) checked among its options.
+               Indice = 8 : d.Actualise_Frames()
+               Assert.True(d.optionPressures(2).Checked)
+               ' A window layout saved with no LED open holds no LED (a single 0), not the previous list.
+               DAQ_Misc.DAQ.INT_indice_LED = {7}
+               Select_MnuDisplayGraph_PERM()
+               Press(Forms.frmPERM_GraphTable_Selection._cmdAffichage_Save_1)
+               Assert.Equal({0}, DAQ_Misc.DAQ.INT_indice_LED)
+               Forms.frmPERM_GraphTable_Selection.Close()
            End Sub)
         Pump(500) ' the windows' pending paints, before the runner unloads the test domain
     End Sub
@@ -575,6 +586,13 @@ Public Class PermeabilityTests
                    Assert.Equal(100 * Enumerable.Range(14, 4).Average(Function(t) mbar(t)), .Values_SI(2, 4), 6)
                End With
                Assert.Equal(500000.0 + PDOS.Manip_P_Atm_SI, PDOS.Pressure_Sat_SI, 6)
+               ' The averaging windows keep their number format through the validation.
+               Assert.DoesNotContain(PDOS.Manip_Average_F.Take(5), Function(f) String.IsNullOrEmpty(f))
+               ' A removal pass over an even count (first 100 points, no pair merged) keeps the last one.
+               VAR_DataPoints(2).NbPoints = 100
+               r.txtRemove_Interval.Text = "0" : r.TxtRemove_NbLoops.Value = 1
+               Press(r.cmdRemove)
+               Assert.Equal(100, VAR_DataPoints(2).NbPoints) : Assert.Equal(99.0, VAR_DataPoints(2).Values_SI(1, 100))
            End Sub)
     End Sub
 
@@ -639,6 +657,14 @@ Public Class PermeabilityTests
                Assert.Equal({95000.0, 115000.0}, {VAR_DataPoints(7).Values_SI(2, 1), VAR_DataPoints(7).Values_SI(2, 41)})
                Assert.Equal({540000.0, 500000.0}, {VAR_DataPoints(8).Values_SI(2, 1), VAR_DataPoints(8).Values_SI(2, 41)})
                Assert.Equal({-445000.0, -385000.0}, {VAR_DataPoints(14).Values_SI(2, 1), VAR_DataPoints(14).Values_SI(2, 41)})
+               ' P up recorded 10 s longer (to 70 s): with no final time set, it becomes the later end.
+               Dim w(3, 71) As Double
+               For i = 1 To 71
+                   w(1, i) = i - 1 : w(2, i) = 600000.0 : w(3, i) = 1
+               Next
+               VAR_DataPoints(18).NbPoints = 71 : VAR_DataPoints(18).Values_SI = w
+               Permeability_USS.Manip_Temps_Final_SI = 0 : p.Actualise_Frames()
+               Assert.Equal("70.00", p.txtFinalT.Text)
            End Sub)
         Pump(500)
     End Sub
