@@ -112,7 +112,7 @@ Partial Class frmDISP_Correction_Normalization
         Me.cboUnitTemperature.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboUnitTemperature.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboUnitTemperature.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboUnitTemperature.Items.AddRange(New Object() {"mm", "cm", "m", "inch", "foot"})
+        Me.cboUnitTemperature.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboUnitTemperature.Location = New System.Drawing.Point(136, 47)
         Me.cboUnitTemperature.Name = "cboUnitTemperature"
         Me.cboUnitTemperature.RightToLeft = System.Windows.Forms.RightToLeft.No

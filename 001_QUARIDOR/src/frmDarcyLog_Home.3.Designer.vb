@@ -556,7 +556,7 @@ Partial Class frmDarcyLog_Home
         Me.cboUnit_temperature.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboUnit_temperature.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboUnit_temperature.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboUnit_temperature.Items.AddRange(New Object() {"micron", "mm", "cm", "m", "inch", "foot"})
+        Me.cboUnit_temperature.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboUnit_temperature.Location = New System.Drawing.Point(216, 200)
         Me.cboUnit_temperature.Name = "cboUnit_temperature"
         Me.cboUnit_temperature.RightToLeft = System.Windows.Forms.RightToLeft.No

@@ -1480,7 +1480,7 @@ Partial Friend Class frmPERM_Home
         Me.cboUnit_DisplayTemperature.Cursor = System.Windows.Forms.Cursors.Default
         Me.cboUnit_DisplayTemperature.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboUnit_DisplayTemperature.ForeColor = System.Drawing.SystemColors.WindowText
-        Me.cboUnit_DisplayTemperature.Items.AddRange(New Object() {"Pa", "kPa", "khPa", "bar", "mbar", "psi"})
+        Me.cboUnit_DisplayTemperature.Items.AddRange(New Object() {"Celsius", "Farenheit", "Kelvin", "Rankine"})
         Me.cboUnit_DisplayTemperature.Location = New System.Drawing.Point(16, 48)
         Me.cboUnit_DisplayTemperature.Name = "cboUnit_DisplayTemperature"
         Me.cboUnit_DisplayTemperature.RightToLeft = System.Windows.Forms.RightToLeft.No
