@@ -224,6 +224,7 @@ Partial Friend Class frmATAP_Panel
 				.Visible = 0
 			End With
 		End If
+		DAQ_Misc.VAR_DisplaySetUpPanel.Visible = 0
 
 		GEN_Defaut.Navigation.Feuille_Visible(100) = 0
 		SaveFontSize = 0
