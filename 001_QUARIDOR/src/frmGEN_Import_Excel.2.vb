@@ -380,8 +380,8 @@ CloseImportLabel:
 
         ErrMessageMain = ""
 
-        ' Any runtime error jumps to l1 and returns False. It does not save the log, and
-        ' ErrMessageMain may still be empty, so the caller may show only its "see log file" line.
+        ' Any runtime error jumps to l1, which logs the error, puts it in ErrMessageMain and
+        ' returns False. It does not save the log file.
         On Error GoTo l1
         'pas de sauvegarde auto à cette étape
 
@@ -589,8 +589,11 @@ CloseImportLabel:
         Return True
 
 
-' Error exit. The log is not written on this path.
+' Error exit. The log file is not written on this path.
 l1:
+        ErrMessageMain = "Error importing Excel File: " & Path_ExcelFile & vbNewLine & Err.Description.ToString
+        ImportLog.AppendLine(ErrMessageMain)
+        UpdateTextBoxProcessLog()
 
         'erreur loading project
         Return False
