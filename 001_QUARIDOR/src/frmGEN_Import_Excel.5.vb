@@ -358,13 +358,16 @@ L7:
 
                 ' This is the only normal exit. Every other path ends at L12, which logs "Error
                 ' loading Profiles", even when the saturation profiles loaded.
+                If ErrorMessage <> "" Then
+                    ImportLog.AppendLine(ErrorMessage)
+                    UpdateTextBoxProcessLog()
+                End If
                 Exit Sub
             End If
         End With
 
 L12:
-        ' ErrorMessage is written to the log when execution reaches L7 or L12. A message set
-        ' after L7, on a path that then exits normally, is never shown.
+        ' ErrorMessage is written to the log at L7, at the normal exit and here.
         If ErrorMessage <> "" Then
             ImportLog.AppendLine(ErrorMessage)
             UpdateTextBoxProcessLog()
