@@ -393,6 +393,8 @@ L5:
                         BI = 1
                         litTime = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime1_nocor_SI + BI - 1)(ExcelFileColumnIndexBloctime1_nocor_SI)))
                         .BlocTime_1_NoCor_SI(BI) = litTime * litTimeFactor
+                        .BlocTime_1_Cor_SI(BI) = litTime * litTimeFactor
+                        .BlocTime_1_SI(BI) = litTime * litTimeFactor
 
                         For BI = 2 To .BlocTime_Nb
                             litTime = Double.Parse(CStr(dtExcelFileData.Rows(ExcelFileRowIndexBloctime1_nocor_SI + BI - 1)(ExcelFileColumnIndexBloctime1_nocor_SI))) _
