@@ -506,16 +506,16 @@ L7:
                                 With TPF_flow
 
                                     Dim Index As Integer
-                                    Index = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI.GetLength(1) - 1
+                                    Index = GEN_Defaut.VAR_DataPoints(i).Values_SI.GetLength(1) - 1
 
-                                    If Not IsNothing(.BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)) Then
+                                    If Not IsNothing(.BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)) Then
 
-                                        .Duration_SI = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                        .BlocTime_1_NoCor_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                        .BlocTime_1_Cor_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                        .BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(ListIndice(0)).Values_SI(1, Index)
-                                        .BT_Time_U = GEN_Defaut.VAR_DataPoints(ListIndice(0)).UnitX
-                                        .BlocTime_UnitTime = GEN_Defaut.VAR_DataPoints(ListIndice(0)).UnitX
+                                        .Duration_SI = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                        .BlocTime_1_NoCor_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                        .BlocTime_1_Cor_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                        .BlocTime_1_SI(1) = GEN_Defaut.VAR_DataPoints(i).Values_SI(1, Index)
+                                        .BT_Time_U = GEN_Defaut.VAR_DataPoints(i).UnitX
+                                        .BlocTime_UnitTime = GEN_Defaut.VAR_DataPoints(i).UnitX
 
                                     End If
 
