@@ -430,11 +430,11 @@ Public Class AcquisitionTests
         LogIn()
         Dim tpl = Path.Combine(Dir, "tpl.xlsx"), book = Path.Combine(Dir, "run1.xlsx")
         Dim m = Function(cell As String, param As String) New String() {"x", "x", cell, param}
-        Xlsx(tpl, Sheet("template", m("Data", "sheet_data"), m("B:1", "GEN_Info.SampleName"), m("B:2", "sample.Length_SI"), m("C:2", "sample.UnitLength"),
+        Xlsx(tpl, Sheet("template", m("Data", "sheet_data"), m("B:1", "GEN_Info.SampleName"), m("C:1", "GEN_Info.Series_Reference"), m("B:2", "sample.Length_SI"), m("C:2", "sample.UnitLength"),
                         m("B:3", "RefFluid.Density_SI"), m("C:3", "RefFluid.Density_U"), m("B:4", "NonRefFluid.Density_SI"), m("C:4", "NonRefFluid.Density_U"),
                         m("A:6", "VAR_DataPoints(10).UnitX"), m("B:6", "VAR_DataPoints(10).UnitY"), m("A:7", "VAR_DataPoints(10).X"), m("B:7", "VAR_DataPoints(10).Y"),
                         m("D:6", "TPF_flow.BlocTime_UnitTime"), m("E:6", "TPF_flow.BlocTime_UnitSpeed"), m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_6_SI")))
-        Xlsx(book, Sheet("Data", {"sample", "plug A"}, {"length", "5", "cm"}, {"ref density", "1.1", "g/cm3"}, {"nonref density", "0.8", "g/cm3"},
+        Xlsx(book, Sheet("Data", {"sample", "plug A", "7"}, {"length", "5", "cm"}, {"ref density", "1.1", "g/cm3"}, {"nonref density", "0.8", "g/cm3"},
                          {"time", "vol out", "", "step end", "speed"}, {"s", "cm3", "", "s", "rpm"}, {"0", "0"}, {"100", "0.5"}, {"300", "0.7", "", "100", "1000"}, {"", "", "", "300", "2000"}))
         Ui(Sub()
                Dim f = ImportForm(book, False)
@@ -445,6 +445,7 @@ Public Class AcquisitionTests
                f.Close()
            End Sub)
         Assert.Equal("plug A", GEN_Info.SampleName)
+        Assert.Equal(7, GEN_Info.Series_Reference)
         Assert.Equal(0.05, Sample.Length_SI, 9)
         Assert.Equal(1100, RefFluid.Density_SI, 6)
         Assert.Equal(800, NonRefFluid.Density_SI, 6)
@@ -455,10 +456,34 @@ Public Class AcquisitionTests
             Assert.Equal(0.0000007, .Values_SI(2, 3), 12)
         End With
         Assert.Equal(2, TPF_flow.BlocTime_Nb)
+        Assert.Equal(100, TPF_flow.BlocTime_1_SI(1), 9)
         Assert.Equal(200, TPF_flow.BlocTime_1_NoCor_SI(2), 9)
         Assert.Equal(2000 * Math.PI / 30, TPF_flow.BlocTime_6_SI(2), 6)
         Assert.True(File.Exists(Path.Combine(Dir, "run1.cydx")))
         Assert.Contains("Loaded 3 points for VAR_DataPoints(10).", File.ReadAllText(Path.Combine(Dir, "run1.log")))
+
+        ' Steady state, named by the template as the form's list names it: each rate column goes to its own step array,
+        ' and step 1 has all its times.
+        tpl = Path.Combine(Dir, "tpl2.xlsx")
+        Xlsx(tpl, Sheet("template", m("Data", "sheet_data"), m("Two-Phase Flow", "GEN_Info.Categorie"), m("Steady-State (2 fluids)", "GEN_Info.SousCategorie"),
+                        m("Drainage", "TPF_Flow.DisplacementType"), m("A:6", "VAR_DataPoints(10).UnitX"), m("B:6", "VAR_DataPoints(10).UnitY"), m("A:7", "VAR_DataPoints(10).X"),
+                        m("B:7", "VAR_DataPoints(10).Y"), m("D:6", "TPF_flow.BlocTime_UnitTime"), m("E:6", "TPF_flow.BlocTime_UnitRate"),
+                        m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_2_SI"), m("F:7", "TPF_flow.BlocTime_3_SI")))
+        Xlsx(Path.Combine(Dir, "run2.xlsx"), Sheet("Data", {"sample", "plug B"}, {"x"}, {"x"}, {"x"}, {"time", "vol out", "", "step end", "rate 1", "rate 2"},
+                                                   {"s", "cm3", "", "min", "cm3/s", "cm3/s"}, {"60", "0.5", "", "1", "2", "3"}, {"180", "0.7", "", "3", "4", "5"}))
+        Ui(Sub()
+               Dim f = ImportForm(Path.Combine(Dir, "run2.xlsx"), False)
+               Ctl(Of TextBox)(f, "txtTemplateFilePath").Text = tpl
+               Ctl(Of CheckBox)(f, "chkSelectExperimentTypeManually").Checked = False
+               f.btnImport_Click(Nothing, EventArgs.Empty)
+               f.Close()
+           End Sub)
+        Assert.Equal("KrSS", TPF_flow.ExperimentType)
+        Assert.Equal(2, TPF_flow.BlocTime_Nb)
+        Assert.Equal(60, TPF_flow.BlocTime_1_SI(1), 9)
+        Assert.Equal(0.000002, TPF_flow.BlocTime_2_SI(1), 12)
+        Assert.Equal(0.000003, TPF_flow.BlocTime_3_SI(1), 12)
+        Assert.Equal(120, TPF_flow.BlocTime_1_SI(2), 9)
     End Sub
 
     ' Excel import, CoreLab format: each sheet (one per sample) holds its parameters under "DATA LOG" and its
@@ -648,6 +673,14 @@ Public Class AcquisitionTests
                ClickValve(p._Vanne_Out_A_0)
                Assert.False(p._Vanne_Out_A_0.Closed)
                Assert.NotEqual(before, Fluids(p))
+               ' B inlet to A outlet: up through the core to tubes 5 and 6, not into the closed A inlet's tube 4.
+               ClickValve(p._Vanne_In_A_0)
+               If Not p._Vanne_Out_B_1.Closed Then ClickValve(p._Vanne_Out_B_1)
+               Assert.Equal({0.0F, 1.0F, 1.0F}, {p._Tubing_4.FluidsNb, p._Tubing_5.FluidsNb, p._Tubing_6.FluidsNb})
+               ' Format menu on the second pump's box: the format goes to that pump's channel.
+               p.ActiveControl = p._txtPompe_1 : p._txtPompe_1.AccessibleDescription = "0.00000"
+               p.Actualise_Format()
+               Assert.Equal("0.00000", DAQ_Misc.Channel(2).Value_F)
            End Sub)
     End Sub
 

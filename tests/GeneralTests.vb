@@ -292,6 +292,10 @@ Public Class GeneralTests
         Ui(Sub()
                NewPermProject()
                GEN_Defaut.GEN_Info.Client = "Stored Co"
+               ' A depth just under 11 ft, in feet and inches: 10 ft and 11.6 in, not 11 ft and a negative inch count.
+               With GEN_Defaut.GEN_Info
+                   .Depth_U = "foot-inch" : .Depth_from_F = "0.0" : .Depth_from_SI = 10.97 * 0.3048
+               End With
                SyncLock Messages : Messages.Clear() : End SyncLock
                GEN_Open_Feuilles(FORM_GEN_EDITINFO)
                Application.DoEvents()
@@ -299,6 +303,7 @@ Public Class GeneralTests
                Assert.Equal("Stored Co", GEN_Defaut.GEN_Info.Client)
                Assert.Equal("Stored Co", Forms.frmGEN_Infos.txtClient.Text)
                Assert.Empty(Messages)
+               Assert.Equal({10, 11.6}, {CDbl(Forms.frmGEN_Infos.txtDepth_from(0).Text), CDbl(Forms.frmGEN_Infos.txtDepth_from(1).Text)})
                With Forms.frmGEN_Infos
                    .txtClient.Text = "North Field Oil"
                    .txtWell.Text = "W-7"
@@ -482,6 +487,11 @@ Public Class GeneralTests
                    .Check_AutoSave.Checked = True
                    .Check_AutoSaveKeepFile.Checked = False
                    .cboUnit_AutoSave.Text = "min"
+                   .text_AutoSave.Text = "1.5"
+                   .cmdValidate.PerformClick()
+                   .cmdValidate.PerformClick()
+                   ' A fractional interval shown and validated again stays as typed: 1.5 min is 90 s.
+                   Assert.Equal(90.0, GEN_Defaut.GEN_Info.AutoSaveInterval_SI, 6)
                    .text_AutoSave.Text = "15"
                    .cmdValidate.PerformClick()
                    .Close()
