@@ -252,12 +252,7 @@ Public Class frmGEN_Graph_EditPoints
         If eventArgs.CloseReason = CloseReason.UserClosing And VAR_DisplayGraph_EditPoints(frmIndex).Visible Then
             VAR_DisplayGraph_EditPoints(frmIndex).Visible = False
             frmGEN_DisplayGraph_EditPoints.Close()
-            If Me.WindowState <> FormWindowState.Minimized Then
-                VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
-                VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
-                VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
-                VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
-            End If
+            frmGEN_Graph_EditPoints_LostFocus(eventSender, eventArgs)
             Shift = Navigation.Flag_KeyShift
             ' KeyDown stores 2 when Ctrl alone is held; KeyUp resets it to 0.
             Select Case Shift
@@ -310,12 +305,7 @@ Public Class frmGEN_Graph_EditPoints
         frmGEN_Main.mnuFilePrint.Tag = "E" & frmIndex
     End Sub
     Private Sub tChart_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TChart.Leave
-        If Me.WindowState <> FormWindowState.Minimized Then
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmLeft = Me.Left
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmTop = Me.Top
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
-            VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
-        End If
+        frmGEN_Graph_EditPoints_LostFocus(eventSender, eventArgs)
         frmGEN_Main.mnuFilePrint.Enabled = False
     End Sub
     ''' <summary>

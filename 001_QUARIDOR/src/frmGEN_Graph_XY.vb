@@ -351,10 +351,7 @@ resume_reticule:
     End Sub
     Private Sub tChart_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TChart.Leave
         ' Leaving the chart saves the window geometry, the same as Deactivate.
-        If Not Me.WindowState = FormWindowState.Minimized And Not Me.WindowState = FormWindowState.Maximized Then
-            GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmLeft = Me.Left : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmTop = Me.Top
-            GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmHeight = Me.Height : GEN_Defaut.VAR_DisplayGraph_XY(frmIndex).FrmWidth = Me.Width
-        End If
+        frmGEN_Graph_XY_Deactivate(eventSender, eventArgs)
         My.Forms.frmGEN_Main.mnuFilePrint.Enabled = False
     End Sub
     Private Sub tChart_OnClickAxis(ByVal eventSender As Object, ByVal eventArgs As AxTeeChart.ITChartEvents_OnClickAxisEvent)
