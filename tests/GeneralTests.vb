@@ -47,7 +47,7 @@ Public Class GeneralTests
                    ReDim .Values_SI(3, 3)
                    For i = 1 To 3 : .Values_SI(1, i) = i * 10 : .Values_SI(2, i) = i * 0.5 : Next
                End With
-               ' A splines fit of the points: knots and coefficients come back with the project (issue 18 item 2).
+               ' A splines fit of the points: knots and coefficients come back with the project.
                GEN_Defaut.VAR_InfoProperties(1).Analytical_Type = "splines"
                With GEN_Defaut.VAR_splinesfit(1) : .NbNoeuds = 2 : .XNoeuds = {0.0, 10, 30} : .NbCoef = 3 : .Coef = {0.0, 0.4843, -1.25, 7.5} : End With
                GEN_Defaut.GEN_Info.NomProjet = prj
@@ -130,7 +130,7 @@ Public Class GeneralTests
         Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(prj), "runs.cyd", "core.cydx")))
     End Sub
 
-    ' Issue 18 item 7: File > Open of a text file that is not a project is refused, and the open project keeps its name (Save writes its own file).
+    ' File > Open of a text file that is not a project is refused, and the open project keeps its name (Save writes its own file).
     <Fact>
     Public Sub RefusedOpenKeepsTheProjectName()
         Dim prj = TempFile("own.cydx")
@@ -145,7 +145,7 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
                Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
-               GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list, named (issue 26 item 4)
+               GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list, named
                SyncLock Messages : Messages.Clear() : End SyncLock
                Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
                Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
@@ -299,7 +299,7 @@ Public Class GeneralTests
                SyncLock Messages : Messages.Clear() : End SyncLock
                GEN_Open_Feuilles(FORM_GEN_EDITINFO)
                Application.DoEvents()
-               ' The window opens on the stored client, without validating its designer text (issue 18 item 1).
+               ' The window opens on the stored client, without validating its designer text.
                Assert.Equal("Stored Co", GEN_Defaut.GEN_Info.Client)
                Assert.Equal("Stored Co", Forms.frmGEN_Infos.txtClient.Text)
                Assert.Empty(Messages)
@@ -365,7 +365,7 @@ Public Class GeneralTests
                Dim frm = Forms.frmGEN_DataOffset
                Dim f = GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitYFactor
                Assert.Equal(100000.0, f)
-               ' An offset typed in a box and left is taken (issue 18 item 6).
+               ' An offset typed in a box and left is taken.
                frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "0.5" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Equal(0.5 * f, GEN_Defaut.VAR_DataPoints(14).Offset_SI(1), 6)
                frm.CheckNegVal(1).CheckState = CheckState.Checked                ' so is a ticked "delete negative Y"
@@ -385,7 +385,7 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
                Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Offset_F(1))
                Assert.Equal(0.5.ToString("0.000"), frm.txt_Offset(1).Text)
-               ' A word typed in the box and left gives the program's message and keeps the stored offset (issue 26 item 1).
+               ' A word typed in the box and left gives the program's message and keeps the stored offset.
                SyncLock Messages : Messages.Clear() : End SyncLock
                frm.ActiveControl = frm.txt_Offset(1) : frm.txt_Offset(1).Text = "abc" : frm.ActiveControl = frm.txt_Offset(2)
                Assert.Contains("error: missing or non numeric data", Messages)
@@ -422,7 +422,7 @@ Public Class GeneralTests
                ' As the modules' edit buttons do: the edit points window and its graph.
                GEN_Defaut.VAR_DisplayGraph_EditPoints(14).Visible = True
                GEN_Lance_Graph_EditPoints()
-               ' The Move frame lies inside the window (issue 18 item 5).
+               ' The Move frame lies inside the window.
                Assert.InRange(Forms.frmGEN_EditPoints.frameMovePoint.Bottom, 0, Forms.frmGEN_EditPoints.ClientSize.Height)
                Forms.frmGEN_EditPoints.cmdMove.PerformClick()
                Dim table = Forms.frmGEN_Interpol_Table
@@ -524,7 +524,7 @@ Public Class GeneralTests
                frm.Activate()
                frm.ActiveControl = grid
                Assert.Same(frm, main.ActiveMdiChild)
-               ' Rows are picked by a left click on their headers (issue 18 item 3).
+               ' Rows are picked by a left click on their headers.
                ClickRowHeader(grid, 0)
                main.mnuEditSupLigne_Click(Nothing, EventArgs.Empty)
                Assert.Equal({"2", "3"}, Column(grid, 0))

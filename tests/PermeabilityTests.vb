@@ -133,7 +133,7 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
-    ' Issue 26 item 3: in the table bound by a paste, a line inserted (Edit > Insert line after) and left blank is no
+    ' In the table bound by a paste, a line inserted (Edit > Insert line after) and left blank is no
     ' point, as in an unbound table; a line typed into it is taken.
     <Fact>
     Public Sub BlankLineInsertedAfterAPasteIsNoPoint()

@@ -215,7 +215,7 @@ Public Class TwoPhaseFlowTests
 
     ' NCONF on three parameters at once: the water and oil Corey exponents and the water Kr max, fitted on the oil
     ' production and the pressure drop of a flood (long narrow valleys), from starts on either side: from 1.6 / 2.8 /
-    ' 0.6 on a flood made with 2.5 / 1.8 / 0.35; on issue 28's flood made with 3.0 / 2.2 / 0.5, Sw 0.22-0.72 and kro max
+    ' 0.6 on a flood made with 2.5 / 1.8 / 0.35; on a second flood made with 3.0 / 2.2 / 0.5, Sw 0.22-0.72 and kro max
     ' 0.8, taken every third point, whose objective has its minimum at 3.06-3.08 / 2.194-2.195 / 0.5045-0.506, where
     ' BCNLS ends from either side (8e-7 there against 4e-6 at the flood's values).
     <Theory>
