@@ -521,7 +521,7 @@ cancel_Renamed:
             Return FrameAxes.Text
         End Get
         Set(ByVal Value As String)
-            FrameAxes.Text = CStr(Value)
+            FrameAxes.Text = Value
         End Set
     End Property
     Private Sub AxisProperties_Paint(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.PaintEventArgs) Handles Me.Paint

@@ -1283,7 +1283,7 @@ Fin:
 
             ' The order Disp_CS, K_CS, frac_CS fixes each variable's index in the optimizer
             ' vectors.
-            If CBool(.Disp_CS.Fit) Then
+            If .Disp_CS.Fit Then
                 i += 1
 
                 'Initial value and bounds of the variable
@@ -1297,7 +1297,7 @@ Fin:
                 Optim_DISP_Exchange(PasOptim, FirstX, Xtype, i, Mes)
             End If
 
-            If CBool(.K_CS.Fit) Then
+            If .K_CS.Fit Then
                 i += 1
 
                 'Initial value and bounds of the variable
@@ -1311,7 +1311,7 @@ Fin:
                 Optim_DISP_Exchange(PasOptim, FirstX, Xtype, i, Mes)
             End If
 
-            If CBool(.frac_CS.Fit) Then
+            If .frac_CS.Fit Then
                 i += 1
 
                 'Initial value and bounds of the variable
@@ -1329,7 +1329,7 @@ Fin:
                 Optim_DISP_Exchange(PasOptim, FirstX, Xtype, i, Mes)
             End If
 
-            If CBool(Mes <> "") Then
+            If Mes <> "" Then
                 MsgBox(Mes, MsgBoxStyle.OkOnly)
             End If
         End With
@@ -1412,7 +1412,7 @@ Fin:
         Exit Sub
 
 Mesg:
-        If CBool(Message <> "") Then
+        If Message <> "" Then
             Message &= vbCrLf & LMes
         Else
             Message = LMes

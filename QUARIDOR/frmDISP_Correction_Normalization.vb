@@ -85,7 +85,7 @@ Public Class frmDISP_Correction_Normalization
 
         'Time corrections for profiles
         With DISP
-            .Corr_Time_Prof_Enabled = CBool(check_Measure_Duration.Checked)
+            .Corr_Time_Prof_Enabled = check_Measure_Duration.Checked
             .Measure_Duration_U_Prof = cboUnitMeasureDuration.Text
             ' The tag strings "first", "half" and "last" are what the Select Case below and
             ' Actualise_Frames compare against.

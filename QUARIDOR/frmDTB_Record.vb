@@ -13,7 +13,7 @@ Friend Class frmDTB_Record
         ' KeyData holds the modifiers above bit 16 (Shift &H10000, Control &H20000, Alt &H40000),
         ' so dividing by &H10000 gives Shift=1, Ctrl=2, Alt=4; Ctrl+Shift gives 3.
         Dim Shift As Short = eventArgs.KeyData \ &H10000
-        GEN_Defaut.Navigation.Flag_KeyCode = CShort(KeyCode)
+        GEN_Defaut.Navigation.Flag_KeyCode = KeyCode
         GEN_Defaut.Navigation.Flag_KeyShift = CShort(Shift And 7)
     End Sub
 

@@ -20,14 +20,14 @@ Partial Class frmPUR_Home
             ' cette procedure PERMET DE FERMER UNE FEUILLE SI ON CLIQUE DEUX FOIS SUR LE TABLEAU
 
             For i As Integer = 0 To Application.OpenForms.Count - 1
-                Dim a As String = Application.OpenForms(CInt(i)).Name
+                Dim a As String = Application.OpenForms(i).Name
                 If a = "frmGEN_Graph_XY" Then
-                    Dim f As frmGEN_Graph_XY = Application.OpenForms(CInt(i))
+                    Dim f As frmGEN_Graph_XY = Application.OpenForms(i)
                     If f.frmIndex = Indice Then
                         ' Closing removes the form from Application.OpenForms, which shifts the
                         ' indexes and invalidates the loop bound. The Exit For below is what keeps
                         ' the loop from reading past the collection.
-                        Application.OpenForms(CInt(i)).Close()
+                        Application.OpenForms(i).Close()
                         f = Nothing
                         If VAR_DisplayGraph_XY(Indice).Visible = False Then
                             If Navigation.Feuille_Visible(42) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()

@@ -397,7 +397,7 @@ Friend Class frmPUR_Type_Of_Curve
 			End If
 			
             If .FirstPoint_2ndIntrusion > 0 Then
-                V = VAR_DataPoints(2).Values_SI(2, CType(.FirstPoint_2ndIntrusion, Integer)) / factor
+                V = VAR_DataPoints(2).Values_SI(2, .FirstPoint_2ndIntrusion) / factor
                 txtFirstPoint_2ndIntrusion_V.Text = Format(V, .FirstPoint_2ndIntrusion_F)
             End If
 
@@ -416,10 +416,10 @@ Friend Class frmPUR_Type_Of_Curve
             ' This overwrites the min and max boxes that were filled just above with the volumes
             ' of the intrusion first and last points.
             If CheckBoxFromIntrusionFirstAndLastPoints.Checked Then
-                V = VAR_DataPoints(2).Values_SI(2, CType(.FirstPoint_Intrusion, Integer)) / factor
+                V = VAR_DataPoints(2).Values_SI(2, .FirstPoint_Intrusion) / factor
                 txtminVolume.Text = Format(V, .MinPoreVolume_F)
 
-                V = VAR_DataPoints(2).Values_SI(2, CType(.LastPoint_Intrusion, Integer)) / factor
+                V = VAR_DataPoints(2).Values_SI(2, .LastPoint_Intrusion) / factor
                 txtmaxVolume.Text = Format(V, .MaxPoreVolume_F)
             End If
 

@@ -303,7 +303,7 @@ Partial Friend Class frmTOOLS_MAP_Home
             txtNb_TextLines.Text = CStr(.Nb_TextLines)
 
             txtNbFiles.Text = CStr(Map.Nb_File)
-            txtFirstFile_Name.Text = CStr(Map.File_Input)
+            txtFirstFile_Name.Text = Map.File_Input
             txtIncrement.Text = Map.Increment
             txtFirstFile_Nb.Text = CStr(Map.First_File_Nb)
 
