@@ -953,7 +953,7 @@ ErrorHandler:
         Dim BestX() As Double
         Dim FSim() As Double
         Dim ltamp() As Double
-        Dim fancy As Double
+        Dim XSim_Saved As Double
         Dim FactCalc() As Double
         Dim PasAjustement As Double
         Dim DER As Double
@@ -1176,12 +1176,12 @@ Appel:
                         If ltamp(i) < 0.0000000001 Then
                             ltamp(i) = 0.0000000001
                         End If
-                        fancy = XSim(i)
+                        XSim_Saved = XSim(i)
                         XSim(i) = XSim(i) + ltamp(i)
 
                         If XSim(i) > XUB(i) Then
                             XSim(i) = XUB(i)
-                            ltamp(i) = XUB(i) - fancy
+                            ltamp(i) = XUB(i) - XSim_Saved
                         End If
 
                         PasOptim = "OpttoSim"
@@ -1208,7 +1208,7 @@ Appel:
                         Next m
 
                         'return to the current value of the variable
-                        XSim(i) = fancy
+                        XSim(i) = XSim_Saved
                         PasOptim = "OpttoSim"
                         Call Optim_DISP_Exchange(PasOptim, XSim, IndiceVariable, i, Retour)
                         System.Windows.Forms.Application.DoEvents()
