@@ -101,11 +101,11 @@ cancel_Renamed:
     End Sub
     Private Sub cmdvalidate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdValidate.Click
         If firstTime Then Exit Sub
-        Dim qq As String
+        Dim ActiveControlName As String
         ' Only the four text boxes are forwarded. For any other focused control this button does
         ' nothing.
-        qq = ActiveControl.Name
-        Select Case qq
+        ActiveControlName = ActiveControl.Name
+        Select Case ActiveControlName
             Case "txtMin"
                 If GetParent(eventSender).GetType.ToString = "QUARIDOR.frmGEN_DisplayGraph_XY" Then
                     frmGEN_DisplayGraph_XY.AxisProperties_txtMinValidate(Me, Nothing)
