@@ -63,8 +63,8 @@ Module PUR_Selection
     Sub Select_Retour_GraphUnload_PUR()
         On Error Resume Next
         frmPUR_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(42) Then frmPUR_GraphTable_Selection.Actualise_Frames()
-        If Navigation.Feuille_Visible(59) Then frmPUR_Permeability.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) Then frmPUR_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) Then frmPUR_Permeability.Actualise_Frames()
     End Sub
 
     Sub Select_Retour_Reticule_PUR()

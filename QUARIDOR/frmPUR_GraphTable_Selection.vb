@@ -67,7 +67,7 @@ Friend Class frmPUR_GraphTable_Selection
 		Me.BackColor = Color_Graph_XY
 		' 42 is this form's number, matching its Tag and Feuille_Focus in Validate_Renamed.
 		' FormClosed sets it back to False.
-		Navigation.Feuille_Visible(42) = True
+		Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True
 	End Sub
 	
 	Private Sub frmPUR_GraphTable_Selection_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.LostFocus
@@ -81,7 +81,7 @@ Friend Class frmPUR_GraphTable_Selection
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_Graphtable_SelectLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_Graphtable_SelectTop", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(42) = False
+		Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = False
 	End Sub
 	
 	Private Sub check_1_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Check_1.CheckStateChanged
@@ -482,7 +482,7 @@ Friend Class frmPUR_GraphTable_Selection
 		Call frmPUR_Home.PUR_Moteur()
 		
 		' -----
-		Navigation.Feuille_Focus = 42
+		Navigation.Feuille_Focus = FORM_PUR_GRAPHTABLE_SELECTION
 		'-----
 		Exit Sub
 		

@@ -30,10 +30,10 @@ Partial Class frmPUR_Home
                         Application.OpenForms(i).Close()
                         f = Nothing
                         If VAR_DisplayGraph_XY(Indice).Visible = False Then
-                            If Navigation.Feuille_Visible(42) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
+                            If Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
                         End If
-                        If Navigation.Feuille_Visible(59) = True Then frmPUR_Permeability.Actualise_Frames()
-                        If Navigation.Feuille_Visible(42) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
+                        If Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) = True Then frmPUR_Permeability.Actualise_Frames()
+                        If Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
                         Exit For
                     End If
                 End If
@@ -71,18 +71,18 @@ Partial Class frmPUR_Home
         '--------------------------------------
 
         If VAR_DisplayGraph_XY(Indice).Visible = False Then
-            If Navigation.Feuille_Visible(42) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
         Else
-            If Navigation.Feuille_Visible(59) = True Then frmPUR_Permeability.Actualise_Frames()
-            If Navigation.Feuille_Visible(42) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) = True Then frmPUR_Permeability.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True Then frmPUR_GraphTable_Selection.Actualise_Frames()
 
             If Navigation.Flag_DisplayGraph = False Then
-                If Navigation.Feuille_Visible(16) = True Then
+                If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
                     If My.Forms.m_frmGEN_DisplayGraph_XY IsNot Nothing Then
                         frmGEN_DisplayGraph_XY.Visible = False
                         My.Forms.frmGEN_DisplayGraph_XY = Nothing
                     End If
-                    Navigation.Feuille_Visible(16) = False
+                    Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
                 End If
             End If
 
@@ -162,7 +162,7 @@ Partial Class frmPUR_Home
 
                     frmPUR_Type_Of_Curve.Activate()
                     frmPUR_Type_Of_Curve.Actualise_Frames()
-                    Navigation.Feuille_Focus = 44
+                    Navigation.Feuille_Focus = FORM_PUR_TYPE_OF_CURVE
             End Select
 
             Navigation.Retour_DataPoints = False
@@ -184,21 +184,21 @@ Partial Class frmPUR_Home
 
         With Navigation
 
-            If .Feuille_Visible(58) = True Then
+            If .Feuille_Visible(FORM_PUR_PC) = True Then
                 Navigation.Flag_Initialization = True
                 frmPUR_Pc.Show()
                 Navigation.Flag_Initialization = False
                 frmPUR_Pc.Actualise_Frames()
             End If
 
-            If .Feuille_Visible(59) = True Then
+            If .Feuille_Visible(FORM_PUR_PERMEABILITY) = True Then
                 Navigation.Flag_Initialization = True
                 frmPUR_Permeability.Show()
                 Navigation.Flag_Initialization = False
                 frmPUR_Permeability.Actualise_Frames()
             End If
 
-            If .Feuille_Visible(1) = True Then
+            If .Feuille_Visible(FORM_GEN_EDITINFO) = True Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Infos.Show()
                 Navigation.Flag_Initialization = False
@@ -213,7 +213,7 @@ Partial Class frmPUR_Home
 
         Indice = IndiceSave
 
-        If Navigation.Feuille_Visible(16) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
             frmGEN_DisplayGraph_XY.Visible = True
             Navigation.Flag_Initialization = True
             frmGEN_DisplayGraph_XY.Show()
@@ -222,7 +222,7 @@ Partial Class frmPUR_Home
             frmGEN_DisplayGraph_XY.Actualise_Frames()
         End If
 
-        If Navigation.Feuille_Visible(17) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True Then
             frmGEN_DisplayGraph_EditPoints.Visible = True
             Navigation.Flag_Initialization = True
             frmGEN_DisplayGraph_EditPoints.Show()
@@ -232,7 +232,7 @@ Partial Class frmPUR_Home
             frmGEN_DisplayGraph_EditPoints.Actualise_Frames()
         End If
 
-        If Navigation.Feuille_Visible(18) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
             frmGEN_EditPoints.Visible = True
             Navigation.Flag_Initialization = True
             frmGEN_EditPoints.Show()
@@ -244,14 +244,14 @@ Partial Class frmPUR_Home
 
         With Navigation
 
-            If .Feuille_Visible(42) = True Then
+            If .Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) = True Then
                 Navigation.Flag_Initialization = True
                 frmPUR_GraphTable_Selection.Show()
                 Navigation.Flag_Initialization = False
                 frmPUR_GraphTable_Selection.Actualise_Frames()
             End If
 
-            If .Feuille_Visible(44) = True Then
+            If .Feuille_Visible(FORM_PUR_TYPE_OF_CURVE) = True Then
                 Navigation.Flag_Initialization = True
                 frmPUR_Type_Of_Curve.Show()
                 Navigation.Flag_Initialization = False
@@ -470,7 +470,7 @@ Partial Class frmPUR_Home
         Call PUR_Moteur()
 
         ' The focus is set only when validation and the engine finish without error.
-        Navigation.Feuille_Focus = 41
+        Navigation.Feuille_Focus = FORM_PUR_HOME
         Exit Sub
 
 ErrorHandler:

@@ -100,7 +100,7 @@ Partial Friend Class frmPUR_Home
         Me.PictureLogo_Licenced_Client.Image = Company.Logo_Licenced.Image
         Me.PictureLogo_Licenced_Client.SizeMode = PictureBoxSizeMode.StretchImage
         ' Slot 41 marks this window as open. FormClosed resets it.
-        Navigation.Feuille_Visible(41) = True
+        Navigation.Feuille_Visible(FORM_PUR_HOME) = True
     End Sub
     Private Sub frmPUR_Home_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
@@ -115,7 +115,7 @@ Partial Friend Class frmPUR_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_HomeLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_HomeTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(41) = False
+        Navigation.Feuille_Visible(FORM_PUR_HOME) = False
     End Sub
 
 
@@ -250,9 +250,9 @@ Partial Friend Class frmPUR_Home
 
         ' Any editor already open is closed together with its graph window, so the new one starts
         ' from the curve chosen now.
-        If Navigation.Feuille_Visible(18) Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             frmGEN_EditPoints.Close()
-            Navigation.Feuille_Visible(18) = False
+            Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False
             ' Closing a form removes it from OpenForms and shifts the indexes, so the loop must
             ' stop right after the first close.
             For i As Integer = 0 To Application.OpenForms.Count - 1 Step 1
@@ -355,7 +355,7 @@ L0:
     Private Sub cmdPERM_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPerm.Click
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
         ' The permeability form is marked visible before it is shown and the engine runs.
-        Navigation.Feuille_Visible(59) = True
+        Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) = True
         Navigation.Flag_Initialization = True
         frmPUR_Permeability.Show()
         Navigation.Flag_Initialization = False

@@ -486,38 +486,38 @@ Suite2:
             ' Re-shows only the form numbered in Feuille_Focus, and only if it is marked visible.
             ' Flag_Initialization is true during Show and cleared before Activate.
             Select Case (.Feuille_Focus)
-                Case 41
-                    If .Feuille_Visible(41) Then
+                Case FORM_PUR_HOME
+                    If .Feuille_Visible(FORM_PUR_HOME) Then
                         QUARIDOR.Navigation.Flag_Initialization = True
                         Me.Show()
                         QUARIDOR.Navigation.Flag_Initialization = False
                         Me.Activate()
                     End If
-                Case 42
+                Case FORM_PUR_GRAPHTABLE_SELECTION
 
-                    If .Feuille_Visible(42) Then
+                    If .Feuille_Visible(FORM_PUR_GRAPHTABLE_SELECTION) Then
 						Navigation.Flag_Initialization = True
                         frmPUR_GraphTable_Selection.Show()
                         QUARIDOR.Navigation.Flag_Initialization = False
                         frmPUR_GraphTable_Selection.Activate()
                     End If
-                Case 44
-                    If .Feuille_Visible(44) Then
+                Case FORM_PUR_TYPE_OF_CURVE
+                    If .Feuille_Visible(FORM_PUR_TYPE_OF_CURVE) Then
                         QUARIDOR.Navigation.Flag_Initialization = True
                         frmPUR_Type_Of_Curve.Show()
                         QUARIDOR.Navigation.Flag_Initialization = False
                         frmPUR_Type_Of_Curve.Activate()
                     End If
 
-                Case 58
-                    If .Feuille_Visible(58) Then
+                Case FORM_PUR_PC
+                    If .Feuille_Visible(FORM_PUR_PC) Then
                         QUARIDOR.Navigation.Flag_Initialization = True
                         frmPUR_Pc.Show()
                         QUARIDOR.Navigation.Flag_Initialization = False
                         frmPUR_Pc.Activate()
                     End If
-                Case 59
-                    If .Feuille_Visible(59) Then
+                Case FORM_PUR_PERMEABILITY
+                    If .Feuille_Visible(FORM_PUR_PERMEABILITY) Then
                         QUARIDOR.Navigation.Flag_Initialization = True
                         frmPUR_Permeability.Show()
                         QUARIDOR.Navigation.Flag_Initialization = False

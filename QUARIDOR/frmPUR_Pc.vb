@@ -90,7 +90,7 @@ Friend Class frmPUR_Pc
 		GEN_Combo_Unit(cboUnit_Leverett_Perm_Pc_res, "Permeability")
 		
 		' Marks form 58 as open; FormClosed clears the same slot.
-		Navigation.Feuille_Visible(58) = True
+		Navigation.Feuille_Visible(FORM_PUR_PC) = True
 		
 	End Sub
 	
@@ -101,7 +101,7 @@ Friend Class frmPUR_Pc
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_PcLeft", Me.Left)
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_PcTop", Me.Top)
 		End If
-		Navigation.Feuille_Visible(58) = False
+		Navigation.Feuille_Visible(FORM_PUR_PC) = False
 	End Sub
 	
 	Private Sub cbononRefFluid_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboNonRefFluid.SelectedIndexChanged
@@ -657,7 +657,7 @@ L_modif_ref:
 		' way the boxes show them.
 		Actualise_Format()
 		' Set before PUR_Moteur, matching the form Tag "58" and the Feuille_Visible slot.
-		Navigation.Feuille_Focus = 58
+		Navigation.Feuille_Focus = FORM_PUR_PC
 		frmPUR_Home.PUR_Moteur()
 		
 		Exit Sub

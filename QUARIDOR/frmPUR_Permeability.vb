@@ -155,7 +155,7 @@ Friend Class frmPUR_Permeability
         GEN_Combo_Unit(CboThomeer_Pd_U, "pressure")
 
         ' Index 59 matches the form's Tag and is cleared again in FormClosed.
-        Navigation.Feuille_Visible(59) = True
+        Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) = True
     End Sub
 
     Private Sub frmPUR_Permeability_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -165,7 +165,7 @@ Friend Class frmPUR_Permeability
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_permeabilityLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PUR_permeabilityTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(59) = False
+        Navigation.Feuille_Visible(FORM_PUR_PERMEABILITY) = False
     End Sub
 
     Private Sub cboPcInterval_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPcInterval_U.SelectedIndexChanged
@@ -1075,7 +1075,7 @@ Ligne_Suivante:
 			' Only while form 86 is shown, this compares the typed Pc bounds with the stored ones
 			' to decide whether to refit. The comparison must come before the stored bounds are
 			' overwritten below. Otherwise the change can never be seen.
-			If Navigation.Feuille_Visible(86) = True Then
+			If Navigation.Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) = True Then
 				TextBox_Value = Double.Parse(txtPcInterval_Min.Text)
 				TextBox_Value = TextBox_Value * Factor_Unit("pressure", .PUR_Perm_PcInterval_U)
 				Flag_OK = (.PUR_Perm_PcIntervalMin_SI <> TextBox_Value)
@@ -1106,7 +1106,7 @@ Ligne_Suivante:
 		
 		Call Actualise_Format()
 		
-		Navigation.Feuille_Focus = 59
+		Navigation.Feuille_Focus = FORM_PUR_PERMEABILITY
 		Call frmPUR_Home.PUR_Moteur()
 		
 		Exit Sub

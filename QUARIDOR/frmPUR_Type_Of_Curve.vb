@@ -73,7 +73,7 @@ Friend Class frmPUR_Type_Of_Curve
 		UpdateFrameFont(Me)
 		
 		' Index 44 matches this form's Tag.
-		GEN_Defaut.Navigation.Feuille_Visible(44) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PUR_TYPE_OF_CURVE) = True
 	End Sub
 	
 	Private Sub frmPUR_Type_Of_Curve_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -85,7 +85,7 @@ Friend Class frmPUR_Type_Of_Curve
 		End If
 		' Values still pending in the controls are stored into Purcell when the form closes.
 		Call Validate_Renamed()
-		GEN_Defaut.Navigation.Feuille_Visible(44) = False
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PUR_TYPE_OF_CURVE) = False
 	End Sub
 	
 	Private Sub cboUnit_Volume_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUnit_Volume.SelectedIndexChanged
