@@ -167,7 +167,7 @@ Module DISP_Gestion_Graphs
             If Navigation.Flag_DisplayGraph = False Then
                 ' The frmGEN_DisplayGraph_XY window is closed only when Flag_DisplayGraph is
                 ' False. The flag is then reset to False, so a True value holds for a single call.
-                If Navigation.Feuille_Visible(16) = True Then
+                If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
                     For Each Feuille As Form In Application.OpenForms
                         If TypeOf Feuille Is frmGEN_DisplayGraph_XY Then _
                             Feuille.Close() : Exit For

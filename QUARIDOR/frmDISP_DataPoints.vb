@@ -196,7 +196,7 @@ Public Class frmDISP_DataPoints
                 Else
                     ' 18 is the Tag of the edit-points window. An open window is reused and
                     ' pointed at the new Indice instead of being opened a second time.
-                    If Not (Navigation.Feuille_Visible(18)) Then
+                    If Not (Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS)) Then
 
                         Navigation.Flag_Initialization = True
 
@@ -236,7 +236,7 @@ Public Class frmDISP_DataPoints
         End Select
 
         ' Reached only when Msg holds an error. Every successful path returns earlier.
-        Navigation.Feuille_Focus = 18
+        Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
@@ -275,7 +275,7 @@ Public Class frmDISP_DataPoints
                 Else
                     ' An open XY graph window (16) is closed before refitting so it is not left
                     ' showing the old fit.
-                    If Navigation.Feuille_Visible(16) Then
+                    If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
 
                         For Each Frm In Application.OpenForms
                             If TypeOf Frm Is frmGEN_DisplayGraph_XY Then
@@ -447,7 +447,7 @@ ERR_cmdRemove_Click:
 
             GEN_Efface_GraphEditPoints()
 
-            If Navigation.Feuille_Visible(18) Then
+            If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
                 For Each f As Form In Application.OpenForms
                     If TypeOf f Is frmGEN_EditPoints Then
                         f.Close()
@@ -456,7 +456,7 @@ ERR_cmdRemove_Click:
                 Next f
             End If
 
-            If Navigation.Feuille_Visible(16) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 For Each f As Form In Application.OpenForms
                     If TypeOf f Is frmGEN_DisplayGraph_XY Then
                         f.Close()
@@ -465,7 +465,7 @@ ERR_cmdRemove_Click:
                 Next f
             End If
 
-            If Navigation.Feuille_Visible(94) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DATAOFFSET) Then
                 For Each f As Form In Application.OpenForms
                     If TypeOf f Is frmGEN_DataOffset Then
                         f.Close()

@@ -11,7 +11,7 @@ Public Class frmDISP_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "DISP_HomeTop", CStr(Me.Top))
         End If
         'Cacher le menu associé à la feuille de données
-        Navigation.Feuille_Visible(57) = False
+        Navigation.Feuille_Visible(FORM_DISP_HOME) = False
     End Sub
 
     Private Sub frmDISP_Home_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
@@ -87,7 +87,7 @@ Public Class frmDISP_Home
 
 
         'Mise à jour du menu
-        Navigation.Feuille_Visible(57) = True
+        Navigation.Feuille_Visible(FORM_DISP_HOME) = True
 
     End Sub
 
@@ -95,9 +95,9 @@ Public Class frmDISP_Home
 
         If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
-        ' When Feuille_Visible(91) is True, the open instance is found by form Name and focused
+        ' When Feuille_Visible(FORM_DISP_COATS_SMITH) is True, the open instance is found by form Name and focused
         ' instead of opening a second copy.
-        If Navigation.Feuille_Visible(91) = False Then
+        If Navigation.Feuille_Visible(FORM_DISP_COATS_SMITH) = False Then
             Dim Form As New frmDISP_Coats_Smith
             Form.MdiParent = frmGEN_Main
             ' While Flag_Initialization is True, every button here exits at its first line, so
@@ -168,7 +168,7 @@ Public Class frmDISP_Home
 
         If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
-        If Navigation.Feuille_Visible(65) = False Then
+        If Navigation.Feuille_Visible(FORM_GEN_FLUID_PROPERTIES) = False Then
             Dim Form As New frmGEN_Fluid_Properties
             Form.MdiParent = frmGEN_Main
             Navigation.Flag_Initialization = True
@@ -191,7 +191,7 @@ Public Class frmDISP_Home
 
         If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
-        If Navigation.Feuille_Visible(1) = False Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITINFO) = False Then
             Navigation.Flag_Initialization = True
             ' This uses the default instance and refreshes it while the flag is still set. Nothing
             ' happens if it is already visible.

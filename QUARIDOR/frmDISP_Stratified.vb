@@ -112,7 +112,7 @@ Public Class frmDISP_Stratified
                 msg = "error : no point to edit, load data points first."
             Else
                 'If frmGEN_EditPoints is not yet loaded
-                If Not Navigation.Feuille_Visible(18) Then
+                If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
                     'Set the form as initialized
                     Navigation.Flag_Initialization = True
                     'Get the adress of frmGEN_EditPoints and place it as child of MDI window
@@ -128,7 +128,7 @@ Public Class frmDISP_Stratified
                 Else
                     'Find the frmGEN_EditPoints used to edit the data point "Indice"
                     For Each Forme As Form In Application.OpenForms
-                        ' 18 is the Tag of frmGEN_EditPoints and matches Feuille_Visible(18).
+                        ' 18 is the Tag of frmGEN_EditPoints and matches Feuille_Visible(FORM_GEN_EDITPOINTS).
                         If Forme.Tag = "18" Then
                             'Get the adress of the form found
                             MyFrm = CType(Forme, frmGEN_EditPoints)
