@@ -200,14 +200,14 @@ Hell:
 
             frmDarcyLog_Home.Actualise_Frames()
 
-            If Navigation.Feuille_Visible(47) Then frmDarcyLog_GraphTable_selection.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) Then frmDarcyLog_GraphTable_selection.Actualise_Frames()
             If Navigation.Feuille_Visible(61) Then frmDAQ_home.Actualise_Frames()
 
     End Sub
 
     Public Sub Select_Retour_LEDUnload_CUT()
 
-        If Navigation.Feuille_Visible(47) Then frmDarcyLog_GraphTable_selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) Then frmDarcyLog_GraphTable_selection.Actualise_Frames()
 
     End Sub
     '** selection - routine procedure *************************************************
@@ -237,7 +237,7 @@ Hell:
 
         CUTSave_Save()
 
-        If Navigation.Feuille_Visible(60) And Navigation.Flag_SaveAs Then
+        If Navigation.Feuille_Visible(FORM_DAQ_HOME) And Navigation.Flag_SaveAs Then
             frmDAQ_home.DAQ_Init_Feuille()
             frmDAQ_home.Actualise_Frames()
         End If

@@ -55,7 +55,7 @@ Module TOOLS_Selection
     End Sub
 
     Public Sub Select_Retour_GraphUnload_LISS()
-        If Navigation.Feuille_Visible(32) Then frmTOOLS_LISS_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TOOLS_LISS_GRAPHTABLE_SELECTION) Then frmTOOLS_LISS_GraphTable_Selection.Actualise_Frames()
     End Sub
     Public Sub Select_Retour_Reticule_LISS()
         frmTOOLS_LISS_Home.LISS_Reticule_Boucle()

@@ -57,7 +57,7 @@ Friend Class frmDTB_Home
 		End If
 		
 		' Index 35 matches this form's Tag.
-		Navigation.Feuille_Visible(35) = True
+		Navigation.Feuille_Visible(FORM_DTB_HOME) = True
 	End Sub
 	
 	Private Sub frmDTB_Home_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -78,7 +78,7 @@ Friend Class frmDTB_Home
         ' The visibility flag is cleared for CloseReason.None and UserClosing. Any other reason
         ' leaves it set.
         If UnloadMode = System.Windows.Forms.CloseReason.None Or UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-            Navigation.Feuille_Visible(35) = False
+            Navigation.Feuille_Visible(FORM_DTB_HOME) = False
         End If
         eventArgs.Cancel = Cancel
     End Sub

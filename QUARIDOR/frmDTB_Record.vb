@@ -40,7 +40,7 @@ Friend Class frmDTB_Record
             Me.Left = 67
         End If
         ' Index 50 is the same number as this form's Tag.
-        GEN_Defaut.Navigation.Feuille_Visible(50) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_DTB_RECORD) = True
     End Sub
 
     Private Sub frmDTB_Record_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

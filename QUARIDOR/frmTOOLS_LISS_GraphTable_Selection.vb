@@ -59,7 +59,7 @@ Partial Friend Class frmTOOLS_LISS_GraphTable_Selection
         Width = 178
         Height = 595
         ' Index 32 matches the form's Tag. It is cleared again in FormClosed.
-        Navigation.Feuille_Visible(32) = True
+        Navigation.Feuille_Visible(FORM_TOOLS_LISS_GRAPHTABLE_SELECTION) = True
 
     End Sub
     Private Sub frmTOOLS_LISS_GraphTable_Selection_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -72,7 +72,7 @@ Partial Friend Class frmTOOLS_LISS_GraphTable_Selection
             SaveSetting(My.Application.Info.Title, "Settings_v8", "LISS_Graphtable_SelectWidth", CStr(Width))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "LISS_Graphtable_SelectHeight", CStr(Height))
         End If
-        Navigation.Feuille_Visible(32) = False
+        Navigation.Feuille_Visible(FORM_TOOLS_LISS_GRAPHTABLE_SELECTION) = False
 
     End Sub
 

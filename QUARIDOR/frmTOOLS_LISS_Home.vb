@@ -50,7 +50,7 @@ Friend Class frmTOOLS_LISS_Home
         Label8.BackColor = Color_Home
         Label2.BackColor = Color_Home
         ' Index 31 matches this form's Tag.
-        Navigation.Feuille_Visible(31) = True
+        Navigation.Feuille_Visible(FORM_TOOLS_LISS_HOME) = True
     End Sub
 
     Private Sub frmTOOLS_LISS_Home_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -636,14 +636,14 @@ L0:
         If Not Navigation.Flag_DisplayGraph Then
 
             ' ON EFFACE SI IL EN EXISTE UN DEJA
-            If Navigation.Feuille_Visible(16) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 ' Tests the backing field so that the My.Forms getter does not create a new
                 ' instance just to be checked. Assigning Nothing disposes the default instance.
                 If Not My.Forms.m_frmGEN_DisplayGraph_XY Is Nothing Then
                     My.Forms.frmGEN_DisplayGraph_XY.Visible = False
                     My.Forms.frmGEN_DisplayGraph_XY = Nothing
                 End If
-                Navigation.Feuille_Visible(16) = False
+                Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
 
             End If
         End If
@@ -737,7 +737,7 @@ L0:
         Indice = Temp_Indice
         '-----------------------------------------------
         ' INFO
-        If Navigation.Feuille_Visible(1) Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITINFO) Then
             Navigation.Flag_Initialization = True
             frmGEN_Infos.Show()
             Navigation.Flag_Initialization = False
@@ -748,7 +748,7 @@ L0:
         ' GRAPH XY
         '------------------------------------------------
         Indice = Temp_Indice
-        If Navigation.Feuille_Visible(16) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
             frmGEN_DisplayGraph_XY.Close()
             frmGEN_DisplayGraph_XY.Visible = True
             Navigation.Flag_Initialization = True
@@ -762,7 +762,7 @@ L0:
         '-----------------------------------------------
         ' GRAPH EDITPOINTS
         '------------------------------------------------
-        If Navigation.Feuille_Visible(17) Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) Then
             frmGEN_DisplayGraph_EditPoints.Close()
             frmGEN_DisplayGraph_EditPoints.Visible = True
             Navigation.Flag_Initialization = True
