@@ -414,10 +414,10 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this handles Enter, not TextChanged, so the text is selected only when the
+    ''' This handles Enter, not TextChanged, so the text is selected only when the
     ''' box gets focus.
     ''' </summary>
-    Private Sub txtSampleMass_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtSampleMass.Enter
+    Private Sub txtSampleMass_Enter(sender As System.Object, e As System.EventArgs) Handles txtSampleMass.Enter
         SelectAllText(Me.ActiveControl)
     End Sub
 
