@@ -422,9 +422,9 @@ L0:
     End Sub
 
     ''' <summary>
-    ''' Despite the name, this handles Enter, so the whole value is selected and typing replaces it.
+    ''' This handles Enter, so the whole value is selected and typing replaces it.
     ''' </summary>
-    Private Sub txtBulkDensity_TextChanged(sender As System.Object, e As System.EventArgs) Handles txtBulkDensity.Enter
+    Private Sub txtBulkDensity_Enter(sender As System.Object, e As System.EventArgs) Handles txtBulkDensity.Enter
         SelectAllText(Me.ActiveControl)
     End Sub
 
