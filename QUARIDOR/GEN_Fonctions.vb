@@ -343,8 +343,8 @@ Error_Manag:
         ' For example, 0.002 with factor 0.001 prints 2.
         If Factor < 1.0E-30 Then Factor = 1
 
-        Return CStr(Title & separator & _
-                    Format(Value_SI / Factor, loFormat) & separator & unit)
+        Return Title & separator & _
+                    Format(Value_SI / Factor, loFormat) & separator & unit
 
 Error_Management:
 

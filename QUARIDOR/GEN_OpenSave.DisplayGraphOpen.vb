@@ -84,7 +84,7 @@ Partial Module GEN_OpenSave
                             ' red in the low byte, so "255" becomes pure red.
                             displaygraph.LineColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                         Else
-                            displaygraph.LineColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                            displaygraph.LineColor(iY, iZ) = strToColor(tmpColorReader)
                         End If
                     Else
                         ' Only edit-point charts get Black for a missing key. The loop below
@@ -97,7 +97,7 @@ Partial Module GEN_OpenSave
                         If GEN_Info.Version < 7 Then
                             displaygraph.SymColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                         Else
-                            displaygraph.SymColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                            displaygraph.SymColor(iY, iZ) = strToColor(tmpColorReader)
                         End If
                     Else
                         displaygraph.SymColor(iY, iZ) = System.Drawing.Color.Black
@@ -133,7 +133,7 @@ Partial Module GEN_OpenSave
                     If GEN_Info.Version < 7 Then
                         displaygraph.LineColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                     Else
-                        displaygraph.LineColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                        displaygraph.LineColor(iY, iZ) = strToColor(tmpColorReader)
                     End If
                 End If
                 tmpColorReader = Nothing
@@ -142,7 +142,7 @@ Partial Module GEN_OpenSave
                     If GEN_Info.Version < 7 Then
                         displaygraph.SymColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                     Else
-                        displaygraph.SymColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                        displaygraph.SymColor(iY, iZ) = strToColor(tmpColorReader)
                     End If
                 End If
 
@@ -191,7 +191,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.PanelColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.PanelColor = strToColor(CStr(tmpColorReader))
+                displaygraph.PanelColor = strToColor(tmpColorReader)
             End If
         End If
 
@@ -203,7 +203,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.BackColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.BackColor = strToColor(CStr(tmpColorReader))
+                displaygraph.BackColor = strToColor(tmpColorReader)
             End If
         End If
 
@@ -216,7 +216,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.Gradient_StartColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.Gradient_StartColor = strToColor(CStr(tmpColorReader))
+                displaygraph.Gradient_StartColor = strToColor(tmpColorReader)
             End If
         End If
         tmpColorReader = Nothing
@@ -225,7 +225,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.Gradient_EndColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.Gradient_EndColor = strToColor(CStr(tmpColorReader))
+                displaygraph.Gradient_EndColor = strToColor(tmpColorReader)
             End If
         End If
 
@@ -249,7 +249,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.ForeColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.ForeColor = strToColor(CStr(tmpColorReader))
+                displaygraph.ForeColor = strToColor(tmpColorReader)
             End If
         End If
 
@@ -279,7 +279,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.XForeColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.XForeColor = strToColor(CStr(tmpColorReader))
+                displaygraph.XForeColor = strToColor(tmpColorReader)
             End If
         End If
         GetData_Balise(balise & ".YFormat", displaygraph.YFormat, Nothing)
@@ -293,7 +293,7 @@ Partial Module GEN_OpenSave
             If GEN_Info.Version < 7 Then
                 displaygraph.YForeColor = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
             Else
-                displaygraph.YForeColor = strToColor(CStr(tmpColorReader))
+                displaygraph.YForeColor = strToColor(tmpColorReader)
             End If
         End If
 
@@ -354,7 +354,7 @@ Partial Module GEN_OpenSave
                         If GEN_Info.Version < 7 Then
                             .ForeColor(iY) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                         Else
-                            .ForeColor(iY) = strToColor(CStr(tmpColorReader))
+                            .ForeColor(iY) = strToColor(tmpColorReader)
                         End If
                     End If
                     GetData_Balise(balise & "axes" & CType(displaygraph.iMultiAxes, String) & ".TickMinor" & CType(iY, String), .TickMinor(iY), Nothing)
@@ -389,7 +389,7 @@ Partial Module GEN_OpenSave
                         If GEN_Info.Version < 7 Then
                             .LineColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                         Else
-                            .LineColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                            .LineColor(iY, iZ) = strToColor(tmpColorReader)
                         End If
                     End If
                     tmpColorReader = Nothing
@@ -398,7 +398,7 @@ Partial Module GEN_OpenSave
                         If GEN_Info.Version < 7 Then
                             .SymColor(iY, iZ) = System.Drawing.ColorTranslator.FromWin32(tmpColorReader)
                         Else
-                            .SymColor(iY, iZ) = strToColor(CStr(tmpColorReader))
+                            .SymColor(iY, iZ) = strToColor(tmpColorReader)
                         End If
                     End If
                     GetData_Balise(balise & "axes" & CType(displaygraph.iMultiAxes, String) & ".LineSize" & CType(iY, String) & CType(iZ, String), .LineSize(iY, iZ), Nothing)

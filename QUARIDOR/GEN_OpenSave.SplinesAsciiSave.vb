@@ -103,7 +103,7 @@ Partial Module GEN_OpenSave
 
         'Title(s)
         i = 1
-        iL = CInt(UBound(loAscii(i).ligne)) + 1
+        iL = UBound(loAscii(i).ligne) + 1
         balise = balise & Join(loAscii(i).ligne, vbCrLf) & vbCrLf
 
         ' Pads the title area to 15 lines. A 3-line title gets 12 blank lines, so each title block
@@ -123,11 +123,11 @@ Partial Module GEN_OpenSave
 
         Print(iFile, balise)
 
-        For i = CInt(Ideb) To CInt(Ifin) Step CInt(iStep)
+        For i = Ideb To Ifin Step iStep
 
             balise = vbNullString
             ' The row count of a group is the longest ligne array among its iStep elements.
-            iL = CInt(UBound(loAscii(i).ligne)) + 1
+            iL = UBound(loAscii(i).ligne) + 1
             For Ic = 1 To iStep - 1
                 If UBound(loAscii(i + Ic).ligne) > iL - 1 Then iL = UBound(loAscii(i + Ic).ligne) + 1
             Next Ic
@@ -139,7 +139,7 @@ Partial Module GEN_OpenSave
                     Else
                         ' A shorter element is filled with AsciiNbCols tabs plus the two
                         ' separators, so the columns of the elements to its right stay aligned.
-                        balise = balise & New String(vbTab, CInt(loAscii(i + Ic).AsciiNbCols)) & vbTab & vbTab
+                        balise = balise & New String(vbTab, loAscii(i + Ic).AsciiNbCols) & vbTab & vbTab
                     End If
                 Next Ic
                 balise = balise & vbCrLf

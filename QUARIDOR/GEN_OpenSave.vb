@@ -355,18 +355,18 @@ traite_erreur:
             ' prefixed one read last.
             a = "Categorie"
             GetData_Balise(a, GEN_Info.Categorie)
-            a = CStr(balise & ".Categorie")
+            a = balise & ".Categorie"
             GetData_Balise(a, GEN_Info.Categorie)
             ' Files storing the category LJU12 are treated as DAQ.
             If GEN_Info.Categorie = "LJU12" Then GEN_Info.Categorie = "DAQ"
 
 
-            a = CStr(balise & ".SousCategorie")
+            a = balise & ".SousCategorie"
             GetData_Balise(a, GEN_Info.SousCategorie)
 
-            a = CStr(balise & ".Version")
+            a = balise & ".Version"
             GetData_Balise(a, GEN_Info.Version)
-            a = CStr(balise & ".SousVersion")
+            a = balise & ".SousVersion"
             GetData_Balise(a, GEN_Info.SousVersion)
 
             ' An empty category means the file is not taken as a project. The project name is
@@ -446,14 +446,14 @@ traite_erreur:
             'read data GET
             '-------------
             With GEN_Ascii_Param
-                a = CStr(balise & _
-                         ".AsciiSeparator")
+                a = balise & _
+                         ".AsciiSeparator"
                 GetData_Balise(a, .AsciiSeparator)
-                a = CStr(balise & _
-                         ".AsciiNbCols")
+                a = balise & _
+                         ".AsciiNbCols"
                 GetData_Balise(a, .AsciiNbCols)
-                a = CStr(balise & _
-                         ".AsciiNbRows")
+                a = balise & _
+                         ".AsciiNbRows"
                 GetData_Balise(a, .AsciiNbRows)
 
 

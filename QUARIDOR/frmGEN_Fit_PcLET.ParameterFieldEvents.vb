@@ -498,33 +498,33 @@ Partial Friend Class frmGEN_Fit_PcLET
     ''' </summary>
     Public Sub Actualise_Format()
         With VAR_Pc_LETFit(Indice)
-            .Forced_L_Initial_F = CStr(txtPcLET_Lforced_Initial.AccessibleDescription)
-            .Forced_E_Initial_F = CStr(txtPcLET_EForced_Initial.AccessibleDescription)
-            .Forced_T_Initial_F = CStr(txtPcLET_TForced_Initial.AccessibleDescription)
+            .Forced_L_Initial_F = txtPcLET_Lforced_Initial.AccessibleDescription
+            .Forced_E_Initial_F = txtPcLET_EForced_Initial.AccessibleDescription
+            .Forced_T_Initial_F = txtPcLET_TForced_Initial.AccessibleDescription
 
-            .Forced_L_Final_F = CStr(txtPcLET_Lforced_Final.AccessibleDescription)
-            .Forced_E_Final_F = CStr(txtPcLET_EForced_Final.AccessibleDescription)
-            .Forced_T_Final_F = CStr(txtPcLET_TForced_Final.AccessibleDescription)
+            .Forced_L_Final_F = txtPcLET_Lforced_Final.AccessibleDescription
+            .Forced_E_Final_F = txtPcLET_EForced_Final.AccessibleDescription
+            .Forced_T_Final_F = txtPcLET_TForced_Final.AccessibleDescription
 
-            .Spontaneous_L_Initial_F = CStr(txtPcLET_LSpontaneous_Initial.AccessibleDescription)
-            .Spontaneous_E_Initial_F = CStr(txtPcLET_ESpontaneous_Initial.AccessibleDescription)
-            .Spontaneous_T_Initial_F = CStr(txtPcLET_TSpontaneous_Initial.AccessibleDescription)
+            .Spontaneous_L_Initial_F = txtPcLET_LSpontaneous_Initial.AccessibleDescription
+            .Spontaneous_E_Initial_F = txtPcLET_ESpontaneous_Initial.AccessibleDescription
+            .Spontaneous_T_Initial_F = txtPcLET_TSpontaneous_Initial.AccessibleDescription
 
-            .Spontaneous_L_Final_F = CStr(txtPcLET_LSpontaneous_Final.AccessibleDescription)
-            .Spontaneous_E_Final_F = CStr(txtPcLET_ESpontaneous_Final.AccessibleDescription)
-            .Spontaneous_T_Final_F = CStr(txtPcLET_TSpontaneous_Final.AccessibleDescription)
+            .Spontaneous_L_Final_F = txtPcLET_LSpontaneous_Final.AccessibleDescription
+            .Spontaneous_E_Final_F = txtPcLET_ESpontaneous_Final.AccessibleDescription
+            .Spontaneous_T_Final_F = txtPcLET_TSpontaneous_Final.AccessibleDescription
 
-            .Pmax_Initial_F = CStr(txtPcLET_PMax_Initial.AccessibleDescription)
-            .Pmax_Final_F = CStr(txtPcLET_PMax_Final.AccessibleDescription)
-            .Pmin_Initial_F = CStr(txtPcLET_PMin_Initial.AccessibleDescription)
-            .Pmin_Final_F = CStr(txtPcLET_PMin_Final.AccessibleDescription)
-            .Pt_Initial_F = CStr(txtPcLET_PThreshold_Initial.AccessibleDescription)
-            .Pt_Final_F = CStr(txtPcLET_PThreshold_Final.AccessibleDescription)
+            .Pmax_Initial_F = txtPcLET_PMax_Initial.AccessibleDescription
+            .Pmax_Final_F = txtPcLET_PMax_Final.AccessibleDescription
+            .Pmin_Initial_F = txtPcLET_PMin_Initial.AccessibleDescription
+            .Pmin_Final_F = txtPcLET_PMin_Final.AccessibleDescription
+            .Pt_Initial_F = txtPcLET_PThreshold_Initial.AccessibleDescription
+            .Pt_Final_F = txtPcLET_PThreshold_Final.AccessibleDescription
 
-            .Satmin_Initial_F = CStr(txtPcLET_Smin_Initial.AccessibleDescription)
-            .Satmin_Final_F = CStr(txtPcLET_Smin_Final.AccessibleDescription)
-            .Satmax_Initial_F = CStr(txtPcLET_Smax_Initial.AccessibleDescription)
-            .Satmax_Final_F = CStr(txtPcLET_Smax_Final.AccessibleDescription)
+            .Satmin_Initial_F = txtPcLET_Smin_Initial.AccessibleDescription
+            .Satmin_Final_F = txtPcLET_Smin_Final.AccessibleDescription
+            .Satmax_Initial_F = txtPcLET_Smax_Initial.AccessibleDescription
+            .Satmax_Final_F = txtPcLET_Smax_Final.AccessibleDescription
         End With
     End Sub
 
