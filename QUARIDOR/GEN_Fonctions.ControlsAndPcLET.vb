@@ -296,8 +296,7 @@ Partial Public Module GEN_Fonctions
         If Not File.Exists(SavingPath) Then ' if the file exists, iF NOT, SAVINGFILE DOESN'T EXIST, SO CREATE IT!!
 
             Try
-                Dim fs As FileStream = File.Create(SavingPath)
-                fs.Close() 'Close function is used to give a clear cut to the file
+                File.Create(SavingPath).Close() 'Close function is used to give a clear cut to the file
             Catch excCreate As Exception
                 errMessage = errMessage & vbCrLf &
                     "Error creating file " & SavingPath & vbCrLf & excCreate.Message.ToString

@@ -530,8 +530,7 @@ Module GEN_Gestion_Table
         For i = 1 To 5
             Dim fin As Boolean = False
             For j As Integer = 0 To Application.OpenForms.Count - 1
-                Dim f As String = Application.OpenForms(j).Name
-                If f = "frmGEN_Table" Then
+                If Application.OpenForms(j).Name = "frmGEN_Table" Then
                     Application.OpenForms(j).Close()
                     fin = True
                     Exit For
