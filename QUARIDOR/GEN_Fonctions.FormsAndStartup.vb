@@ -18,45 +18,45 @@ Partial Public Module GEN_Fonctions
         ' Each form is closed only when its visibility slot is set. The slot numbers match those
         ' in GEN_Focus.
         With Navigation
-            If .Feuille_Visible(1) Then frmGEN_Infos.Close()
+            If .Feuille_Visible(FORM_GEN_EDITINFO) Then frmGEN_Infos.Close()
 
-            If .Feuille_Visible(13) Then frmGEN_Ascii.Close()
+            If .Feuille_Visible(FORM_GEN_ASCII) Then frmGEN_Ascii.Close()
 
-            If .Feuille_Visible(14) Then
+            If .Feuille_Visible(FORM_GEN_FIT_SPLINES) Then
                 frmGEN_Fit_Splines.Close()
                 ' Actualise_Frames runs after Close, so keep this order.
                 frmGEN_Fit_Splines.Actualise_Frames()
             End If
 
-            If .Feuille_Visible(15) Then frmGEN_Fit_Power.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_POWER) Then frmGEN_Fit_Power.Close()
 
-            If Navigation.Feuille_Visible(16) Then frmGEN_DisplayGraph_XY.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then frmGEN_DisplayGraph_XY.Close()
 
-            If Navigation.Feuille_Visible(17) Then frmGEN_DisplayGraph_EditPoints.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) Then frmGEN_DisplayGraph_EditPoints.Close()
 
-            If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Close()
 
             If Navigation.Feuille_Visible(19) Then frmGEN_Table.Close()
 
-            If .Feuille_Visible(20) Then frmGEN_Fit_ModPower.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) Then frmGEN_Fit_ModPower.Close()
 
-            If .Feuille_Visible(25) Then frmGEN_Fit_LogX.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_LOG_X) Then frmGEN_Fit_LogX.Close()
 
-            If .Feuille_Visible(26) Then frmGEN_Fit_BiExp.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_BIEXP) Then frmGEN_Fit_BiExp.Close()
 
-            If .Feuille_Visible(33) Then frmGEN_Fit_BiExp_Multi.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) Then frmGEN_Fit_BiExp_Multi.Close()
 
-            If .Feuille_Visible(34) Then frmGEN_Fit_Parabole.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_PARABOLE) Then frmGEN_Fit_Parabole.Close()
 
-            If .Feuille_Visible(39) Then frmGEN_Ascii_Profils.Close()
+            If .Feuille_Visible(FORM_GEN_ASCII_PROFILES) Then frmGEN_Ascii_Profils.Close()
 
-            If .Feuille_Visible(50) Then frmDTB_Record.Close()
+            If .Feuille_Visible(FORM_DTB_RECORD) Then frmDTB_Record.Close()
 
-            If .Feuille_Visible(86) Then frmGEN_Fit_Hyperbolic.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) Then frmGEN_Fit_Hyperbolic.Close()
 
-            If .Feuille_Visible(87) Then frmGEN_Fit_LogBeta.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_LOGBETA) Then frmGEN_Fit_LogBeta.Close()
 
-            If .Feuille_Visible(102) Then frmGEN_Fit_PcLET.Close()
+            If .Feuille_Visible(FORM_GEN_FIT_PC_LET) Then frmGEN_Fit_PcLET.Close()
 
         End With
     End Sub
@@ -73,8 +73,8 @@ Partial Public Module GEN_Fonctions
                 ' Index 0 means no form has focus, so nothing is brought forward.
                 Case 0
 
-                Case 1 'frmGEN_Infos
-                    If Not .Feuille_Visible(1) Then Exit Sub
+                Case FORM_GEN_EDITINFO 'frmGEN_Infos
+                    If Not .Feuille_Visible(FORM_GEN_EDITINFO) Then Exit Sub
                     ' Flag_Initialization is True only around Show. In cases 15, 87 and 102,
                     ' Activate also runs while it is set, so moving a line changes what the
                     ' activation code sees.
@@ -83,45 +83,45 @@ Partial Public Module GEN_Fonctions
                     Navigation.Flag_Initialization = False
                     frmGEN_Infos.Activate()
 
-                Case 13 'frmGEN_Ascii
-                    If Not .Feuille_Visible(13) Then Exit Sub
+                Case FORM_GEN_ASCII 'frmGEN_Ascii
+                    If Not .Feuille_Visible(FORM_GEN_ASCII) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Ascii.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Ascii.Activate()
 
-                Case 14 'frmGEN_Fit_Splines
-                    If Not .Feuille_Visible(14) Then Exit Sub
+                Case FORM_GEN_FIT_SPLINES 'frmGEN_Fit_Splines
+                    If Not .Feuille_Visible(FORM_GEN_FIT_SPLINES) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_Splines.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_Splines.Activate()
 
-                Case 15 'frmGEN_Fit_Power
-                    If Not .Feuille_Visible(15) Then Exit Sub
+                Case FORM_GEN_FIT_POWER 'frmGEN_Fit_Power
+                    If Not .Feuille_Visible(FORM_GEN_FIT_POWER) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_Power.Show()
                     frmGEN_Fit_Power.Activate()
                     Navigation.Flag_Initialization = False
 
-                Case 16  'frmGEN_DisplayGraph_XY
-                    If Not .Feuille_Visible(16) Then Exit Sub
+                Case FORM_GEN_DISPLAYGRAPH_XY  'frmGEN_DisplayGraph_XY
+                    If Not .Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_DisplayGraph_XY.Show()
                     frmGEN_DisplayGraph_XY.notFirstTime()
                     Navigation.Flag_Initialization = False
                     frmGEN_DisplayGraph_XY.Activate()
 
-                Case 17  'frmGEN_DisplayGraph_EditPoints
-                    If Not .Feuille_Visible(17) Then Exit Sub
+                Case FORM_GEN_DISPLAYGRAPH_EditPoints  'frmGEN_DisplayGraph_EditPoints
+                    If Not .Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_DisplayGraph_EditPoints.Show()
                     frmGEN_DisplayGraph_EditPoints.notFirstTime()
                     Navigation.Flag_Initialization = False
                     frmGEN_DisplayGraph_EditPoints.Activate()
 
-                Case 18 'frmGEN_EditPoints
-                    If Not .Feuille_Visible(18) Then Exit Sub
+                Case FORM_GEN_EDITPOINTS 'frmGEN_EditPoints
+                    If Not .Feuille_Visible(FORM_GEN_EDITPOINTS) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_EditPoints.Show()
                     Navigation.Flag_Initialization = False
@@ -134,64 +134,64 @@ Partial Public Module GEN_Fonctions
                     Navigation.Flag_Initialization = False
                     frmGEN_Table.Activate()
 
-                Case 20 'frmGEN_Fit_ModPower
-                    If Not .Feuille_Visible(20) Then Exit Sub
+                Case FORM_GEN_FIT_MODIFIED_POWER 'frmGEN_Fit_ModPower
+                    If Not .Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_ModPower.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_ModPower.Activate()
 
-                Case 25 'frmGEN_Fit_LogX
-                    If Not .Feuille_Visible(25) Then Exit Sub
+                Case FORM_GEN_FIT_LOG_X 'frmGEN_Fit_LogX
+                    If Not .Feuille_Visible(FORM_GEN_FIT_LOG_X) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_LogX.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_LogX.Activate()
 
-                Case 26 'frmGEN_Fit_BiExp
-                    If Not .Feuille_Visible(26) Then Exit Sub
+                Case FORM_GEN_FIT_BIEXP 'frmGEN_Fit_BiExp
+                    If Not .Feuille_Visible(FORM_GEN_FIT_BIEXP) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_BiExp.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_BiExp.Activate()
 
-                Case 28 'frmGEN_Fit_Bounds
-                    If Not .Feuille_Visible(28) Then Exit Sub
+                Case FORM_GEN_FIT_BOUNDS 'frmGEN_Fit_Bounds
+                    If Not .Feuille_Visible(FORM_GEN_FIT_BOUNDS) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_Bounds.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_Bounds.Activate()
 
-                Case 33 'frmGEN_Fit_BiExp_Multi
-                    If Not .Feuille_Visible(33) Then Exit Sub
+                Case FORM_GEN_FIT_BIEXP_MULTI 'frmGEN_Fit_BiExp_Multi
+                    If Not .Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_BiExp_Multi.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_BiExp_Multi.Activate()
 
-                Case 34 'frmGEN_Fit_Parabole
-                    If Not .Feuille_Visible(34) Then Exit Sub
+                Case FORM_GEN_FIT_PARABOLE 'frmGEN_Fit_Parabole
+                    If Not .Feuille_Visible(FORM_GEN_FIT_PARABOLE) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_Parabole.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_Parabole.Activate()
 
-                Case 35 'frmDTB_Home
-                    If Not .Feuille_Visible(35) Then Exit Sub
+                Case FORM_DTB_HOME 'frmDTB_Home
+                    If Not .Feuille_Visible(FORM_DTB_HOME) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmDTB_Home.Show()
                     Navigation.Flag_Initialization = False
                     frmDTB_Home.Activate()
 
-                Case 39 'frmGEN_Ascii_Profils
-                    If Not .Feuille_Visible(39) Then Exit Sub
+                Case FORM_GEN_ASCII_PROFILES 'frmGEN_Ascii_Profils
+                    If Not .Feuille_Visible(FORM_GEN_ASCII_PROFILES) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Ascii_Profils.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Ascii_Profils.Activate()
 
-                Case 50
-                    If Not .Feuille_Visible(50) Then Exit Sub
+                Case FORM_DTB_RECORD
+                    If Not .Feuille_Visible(FORM_DTB_RECORD) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmDTB_Record.Show()
                     Navigation.Flag_Initialization = False
@@ -200,39 +200,39 @@ Partial Public Module GEN_Fonctions
                 ' This form is not brought forward here.
                 Case 37 'frmSaisieTexte_Picture
 
-                Case 82 'frmGEN_Fit_Splines_Multi
+                Case FORM_GEN_FIT_SPLINES_MULTI 'frmGEN_Fit_Splines_Multi
                     ' The single-spline form is shown first, so the multi-spline form ends up on
                     ' top.
-                    If Navigation.Feuille_Visible(14) Then
+                    If Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES) Then
                         Navigation.Flag_Initialization = True
                         frmGEN_Fit_Splines.Show()
                         Navigation.Flag_Initialization = False
                         frmGEN_Fit_Splines.Activate()
                     End If
 
-                    If Navigation.Feuille_Visible(82) Then
+                    If Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES_MULTI) Then
                         Navigation.Flag_Initialization = True
                         frmGEN_Fit_Splines_Multi.Show()
                         Navigation.Flag_Initialization = False
                         frmGEN_Fit_Splines_Multi.Activate()
                     End If
 
-                Case 86 'frmGEN_Fit_Hyperbolic
-                    If Not .Feuille_Visible(86) Then Exit Sub
+                Case FORM_GEN_FIT_HYPERBOLIC 'frmGEN_Fit_Hyperbolic
+                    If Not .Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_Hyperbolic.Show()
                     Navigation.Flag_Initialization = False
                     frmGEN_Fit_Hyperbolic.Activate()
 
-                Case 87 'frmGEN_Fit_LogBeta
-                    If Not .Feuille_Visible(87) Then Exit Sub
+                Case FORM_GEN_FIT_LOGBETA 'frmGEN_Fit_LogBeta
+                    If Not .Feuille_Visible(FORM_GEN_FIT_LOGBETA) Then Exit Sub
                     Navigation.Flag_Initialization = True
                     frmGEN_Fit_LogBeta.Show()
                     frmGEN_Fit_LogBeta.Activate()
                     Navigation.Flag_Initialization = False
 
-                Case 102 'frmGEN_Fit_PCLET
-                    If Not .Feuille_Visible(102) Then
+                Case FORM_GEN_FIT_PC_LET 'frmGEN_Fit_PCLET
+                    If Not .Feuille_Visible(FORM_GEN_FIT_PC_LET) Then
                         Exit Sub
                     End If
                     Navigation.Flag_Initialization = True

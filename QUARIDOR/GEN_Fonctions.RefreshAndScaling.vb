@@ -8,7 +8,7 @@ Partial Module GEN_Fonctions
 
         With Navigation
 
-            If .Feuille_Visible(1) Then
+            If .Feuille_Visible(FORM_GEN_EDITINFO) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Infos.Show()
                 frmGEN_Infos.Actualise_Frames()
@@ -16,7 +16,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(13) Then
+            If .Feuille_Visible(FORM_GEN_ASCII) Then
                 If frmGEN_Ascii.FrameSaturationImmobile.Visible Then
                     frmGEN_Ascii.cboSatImmobile_U.Text = TPF_flow.SatImmobile_U
                     ' The stored SI value is divided by the unit factor for display. The format
@@ -32,7 +32,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(39) Then
+            If .Feuille_Visible(FORM_GEN_ASCII_PROFILES) Then
                 If frmGEN_Ascii_Profils.FrameSaturationImmobile.Visible Then
                     frmGEN_Ascii_Profils.cboSatImmobile_U.Text = TPF_flow.SatImmobile_U
                     Temp = TPF_Defaut.TPF_flow.SatImmobile_SI / Factor_Unit("saturation", TPF_flow.SatImmobile_U)
@@ -46,7 +46,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(14) Then
+            If .Feuille_Visible(FORM_GEN_FIT_SPLINES) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_Splines.Show()
                 frmGEN_Fit_Splines.Actualise_Frames()
@@ -54,7 +54,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(15) Then
+            If .Feuille_Visible(FORM_GEN_FIT_POWER) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_Power.Show()
                 frmGEN_Fit_Power.Actualise_Frames()
@@ -62,7 +62,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If Navigation.Feuille_Visible(16) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 frmGEN_DisplayGraph_XY.Visible = True
 
                 Navigation.Flag_Initialization = True
@@ -73,7 +73,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If Navigation.Feuille_Visible(17) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) Then
 
                 ' Closing first disposes the form, so the next access creates a new default
                 ' instance.
@@ -88,7 +88,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If Navigation.Feuille_Visible(18) Then
+            If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
                 ' With no data points for the current curve, the edit window is closed instead of
                 ' refreshed.
                 If VAR_DataPoints(Indice).NbPoints = 0 Then
@@ -103,7 +103,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(20) Then
+            If .Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_ModPower.Show()
                 frmGEN_Fit_ModPower.Actualise_Frames()
@@ -111,7 +111,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(25) Then
+            If .Feuille_Visible(FORM_GEN_FIT_LOG_X) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_LogX.Show()
                 frmGEN_Fit_LogX.Actualise_Frames()
@@ -119,7 +119,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(26) Then
+            If .Feuille_Visible(FORM_GEN_FIT_BIEXP) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_BiExp.Show()
                 frmGEN_Fit_BiExp.Actualise_Frames()
@@ -127,7 +127,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(33) Then
+            If .Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_BiExp_Multi.Show()
                 frmGEN_Fit_BiExp_Multi.Actualise_Frames()
@@ -135,7 +135,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(34) Then
+            If .Feuille_Visible(FORM_GEN_FIT_PARABOLE) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_Parabole.Show()
                 frmGEN_Fit_Parabole.Actualise_Frames()
@@ -143,13 +143,13 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(65) Then
+            If .Feuille_Visible(FORM_GEN_FLUID_PROPERTIES) Then
                 frmGEN_Fluid_Properties.Actualise_Frames()
                 Indice = Saved_Indice
             End If
 
 
-            If .Feuille_Visible(86) Then
+            If .Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_Hyperbolic.Show()
                 frmGEN_Fit_Hyperbolic.Actualise_Frames()
@@ -157,7 +157,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(87) Then
+            If .Feuille_Visible(FORM_GEN_FIT_LOGBETA) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_LogBeta.Show()
                 frmGEN_Fit_LogBeta.Actualise_Frames()
@@ -173,7 +173,7 @@ Partial Module GEN_Fonctions
                 Indice = Saved_Indice
             End If
 
-            If .Feuille_Visible(102) Then
+            If .Feuille_Visible(FORM_GEN_FIT_PC_LET) Then
                 Navigation.Flag_Initialization = True
                 frmGEN_Fit_PcLET.Show()
                 frmGEN_Fit_PcLET.Actualise_Frames()

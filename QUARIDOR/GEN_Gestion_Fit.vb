@@ -3189,24 +3189,24 @@ SortieFonction:
         ' Under Mono closing a window validates its boxes, which must not bring its own fit type back.
         GEN_Defaut.Navigation.Flag_Initialization = True : GEN_Defaut.Navigation.Flag_ActualiseFrames = True
 
-        If GEN_Defaut.Navigation.Feuille_Visible(14) = True Then frmGEN_Fit_Splines.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(15) = True Then frmGEN_Fit_Power.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES) = True Then frmGEN_Fit_Splines.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_POWER) = True Then frmGEN_Fit_Power.Close()
 
-        If GEN_Defaut.Navigation.Feuille_Visible(20) = True Then frmGEN_Fit_ModPower.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) = True Then frmGEN_Fit_ModPower.Close()
         If GEN_Defaut.Navigation.Feuille_Visible(90) = True Then frmGEN_Fit_LET.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(25) = True Then frmGEN_Fit_LogX.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(26) = True Then frmGEN_Fit_BiExp.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(33) = True Then frmGEN_Fit_BiExp_Multi.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_LOG_X) = True Then frmGEN_Fit_LogX.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP) = True Then frmGEN_Fit_BiExp.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) = True Then frmGEN_Fit_BiExp_Multi.Close()
 
-        If GEN_Defaut.Navigation.Feuille_Visible(34) = True Then frmGEN_Fit_Parabole.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_PARABOLE) = True Then frmGEN_Fit_Parabole.Close()
 
-        If GEN_Defaut.Navigation.Feuille_Visible(86) = True Then frmGEN_Fit_Hyperbolic.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(87) = True Then frmGEN_Fit_LogBeta.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) = True Then frmGEN_Fit_Hyperbolic.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_LOGBETA) = True Then frmGEN_Fit_LogBeta.Close()
 
 
-        If GEN_Defaut.Navigation.Feuille_Visible(82) = True Then frmGEN_Fit_Splines_Multi.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES_MULTI) = True Then frmGEN_Fit_Splines_Multi.Close()
 
-        If GEN_Defaut.Navigation.Feuille_Visible(102) = True Then frmGEN_Fit_PcLET.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_PC_LET) = True Then frmGEN_Fit_PcLET.Close()
         GEN_Defaut.Navigation.Flag_Initialization = False : GEN_Defaut.Navigation.Flag_ActualiseFrames = False
 
     End Sub
@@ -3506,8 +3506,8 @@ GEN_Gestion_Fit_SortieInitialisation:
 
         frmGEN_Fit_BiExp_Multi.Activate()
 
-        GEN_Defaut.Navigation.Feuille_Visible(33) = True
-        GEN_Defaut.Navigation.Feuille_Focus = 33
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) = True
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_GEN_FIT_BIEXP_MULTI
 
     End Sub
 
@@ -4162,33 +4162,33 @@ Sortie:
                 Case Is = "linear"
 
                 Case Is = "splines"
-                    Navigation.Feuille_Focus = 14
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_SPLINES
                 Case Is = "power"
-                    Navigation.Feuille_Focus = 15
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_POWER
                 Case Is = "modified Power"
-                    Navigation.Feuille_Focus = 20
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_MODIFIED_POWER
                 Case Is = "LET", "Kr LET"
                     Navigation.Feuille_Focus = 90
                 Case Is = "log(1-X/X)"
-                    Navigation.Feuille_Focus = 25
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_LOG_X
                 Case Is = "bi-exponential"
-                    Navigation.Feuille_Focus = 26
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_BIEXP
                 Case Is = "biExp Multi-Step"
-                    Navigation.Feuille_Focus = 33
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_BIEXP_MULTI
                 Case Is = "parabolic"
-                    Navigation.Feuille_Focus = 34
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_PARABOLE
                 Case Is = "modified hyperbolic"
-                    Navigation.Feuille_Focus = 86
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_HYPERBOLIC
                 Case Is = "Splines Interpolation", "Akima Interpolation", "Hermite Interpolation"
                     ' Interpolation types have no window to focus and go straight to the common
                     ' ending.
                     GoTo Sortie
                 Case Is = "Splines Multi-Step"
-                    Navigation.Feuille_Focus = 82
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_SPLINES_MULTI
                 Case Is = "log(X^Beta)"
-                    Navigation.Feuille_Focus = 87
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_LOGBETA
                 Case Is = "Pc LET"
-                    Navigation.Feuille_Focus = 102
+                    Navigation.Feuille_Focus = FORM_GEN_FIT_PC_LET
             End Select
 
 Sortie:

@@ -1079,8 +1079,8 @@ Endblocks:
         GEN_Efface_GraphData()
         GEN_Calcul_GraphData_EditPoints()
         If Navigation.Flag_DisplayGraph = False Then
-            If Navigation.Feuille_Visible(17) = True Then
-                Navigation.Feuille_Visible(17) = False
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True Then
+                Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = False
             End If
         End If
 
@@ -1141,10 +1141,10 @@ Endblocks:
         Navigation.Modif = True
 
         ' Both ASCII loading windows are closed before one is reopened, so only one is ever open.
-        If Navigation.Feuille_Visible(39) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_ASCII_PROFILES) = True Then
             frmGEN_Ascii_Profils.Close()
         End If
-        If Navigation.Feuille_Visible(13) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_ASCII) = True Then
             frmGEN_Ascii.Close()
         End If
         Navigation.Flag_Initialization = True
@@ -1203,10 +1203,10 @@ ErrorHandler:
 
         Navigation.Modif = True
 
-        If Navigation.Feuille_Visible(13) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_ASCII) = True Then
             frmGEN_Ascii.Close()
         End If
-        If Navigation.Feuille_Visible(39) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_ASCII_PROFILES) = True Then
             frmGEN_Ascii_Profils.Close()
         End If
 

@@ -104,7 +104,7 @@ Partial Friend Class frmGEN_Fit_PcLET
         Pc_LETFit_Reset = VAR_Pc_LETFit(Indice)
 
         ' Index 102 is set here and cleared in FormClosed; both must use the same index.
-        Navigation.Feuille_Visible(102) = True
+        Navigation.Feuille_Visible(FORM_GEN_FIT_PC_LET) = True
     End Sub
     ''' <summary>
     ''' Saves the position and clears this window's visibility flag. It also hides the edit-points
@@ -119,9 +119,9 @@ Partial Friend Class frmGEN_Fit_PcLET
             SaveSetting(My.Application.Info.Title, "Settings_v8", "FitPcLETTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(102) = False
+        Navigation.Feuille_Visible(FORM_GEN_FIT_PC_LET) = False
 
-        If Not Navigation.Feuille_Visible(18) Then
+        If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             If VAR_DisplayGraph_EditPoints(Indice).Visible Then
                 VAR_DisplayGraph_EditPoints(Indice).Visible = False
                 ' Indice is -1 only for the GEN_Efface_GraphEditPoints call and is restored

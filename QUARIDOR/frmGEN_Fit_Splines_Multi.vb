@@ -115,7 +115,7 @@ Friend Class frmGEN_Fit_Splines_Multi
         'splines==============================================
 
         'feuille appelante
-        Navigation.Feuille_Visible(82) = True 'indique si la feuille est visible au sein de l'application
+        Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES_MULTI) = True 'indique si la feuille est visible au sein de l'application
 
         For Each uneColumn As DataGridViewColumn In flextable.Columns
             uneColumn.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -134,12 +134,12 @@ Friend Class frmGEN_Fit_Splines_Multi
 
 
         'feuille appelante
-        Navigation.Feuille_Visible(82) = False 'indique si la feuille est visible au sein de l'application
+        Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES_MULTI) = False 'indique si la feuille est visible au sein de l'application
         If VAR_DisplayGraph_EditPoints(frmIndex).Visible Then
         End If
 
         'fermeture de la feuille de support plus tard...
-        If Navigation.Feuille_Visible(14) Then frmGEN_Fit_Splines.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES) Then frmGEN_Fit_Splines.Close()
 
     End Sub
     '   ---------------------------------------------------------------------------------------------------------
