@@ -618,9 +618,9 @@ Suite_k:
     Public Function GetTemporyFolderPath() As String
         ' The 260-character buffer is filled by GetTempPath, which returns the length written.
         ' Left trims off the unused padding, and a return of 0 yields an empty string.
-        Dim result As String = New String(Chr(0), 260)
+        Dim result As String = New String(Chr(0), MAX_PATH)
         Dim size As Integer
-        size = GetTempPath(260, result)
+        size = GetTempPath(MAX_PATH, result)
         GetTemporyFolderPath = Left(result, size)
     End Function
 
