@@ -274,7 +274,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                     CheckVitesseMontee.CheckState = -CInt(.Vitesse_Montee_On)
                     ' The ramp-up speed is always shown in rpm, whatever unit the speed combo
                     ' shows.
-                    Value = CDbl(.Vitesse_Montee_SI / GEN_Units.Factor_Speed("rpm"))
+                    Value = .Vitesse_Montee_SI / GEN_Units.Factor_Speed("rpm")
                     TextVitesseMontee.Text = Format(Value, .Vitesse_Montee_F)
                     ' The format string is kept in AccessibleDescription so that Actualise_Format
                     ' can write it back.
@@ -298,13 +298,13 @@ Partial Friend Class frmTPF_Exper_BlocTimes
                 ' use.
                 If Facteur(0) > 0 Then
 
-                    Value = CDbl(.BlocTime_2_SI(i) / Facteur(0))
+                    Value = .BlocTime_2_SI(i) / Facteur(0)
                     flextable(1, i - 1).Value = Format(Value, Formats(0))
                 End If
 
                 If Facteur(1) > 0 Then
 
-                    Value = CDbl(.BlocTime_3_SI(i) / Facteur(1))
+                    Value = .BlocTime_3_SI(i) / Facteur(1)
                     flextable(2, i - 1).Value = Format(Value, Formats(1))
                 End If
             Next i

@@ -133,9 +133,9 @@ Friend Class frmTPF_Optim_Param
         With TPF_Optim
             ' The format strings are read back from AccessibleDescription, where Actualise_Frames
             ' stored them.
-            .Accuracy_F = CStr(Me.txtAccuracy.AccessibleDescription)
-            .Fit_Scalefactor_F = CStr(Me.txtScaleFactor.AccessibleDescription)
-            .Gradient_F = CStr(Me.txtgradient.AccessibleDescription)
+            .Accuracy_F = Me.txtAccuracy.AccessibleDescription
+            .Fit_Scalefactor_F = Me.txtScaleFactor.AccessibleDescription
+            .Gradient_F = Me.txtgradient.AccessibleDescription
         End With
     End Sub
 
