@@ -77,7 +77,7 @@ Friend Class frmTPF_Correction_QVol
         GEN_Combo_Unit(cboCorOutlet_LagTime_Unit, "time")
 
         ' Index 69 matches this form's Tag; it is set here and cleared on close.
-        Navigation.Feuille_Visible(69) = True
+        Navigation.Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) = True
 
     End Sub
 
@@ -90,7 +90,7 @@ Friend Class frmTPF_Correction_QVol
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_Cor_QVolTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(69) = False
+        Navigation.Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) = False
 
     End Sub
 

@@ -144,7 +144,7 @@ Partial Friend Class frmTPF_DataPoints
         Call GEN_Efface_GraphEditPoints()
 
         '*** fermeture des fenetres filles ***
-        If Navigation.Feuille_Visible(18) = True Then frmGEN_EditPoints.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then frmGEN_EditPoints.Close()
 
 Suivant:
         ' Closing a form changes Application.OpenForms while it is being enumerated, so after each
@@ -157,7 +157,7 @@ Suivant:
             End If
         Next
 
-        If Navigation.Feuille_Visible(94) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DATAOFFSET) = True Then
             frmGEN_DataOffset.Refresh()
         End If
 
@@ -193,7 +193,7 @@ Suivant:
             ' This always leaves the check here, but a message is set only while window 8 is
             ' visible. An empty Message means editing is allowed.
             Case 1, 2, 3
-                If Navigation.Feuille_Visible(8) = True Then Message = "Kr and Pc curve cannot be edited during an optimization session." & vbNewLine & "Please close your optimization session first."
+                If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) = True Then Message = "Kr and Pc curve cannot be edited during an optimization session." & vbNewLine & "Please close your optimization session first."
                 Exit Sub
             ' Covers 33, 34, 35, 36 and 37.
             Case 33 To 37

@@ -359,7 +359,7 @@ Partial Friend Class frmTPF_DataPoints
 
         Verif_Edition(msg)
         If msg <> "" Then
-            Navigation.Feuille_Focus = 18
+            Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             MsgBox(msg)
 
@@ -368,8 +368,8 @@ Partial Friend Class frmTPF_DataPoints
         Else
 
             ' Open edit and graph windows are closed first so they reopen for the current Indice.
-            If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
-            If Navigation.Feuille_Visible(16) Then frmGEN_DisplayGraph_XY.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then frmGEN_DisplayGraph_XY.Close()
 
             Navigation.Flag_ModifGraph_TeeChart = False
             TPF_Simul.Modif = True
@@ -414,8 +414,8 @@ Partial Friend Class frmTPF_DataPoints
             VAR_DisplayGraph_EditPoints(Indice).Visible = True
             Navigation.Fit_Asked = True
 
-            Navigation.Feuille_Visible(18) = True
-            Navigation.Feuille_Focus = 18
+            Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True
+            Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
 
             ' Indice 67 refreshes experiment data before Select_Moteur runs.
             Select Case Indice
@@ -454,7 +454,7 @@ Partial Friend Class frmTPF_DataPoints
                     ' before the fit.
                     If TPF_flow.Centri_Speed_From_Data Then Select_Retour_EditPoints_TPF(Indice, "")
             End Select
-            If Navigation.Feuille_Visible(16) Then frmGEN_DisplayGraph_XY.Close()
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then frmGEN_DisplayGraph_XY.Close()
 
             Navigation.Flag_ModifGraph_TeeChart = False
 

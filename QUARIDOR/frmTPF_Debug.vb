@@ -38,7 +38,7 @@ Friend Class frmTPF_Debug
 
 
         ' Index 10 matches this form's Tag.
-        Navigation.Feuille_Visible(10) = True
+        Navigation.Feuille_Visible(FORM_TPF_DEBUG) = True
     End Sub
 
     Private Sub frmTPF_Debug_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -53,7 +53,7 @@ Friend Class frmTPF_Debug
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_DebugHeight", (Height))
         End If
 
-        Navigation.Feuille_Visible(10) = False
+        Navigation.Feuille_Visible(FORM_TPF_DEBUG) = False
 
     End Sub
 

@@ -410,7 +410,7 @@ no_tpf:
 		End With
 	End Sub
 	Public Sub TPF_bloctimes_Calculate()
-		Navigation.Feuille_Focus = 30	' sheet focusing
+		Navigation.Feuille_Focus = FORM_TPF_Exper_BlocTimes	' sheet focusing
 		' Entries are validated before the engine runs so it works on the values on screen.
 		Validate_Renamed()
 		' Modif_bloctimes is True only while the engine runs from this window.

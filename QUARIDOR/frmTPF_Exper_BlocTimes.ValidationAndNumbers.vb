@@ -24,7 +24,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
 		If Navigation.Flag_ActualiseFrames = True Then
             Exit Sub
         End If
-        Navigation.Feuille_Focus = 30
+        Navigation.Feuille_Focus = FORM_TPF_Exper_BlocTimes
         Navigation.Modif = True
         TPF_Defaut.TPF_Simul.Modif = True
 		
@@ -163,13 +163,13 @@ Partial Friend Class frmTPF_Exper_BlocTimes
 			' ainsi les frames associees sont reinitialisees quand on a changé les BlocTimes
 			'_____________________________________________________________________________
 			Actualise_Format()
-            Navigation.Feuille_Focus = 30
+            Navigation.Feuille_Focus = FORM_TPF_Exper_BlocTimes
             Navigation.Modif_bloctimes = True
             ' Modif_bloctimes is raised only for the duration of TPF_Moteur.
             TPF_Moteur()
             Navigation.Modif_bloctimes = False
             'UPGRADE_WARNING: Couldn't resolve default property of object Feuille_Visible(13). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
-            If Navigation.Feuille_Visible(13) = True Then frmGEN_Ascii.CheckBoxTimePerBlockTime.Enabled = TPF_Defaut.TPF_flow.BlocTime_Nb > 0 And TPF_Defaut.TPF_flow.BlocTime_1_SI(1) > 0
+            If Navigation.Feuille_Visible(FORM_GEN_ASCII) = True Then frmGEN_Ascii.CheckBoxTimePerBlockTime.Enabled = TPF_Defaut.TPF_flow.BlocTime_Nb > 0 And TPF_Defaut.TPF_flow.BlocTime_1_SI(1) > 0
 		End With
     End Sub
 

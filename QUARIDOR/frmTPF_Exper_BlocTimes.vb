@@ -156,7 +156,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
         GEN_Combo_Unit(cboBlocTime_C_Unit, ("concentration"))
         DefaultDataGridView(flextable)
         ' Marks this form as open, and FormClosing clears the flag.
-        Navigation.Feuille_Visible(30) = True
+        Navigation.Feuille_Visible(FORM_TPF_Exper_BlocTimes) = True
         Navigation.Flag_TestValidate = False
         Dim Column As System.Windows.Forms.DataGridViewColumn
         ' The DataGridView refuses ColumnHeaderSelect while any column is sortable, and the column
@@ -186,7 +186,7 @@ Partial Friend Class frmTPF_Exper_BlocTimes
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_Exper_BTWidth", CStr(Me.Width))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_Exper_BTHeight", CStr(Me.Height))
         End If
-        Navigation.Feuille_Visible(30) = False
+        Navigation.Feuille_Visible(FORM_TPF_Exper_BlocTimes) = False
     End Sub
 
     Private Sub cboBlocTime_Pressure_Unit_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboBlocTime_Pressure_Unit.SelectedIndexChanged

@@ -403,7 +403,7 @@ Partial Friend Class frmTPF_Exper_Type
         Actualise_Frames()
 
         GEN_Defaut.Navigation.Modif_ExperimentType = True
-        GEN_Defaut.Navigation.Feuille_Focus = 29
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_TPF_Exper_Type
         GEN_Defaut.Navigation.Modif = True
         TPF_Defaut.TPF_Simul.Modif = True
 

@@ -18,7 +18,7 @@ Partial Friend Class frmTPF_GraphTable_Selection
         End If
         ' This sits outside the If, so slot 11 is reset on every close, even when the position was
         ' not saved.
-        Navigation.Feuille_Visible(11) = False
+        Navigation.Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) = False
     End Sub
 
     ''' <summary>

@@ -495,7 +495,7 @@ Partial Friend Class frmTPF_GraphTable_Selection
     Private Sub Affiche_Graph_XY()
         Navigation.Modif = True
         Navigation.Feuille_Focus = 0
-        If Navigation.Feuille_Visible(16) Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             frmGEN_DisplayGraph_XY.Close()
         End If
         TPF_Moteur()

@@ -315,7 +315,7 @@ Partial Friend Class frmTPF_GraphTable_Selection
         'Mise a jour du menu
         frmGEN_Main.mnuDisplayGraph.Enabled = True
         ' Marks this form as open in the navigation state.
-        Navigation.Feuille_Visible(11) = True
+        Navigation.Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) = True
 
     End Sub
     Private Sub frmTPF_GraphTable_Selection_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

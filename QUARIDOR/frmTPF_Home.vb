@@ -136,7 +136,7 @@ Friend Partial Class frmTPF_Home
         End If
 
         ' Index 3 matches this form's Tag. It is set at the end of Load and cleared in FormClosed.
-        Navigation.Feuille_Visible(3) = True
+        Navigation.Feuille_Visible(FORM_TPF_HOME) = True
     End Sub
 
     Private Sub frmTPF_Home_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -165,7 +165,7 @@ Friend Partial Class frmTPF_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_HomeLeft", CStr(Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_HomeTop", CStr(Top))
         End If
-        Navigation.Feuille_Visible(3) = False
+        Navigation.Feuille_Visible(FORM_TPF_HOME) = False
     End Sub
 
     '*****************************************************************************************
@@ -339,7 +339,7 @@ Friend Partial Class frmTPF_Home
             Exit Sub
         End If
 
-        If [Navigation].Feuille_Visible(8) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_OPTIM_HOME) = True Then
             MsgBox("Please close Optimization window before modifying Kr.")
             Exit Sub
         End If
@@ -366,15 +366,15 @@ Friend Partial Class frmTPF_Home
 
         ' The optimization window excludes the Kr and Pc windows, entries 5 and 4, and the Kr and
         ' Pc handlers refuse while entry 8 is set. Only one side may be open.
-        If [Navigation].Feuille_Visible(8) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_OPTIM_HOME) = True Then
             frmTPF_Optim_Home.BringToFront()
             Exit Sub
         End If
-        If [Navigation].Feuille_Visible(5) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_KR_HOME) = True Then
             MsgBox("Please close Kr window before starting Optimization.")
             Exit Sub
         End If
-        If [Navigation].Feuille_Visible(4) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_PC_HOME) = True Then
             MsgBox("Please close Pc window before starting Optimization.")
             Exit Sub
         End If
@@ -386,7 +386,7 @@ Friend Partial Class frmTPF_Home
         Navigation.Flag_Initialization = False
         frmTPF_Optim_Home.Optim_Home() 'SIMUL
 
-        If [Navigation].Feuille_Visible(8) Then
+        If [Navigation].Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
             frmTPF_Optim_Home.Activate()
         Else
             Navigation.Flag_Optim = False
@@ -416,7 +416,7 @@ Friend Partial Class frmTPF_Home
             Exit Sub
         End If
 
-        If [Navigation].Feuille_Visible(8) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_OPTIM_HOME) = True Then
             MsgBox("Please close Optimization window before modifying Pc.")
             Exit Sub
         End If
@@ -523,13 +523,13 @@ Friend Partial Class frmTPF_Home
         '-------------------------------------------------------------------------------
         'EFFACE LES FENETRES EVENTUELLES
         '-------------------------------------------------------------------------------
-        Visible_ExperimentFrame = [Navigation].Feuille_Visible(29)
-        [Navigation].Feuille_Visible(29) = False
+        Visible_ExperimentFrame = [Navigation].Feuille_Visible(FORM_TPF_Exper_Type)
+        [Navigation].Feuille_Visible(FORM_TPF_Exper_Type) = False
         GEN_Efface_Feuilles()
         TPF_Efface_Feuilles()
         RelPerm_Efface_Feuilles()
         Centri_Efface_Feuilles()
-        [Navigation].Feuille_Visible(29) = Visible_ExperimentFrame
+        [Navigation].Feuille_Visible(FORM_TPF_Exper_Type) = Visible_ExperimentFrame
 
         '-------------------------------------------------------------------------------
         'OPTIONBUTTON TYPE D'ESSAI
@@ -556,10 +556,10 @@ Friend Partial Class frmTPF_Home
         '-------------------------------------------------------------------------------
         Actualise_Frames()
         '-------------------------------------------------------------------------------
-        If [Navigation].Feuille_Visible(29) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_Exper_Type) = True Then
             frmTPF_Exper_Type.Actualise_Frames()
         End If
-        If [Navigation].Feuille_Visible(30) = True Then
+        If [Navigation].Feuille_Visible(FORM_TPF_Exper_BlocTimes) = True Then
             frmTPF_Exper_BlocTimes.Actualise_Frames()
         End If
     End Sub
@@ -607,9 +607,9 @@ Friend Partial Class frmTPF_Home
                 End With
                 ' Only one analytical window is kept open. Choosing KrUSS closes the steady-state
                 ' window tracked in entry 71.
-                If [Navigation].Feuille_Visible(71) Then
+                If [Navigation].Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) Then
                     frmRELPERM_KrSS_Analytical.Close()
-                    [Navigation].Feuille_Visible(71) = False
+                    [Navigation].Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) = False
                 End If
                 OptionTPFExperiment(0).Checked = True
             Case "KrSS"
@@ -619,9 +619,9 @@ Friend Partial Class frmTPF_Home
                     Top_Valeur = .Top + .Height + 8
                 End With
                 ' Choosing KrSS closes the JBN window tracked in entry 7.
-                If [Navigation].Feuille_Visible(7) Then
+                If [Navigation].Feuille_Visible(FORM_RELPERM_KRUSS_JBN) Then
                     frmRELPERM_KrUSS_JBN.Close()
-                    [Navigation].Feuille_Visible(7) = False
+                    [Navigation].Feuille_Visible(FORM_RELPERM_KRUSS_JBN) = False
                 End If
                 OptionTPFExperiment(1).Checked = True
             Case "Centri"

@@ -155,7 +155,7 @@ Friend Class frmTPF_Interpol_Optim
         ReDim Preserve TPF_Optim.OptimPoints_Initial_F(3)
         ReDim Preserve TPF_Optim.OptimPoints_Final_F(3)
         Me.Stack = New clsGEN_Stack_UndoRedo
-        Navigation.Feuille_Visible(12) = True
+        Navigation.Feuille_Visible(FORM_TPF_INTERPOL_OPTIM) = True
 
         For Each Table As DataGridView In flexTable
             With Table
@@ -171,7 +171,7 @@ Friend Class frmTPF_Interpol_Optim
 
         ' Edit points are moved only on a user close while sheet flag 12 is still set. Sets 2 and
         ' 3 move together.
-        If eventArgs.CloseReason = CloseReason.UserClosing And Navigation.Feuille_Visible(12) Then
+        If eventArgs.CloseReason = CloseReason.UserClosing And Navigation.Feuille_Visible(FORM_TPF_INTERPOL_OPTIM) Then
             MovePoints_Edit_To_Added(frmIndex)
             If frmIndex = 2 Then
                 Dim i As Integer = 3
@@ -222,7 +222,7 @@ Friend Class frmTPF_Interpol_Optim
         If frmIndex = 2 Then
             Navigation.Table_OptimInterpol_Visible(3) = False
         End If
-        Navigation.Feuille_Visible(12) = False
+        Navigation.Feuille_Visible(FORM_TPF_INTERPOL_OPTIM) = False
         ' Clears the global reference so that a new window is created next time. frmIndex 0 then
         ' blocks Actualise_Format_Grid.
         TPF_Defaut.frmVAR_Interpol_Optim(frmIndex) = Nothing

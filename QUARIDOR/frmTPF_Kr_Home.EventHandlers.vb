@@ -158,7 +158,7 @@ Partial Friend Class frmTPF_Kr_Home
 
 
         ' Slot 5 is true while this form is open; FormClosed clears it.
-        Navigation.Feuille_Visible(5) = True
+        Navigation.Feuille_Visible(FORM_TPF_KR_HOME) = True
 
     End Sub
 
@@ -179,7 +179,7 @@ Partial Friend Class frmTPF_Kr_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "RelPermTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(5) = False
+        Navigation.Feuille_Visible(FORM_TPF_KR_HOME) = False
 
     End Sub
 

@@ -51,7 +51,7 @@ Friend Class frmTPF_Numerical_Expert
             Me.Left = 67
         End If
         ' Index 9 is the same value as this form's Tag, and FormClosed clears it.
-        Navigation.Feuille_Visible(9) = True
+        Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) = True
 
         Me.Width = 214
         Me.Height = 520
@@ -118,7 +118,7 @@ Friend Class frmTPF_Numerical_Expert
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_NumericalLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_NumericalTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(9) = False
+        Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) = False
     End Sub
 #End Region
 
@@ -182,7 +182,7 @@ Friend Class frmTPF_Numerical_Expert
                 TPF_Numerical = TPF_Numerical_Customized.Clone()
                 Call Actualise_Frames()
                 ' The simulation form is refreshed only while it is open.
-                If Navigation.Feuille_Visible(70) Then Call frmTPF_Simulation.Actualise_Frames()
+                If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then Call frmTPF_Simulation.Actualise_Frames()
             End If
         End If
     End Sub
@@ -198,7 +198,7 @@ Friend Class frmTPF_Numerical_Expert
             If Me.optionDefault.Checked = True Then
                 TPF_Simul.Numerical_Type = "default"
                 Call Actualise_Frames()
-                If Navigation.Feuille_Visible(70) Then Call frmTPF_Simulation.Actualise_Frames()
+                If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then Call frmTPF_Simulation.Actualise_Frames()
             End If
         End If
     End Sub
@@ -498,7 +498,7 @@ Friend Class frmTPF_Numerical_Expert
         ' active snapshot, and Actualise_Frames copies that snapshot back into TPF_Numerical.
         Call Actualise_Format()
         Call Actualise_Frames()
-        If Navigation.Feuille_Visible(70) Then Call frmTPF_Simulation.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then Call frmTPF_Simulation.Actualise_Frames()
         Exit Sub
 lb_Err:
         MsgBox("Invalid numerical value: " & Err.Description)

@@ -136,7 +136,7 @@ Friend Class frmTPF_Optim_Home
 		Navigation.Flag_Initialization = False
 		frmVAR_Graph_XY(Indice).Actualise_Graph(False)
 		frmVAR_Graph_XY(Indice).Activate()
-		If Navigation.Feuille_Visible(70) = True Then	 'we cannot modify the parameters edited in case of thermal evaporation
+		If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) = True Then	 'we cannot modify the parameters edited in case of thermal evaporation
 			frmTPF_Simulation.cbo_SatInit_SatUnit.Enabled = False
 			frmTPF_Simulation.cboEndPoints_Type.Enabled = False
 			frmTPF_Simulation.txtEndPoints_SatMax.Enabled = False
@@ -145,7 +145,7 @@ Friend Class frmTPF_Optim_Home
 		TPF_Optim.Enabled = True	 'the menu is activated in case of automatic call
 		' Feuille_Visible(8) marks this form as open. Other code checks it before touching the
 		' form.
-		Navigation.Feuille_Visible(8) = True
+		Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) = True
 	End Sub
 	Public Sub frmTPF_Optim_Home_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 		'closes the last calculated values as well as the last saved values of Kr and Pc curves
@@ -161,7 +161,7 @@ Friend Class frmTPF_Optim_Home
 		If Navigation.Flag_Unload_Feuilles Then
 			Exit Sub
 		End If
-		If Not Navigation.Feuille_Visible(8) Then
+		If Not Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
 			Exit Sub
 		End If
 		Message = "This will terminate the optimization session. Do you want to keep Kr and Pc optimized values?"	' Define message.
@@ -208,11 +208,11 @@ ErrorHandler:
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_OptimLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_OptimTop", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(8) = False
+		Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) = False
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
 		TPF_Optim.Enabled = False
-		If Navigation.Feuille_Visible(70) = True Then 'we cannot modify the parameters edited in case of thermal evaporation
+		If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) = True Then 'we cannot modify the parameters edited in case of thermal evaporation
 			frmTPF_Simulation.cbo_SatInit_SatUnit.Enabled = True
 			frmTPF_Simulation.cboEndPoints_Type.Enabled = True
 			frmTPF_Simulation.txtEndPoints_SatMax.Enabled = True
@@ -251,7 +251,7 @@ ErrorHandler:
 		TPF_Optim.Sat_U = Me.cboSat_U.Text
 		Actualise_Frames()
 
-		If Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Actualise_Frames()
 	End Sub
 	Private Sub checkDisplayBounds_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles checkDisplayBounds.CheckStateChanged
 		If Navigation.Flag_Initialization Then Exit Sub
@@ -292,8 +292,8 @@ ErrorHandler:
 		Actualise_Frames()
 		'when the curves of relative permeability are being modified,
 		'their own characteristics change: the values are updated
-		If Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Actualise_Frames()
-		If Navigation.Feuille_Visible(23) Then frmTPF_Optim_Kr.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then frmTPF_Optim_Kr.Actualise_Frames()
 		For Indice = 1 To 2
 			If Navigation.Table_OptimInterpol_Visible(Indice) Then
 				frmVAR_Interpol_Optim(Indice).Actualise_Frames()
@@ -325,7 +325,7 @@ ErrorHandler:
 			VAR_DisplayGraph_XY(Indice).Visible = False
 			frmVAR_Graph_XY(Indice).Close()
 		End If
-		Navigation.Feuille_Visible(8) = False
+		Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) = False
 		Me.Close()
 	End Sub
 	Private Sub cmdKr_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdKr.Click
@@ -334,7 +334,7 @@ ErrorHandler:
 		Dim j As Integer
 
 		j = Indice
-		If Navigation.Feuille_Visible(18) Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			For i = 2 To 3
 				' Pc is property 1; the two Kr curves are properties 2 and 3.
 				If frmGEN_EditPoints.Text = VAR_InfoProperties(i).Name Then
@@ -439,7 +439,7 @@ ErrorHandler:
 
 		Message = ""
 		j = Indice
-		If Navigation.Feuille_Visible(18) Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			If frmGEN_EditPoints.Text = VAR_InfoProperties(1).Name Then
 				Message = "The edit window " + VAR_InfoProperties(1).Name + " is open." + ControlChars.CrLf + "Please close it."
 				MsgBox(Message)
@@ -509,7 +509,7 @@ ErrorHandler:
 
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 		' The colour is only restored if the form is still open after the run.
-		If Navigation.Feuille_Visible(8) Then cmdRun_NoFit.BackColor = Color_Calculate
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then cmdRun_NoFit.BackColor = Color_Calculate
 	End Sub
 	Private Sub cmdRunFit_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdRunFit.Click
 		cmdRunFit.BackColor = System.Drawing.Color.Lime
@@ -526,7 +526,7 @@ ErrorHandler:
 		Disable_Enable_OptimTable()
 
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
-		If Navigation.Feuille_Visible(8) Then cmdRunFit.BackColor = Color_Calculate
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then cmdRunFit.BackColor = Color_Calculate
 	End Sub
 	Private Sub cmdStop_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdStop.Click
 		'----------------------------------------------------------------------------------------------
@@ -585,9 +585,9 @@ ErrorHandler:
 #Region "actualize frames values"
 	Public Sub Actualise_All_Forms()
 		Actualise_Frames()
-		If Navigation.Feuille_Visible(22) Then frmTPF_Optim_Objective.Actualise_Frames()
-		If Navigation.Feuille_Visible(23) Then frmTPF_Optim_Kr.Actualise_Frames()
-		If Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then frmTPF_Optim_Objective.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then frmTPF_Optim_Kr.Actualise_Frames()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Actualise_Frames()
 		Dim j As Integer
 		j = Indice
 		For Indice = 1 To 2
@@ -910,8 +910,8 @@ ErrorHandler:
 						End If
 
 						If param(0) Then Actualise_Frames()
-						If param(1) And Navigation.Feuille_Visible(23) Then frmTPF_Optim_Kr.Actualise_Frames()
-						If param(2) And Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Actualise_Frames()
+						If param(1) And Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then frmTPF_Optim_Kr.Actualise_Frames()
+						If param(2) And Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Actualise_Frames()
 						succes = True
 					Case MsgBoxResult.Cancel
 						succes = False
@@ -935,7 +935,7 @@ ErrorHandler:
 		Dim i As Integer
 
 		Message = ""
-		If Navigation.Feuille_Visible(18) Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			For i = 1 To 3	 'control that edition is not in progress
 				If frmGEN_EditPoints.Text = VAR_InfoProperties(i).Name Then
 					Message = "The edit window " & VAR_InfoProperties(i).Name & " is open." & ControlChars.CrLf & "Please close it."
@@ -993,8 +993,8 @@ FinOptim:
 	Private Sub Optim_Verif(ByRef succes As Boolean)
 
 		Validate_Renamed()
-		If Navigation.Feuille_Visible(23) Then frmTPF_Optim_Kr.Validate_Renamed()
-		If Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Validate_Renamed()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then frmTPF_Optim_Kr.Validate_Renamed()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Validate_Renamed()
 
 		Dim i As Integer
 		Dim Message As String = Nothing
@@ -1133,10 +1133,10 @@ FinOptim:
 
 		Validate_Renamed() 'we validate all the forms : cancel function is desactivated !!!
 		TPF_Validate_Simulation_All()
-		If Navigation.Feuille_Visible(23) Then
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then
 			frmTPF_Optim_Kr.Validate_Renamed()
 		End If
-		If Navigation.Feuille_Visible(24) Then
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then
 			frmTPF_Optim_Pc.Validate_Renamed()
 		End If
 		' Indice is a shared global used by the interpolation forms. It is saved in perm and
@@ -1483,10 +1483,10 @@ FinBoucle:
 
 		Validate_Renamed()
 		TPF_Validate_Simulation_All()
-		If Navigation.Feuille_Visible(23) Then
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then
 			frmTPF_Optim_Kr.Validate_Renamed()
 		End If
-		If Navigation.Feuille_Visible(24) Then
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then
 			frmTPF_Optim_Pc.Validate_Renamed()
 		End If
 		perm = Indice
@@ -1539,8 +1539,8 @@ FinBoucle:
 				.Error_Data_SI(j) = v * .Error_Data_SI(j)
 			Next j
 			.Error_Total_SI = v * Taux
-			If Navigation.Feuille_Visible(8) Then Actualise_Frames()
-			If Navigation.Feuille_Visible(22) Then frmTPF_Optim_Objective.Actualise_Frames()
+			If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then Actualise_Frames()
+			If Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then frmTPF_Optim_Objective.Actualise_Frames()
 		End With
 FinBoucle:
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -1552,15 +1552,15 @@ FinBoucle:
 	''' </summary>
 	Private Sub Sortie_Optim()
 		Navigation.Flag_Optim = False
-		If Navigation.Feuille_Visible(23) Then frmTPF_Optim_Kr.Close()
-		If Navigation.Feuille_Visible(24) Then frmTPF_Optim_Pc.Close()
-		If Navigation.Feuille_Visible(22) Then frmTPF_Optim_Objective.Close()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then frmTPF_Optim_Kr.Close()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then frmTPF_Optim_Pc.Close()
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then frmTPF_Optim_Objective.Close()
 		Dim j As Integer
 		j = Indice
 		For Indice = 1 To 2
 			If Navigation.Table_OptimInterpol_Visible(Indice) Then
 				' Feuille_Visible(12) is cleared before each interpolation form closes.
-				Navigation.Feuille_Visible(12) = False
+				Navigation.Feuille_Visible(FORM_TPF_INTERPOL_OPTIM) = False
 				frmVAR_Interpol_Optim(Indice).Close()
 				Flag_Optim_Interpol(Indice) = False
 			End If
@@ -1638,7 +1638,7 @@ FinBoucle:
 					If VAR_DisplayGraph_XY(Indice).Visible Then 'Pc
 						TPF_Lance_Graph_XY()
 					End If
-					If Navigation.Feuille_Visible(70) Then 'if thermal is on
+					If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then 'if thermal is on
 						frmTPF_Simulation.Actualise_Frames()
 					End If
 					If Navigation.Table_OptimInterpol_Visible(1) Then

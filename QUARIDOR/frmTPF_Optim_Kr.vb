@@ -222,7 +222,7 @@ Partial Class frmTPF_Optim_Kr
 			
 			'-----------------------------------------------------------------------
 			
-			Navigation.Feuille_Visible(23) = True
+			Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) = True
 			
 			'-----------------------------------------------------------------------
 			
@@ -262,7 +262,7 @@ Partial Class frmTPF_Optim_Kr
 
         '-----------------------------------------------------------------------
 
-        Navigation.Feuille_Visible(23) = False
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) = False
 
         '-----------------------------------------------------------------------
 

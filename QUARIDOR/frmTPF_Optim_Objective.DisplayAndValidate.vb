@@ -299,7 +299,7 @@ Partial Friend Class frmTPF_Optim_Objective
             Indice = 55
             TPF_Lance_Graph_XY()
         End If
-        If Navigation.Feuille_Visible(70) Then frmTPF_Simulation.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then frmTPF_Simulation.Actualise_Frames()
 		Me.Activate()
     End Sub
     Private Sub Validate_FrameFitOnBT()

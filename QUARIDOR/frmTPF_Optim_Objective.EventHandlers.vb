@@ -208,7 +208,7 @@ Partial Friend Class frmTPF_Optim_Objective
 
         ' Slot 22 of Feuille_Visible is set on load and cleared both on user closing and in
         ' FormClosed, so it ends False however the form is closed.
-        Navigation.Feuille_Visible(22) = True
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) = True
     End Sub
 
     Private Sub frmTPF_Optim_Objective_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -220,7 +220,7 @@ Partial Friend Class frmTPF_Optim_Objective
         ' application or the system skips it.
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
             Call Validate_Renamed()
-            Navigation.Feuille_Visible(22) = False
+            Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) = False
         End If
         eventArgs.Cancel = Cancel
     End Sub
@@ -233,7 +233,7 @@ Partial Friend Class frmTPF_Optim_Objective
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_Optim_ObjectiveTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(22) = False
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) = False
     End Sub
 
     Private Sub checkData_CheckStateChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles _check_Data_10.CheckStateChanged, _check_Data_9.CheckStateChanged, _check_Data_8.CheckStateChanged, _check_Data_7.CheckStateChanged, _check_Data_6.CheckStateChanged, _check_Data_4.CheckStateChanged, _check_Data_5.CheckStateChanged, _check_Data_3.CheckStateChanged, _check_Data_2.CheckStateChanged, _check_Data_1.CheckStateChanged, _check_Data_0.CheckStateChanged, _check_Data_11.CheckStateChanged, _check_Data_12.CheckStateChanged

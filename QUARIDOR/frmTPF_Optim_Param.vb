@@ -44,7 +44,7 @@ Friend Class frmTPF_Optim_Param
         Me.Width = 235
         Me.Height = 350
         UpdateFrameFont(Me)
-        Navigation.Feuille_Visible(27) = True
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_PARAM) = True
 	End Sub
 	
     Private Sub frmTPF_Optim_Param_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -53,7 +53,7 @@ Friend Class frmTPF_Optim_Param
 
         ' Only a user close clears the visible flag; other close reasons leave it as it was.
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-            Navigation.Feuille_Visible(27) = False
+            Navigation.Feuille_Visible(FORM_TPF_OPTIM_PARAM) = False
         End If
         eventArgs.Cancel = cancel
     End Sub

@@ -180,7 +180,7 @@ Partial Friend Class frmTPF_Optim_Pc
         '--------------------------------------------------------------------
         ' Visibility Form Windows Management
         '--------------------------------------------------------------------
-        Navigation.Feuille_Visible(24) = True
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) = True
 
     End Sub
 
@@ -216,7 +216,7 @@ Partial Friend Class frmTPF_Optim_Pc
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_Optim_PcTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(24) = False
+        Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) = False
         ' Closing this window also closes the interpolation optimisation window when its
         ' visibility flag is set.
         If Navigation.Table_OptimInterpol_Visible(1) Then frmVAR_Interpol_Optim(1).Close()

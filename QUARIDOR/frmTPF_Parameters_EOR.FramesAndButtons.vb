@@ -281,8 +281,8 @@ Partial Friend Class frmTPF_Parameters_EOR
 
         ' Any open edit or graph window is closed first. Feuille_Visible(18) and Feuille_Focus
         ' then ask TPF_Moteur to show the edit window for this Indice.
-        If Navigation.Feuille_Visible(18) = True Then QUARIDOR.frmGEN_EditPoints.Close()
-        If Navigation.Feuille_Visible(16) = True Then QUARIDOR.frmGEN_DisplayGraph_XY.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then QUARIDOR.frmGEN_EditPoints.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then QUARIDOR.frmGEN_DisplayGraph_XY.Close()
 
         Navigation.Flag_ModifGraph_TeeChart = False
         ' Modif marks the simulation as changed before the edit window opens.
@@ -290,8 +290,8 @@ Partial Friend Class frmTPF_Parameters_EOR
         VAR_DisplayGraph_EditPoints(Indice).Visible = True
 
         Navigation.Fit_Asked = True
-        Navigation.Feuille_Visible(18) = True
-        Navigation.Feuille_Focus = 18
+        Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True
+        Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
         TPF_Moteur()
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default

@@ -427,7 +427,7 @@ Partial Friend Class frmTPF_Parameters_EOR
         GEN_Efface_GraphEditPoints()
 
         ' Feuille_Visible(18) is the open flag checked before closing frmGEN_EditPoints.
-        If Navigation.Feuille_Visible(18) = True Then frmGEN_EditPoints.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then frmGEN_EditPoints.Close()
         'Supprime TOUTES les courbes de ajustement (même celles des autres expériences)
         Dim lesForms(Application.OpenForms.Count - 1) As System.Windows.Forms.Form
         CType(Application.OpenForms, System.Collections.ICollection).CopyTo(lesForms, 0)

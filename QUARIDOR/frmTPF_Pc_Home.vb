@@ -114,7 +114,7 @@ Friend Class frmTPF_Pc_Home
 		Else
 			cmdPcEst.Enabled = False
 		End If
-		Navigation.Feuille_Visible(4) = True
+		Navigation.Feuille_Visible(FORM_TPF_PC_HOME) = True
 		
 	End Sub
 	
@@ -127,7 +127,7 @@ Friend Class frmTPF_Pc_Home
 			SaveSetting((My.Application.Info.Title), "Settings_v8", "CapPressureTop", CStr(Me.Top))
 		End If
 		
-		Navigation.Feuille_Visible(4) = False
+		Navigation.Feuille_Visible(FORM_TPF_PC_HOME) = False
 	End Sub
 	
 	Private Sub cboLogbeta_Pressure_U_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboLogbeta_Pressure_U.SelectedIndexChanged

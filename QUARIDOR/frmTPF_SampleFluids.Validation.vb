@@ -255,7 +255,7 @@ Partial Friend Class frmTPF_SampleFluids
 		
 		Actualise_Format()
 		
-		Navigation.Feuille_Focus = 2
+		Navigation.Feuille_Focus = FORM_TPF_SAMPLE_PROPERTIES
 		Navigation.Modif = True
 		TPF_Simul.Modif = True
 		Navigation.Modif_SampleFluids = True

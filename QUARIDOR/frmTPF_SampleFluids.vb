@@ -168,7 +168,7 @@ Partial Friend Class frmTPF_SampleFluids
 
         ' This is set last, after all lists are filled, to mark this window as open. FormClosed
         ' clears it.
-        Navigation.Feuille_Visible(2) = True
+        Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) = True
     End Sub
     Private Sub frmTPF_SampleFluids_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
@@ -181,7 +181,7 @@ Partial Friend Class frmTPF_SampleFluids
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_SampleFluidsLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_SampleFluidsTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(2) = False
+        Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) = False
     End Sub
 
 

@@ -110,7 +110,7 @@ Friend Class frmTPF_Simulation
 		GEN_Combo_Unit(cboDuration_unit, "time")
 
 		'If Run Only Version then some data cannot be modified, combos are disabled
-		If Navigation.Feuille_Visible(8) Then
+		If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
 			cbo_SatInit_SatUnit.Enabled = False
 			cboEndPoints_Type.Enabled = False
 			txtEndPoints_SatMax.Enabled = False
@@ -119,7 +119,7 @@ Friend Class frmTPF_Simulation
 		End If
 		' Index 70 matches this form's Tag. cmdNum_Simul_Click checks it before touching the
 		' button, because the form may close during a run.
-		Navigation.Feuille_Visible(70) = True
+		Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) = True
 	End Sub
 
 	Private Sub frmTPF_Simulation_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -133,7 +133,7 @@ Friend Class frmTPF_Simulation
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_SimulationLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "TPF_SimulationTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(70) = False
+        Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) = False
     End Sub
 
 	Private Sub cbo_SatInit_SatUnit_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cbo_SatInit_SatUnit.SelectedIndexChanged
@@ -359,7 +359,7 @@ Friend Class frmTPF_Simulation
 cmdNum_Simul_Click_Exit:
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
-        If Navigation.Feuille_Visible(70) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             cmdNum_Simul.BackColor = Color_Calculate
         End If
 
@@ -596,7 +596,7 @@ cmdNum_Simul_Click_Error:
             txtEndPoints_SatMax.Text = Format(val, .SatMax_F)
             txtEndPoints_SatMax.AccessibleDescription = .SatMax_F
 
-            If Navigation.Feuille_Visible(8) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                 txtEndPoints_SatMin.Enabled = False
                 txtEndPoints_SatMax.Enabled = False
             Else
@@ -734,8 +734,8 @@ cmdNum_Simul_Click_Error:
 			.Items.Add("Fully implicit compressible")
 			' The combo holds 2 or 4 items depending on flag 9. Its item order must match the
 			' SelectedIndex map in Validate_Renamed.
-			If Navigation.Feuille_Visible(9) Then .Items.Add("Semi-implicit")
-			If Navigation.Feuille_Visible(9) Then .Items.Add("IMPES")
+			If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then .Items.Add("Semi-implicit")
+			If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then .Items.Add("IMPES")
 		End With
 		With TPF_Defaut.TPF_Numerical
 			Select Case .Solver
@@ -744,7 +744,7 @@ cmdNum_Simul_Click_Error:
 				Case "fully_implicit"
 					cboSolverType.SelectedIndex = 1
 				Case "semiimpl_incomp"
-					If Navigation.Feuille_Visible(9) Then
+					If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
 						cboSolverType.SelectedIndex = 2
 					Else
 						cboSolverType.SelectedIndex = 0
@@ -753,7 +753,7 @@ cmdNum_Simul_Click_Error:
 				' Any solver string not listed, including "impes_incomp", maps to IMPES, or to
 				' fully implicit incompressible when flag 9 is off.
 				Case Else
-					If Navigation.Feuille_Visible(9) Then
+					If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
 						cboSolverType.SelectedIndex = 3
 					Else
 						cboSolverType.SelectedIndex = 0
@@ -1289,13 +1289,13 @@ fin_initialise:
 				Case 1
 					.Solver = "fully_implicit"
 				Case 2
-					If Navigation.Feuille_Visible(9) Then
+					If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
 						.Solver = "semiimpl_incomp"
 					Else
 						.Solver = "fully_implicit_incomp"
 					End If
 				Case Else
-					If Navigation.Feuille_Visible(9) Then
+					If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
 						.Solver = "impes_incomp"
 					Else
 						.Solver = "fully_implicit_incomp"
@@ -1339,7 +1339,7 @@ fin_initialise:
 
 
 		Call Actualise_Format()
-		Navigation.Feuille_Focus = 70
+		Navigation.Feuille_Focus = FORM_TPF_SIMULATIONS
 		' The engine runs before the redisplay, so Actualise_Frames shows the values after
 		' normalization, such as a reset base or solver.
 		Call TPF_Moteur()
