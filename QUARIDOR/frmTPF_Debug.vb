@@ -106,9 +106,9 @@ Friend Class frmTPF_Debug
 
             BESSAI = .Q_Total_t
             txt_Q.Text = Format(BESSAI, TPF_Simul.Debug_F)
-            BESSAI = .Vect_Entree(12)
+            BESSAI = .Vect_Entree(TPF_Var.Pg)
             txt_PRef.Text = Format(BESSAI, TPF_Simul.Debug_F)
-            BESSAI = .Vect_Entree(11)
+            BESSAI = .Vect_Entree(TPF_Var.Pl)
             txt_PnonRef.Text = Format(BESSAI, TPF_Simul.Debug_F)
 
         End With

@@ -517,7 +517,7 @@ Partial Friend Class frmTPF_Exper_Type
 
 		'------------------------------------ Display electrodes and sensors ---------------------------------
 
-		Dim NbPointsPsensors As Integer = VAR_EditPoints(114).NbPoints
+		Dim NbPointsPsensors As Integer = VAR_EditPoints(numDatapoints.PressSensors).NbPoints
 		lblPsensors(0).Text = "nb of sensors (2-20): " & NbPointsPsensors
 		If NbPointsPsensors > 0 Then
 			cmdPsensors(0).Text = "view/modify"

@@ -276,8 +276,8 @@ Partial Friend Class frmTPF_GraphTable_Selection
         lblNonRefFluid_Psensor.Text = "2 - " & NonRefFluid.Name
 
         'tst si on a acquis des Psensors
-        If nbOfPsensors <> VAR_EditPoints(114).NbPoints Then
-            nbOfPsensors = VAR_EditPoints(114).NbPoints
+        If nbOfPsensors <> VAR_EditPoints(numDatapoints.PressSensors).NbPoints Then
+            nbOfPsensors = VAR_EditPoints(numDatapoints.PressSensors).NbPoints
 
             ' A negative count is clamped to 0, which hides the frame below.
             If nbOfPsensors <= 0 Then
