@@ -22,7 +22,7 @@ Friend Class frmPDOS_GraphTable_Selection
         ' Modifier bits move down: Shift gives 1, Control 2 and Alt 4. And 7 keeps only these.
         Dim KeyShift As Short = eventArgs.KeyData \ &H10000
 
-        Navigation.Flag_KeyCode = CShort(KeyCode)
+        Navigation.Flag_KeyCode = KeyCode
         Navigation.Flag_KeyShift = CShort(KeyShift And 7)
     End Sub
     Private Sub frmPDOS_GraphTable_Selection_KeyUp(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
@@ -209,7 +209,7 @@ Friend Class frmPDOS_GraphTable_Selection
                 ' already exist. Slots 0 and 1 must come from the designer.
                 ReDim Preserve checkChannel(checkChannel.Length)
                 checkChannel(i) = New System.Windows.Forms.CheckBox()
-                AddHandler CType(checkChannel(i), CheckBox).CheckStateChanged, AddressOf CheckChannel_CheckStateChanged
+                AddHandler checkChannel(i).CheckStateChanged, AddressOf CheckChannel_CheckStateChanged
                 FrameData_Acquisition.Controls.Add(checkChannel(i))
             End If
             With checkChannel(i)
@@ -253,7 +253,7 @@ Friend Class frmPDOS_GraphTable_Selection
                 If i >= checkChannel_LED.Length Then
                     ReDim Preserve checkChannel_LED(checkChannel_LED.Length)
                     checkChannel_LED(i) = New System.Windows.Forms.CheckBox
-                    AddHandler CType(checkChannel_LED(i), CheckBox).CheckStateChanged, AddressOf checkchannel_LED_CheckStateChanged
+                    AddHandler checkChannel_LED(i).CheckStateChanged, AddressOf checkchannel_LED_CheckStateChanged
                     FrameData_Acquisition.Controls.Add(checkChannel_LED(i))
                 End If
                 With checkChannel_LED(i)

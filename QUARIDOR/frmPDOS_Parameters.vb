@@ -324,7 +324,7 @@ Friend Class frmPDOS_Parameters
             cboUnit_FillingDensity.Text = .Cell_Density_Filling_U
             ' The shown value is the SI value divided by the unit factor. With a factor of 1000,
             ' 2500 in SI shows as 2.5.
-            value = CDbl(.Cell_Density_Filling_SI / Factor_Unit("density", .Cell_Density_Filling_U))
+            value = .Cell_Density_Filling_SI / Factor_Unit("density", .Cell_Density_Filling_U)
             txtFillling_density.Text = Format(value, .Cell_Density_Filling_F)
             txtFillling_density.AccessibleDescription = .Cell_Density_Filling_F
             GEN_Combo_Unit(cboUnit_Duration, "time")
@@ -337,18 +337,18 @@ Friend Class frmPDOS_Parameters
             GEN_Combo_Unit(cboUnit_Optim_Borne, "time")
             If .Borne_Cout_U = "" Then .Borne_Cout_U = "s"
             cboUnit_Optim_Borne.Text = .Borne_Cout_U
-            value = CDbl(.Duration_SI / Factor_Unit("time", .Duration_U))
+            value = .Duration_SI / Factor_Unit("time", .Duration_U)
             txtDuration.Text = Format(value, .Duration_F)
             txtDuration.AccessibleDescription = .Duration_F
             ' Pressures are kept absolute in SI but shown relative to Patm. With a factor of
             ' 100000 for bar, 600000 in SI with Patm at 100000 shows as 5.
-            value = CDbl((.Pressure_Init_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .Pressure_Init_U))
+            value = (.Pressure_Init_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .Pressure_Init_U)
             txtPressure_Init.Text = Format(value, .Pressure_Init_F)
             txtPressure_Init.AccessibleDescription = .Pressure_Init_F
-            value = CDbl(.Borne_Cout_SI(1) / Factor_Unit("time", .Borne_Cout_U))
+            value = .Borne_Cout_SI(1) / Factor_Unit("time", .Borne_Cout_U)
             txtPDOS_Opt_Borne_Min.Text = Format(value, .Borne_Cout_F(1))
             txtPDOS_Opt_Borne_Min.AccessibleDescription = .Borne_Cout_F(1)
-            value = CDbl(.Borne_Cout_SI(2) / Factor_Unit("time", .Borne_Cout_U))
+            value = .Borne_Cout_SI(2) / Factor_Unit("time", .Borne_Cout_U)
             txtPDOS_Opt_Borne_Max.Text = Format(value, .Borne_Cout_F(2))
             txtPDOS_Opt_Borne_Max.AccessibleDescription = .Borne_Cout_F(2)
             txtOptimParamBorne.Text = Format(.Param_Limit, .Param_Limit_F)
@@ -356,7 +356,7 @@ Friend Class frmPDOS_Parameters
             GEN_Combo_Unit(cboUnit_Patm, "pressure")
             If .Manip_P_Atm_U = "" Then .Manip_P_Atm_U = "bar"
             cboUnit_Patm.Text = .Manip_P_Atm_U
-            value = CDbl(.Manip_P_Atm_SI / Factor_Unit("pressure", .Manip_P_Atm_U))
+            value = .Manip_P_Atm_SI / Factor_Unit("pressure", .Manip_P_Atm_U)
             txtPatm.Text = Format(value, .Manip_P_Atm_F)
             txtPatm.AccessibleDescription = .Manip_P_Atm_F
             GEN_Combo_Unit(cboUnit_P_Eq_Theo, "pressure")
@@ -364,13 +364,13 @@ Friend Class frmPDOS_Parameters
             cboUnit_P_Eq_Theo.Text = .P_Eq_Theo_U
             ' Validate_Renamed reads back only the units of the theoretical pressures. The text of
             ' these boxes is never read back in this form.
-            value = CDbl((.P_Eq_Theo_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .P_Eq_Theo_U))
+            value = (.P_Eq_Theo_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .P_Eq_Theo_U)
             txtP_Eq_Theo.Text = Format(value, .P_Eq_Theo_F)
             txtP_Eq_Theo.AccessibleDescription = .P_Eq_Theo_F
             GEN_Combo_Unit(cboUnit_P_Init_Theo, "pressure")
             If .P_Init_Theo_U = "" Then .P_Init_Theo_U = "bar"
             cboUnit_P_Init_Theo.Text = .P_Init_Theo_U
-            value = CDbl((.P_Init_Theo_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .P_Init_Theo_U))
+            value = (.P_Init_Theo_SI - .Manip_P_Atm_SI) / Factor_Unit("pressure", .P_Init_Theo_U)
             txtP_Init_Theo.Text = Format(value, .P_Init_Theo_F)
             txtP_Init_Theo.AccessibleDescription = .P_Init_Theo_F
         End With

@@ -194,7 +194,7 @@ Friend Class frmPDOS_RawData
 			
 		End With
 		With VAR_DataPoints(2)
-			Convert = CDbl(.Remove_Interval_SI) / 100
+			Convert = .Remove_Interval_SI / 100
 			txtRemove_Interval.Text = Format(Convert, .Remove_Interval_F)
 			TxtRemove_NbLoops.Text = CStr(.Remove_NbLoops)
 			txtRemaining.Text = Format(.NbPoints, "0")

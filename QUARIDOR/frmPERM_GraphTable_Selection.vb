@@ -491,7 +491,7 @@ Friend Class frmPERM_GraphTable_Selection
 		Next
 
 		With checkChannel(2 * DAQ.Total_NumberChannels + 1)
-			FrameData_Acquisition.Height = CInt(.Top + .Height + 6)
+			FrameData_Acquisition.Height = .Top + .Height + 6
 		End With
 
 		With FrameData_Acquisition
