@@ -260,7 +260,7 @@ ErrorHandler:
         Dim Index As Short
 		Dim Compteur As Short
         Dim loControl As System.Windows.Forms.Control
-        Dim tbndex As Short
+        Dim SeriesIndex As Short
         Dim loMax As Integer
 
 		' Errors skip single steps, so the refresh goes on and Flag_ActualiseFrames is always
@@ -307,10 +307,10 @@ ErrorHandler:
                 Else
                     ' The combo Tag is the series it feeds; the item selected is the record
                     ' currently linked to that series.
-                    tbndex = CShort(.Tag)
-                    If VAR_DataPoints(tbndex).NbPoints > 0 Then
+                    SeriesIndex = CShort(.Tag)
+                    If VAR_DataPoints(SeriesIndex).NbPoints > 0 Then
                         For Index = 0 To .Items.Count - 1
-                            If VAR_DataPoints(tbndex).Values_SI(3, 1) = loItemData(ii, Index) Then
+                            If VAR_DataPoints(SeriesIndex).Values_SI(3, 1) = loItemData(ii, Index) Then
                                 .SelectedIndex = Index
                                 Exit For
                             End If
