@@ -254,14 +254,14 @@ ErrHandler:
     Public Sub Select_Retour_GraphUnload_PDOS()
 
         frmPDOS_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(64) = True Then frmPDOS_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_PDOS_GRAPHTABLE_SELECTION) = True Then frmPDOS_GraphTable_Selection.Actualise_Frames()
 
     End Sub
 
     '=================================================================================================
     Public Sub Select_Retour_LEDUnload_PDOS()
 
-        If Navigation.Feuille_Visible(64) = True Then frmPDOS_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_PDOS_GRAPHTABLE_SELECTION) = True Then frmPDOS_GraphTable_Selection.Actualise_Frames()
 
     End Sub
 
@@ -275,7 +275,7 @@ ErrHandler:
 
         ' The DAQ home window is reinitialised only when window 60 is visible and Save As was
         ' chosen.
-        If Navigation.Feuille_Visible(60) = True And Navigation.Flag_SaveAs = True Then
+        If Navigation.Feuille_Visible(FORM_DAQ_HOME) = True And Navigation.Flag_SaveAs = True Then
             frmDAQ_home.DAQ_Init_Feuille()
             frmDAQ_home.Actualise_Frames()
         End If

@@ -1194,8 +1194,8 @@ L0:      'PARTIE FAUTIVE
                 PERM_Calcul_GraphData_USS_XY()
             Case 10
                 PERM_Calcul_GraphData_Optim_USS()
-                If Navigation.Feuille_Visible(67) Then frmPERM_Calcul_USS.Actualise_Frames()
-                If Navigation.Feuille_Visible(56) Then frmPERM_GraphTable_Selection.Actualise_Frames()
+                If Navigation.Feuille_Visible(FORM_PERM_USS_CALCUL) Then frmPERM_Calcul_USS.Actualise_Frames()
+                If Navigation.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) Then frmPERM_GraphTable_Selection.Actualise_Frames()
             Case 12
                 PERM_Calcul_GraphData_Profile_USS_XY()
 
@@ -1232,9 +1232,9 @@ L0:      'PARTIE FAUTIVE
         ' The DisplayGraph window is closed unless Flag_DisplayGraph was set. The flag is cleared
         ' after every launch, so it only covers one call.
         If Not Navigation.Flag_DisplayGraph Then
-            If Navigation.Feuille_Visible(16) Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 frmGEN_DisplayGraph_XY.Close()
-                Navigation.Feuille_Visible(16) = False
+                Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
             End If
         End If
 

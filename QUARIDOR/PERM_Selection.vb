@@ -249,7 +249,7 @@ Module PERM_Selection
                         End If
                     End With
 
-                    If Navigation.Feuille_Visible(60) Then
+                    If Navigation.Feuille_Visible(FORM_DAQ_HOME) Then
                         ' Progress counts linked channels against DAQ.NumberChannels, e.g. the 3rd
                         ' of 8 shows 37.5 %.
                         frmDAQ_home.cmdRecord_End.Text = Math.Round(Counter_Loop_1 / DAQ.NumberChannels * 100, 1) & " %"
@@ -311,16 +311,16 @@ Module PERM_Selection
     Sub Select_Retour_GraphUnload_PERM()
 
         On Error Resume Next
-        If Navigation.Feuille_Visible(56) Then
+        If Navigation.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) Then
             frmPERM_GraphTable_Selection.Actualise_Frames()
         End If
 
-        If Navigation.Feuille_Visible(67) Then frmPERM_Calcul_USS.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_USS_CALCUL) Then frmPERM_Calcul_USS.Actualise_Frames()
 
 
     End Sub
     Sub Select_Retour_LEDUnload_PERM()
-        If Navigation.Feuille_Visible(56) Then frmPERM_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) Then frmPERM_GraphTable_Selection.Actualise_Frames()
 
     End Sub
 
@@ -329,7 +329,7 @@ Module PERM_Selection
         PERM_CalculDataBase()
         PERMSave_Save()
         ' The DAQ form is reinitialised only after Save As while it is visible.
-        If Navigation.Feuille_Visible(60) And Navigation.Flag_SaveAs Then
+        If Navigation.Feuille_Visible(FORM_DAQ_HOME) And Navigation.Flag_SaveAs Then
             frmDAQ_home.DAQ_Init_Feuille()
             frmDAQ_home.Actualise_Frames()
         End If

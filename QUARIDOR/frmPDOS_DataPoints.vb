@@ -48,7 +48,7 @@ Friend Class frmPDOS_DataPoints
            Me.cmdEditPoints.BackColor = Color_EditFit_Button
 
            ' 80 matches this form's Tag and the Feuille_Focus value set in Validate_Renamed.
-           Navigation.Feuille_Visible(80) = True
+           Navigation.Feuille_Visible(FORM_PERM_PDOS_DATAPOINTS) = True
 
        End Sub
 
@@ -62,7 +62,7 @@ Friend Class frmPDOS_DataPoints
                SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_DataPoints_Top", CStr(Me.Top))
            End If
 
-           Navigation.Feuille_Visible(80) = False
+           Navigation.Feuille_Visible(FORM_PERM_PDOS_DATAPOINTS) = False
 
        End Sub
 
@@ -77,7 +77,7 @@ Friend Class frmPDOS_DataPoints
 
 		' The edit window is closed first so that Show below opens it again with the current
 		' slot.
-		If Navigation.Feuille_Visible(18) = True Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
 				frmGEN_EditPoints.Close()
 		End If
 		' This flag is true only while Show runs.
@@ -233,14 +233,14 @@ L0:
            Next z
 
 		Indice = CInt(Save_Indice)
-		If Navigation.Feuille_Visible(18) = True Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
 			frmGEN_EditPoints.Close()
 		End If
 
 		Navigation.Modif = True
 
 		Call Actualise_Format()
-		Navigation.Feuille_Focus = 80
+		Navigation.Feuille_Focus = FORM_PERM_PDOS_DATAPOINTS
 		frmPDOS_Home.PDOS_Moteur()
 
 	End Sub

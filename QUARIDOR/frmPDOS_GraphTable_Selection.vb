@@ -65,7 +65,7 @@ Friend Class frmPDOS_GraphTable_Selection
         'Charge la configuration GRAPH_TABLE
         Load_Controls_DAQ()
         ' Index 64 matches the form's Tag.
-        Navigation.Feuille_Visible(64) = True
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_GRAPHTABLE_SELECTION) = True
     End Sub
     Private Sub frmPDOS_GraphTable_Selection_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
@@ -89,7 +89,7 @@ Friend Class frmPDOS_GraphTable_Selection
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_Graphtable_SelectLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_Graphtable_SelectTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(64) = False
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_GRAPHTABLE_SELECTION) = False
     End Sub
     '--------------------------------------------------------------------------------
 

@@ -96,7 +96,7 @@ Partial Friend Class frmPDOS_Home
 
         ' Slot 72 marks this form as open in the shared visibility table. It is cleared again when
         ' the form closes.
-        NAVIGATION.Feuille_Visible(72) = True
+        NAVIGATION.Feuille_Visible(FORM_PERM_PDOS_HOME) = True
         NAVIGATION.FirstPassage = True
 
 
@@ -130,7 +130,7 @@ Partial Friend Class frmPDOS_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_HomeTop", CStr(Me.Top))
         End If
 
-        NAVIGATION.Feuille_Visible(72) = False
+        NAVIGATION.Feuille_Visible(FORM_PERM_PDOS_HOME) = False
 
 
     End Sub
@@ -396,7 +396,7 @@ Partial Friend Class frmPDOS_Home
     Private Sub cmdData_Acquisition_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdData_Acquisition.Click
 
         'DATA ACQUISITION: PDOS TIME PRESSURE RECORDING--------------------------------------------------
-        If NAVIGATION.Feuille_Visible(60) = True Then
+        If NAVIGATION.Feuille_Visible(FORM_DAQ_HOME) = True Then
             frmDAQ_home.Activate()
             Exit Sub
         End If

@@ -416,7 +416,7 @@ Partial Class frmPDOS_Home
             End If
             ' The parameter screen is refreshed only while it is open, and only when
             ' edited-pressure refresh is requested.
-            If Navigation.Feuille_Visible(79) Then 'pdos paramter
+            If Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then 'pdos paramter
                 frmPDOS_Parameters.Actualise_Frames()
             End If
         End If

@@ -10,28 +10,28 @@ Partial Friend Class frmPDOS_Home
         ' value whatever the previous refresh left in it.
         Dim i As Integer = Indice
         With Navigation
-            If .Feuille_Visible(72) Then
+            If .Feuille_Visible(FORM_PERM_PDOS_HOME) Then
                 Actualise_Frames()
                 Indice = i
             End If
-            If .Feuille_Visible(78) Then
+            If .Feuille_Visible(FORM_PERM_PDOS_RAWDATA) Then
                 frmPDOS_RawData.Actualise_Frames()
                 Indice = i
             End If
-            If .Feuille_Visible(79) Then
+            If .Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then
                 frmPDOS_Parameters.Actualise_Frames()
                 Indice = i
             End If
-            If .Feuille_Visible(60) Then
+            If .Feuille_Visible(FORM_DAQ_HOME) Then
                 Navigation.Flag_Initialization = True : frmDAQ_home.Show() : Navigation.Flag_Initialization = False
                 Call frmDAQ_home.Actualise_Frames()
                 Indice = i
             End If
-            If .Feuille_Visible(84) Then
+            If .Feuille_Visible(FORM_PERM_PDOS_PRESSURE_EDIT) Then
                 frmPDOS_Pressure_Edit.Actualise_Frames()
                 Indice = i
             End If
-            If .Feuille_Visible(64) Then
+            If .Feuille_Visible(FORM_PERM_PDOS_GRAPHTABLE_SELECTION) Then
                 frmPDOS_GraphTable_Selection.Actualise_Frames()
                 Indice = i
             End If
@@ -232,7 +232,7 @@ L3:     Indice = Indice
                 Case 72
                     ' Brings this window forward only when it holds the focus slot and is visible.
                     ' Flag_Initialization is raised around Show.
-                    If .Feuille_Visible(72) Then Navigation.Flag_Initialization = True : Me.Show() : Navigation.Flag_Initialization = False : Me.Activate()
+                    If .Feuille_Visible(FORM_PERM_PDOS_HOME) Then Navigation.Flag_Initialization = True : Me.Show() : Navigation.Flag_Initialization = False : Me.Activate()
                 Case Else
             End Select
         End With

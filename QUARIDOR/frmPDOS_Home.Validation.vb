@@ -116,7 +116,7 @@ Partial Friend Class frmPDOS_Home
 
         PDOS_Calcul.PDOS_NbMailles_Proportion()
 
-        If GEN_Defaut.Navigation.Feuille_Visible(79) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then
             frmPDOS_Parameters.Actualise_NbMaille()
         End If
 
@@ -331,7 +331,7 @@ Partial Friend Class frmPDOS_Home
         GEN_Defaut.Navigation.Modif = True
         Actualise_Format()
         Actualise_Frames()
-        GEN_Defaut.Navigation.Feuille_Focus = 72
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_PERM_PDOS_HOME
 
         ' The solver runs only when the navigation flag asks for it. Otherwise only the
         ' theoretical values are refreshed.
@@ -351,7 +351,7 @@ Err_Renamed:
     ''' </summary>
     Public Sub Validate_PDOS_Feuilles()
         Dim flag_ok As Boolean = False
-        If GEN_Defaut.Navigation.Feuille_Visible(79) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then
             frmPDOS_Parameters.Validate_Renamed()
         End If
         Exit Sub

@@ -54,14 +54,14 @@ Friend Class frmPDOS_Parameters
         End If
         UpdateFrameFont(Me)
         ' Index 79 matches this form's Tag.
-        Navigation.Feuille_Visible(79) = True
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) = True
     End Sub
     Private Sub frmPDOS_Parameters_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
         ' Only a user close clears the visibility flag and the key state here. Cancel is passed
         ' back unchanged, so the close is never cancelled.
         If eventArgs.CloseReason = CloseReason.UserClosing Then
-            Navigation.Feuille_Visible(79) = False
+            Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) = False
             
             Select Case Navigation.Flag_KeyShift
 
@@ -89,7 +89,7 @@ Friend Class frmPDOS_Parameters
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_ParametersLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_ParametersTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(79) = False
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) = False
     End Sub
 
     Private Sub cboPressure_InitFrom_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboPressure_InitFrom.SelectedIndexChanged

@@ -85,8 +85,8 @@ Friend Class frmPDOS_Pressure_Edit
         GEN_Combo_Unit(cboUnit_Average_Tps, "time")
 
         ' 84 matches the designer Tag and is the index that FormClosed clears.
-        Navigation.Feuille_Visible(84) = True
-        Navigation.Feuille_Focus = 84
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_PRESSURE_EDIT) = True
+        Navigation.Feuille_Focus = FORM_PERM_PDOS_PRESSURE_EDIT
     End Sub
 
     Private Sub frmPDOS_Pressure_Edit_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -116,7 +116,7 @@ Friend Class frmPDOS_Pressure_Edit
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_ExperimentTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(84) = False
+        Navigation.Feuille_Visible(FORM_PERM_PDOS_PRESSURE_EDIT) = False
 
     End Sub
 
@@ -216,7 +216,7 @@ Friend Class frmPDOS_Pressure_Edit
 
         ' Form 79 is refreshed only when visible: values are pushed to its controls, read back,
         ' then redisplayed.
-        If Navigation.Feuille_Visible(79) Then
+        If Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then
             frmPDOS_Parameters.Actualise_Frames()
             frmPDOS_Parameters.Validate_Renamed()
             frmPDOS_Parameters.Actualise_Frames()
@@ -829,7 +829,7 @@ AvantBoucle:
         Actualise_Frames()
 
         'actualisation des autres feuilles de saisi
-        If Navigation.Feuille_Visible(79) Then
+        If Navigation.Feuille_Visible(FORM_PERM_PDOS_PARAMETERS) Then
             frmPDOS_Parameters.Actualise_Frames()
             frmPDOS_Parameters.Validate_Renamed()
             frmPDOS_Parameters.Actualise_Frames()

@@ -45,7 +45,7 @@ Friend Class frmPDOS_RawData
 		UpdateFrameFont((Me))
 		
 		' Index 78 matches this form's Tag.
-		Navigation.Feuille_Visible(78) = True
+		Navigation.Feuille_Visible(FORM_PERM_PDOS_RAWDATA) = True
 	End Sub
 	
 	Private Sub frmPDOS_RawData_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -69,7 +69,7 @@ Friend Class frmPDOS_RawData
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_DataAcquisitionLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PDOS_DataAcquisitionTop", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(78) = False
+		Navigation.Feuille_Visible(FORM_PERM_PDOS_RAWDATA) = False
 		
 	End Sub
 	
@@ -79,7 +79,7 @@ Friend Class frmPDOS_RawData
             MsgBox(" error : no point to edit, load data points first")
         Else
 			' on a deja initialise une bonne partie des proprietes
-			If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+			If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Close()
 			' Set while the form loads so that its handlers skip work during initialisation.
 			Navigation.Flag_Initialization = True
 			frmGEN_EditPoints.Show()

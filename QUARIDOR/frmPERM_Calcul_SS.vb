@@ -57,8 +57,8 @@ Partial Friend Class frmPERM_Calcul_SS
         cmdAccept.BackColor = Color_Accept
         ' 54 is this form's number, matching its Tag, in the navigation tables. FlagCallMoteur
         ' lets Validate_Renamed run the engine from now on.
-        Navigation.Feuille_Visible(54) = True
-        Navigation.Feuille_Focus = 54
+        Navigation.Feuille_Visible(FORM_PERM_SS_CALCUL) = True
+        Navigation.Feuille_Focus = FORM_PERM_SS_CALCUL
         Navigation.FlagCallMoteur = True
     End Sub
 
@@ -70,7 +70,7 @@ Partial Friend Class frmPERM_Calcul_SS
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Calcul_SSLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Calcul_SSTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(54) = False
+        Navigation.Feuille_Visible(FORM_PERM_SS_CALCUL) = False
     End Sub
 
     ''' <summary>
@@ -196,7 +196,7 @@ Partial Friend Class frmPERM_Calcul_SS
     Private Sub cmdrun_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdrun.Click
         ' Pending edits in the open data points window (52) are stored first so the calculation
         ' uses them.
-        If Navigation.Feuille_Visible(52) Then frmPERM_DataPoints_SS.Validate_Renamed()
+        If Navigation.Feuille_Visible(FORM_PERM_SS_DATAPOINTS) Then frmPERM_DataPoints_SS.Validate_Renamed()
         PERM_SS_Calculate()
     End Sub
 
@@ -980,7 +980,7 @@ LabelError:
 
             Actualise_Format()
 
-            Navigation.Feuille_Focus = 54
+            Navigation.Feuille_Focus = FORM_PERM_SS_CALCUL
             ' The engine runs with Flag_ActualiseFrames raised so any redisplay it causes does not
             ' re-enter this method.
             If Navigation.FlagCallMoteur Then

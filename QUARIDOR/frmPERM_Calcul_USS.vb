@@ -86,8 +86,8 @@ Friend Class frmPERM_Calcul_USS
 		End If
 		
 		' 67 is this page's number, as in its Tag.
-		Navigation.Feuille_Visible(67) = True
-		Navigation.Feuille_Focus = 67
+		Navigation.Feuille_Visible(FORM_PERM_USS_CALCUL) = True
+		Navigation.Feuille_Focus = FORM_PERM_USS_CALCUL
 		Navigation.FlagCallMoteur = True
 	End Sub
 	Private Sub frmPERM_Calcul_USS_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -99,7 +99,7 @@ Friend Class frmPERM_Calcul_USS
 			Call SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Calcul_USSLeft", CStr(Me.Left))
 			Call SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Calcul_USSTop", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(67) = False
+		Navigation.Feuille_Visible(FORM_PERM_USS_CALCUL) = False
 	End Sub
 	
 	Private Sub cboUnit_b_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUnit_b.SelectedIndexChanged
@@ -613,7 +613,7 @@ Friend Class frmPERM_Calcul_USS
 		
 		' Pending edits on the data points page are validated first, with the engine call
 		' suppressed. Activate then returns focus to this page.
-		If Navigation.Feuille_Visible(68) Then
+		If Navigation.Feuille_Visible(FORM_PERM_USS_DATAPOINTS) Then
 			
 			Navigation.FlagCallMoteur = False
 			
@@ -875,7 +875,7 @@ Friend Class frmPERM_Calcul_USS
 		
 		Actualise_Format()
 		
-		Navigation.Feuille_Focus = 67
+		Navigation.Feuille_Focus = FORM_PERM_USS_CALCUL
 		
 		' Callers that run the engine themselves clear FlagCallMoteur first.
 		If Navigation.FlagCallMoteur Then

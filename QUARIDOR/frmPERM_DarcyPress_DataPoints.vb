@@ -73,7 +73,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
         Me.cmdEditPoints.BackColor = Color_EditFit_Button
 
         ' Index 96 matches this form's Tag and is cleared again in FormClosed.
-        Navigation.Feuille_Visible(96) = True
+        Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_DATAPOINTS) = True
         Navigation.FlagCallMoteur = True
 
         ' Only the last dimension can grow with ReDim Preserve, so the combo number is the first
@@ -89,7 +89,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_DataPointsLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_DataPointsTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(96) = False
+        Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_DATAPOINTS) = False
 	End Sub
 
 	Private Sub cboRawData_Channel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboRawData_Channel_0.SelectedIndexChanged, _cboRawData_Channel_2.SelectedIndexChanged, _cboRawData_Channel_1.SelectedIndexChanged
@@ -117,7 +117,7 @@ Friend Class frmPERM_DarcyPress_DataPoints
 			MsgBox(Message)
 		Else
 			' Closing an open edit window first makes it reopen for the current series.
-			If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+			If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Close()
 			' Handlers that check Flag_Initialization ignore events while the edit window is being
 			' shown.
 			Navigation.Flag_Initialization = True
@@ -505,7 +505,7 @@ ActualiseFrame_Exit0:
 		Next loForm
 
 		GEN_Efface_GraphEditPoints()
-		If Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Close()
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Close()
 
 		Call Actualise_Format()
 		Call Actualise_Frames()

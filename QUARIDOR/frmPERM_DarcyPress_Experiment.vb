@@ -163,7 +163,7 @@ Friend Class frmPERM_DarcyPress_Experiment
         End With
 
         ' Index 95 matches the form's Tag. It is cleared again in FormClosed.
-        GEN_Defaut.Navigation.Feuille_Visible(95) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_EXPERIMENT) = True
         GEN_Defaut.Navigation.FlagCallMoteur = True
         GEN_Defaut.Navigation.Flag_ActualiseFrames = False
     End Sub
@@ -175,7 +175,7 @@ Friend Class frmPERM_DarcyPress_Experiment
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_ExperimentLeft", CStr(Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_ExperimentTop", CStr(Top))
         End If
-        GEN_Defaut.Navigation.Feuille_Visible(95) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_EXPERIMENT) = False
     End Sub
     Private Sub cboUnit_Pressure_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Pressure_0.SelectedIndexChanged, _cboUnit_Pressure_1.SelectedIndexChanged, _cboUnit_Pressure_2.SelectedIndexChanged, _cboUnit_Pressure_3.SelectedIndexChanged, _cboUnit_Pressure_4.SelectedIndexChanged
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub
@@ -634,7 +634,7 @@ Friend Class frmPERM_DarcyPress_Experiment
             VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = False
         Next NumMaxF
         Indice = IndSave
-        If GEN_Defaut.Navigation.Feuille_Visible(18) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             frmGEN_EditPoints.Close()
         End If
         '    Fin fermeture feuilles filles

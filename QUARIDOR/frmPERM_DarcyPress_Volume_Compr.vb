@@ -101,7 +101,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
         Next i
         Call GEN_Combo_Unit(Me.cboUnit_ComprCell, "inverse_pressure")
         ' 97 matches the form's Tag and marks the window as open; FormClosed clears it.
-        GEN_Defaut.Navigation.Feuille_Visible(97) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_COR_POR) = True
 
     End Sub
 
@@ -117,7 +117,7 @@ Friend Class frmPERM_DarcyPress_Volume_Compr
                 SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_Volume_ComprLeft", CType(Me.Left, String))
                 SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyPress_Volume_ComprTop", CType(Me.Top, String))
         End Select
-        GEN_Defaut.Navigation.Feuille_Visible(97) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_DARCPRESS_COR_POR) = False
 
     End Sub
 

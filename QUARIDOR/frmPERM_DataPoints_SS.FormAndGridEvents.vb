@@ -133,7 +133,7 @@ Partial Friend Class frmPERM_DataPoints_SS
         End With
 
         ' This flag marks the form as open and FormClosing clears it, so the two must stay paired.
-        GEN_Defaut.Navigation.Feuille_Visible(52) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_SS_DATAPOINTS) = True
         GEN_Defaut.Navigation.Flag_TestValidate = False
         GEN_Defaut.Navigation.FlagCallMoteur = True
     End Sub
@@ -151,7 +151,7 @@ Partial Friend Class frmPERM_DataPoints_SS
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_DataPoints_SSWidth", CStr(Me.Width))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_DataPoints_SSHeight", CStr(Me.Height))
         End If
-        GEN_Defaut.Navigation.Feuille_Visible(52) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_SS_DATAPOINTS) = False
     End Sub
     Private Sub frmPERM_DataPoints_SS_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
         ' Resize fires while controls are still being laid out, so it is ignored during

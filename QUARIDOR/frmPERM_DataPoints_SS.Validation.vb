@@ -537,7 +537,7 @@ Partial Friend Class frmPERM_DataPoints_SS
 
         End If
 
-        GEN_Defaut.Navigation.Feuille_Focus = 52
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_PERM_SS_DATAPOINTS
         ' The engine runs only when the navigation flag asks for it, after all values have been
         ' stored.
         If GEN_Defaut.Navigation.FlagCallMoteur = True Then My.Forms.frmPERM_Home.PERM_Moteur()

@@ -177,7 +177,7 @@ Partial Friend Class frmPERM_DataPoints_USS
 		End If
 		
 		' Index 68 marks this form as open; FormClosed clears it again.
-		Navigation.Feuille_Visible(68) = True
+		Navigation.Feuille_Visible(FORM_PERM_USS_DATAPOINTS) = True
 		Navigation.FlagCallMoteur = True
 	End Sub
 	
@@ -192,7 +192,7 @@ Partial Friend Class frmPERM_DataPoints_USS
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_DataPoints_USSLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_DataPoints_USSTop", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(68) = False
+		Navigation.Feuille_Visible(FORM_PERM_USS_DATAPOINTS) = False
 	End Sub
 	
 	
@@ -262,7 +262,7 @@ Partial Friend Class frmPERM_DataPoints_USS
 		End If
 		
 		' Affiche le tableau d'édition des points
-		If Navigation.Feuille_Visible(18) = True Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
 			frmGEN_EditPoints.Close()
 		End If
 		' Handlers guarded by Flag_Initialization ignore events raised while the other form opens.

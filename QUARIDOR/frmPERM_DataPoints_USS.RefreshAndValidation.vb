@@ -301,7 +301,7 @@ Partial Friend Class frmPERM_DataPoints_USS
             VAR_DisplayGraph_EditPoints(i).Visible = False
         Next i
         GEN_Efface_GraphEditPoints()
-        If Navigation.Feuille_Visible(18) Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             My.Forms.frmGEN_EditPoints.Close()
         End If
         Navigation.Modif = True

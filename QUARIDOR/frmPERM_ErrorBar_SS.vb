@@ -34,7 +34,7 @@ Partial Friend Class frmPERM_ErrorBar_SS
 		If Me.Top + 166 > GEN_Info.Main_Height Then Me.Top = 20
 		If Me.Left + 66 > GEN_Info.Main_Width Then Me.Left = 66
 		' Index 55 matches the form's Tag. It is set on load and cleared on close.
-		Navigation.Feuille_Visible(55) = True
+		Navigation.Feuille_Visible(FORM_PERM_SS_RESULTS) = True
 	End Sub
 	
 	Private Sub frmPERM_ErrorBar_SS_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -47,7 +47,7 @@ Partial Friend Class frmPERM_ErrorBar_SS
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_ErrorBar_SSWidth", CStr(Me.Width))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_ErrorBar_SSHeight", CStr(Me.Height))
 		End If
-		Navigation.Feuille_Visible(55) = False
+		Navigation.Feuille_Visible(FORM_PERM_SS_RESULTS) = False
 	End Sub
 	
 	Public Sub Actualise_Frames()

@@ -49,7 +49,7 @@ Partial Friend Class frmPERM_Home
     Private Sub cmdData_Acquisition_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdData_Acquisition.MouseClick
         Dim saveAnswer As Integer
 
-        If Navigation.Feuille_Visible(60) Then
+        If Navigation.Feuille_Visible(FORM_DAQ_HOME) Then
             Exit Sub
         End If
 

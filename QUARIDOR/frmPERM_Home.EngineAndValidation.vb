@@ -313,17 +313,17 @@ Partial Friend Class frmPERM_Home
 	''' </summary>
 	Public Sub PERM_Efface_Feuilles()
       With Navigation
-         If .Feuille_Visible(52) Then frmPERM_DataPoints_SS.Close()
-         If .Feuille_Visible(53) Then frmPERM_Sample.Close()
-         If .Feuille_Visible(54) Then frmPERM_Calcul_SS.Close()
-         If .Feuille_Visible(55) Then
+         If .Feuille_Visible(FORM_PERM_SS_DATAPOINTS) Then frmPERM_DataPoints_SS.Close()
+         If .Feuille_Visible(FORM_PERM_SAMPLE_HOME) Then frmPERM_Sample.Close()
+         If .Feuille_Visible(FORM_PERM_SS_CALCUL) Then frmPERM_Calcul_SS.Close()
+         If .Feuille_Visible(FORM_PERM_SS_RESULTS) Then
          End If
-         If .Feuille_Visible(56) Then frmPERM_GraphTable_Selection.Close()
-         If .Feuille_Visible(60) Then frmDAQ_home.Close()
-         If .Feuille_Visible(67) Then frmPERM_Calcul_USS.Close()
-         If .Feuille_Visible(68) Then frmPERM_DataPoints_USS.Close()
-         If .Feuille_Visible(95) Then frmPERM_DarcyPress_Experiment.Close()
-         If .Feuille_Visible(96) Then frmPERM_DarcyPress_DataPoints.Close()
+         If .Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) Then frmPERM_GraphTable_Selection.Close()
+         If .Feuille_Visible(FORM_DAQ_HOME) Then frmDAQ_home.Close()
+         If .Feuille_Visible(FORM_PERM_USS_CALCUL) Then frmPERM_Calcul_USS.Close()
+         If .Feuille_Visible(FORM_PERM_USS_DATAPOINTS) Then frmPERM_DataPoints_USS.Close()
+         If .Feuille_Visible(FORM_PERM_DARCPRESS_EXPERIMENT) Then frmPERM_DarcyPress_Experiment.Close()
+         If .Feuille_Visible(FORM_PERM_DARCPRESS_DATAPOINTS) Then frmPERM_DarcyPress_DataPoints.Close()
       End With
    End Sub
 
@@ -340,7 +340,7 @@ Partial Friend Class frmPERM_Home
 		With Navigation
 			Select Case .Feuille_Focus
 				Case 51 ' Permeability sample if steady state
-					If .Feuille_Visible(51) Then
+					If .Feuille_Visible(FORM_PERM_HOME) Then
 						' Flag_Initialization is True only while Show runs and is cleared before
 						' Activate.
 						GEN_Defaut.Navigation.Flag_Initialization = True
@@ -349,28 +349,28 @@ Partial Friend Class frmPERM_Home
 						Me.Activate()
 					End If
 				Case 52 ' Permeability measurement if steady state
-					If .Feuille_Visible(52) Then
+					If .Feuille_Visible(FORM_PERM_SS_DATAPOINTS) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_DataPoints_SS.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmPERM_DataPoints_SS.Activate()
 					End If
 				Case 53 ' Permeability sample if steady state
-					If .Feuille_Visible(53) Then
+					If .Feuille_Visible(FORM_PERM_SAMPLE_HOME) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_Sample.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmPERM_Sample.Activate()
 					End If
 				Case 65 ' Gas fluid properties
-					If .Feuille_Visible(65) Then
+					If .Feuille_Visible(FORM_GEN_FLUID_PROPERTIES) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmGEN_Fluid_Properties.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmGEN_Fluid_Properties.Activate()
 					End If
 				Case 54 ' Calcul_SS state
-					If .Feuille_Visible(54) Then
+					If .Feuille_Visible(FORM_PERM_SS_CALCUL) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_Calcul_SS.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
@@ -379,35 +379,35 @@ Partial Friend Class frmPERM_Home
 				' Index 55 has no window, so nothing is shown.
 				Case 55 ' Calcul_TS state
 				Case 56
-					If .Feuille_Visible(56) Then
+					If .Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_GraphTable_Selection.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmPERM_GraphTable_Selection.Activate()
 					End If
 				Case 60
-					If .Feuille_Visible(60) Then
+					If .Feuille_Visible(FORM_DAQ_HOME) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmDAQ_home.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmDAQ_home.Activate()
 					End If
 				Case 61 ' Channel configuration
-					If .Feuille_Visible(61) Then
+					If .Feuille_Visible(FORM_DAQ_CONFIG) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmDAQ_Config_8.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmDAQ_Config_8.Activate()
 					End If
 				Case 67 ' Work with USS
-					If .Feuille_Visible(67) Then
+					If .Feuille_Visible(FORM_PERM_USS_CALCUL) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_Calcul_USS.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
 						frmPERM_Calcul_USS.Activate()
 					End If
 				Case 68 ' Permeability measurement if steady state
-					If .Feuille_Visible(68) Then
+					If .Feuille_Visible(FORM_PERM_USS_DATAPOINTS) Then
 						GEN_Defaut.Navigation.Flag_Initialization = True
 						frmPERM_DataPoints_USS.Show()
 						GEN_Defaut.Navigation.Flag_Initialization = False
@@ -651,7 +651,7 @@ Fin:
 		Navigation.Modif = True
 		' Focus is set to 51 only when the active control belongs to this form.
 		If (Me.ActiveControl.FindForm Is Me) Then
-			Navigation.Feuille_Focus = 51
+			Navigation.Feuille_Focus = FORM_PERM_HOME
 		End If
 		If GEN_Info.SousCategorie = "USS" Then
 			frmGEN_Main.mnuNumerical.Enabled = True

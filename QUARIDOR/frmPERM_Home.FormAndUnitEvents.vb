@@ -271,7 +271,7 @@ Partial Friend Class frmPERM_Home
         ';Window visibility
         '*****************
 
-        Navigation.Feuille_Visible(51) = True
+        Navigation.Feuille_Visible(FORM_PERM_HOME) = True
 
         '*******************
         'Definition de l'indice de la fenêtre
@@ -297,7 +297,7 @@ Partial Friend Class frmPERM_Home
 
     Private Sub frmPERM_Home_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
-        Navigation.Feuille_Visible(51) = False
+        Navigation.Feuille_Visible(FORM_PERM_HOME) = False
 
         ' Position is saved only in the normal state, so a minimized or maximized position is
         ' never stored as the restore position.
@@ -595,7 +595,7 @@ Partial Friend Class frmPERM_Home
             End If
         Next iii
 
-        If Index = 0 And Navigation.Feuille_Visible(60) = True Then frmDAQ_home.Focus()
+        If Index = 0 And Navigation.Feuille_Visible(FORM_DAQ_HOME) = True Then frmDAQ_home.Focus()
 
         Indice = indice_sauve
 

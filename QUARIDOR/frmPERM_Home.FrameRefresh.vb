@@ -419,23 +419,23 @@ Partial Class frmPERM_Home
         i = GEN_Definitions.Indice
         With GEN_Defaut.Navigation
             'ACQUISITION-------------------------------------------------
-            If (.Feuille_Visible(51)) Then
+            If (.Feuille_Visible(FORM_PERM_HOME)) Then
                 Call Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
 
-            If (.Feuille_Visible(52)) Then
+            If (.Feuille_Visible(FORM_PERM_SS_DATAPOINTS)) Then
                 frmPERM_DataPoints_SS.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
 
-            If (.Feuille_Visible(53)) Then
+            If (.Feuille_Visible(FORM_PERM_SAMPLE_HOME)) Then
                 frmPERM_Sample.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
 
             'PERMEABLILITE STATIONNAIRE----------------------------------
-            If (.Feuille_Visible(54)) Then
+            If (.Feuille_Visible(FORM_PERM_SS_CALCUL)) Then
                 frmPERM_Calcul_SS.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
@@ -444,13 +444,13 @@ Partial Class frmPERM_Home
             ' form was refreshed.
             GEN_Definitions.Indice = i
 
-            If (.Feuille_Visible(56)) Then
+            If (.Feuille_Visible(FORM_PERM_GRAPHTABLE_SELECTION)) Then
                 frmPERM_GraphTable_Selection.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
 
             'PERMEABLILITE TRANSITOIRE------------------------------------
-            If (.Feuille_Visible(60)) Then
+            If (.Feuille_Visible(FORM_DAQ_HOME)) Then
                 ' Flag_Initialization is True only around Show(). Actualise_Frames therefore runs
                 ' after it is set back to False.
                 GEN_Defaut.Navigation.Flag_Initialization = True
@@ -462,28 +462,28 @@ Partial Class frmPERM_Home
 
             'PERMEABLILITE TRANSITOIRE (USS)---------------------------------
             'These forms are never closed, they are hidden; so you cannot pick them !
-            If (.Feuille_Visible(67)) Then
+            If (.Feuille_Visible(FORM_PERM_USS_CALCUL)) Then
                 GEN_Defaut.Navigation.Flag_Initialization = True
                 frmPERM_Calcul_USS.Show()
                 GEN_Defaut.Navigation.Flag_Initialization = False
                 frmPERM_Calcul_USS.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
-            If (.Feuille_Visible(68)) Then
+            If (.Feuille_Visible(FORM_PERM_USS_DATAPOINTS)) Then
                 GEN_Defaut.Navigation.Flag_Initialization = True
                 frmPERM_DataPoints_USS.Show()
                 GEN_Defaut.Navigation.Flag_Initialization = False
                 frmPERM_DataPoints_USS.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
-            If (.Feuille_Visible(88)) Then
+            If (.Feuille_Visible(FORM_PERM_PARAM_USS)) Then
                 GEN_Defaut.Navigation.Flag_Initialization = True
                 frmPERM_Parameters_USS.Show()
                 GEN_Defaut.Navigation.Flag_Initialization = False
                 frmPERM_Parameters_USS.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
-            If (.Feuille_Visible(89)) Then
+            If (.Feuille_Visible(FORM_PERM_KLINKENBERG_CORRELATION)) Then
                 GEN_Defaut.Navigation.Flag_Initialization = True
                 frmPERM_Klinkenberg_correlation.Show()
                 GEN_Defaut.Navigation.Flag_Initialization = False
@@ -492,7 +492,7 @@ Partial Class frmPERM_Home
             End If
 
             'PERMEABLILITE -- FEUILLES COMMUNES------------------------------
-            If (.Feuille_Visible(92)) Then
+            If (.Feuille_Visible(FORM_PERM_PRESSURE_EDIT)) Then
                 Call frmPERM_Pressure_Edit.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
@@ -500,17 +500,17 @@ Partial Class frmPERM_Home
             'DARCY PRESSURE PANEL PART - SAME SCREEN AS PERMEABILITY VIA SLOW DECOMPRESSION, EXCEPT TEST EXECUTED
             'NOTE: Name has been set to frmPERM_"test executed", Labels on Specific screens has been well set
             '*****************************************************************************************************
-            If (.Feuille_Visible(95)) Then
+            If (.Feuille_Visible(FORM_PERM_DARCPRESS_EXPERIMENT)) Then
                 frmPERM_DarcyPress_Experiment.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
 
 
-            If (.Feuille_Visible(96)) Then
+            If (.Feuille_Visible(FORM_PERM_DARCPRESS_DATAPOINTS)) Then
                 frmPERM_DarcyPress_DataPoints.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If
-            If (.Feuille_Visible(97)) Then
+            If (.Feuille_Visible(FORM_PERM_DARCPRESS_COR_POR)) Then
                 frmPERM_DarcyPress_Volume_Compr.Actualise_Frames()
                 GEN_Definitions.Indice = i
             End If

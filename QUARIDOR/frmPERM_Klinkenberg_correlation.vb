@@ -122,7 +122,7 @@ Friend Class frmPERM_Klinkenberg_correlation
         End With
 
         ' Index 89 matches the form's Tag. It is cleared again in FormClosed.
-        Navigation.Feuille_Visible(89) = True
+        Navigation.Feuille_Visible(FORM_PERM_KLINKENBERG_CORRELATION) = True
 
         Exit Sub
     End Sub
@@ -136,7 +136,7 @@ Friend Class frmPERM_Klinkenberg_correlation
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Klinkenberg_correlationTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(89) = False
+        Navigation.Feuille_Visible(FORM_PERM_KLINKENBERG_CORRELATION) = False
 
         Exit Sub
     End Sub

@@ -44,7 +44,7 @@ Friend Class frmPERM_Parameters_USS
         End If
 
         ' Index 88 matches this form's Tag and is cleared again on close.
-        Navigation.Feuille_Visible(88) = True
+        Navigation.Feuille_Visible(FORM_PERM_PARAM_USS) = True
         UpdateFrameFont(Me)
         GEN_Combo_Unit(Me.cboUnit_Duration, "time")
         GEN_Combo_Unit(Me.cboUnit_Optim_Borne, "time")
@@ -60,7 +60,7 @@ Friend Class frmPERM_Parameters_USS
         Select Case UnloadMode
             Case System.Windows.Forms.CloseReason.UserClosing
 
-                Navigation.Feuille_Visible(88) = False
+                Navigation.Feuille_Visible(FORM_PERM_PARAM_USS) = False
 
                 Select Case Navigation.Flag_KeyShift
                     ' A value of 2 means Control alone was held while the user closed the form. In
@@ -87,7 +87,7 @@ Friend Class frmPERM_Parameters_USS
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Parameters_USSLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Parameters_USSTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(88) = False
+        Navigation.Feuille_Visible(FORM_PERM_PARAM_USS) = False
 
     End Sub
 
@@ -627,7 +627,7 @@ Friend Class frmPERM_Parameters_USS
         Call Actualise_Frames()
 
         ' The calculation form is refreshed only when it is open, so it shows the new settings.
-        If Navigation.Feuille_Visible(67) Then
+        If Navigation.Feuille_Visible(FORM_PERM_USS_CALCUL) Then
             frmPERM_Calcul_USS.Actualise_Frames()
             Call Activate()
         End If

@@ -145,8 +145,8 @@ Friend Class frmPERM_Pressure_Edit
 		GEN_Combo_Unit(cboUnit_Auto_DP, "pressure")
 
     ' 92 matches the form's Tag.
-    Navigation.Feuille_Visible(92) = True
-    Navigation.Feuille_Focus = 92
+    Navigation.Feuille_Visible(FORM_PERM_PRESSURE_EDIT) = True
+    Navigation.Feuille_Focus = FORM_PERM_PRESSURE_EDIT
 	End Sub
 
 
@@ -172,7 +172,7 @@ Friend Class frmPERM_Pressure_Edit
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Pressure_EditLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PERM_Pressure_EditTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(92) = False
+        Navigation.Feuille_Visible(FORM_PERM_PRESSURE_EDIT) = False
 
 	End Sub
 

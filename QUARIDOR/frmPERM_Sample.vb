@@ -88,14 +88,14 @@ Friend Class frmPERM_Sample
                 lblPorosity(1).Visible = True
         End Select
 		
-		GEN_Defaut.Navigation.Feuille_Visible(53) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_SAMPLE_HOME) = True
 	End Sub
 	
 	Private Sub frmPERM_Sample_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
 		' Left and Top are only meaningful in the normal state, so validating and saving the
 		' position are skipped when the form is minimized or maximized. The window is marked
 		' closed first, so the engine that validation runs does not bring it back.
-		GEN_Defaut.Navigation.Feuille_Visible(53) = False
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_SAMPLE_HOME) = False
 		If WindowState <> System.Windows.Forms.FormWindowState.Minimized And WindowState <> System.Windows.Forms.FormWindowState.Maximized Then
 			'validation of user inputs
 			Validate_Renamed()
@@ -318,7 +318,7 @@ Friend Class frmPERM_Sample
 		DTB_PermeabilityRange(GEN_Defaut.Sample.Permeability_SI)
 		Actualise_Format()
 		' 53 is this form's Tag and also its Feuille_Visible slot.
-		GEN_Defaut.Navigation.Feuille_Focus = 53
+		GEN_Defaut.Navigation.Feuille_Focus = FORM_PERM_SAMPLE_HOME
 		GEN_Defaut.Navigation.Modif = True
         frmPERM_Home.PERM_Moteur()
 	End Sub

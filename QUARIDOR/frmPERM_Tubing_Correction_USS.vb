@@ -85,7 +85,7 @@ Friend Class frmPERM_Tubing_Correction_USS
         cmdCalculate.BackColor = GEN_Definitions.Color_Calculate
 
         ' 98 matches the form's Tag. The flag is cleared again in FormClosed.
-        GEN_Defaut.Navigation.Feuille_Visible(98) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_TUBING_CORRECTION_USS) = True
     End Sub
     Private Sub frmPERM_Tubing_Correction_USS_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' A minimized or maximized form skips both validation and saving its position, so the last
@@ -95,7 +95,7 @@ Friend Class frmPERM_Tubing_Correction_USS
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_Tubing_Correction_USSLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_Tubing_Correction_USSTop", CStr(Me.Top))
         End If
-        GEN_Defaut.Navigation.Feuille_Visible(98) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_TUBING_CORRECTION_USS) = False
     End Sub
     Private Sub cboUnit_Frittes_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboUnit_Frittes_0.SelectedIndexChanged, _cboUnit_Frittes_1.SelectedIndexChanged, _cboUnit_Frittes_2.SelectedIndexChanged
         If GEN_Defaut.Navigation.Flag_ActualiseFrames Then Exit Sub

@@ -65,7 +65,7 @@ Friend Class frmRELPERM_KrSS_Analytical
         GEN_Combo_Unit(cbo_SatInit_SatUnit, "saturation")
 
         ' 71 is this form's Tag. The flag is cleared again on FormClosing.
-        Navigation.Feuille_Visible(71) = True
+        Navigation.Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) = True
         Navigation.Flag_TestValidate = False
 
         ToolTip1.SetToolTip(Me.btnAutoLoad, "Pre-fill table with data from bloktimes, " & vbCrLf & "pressure, volume, or saturation." & vbCrLf & "Averages measured on last 10 points of blocktime.")
@@ -123,7 +123,7 @@ Friend Class frmRELPERM_KrSS_Analytical
             SaveSetting(My.Application.Info.Title, "Settings_v8", "KrSS_AnalyticalHeight", CStr(Me.Height))
         End If
 
-        Navigation.Feuille_Visible(71) = False
+        Navigation.Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) = False
 
     End Sub
 
@@ -755,7 +755,7 @@ Next_I:
         Dim Erreur As Boolean = False
 
         'Dimension et largeur
-        Navigation.Feuille_Focus = 71
+        Navigation.Feuille_Focus = FORM_RELPERM_KRSS_ANALYTICAL
         '
         Navigation.Modif = True
         TPF_Simul.Modif = True

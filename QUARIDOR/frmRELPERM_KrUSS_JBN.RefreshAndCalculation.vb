@@ -405,13 +405,13 @@ suite:
         GEN_Defaut.VAR_DisplayGraph_EditPoints(Indice).Visible = True
         ' The fit panel reopens as it was at the previous selection.
         GEN_Defaut.Navigation.Fit_Asked = True   ' on ouvre le panel souhaité a la sélection précédente
-        GEN_Defaut.Navigation.Feuille_Visible(18) = True ' on ouvre la page des EditPoints
-        GEN_Defaut.Navigation.Feuille_Focus = 18
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True ' on ouvre la page des EditPoints
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
         Select_Moteur()
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         Exit Sub
 TheEnd:
-        GEN_Defaut.Navigation.Feuille_Focus = 18
+        GEN_Defaut.Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
         ' The cursor is reset on both the success and error paths.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default   ' remet ss au fond
         If Erreur_Test <> "" Then MsgBox(Erreur_Test)

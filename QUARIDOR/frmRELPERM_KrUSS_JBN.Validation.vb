@@ -128,7 +128,7 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
             Actualise_Format()
             Actualise_Frames()
             ' The block-times window is refreshed only when it is visible.
-            If Navigation.Feuille_Visible(30) = True Then frmTPF_Exper_BlocTimes.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_TPF_Exper_BlocTimes) = True Then frmTPF_Exper_BlocTimes.Actualise_Frames()
         End With
 
     End Sub

@@ -152,7 +152,7 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
 		TPF_Defaut.JBN_CalculKr.Flag_Premier_Passage = True
 		' Slot 7 of Feuille_Visible stands for this window. It is set here and cleared in
 		' FormClosed.
-		GEN_Defaut.Navigation.Feuille_Visible(7) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_RELPERM_KRUSS_JBN) = True
 		
 	End Sub
 	
@@ -165,7 +165,7 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
             SaveSetting(My.Application.Info.Title, "Settings_v8", "JBN_KrCalculTop", CStr(Me.Top))
         End If
         ' This is cleared whatever the window state, so the flag never outlives the window.
-        GEN_Defaut.Navigation.Feuille_Visible(7) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_RELPERM_KRUSS_JBN) = False
 	End Sub
 	
 	
