@@ -55,7 +55,7 @@ Module PERM_Gestion_Graph
                     XMax = .MaxX_SI
                 Else
                     XMin = 0
-                    XMax = 1.0E+100
+                    XMax = Infini100
                 End If
                 LargeurX = XMax - XMin
                 ' An empty or inverted manual range exits after the graph data was erased. Nothing
@@ -65,7 +65,7 @@ Module PERM_Gestion_Graph
                 End If
                 Dim MinX_Graph, MaxX_Graph As Double
                 ' Min starts high and max starts at 0, so the first accepted point sets both.
-                MinX_Graph = 1.0E+100
+                MinX_Graph = Infini100
                 MaxX_Graph = 0.0#
                 Dim nbp As Integer = VAR_DataPoints(Indice).NbPoints
                 Dim ip As Integer
@@ -959,7 +959,7 @@ L0:      'PARTIE FAUTIVE
                     XMax = .MaxX_SI
                 Else
                     XMin = 0
-                    XMax = 1.0E+100
+                    XMax = Infini100
                 End If
                 LargeurX = XMax - XMin
                 If LargeurX < 0.000000000000000000000000000001 Then
@@ -974,7 +974,7 @@ L0:      'PARTIE FAUTIVE
                     .EditPoints_NbPoints = 0
                     ReDim .EditPoints_Value(3, nbp)
 
-                    MinX_Graph = 1.0E+100
+                    MinX_Graph = Infini100
                     MaxX_Graph = 0.0#
                     For ip = 1 To nbp
 
