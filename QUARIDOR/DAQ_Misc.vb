@@ -829,7 +829,7 @@ Module DAQ_Misc
                 .Origine = False
                 ' Even slots get a gradient. Outside PMD_Multi the display panel is 2N+1 (odd) and
                 ' the record panel 2N+2 (even).
-                If CShort(i) Mod 2 = 0 Then
+                If i Mod 2 = 0 Then
                     .Gradient = True
                 End If
             End With
@@ -942,7 +942,7 @@ Module DAQ_Misc
             ' panels and odd slots as display panels.
             For i = ind1 To ind2
                 With VAR_InfoGraph_XY(i)
-                    If CShort(i) Mod 2 = 0 Then
+                    If i Mod 2 = 0 Then
                         .Title = "control panel - record"
                     Else
                         .Title = "control panel - display"

@@ -74,7 +74,7 @@ Partial Friend Class frmDAQ_Config_8
         ' and 4 for Alt. For example, Ctrl+X gives 2.
         Dim Shift As Short = eventArgs.KeyData \ &H10000
 
-        Navigation.Flag_KeyCode = CShort(KeyCode)
+        Navigation.Flag_KeyCode = KeyCode
         Navigation.Flag_KeyShift = CShort(Shift And 7)
 
     End Sub

@@ -380,7 +380,7 @@ Friend Class frmDAQ_GraphTable_Selection_Multi
         For j = 0 To DAQ.NumberBoards - 1
             ' The first channel of board j is read at 1 + 9*j, so board 3 (j = 2) takes its number
             ' from Channel(19). Slot 0 of NumeroCarte stays unused.
-            NumeroCarte(j + 1) = CInt(Channel(1 + 9 * j).BoardNb)
+            NumeroCarte(j + 1) = Channel(1 + 9 * j).BoardNb
         Next j
 
         For i = DAQ.Total_NumberChannels + 1 To DAQ.Total_NumberChannels + DAQ.NumberBoards

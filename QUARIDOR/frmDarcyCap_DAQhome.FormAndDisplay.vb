@@ -191,8 +191,8 @@ Partial Friend Class frmDarcyCap_DAQhome
         SerialPortRS232.DataBits = RS232_Balance.DataBits
         SerialPortRS232.StopBits = CType(RS232_Balance.StopBits, StopBits)  '======Defines meaning of in RS232_Balance is done in module
         'DarcyCap_Definitions.vb
-        SerialPortRS232.RtsEnable = CBool(RS232_Balance.RtsEnable)
-        SerialPortRS232.DtrEnable = CBool(RS232_Balance.DtrEnable)
+        SerialPortRS232.RtsEnable = RS232_Balance.RtsEnable
+        SerialPortRS232.DtrEnable = RS232_Balance.DtrEnable
         SerialPortRS232.BaudRate = RS232_Balance.Baud
         ''===Parity
         Select Case RS232_Balance.Parity

@@ -22,7 +22,7 @@ Partial Friend Class frmDarcyCap_DAQhome
 
         ' The caption is saved here and restored once the file is closed and the frames are
         ' refreshed.
-        Dim cdes As String = CStr(cmdRecord_End.Text)
+        Dim cdes As String = cmdRecord_End.Text
         cmdRecord_End.BackColor = Color.Lime
         'fermeture des Fichiers
         If DAQ.Fic > 0 Then FileClose(DAQ.Fic)

@@ -140,7 +140,7 @@ Partial Class frmDarcyLog_Home
             ' A failed simulation ends the fit here without a message of its own.
             If Navigation.Flag_Succes = False Then Exit Sub
 
-            Res_Nb = CInt(Cuttings.Vect_Entier(4))
+            Res_Nb = Cuttings.Vect_Entier(4)
             Cuttings.Result_Nb = Res_Nb
             If Res_Nb = 0 Then
                 MsgBox("error : no result in numerical simulation")
@@ -176,7 +176,7 @@ Partial Class frmDarcyLog_Home
             CUTRESOLUTION_VB()
             If Navigation.Flag_Succes = False Then Exit Sub
 
-            Res_Nb = CInt(Cuttings.Vect_Entier(4))
+            Res_Nb = Cuttings.Vect_Entier(4)
             Cuttings.Result_Nb = Res_Nb
             If Res_Nb = 0 Then
                 MsgBox("error : no result in numerical simulation")
@@ -208,7 +208,7 @@ Partial Class frmDarcyLog_Home
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
-                Res_Nb = CInt(Cuttings.Vect_Entier(4))
+                Res_Nb = Cuttings.Vect_Entier(4)
                 Cuttings.Result_Nb = Res_Nb
                 If Res_Nb = 0 Then
                     MsgBox("error : no result in numerical simulation")
@@ -245,7 +245,7 @@ Partial Class frmDarcyLog_Home
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
-                Res_Nb = CInt(Cuttings.Vect_Entier(4))
+                Res_Nb = Cuttings.Vect_Entier(4)
                 Cuttings.Result_Nb = Res_Nb
                 If Res_Nb = 0 Then
                     MsgBox("error : no result in numerical simulation")
@@ -277,7 +277,7 @@ Partial Class frmDarcyLog_Home
                 CUTRESOLUTION_VB()
                 If Navigation.Flag_Succes = False Then Exit Sub
 
-                Res_Nb = CInt(Cuttings.Vect_Entier(4))
+                Res_Nb = Cuttings.Vect_Entier(4)
                 Cuttings.Result_Nb = Res_Nb
                 If Res_Nb = 0 Then
                     MsgBox("error : no result in numerical simulation")
