@@ -105,8 +105,7 @@ Module TPF_Centri_Kr
         ' Only the last entry of Cor_BT_Omega is used. Anything below 1e-30 counts as zero.
         RhoOmega2 = TPF_flow.Cor_BT_Omega(UBound(TPF_flow.Cor_BT_Omega))
         If RhoOmega2 < 0.000000000000000000000000000001 Then
-            Dim Msg As String = "Please check the rotation speed."
-            MsgBox(Msg)
+            MsgBox("Please check the rotation speed.")
             Exit Sub
         End If
 
