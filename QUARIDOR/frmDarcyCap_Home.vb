@@ -103,16 +103,16 @@ Partial Public Class frmDarcyCap_Home
         'Positionne le focus sur Soft plus
         cmdSample.Select()
 
-        Dim toto As Control
+        Dim ctl As Control
 
         ' Leave handlers are added to input controls on the form, inside group boxes, and inside
         ' group boxes nested one level deeper; controls nested any further get none.
-        For Each toto In Me.Controls
-            If TypeOf toto Is TextBox Or TypeOf toto Is ComboBox Or TypeOf toto Is RadioButton Then
-                AddHandler toto.Leave, AddressOf ValidateFormWhenLeaving
+        For Each ctl In Me.Controls
+            If TypeOf ctl Is TextBox Or TypeOf ctl Is ComboBox Or TypeOf ctl Is RadioButton Then
+                AddHandler ctl.Leave, AddressOf ValidateFormWhenLeaving
 
-            ElseIf TypeOf toto Is GroupBox Then
-                For Each titi As Control In toto.Controls
+            ElseIf TypeOf ctl Is GroupBox Then
+                For Each titi As Control In ctl.Controls
                     If TypeOf titi Is TextBox Or TypeOf titi Is ComboBox Or TypeOf titi Is RadioButton Then
                         AddHandler titi.Leave, AddressOf ValidateFormWhenLeaving
                     ElseIf TypeOf titi Is GroupBox Then
