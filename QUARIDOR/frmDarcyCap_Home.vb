@@ -112,11 +112,11 @@ Partial Public Class frmDarcyCap_Home
                 AddHandler ctl.Leave, AddressOf ValidateFormWhenLeaving
 
             ElseIf TypeOf ctl Is GroupBox Then
-                For Each titi As Control In ctl.Controls
-                    If TypeOf titi Is TextBox Or TypeOf titi Is ComboBox Or TypeOf titi Is RadioButton Then
-                        AddHandler titi.Leave, AddressOf ValidateFormWhenLeaving
-                    ElseIf TypeOf titi Is GroupBox Then
-                        For Each tutu As Control In titi.Controls
+                For Each innerCtl As Control In ctl.Controls
+                    If TypeOf innerCtl Is TextBox Or TypeOf innerCtl Is ComboBox Or TypeOf innerCtl Is RadioButton Then
+                        AddHandler innerCtl.Leave, AddressOf ValidateFormWhenLeaving
+                    ElseIf TypeOf innerCtl Is GroupBox Then
+                        For Each tutu As Control In innerCtl.Controls
                             If TypeOf tutu Is TextBox Or TypeOf tutu Is ComboBox Or TypeOf tutu Is RadioButton Then
                                 AddHandler tutu.Leave, AddressOf ValidateFormWhenLeaving
                             End If
