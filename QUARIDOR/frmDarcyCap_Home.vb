@@ -116,9 +116,9 @@ Partial Public Class frmDarcyCap_Home
                     If TypeOf innerCtl Is TextBox Or TypeOf innerCtl Is ComboBox Or TypeOf innerCtl Is RadioButton Then
                         AddHandler innerCtl.Leave, AddressOf ValidateFormWhenLeaving
                     ElseIf TypeOf innerCtl Is GroupBox Then
-                        For Each tutu As Control In innerCtl.Controls
-                            If TypeOf tutu Is TextBox Or TypeOf tutu Is ComboBox Or TypeOf tutu Is RadioButton Then
-                                AddHandler tutu.Leave, AddressOf ValidateFormWhenLeaving
+                        For Each nestedCtl As Control In innerCtl.Controls
+                            If TypeOf nestedCtl Is TextBox Or TypeOf nestedCtl Is ComboBox Or TypeOf nestedCtl Is RadioButton Then
+                                AddHandler nestedCtl.Leave, AddressOf ValidateFormWhenLeaving
                             End If
                         Next
                     End If
