@@ -50,14 +50,14 @@ Partial Friend Class frmCentri_DAQ_Home
             If Indice > 67 And Indice < 74 Then
                 'Suppression des nombres negatifs
                 If VAR_DataPoints(Indice).NbPoints > 0 Then
-                    Dim SupvapNull As Integer
+                    Dim NbPoints_Initial As Integer
                     Dim Xsav() As Double
                     Dim Ysav() As Double
                     Dim Tsav() As Double
                     Dim NbPoints As Integer
 
-                    SupvapNull = VAR_DataPoints(Indice).NbPoints
-                    For Indice_loc = 1 To SupvapNull
+                    NbPoints_Initial = VAR_DataPoints(Indice).NbPoints
+                    For Indice_loc = 1 To NbPoints_Initial
                         ' Keeps only points whose Y is above -0.99. For example, -0.5 stays and
                         ' -1.2 is dropped. Kept points are renumbered from 1, and slot 0 is never
                         ' used.
