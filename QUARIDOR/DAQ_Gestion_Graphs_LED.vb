@@ -693,12 +693,12 @@ Error_Handler:
             If Not Navigation.Flag_DisplayGraph Then 'escape if modification from Displaymain
                 ' The general graph window (slot 16) is hidden and released only when this call
                 ' does not come from the main display; the flag is cleared afterwards either way.
-                If Navigation.Feuille_Visible(16) Then  'ffenetregraph
+                If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then  'ffenetregraph
                     If Not frmGEN_DisplayGraph_XY Is Nothing Then
                         frmGEN_DisplayGraph_XY.Visible = False
                         frmGEN_DisplayGraph_XY = Nothing
                     End If
-                    Navigation.Feuille_Visible(16) = False
+                    Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
                 End If
             End If
             'definition of the display graph windows for the channel having the displayed signal
@@ -823,12 +823,12 @@ Error_Handler:
 
             'make the screen (form fenetre graphique) for XY graph visible
             If Not Navigation.Flag_DisplayGraph Then 'escape if modification from Displaymain
-                If Navigation.Feuille_Visible(16) Then  'ffenetregraph
+                If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then  'ffenetregraph
                     If Not frmGEN_DisplayGraph_XY Is Nothing Then
                         frmGEN_DisplayGraph_XY.Visible = False
                         frmGEN_DisplayGraph_XY = Nothing
                     End If
-                    Navigation.Feuille_Visible(16) = False
+                    Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
                 End If
             End If
             'definition of the display graph windows for the channel having the displayed signal

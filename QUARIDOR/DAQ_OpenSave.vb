@@ -539,9 +539,9 @@ Module DAQ_OpenSave
         Case "LabCon"
           ' For LabCon and ATAP the panel visibility is also copied into the form visibility
           ' table.
-          Navigation.Feuille_Visible(99) = .Visible
+          Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = .Visible
         Case "ATAP"
-          Navigation.Feuille_Visible(100) = .Visible
+          Navigation.Feuille_Visible(FORM_PERM_ATAP) = .Visible
       End Select
 
     End With

@@ -234,7 +234,7 @@ Module DAQ_Selection
 
                     End With
                     GEN_DataPoints_to_EditPoints()
-                    If Navigation.Feuille_Visible(93) = True Then
+                    If Navigation.Feuille_Visible(FORM_GEN_ASCII_IMPORT) = True Then
                         ' Percent done within this import. Example: the 2nd of 4 channels gives
                         ' 50. When appending, both counts include k, so the bar still ends at 100.
                         frmGEN_Ascii_import.ProgressBarLoadData.Value = CInt(CSng((100 * (Indice - DAQ.Total_NumberChannels)) / DAQ.NumberChannels))
@@ -410,12 +410,12 @@ label_next:
 
     End Sub
     Public Sub Select_Retour_GraphUnload_DAQ()
-        If Navigation.Feuille_Visible(62) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_GRAPHTABLE) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
         If Navigation.Feuille_Visible(104) Then frmDAQ_GraphTable_Selection_Multi.Actualise_Frames()
         If Navigation.Feuille_Visible(105) Then frmDarcyCap_GraphTable_Selection.Actualise_Frames()
     End Sub
     Public Sub Select_Retour_LEDUnload_DAQ()
-        If Navigation.Feuille_Visible(62) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_GRAPHTABLE) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
         If Navigation.Feuille_Visible(104) Then frmDAQ_GraphTable_Selection_Multi.Actualise_Frames()
         If Navigation.Feuille_Visible(105) Then frmDarcyCap_GraphTable_Selection.Actualise_Frames()
     End Sub
@@ -423,7 +423,7 @@ label_next:
     Public Sub Select_Save_DAQ()
         GEN_Info.DTB_Activated = False
         DAQSave_Save()
-        If Navigation.Feuille_Visible(60) And Navigation.Flag_SaveAs Then
+        If Navigation.Feuille_Visible(FORM_DAQ_HOME) And Navigation.Flag_SaveAs Then
             frmDAQ_home.DAQ_Init_Feuille()
             frmDAQ_home.Actualise_Frames()
         End If

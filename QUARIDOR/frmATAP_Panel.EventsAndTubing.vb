@@ -175,7 +175,7 @@ Partial Friend Class frmATAP_Panel
 		Tub_Embout(1).BringToFront()
 		Actualise_Tubing()
 
-		GEN_Defaut.Navigation.Feuille_Visible(100) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_ATAP) = True
 
 	End Sub
 
@@ -183,7 +183,7 @@ Partial Friend Class frmATAP_Panel
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-			GEN_Defaut.Navigation.Feuille_Visible(100) = False
+			GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_ATAP) = False
 			frmDAQ_home.Actualise_Frames()
 
 		End If
@@ -226,7 +226,7 @@ Partial Friend Class frmATAP_Panel
 		End If
 		DAQ_Misc.VAR_DisplaySetUpPanel.Visible = 0
 
-		GEN_Defaut.Navigation.Feuille_Visible(100) = 0
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_ATAP) = 0
 		SaveFontSize = 0
 		SaveWidth = 0
 		SaveHeight = 0

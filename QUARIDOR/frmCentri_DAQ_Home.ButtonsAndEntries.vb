@@ -19,8 +19,8 @@ Partial Friend Class frmCentri_DAQ_Home
     Sub cmdDaq_Infos_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDaq_Infos.Click
 
         ' Only one detail form is kept open at a time; opening this one closes the other two.
-        If Navigation.Feuille_Visible(2) = True Then frmTPF_SampleFluids.Close()
-        If Navigation.Feuille_Visible(29) = True Then frmTPF_Exper_Type.Close()
+        If Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) = True Then frmTPF_SampleFluids.Close()
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_Type) = True Then frmTPF_Exper_Type.Close()
 
         Dim B As Integer
         ' The selector is 1-based while coreholder arrays run 0 to 5; a value of 7 gives 5 and a
@@ -60,8 +60,8 @@ Partial Friend Class frmCentri_DAQ_Home
     Sub cmdDAQ_SampleFluids_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDaq_SampleFluids.Click
 
         ' Same sequence as cmdDaq_Infos_Click, but for the sample and fluids form.
-        If Navigation.Feuille_Visible(1) = True Then frmGEN_Infos.Close()
-        If Navigation.Feuille_Visible(29) = True Then frmTPF_Exper_Type.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_EDITINFO) = True Then frmGEN_Infos.Close()
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_Type) = True Then frmTPF_Exper_Type.Close()
 
         Dim B As Integer
         B = txtDAQ_SampleNb.Value - 1
@@ -310,9 +310,9 @@ Partial Friend Class frmCentri_DAQ_Home
 
         ' When the sample number changes, any detail form that is open is reopened for the newly
         ' selected coreholder.
-        If Navigation.Feuille_Visible(1) = True Then cmdDaq_Infos_Click(cmdDaq_Infos, New System.EventArgs())
-        If Navigation.Feuille_Visible(2) = True Then cmdDAQ_SampleFluids_Click(cmdDaq_SampleFluids, New System.EventArgs())
-        If Navigation.Feuille_Visible(29) = True Then cmdDAQ_Experiment_Click(cmdDaq_experiment, New System.EventArgs())
+        If Navigation.Feuille_Visible(FORM_GEN_EDITINFO) = True Then cmdDaq_Infos_Click(cmdDaq_Infos, New System.EventArgs())
+        If Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) = True Then cmdDAQ_SampleFluids_Click(cmdDaq_SampleFluids, New System.EventArgs())
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_Type) = True Then cmdDAQ_Experiment_Click(cmdDaq_experiment, New System.EventArgs())
 
     End Sub
 

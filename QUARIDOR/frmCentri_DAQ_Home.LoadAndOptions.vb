@@ -147,7 +147,7 @@ Partial Friend Class frmCentri_DAQ_Home
         GEN_Defaut.Navigation.Retour_Gen_Info = False
         ' Slot 83 identifies this form in the navigation tables. It is cleared when the form
         ' closes and refocused whenever the form loses focus.
-        GEN_Defaut.Navigation.Feuille_Visible(83) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CENTRI_DAQ) = True
         GEN_Defaut.Navigation.Feuille_Focus = (83)
         GEN_Defaut.Navigation.FirstPassage = True
         ' lblInfo sits above whichever frame is on the right. For CentriVinci that is
@@ -185,7 +185,7 @@ Partial Friend Class frmCentri_DAQ_Home
 
         tmrScan.Enabled = False
         Temps_Zero_Jour = 0 'Time in days
-        GEN_Defaut.Navigation.Feuille_Visible(83) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CENTRI_DAQ) = False
     End Sub
     ''' <summary>
     ''' Unit changes are ignored while controls are being filled during initialization or a frame
@@ -354,8 +354,8 @@ Partial Friend Class frmCentri_DAQ_Home
 
     Private Sub cmdDAQ_Experiment_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDaq_experiment.Click
         ' Forms 1 and 2 are closed before GEN_Info and Sample are swapped for the chosen holder.
-        If GEN_Defaut.Navigation.Feuille_Visible(1) Then frmGEN_Infos.Close()
-        If GEN_Defaut.Navigation.Feuille_Visible(2) Then frmTPF_SampleFluids.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITINFO) Then frmGEN_Infos.Close()
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then frmTPF_SampleFluids.Close()
 
         ' The spinner is 1-based and the holder arrays are 0-based, so the value is shifted and
         ' clamped to 0..5. For example, 7 becomes 5. CInt rounds halves to even.

@@ -72,13 +72,13 @@ Partial Class frmCentri_DAQ_Home
         If Navigation.Flag_Initialization Then Exit Sub
 
         Navigation.Modif = True
-        If Navigation.Feuille_Visible(1) Then
+        If Navigation.Feuille_Visible(FORM_GEN_EDITINFO) Then
             frmGEN_Infos.Close()
         End If
-        If Navigation.Feuille_Visible(2) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then
             frmTPF_SampleFluids.Close()
         End If
-        If Navigation.Feuille_Visible(29) Then
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_Type) Then
             frmTPF_Exper_Type.Close()
         End If
 

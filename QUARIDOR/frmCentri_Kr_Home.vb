@@ -48,7 +48,7 @@ Friend Class frmCentri_Kr_Home
             .Items.Add("auto")
         End With
         ' Slot 85 matches the form's Tag; FormClosed sets it back to False.
-        Navigation.Feuille_Visible(85) = True
+        Navigation.Feuille_Visible(FORM_PERM_CENTRI_KR) = True
     End Sub
 
     Private Sub frmCentri_Kr_Home_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -58,7 +58,7 @@ Friend Class frmCentri_Kr_Home
             Call SaveSetting(My.Application.Info.Title, "Settings_v8", "KrCentriLeft", CStr(Me.Left))
             Call SaveSetting(My.Application.Info.Title, "Settings_v8", "KrCentriTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(85) = False
+        Navigation.Feuille_Visible(FORM_PERM_CENTRI_KR) = False
     End Sub
 
     Private Sub cboFirstPoint_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboFirstPoint.SelectedIndexChanged

@@ -66,7 +66,7 @@ Friend Class frmCentri_Pc_Advanced
         ' Every load sets the correction method to "power" unless "parabolic" is stored.
         If PcCentri.Splines_Correction_method <> "parabolic" Then PcCentri.Splines_Correction_method = "power" 'Default: use a power fit
         ' Index 36 matches the form's Tag and the Feuille_Focus value used in Validate_Renamed.
-        Navigation.Feuille_Visible(36) = True
+        Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True
     End Sub
 
     Private Sub frmCentri_Pc_Advanced_FormClosed(ByVal eventSender As Object, ByVal eventArgs As FormClosedEventArgs) Handles Me.FormClosed
@@ -77,7 +77,7 @@ Friend Class frmCentri_Pc_Advanced
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PcCentri_ParamLeft", CStr(Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PcCentri_ParamTop", CStr(Top))
         End If
-        Navigation.Feuille_Visible(36) = False
+        Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = False
     End Sub
 
     Public Sub Actualise_Frames()
@@ -211,7 +211,7 @@ Friend Class frmCentri_Pc_Advanced
 
         'Store the actualisation algorithm here
 
-        Navigation.Feuille_Focus = 36
+        Navigation.Feuille_Focus = FORM_PERM_CENTRI_PC_ADVANCED
         ' Marks the data as modified on every call, even when no value changed.
         Navigation.Modif = True : TPF_Simul.Modif = True
         With PcCentri

@@ -88,7 +88,7 @@ Friend Class frmCentri_Pc_Home
 		Me.txtWarningCenter.Text = vbNullString
 		Me.txtWarningCenter.BackColor = Color_Read_Only
 		'
-		Navigation.Feuille_Visible(21) = True
+		Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) = True
 	End Sub
 
 	Private Sub frmCentri_Pc_Home_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -98,9 +98,9 @@ Friend Class frmCentri_Pc_Home
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PcCentriLeft", CStr(Me.Left))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "PcCentriTop", CStr(Me.Top))
         End If
-        Navigation.Feuille_Visible(21) = False
+        Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) = False
         '
-        If Navigation.Feuille_Visible(36) = True Then frmCentri_Pc_Advanced.Close()
+        If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then frmCentri_Pc_Advanced.Close()
     End Sub
 
     Private Sub cboFit_Sat_Pc_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboFit_sat_Pc.SelectedIndexChanged
@@ -214,7 +214,7 @@ Friend Class frmCentri_Pc_Home
         Indice = 29
         VAR_DisplayGraph_XY(Indice).Visible = True
         '
-        Navigation.Feuille_Focus = 21
+        Navigation.Feuille_Focus = FORM_PERM_CENTRI_PC_HOME
         Call TPF_Moteur()
         '
         PcCentri.AskedCalculation = False
@@ -304,7 +304,7 @@ Friend Class frmCentri_Pc_Home
             End With
             '
             Call Actualise_Frames()
-            If Navigation.Feuille_Visible(36) = True Then frmCentri_Pc_Advanced.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then frmCentri_Pc_Advanced.Actualise_Frames()
             '
             Call TPF_Lance_Graph_XY()
         End If
@@ -376,15 +376,15 @@ Friend Class frmCentri_Pc_Home
 			Else
 				VAR_DisplayGraph_EditPoints(Indice).Visible = True
 				Navigation.Fit_Asked = True
-				Navigation.Feuille_Visible(18) = True
-				Navigation.Feuille_Focus = 18
+				Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True
+				Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
 				TPF_Fonctions.TPF_Moteur()
 				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 				Exit Sub
 			End If
 		End If
         '
-		Navigation.Feuille_Focus = 18
+		Navigation.Feuille_Focus = FORM_GEN_EDITPOINTS
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
         MsgBox(Msg)
 	End Sub
@@ -1672,7 +1672,7 @@ erreur:
             .LastPoint_Pc_SI = .PcFinal_Cor
             Indice = 29
             Call TPF_Lance_Graph_XY()
-            If Navigation.Feuille_Visible(36) = True Then
+            If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then
                 frmCentri_Pc_Advanced.Actualise_Frames()
             End If
             If ido = 2 Then GoTo 20
@@ -1690,7 +1690,7 @@ fin_optim:
             .LastPoint_Pc_SI = .PcFinal_Cor
             Indice = 29
             Call TPF_Lance_Graph_XY()
-            If Navigation.Feuille_Visible(36) = True Then
+            If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then
                 frmCentri_Pc_Advanced.Actualise_Frames()
             End If
         End With
@@ -1871,7 +1871,7 @@ erreur:
             .LastPoint_Pc_SI = .PcFinal_Cor
             Indice = 29
             Call TPF_Lance_Graph_XY()
-            If Navigation.Feuille_Visible(36) = True Then
+            If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then
                 frmCentri_Pc_Advanced.Actualise_Frames()
             End If
             If ido = 2 Then GoTo 20
@@ -1887,7 +1887,7 @@ fin_optim:
             .LastPoint_Pc_SI = .PcFinal_Cor
             Indice = 29
             Call TPF_Lance_Graph_XY()
-            If Navigation.Feuille_Visible(36) = True Then
+            If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) = True Then
                 frmCentri_Pc_Advanced.Actualise_Frames()
             End If
         End With

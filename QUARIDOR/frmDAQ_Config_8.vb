@@ -204,12 +204,12 @@ Partial Friend Class frmDAQ_Config_8
         Next
 
 		' Slot 61 matches the form's Tag. It is cleared again in FormClosed.
-		Navigation.Feuille_Visible(61) = True
+		Navigation.Feuille_Visible(FORM_DAQ_CONFIG) = True
 		
 	End Sub
 	
 	Private Sub frmDAQ_Config_8_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.LostFocus
-		Navigation.Feuille_Focus = 61
+		Navigation.Feuille_Focus = FORM_DAQ_CONFIG
 	End Sub
 	
 	Private Sub frmDAQ_Config_8_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -238,7 +238,7 @@ Partial Friend Class frmDAQ_Config_8
             SaveSetting(My.Application.Info.Title, "Settings_v8", "DAQ_Config_HomeTop", CStr(Me.Top))
         End If
 
-        Navigation.Feuille_Visible(61) = False
+        Navigation.Feuille_Visible(FORM_DAQ_CONFIG) = False
 
     End Sub
     Private Sub cbo_Channel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cbo_Channel_1.SelectedIndexChanged
@@ -1253,7 +1253,7 @@ Partial Friend Class frmDAQ_Config_8
             .Record_Period_Loop = .Record_Period_Auto
             ' Home forms that are open have their own auto-period checkbox kept in step.
             ' Feuille_Visible tells whether they are open.
-            If Navigation.Feuille_Visible(60) Then QUARIDOR.frmDAQ_home.CheckPeriodAuto.Checked = DAQ.Record_Period_Auto
+            If Navigation.Feuille_Visible(FORM_DAQ_HOME) Then QUARIDOR.frmDAQ_home.CheckPeriodAuto.Checked = DAQ.Record_Period_Auto
             If Navigation.Feuille_Visible(107) Then QUARIDOR.frmDarcyCap_DAQhome.CheckPeriodAuto.Checked = DAQ.Record_Period_Auto
 
         End With
@@ -1264,7 +1264,7 @@ Partial Friend Class frmDAQ_Config_8
         Actualise_Format()
         Actualise_Frames()
 
-        Navigation.Feuille_Focus = 61
+        Navigation.Feuille_Focus = FORM_DAQ_CONFIG
         Call Select_Retour_DAQ_Config()
 
 	End Sub

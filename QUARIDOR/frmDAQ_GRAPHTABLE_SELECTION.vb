@@ -54,12 +54,12 @@ Friend Class frmDAQ_GraphTable_Selection
         Load_Controls()
         With Navigation
         ' 62 matches the form's Tag.
-        .Feuille_Visible(62) = True
+        .Feuille_Visible(FORM_DAQ_GRAPHTABLE) = True
 
         End With
     End Sub
     Private Sub frmDAQ_GraphTable_Selection_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.LostFocus
-        Navigation.Feuille_Focus = 62
+        Navigation.Feuille_Focus = FORM_DAQ_GRAPHTABLE
     End Sub
     Private Sub frmDAQ_GraphTable_Selection_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
@@ -88,7 +88,7 @@ Friend Class frmDAQ_GraphTable_Selection
             Call SaveSetting(My.Application.Info.Title, "Settings_v8", "DAQ_Graphtable_SelectTop", CStr(Top))
 
         End If
-        Navigation.Feuille_Visible(62) = False
+        Navigation.Feuille_Visible(FORM_DAQ_GRAPHTABLE) = False
     End Sub
     Private Sub CheckChannel_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _checkChannel_1.CheckStateChanged
         On Error Resume Next

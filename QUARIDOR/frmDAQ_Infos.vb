@@ -28,7 +28,7 @@ Friend Class frmDAQ_Infos
         If Left + 66 > GEN_Info.Main_Width Then Left = 66
         BackColor = Color_Data
 
-        Navigation.Feuille_Visible(40) = True 'ok win mod
+        Navigation.Feuille_Visible(FORM_DAQ_INFOS) = True 'ok win mod
 
     End Sub
     Private Sub frmDAQ_Infos_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -43,7 +43,7 @@ Friend Class frmDAQ_Infos
                 SaveSetting(My.Application.Info.Title, "Settings_v8", "DAQInfosTop", Top)
             End If
         End If
-        Navigation.Feuille_Visible(40) = False 'ok win mod
+        Navigation.Feuille_Visible(FORM_DAQ_INFOS) = False 'ok win mod
 
         frmDAQ_home.DAQ_Moteur()
 
@@ -92,7 +92,7 @@ Friend Class frmDAQ_Infos
         Else
             'se produit si 'date hors limites ou incompl
         End If
-        Navigation.Feuille_Focus = 40
+        Navigation.Feuille_Focus = FORM_DAQ_INFOS
         Call Actualise_Format()
         Call Actualise_Frames()
         Activate()

@@ -181,7 +181,7 @@ Partial Friend Class frmDAQ_home
         ' ------------------------------------
 
         Navigation.Flag_exit = False
-        Navigation.Feuille_Visible(60) = True
+        Navigation.Feuille_Visible(FORM_DAQ_HOME) = True
     End Sub
 
     Private Sub dllLoader_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
@@ -210,7 +210,7 @@ Partial Friend Class frmDAQ_home
     Private Sub frmDAQ_home_LostFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.LostFocus
         ' 60 is this window's slot in the Navigation tables, the same index used with
         ' Feuille_Visible.
-        Navigation.Feuille_Focus = 60
+        Navigation.Feuille_Focus = FORM_DAQ_HOME
     End Sub
 
     Private Sub frmDAQ_home_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -230,7 +230,7 @@ Partial Friend Class frmDAQ_home
             End If
 
             ' While the display runs, the window is hidden instead of closed, so the form stays
-            ' alive during acquisition. Feuille_Visible(60) is still cleared as for a real close.
+            ' alive during acquisition. Feuille_Visible(FORM_DAQ_HOME) is still cleared as for a real close.
             If DAQ.Display_Run Then
                 ' The position is saved only in the normal state, because a minimized or maximized
                 ' window does not report its restore position in Left and Top.
@@ -252,7 +252,7 @@ Partial Friend Class frmDAQ_home
 
                 End If
                 Me.Hide()
-                Navigation.Feuille_Visible(60) = False
+                Navigation.Feuille_Visible(FORM_DAQ_HOME) = False
                 Cancel = 1
                 eventArgs.Cancel = Cancel
                 Exit Sub
@@ -265,7 +265,7 @@ Partial Friend Class frmDAQ_home
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         Dim Filename As String
 
-        Navigation.Feuille_Visible(60) = False
+        Navigation.Feuille_Visible(FORM_DAQ_HOME) = False
         Navigation.Flag_exit = True
         ' Same normal-state rule and key prefixes as in FormClosing, so the next Load reads this
         ' position back.
@@ -375,9 +375,9 @@ Partial Friend Class frmDAQ_home
                 ' Unchecking closes the panel only if it is open (slot 99). Checking opens it only
                 ' if it is not already visible.
                 If CheckShowSetUpPanel.CheckState = 0 Then
-                    If Navigation.Feuille_Visible(99) Then frmLabCon_Panel.Close()
+                    If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then frmLabCon_Panel.Close()
                 Else
-                    If Navigation.Feuille_Visible(99) = False Then
+                    If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = False Then
                         ' Flag_Initialization is raised only while Show runs, so handlers fired
                         ' during the panel's load return early. Actualise_Frames then runs with
                         ' the flag cleared.
@@ -390,9 +390,9 @@ Partial Friend Class frmDAQ_home
             Case "ATAP"
                 If Navigation.Flag_ActualiseFrames Then Exit Sub
                 If CheckShowSetUpPanel.CheckState = 0 Then
-                    If Navigation.Feuille_Visible(100) Then frmATAP_Panel.Close()
+                    If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then frmATAP_Panel.Close()
                 Else
-                    If Navigation.Feuille_Visible(100) = False Then
+                    If Navigation.Feuille_Visible(FORM_PERM_ATAP) = False Then
                         Navigation.Flag_Initialization = True
                         frmATAP_Panel.Show()
                         Navigation.Flag_Initialization = False
@@ -430,9 +430,9 @@ Partial Friend Class frmDAQ_home
     Private Sub cmdConfig_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdConfig.Click
         ' Redraw of the open set-up panel is locked while the config window opens: ATAP (slot 100)
         ' is checked first, otherwise LabCon (slot 99). Only one window is locked.
-        If Navigation.Feuille_Visible(100) Then
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then
             LockWindowUpdate(frmATAP_Panel.Handle.ToInt32)
-        ElseIf Navigation.Feuille_Visible(99) Then
+        ElseIf Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then
             LockWindowUpdate(frmLabCon_Panel.Handle.ToInt32)
         End If
         Navigation.Flag_Initialization = True
@@ -442,7 +442,7 @@ Partial Friend Class frmDAQ_home
         frmDAQ_Config_8.Actualise_Frames()
         ' The visibility check is repeated after the config window is shown, so the unlock with 0
         ' depends on a panel still being visible then.
-        If Navigation.Feuille_Visible(100) Or Navigation.Feuille_Visible(99) Then
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Or Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then
             LockWindowUpdate(0)
         End If
     End Sub

@@ -168,11 +168,11 @@ Partial Friend Class frmDAQ_home
             DAQ_Lance_LED()
         Next j
 
-        If Navigation.Feuille_Visible(62) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_GRAPHTABLE) Then frmDAQ_GraphTable_Selection.Actualise_Frames()
 
         '-----------graphs quality : D and CV
         Indice = i
-        If Navigation.Feuille_Visible(99) Then
+        If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then
 
             If frmLabCon_Panel.Visible Then
                 frmLabCon_Panel.Actualise_Frames()
@@ -187,7 +187,7 @@ Partial Friend Class frmDAQ_home
 
         '------------- ATAP 
         Indice = i
-        If Navigation.Feuille_Visible(100) Then
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then
             If My.Forms.m_frmATAP_Panel Is Nothing Then
                 Navigation.Flag_Initialization = True
                 frmATAP_Panel.Show()
@@ -200,7 +200,7 @@ Partial Friend Class frmDAQ_home
 
         '-------------------------table
         Indice = i
-        If Navigation.Feuille_Visible(16) Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             frmGEN_DisplayGraph_XY.Visible = True
             Navigation.Flag_Initialization = True
             frmGEN_DisplayGraph_XY.Show()
@@ -214,8 +214,8 @@ Partial Friend Class frmDAQ_home
         ' ends up in front.
         Select Case Navigation.Feuille_Focus
 
-            Case 60
-                If Navigation.Feuille_Visible(60) Then
+            Case FORM_DAQ_HOME
+                If Navigation.Feuille_Visible(FORM_DAQ_HOME) Then
                     ' Flag_Initialization stays True only while Show runs and is cleared right
                     ' after.
                     Navigation.Flag_Initialization = True
@@ -223,8 +223,8 @@ Partial Friend Class frmDAQ_home
                     Navigation.Flag_Initialization = False
                     Me.Activate()
                 End If
-            Case 61
-                If Navigation.Feuille_Visible(61) Then
+            Case FORM_DAQ_CONFIG
+                If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) Then
                     Navigation.Flag_Initialization = True
                     frmDAQ_Config_8.Show()
                     Navigation.Flag_Initialization = False
@@ -234,8 +234,8 @@ Partial Friend Class frmDAQ_home
                     frmDAQ_Config_8.Activate()
                     Navigation.Flag_ActualiseFrames = False
                 End If
-            Case 62
-                If Navigation.Feuille_Visible(62) Then
+            Case FORM_DAQ_GRAPHTABLE
+                If Navigation.Feuille_Visible(FORM_DAQ_GRAPHTABLE) Then
                     Navigation.Flag_Initialization = True
                     frmDAQ_GraphTable_Selection.Show()
                     Navigation.Flag_Initialization = False
@@ -690,7 +690,7 @@ Partial Friend Class frmDAQ_home
 
         End With
 
-        If Navigation.Feuille_Visible(61) Then frmDAQ_Config_8.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) Then frmDAQ_Config_8.Actualise_Frames()
 
         Flag_Entering_Rec_Period = False
 

@@ -29,7 +29,7 @@ Partial Friend Class frmDAQ_home
         lblRecordFile_Name.Text = "no file"
         DAQ.Filename = ""
         frmGEN_Main.EnableTimerMain()
-        If Navigation.Feuille_Visible(61) Then frmDAQ_Config_8.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) Then frmDAQ_Config_8.Actualise_Frames()
 
         'Reset the button back to its original colour.
         cmdRecord_End.BackColor = SystemColors.Control
@@ -230,7 +230,7 @@ Partial Friend Class frmDAQ_home
 
         End If
 
-        If Navigation.Feuille_Visible(61) Then frmDAQ_Config_8.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) Then frmDAQ_Config_8.Actualise_Frames()
 
     End Sub
 
@@ -623,9 +623,9 @@ Partial Friend Class frmDAQ_home
     Private Sub Actualise_Frames_PMD()
         Select Case GEN_Info.SousCategorie
             Case "LabCon"
-                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(99)
+                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME)
             Case "ATAP"
-                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(100)
+                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(FORM_PERM_ATAP)
         End Select
 
     End Sub
@@ -719,8 +719,8 @@ Partial Friend Class frmDAQ_home
         End If
 
         DAQ_RAZ_CTR(Var_loop)
-        If Navigation.Feuille_Visible(100) Then frmATAP_Panel.Actualise_Frames_DAQ_Loop()
-        If Navigation.Feuille_Visible(99) Then frmLabCon_Panel.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then frmATAP_Panel.Actualise_Frames_DAQ_Loop()
+        If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then frmLabCon_Panel.Actualise_Frames()
         Actualise_Frames_DAQ_Loop()
 
     End Sub

@@ -129,11 +129,11 @@ Partial Friend Class frmDAQ_home_multi
             Case "LabCon"
                 If Navigation.Flag_ActualiseFrames = True Then Exit Sub
                 If CheckShowSetUpPanel.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-                    If Navigation.Feuille_Visible(99) = True Then
+                    If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = True Then
                         frmLabCon_Panel.Close()
                     End If
                 Else
-                    If Navigation.Feuille_Visible(99) = False Then
+                    If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = False Then
                         ' Show runs with Flag_Initialization set so the panel's change handlers
                         ' skip work while it loads. Actualise_Frames fills it once the flag is
                         ' cleared.
@@ -146,11 +146,11 @@ Partial Friend Class frmDAQ_home_multi
             Case "ATAP"
                 If Navigation.Flag_ActualiseFrames = True Then Exit Sub
                 If CheckShowSetUpPanel.CheckState = System.Windows.Forms.CheckState.Unchecked Then
-                    If Navigation.Feuille_Visible(100) = True Then
+                    If Navigation.Feuille_Visible(FORM_PERM_ATAP) = True Then
                         frmATAP_Panel.Close()
                     End If
                 Else
-                    If Navigation.Feuille_Visible(100) = False Then
+                    If Navigation.Feuille_Visible(FORM_PERM_ATAP) = False Then
                         Navigation.Flag_Initialization = True
                         frmATAP_Panel.Show()
                         Navigation.Flag_Initialization = False
@@ -192,9 +192,9 @@ Partial Friend Class frmDAQ_home_multi
         Dim DAQ_Board As Integer = 0
         ' LockWindowUpdate freezes redrawing of the visible panel while the config window opens.
         ' It is released at Suite with a handle of 0.
-        If Navigation.Feuille_Visible(100) = True Then
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) = True Then
             LockWindowUpdate(frmATAP_Panel.Handle.ToInt32)
-        ElseIf Navigation.Feuille_Visible(99) = True Then
+        ElseIf Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = True Then
             LockWindowUpdate(frmLabCon_Panel.Handle.ToInt32)
         End If
 
@@ -228,7 +228,7 @@ Partial Friend Class frmDAQ_home_multi
         fc.Actualise_Frames()
 
 Suite:
-        If Navigation.Feuille_Visible(100) = True Or Navigation.Feuille_Visible(99) = True Then LockWindowUpdate(0)
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) = True Or Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = True Then LockWindowUpdate(0)
 
     End Sub
 

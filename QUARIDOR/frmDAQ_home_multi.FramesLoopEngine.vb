@@ -339,10 +339,10 @@ Partial Friend Class frmDAQ_home_multi
         Select Case GEN_Info.SousCategorie
 
             Case "LabCon"
-                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(99)
+                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME)
 
             Case "ATAP"
-                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(100)
+                CheckShowSetUpPanel.Checked = Navigation.Feuille_Visible(FORM_PERM_ATAP)
 
         End Select
 
@@ -564,7 +564,7 @@ Partial Friend Class frmDAQ_home_multi
         Indice = Indice_Sauv
 
         'open Labcon_Panel 
-        If Navigation.Feuille_Visible(99) Then 'tj visible
+        If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then 'tj visible
 
             ' A visible panel is only refreshed. A hidden one is shown with Flag_Initialization
             ' set for the duration of Show.
@@ -579,7 +579,7 @@ Partial Friend Class frmDAQ_home_multi
 
         'open ATAP_Panel 
         Indice = Indice_Sauv
-        If Navigation.Feuille_Visible(100) Then 'tj visible
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then 'tj visible
             ' Show is called only when no instance exists. Otherwise the panel is made visible and
             ' refreshed.
             If frmATAP_Panel Is Nothing Then
@@ -593,7 +593,7 @@ Partial Friend Class frmDAQ_home_multi
 
         'open frmGEN_DisplayGraph_XY
         Indice = Indice_Sauv
-        If Navigation.Feuille_Visible(16) Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             frmGEN_DisplayGraph_XY.Visible = True
             Navigation.Flag_Initialization = True
             frmGEN_DisplayGraph_XY.Show()
@@ -614,8 +614,8 @@ Partial Friend Class frmDAQ_home_multi
                         Me.Activate()
                     End If
                 Case 61
-                Case 62
-                    If .Feuille_Visible(62) Then
+                Case FORM_DAQ_GRAPHTABLE
+                    If .Feuille_Visible(FORM_DAQ_GRAPHTABLE) Then
                         Navigation.Flag_Initialization = True
                         frmDAQ_GraphTable_Selection.Show()
                         Navigation.Flag_Initialization = False
@@ -756,8 +756,8 @@ Partial Friend Class frmDAQ_home_multi
         End If
 
         DAQ_RAZ_CTR(Var_loop)
-        If Navigation.Feuille_Visible(100) Then frmATAP_Panel.Actualise_Frames_DAQ_Loop()
-        If Navigation.Feuille_Visible(99) Then frmLabCon_Panel.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then frmATAP_Panel.Actualise_Frames_DAQ_Loop()
+        If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then frmLabCon_Panel.Actualise_Frames()
         Actualise_Frames_DAQ_Loop()
 
     End Sub

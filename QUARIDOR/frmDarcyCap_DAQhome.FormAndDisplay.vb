@@ -433,7 +433,7 @@ L1:
     Private Sub cmdConfig_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdConfig.Click
         ' LockWindowUpdate stops redraw of the open panel while the config form loads; Windows
         ' allows only one locked window at a time.
-        If Navigation.Feuille_Visible(100) Then LockWindowUpdate(QUARIDOR.frmATAP_Panel.Handle.ToInt32) Else If Navigation.Feuille_Visible(99) = True Then LockWindowUpdate(QUARIDOR.frmLabCon_Panel.Handle.ToInt32)
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then LockWindowUpdate(QUARIDOR.frmATAP_Panel.Handle.ToInt32) Else If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = True Then LockWindowUpdate(QUARIDOR.frmLabCon_Panel.Handle.ToInt32)
         ' Raised around Show so that events fired while the config form loads are ignored by the
         ' handlers' guards.
         Navigation.Flag_Initialization = True
@@ -442,7 +442,7 @@ L1:
         QUARIDOR.frmDAQ_Config_8.Activate()
         QUARIDOR.frmDAQ_Config_8.Actualise_Frames()
         ' Releases the lock under the same condition that set it.
-        If Navigation.Feuille_Visible(100) Or Navigation.Feuille_Visible(99) Then LockWindowUpdate(0)
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Or Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then LockWindowUpdate(0)
     End Sub
 
     'UPGRADE_WARNING: Event cmdDisplay.Click may fire when form is initialized. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="88B12AE1-6DE0-48A0-86F1-60C0686C026A"'

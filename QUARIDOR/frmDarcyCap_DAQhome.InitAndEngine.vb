@@ -148,7 +148,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         If GEN_Defaut.Navigation.Feuille_Visible(105) Then My.Forms.frmDarcyCap_GraphTable_Selection.Actualise_Frames()
 
         Indice = idisplay
-        If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             My.Forms.frmGEN_DisplayGraph_XY.Visible = True
             GEN_Defaut.Navigation.Flag_Initialization = True
             My.Forms.frmGEN_DisplayGraph_XY.Show()
@@ -168,8 +168,8 @@ Partial Friend Class frmDarcyCap_DAQhome
                     End If
 
 
-                Case 61
-                    If .Feuille_Visible(61) Then
+                Case FORM_DAQ_CONFIG
+                    If .Feuille_Visible(FORM_DAQ_CONFIG) Then
                         GEN_Defaut.Navigation.Flag_Initialization = True
                         My.Forms.frmDAQ_Config_8.Show()
                         GEN_Defaut.Navigation.Flag_Initialization = False

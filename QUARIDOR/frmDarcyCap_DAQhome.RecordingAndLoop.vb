@@ -45,7 +45,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         DAQ.Filename = ""
 
         frmGEN_Main.EnableTimerMain()
-        If Navigation.Feuille_Visible(61) = True Then frmDAQ_Config_8.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) = True Then frmDAQ_Config_8.Actualise_Frames()
 
         cmdRecord_End.BackColor = System.Drawing.SystemColors.Control
         cmdRecord_End.Text = cdes
@@ -254,7 +254,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         Else
         End If
 
-        If Navigation.Feuille_Visible(61) = True Then frmDAQ_Config_8.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_DAQ_CONFIG) = True Then frmDAQ_Config_8.Actualise_Frames()
 
     End Sub
     Private Sub cmdRecordFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRecordFile.Click

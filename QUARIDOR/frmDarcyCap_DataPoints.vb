@@ -77,7 +77,7 @@ Friend Class frmDarcyCap_DataPoints
 		cmdEditPoints.BackColor = GEN_Definitions.Color_EditFit_Button
 		
 		' 109 matches the form Tag and is reset to False on close.
-		GEN_Defaut.Navigation.Feuille_Visible(109) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_TPF_DATAPOINTS) = True
 		GEN_Defaut.Navigation.FlagCallMoteur = True
 		' Three rows, one per raw channel combo, each holding the channel record indices listed in
 		' it.
@@ -90,7 +90,7 @@ Friend Class frmDarcyCap_DataPoints
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyCap_DataPointsLeft", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "frmPERM_DarcyCap_DataPointsTop", CStr(Me.Top))
 		End If
-		GEN_Defaut.Navigation.Feuille_Visible(109) = False
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_TPF_DATAPOINTS) = False
 	End Sub
 	
 	Private Sub cboRawData_Channel_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _cboRawData_Channel_3.SelectedIndexChanged, _cboRawData_Channel_2.SelectedIndexChanged, _cboRawData_Channel_1.SelectedIndexChanged, _cboRawData_Channel_0.SelectedIndexChanged
@@ -121,7 +121,7 @@ Friend Class frmDarcyCap_DataPoints
 			MsgBox(Message)
 			Exit Sub
 		End If
-		If GEN_Defaut.Navigation.Feuille_Visible(18) Then
+		If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			Call frmGEN_EditPoints.Close()
 		End If
 		' While this flag is set, this form's selection handlers return early.
@@ -545,7 +545,7 @@ Fin_RawData_Channel:
 		'detruit le separateur de graphique
 		GEN_Efface_GraphEditPoints()
 		
-		If GEN_Defaut.Navigation.Feuille_Visible(18) Then
+		If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			Call frmGEN_EditPoints.Close()
 		End If
 		'actualise les options voir on clear

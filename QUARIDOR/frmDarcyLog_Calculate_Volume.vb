@@ -41,7 +41,7 @@ Friend Class frmDarcyLog_Calculate_Volume
         cmdPressure.BackColor = Color_Calculate
         cmdVolume.BackColor = Color_Calculate
         ' Index 48 matches the form's Tag and is cleared in FormClosed.
-        Navigation.Feuille_Visible(48) = True
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_CALCULATEVOLUME) = True
     End Sub
     Private Sub frmCUT_Calculate_Volume_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' The position is saved only in the normal state, because minimized or maximized bounds
@@ -52,7 +52,7 @@ Friend Class frmDarcyLog_Calculate_Volume
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CUT_ExperimentWidth", Me.Width)
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CUT_ExperimentHeight", Me.Height)
         End If
-        Navigation.Feuille_Visible(48) = False
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_CALCULATEVOLUME) = False
     End Sub
     Private Sub frmCUT_Calculate_Volume_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel

@@ -26,7 +26,7 @@ Friend Class frmDarcyLog_Dissolution
         Me.KeyPreview = True
         Me.Left = CInt(CSng(GetSetting(My.Application.Info.Title, "Settings_v8", "CUT_dissolutionLeft", CStr(650))))
         Me.Top = CInt(CSng(GetSetting(My.Application.Info.Title, "Settings_v8", "CUT_dissolutionTop", CStr(0))))
-        GEN_Defaut.Navigation.Feuille_Visible(43) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_DISSOLUTION) = True
         UpdateFrameFont(Me)
         ' A window that would fall outside the main window is pulled back to a fixed position.
         If Me.Top + 167 > GEN_Defaut.GEN_Info.Main_Height Then Me.Top = 20
@@ -46,7 +46,7 @@ Friend Class frmDarcyLog_Dissolution
         End If
 
         ' Index 43 matches this form's Tag.
-        GEN_Defaut.Navigation.Feuille_Visible(43) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_DISSOLUTION) = False
 
     End Sub
 

@@ -128,7 +128,7 @@ Friend Class frmDarcyLog_GraphTable_selection
         Load_Controls_DAQ()
 
         ' Slot 47 matches the form's Tag "47".
-        Navigation.Feuille_Visible(47) = True
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) = True
 
     End Sub
     Private Sub frmCUT_GraphTable_selection_FormClosed(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
@@ -140,7 +140,7 @@ Friend Class frmDarcyLog_GraphTable_selection
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CUT_Graphtable_SelectTop", CStr(Top))
         End If
 
-        Navigation.Feuille_Visible(47) = False
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) = False
 
     End Sub
     Private Sub frmCUT_GraphTable_selection_FormClosing(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

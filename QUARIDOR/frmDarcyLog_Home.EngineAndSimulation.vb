@@ -10,15 +10,15 @@ Partial Friend Class frmDarcyLog_Home
 		' The focused form is shown again only if it is flagged visible. Flag_Initialization is
 		' raised only during Show.
 		Select Case GEN_Defaut.Navigation.Feuille_Focus
-			Case 60
-				If GEN_Defaut.Navigation.Feuille_Visible(60) = True Then
+			Case FORM_DAQ_HOME
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DAQ_HOME) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDAQ_home.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					frmDAQ_home.Activate()
 				End If
-			Case 61
-				If GEN_Defaut.Navigation.Feuille_Visible(61) = True Then
+			Case FORM_DAQ_CONFIG
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DAQ_CONFIG) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDAQ_Config_8.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
@@ -27,43 +27,43 @@ Partial Friend Class frmDarcyLog_Home
 			Case 44
 				If GEN_Defaut.Navigation.Feuille_Visible(44) = True Then
 				End If
-			Case 45
-				If GEN_Defaut.Navigation.Feuille_Visible(45) = True Then
+			Case FORM_DARCY_LOG_HOME
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_HOME) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					Me.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					Me.Activate()
 				End If
-			Case 43
-				If GEN_Defaut.Navigation.Feuille_Visible(43) = True Then
+			Case FORM_DARCY_LOG_DISSOL_DISSOLUTION
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_DISSOLUTION) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDarcyLog_Dissolution.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					frmDarcyLog_Dissolution.Activate()
 				End If
-			Case 46
-				If GEN_Defaut.Navigation.Feuille_Visible(46) = True Then
+			Case FORM_DARCY_LOG_PARAMETERS
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_PARAMETERS) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDarcyLog_Parameters.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					frmDarcyLog_Parameters.Activate()
 				End If
-			Case 47
-				If GEN_Defaut.Navigation.Feuille_Visible(47) = True Then
+			Case FORM_DARCY_LOG_GRAPHTABLE
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDarcyLog_GraphTable_selection.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					frmDarcyLog_GraphTable_selection.Activate()
 				End If
-			Case 48
-				If GEN_Defaut.Navigation.Feuille_Visible(48) = True Then
+			Case FORM_DARCY_LOG_DISSOL_CALCULATEVOLUME
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_DISSOL_CALCULATEVOLUME) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDarcyLog_Calculate_Volume.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
 					frmDarcyLog_Calculate_Volume.Activate()
 				End If
-			Case 49
-				If GEN_Defaut.Navigation.Feuille_Visible(49) = True Then
+			Case FORM_DARCY_LOG_RAWDATA
+				If GEN_Defaut.Navigation.Feuille_Visible(FORM_DARCY_LOG_RAWDATA) = True Then
 					GEN_Defaut.Navigation.Flag_Initialization = True
 					frmDarcyLog_RawData.Show()
 					GEN_Defaut.Navigation.Flag_Initialization = False
@@ -339,17 +339,17 @@ Erreur:
 		Next
 
 		Indice = i
-		If Navigation.Feuille_Visible(60) = True Then
+		If Navigation.Feuille_Visible(FORM_DAQ_HOME) = True Then
 			frmDAQ_home.Actualise_Frames()
 		End If
 
 		Indice = i
-		If Navigation.Feuille_Visible(47) Then
+		If Navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) Then
 			frmDarcyLog_GraphTable_selection.Actualise_Frames()
 		End If
 
 		Indice = i
-		If Navigation.Feuille_Visible(16) = True Then 'frmGEN_DisplayGraph_XY
+		If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then 'frmGEN_DisplayGraph_XY
 			frmGEN_DisplayGraph_XY.Visible = True 'propriete Visible=False de frmGEN_DisplayGraph_XY
 			Navigation.Flag_Initialization = True
 			frmGEN_DisplayGraph_XY.Show()

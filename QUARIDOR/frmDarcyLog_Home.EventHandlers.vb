@@ -108,7 +108,7 @@ Partial Friend Class frmDarcyLog_Home
 
         ' Screen 47's flag is tested before refreshing it, so these flags must match which screens
         ' are actually open.
-        GEN_Defaut.navigation.Feuille_Visible(45) = True
+        GEN_Defaut.navigation.Feuille_Visible(FORM_DARCY_LOG_HOME) = True
         GEN_Defaut.navigation.FirstPassage = True
         VAR_DisplayGraph_XY(4).FullWindow = False
         ' Graph 8, the one shown by checkConvergence, opens full window, and graph 4 does not.
@@ -413,7 +413,7 @@ Partial Friend Class frmDarcyLog_Home
             frmDAQ_home.DAQ_Init_Feuille()
             frmDAQ_home.Actualise_Frames()
             ' The selection screen is refreshed only when its visibility flag says it is open.
-            If GEN_Defaut.navigation.Feuille_Visible(47) = True Then
+            If GEN_Defaut.navigation.Feuille_Visible(FORM_DARCY_LOG_GRAPHTABLE) = True Then
                 frmDarcyLog_GraphTable_selection.Actualise_Frames()
             End If
         End If

@@ -41,7 +41,7 @@ Friend Class frmDarcyLog_Parameters
         If Me.Left + 1000 / 15 > GEN_Info.Main_Width Then Me.Left = 67
         UpdateFrameFont(Me)
         ' Index 46 matches the form's Tag "46".
-        Navigation.Feuille_Visible(46) = True
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_PARAMETERS) = True
     End Sub
     Private Sub frmCUT_Parameters_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Validating on close stores any edit still pending in a text box before the form goes
@@ -62,7 +62,7 @@ Friend Class frmDarcyLog_Parameters
         ' The visibility flag is cleared only when the user closes the form. Closes caused by the
         ' application or by Windows leave it set.
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-            Navigation.Feuille_Visible(46) = False
+            Navigation.Feuille_Visible(FORM_DARCY_LOG_PARAMETERS) = False
             Select Case gen_defaut.Navigation.Flag_KeyShift
                 ' A flag value of 2 means Control was held when closing.
                 Case 2

@@ -48,7 +48,7 @@ Partial Friend Class frmDarcyLog_RawData
             .Top = 56
         End With
         ' Index 49 matches the form's Tag.
-        Navigation.Feuille_Visible(49) = True
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_RAWDATA) = True
     End Sub
 
     Private Sub frmCUT_RawData_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -60,7 +60,7 @@ Partial Friend Class frmDarcyLog_RawData
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CUT_DataAcquisitionWidth", CStr(Width))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "CUT_DataAcquisitionHeight", CStr(Height))
         End If
-        Navigation.Feuille_Visible(49) = False
+        Navigation.Feuille_Visible(FORM_DARCY_LOG_RAWDATA) = False
     End Sub
 
     Private Sub frmCUT_RawData_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

@@ -154,7 +154,7 @@ Partial Class frmLabCon_Panel
 
 
         ' Entry 99 flags this panel as open, and FormClosing and FormClosed clear the same entry.
-        GEN_Defaut.Navigation.Feuille_Visible(99) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = True
     End Sub
     Private Sub frmLabCon_Panel_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Bounds are saved only in the normal state, so minimized or maximized bounds never
@@ -171,7 +171,7 @@ Partial Class frmLabCon_Panel
 
         End If
         DAQ_Misc.VAR_DisplaySetUpPanel.Visible = False
-        GEN_Defaut.Navigation.Feuille_Visible(99) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = False
 
         SaveFontSize = 0
         SaveWidth = 0
@@ -186,7 +186,7 @@ Partial Class frmLabCon_Panel
         ' Only a close by the user refreshes the home frames. For other close reasons, FormClosed
         ' still clears the flag.
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-            GEN_Defaut.Navigation.Feuille_Visible(99) = False
+            GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) = False
             frmDAQ_home.Actualise_Frames()
         End If
         eventArgs.Cancel = Cancel
