@@ -2052,7 +2052,7 @@ Module TPF_Simul_EOR
 
         With TPF_EOR
 
-            delta_Nc = (CType(Math.Log(Math.Abs(Nc) + 1.0E-100), Double) / Math.Log(10) - Ncmin) / (Ncmax - Ncmin)
+            delta_Nc = (Math.Log(Math.Abs(Nc) + 1.0E-100) / Math.Log(10) - Ncmin) / (Ncmax - Ncmin)
 
 
             Select Case delta_Nc
@@ -2114,7 +2114,7 @@ Module TPF_Simul_EOR
 
         With TPF_EOR
 
-            delta_Nc = (CType(Math.Log(Math.Abs(Nc) + 1.0E-100), Double) / Math.Log(10) - Ncmin) / (Ncmax - Ncmin)
+            delta_Nc = (Math.Log(Math.Abs(Nc) + 1.0E-100) / Math.Log(10) - Ncmin) / (Ncmax - Ncmin)
 
 
             Select Case delta_Nc

@@ -804,7 +804,7 @@ Module TPF_Simul_FullyImplicit_Compr
 
             .Vect_Entree(31) = .Vect_Entree(12 - Kp)
             For i = 1 To .Nb_Mailles
-                .Tab_Profil(31, i) = .Tab_Profil(12 - CInt(Kp), i)
+                .Tab_Profil(31, i) = .Tab_Profil(12 - Kp, i)
             Next i
             .Vect_Sortie(31) = .Vect_Sortie(12 - Kp)
 
