@@ -41,9 +41,7 @@ Partial Module TPF_Optimisation
             Dim Ponderation_Volume As Double = TPF_Defaut.TwoPhaseFlow.ReferenceVolume
             ' Slots up to 12 are written below, so UBound(Indice_Data) must be at least 12, and
             ' Optim_Data_Dim must not exceed it.
-            Dim Nb_Data As Integer = UBound(TPF_Defaut.TPF_Optim.Indice_Data)
-
-            ReDim Optim_Ponderation_Data(Nb_Data)
+            ReDim Optim_Ponderation_Data(UBound(TPF_Defaut.TPF_Optim.Indice_Data))
 
             Optim_Ponderation_Data(0) = Ponderation_Volume_liquide_SI '[Volume:Liquide]
             ' Volume d'huile

@@ -319,7 +319,6 @@ Partial Module TPF_Optimisation
         Dim j As Integer
         Dim Indice As Integer
         Dim TopBound As Double
-        Dim Doy As Integer
 
         TopBound = 100000.0
         ' Only the nonzero cells of each row are written, so c, BL, BU and IRTYPE must come in
@@ -328,8 +327,7 @@ Partial Module TPF_Optimisation
         ' j is also moved forward inside the node blocks below. Ref_Table(j) gives the code of
         ' search variable j.
         For j = 1 To n
-            Doy = TPF_Defaut.TPF_Optim.Ref_Table(j)
-            Select Case Doy
+            Select Case TPF_Defaut.TPF_Optim.Ref_Table(j)
                 Case Is = 1, 2 'Kr max imposed  y<1
                     If n > 1 Then 'case where there is a point for Sr and one for S1...idem for Kr
                         ' This row is always row 1, x1 - x2 with an upper bound of 0. It is added

@@ -3910,10 +3910,8 @@ dernier_test:
             Select Case TPF_Numerical.Solver
 
                 Case "fully_implicit"
-                    Dim Pout As Double
                     Dim Rhoexp As Double
-                    Pout = 0.5 * (.Pexterne_In_Calcule + .Pexterne_Out_Calcule)
-                    Rhoexp = RhoNR(Pout)
+                    Rhoexp = RhoNR(0.5 * (.Pexterne_In_Calcule + .Pexterne_Out_Calcule))
                     Rhoexp = Rhoexp / RhoNR(.Pexterne_Out_Calcule)
                     .Result_vs_Time(99, .Result_NbPoints_Acquis) = .Result_vs_Time(99, .Result_NbPoints_Acquis) * Rhoexp
             End Select
@@ -4113,10 +4111,8 @@ dernier_test:
             .Result_vs_Time(99, .Result_NbPoints_Acquis) = .Result_vs_Time(26, .Result_NbPoints_Acquis)
             'debit vol
             If TPF_Numerical.Solver = "fully_implicit" Then
-                Dim Pout As Double
                 Dim Rhoexp As Double
-                Pout = 0.5 * (.Pexterne_In_Calcule + .Pexterne_Out_Calcule)
-                Rhoexp = RhoNR(Pout)
+                Rhoexp = RhoNR(0.5 * (.Pexterne_In_Calcule + .Pexterne_Out_Calcule))
                 Rhoexp = Rhoexp / RhoNR(.Pexterne_Out_Calcule)
                 .Result_vs_Time(99, .Result_NbPoints_Acquis) = .Result_vs_Time(99, .Result_NbPoints_Acquis) * Rhoexp
 
