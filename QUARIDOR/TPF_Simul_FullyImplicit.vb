@@ -1152,7 +1152,7 @@ Sortie:
     End Sub
 
     Public Sub FullyImplicit_Resolution()
-        Dim trop_loin As Boolean, Barrel As Boolean
+        Dim trop_loin As Boolean, Flag_Ajuste As Boolean
         Dim Error_P As Double
         With TPF_Simul
             ReDim Jacob(2 * .Nb_Mailles, 7), Mat_LU(2 * .Nb_Mailles, 7)
@@ -1231,10 +1231,10 @@ retry_:
                     ' the iteration carries on with the current step and stops after the tenth
                     ' solve whatever the increment.
                     If .Dt_Courant / 10 > .Dt_Min Then
-                        ' Barrel keeps whether the latest cut came from the 10000-fold jump. In
+                        ' Flag_Ajuste keeps whether the latest cut came from the 10000-fold jump. In
                         ' that case FullyImplicit_Gestion_Dt_DSMax keeps the reduced step as it is
                         ' instead of rescaling it.
-                        Barrel = local_Delta_Saturation > 10000 * Error_P
+                        Flag_Ajuste = local_Delta_Saturation > 10000 * Error_P
                         .Dt_Courant = .Dt_Courant / 10
 
 
@@ -1288,7 +1288,7 @@ retry_:
             Next I
 
             TPF_Numerical.Nb_Iterations = TPF_Numerical.Nb_Iterations + 1
-            FullyImplicit_Gestion_Dt_DSMax(Barrel)
+            FullyImplicit_Gestion_Dt_DSMax(Flag_Ajuste)
             FullyImplicit_Calcul_AutreP_PINcalcule()
             ' Calcul_Qout and Hysteresis both compare column 19 with column 18, so they must run
             ' before FullyImplicit_Mise_A_Jour_Vect overwrites column 18 with the new values.
@@ -1302,7 +1302,7 @@ retry_:
 
     Public Sub FullyImplicit_Resolution_LowHigh()
 
-        Dim trop_loin As Boolean, Barrel As Boolean
+        Dim trop_loin As Boolean, Flag_Ajuste As Boolean
         Dim Error_P As Double
 
         With TPF_Simul
@@ -1360,7 +1360,7 @@ retry_:
 
                 If inr > 4 Or ((local_Delta_Saturation > 1.5 * Error_P) And inr >= 3) Or local_Delta_Saturation > 10000 * Error_P Then
                     If .Dt_Courant / 10 > .Dt_Min Then
-                        Barrel = local_Delta_Saturation > 10000 * Error_P
+                        Flag_Ajuste = local_Delta_Saturation > 10000 * Error_P
                         .Dt_Courant = .Dt_Courant / 10
 
 
@@ -1422,7 +1422,7 @@ retry_2:
 
                     If inr > 4 Or ((TPF_EOR.Sum_DeltaC > 1.5 * Error_P) And inr >= 3) Or TPF_EOR.Sum_DeltaC > 10000 * Error_P Then
                         If .Dt_Courant / 10 > .Dt_Min Then
-                            Barrel = TPF_EOR.Sum_DeltaC > 10000 * Error_P
+                            Flag_Ajuste = TPF_EOR.Sum_DeltaC > 10000 * Error_P
                             .Dt_Courant = .Dt_Courant / 10
 
                             TPF_EOR_Retour_InputTemps_Vect()
@@ -1450,7 +1450,7 @@ retry_2:
             Next I
 
             TPF_Numerical.Nb_Iterations = TPF_Numerical.Nb_Iterations + 1
-            FullyImplicit_Gestion_Dt_DSMax(Barrel)
+            FullyImplicit_Gestion_Dt_DSMax(Flag_Ajuste)
             FullyImplicit_Calcul_AutreP_PINcalcule()
             FullyImplicit_Calcul_Qout()
             If .Hysteresis Then FullyImplicit_Hysteresis()
@@ -1462,7 +1462,7 @@ retry_2:
 
     Public Sub FullyImplicit_Resolution_ASP()
 
-        Dim trop_loin As Boolean, Barrel As Boolean
+        Dim trop_loin As Boolean, Flag_Ajuste As Boolean
         Dim Error_P As Double
         With TPF_Simul
             ReDim Jacob(2 * .Nb_Mailles, 7), Mat_LU(2 * .Nb_Mailles, 7)
@@ -1551,7 +1551,7 @@ retry_:
 
                 If inr > 4 Or ((local_Delta_Saturation > 1.5 * Error_P) And inr >= 3) Or local_Delta_Saturation > 10000 * Error_P Then
                     If .Dt_Courant / 10 > .Dt_Min Then
-                        Barrel = local_Delta_Saturation > 10000 * Error_P
+                        Flag_Ajuste = local_Delta_Saturation > 10000 * Error_P
                         .Dt_Courant = .Dt_Courant / 10
 
                         FullyImplicit_Retour_InputTemps_Vect()
@@ -1582,7 +1582,7 @@ retry_:
             Next I
 
             TPF_Numerical.Nb_Iterations = TPF_Numerical.Nb_Iterations + 1
-            FullyImplicit_Gestion_Dt_DSMax(Barrel)
+            FullyImplicit_Gestion_Dt_DSMax(Flag_Ajuste)
             FullyImplicit_Calcul_AutreP_PINcalcule()
             FullyImplicit_Calcul_Qout()
             If .Hysteresis Then FullyImplicit_Hysteresis()
@@ -1595,7 +1595,7 @@ retry_:
 
     Public Sub FullyImplicit_Resolution_tmp()
 
-        Dim trop_loin As Boolean, Barrel As Boolean
+        Dim trop_loin As Boolean, Flag_Ajuste As Boolean
         Dim Error_P As Double
         With TPF_Simul
             ReDim Jacob(2 * .Nb_Mailles, 7), Mat_LU(2 * .Nb_Mailles, 7)
@@ -1670,7 +1670,7 @@ retry_:
 
                 If inr > 4 Or ((local_Delta_Saturation > 1.5 * Error_P) And inr >= 3) Or local_Delta_Saturation > 10000 * Error_P Then
                     If .Dt_Courant / 10 > .Dt_Min Then
-                        Barrel = local_Delta_Saturation > 10000 * Error_P
+                        Flag_Ajuste = local_Delta_Saturation > 10000 * Error_P
                         .Dt_Courant = .Dt_Courant / 10
 
                         FullyImplicit_Retour_InputTemps_Vect()
@@ -1699,7 +1699,7 @@ retry_:
             Next I
 
             TPF_Numerical.Nb_Iterations = TPF_Numerical.Nb_Iterations + 1
-            FullyImplicit_Gestion_Dt_DSMax(Barrel)
+            FullyImplicit_Gestion_Dt_DSMax(Flag_Ajuste)
             FullyImplicit_Calcul_AutreP_PINcalcule()
             FullyImplicit_Calcul_Qout()
             If .Hysteresis Then FullyImplicit_Hysteresis()
