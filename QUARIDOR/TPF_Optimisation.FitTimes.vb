@@ -579,13 +579,13 @@ Partial Module TPF_Optimisation
 
     'Cette procedure teste les données puis lance la simulation directe.
     Public Sub Optim_Simul_Direct(ByRef succes As Boolean)
-        Dim train As Boolean
+        Dim loSucces As Boolean
         succes = False
 
         'vérification de la validité des paramètres avant simulation
-        TPF_Simul_prepro.Verif_Simul(train)
+        TPF_Simul_prepro.Verif_Simul(loSucces)
         ' When the check fails, nothing is initialised or run, and succes stays False.
-        If (train = False) Then
+        If (loSucces = False) Then
         Else
             ' With Option Compare Text, these solver names match regardless of case. A solver not
             ' listed gets no Kr/Pc initialisation.
@@ -595,8 +595,8 @@ Partial Module TPF_Optimisation
                 Case "semiimpl_incomp", "fully_implicit_incomp", "fully_implicit"
                     TPF_Simul_prepro.Initialise_Vecteurs_KrPc()
             End Select
-            TPF_Simul_prepro.Initialise_Vecteurs(train)
-            If (train = False) Then
+            TPF_Simul_prepro.Initialise_Vecteurs(loSucces)
+            If (loSucces = False) Then
                 ' The jump goes to the label so the cursor is always restored.
                 GoTo SortiePropre
             End If
