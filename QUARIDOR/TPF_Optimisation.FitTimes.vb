@@ -94,7 +94,7 @@ Partial Module TPF_Optimisation
         data_highpoint = False
         ReDim tableau(1)
         Dim resultat As Double
-        Dim testocode As Double
+        Dim CandidateTime As Double
 
         'Comptage et ajout des temps des données expérimentales
         For nb_elem = 0 To TPF_Defaut.TPF_Simul.Optim_Data_Dim
@@ -264,11 +264,11 @@ Partial Module TPF_Optimisation
                     'NB comparaison a 1E-10 pres.
                     For j = 1 To Ntot_Point_Fit
                         For i = 1 To GEN_Defaut.VAR_EditPoints(GEN_Definitions.Indice).NbPoints
-                            testocode = GEN_Defaut.VAR_EditPoints(GEN_Definitions.Indice).Values_SI(1, i)
+                            CandidateTime = GEN_Defaut.VAR_EditPoints(GEN_Definitions.Indice).Values_SI(1, i)
                             ' Times are matched to within 1E-10 in SI units. Exit For keeps the
                             ' first experimental point that matches each fit time.
-                            If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                                GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
+                            If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                                GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
                                 GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                                 'la valeur code du vecteur stockage des points du fit.
                                 GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
@@ -285,10 +285,10 @@ Partial Module TPF_Optimisation
                         ' times that come only from experimental data stay coded -1 / False in
                         ' this column.
                         For i = 1 To nbptstotal
-                            testocode = Temps_SI(i)
-                            If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                                GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
-                                resultat = GEN_Fonctions.GEN_Calcul_XAdim(testocode)
+                            CandidateTime = Temps_SI(i)
+                            If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                                GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
+                                resultat = GEN_Fonctions.GEN_Calcul_XAdim(CandidateTime)
                                 ' succes is overwritten here by each analytic call. The final
                                 ' value is set only at the end of the method.
                                 GEN_Fonctions.Calcul_Analytical(resultat, Val_Time, succes)
@@ -339,9 +339,9 @@ Partial Module TPF_Optimisation
             If (TPF_Defaut.TPF_Optim.Fit_RefSaturationProfils) Then
                 For j = 1 To Ntot_Point_Fit
                     For i = 1 To GEN_Defaut.VAR_DataPoints(kref).NbPoints
-                        testocode = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
-                        If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
+                        CandidateTime = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
+                        If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
@@ -385,9 +385,9 @@ Partial Module TPF_Optimisation
             If (TPF_Defaut.TPF_Optim.Fit_NonRefSaturationProfils) Then
                 For j = 1 To Ntot_Point_Fit
                     For i = 1 To GEN_Defaut.VAR_DataPoints(kref).NbPoints
-                        testocode = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
-                        If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
+                        CandidateTime = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
+                        If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
@@ -427,9 +427,9 @@ Partial Module TPF_Optimisation
             If (TPF_Defaut.TPF_Optim.Fit_RefPressureProfils) Then
                 For j = 1 To Ntot_Point_Fit
                     For i = 1 To GEN_Defaut.VAR_DataPoints(kref).NbPoints
-                        testocode = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
-                        If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
+                        CandidateTime = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
+                        If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
@@ -470,9 +470,9 @@ Partial Module TPF_Optimisation
             If (TPF_Defaut.TPF_Optim.Fit_NonRefPressureProfils) Then
                 For j = 1 To Ntot_Point_Fit
                     For i = 1 To GEN_Defaut.VAR_DataPoints(kref).NbPoints
-                        testocode = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
-                        If (Math.Abs(testocode - tableau(j)) < 0.0000000001) Then
-                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = testocode
+                        CandidateTime = GEN_Defaut.VAR_DataPoints(kref).Values_SI(2, i)
+                        If (Math.Abs(CandidateTime - tableau(j)) < 0.0000000001) Then
+                            GEN_Defaut.VAR_DataPoints(55).Values_Profils_X(j, indice_courant) = CandidateTime
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
