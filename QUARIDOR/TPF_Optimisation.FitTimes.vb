@@ -15,7 +15,7 @@ Partial Module TPF_Optimisation
         Dim i As Integer
         Dim j As Integer
         Dim k As Integer
-        Dim k1Day As Integer
+        Dim kPos As Integer
         Dim kref As Integer
         Dim nref_table As Integer
 
@@ -345,13 +345,13 @@ Partial Module TPF_Optimisation
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
-                            For k1Day = 1 To nref_table
-                                ' Row k1Day is a position in the profile and column j is the fit
+                            For kPos = 1 To nref_table
+                                ' Row kPos is a position in the profile and column j is the fit
                                 ' time. nref_table comes from table 36, so every profile is
                                 ' expected to have that many rows.
-                                TPF_Defaut.TPF_Simul.Optim_RefSaturationProfils_SI(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(k1Day, i)
+                                TPF_Defaut.TPF_Simul.Optim_RefSaturationProfils_SI(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(kPos, i)
                                 'Codes
-                                TPF_Defaut.TPF_Simul.Optim_RefSaturationProfils_Codes(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(k1Day, i) <> 0
+                                TPF_Defaut.TPF_Simul.Optim_RefSaturationProfils_Codes(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(kPos, i) <> 0
                             Next
                             Exit For
                         End If
@@ -391,10 +391,10 @@ Partial Module TPF_Optimisation
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
-                            For k1Day = 1 To nref_table
-                                TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_SI(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(k1Day, i)
+                            For kPos = 1 To nref_table
+                                TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_SI(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(kPos, i)
                                 'Codes
-                                TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_Codes(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(k1Day, i) <> 0
+                                TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_Codes(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(kPos, i) <> 0
                             Next
                             Exit For
                         End If
@@ -433,10 +433,10 @@ Partial Module TPF_Optimisation
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Y(j, indice_courant) = indice_courant
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
-                            For k1Day = 1 To nref_table
-                                TPF_Defaut.TPF_Simul.Optim_RefPressureProfils_SI(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(k1Day, i)
+                            For kPos = 1 To nref_table
+                                TPF_Defaut.TPF_Simul.Optim_RefPressureProfils_SI(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(kPos, i)
                                 'Codes
-                                TPF_Defaut.TPF_Simul.Optim_RefPressureProfils_Codes(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(k1Day, i) <> 0
+                                TPF_Defaut.TPF_Simul.Optim_RefPressureProfils_Codes(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(kPos, i) <> 0
                             Next
                             Exit For
                         End If
@@ -477,10 +477,10 @@ Partial Module TPF_Optimisation
                             'la valeur code du vecteur stockage des points du fit.
                             GEN_Defaut.VAR_DataPoints(55).Values_Profils_Code(j, indice_courant) = 1.0R
                             'on rajoute les elements dans les matrices donnees simulées.
-                            For k1Day = 1 To nref_table
-                                TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_SI(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(k1Day, i)
+                            For kPos = 1 To nref_table
+                                TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_SI(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Y(kPos, i)
                                 'Codes
-                                TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_Codes(k1Day, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(k1Day, i) <> 0
+                                TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_Codes(kPos, j) = GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_Profils_Code(kPos, i) <> 0
                             Next
                             Exit For
                         End If
