@@ -120,10 +120,10 @@ Suite_BT:
                 Next b
 
                 'Erreur sur les profils
-                Dim nyau As Integer
-                nyau = TPF_Defaut.TPF_Simul.Nb_Mailles
-                Dim mailles_x(nyau) As Double
-                For s = 1 To nyau
+                Dim nCells As Integer
+                nCells = TPF_Defaut.TPF_Simul.Nb_Mailles
+                Dim mailles_x(nCells) As Double
+                For s = 1 To nCells
                     ' mailles_x(s) equals Result_Space(s + 1); the interpolation below relies on
                     ' this offset of one.
                     mailles_x(s) = TPF_Defaut.TPF_Simul.Result_Space(s + 1)
@@ -143,7 +143,7 @@ Suite_BT:
                     For s = 1 To Nbpts_Press
                         Data_PointsPos_Press(s) = GEN_Defaut.VAR_DataPoints(Indice).Values_Profils_X(s, 1)
                         s_bas = 0
-                        For x = 1 To nyau
+                        For x = 1 To nCells
                             If mailles_x(x) > Data_PointsPos_Press(s) Then Exit For
                             s_bas = x
                         Next x
@@ -152,7 +152,7 @@ Suite_BT:
                         ' 1) and Result_Space(s_bas + 2). Example: Result_Space(2) = 0.01,
                         ' Result_Space(3) = 0.02 and a point at 0.015 give s_bas = 1 and a
                         ' fraction of 0.5. A point before the first cell gives s_bas = 0. A point
-                        ' past the last gives s_bas = nyau, so Result_Space must reach index nyau
+                        ' past the last gives s_bas = nCells, so Result_Space must reach index nCells
                         ' + 2, and the fraction exceeds 1. Equal neighbouring positions make this
                         ' Double division return Infinity or NaN instead of raising an error.
                         Interpolation_Press(s) = (Data_PointsPos_Press(s) - TPF_Defaut.TPF_Simul.Result_Space(s_bas + 1)) / (TPF_Defaut.TPF_Simul.Result_Space(s_bas + 2) - TPF_Defaut.TPF_Simul.Result_Space(s_bas + 1))
@@ -178,7 +178,7 @@ Suite_BT:
                     For s = 1 To Nbpts_Press
                         Data_PointsPos_Press(s) = GEN_Defaut.VAR_DataPoints(Indice).Values_Profils_X(s, 1)
                         s_bas = 0
-                        For x = 1 To nyau
+                        For x = 1 To nCells
                             If mailles_x(x) > Data_PointsPos_Press(s) Then Exit For
                             s_bas = x
                         Next x
@@ -206,7 +206,7 @@ Suite_BT:
                     For s = 1 To Nbpts_Press
                         Data_PointsPos_Press(s) = GEN_Defaut.VAR_DataPoints(Indice).Values_Profils_X(s, 1)
                         s_bas = 0
-                        For x = 1 To nyau
+                        For x = 1 To nCells
                             If mailles_x(x) > Data_PointsPos_Press(s) Then Exit For
                             s_bas = x
                         Next x
@@ -235,7 +235,7 @@ Suite_BT:
                     For s = 1 To Nbpts_Press
                         Data_PointsPos_Press(s) = GEN_Defaut.VAR_DataPoints(Indice).Values_Profils_X(s, 1)
                         s_bas = 0
-                        For x = 1 To nyau
+                        For x = 1 To nCells
                             If mailles_x(x) > Data_PointsPos_Press(s) Then Exit For
                             s_bas = x
                         Next x
