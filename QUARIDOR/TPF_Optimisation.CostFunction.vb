@@ -342,7 +342,7 @@ Suivant_BT:
                 Next y
             Next Num_Profil
 
-            Dim nyau, u As Integer
+            Dim iSeries, u As Integer
             With TPF_Defaut.TPF_Optim
                 u = 0
                 ' u counts the fitted series, which sets how many blocks of F are used. It is
@@ -413,7 +413,7 @@ Suite_BT:
                         If .Optim_On_BT(bt_actif) = False Then GoTo Suivant_BT
                     End If
 
-                    nyau = 0
+                    iSeries = 0
                     For b = 0 To TPF_Defaut.TPF_Simul.Optim_Data_Dim
                         If .Fit_Data(b) Then
                             ' Both values are divided by the reference before differencing, and
@@ -428,13 +428,13 @@ Suite_BT:
                                 ' NbTotal_Bloc_Temps. Example: 50 experimental times, two fitted
                                 ' data series and the reference saturation profile fill entries
                                 ' 1-50, 51-100 and 101-150.
-                                F(bt + nyau * NbTotal_Bloc_Temps) = Sqrt(.Weight_Data(b)) * (Valeur_Exp - Valeur_Calc)
-                                Optim_Ponderation_Data(b) += F(bt + nyau * NbTotal_Bloc_Temps) ^ 2
+                                F(bt + iSeries * NbTotal_Bloc_Temps) = Sqrt(.Weight_Data(b)) * (Valeur_Exp - Valeur_Calc)
+                                Optim_Ponderation_Data(b) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
                             End If
-                            ' nyau advances for every fitted series even when nothing was measured
+                            ' iSeries advances for every fitted series even when nothing was measured
                             ' at this time, so each series keeps its fixed block in F. Entries not
                             ' written here keep whatever value the caller left in F.
-                            nyau += 1
+                            iSeries += 1
                         End If
                     Next b
 
@@ -450,11 +450,11 @@ Suite_BT:
                                 ' differences of all its points are added together, so deviations
                                 ' of opposite sign cancel. F is not cleared here, so the sum
                                 ' starts from the value already in that entry.
-                                F(bt + nyau * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
                             End If
                         Next y
-                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 1) += F(bt + nyau * NbTotal_Bloc_Temps) ^ 2
-                        nyau += 1
+                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 1) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
+                        iSeries += 1
                     End If
 
                     If .Fit_NonRefSaturationProfils Then
@@ -465,11 +465,11 @@ Suite_BT:
                                 Indice_Maille = Data_PointsPos_Maille(u, y)
                                 Valeur_Exp = TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_SI(y, bt)
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
-                                F(bt + nyau * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
                             End If
                         Next y
-                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 2) += F(bt + nyau * NbTotal_Bloc_Temps) ^ 2
-                        nyau += 1
+                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 2) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
+                        iSeries += 1
                     End If
 
                     If .Fit_RefPressureProfils Then
@@ -482,11 +482,11 @@ Suite_BT:
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
                                 ' Pressure differences are divided by 1E5, as in
                                 ' Optim_Calcul_Fonction_Cout.
-                                F(bt + nyau * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
                             End If
                         Next y
-                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 3) += F(bt + nyau * NbTotal_Bloc_Temps) ^ 2
-                        nyau += 1
+                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 3) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
+                        iSeries += 1
                     End If
 
                     If .Fit_NonRefPressureProfils Then
@@ -497,11 +497,11 @@ Suite_BT:
                                 Indice_Maille = Data_PointsPos_Maille(u, y)
                                 Valeur_Exp = TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_SI(y, bt)
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
-                                F(bt + nyau * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
                             End If
                         Next y
-                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 4) += F(bt + nyau * NbTotal_Bloc_Temps) ^ 2
-                        nyau += 1
+                        Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 4) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
+                        iSeries += 1
                     End If
 Suivant_BT:
                 Next bt
