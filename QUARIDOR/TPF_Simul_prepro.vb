@@ -24,7 +24,7 @@ Module TPF_Simul_prepro
         Dim Xadim, Ynorm As Double
 
         Dim test_algo As Double
-        Dim NBiposs As Integer
+        Dim nComposite As Integer
         Dim i As Integer
 
         Message = ""
@@ -50,9 +50,9 @@ Module TPF_Simul_prepro
             End If
 
         End If
-        NBiposs = GetNumberComposite()
-        If Sample.Heterogeneity_Pc And NBiposs > 0 Then
-            For i = 0 To NBiposs - 1
+        nComposite = GetNumberComposite()
+        If Sample.Heterogeneity_Pc And nComposite > 0 Then
+            For i = 0 To nComposite - 1
                 ' Composite Pc data sit at index 202 and up, one per grain.
                 If VAR_DataPoints(202 + i).NbPoints <= 0 Then
                     MsgBox("error: data for Pc composite missing")
@@ -61,7 +61,7 @@ Module TPF_Simul_prepro
             Next
 
             If TPF_Simul.Pc_Nul = False Then
-                For i = 0 To NBiposs - 1
+                For i = 0 To nComposite - 1
                     Indice = 202 + i
                     Xadim = 0.5
                     Call Calcul_Analytical(Xadim, Ynorm, llFlag)
