@@ -1604,19 +1604,19 @@ suite:
                         .Tab_Profil(2, 1 + j * NbMailleGrain) = LegrainSI * .Tab_Profil(2, 1 + j * NbMailleGrain)
 
                         If j = 0 Then
-                            .Tab_Profil(1, 1 + j * NbMailleGrain) = 0.5 * .Tab_Profil(2, 1 + j * NbMailleGrain)
+                            .Tab_Profil(TPF_Var.Position, 1 + j * NbMailleGrain) = 0.5 * .Tab_Profil(2, 1 + j * NbMailleGrain)
                         Else
                             ' Index 0 + j * NbMailleGrain is the last cell of the previous grain,
                             ' so the centres carry on from one grain to the next.
-                            .Tab_Profil(1, 1 + j * NbMailleGrain) = .Tab_Profil(1, 0 + j * NbMailleGrain) + 0.5 * (.Tab_Profil(2, 0 + j * NbMailleGrain) + .Tab_Profil(2, 1 + j * NbMailleGrain))
+                            .Tab_Profil(TPF_Var.Position, 1 + j * NbMailleGrain) = .Tab_Profil(TPF_Var.Position, 0 + j * NbMailleGrain) + 0.5 * (.Tab_Profil(2, 0 + j * NbMailleGrain) + .Tab_Profil(2, 1 + j * NbMailleGrain))
                         End If
 
                         For i = 2 To NbMailleGrain
                             .Tab_Profil(2, i + j * NbMailleGrain) = LegrainSI * .Tab_Profil(2, i + j * NbMailleGrain)
-                            .Tab_Profil(1, i + j * NbMailleGrain) = .Tab_Profil(1, i - 1 + j * NbMailleGrain) + 0.5 * (.Tab_Profil(2, i - 1 + j * NbMailleGrain) + (.Tab_Profil(2, i + j * NbMailleGrain)))
+                            .Tab_Profil(TPF_Var.Position, i + j * NbMailleGrain) = .Tab_Profil(TPF_Var.Position, i - 1 + j * NbMailleGrain) + 0.5 * (.Tab_Profil(2, i - 1 + j * NbMailleGrain) + (.Tab_Profil(2, i + j * NbMailleGrain)))
                         Next i
                         For i = 1 To .Nb_Mailles
-                            .Result_Space(i + 1) = .Tab_Profil(1, i) * TwoPhaseFlow.ReferenceLength
+                            .Result_Space(i + 1) = .Tab_Profil(TPF_Var.Position, i) * TwoPhaseFlow.ReferenceLength
                         Next
                     Next j
                 Case Else
@@ -1624,12 +1624,12 @@ suite:
                     ' Cell centres sit at half the first width, then each one half a width past
                     ' the previous. Example: 4 equal cells of 0.25 give 0.125, 0.375, 0.625 and
                     ' 0.875.
-                    .Tab_Profil(1, 1) = 0.5 * .Tab_Profil(2, 1)
+                    .Tab_Profil(TPF_Var.Position, 1) = 0.5 * .Tab_Profil(2, 1)
                     For i = 2 To .Nb_Mailles
-                        .Tab_Profil(1, i) = .Tab_Profil(1, i - 1) + 0.5 * (.Tab_Profil(2, i - 1) + (.Tab_Profil(2, i)))
+                        .Tab_Profil(TPF_Var.Position, i) = .Tab_Profil(TPF_Var.Position, i - 1) + 0.5 * (.Tab_Profil(2, i - 1) + (.Tab_Profil(2, i)))
                     Next i
                     For i = 1 To .Nb_Mailles
-                        .Result_Space(i + 1) = .Tab_Profil(1, i) * TwoPhaseFlow.ReferenceLength
+                        .Result_Space(i + 1) = .Tab_Profil(TPF_Var.Position, i) * TwoPhaseFlow.ReferenceLength
                     Next
             End Select
 
@@ -1690,11 +1690,11 @@ suite:
                 Case Else
                     Indice = 39
                     ' A non-uniform start samples curve 39 at the position held in column 1.
-                    Call Calcul_Analytical(.Vect_Entree(1), .Vect_Entree(TPF_Var.Sat), llFlag)
+                    Call Calcul_Analytical(.Vect_Entree(TPF_Var.Position), .Vect_Entree(TPF_Var.Sat), llFlag)
                     For i = 1 To .Nb_Mailles
-                        Call Calcul_Analytical(.Tab_Profil(1, i), .Tab_Profil(TPF_Var.Sat, i), llFlag)
+                        Call Calcul_Analytical(.Tab_Profil(TPF_Var.Position, i), .Tab_Profil(TPF_Var.Sat, i), llFlag)
                     Next i
-                    Call Calcul_Analytical(.Vect_Sortie(1), .Vect_Sortie(TPF_Var.Sat), llFlag)
+                    Call Calcul_Analytical(.Vect_Sortie(TPF_Var.Position), .Vect_Sortie(TPF_Var.Sat), llFlag)
 
             End Select
 
