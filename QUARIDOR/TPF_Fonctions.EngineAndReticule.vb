@@ -233,7 +233,7 @@ Partial Public Module TPF_Fonctions
                 Case 10 To 18, 25 To 27     ' production d'effluent, volume d'effluent, saturation globale
                     ' A first X above 1e-10 means the data does not start at t = 0. The warning is
                     ' shown only while sheet 13 is open.
-                    If GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_SI(1, 1) > 0.0000000001 And GEN_Defaut.Navigation.Feuille_Visible(13) Then
+                    If GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_SI(1, 1) > 0.0000000001 And GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_ASCII) Then
                         Warning_Message = "warning: it is recommended to have a first point at t=0 to display all the effluent properties"
                         MsgBox(Warning_Message)
                     End If
@@ -241,7 +241,7 @@ Partial Public Module TPF_Fonctions
                     TPF_Modif_Corrections_RawData_QVol(Warning_Message)
 
                 Case 9, 65, 66          ' pression
-                    If GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_SI(1, 1) > 0.0000000001 And GEN_Defaut.Navigation.Feuille_Visible(13) Then
+                    If GEN_Defaut.VAR_DataPoints(GEN_Definitions.Indice).Values_SI(1, 1) > 0.0000000001 And GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_ASCII) Then
                         Warning_Message = "warning: it is recommended to have a first point at t=0 to display all the effluent properties"
                         MsgBox(Warning_Message)
                     End If
@@ -264,7 +264,7 @@ Partial Public Module TPF_Fonctions
                             PcCentri_Points_Pc_sat_moyen(Warning)
 
                             If GEN_Defaut.VAR_EditPoints(GEN_Definitions.Indice).NbPoints > 0 Then ' on recalcule dans optim et dans home
-                                If GEN_Defaut.Navigation.Feuille_Visible(21) Then
+                                If GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) Then
                                     frmCentri_Pc_Home.Actualise_Frames()     ' centri points
                                 End If
                             End If
@@ -376,7 +376,7 @@ Partial Public Module TPF_Fonctions
 
         ' While sheet 83 is open, the DAQ engine refreshes the display instead of the loop over
         ' every XY graph.
-        If GEN_Defaut.Navigation.Feuille_Visible(83) = True Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_PERM_CENTRI_DAQ) = True Then
             Call frmCentri_DAQ_Home.CentriDAQ_Moteur()
         Else
             For GEN_Definitions.Indice = 1 To GEN_Definitions.GEN_IndexMax
@@ -416,7 +416,7 @@ Partial Public Module TPF_Fonctions
 
         Call GEN_Gestion_Graphs.GEN_Efface_GraphEditPoints()     ' efface tous les graphes sauf le dernier selectionne
         ' When sheet 18 is open, its own frmIndex takes priority over the graph found above.
-        If GEN_Defaut.Navigation.Feuille_Visible(18) = True Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
             GEN_Definitions.Indice = frmGEN_EditPoints.frmIndex
             GEN_Defaut.VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = True
         ElseIf J > 0 Then
@@ -451,14 +451,14 @@ Partial Public Module TPF_Fonctions
 
         Select Case FormID
             Case 7    ' Relperm Calcul USS, calcul JBN
-                If GEN_Defaut.Navigation.Feuille_Visible(7) = True Then
+                If GEN_Defaut.Navigation.Feuille_Visible(FORM_RELPERM_KRUSS_JBN) = True Then
                     GEN_Defaut.Navigation.Flag_Initialization = True
                     Call frmRELPERM_KrUSS_JBN.Show()
                     GEN_Defaut.Navigation.Flag_Initialization = False
                     Call frmRELPERM_KrUSS_JBN.Activate()
                 End If
             Case 71   ' Relperm Analytical
-                If GEN_Defaut.Navigation.Feuille_Visible(71) = True Then
+                If GEN_Defaut.Navigation.Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) = True Then
                     GEN_Defaut.Navigation.Flag_Initialization = True
                     Call frmRELPERM_KrSS_Analytical.Show()
                     GEN_Defaut.Navigation.Flag_Initialization = False

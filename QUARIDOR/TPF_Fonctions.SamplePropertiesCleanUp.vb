@@ -428,7 +428,7 @@ Partial Public Module TPF_Fonctions
 
             Select Case .Feuille_Focus
                 Case 21
-                    If .Feuille_Visible(21) Then
+                    If .Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) Then
                         Navigation.Flag_Initialization = True
                         frmCentri_Pc_Home.Show()
                         Navigation.Flag_Initialization = False
@@ -436,7 +436,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 36
-                    If .Feuille_Visible(36) Then
+                    If .Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) Then
                         Navigation.Flag_Initialization = True
                         frmCentri_Pc_Advanced.Show()
                         Navigation.Flag_Initialization = False
@@ -505,15 +505,15 @@ Partial Public Module TPF_Fonctions
 
         With Navigation
 
-            If .Feuille_Visible(2) Then
+            If .Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then
                 frmTPF_SampleFluids.Close()
             End If
 
-            If .Feuille_Visible(4) Then
+            If .Feuille_Visible(FORM_TPF_PC_HOME) Then
                 frmTPF_Pc_Home.Close()
             End If
 
-            If .Feuille_Visible(5) Then
+            If .Feuille_Visible(FORM_TPF_KR_HOME) Then
                 frmTPF_Kr_Home.Close()
             End If
 
@@ -527,54 +527,54 @@ Partial Public Module TPF_Fonctions
                 End If
             End If
 
-            If .Feuille_Visible(8) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                 frmTPF_Optim_Home.Close()
             End If
 
-            If .Feuille_Visible(9) Then
+            If .Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
                 frmTPF_Numerical_Expert.Close()
             End If
 
-            If .Feuille_Visible(10) Then
+            If .Feuille_Visible(FORM_TPF_DEBUG) Then
                 frmTPF_Debug.Close()
             End If
 
-            If .Feuille_Visible(11) Then
+            If .Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) Then
                 frmTPF_GraphTable_Selection.Close()
             End If
 
-            If .Feuille_Visible(22) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then
                 frmTPF_Optim_Objective.Close()
 
             End If
 
-            If .Feuille_Visible(23) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                 frmTPF_Optim_Kr.Close()
                 frmTPF_Optim_Kr.Actualise_Frames()
             End If
 
-            If .Feuille_Visible(24) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                 frmTPF_Optim_Pc.Close()
             End If
 
-            If .Feuille_Visible(27) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_PARAM) Then
 
                 frmTPF_Optim_Param.Close()
             End If
 
-            If .Feuille_Visible(29) Then
+            If .Feuille_Visible(FORM_TPF_Exper_Type) Then
                 frmTPF_Exper_Type.Close()
             End If
 
-            If .Feuille_Visible(30) Then
+            If .Feuille_Visible(FORM_TPF_Exper_BlocTimes) Then
                 frmTPF_Exper_BlocTimes.Close()
             End If
 
-            If .Feuille_Visible(69) Then
+            If .Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) Then
                 frmTPF_Correction_QVol.Close()
             End If
 
-            If .Feuille_Visible(70) Then
+            If .Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                 frmTPF_Simulation.Close()
             End If
 
@@ -597,7 +597,7 @@ Partial Public Module TPF_Fonctions
             Select Case .Feuille_Focus
 
                 Case 2
-                    If .Feuille_Visible(2) Then
+                    If .Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_SampleFluids.Show()
                         frmTPF_SampleFluids.Activate()
@@ -606,7 +606,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 4
-                    If .Feuille_Visible(4) Then
+                    If .Feuille_Visible(FORM_TPF_PC_HOME) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Pc_Home.Show()
                         frmTPF_Pc_Home.Activate()
@@ -614,7 +614,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 5
-                    If .Feuille_Visible(5) Then
+                    If .Feuille_Visible(FORM_TPF_KR_HOME) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Kr_Home.Show()
                         frmTPF_Kr_Home.Activate()
@@ -637,7 +637,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 8
-                    If .Feuille_Visible(8) Then
+                    If .Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Optim_Home.Show()
                         frmTPF_Optim_Home.Activate()
@@ -645,7 +645,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 9
-                    If .Feuille_Visible(9) Then
+                    If .Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Numerical_Expert.Show()
                         frmTPF_Numerical_Expert.Activate()
@@ -653,7 +653,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 10
-                    If .Feuille_Visible(10) Then
+                    If .Feuille_Visible(FORM_TPF_DEBUG) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Debug.Show()
                         frmTPF_Debug.Activate()
@@ -661,7 +661,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 11
-                    If .Feuille_Visible(11) Then
+                    If .Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_GraphTable_Selection.Show()
                         frmTPF_GraphTable_Selection.Activate()
@@ -670,7 +670,7 @@ Partial Public Module TPF_Fonctions
 
 
                 Case 22
-                    If .Feuille_Visible(22) Then
+                    If .Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Optim_Objective.Show()
                         frmTPF_Optim_Objective.Activate()
@@ -678,7 +678,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 23
-                    If .Feuille_Visible(23) Then
+                    If .Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Optim_Kr.Show()
                         frmTPF_Optim_Kr.Activate()
@@ -686,7 +686,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 24
-                    If .Feuille_Visible(24) Then
+                    If .Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Optim_Pc.Show()
                         frmTPF_Optim_Pc.Activate()
@@ -694,7 +694,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 27
-                    If .Feuille_Visible(27) Then
+                    If .Feuille_Visible(FORM_TPF_OPTIM_PARAM) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Optim_Param.Show()
                         frmTPF_Optim_Param.Activate()
@@ -702,7 +702,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 29
-                    If .Feuille_Visible(29) Then
+                    If .Feuille_Visible(FORM_TPF_Exper_Type) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Exper_Type.Show()
                         frmTPF_Exper_Type.Focus()
@@ -711,7 +711,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 30
-                    If .Feuille_Visible(30) Then
+                    If .Feuille_Visible(FORM_TPF_Exper_BlocTimes) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Exper_BlocTimes.Show()
                         frmTPF_Exper_BlocTimes.Activate()
@@ -727,7 +727,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 69
-                    If .Feuille_Visible(69) Then
+                    If .Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Correction_QVol.Show()
                         frmTPF_Correction_QVol.Activate()
@@ -735,7 +735,7 @@ Partial Public Module TPF_Fonctions
                     End If
 
                 Case 70
-                    If .Feuille_Visible(70) Then
+                    If .Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                         Navigation.Flag_Initialization = True
                         frmTPF_Simulation.Show()
                         frmTPF_Simulation.Activate()

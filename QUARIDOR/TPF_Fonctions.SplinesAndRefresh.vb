@@ -267,7 +267,7 @@ Evaluation_H:
         With Navigation
 
             'Actualisation de la feuille
-            If .Feuille_Visible(7) Then
+            If .Feuille_Visible(FORM_RELPERM_KRUSS_JBN) Then
                 ' Here the flag is cleared before Actualise_Frames, so the frame refresh runs with
                 ' Flag_Initialization False. TPF_Actualisation_Feuilles clears it after the
                 ' refresh instead.
@@ -281,7 +281,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(71) Then
+            If .Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) Then
                 Navigation.Flag_Initialization = True
                 frmRELPERM_KrSS_Analytical.Show()
                 Navigation.Flag_Initialization = False
@@ -300,8 +300,8 @@ Evaluation_H:
         With Navigation
 
             'Efface la feuille
-            If .Feuille_Visible(7) Then frmRELPERM_KrUSS_JBN.Close()
-            If .Feuille_Visible(71) Then frmRELPERM_KrSS_Analytical.Close()
+            If .Feuille_Visible(FORM_RELPERM_KRUSS_JBN) Then frmRELPERM_KrUSS_JBN.Close()
+            If .Feuille_Visible(FORM_RELPERM_KRSS_ANALYTICAL) Then frmRELPERM_KrSS_Analytical.Close()
 
         End With
 
@@ -406,7 +406,7 @@ Evaluation_H:
         With Navigation
 
             'Actualisation de la feuille
-            If .Feuille_Visible(2) Then
+            If .Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then
                 ' Show runs while Flag_Initialization is True, and so does Actualise_Frames in
                 ' this routine.
                 Navigation.Flag_Initialization = True
@@ -417,7 +417,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(4) Then
+            If .Feuille_Visible(FORM_TPF_PC_HOME) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Pc_Home.Show()
                 frmTPF_Pc_Home.Actualise_Frames()
@@ -426,7 +426,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(5) Then
+            If .Feuille_Visible(FORM_TPF_KR_HOME) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Kr_Home.Show()
                 frmTPF_Kr_Home.Actualise_Frames()
@@ -453,7 +453,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(8) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Optim_Home.Show()
                 frmTPF_Optim_Home.Actualise_Frames()
@@ -462,7 +462,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(9) Then
+            If .Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Numerical_Expert.Show()
                 frmTPF_Numerical_Expert.Actualise_Frames()
@@ -471,7 +471,7 @@ Evaluation_H:
             End If
 
             'Actualisation de la feuille
-            If .Feuille_Visible(10) Then
+            If .Feuille_Visible(FORM_TPF_DEBUG) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Debug.Show()
                 frmTPF_Debug.Actualise_Frames()
@@ -480,7 +480,7 @@ Evaluation_H:
             End If
 
             'Actualisation du choix des données et post-traitements
-            If .Feuille_Visible(11) Then
+            If .Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_GraphTable_Selection.Show()
                 frmTPF_GraphTable_Selection.Actualise_Frames()
@@ -488,7 +488,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(22) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Optim_Objective.Show()
                 frmTPF_Optim_Objective.Actualise_Frames()
@@ -496,7 +496,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(23) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Optim_Kr.Show()
                 frmTPF_Optim_Kr.Actualise_Frames()
@@ -504,7 +504,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(24) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Optim_Pc.Show()
                 frmTPF_Optim_Pc.Actualise_Frames()
@@ -512,7 +512,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(27) Then
+            If .Feuille_Visible(FORM_TPF_OPTIM_PARAM) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Optim_Param.Show()
                 frmTPF_Optim_Param.Actualise_Frames()
@@ -528,7 +528,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(29) Then
+            If .Feuille_Visible(FORM_TPF_Exper_Type) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Exper_Type.Show()
                 frmTPF_Exper_Type.Actualise_Frames()
@@ -536,7 +536,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(30) Then
+            If .Feuille_Visible(FORM_TPF_Exper_BlocTimes) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Exper_BlocTimes.Show()
                 frmTPF_Exper_BlocTimes.Actualise_Frames()
@@ -544,7 +544,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(69) Then
+            If .Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Correction_QVol.Show()
                 frmTPF_Correction_QVol.Actualise_Frames()
@@ -552,7 +552,7 @@ Evaluation_H:
                 Indice = Indice1
             End If
 
-            If .Feuille_Visible(70) Then
+            If .Feuille_Visible(FORM_TPF_SIMULATIONS) Then
                 Navigation.Flag_Initialization = True
                 frmTPF_Simulation.Show()
                 frmTPF_Simulation.Actualise_Frames()
@@ -603,7 +603,7 @@ Evaluation_H:
     'Fonction d'actualisation du formulaire de l'optimisation
     Public Sub TPF_Actualisation_TPF_Optim()
 
-        If Navigation.Feuille_Visible(8) Then
+        If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
             ' This reads the entry for whatever shared Indice holds at call time.
             Select Case (Navigation.Flag_Move_Pts_Graph_XY(Indice))
                 Case "enable", "active"

@@ -305,26 +305,26 @@ Partial Public Module TPF_Fonctions
 
     Public Sub TPF_Validate_Simulation_All()
 
-        If Navigation.Feuille_Visible(9) Then
+        If Navigation.Feuille_Visible(FORM_TPF_NUMERICAL_EXPERT) Then
             ' The form that is the active MDI child is not revalidated here.
             If frmGEN_Main.ActiveMdiChild.Name <> "frmTPF_Numerical_Expert" Then
                 frmTPF_Numerical_Expert.Validate_Renamed()
             End If
         End If
 
-        If Navigation.Feuille_Visible(29) Then
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_Type) Then
             If frmGEN_Main.ActiveMdiChild.Name <> "frmTPF_Exper_Type" Then
                 frmTPF_Exper_Type.Validate_Renamed()
             End If
         End If
 
-        If Navigation.Feuille_Visible(30) Then
+        If Navigation.Feuille_Visible(FORM_TPF_Exper_BlocTimes) Then
             If frmGEN_Main.ActiveMdiChild.Name <> "frmTPF_Exper_BlocTimes" Then
                 frmTPF_Exper_BlocTimes.TPF_bloctimes_Calculate()
             End If
         End If
 
-        If Navigation.Feuille_Visible(70) Then
+        If Navigation.Feuille_Visible(FORM_TPF_SIMULATIONS) Then
             If frmGEN_Main.ActiveMdiChild.Name <> "frmTPF_Simulation" Then
                 frmTPF_Simulation.Validate_Renamed()
             End If

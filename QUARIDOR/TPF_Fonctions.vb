@@ -23,7 +23,7 @@ Partial Public Module TPF_Fonctions
         ' refresh.
         Indice_Sauve = Indice
         With Navigation
-            If .Feuille_Visible(21) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) Then
                 ' The flag is raised only for the duration of Show, so anything that reads it
                 ' while the form is shown sees an initialization.
                 Navigation.Flag_Initialization = True
@@ -33,14 +33,14 @@ Partial Public Module TPF_Fonctions
                 frmCentri_Pc_Home.Actualise_Frames()
                 Indice = Indice_Sauve
             End If
-            If .Feuille_Visible(36) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) Then
                 Navigation.Flag_Initialization = True
                 frmCentri_Pc_Advanced.Show()
                 Navigation.Flag_Initialization = False
                 frmCentri_Pc_Advanced.Actualise_Frames()
                 Indice = Indice_Sauve
             End If
-            If .Feuille_Visible(85) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_KR) Then
                 Navigation.Flag_Initialization = True
                 frmCentri_Kr_Home.Show()
                 Navigation.Flag_Initialization = False
@@ -59,16 +59,16 @@ Partial Public Module TPF_Fonctions
         '----------------------------------------------------------------------------
 
         With Navigation
-            If .Feuille_Visible(21) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) Then
                 frmCentri_Pc_Home.Close()
             End If
-            If .Feuille_Visible(36) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_PC_ADVANCED) Then
                 frmCentri_Pc_Advanced.Close()
             End If
-            If .Feuille_Visible(85) Then
+            If .Feuille_Visible(FORM_PERM_CENTRI_KR) Then
                 frmCentri_Kr_Home.Close()
             End If
-            If .Feuille_Visible(29) Then
+            If .Feuille_Visible(FORM_TPF_Exper_Type) Then
                 frmTPF_Exper_Type.Close()
             End If
         End With

@@ -194,9 +194,9 @@ Partial Module TPF_Gestion_Graphs
         ' A graph not opened through the DisplayGraph dialog closes that dialog (form 16). The
         ' flag is cleared on every call, so it applies to one call only.
         If Navigation.Flag_DisplayGraph = False Then
-            If Navigation.Feuille_Visible(16) = True Then
+            If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
                 frmGEN_DisplayGraph_XY.Close()
-                Navigation.Feuille_Visible(16) = False
+                Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
             End If
         End If
         Navigation.Flag_DisplayGraph = False

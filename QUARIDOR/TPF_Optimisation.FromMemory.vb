@@ -28,11 +28,11 @@ Partial Module TPF_Optimisation
             .NonRef_KrMax_Final_SI = .Memory_Param(4, I)
             ' Order matters here: when a sheet and its interpolation table are both visible, the
             ' later table blocks win, so the bounds end at the TwoPhaseFlow range.
-            If Navigation.Feuille_Visible(24) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                 VAR_InfoProperties(1).LowerX_Values_SI = .SatMin_Initial_SI
                 VAR_InfoProperties(1).LargerX_Values_SI = .SatMax_Initial_SI
             End If
-            If Navigation.Feuille_Visible(23) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                 VAR_InfoProperties(2).LowerX_Values_SI = .SatMin_Initial_SI
                 VAR_InfoProperties(2).LargerX_Values_SI = .SatMax_Initial_SI
                 VAR_InfoProperties(3).LowerX_Values_SI = .SatMin_Initial_SI
@@ -147,11 +147,11 @@ Partial Module TPF_Optimisation
             ' initial values.
             .SatMin_Initial_SI = .Memory_Param(1, I)
             .SatMax_Initial_SI = .Memory_Param(2, I)
-            If Navigation.Feuille_Visible(24) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                 VAR_InfoProperties(1).LowerX_Values_SI = .SatMin_Initial_SI
                 VAR_InfoProperties(1).LargerX_Values_SI = .SatMax_Initial_SI
             End If
-            If Navigation.Feuille_Visible(23) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                 VAR_InfoProperties(2).LowerX_Values_SI = .SatMin_Initial_SI
                 VAR_InfoProperties(2).LargerX_Values_SI = .SatMax_Initial_SI
                 VAR_InfoProperties(3).LowerX_Values_SI = .SatMin_Initial_SI
@@ -262,11 +262,11 @@ Partial Module TPF_Optimisation
             ' its saturation limits from there.
             TwoPhaseFlow.SatMin_SI = .Memory_Param(1, I)
             TwoPhaseFlow.SatMax_SI = .Memory_Param(2, I)
-            If Navigation.Feuille_Visible(24) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then
                 VAR_InfoProperties(1).LowerX_Values_SI = TwoPhaseFlow.SatMin_SI
                 VAR_InfoProperties(1).LargerX_Values_SI = TwoPhaseFlow.SatMax_SI
             End If
-            If Navigation.Feuille_Visible(23) Then
+            If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then
                 VAR_InfoProperties(2).LowerX_Values_SI = TwoPhaseFlow.SatMin_SI
                 VAR_InfoProperties(2).LargerX_Values_SI = TwoPhaseFlow.SatMax_SI
                 VAR_InfoProperties(3).LowerX_Values_SI = TwoPhaseFlow.SatMin_SI

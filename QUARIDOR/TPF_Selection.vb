@@ -368,7 +368,7 @@ LBL_erreur:
 
         ' When screen 2 is not shown, the whole engine reruns with Retour_SampleFluids raised only
         ' during that call. Otherwise only the open sample-fluids form is refreshed.
-        If Not Navigation.Feuille_Visible(2) Then
+        If Not Navigation.Feuille_Visible(FORM_TPF_SAMPLE_PROPERTIES) Then
             Navigation.Modif_SampleFluids = True
             Navigation.Retour_SampleFluids = True
             Call Select_Moteur()
@@ -382,16 +382,16 @@ LBL_erreur:
     Public Sub Select_Retour_GraphUnload_TPF()
         ' Refreshes only the screens whose visibility flag is set. The numbers are the
         ' Feuille_Visible slots for each form.
-        If Navigation.Feuille_Visible(4) Then Call frmTPF_Pc_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(5) Then Call frmTPF_Kr_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(11) Then Call frmTPF_GraphTable_Selection.Actualise_Frames()
-        If Navigation.Feuille_Visible(8) Then Call frmTPF_Optim_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(69) Then Call frmTPF_Correction_QVol.Actualise_Frames()
-        If Navigation.Feuille_Visible(21) Then Call frmCentri_Pc_Home.Actualise_Frames()
-        If Navigation.Feuille_Visible(22) Then Call frmTPF_Optim_Objective.Actualise_Frames()
-        If Navigation.Feuille_Visible(24) Then Call frmTPF_Optim_Pc.Actualise_Frames()
-        If Navigation.Feuille_Visible(23) Then Call frmTPF_Optim_Kr.Actualise_Frames()
-        If Navigation.Feuille_Visible(83) Then Call frmCentri_DAQ_Home.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_PC_HOME) Then Call frmTPF_Pc_Home.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_KR_HOME) Then Call frmTPF_Kr_Home.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_GRAPHTABLE_SELECTION) Then Call frmTPF_GraphTable_Selection.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then Call frmTPF_Optim_Home.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_CORRECTION_QVOLUME) Then Call frmTPF_Correction_QVol.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_CENTRI_PC_HOME) Then Call frmCentri_Pc_Home.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_OPTIM_OBJECTIVE) Then Call frmTPF_Optim_Objective.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_OPTIM_PC) Then Call frmTPF_Optim_Pc.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_TPF_OPTIM_KR) Then Call frmTPF_Optim_Kr.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_CENTRI_DAQ) Then Call frmCentri_DAQ_Home.Actualise_Frames()
         If Navigation.Feuille_Visible(105) Then Call frmDarcyCap_GraphTable_Selection.Actualise_Frames()
     End Sub
 
