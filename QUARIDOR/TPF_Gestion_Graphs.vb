@@ -73,22 +73,22 @@ Partial Module TPF_Gestion_Graphs
                 ' otherwise. The sign here is +1 for the Sl window, -1 for the SlC window and 0
                 ' for any other, so the SlC axis is mirrored. Example: UnitXFactor 2 on SlC gives
                 ' dfactorX = -0.5.
-                dfactorX = (-(frmIndex = GEN_Definitions.ToEnu.Sl) - -(frmIndex = GEN_Definitions.ToEnu.SlC)) * 1.0# / .UnitXFactor
+                dfactorX = (-(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) - -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC)) * 1.0# / .UnitXFactor
             Else
                 MsgBox(mytext)
                 ' With an unusable factor the magnitude falls back to 1 but the sign still follows
                 ' the window, so SlC stays mirrored.
-                dfactorX = -(frmIndex = GEN_Definitions.ToEnu.Sl) - -(frmIndex = GEN_Definitions.ToEnu.SlC)
+                dfactorX = -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) - -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC)
             End If
 
             ' Only the SlC window gets an offset, giving X = (1 - SatImmobile - Sl) / UnitXFactor
             ' after the mirror. Example: factor 1, SatImmobile 0.2, Sl 0.3 gives -0.3 + 0.8 = 0.5.
-            dOffSetX = Math.Abs(-(frmIndex = GEN_Definitions.ToEnu.SlC) * (1.0# - SLToShow) * dfactorX)
+            dOffSetX = Math.Abs(-(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC) * (1.0# - SLToShow) * dfactorX)
 
             dfactorY = 1.0#
             ' The Pc_Sl_SI window replaces both sign and offset, giving X = (Sl + SatImmobile) /
             ' UnitXFactor. An unusable UnitXFactor falls back to 1.
-            If frmIndex = GEN_Definitions.ToEnu.Pc_Sl_SI Then
+            If frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Pc_Sl_SI Then
                 dfactorX = If(.UnitXFactor > 1.0E-30, 1.0# / .UnitXFactor, 1.0#)
                 dOffSetX = SLToShow * dfactorX
             End If
@@ -142,8 +142,8 @@ Partial Module TPF_Gestion_Graphs
         With VAR_DisplayGraph_XY(frmIndex)
             If .AutoX Then
                 ' -- x in Pc & y in Sl
-                minGraphx = -(frmIndex = GEN_Definitions.ToEnu.Sl) * lowervaluex - (frmIndex = GEN_Definitions.ToEnu.SlC) * (1.0# - largervaluex - SLToShow)
-                maxGraphx = -(frmIndex = GEN_Definitions.ToEnu.Sl) * largervaluex - (frmIndex = GEN_Definitions.ToEnu.SlC) * (1.0# - lowervaluex - SLToShow)
+                minGraphx = -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) * lowervaluex - (frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC) * (1.0# - largervaluex - SLToShow)
+                maxGraphx = -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) * largervaluex - (frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC) * (1.0# - lowervaluex - SLToShow)
 
             Else
                 minGraphx = .MinX_SI
@@ -201,11 +201,11 @@ Partial Module TPF_Gestion_Graphs
 
             ' The sample is tested after the same axis mapping as the bounds. Points skipped here
             ' add no entry, so the arrays hold only accepted samples, in order.
-            If -(frmIndex = GEN_Definitions.ToEnu.Sl) * Pc - (frmIndex = GEN_Definitions.ToEnu.SlC) * (1.0# - Pc - SLToShow) < minGraphx Then
+            If -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) * Pc - (frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC) * (1.0# - Pc - SLToShow) < minGraphx Then
                 GoTo NEXTOK
             End If
 
-            If -(frmIndex = GEN_Definitions.ToEnu.Sl) * Pc - (frmIndex = GEN_Definitions.ToEnu.SlC) * (1.0# - Pc - SLToShow) > maxGraphx Then
+            If -(frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.Sl) * Pc - (frmIndex = GEN_Definitions.TPF_KrPcGraphIndex.SlC) * (1.0# - Pc - SLToShow) > maxGraphx Then
                 GoTo NEXTOK
             End If
 
@@ -455,8 +455,8 @@ ENDIT:
 
         ' -- Analytical Kr in Sl
         ' -------------------------:------------------------
-        lowervaluex = VAR_InfoProperties(GEN_Definitions.ToEnu.Kr_sl_HS).LowerX_Values_SI
-        largervaluex = VAR_InfoProperties(GEN_Definitions.ToEnu.Kr_sl_HS).LargerX_Values_SI
+        lowervaluex = VAR_InfoProperties(GEN_Definitions.TPF_KrPcGraphIndex.Kr_sl_HS).LowerX_Values_SI
+        largervaluex = VAR_InfoProperties(GEN_Definitions.TPF_KrPcGraphIndex.Kr_sl_HS).LargerX_Values_SI
 
         ' -- Kr in Sl is given
         With VAR_DisplayGraph_XY(frmIndex)
@@ -492,7 +492,7 @@ ENDIT:
 
         ' Every enum value from CurveOnEdit_Ref to CurveBackUp_NonRef is visited; only the four
         ' named in the Select store a result.
-        For Indice = GEN_Definitions.ToEnu.CurveOnEdit_Ref To GEN_Definitions.ToEnu.CurveBackUp_NonRef
+        For Indice = GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_Ref To GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_NonRef
 
 
             ' -- working on ref
@@ -541,28 +541,28 @@ ENDIT:
 
             Select Case Indice
 
-                Case GEN_Definitions.ToEnu.CurveOnEdit_Ref
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_Ref
 
                     With VAR_GraphData_Ref(frmIndex)
                         .EditPoints_NbPoints = nbPoints
                         .EditPoints_Value = EditPoints.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveBackUp_Ref
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_Ref
 
                     With VAR_GraphData_Ref(frmIndex)
                         .Analytical_NbPoints = nbPoints
                         .Analytical_Value = EditPoints.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveOnEdit_NonRef
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_NonRef
 
                     With VAR_GraphData_NonRef(frmIndex)
                         .EditPoints_NbPoints = nbPoints
                         .EditPoints_Value = EditPoints.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveBackUp_NonRef
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_NonRef
 
                     With VAR_GraphData_NonRef(frmIndex)
                         .Analytical_NbPoints = nbPoints
@@ -615,7 +615,7 @@ NEXTPART:
         nbpoints_Analytical = VAR_DisplayGraph_XY(frmIndex).Analytical_NbPoints
         If nbpoints_Analytical = 0 Then nbpoints_Analytical = 50
 
-        For Indice = GEN_Definitions.ToEnu.CurveOnEdit_Ref To GEN_Definitions.ToEnu.CurveBackUp_NonRef
+        For Indice = GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_Ref To GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_NonRef
 
 
             ' New arrays are allocated on every pass, so slots skipped for one curve never carry
@@ -649,7 +649,7 @@ NEXTPART:
 
             Next j
             Select Case Indice
-                Case GEN_Definitions.ToEnu.CurveOnEdit_Ref
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_Ref
                     With VAR_GraphData_Ref(frmIndex)
                         .Simulation_NbPoints = nbpoints_Analytical
                         .Simulation_NbCurves = 1
@@ -658,7 +658,7 @@ NEXTPART:
                         .Simulation_Value_Code = DisplayCode.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveBackUp_Ref
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_Ref
                     With VAR_GraphData_Ref(frmIndex)
                         .CurveBackUp_NbPoints = nbpoints_Analytical
                         .CurveBackUp_NbCurves = 1
@@ -667,7 +667,7 @@ NEXTPART:
                         .CurveBackUp_Value_Code = DisplayCode.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveOnEdit_NonRef
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveOnEdit_NonRef
                     With VAR_GraphData_NonRef(frmIndex)
                         .Simulation_NbPoints = nbpoints_Analytical
                         .Simulation_NbCurves = 1
@@ -676,7 +676,7 @@ NEXTPART:
                         .Simulation_Value_Code = DisplayCode.Clone
                     End With
 
-                Case GEN_Definitions.ToEnu.CurveBackUp_NonRef
+                Case GEN_Definitions.TPF_KrPcGraphIndex.CurveBackUp_NonRef
                     With VAR_GraphData_NonRef(frmIndex)
                         .CurveBackUp_NbPoints = nbpoints_Analytical
                         .CurveBackUp_NbCurves = 1
@@ -763,8 +763,8 @@ ENDIT:
 
         ' -- Analytical Kr in Sl
         ' -------------------------:------------------------
-        lowervaluex = VAR_InfoProperties(GEN_Definitions.ToEnu.Pc_sl_HS).LowerX_Values_SI
-        largervaluex = VAR_InfoProperties(GEN_Definitions.ToEnu.Pc_sl_HS).LargerX_Values_SI
+        lowervaluex = VAR_InfoProperties(GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS).LowerX_Values_SI
+        largervaluex = VAR_InfoProperties(GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS).LargerX_Values_SI
 
         ' -- Kr in Sl is given
         With VAR_DisplayGraph_XY(frmIndex)
@@ -800,7 +800,7 @@ ENDIT:
 
 
         ' Both curves are sampled over the Pc_sl_HS range; the bounds are not reread per curve.
-        For Indice = GEN_Definitions.ToEnu.Pc_sl_HS_Ref To GEN_Definitions.ToEnu.Pc_sl_HS_NonRef
+        For Indice = GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_Ref To GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_NonRef
 
 
             ' -- working on ref
@@ -847,13 +847,13 @@ ENDIT:
 NEXTOK:
                 Select Case Indice
 
-                    Case GEN_Definitions.ToEnu.Pc_sl_HS_Ref
+                    Case GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_Ref
                         With VAR_GraphData_Ref(frmIndex)
                             .Analytical_NbPoints = nbPoints
                             .Analytical_Value = EditPoints.Clone
                         End With
 
-                    Case GEN_Definitions.ToEnu.Pc_sl_HS_NonRef
+                    Case GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_NonRef
                         With VAR_GraphData_NonRef(frmIndex)
                             .Analytical_NbPoints = nbPoints
                             .Analytical_Value = EditPoints.Clone
@@ -905,7 +905,7 @@ NEXTPART:
         nbpoints_Analytical = VAR_DisplayGraph_XY(frmIndex).Analytical_NbPoints
         If nbpoints_Analytical = 0 Then nbpoints_Analytical = 50
 
-        For Indice = GEN_Definitions.ToEnu.Pc_sl_HS_Ref To GEN_Definitions.ToEnu.Pc_sl_HS_NonRef
+        For Indice = GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_Ref To GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_NonRef
 
             Dim DisplaySimulation(nbpoints_Analytical, 1) As Double
             Dim DisplayCurveBackUp(nbpoints_Analytical, 1) As Double
@@ -938,7 +938,7 @@ NEXT2:
 
             Select Case Indice
 
-                Case GEN_Definitions.ToEnu.Pc_sl_HS_Ref
+                Case GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_Ref
 
                     With VAR_GraphData_Ref(frmIndex)
 
@@ -950,7 +950,7 @@ NEXT2:
 
                     End With
 
-                Case GEN_Definitions.ToEnu.Pc_sl_HS_NonRef
+                Case GEN_Definitions.TPF_KrPcGraphIndex.Pc_sl_HS_NonRef
 
                     With VAR_GraphData_NonRef(frmIndex)
 

@@ -1,7 +1,7 @@
 Partial Module GEN_Definitions
 
     'Graph and property indices of the Kr/Pc graphs (TPF_Gestion_Graphs), LS = low salinity, HS = high salinity
-    Enum ToEnu
+    Enum TPF_KrPcGraphIndex
         Sl = 4                  'Kr vs Sl
         SlC = 54                'Kr vs 1 - Sl - Simm
         Pc_Sl_SI = 110          'Kr vs Sl + Simm
