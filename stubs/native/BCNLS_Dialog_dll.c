@@ -19,7 +19,7 @@
  *           below RPARAM(3)), 4 (relative change below RPARAM(2)): done, X holds the best point.
  *   RNORM is the Euclidean norm of the residuals at the best point so far, on every return.
  *   The MCON linear rows C (LDC by N, column-major) hold steps inside them: IRTYPE 1 row.x <= BU,
- *   2 row.x >= BL, 3 both, any other value none (the callers' own reading in TPF_Optimisation.4).
+ *   2 row.x >= BL, 3 both, any other value none (the callers' own reading in TPF_Optimisation.ExitConstraints.vb).
  *   isev = evaluations so far, Icode = 0 (1 on unusable sizes).
  * The state between calls is kept here (one run at a time). */
 #include <math.h>

@@ -1,4 +1,4 @@
-/* Stand-in for dll\Splines.dll (QUARIDOR's B-spline fits, GEN_GESTION_FIT.vb and TPF_Fonctions.4.vb): B-splines of
+/* Stand-in for dll\Splines.dll (QUARIDOR's B-spline fits, GEN_Gestion_Fit.vb and TPF_Fonctions.SplinesAndRefresh.vb): B-splines of
  * order KORDER on the knot vector XKNOT (NCOEF + KORDER knots), all arguments by reference, arrays from element 1.
  * SPLINESCONFIT: weighted least-squares coefficients under the constraints at XVAL(1..NXVAL) on derivative IDER of
  *   kind ITYPE (1: = BL, 2: <= BU, 3: >= BL, 4: BL <= . <= BU, 99: ignored); equalities are eliminated (GSL SVD/QR),
