@@ -483,7 +483,7 @@ Debut:
 
     Public Sub DISP_Update_Fonction_Names()
 
-        Dim white As String, black As String
+        Dim oldWord As String, newWord As String
         Dim i, j As Integer
 
         With DISP
@@ -495,20 +495,20 @@ Debut:
                 ' InStr test.
                 i = InStr(.Fonction_Name(1 + j), "Flux", vbTextCompare)
                 If i > 0 Then
-                    black = "Flux"
+                    newWord = "Flux"
                 Else
-                    black = "Concentration"
+                    newWord = "Concentration"
                 End If
 
                 i = InStr(.Fonction_Name(5 + j), "Flux", vbTextCompare)
                 If i > 0 Then
-                    white = "Flux"
+                    oldWord = "Flux"
                 Else
-                    white = "Concentration"
+                    oldWord = "Concentration"
                 End If
 
                 For Each i In {5 + j, 7 + j, 9 + j}
-                    .Fonction_Name(i) = .Fonction_Name(i).Replace(white, black)
+                    .Fonction_Name(i) = .Fonction_Name(i).Replace(oldWord, newWord)
 
                 Next
 
