@@ -1613,7 +1613,7 @@ L4:
 
             .Filter_NbPoints = CInt(txtFilter_NbPoints.Text) '20131105
 
-            If CInt(.Filter_NbPoints) = 0 Then .Filter_NbPoints = 1
+            If .Filter_NbPoints = 0 Then .Filter_NbPoints = 1
 
             .Filter_Remove = CInt(txtFilter_Remove.Text)
             ' Filter_Remove must stay below Filter_NbPoints so that at least one value per block
