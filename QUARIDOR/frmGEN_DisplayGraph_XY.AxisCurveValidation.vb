@@ -19,13 +19,13 @@ Partial Friend Class frmGEN_DisplayGraph_XY
     ''' </summary>
     Private Sub Validate_AxisProperties(ByRef AxisIndice As Integer, ByRef FrmIndice As Integer)
         Dim tmpDate As Date
-        Dim Flag_bouh As Boolean
+        Dim Flag_UnitChanged As Boolean
         On Error GoTo err_
         Dim etext As String = ""
 
         etext = "minimum value cannot be 0 in log scale"
 
-        Flag_bouh = False
+        Flag_UnitChanged = False
         Select Case AxisIndice
             Case 0
 
@@ -46,12 +46,12 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
                 With VAR_InfoGraph_XY(FrmIndice)
 
-                    ' A unit change sets Flag_bouh. Min/Max are then not converted, so the
+                    ' A unit change sets Flag_UnitChanged. Min/Max are then not converted, so the
                     ' previous SI limits stay, because the typed limits still follow the old unit
                     ' and format. Switching to or from "date" also resets the min/max and axis
                     ' formats.
                     If .UnitX <> AxisProperties(AxisIndice).unit Then
-                        Flag_bouh = True
+                        Flag_UnitChanged = True
                         If AxisProperties(AxisIndice).unit = "date" Then 'si y'a du date
                             AxisProperties(AxisIndice).txtMinF = localDateTimeFormat()
                             AxisProperties(AxisIndice).txtMaxF = localDateTimeFormat()
@@ -78,7 +78,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                     .UnitXFactor = Factor_Unit(.UnitX_type, .UnitX)
                     .UnitXshift = Shift_Unit(.UnitX_type, .UnitX, FrmIndice)
 
-                    If Flag_bouh = False Then
+                    If Flag_UnitChanged = False Then
 
                         If .UnitX = "date" Then
                             ' Format returns a string, which becomes a Date by implicit conversion
@@ -136,7 +136,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
                     With VAR_InfoGraph_XY(FrmIndice)
                         If .UnitY <> AxisProperties(AxisIndice).unit Then
-                            Flag_bouh = True
+                            Flag_UnitChanged = True
                             If AxisProperties(AxisIndice).unit = "date" Then 'si y'a du date
                                 AxisProperties(AxisIndice).txtMinF = localDateTimeFormat()
                                 AxisProperties(AxisIndice).txtMaxF = localDateTimeFormat()
@@ -157,7 +157,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                         .UnitYFactor = Factor_Unit(.UnitY_type, .UnitY)
                         .UnitYshift = Shift_Unit(.UnitY_type, .UnitY, FrmIndice)
 
-                        If Flag_bouh = False Then
+                        If Flag_UnitChanged = False Then
                             If .UnitY = "date" Then ' attention ce ne sera pas le cas pr les double, si y'a multi axes.
                                 tmpDate = Format(AxisProperties(AxisIndice).Min, AxisProperties(AxisIndice).txtMinF)
                                 VAR_DisplayGraph_XY(frmIndex).MinY_SI = .UnitYFactor * (tmpDate.ToOADate + .UnitYshift)
@@ -210,7 +210,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                         .label_separation(AxisIndice) = AxisProperties(AxisIndice).Separation
 
                         If .unit(AxisIndice) <> AxisProperties(AxisIndice).unit Then
-                            Flag_bouh = True
+                            Flag_UnitChanged = True
                             If AxisProperties(AxisIndice).unit = "date" Then 'si y'a du date
                                 AxisProperties(AxisIndice).txtMinF = localDateTimeFormat()
                                 AxisProperties(AxisIndice).txtMaxF = localDateTimeFormat()
@@ -230,7 +230,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                         .Unit_Factor(AxisIndice) = Factor_Unit(.unit_type(AxisIndice), .unit(AxisIndice))
                         .Unitshift(AxisIndice) = Shift_Unit(.unit_type(AxisIndice), .unit(AxisIndice), FrmIndice)
 
-                        If Flag_bouh = False Then
+                        If Flag_UnitChanged = False Then
 
                             If .unit(AxisIndice) = "date" Then
 
@@ -278,7 +278,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         End Select
 
         ' The flag only accumulates: once any validated axis has changed unit it stays True.
-        Flag_Series = Flag_Series Or Flag_bouh
+        Flag_Series = Flag_Series Or Flag_UnitChanged
 
         On Error Resume Next
         Exit Sub
