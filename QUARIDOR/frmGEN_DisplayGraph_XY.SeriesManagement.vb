@@ -58,7 +58,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
     Private Sub Actualise_Series_Title()
         Dim j, IndexCurve, Index, m As Integer
         Dim Sloti(2) As String
-        Dim StoggleTable(5) As String
+        Dim BlockCaptions(5) As String
 
         Dim pDisplayGraph As displaygraph
         pDisplayGraph = VAR_DisplayGraph_XY(frmIndex)
@@ -78,11 +78,11 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         Sloti(1) = pDisplayGraph.LabelTable_1
         Sloti(2) = pDisplayGraph.LabelTable_2
 
-        StoggleTable(0) = pDisplayGraph.FrameEditPoints_Caption
-        StoggleTable(1) = pDisplayGraph.FrameAnalytical_Caption
-        StoggleTable(2) = pDisplayGraph.FrameSimulation_Caption
-        StoggleTable(3) = pDisplayGraph.FrameCurveBackUp_Caption
-        StoggleTable(4) = pDisplayGraph.FrameOptimized_Caption
+        BlockCaptions(0) = pDisplayGraph.FrameEditPoints_Caption
+        BlockCaptions(1) = pDisplayGraph.FrameAnalytical_Caption
+        BlockCaptions(2) = pDisplayGraph.FrameSimulation_Caption
+        BlockCaptions(3) = pDisplayGraph.FrameCurveBackUp_Caption
+        BlockCaptions(4) = pDisplayGraph.FrameOptimized_Caption
 
         ' Series 6 to 20 form five blocks of three: EditPoints 6-8, Analytical 9-11, Simulation
         ' 12-14, CurveBackUp 15-17, Optimized 18-20. The offset within a block picks the label;
@@ -110,20 +110,20 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
             ' On form 29, the first two blocks get only the frame caption, with no slot label.
             If Index <= 1 And frmIndex = 29 Then
-                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = StoggleTable(Index)
-                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = StoggleTable(Index)
+                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = BlockCaptions(Index)
+                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = BlockCaptions(Index)
             Else
                 If checkMemory.Visible = True Then
                     If frmVAR_Graph_XY(frmIndex).TChart.SeriesCount > 21 Then
                         For k As Integer = 21 To frmVAR_Graph_XY(frmIndex).TChart.Series.Count - 1
                             If frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title Then
-                                frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title = StoggleTable(Index) + " " + Sloti(m)
+                                frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title = BlockCaptions(Index) + " " + Sloti(m)
                             End If
                         Next
                     End If
                 End If
 
-                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = StoggleTable(Index) + " " + Sloti(m)
+                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = BlockCaptions(Index) + " " + Sloti(m)
             End If
 
         Next j
