@@ -57,7 +57,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
     Private Sub Actualise_Series_Title()
         Dim j, IndexCurve, Index, m As Integer
-        Dim Sloti(2) As String
+        Dim SlotLabels(2) As String
         Dim BlockCaptions(5) As String
 
         Dim pDisplayGraph As displaygraph
@@ -74,9 +74,9 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
         ' Offset 0 in a block takes LabelTable_3, and offsets 1 and 2 take LabelTable_1 and
         ' LabelTable_2.
-        Sloti(0) = pDisplayGraph.LabelTable_3
-        Sloti(1) = pDisplayGraph.LabelTable_1
-        Sloti(2) = pDisplayGraph.LabelTable_2
+        SlotLabels(0) = pDisplayGraph.LabelTable_3
+        SlotLabels(1) = pDisplayGraph.LabelTable_1
+        SlotLabels(2) = pDisplayGraph.LabelTable_2
 
         BlockCaptions(0) = pDisplayGraph.FrameEditPoints_Caption
         BlockCaptions(1) = pDisplayGraph.FrameAnalytical_Caption
@@ -117,13 +117,13 @@ Partial Friend Class frmGEN_DisplayGraph_XY
                     If frmVAR_Graph_XY(frmIndex).TChart.SeriesCount > 21 Then
                         For k As Integer = 21 To frmVAR_Graph_XY(frmIndex).TChart.Series.Count - 1
                             If frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title Then
-                                frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title = BlockCaptions(Index) + " " + Sloti(m)
+                                frmVAR_Graph_XY(frmIndex).TChart.Series(k).Title = BlockCaptions(Index) + " " + SlotLabels(m)
                             End If
                         Next
                     End If
                 End If
 
-                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = BlockCaptions(Index) + " " + Sloti(m)
+                frmVAR_Graph_XY(frmIndex).TChart.Series(j).Title = BlockCaptions(Index) + " " + SlotLabels(m)
             End If
 
         Next j
