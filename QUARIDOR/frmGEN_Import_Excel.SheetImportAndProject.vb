@@ -525,11 +525,11 @@ ErrHandl:
         On Error GoTo generr
 
         ' LoadUnitandValueSI runs twice, first with the flag True, then False.
-        Dim flashsilent As Boolean = True
-        LoadUnitandValueSI(flashsilent)
+        Dim unitPass As Boolean = True
+        LoadUnitandValueSI(unitPass)
 
-        flashsilent = False
-        LoadUnitandValueSI(flashsilent)
+        unitPass = False
+        LoadUnitandValueSI(unitPass)
 
         LoadDataPoints()
 
