@@ -160,7 +160,7 @@ Friend Class frmGEN_Ascii
 
         If (GEN_Info.Categorie = "Two Phase Flow") Then
             Select Case Indice
-                Case 114, 155
+                Case TPF_VariablesGraph.numDatapoints.PressSensors, 155
                     FrameFilter.Visible = False
                     Framereduction.Visible = False
                 Case 157
@@ -182,7 +182,7 @@ Friend Class frmGEN_Ascii
             FrameSaturationImmobile.Visible = False
         End If
 
-        If GEN_Info.Categorie = "Two Phase Flow" And Indice = 114 Then
+        If GEN_Info.Categorie = "Two Phase Flow" And Indice = TPF_VariablesGraph.numDatapoints.PressSensors Then
             FrameFilter.Visible = False
             Framereduction.Visible = False
         End If
@@ -825,7 +825,7 @@ Friend Class frmGEN_Ascii
             If GEN_Info.Categorie = "Two Phase Flow" Then
                 Select Case frmIndex
                     ' --- choice unit: none ---
-                    Case 2, 3, 4, 5, 6, 43, 44, 45, 46, 47, 48, 52, 53, 54, 55, 56, 57, 58, 114, 155
+                    Case 2, 3, 4, 5, 6, 43, 44, 45, 46, 47, 48, 52, 53, 54, 55, 56, 57, 58, TPF_VariablesGraph.numDatapoints.PressSensors, 155
                         cboUnitY.Enabled = False
                     Case Else
                         cboUnitY.Enabled = True
@@ -1242,7 +1242,7 @@ L0:
         ' For 114 and 155 in Two Phase Flow only an X column is read. Y is filled with 1 and the
         ' row count is capped by the sensor or electrode maximum.
         Select Case frmIndex
-            Case 114
+            Case TPF_VariablesGraph.numDatapoints.PressSensors
                 If GEN_Info.Categorie = "Two Phase Flow" Then
                     Flag_2Target = True
                     MaxPoints = TPF_flow.Psensor_Max

@@ -452,7 +452,7 @@ Friend Class frmGEN_EditPoints
 		' Curves 96 and 97 rebuild the edit table from the data and recompute KPhi. All other
 		' curves only refresh the edit tables.
 		Select Case Indice
-			Case 96, 97
+			Case TPF_VariablesGraph.numDatapoints.PorosityPermeability, 97
                 GEN_DataPoints_to_EditPoints()
                 TPF_Calcul_EditPts_KPhi()
             Case Else
