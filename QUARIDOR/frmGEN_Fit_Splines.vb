@@ -456,7 +456,7 @@ EventExitSub:
         '
         ' -----------------------------------
         Dim ValueX As Double
-        Dim NoCheck As Integer
+        Dim NbEditPoints As Integer
         Dim ValueTXT As String = ""
         '
         ' __________________________________________________
@@ -564,7 +564,7 @@ EventExitSub:
             End If
             cboCurvature.Text = .TypeCurvature
             ' _____________________________________________________________________
-            NoCheck = VAR_EditPoints(Indice).NbPoints
+            NbEditPoints = VAR_EditPoints(Indice).NbPoints
             '   first point part
             checkFirstPointValue.CheckState = -CInt(.Check_FirstPoint_Value)
             optionFirstPointdata.Checked = False
@@ -574,7 +574,7 @@ EventExitSub:
                     optionFirstPointdata.Checked = True
                     txtFirstPointValue.Enabled = False
                     ' extract value from data
-                    If NoCheck > 1 Then
+                    If NbEditPoints > 1 Then
                         ValueX = VAR_EditPoints(Indice).Values_SI(2, 1)
                     End If
                 Case "value"
@@ -626,9 +626,9 @@ EventExitSub:
                     optionLastPointData.Checked = True
                     txtlastpointValue.Enabled = False
                     ' extract value from data
-                    If NoCheck > 1 Then
-                        ' Index NoCheck is the last point, since NoCheck holds the point count.
-                        ValueX = VAR_EditPoints(Indice).Values_SI(2, NoCheck)
+                    If NbEditPoints > 1 Then
+                        ' Index NbEditPoints is the last point, since NbEditPoints holds the point count.
+                        ValueX = VAR_EditPoints(Indice).Values_SI(2, NbEditPoints)
                     End If
                 Case "value"
                     optionLastPointValue.Checked = True
