@@ -202,7 +202,7 @@ Friend Class frmGEN_Ascii
 
         UpdateToolTips() '20171106
         Visible = True
-        Navigation.Feuille_Visible(13) = True
+        Navigation.Feuille_Visible(FORM_GEN_ASCII) = True
     End Sub
     '    Handles the FormUnload event for Ascii
 
@@ -217,7 +217,7 @@ Friend Class frmGEN_Ascii
             Call SaveSetting(My.Application.Info.Title, "Settings_v8", "AsciiHeight", CStr(Height))
         End If
 
-        Navigation.Feuille_Visible(13) = False
+        Navigation.Feuille_Visible(FORM_GEN_ASCII) = False
 
         ' Indice is set to -1 for the call and put back afterwards, so the shared index is
         ' unchanged.

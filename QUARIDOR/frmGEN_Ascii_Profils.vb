@@ -176,7 +176,7 @@ Friend Class frmGEN_Ascii_Profils
 
 
         UpdateToolTips()
-        Navigation.Feuille_Visible(39) = True
+        Navigation.Feuille_Visible(FORM_GEN_ASCII_PROFILES) = True
 
 
     End Sub
@@ -190,7 +190,7 @@ Friend Class frmGEN_Ascii_Profils
             SaveSetting(My.Application.Info.Title, "Settings_v8", "AsciiWidth", CStr(Width))
             SaveSetting(My.Application.Info.Title, "Settings_v8", "AsciiHeight", CStr(Height))
         End If
-        Navigation.Feuille_Visible(39) = False
+        Navigation.Feuille_Visible(FORM_GEN_ASCII_PROFILES) = False
 
         If VAR_DisplayGraph_EditPoints(Indice).Visible Then
             VAR_DisplayGraph_EditPoints(Indice).Visible = False

@@ -72,7 +72,7 @@ Friend Class frmGEN_Ascii_import
 		DefaultDataGridView(flextable)
 		txtEdit.Text = ""
 		txtEdit.TextAlign = HorizontalAlignment.Left
-		Navigation.Feuille_Visible(93) = True
+		Navigation.Feuille_Visible(FORM_GEN_ASCII_IMPORT) = True
 		' Sorting would reorder rows. Row numbers typed in the row selection would then no longer
 		' match the file lines.
 		For	Each col As DataGridViewColumn In flextable.Columns
@@ -100,7 +100,7 @@ Friend Class frmGEN_Ascii_import
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "AsciiWidth", CStr(Width))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "AsciiHeight", CStr(Height))
 		End If
-		Navigation.Feuille_Visible(93) = False
+		Navigation.Feuille_Visible(FORM_GEN_ASCII_IMPORT) = False
 		' Indice is set to -1 only for the duration of GEN_Efface_GraphEditPoints and is then
 		' restored.
 		If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then

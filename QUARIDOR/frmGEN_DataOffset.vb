@@ -98,7 +98,7 @@ Friend Class frmGEN_DataOffset
 		Next ctlID
 
 		'enlever la feuille de la collection des feuilles a restaurer
-		Navigation.Feuille_Visible(94) = True
+		Navigation.Feuille_Visible(FORM_GEN_DATAOFFSET) = True
 
 	End Sub
 
@@ -138,7 +138,7 @@ Friend Class frmGEN_DataOffset
 		End If
 
 		'remettre la feuille a invisible dans la collection des feuilles a restaurer
-		Navigation.Feuille_Visible(94) = False
+		Navigation.Feuille_Visible(FORM_GEN_DATAOFFSET) = False
 	End Sub
 
 	Private Sub CheckNegVal_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _CheckNegVal_0.CheckStateChanged, _CheckNegVal_1.CheckStateChanged

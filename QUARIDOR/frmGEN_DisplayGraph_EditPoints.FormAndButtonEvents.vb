@@ -124,7 +124,7 @@ Partial Friend Class frmGEN_DisplayGraph_EditPoints
 		End If
 		'######
 		
-		GEN_Defaut.Navigation.Feuille_Visible(17) = True
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True
 	End Sub
 	
 	Private Sub frmGEN_DisplayGraph_EditPoints_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -143,7 +143,7 @@ Partial Friend Class frmGEN_DisplayGraph_EditPoints
 				End Select
 				GEN_Defaut.Navigation.Flag_KeyShift = 0
 				GEN_Defaut.Navigation.Flag_DisplayGraph = False
-				GEN_Defaut.Navigation.Feuille_Visible(17) = False
+				GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = False
 				GEN_Defaut.Navigation.SStab = Me.SSTab1.SelectedIndex
 		End Select
 		' Cancel is written back exactly as it was read, so this handler never stops the form from
@@ -161,7 +161,7 @@ Partial Friend Class frmGEN_DisplayGraph_EditPoints
 		' Closing this form always clears Table_Visible for its entry.
 		VAR_DisplayGraph_EditPoints(frmIndex).Table_Visible = False
 		' Slot 17 is also cleared here, so it ends up False whatever the close reason.
-		GEN_Defaut.Navigation.Feuille_Visible(17) = False
+		GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = False
 	End Sub
 
 	''' <summary>

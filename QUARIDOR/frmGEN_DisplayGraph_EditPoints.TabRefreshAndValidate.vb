@@ -392,7 +392,7 @@ Partial Friend Class frmGEN_DisplayGraph_EditPoints
         GEN_Defaut.Navigation.Flag_DisplayGraph = True
         GEN_Gestion_Table.GEN_Efface_Table()
         GEN_Defaut.Navigation.Feuille_Focus = 17
-        GEN_Defaut.Navigation.Feuille_Visible(17) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True
         GEN_Defaut.Navigation.Flag_ModifGraph_TeeChart = True
         GEN_Selection_FULL.Select_Moteur()
         GEN_Defaut.Navigation.Flag_ModifGraph_TeeChart = False

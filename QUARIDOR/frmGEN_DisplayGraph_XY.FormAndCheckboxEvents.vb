@@ -154,7 +154,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
 
         Text = VAR_InfoProperties(frmIndex).Name
         KeyPreview = True
-        Navigation.Feuille_Visible(16) = True
+        Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True
 
         SSTab1.SelectedTab = _SSTab1_TabPage0
 
@@ -180,7 +180,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
             End Select
             Navigation.Flag_KeyShift = 0
             Navigation.Flag_DisplayGraph = False
-            Navigation.Feuille_Visible(16) = False
+            Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
             Navigation.SStab = SSTab1.SelectedIndex
         End If
         ' Cancel is written back unchanged, so this handler never stops the window from closing.
@@ -201,7 +201,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         End If
         ' The window-visible mark is cleared on every close, not only user closes as in
         ' FormClosing.
-        Navigation.Feuille_Visible(16) = False
+        Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = False
     End Sub
 #End Region
 

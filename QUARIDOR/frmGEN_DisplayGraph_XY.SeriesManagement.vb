@@ -287,7 +287,7 @@ Partial Friend Class frmGEN_DisplayGraph_XY
         Navigation.Flag_DisplayGraph = True
         Call GEN_Efface_Table()
         Navigation.Feuille_Focus = 16
-        Navigation.Feuille_Visible(16) = True
+        Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True
         ' A pending series change needs the full relaunch, and a plain change only redraws. The
         ' flag is cleared afterwards, so the next call only redraws.
         If Flag_Series Then

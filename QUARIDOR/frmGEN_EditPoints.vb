@@ -121,7 +121,7 @@ Friend Class frmGEN_EditPoints
         cmdCalculate.BackColor = Color_Calculate
         'texte titre
         Me.Text = VAR_InfoProperties(Indice).Name
-        Navigation.Feuille_Visible(18) = True
+        Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True
         ' The undo stack is created before the early exit below, so the handlers never find Stack
         ' set to Nothing.
         Stack = New clsGEN_Stack_UndoRedo
@@ -179,10 +179,10 @@ Friend Class frmGEN_EditPoints
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "Var_EditPoints(indice)Left", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "Var_EditPoints(indice)Top", CStr(Me.Top))
 		End If
-		Navigation.Feuille_Visible(18) = False
+		Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False
 		' Closing the window in move mode discards the uncommitted moves, as "cancel" does.
 		If Navigation.Flag_Move_Pts = True Then cmdresetMove_Click(cmdresetMove, New System.EventArgs())
-		If Navigation.Feuille_Visible(81) Then frmGEN_Interpol_Table.Close()
+		If Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) Then frmGEN_Interpol_Table.Close()
         Me.Stack = Nothing
         Me.Stack_BackUp = Nothing
         Array.Clear(EndPoints_Values_SI, 0, EndPoints_Values_SI.Length)
@@ -378,7 +378,7 @@ Friend Class frmGEN_EditPoints
         cmdMove.BackColor = System.Drawing.Color.Lime
         LabelAddRem(1).Visible = True
 		
-		If Navigation.Feuille_Visible(81) Then frmGEN_Interpol_Table.Close()
+		If Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) Then frmGEN_Interpol_Table.Close()
         ' The flag stays True while the table form loads. Handlers that test it, including this
         ' form's option buttons, ignore the events raised meanwhile.
         Navigation.Flag_Initialization = True
@@ -517,7 +517,7 @@ Friend Class frmGEN_EditPoints
         If VAR_DisplayGraph_EditPoints(Indice).Visible Then frmVAR_Graph_EditPoints(Indice).Activate()
 
         Activate()
-        If Navigation.Feuille_Visible(81) Then frmGEN_Interpol_Table.Close()
+        If Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) Then frmGEN_Interpol_Table.Close()
 
         frmVAR_Graph_EditPoints(frmIndex).TChart.Zoom.Active = True
 
@@ -851,7 +851,7 @@ Friend Class frmGEN_EditPoints
             If VAR_InfoProperties(Indice).Analytical_Type = "" Then VAR_InfoProperties(Indice).Analytical_Type = "linear"
             Me.cboFit_Type.Text = VAR_InfoProperties(Indice).Analytical_Type
 
-            If Navigation.Feuille_Visible(81) Then frmGEN_Interpol_Table.Actualise_Frames()
+            If Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) Then frmGEN_Interpol_Table.Actualise_Frames()
 
             Navigation.Flag_ActualiseFrames = False
 
@@ -897,7 +897,7 @@ Friend Class frmGEN_EditPoints
             ' undo it.
             If .Flag_Move_Pts = True Then
                 Stack_BackUp = Nothing
-                If .Feuille_Visible(81) Then frmGEN_Interpol_Table.Close()
+                If .Feuille_Visible(FORM_GEN_INTERPOL_TABLE) Then frmGEN_Interpol_Table.Close()
                 .Flag_Move_Pts = False
             End If
         End With

@@ -131,7 +131,7 @@ Friend Class frmGEN_Fit_BiExp
         End With
 
 		' Slot 26 matches the form's Tag and the Feuille_Nb set in Validate_Renamed.
-		Navigation.Feuille_Visible(26) = True
+		Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP) = True
     End Sub
 
     Private Sub frmGEN_Fit_BiExp_GotFocus(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.GotFocus, MyBase.Activated
@@ -147,7 +147,7 @@ Friend Class frmGEN_Fit_BiExp
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "var_biExpFit(indice)Left", CStr(Me.Left))
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "var_biExpFit(indice)Top", CStr(Me.Top))
 		End If
-        Navigation.Feuille_Visible(26) = False
+        Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP) = False
         ' Closing overwrites the working values with the initial ones, so fit results that were
         ' not accepted are dropped.
         With VAR_BiExpFit(Indice)
@@ -158,7 +158,7 @@ Friend Class frmGEN_Fit_BiExp
             .Tau2_SI = .Tau2_Initial_SI
         End With
 
-		If Not Navigation.Feuille_Visible(18) Then
+		If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
                 VAR_DisplayGraph_EditPoints(Indice).Visible = False
                 ' Indice is saved and put back, so it is unchanged after

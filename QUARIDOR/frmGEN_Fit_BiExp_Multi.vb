@@ -504,7 +504,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
 		CheckTable.BackColor = Color_EditFit
 		
 		Text = VAR_InfoProperties(Indice).Name
-		Navigation.Feuille_Visible(33) = True
+		Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) = True
 		
         ' Row 0 is the designer control. Only rows 1 and up are created at run time, and ReDim
         ' Preserve keeps row 0.
@@ -592,14 +592,14 @@ Friend Class frmGEN_Fit_BiExp_Multi
             Call SaveSetting(My.Application.Info.Title, "Settings_v8", "var_biExp_MultiHeight", CStr(Me.Height))
         End If
 	
-		Navigation.Feuille_Visible(33) = False
+		Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) = False
 		
-		If VAR_DisplayGraph_EditPoints(Indice).Visible = True And Navigation.Feuille_Visible(18) = False Then
+		If VAR_DisplayGraph_EditPoints(Indice).Visible = True And Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False Then
 			frmVAR_Graph_EditPoints(Indice).Close()
 			VAR_DisplayGraph_EditPoints(Indice).Visible = False
 		End If
 		
-		If Navigation.Feuille_Visible(18) = False Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
 				VAR_DisplayGraph_EditPoints(Indice).Visible = False
 				Dim Indice_old As Integer

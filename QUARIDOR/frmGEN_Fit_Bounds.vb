@@ -40,7 +40,7 @@ Friend Class frmGEN_Fit_Bounds
         If Me.Top + 166 > GEN_Info.Main_Height Then Me.Top = 20
         If Me.Left + 66 > GEN_Info.Main_Width Then Me.Left = 66
 
-        Navigation.Feuille_Visible(28) = True
+        Navigation.Feuille_Visible(FORM_GEN_FIT_BOUNDS) = True
     End Sub
     Private Sub frmGEN_Fit_Bounds_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Bounds are saved only in the normal state, so a minimized or maximized size is never
@@ -58,7 +58,7 @@ Friend Class frmGEN_Fit_Bounds
         ' Only a user close clears the visibility flag. Closing with the main window or the
         ' application leaves it set. Index 28 matches the form's Tag.
         If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
-            Navigation.Feuille_Visible(28) = False
+            Navigation.Feuille_Visible(FORM_GEN_FIT_BOUNDS) = False
         End If
         ' Cancel is written back unchanged, so closing is never blocked.
         eventArgs.Cancel = Cancel

@@ -66,7 +66,7 @@ Friend Class frmGEN_Fit_Hyperbolic
 		
 		Text = VAR_InfoProperties(Indice).Name
 		
-		Navigation.Feuille_Visible(86) = True
+		Navigation.Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) = True
 		
 	End Sub
 	
@@ -79,9 +79,9 @@ Friend Class frmGEN_Fit_Hyperbolic
             SaveSetting(My.Application.Info.Title, "Settings_v8", "var_HyperbolicFit(indice)Top", Me.Top)
         End If
 		
-		Navigation.Feuille_Visible(86) = False
+		Navigation.Feuille_Visible(FORM_GEN_FIT_HYPERBOLIC) = False
 		' The edit-points graph is hidden only when window 18 is not also showing it.
-		If Not Navigation.Feuille_Visible(18) Then
+		If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible Then
 				VAR_DisplayGraph_EditPoints(Indice).Visible = False
 				' Indice is cleared for the erase call and then restored, so later code still sees

@@ -105,7 +105,7 @@ Friend Class frmGEN_Fit_LET
 		End If
 		
 		Navigation.Feuille_Visible(90) = False
-		If Navigation.Feuille_Visible(18) = False Then
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
 				VAR_DisplayGraph_EditPoints(Indice).Visible = False
 				' Décharge le highlight

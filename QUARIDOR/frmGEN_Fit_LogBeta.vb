@@ -192,7 +192,7 @@ Friend Class frmGEN_Fit_LogBeta
 		LogBeta_Reset = VAR_LogBetaFit(Indice)
 		
 		'management of forms list
-		Navigation.Feuille_Visible(87) = True 
+		Navigation.Feuille_Visible(FORM_GEN_FIT_LOGBETA) = True 
 		
 	End Sub
 	
@@ -248,10 +248,10 @@ Friend Class frmGEN_Fit_LogBeta
         End With
 
 		'management of forms list
-		Navigation.Feuille_Visible(87) = False 
+		Navigation.Feuille_Visible(FORM_GEN_FIT_LOGBETA) = False 
 		
 		' if edit points table is closed , close the linked graphs
-		If Navigation.Feuille_Visible(18) = FALSE Then 
+		If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = FALSE Then 
 			' GEN_Efface_GraphEditPoints runs with Indice set to -1. The saved index is put back
 			' afterwards.
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then 

@@ -65,7 +65,7 @@ Friend Class frmGEN_Fit_LogX
         Me.Text = GEN_Defaut.VAR_InfoProperties(GEN_Definitions.Indice).Name
 
         ' 25 is this window's number, the same as its Tag and the Feuille_Nb set before a fit.
-        GEN_Defaut.Navigation.Feuille_Visible(25) = True
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_LOG_X) = True
 
     End Sub
 
@@ -83,9 +83,9 @@ Friend Class frmGEN_Fit_LogX
             SaveSetting(My.Application.Info.Title, "Settings_v8", "var_logxfit(indice)Height", Me.Height)
         End If
 
-        GEN_Defaut.Navigation.Feuille_Visible(25) = False
+        GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_LOG_X) = False
         ' The edit-points graph is hidden only when window 18 is not open.
-        If GEN_Defaut.Navigation.Feuille_Visible(18) = False Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False Then
             If GEN_Defaut.VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = True Then
                 GEN_Defaut.VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = False
                 Dim oldIndice As Integer = GEN_Definitions.Indice

@@ -79,7 +79,7 @@ Friend Class frmGEN_Fit_ModPower
 
         UpdateFrameFont(Me)
         Me.Text = VAR_InfoProperties(Indice).Name
-        Navigation.Feuille_Visible(20) = True
+        Navigation.Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) = True
     End Sub
 
     Private Sub CheckAll_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CheckAll.CheckStateChanged
@@ -100,10 +100,10 @@ Friend Class frmGEN_Fit_ModPower
             SaveSetting(My.Application.Info.Title, "Settings_v8", "VAR_ModPowerFit(Indice)Top", Me.Top)
         End If
 
-        Navigation.Feuille_Visible(20) = False
+        Navigation.Feuille_Visible(FORM_GEN_FIT_MODIFIED_POWER) = False
 
         ' The edit-points graph is hidden only when form 18 is not visible.
-        If Not Navigation.Feuille_Visible(18) Then
+        If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
                 VAR_DisplayGraph_EditPoints(Indice).Visible = False
                 Dim Indice_Save As Integer

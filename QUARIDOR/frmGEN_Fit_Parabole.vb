@@ -97,7 +97,7 @@ Friend Class frmGEN_Fit_Parabole
 		Text = VAR_InfoProperties(Indice).Name
 		
 		' 34 is this window's slot, the same number used in Feuille_Nb and the form's Tag.
-		Navigation.Feuille_Visible(34) = True
+		Navigation.Feuille_Visible(FORM_GEN_FIT_PARABOLE) = True
 		
 	End Sub
 	Private Sub frmGEN_Fit_Parabole_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -111,10 +111,10 @@ Friend Class frmGEN_Fit_Parabole
 			SaveSetting(My.Application.Info.Title, "Settings_v8", "var_paraboleFit(indice)Height", CStr(Me.Height))
 		End If
 		
-		Navigation.Feuille_Visible(34) = False
+		Navigation.Feuille_Visible(FORM_GEN_FIT_PARABOLE) = False
 		
 		' The edit-points graph is hidden only when window 18 is not open.
-		If Not Navigation.Feuille_Visible(18) Then
+		If Not Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
 			If VAR_DisplayGraph_EditPoints(Indice).Visible = True Then
 				VAR_DisplayGraph_EditPoints(Indice).Visible = False
 				Dim Indice_old As Integer = Indice

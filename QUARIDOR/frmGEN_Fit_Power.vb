@@ -89,7 +89,7 @@ Friend Class frmGEN_Fit_Power
       '
       Me.Text = GEN_Defaut.VAR_InfoProperties(Indice).Name
       '
-      GEN_Defaut.Navigation.Feuille_Visible(15) = True
+      GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_POWER) = True
       '
    End Sub
 
@@ -103,9 +103,9 @@ Friend Class frmGEN_Fit_Power
          SaveSetting(My.Application.Info.Title, "Settings_v8", "Gen_CoreyfitTop", CStr(Me.Top))
       End If
       '
-      GEN_Defaut.Navigation.Feuille_Visible(15) = False
+      GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_FIT_POWER) = False
       '
-      If Not GEN_Defaut.Navigation.Feuille_Visible(18) Then
+      If Not GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             If VAR_DisplayGraph_EditPoints(Indice).Visible Then
                VAR_DisplayGraph_EditPoints(Indice).Visible = False
                Dim OldIndice As Integer = Indice

@@ -73,7 +73,7 @@ Partial Friend Class frmGEN_Fit_Splines
         ' ___________________
         frmIndex = Indice
         Me.Text = VAR_InfoProperties(Indice).Name
-        Navigation.Feuille_Visible(14) = True
+        Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES) = True
         '_______________________________________
     End Sub
     '
@@ -86,8 +86,8 @@ Partial Friend Class frmGEN_Fit_Splines
 
         End If
         ' The slot set on load is cleared, so other code sees this window as closed.
-        Navigation.Feuille_Visible(14) = False
-        If Navigation.Feuille_Visible(18) = False Then
+        Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES) = False
+        If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = False Then
             If VAR_DisplayGraph_EditPoints(Indice).Visible Then
                 VAR_DisplayGraph_EditPoints(Indice).Visible = False
                 ' The erase routine runs with Indice set to -1. The graph index is restored right
@@ -99,7 +99,7 @@ Partial Friend Class frmGEN_Fit_Splines
             End If
         End If
         ' The multi-fit window is closed together with this one when it is open.
-        If Navigation.Feuille_Visible(82) Then
+        If Navigation.Feuille_Visible(FORM_GEN_FIT_SPLINES_MULTI) Then
             frmGEN_Fit_Splines_Multi.Close()
         End If
         '_______________________________________

@@ -79,7 +79,7 @@ Friend Class frmGEN_Fluid_Properties
         FrameGas.Top = 104
 
         ' Index 65 matches this form's Tag and the value given to Feuille_Focus.
-        Navigation.Feuille_Visible(65) = True
+        Navigation.Feuille_Visible(FORM_GEN_FLUID_PROPERTIES) = True
 
     End Sub
     Private Sub frmGEN_Fluid_Properties_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -91,7 +91,7 @@ Friend Class frmGEN_Fluid_Properties
             SaveSetting(My.Application.Info.Title, "Settings_v8", "GEN_Fluid_PropertiesTop", Top)
 
         End If
-        Navigation.Feuille_Visible(65) = False
+        Navigation.Feuille_Visible(FORM_GEN_FLUID_PROPERTIES) = False
     End Sub
     Public Sub Actualise_Frames()
         '' This routine updates the information in the frames

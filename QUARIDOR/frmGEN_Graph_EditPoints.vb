@@ -180,7 +180,7 @@ Public Class frmGEN_Graph_EditPoints
         initTChartDesc()
         Actualise_Series_Indice()
         Actualise_Series_Properties()
-        Navigation.Feuille_Visible(37) = True
+        Navigation.Feuille_Visible(FORM_GEN_GRAPH_EDITPOINTS) = True
         Navigation.Flag_Load = False
 
         ' Starts with an empty erase buffer: only row 0 exists, and it is never used.
@@ -293,8 +293,8 @@ Public Class frmGEN_Graph_EditPoints
             VAR_DisplayGraph_EditPoints(frmIndex).FrmHeight = Me.Height
             VAR_DisplayGraph_EditPoints(frmIndex).FrmWidth = Me.Width
         End If
-        If Navigation.Feuille_Visible(17) = True Then frmGEN_DisplayGraph_EditPoints.Close()
-        Navigation.Feuille_Visible(37) = False
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True Then frmGEN_DisplayGraph_EditPoints.Close()
+        Navigation.Feuille_Visible(FORM_GEN_GRAPH_EDITPOINTS) = False
         ' Frees the slot so the next open creates a new form instance.
         frmVAR_Graph_EditPoints(frmIndex) = Nothing
 
@@ -407,7 +407,7 @@ Public Class frmGEN_Graph_EditPoints
                 VAR_DisplayGraph_EditPoints(frmIndex).AddedPoints = True
                 Actualisation_EditPoints()
                 Select_Moteur()
-                If Navigation.Feuille_Visible(18) = True Then
+                If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
                     frmGEN_EditPoints.Actualise_Frames()
                 End If
                 Navigation.Flag_ModifGraph_TeeChart = False
@@ -657,7 +657,7 @@ L1:
             Navigation.Flag_ModifGraph_TeeChart = True
             Actualisation_EditPoints()
             Select_Moteur()
-            If Navigation.Feuille_Visible(18) = True Then
+            If Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) = True Then
                 frmGEN_EditPoints.Actualise_Frames()
             End If
             Exit Sub
@@ -674,13 +674,13 @@ L3:
         On Error GoTo L0
         Navigation.Flag_ModifGraph_TeeChart = True
         Indice = frmIndex
-        If Navigation.Feuille_Visible(17) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True Then
             If Not frmGEN_DisplayGraph_EditPoints.frmIndex = frmIndex Then
                 frmGEN_DisplayGraph_EditPoints.Close()
                 Indice = frmIndex
             End If
         End If
-        If Navigation.Feuille_Visible(17) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_EditPoints) = True Then
             Navigation.SStab = 0
             frmGEN_DisplayGraph_EditPoints.Activate()
         Else

@@ -303,7 +303,7 @@ resume_reticule:
         End If
         GEN_Defaut.Navigation.Feuille_Visible(38) = False
         If GEN_Defaut.Navigation.Flag_Move_Pts_Graph_XY(frmIndex) = "active" Then GEN_Defaut.Navigation.Flag_Move_Pts_Graph_XY(frmIndex) = "enable"
-        If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             ' The settings dialog is closed only when it is editing this chart.
             If My.Forms.frmGEN_DisplayGraph_XY.frmIndex = frmIndex Then My.Forms.frmGEN_DisplayGraph_XY.Close()
         End If
@@ -342,7 +342,7 @@ resume_reticule:
 
     End Sub
     Private Sub tChart_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TChart.Enter
-        If GEN_Defaut.Navigation.Feuille_Visible(8) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
             Actualise_Tools()
         End If
         My.Forms.frmGEN_Main.mnuFilePrint.Enabled = True
@@ -366,7 +366,7 @@ On Error Resume Next
             TChart.Tools.Item(iToolScroll).Active = False
 
             GEN_Defaut.Navigation.SStab = 1
-            If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+            If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 ' A dialog open for another chart is closed, and Indice is pointed back at this
                 ' chart before it reopens.
                 If Not My.Forms.frmGEN_DisplayGraph_XY.frmIndex = frmIndex Then
@@ -374,7 +374,7 @@ On Error Resume Next
                 End If
             End If
             ' This is checked again because the Close above may have changed the flag.
-            If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+            If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 My.Forms.frmGEN_DisplayGraph_XY.Activate()
                 My.Forms.frmGEN_DisplayGraph_XY.SSTab1.SelectedIndex = 1
             Else
@@ -402,12 +402,12 @@ On Error GoTo error_handler
         Indice = frmIndex
         GEN_Defaut.Navigation.SStab = 1
 
-        If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             If Not My.Forms.frmGEN_DisplayGraph_XY.frmIndex = frmIndex Then
                 My.Forms.frmGEN_DisplayGraph_XY.Close() : Indice = frmIndex
             End If
         End If
-        If GEN_Defaut.Navigation.Feuille_Visible(16) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             ' A double-click opens the dialog on tab 0, while an axis click uses tab 1.
             GEN_Defaut.Navigation.SStab = 0
             My.Forms.frmGEN_DisplayGraph_XY.Activate()

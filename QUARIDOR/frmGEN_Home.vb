@@ -315,7 +315,7 @@ Partial Public Class frmGEN_Home
 		GEN_Info.Categorie = "DAQ"
 		GEN_Info.SousCategorie = "ATAP"
 		Select_ValeursParDefault()
-		Navigation.Feuille_Visible(100) = True
+		Navigation.Feuille_Visible(FORM_PERM_ATAP) = True
 		Select_Initialisation()
 		Me.Close()
     End Sub

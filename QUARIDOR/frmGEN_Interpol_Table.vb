@@ -63,7 +63,7 @@ Friend Class frmGEN_Interpol_Table
         flextable.AllowUserToAddRows = False
 
         ' Same index is cleared in FormClosed.
-        Navigation.Feuille_Visible(81) = True     'feuille visible
+        Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) = True     'feuille visible
     End Sub
 
     Private Sub frmGEN_Interpol_Table_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
@@ -92,7 +92,7 @@ Friend Class frmGEN_Interpol_Table
             SaveSetting(My.Application.Info.Title, "Settings_v8", "Table_Height", CStr(Height))
         End If
 
-        Navigation.Feuille_Visible(81) = False     'feuille visible
+        Navigation.Feuille_Visible(FORM_GEN_INTERPOL_TABLE) = False     'feuille visible
     End Sub
 
 #End Region

@@ -162,8 +162,8 @@ Public Class frmGEN_LED
         VAR_DisplayLED(frmIndex).Value_U = Channel(frmIndex).Value_U
         Actualise_Frames()
 
-        If Navigation.Feuille_Visible(99) Then frmLabCon_Panel.Actualise_Frames()
-        If Navigation.Feuille_Visible(100) Then frmATAP_Panel.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_CONFINER_PC_HOME) Then frmLabCon_Panel.Actualise_Frames()
+        If Navigation.Feuille_Visible(FORM_PERM_ATAP) Then frmATAP_Panel.Actualise_Frames()
 
     End Sub
 

@@ -1318,7 +1318,7 @@ label_Exit:
 
             Case "frmGEN_EditPoints", "frmGEN_Interpol_Table", "frmGEN_Graph_EditPoints"
 
-                If GEN_Defaut.Navigation.Feuille_Visible(18) Then frmGEN_EditPoints.Stack_ReadWrite("Read", Nummodule)
+                If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then frmGEN_EditPoints.Stack_ReadWrite("Read", Nummodule)
 
             Case "frmTPF_Interpol_Optim", "frmGEN_Graph_XY"
 
@@ -1328,7 +1328,7 @@ label_Exit:
                     _frmTPF_Interpol_Optim = CType(ActiveMdiChild, frmTPF_Interpol_Optim)
                     _frmTPF_Interpol_Optim.Stack_ReadWrite("Read", Nummodule)
 
-                ElseIf GEN_Defaut.Navigation.Feuille_Visible(8) Then
+                ElseIf GEN_Defaut.Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                     Dim _frmGEN_Graph_XY As frmGEN_Graph_XY
 
                     _frmGEN_Graph_XY = CType(ActiveMdiChild, frmGEN_Graph_XY)
@@ -1386,7 +1386,7 @@ ErrorHandler:
         On Error GoTo ErrorHandler
 
         Dim Response As Object
-        If GEN_Defaut.Navigation.Feuille_Visible(60) Or GEN_Defaut.Navigation.Feuille_Visible(102) Or GEN_Defaut.Navigation.Feuille_Visible(107) Then
+        If GEN_Defaut.Navigation.Feuille_Visible(FORM_DAQ_HOME) Or GEN_Defaut.Navigation.Feuille_Visible(102) Or GEN_Defaut.Navigation.Feuille_Visible(107) Then
             If DAQ_Misc.DAQ.Record_Record Then
                 MsgBox("Please, end data acquisition first", 0)
                 Return True
@@ -1653,7 +1653,7 @@ ErrorHandler:
 
         'Disable for this project, since graph is saved inproject
         If GEN_Defaut.GEN_Info.Categorie = "Two Phase Flow" Then
-            If GEN_Defaut.Navigation.Feuille_Visible(8) Then
+            If GEN_Defaut.Navigation.Feuille_Visible(FORM_TPF_OPTIM_HOME) Then
                 ' Calls the optimisation form's closing handler directly, so that form sets
                 ' ExitType.
                 frmTPF_Optim_Home.frmTPF_Optim_Home_FormClosing(Nothing, New FormClosingEventArgs(Windows.Forms.CloseReason.UserClosing, False))

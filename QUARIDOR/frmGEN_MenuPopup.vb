@@ -25,7 +25,7 @@ Class frmGEN_MenuPopup
         GEN_Selection_FULL.Select_Lance_Graph_XY()
         With Navigation
             ' The frames are refreshed only when that sheet is visible.
-            If .Feuille_Visible(16) Then
+            If .Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
                 frmGEN_DisplayGraph_XY.Actualise_Frames()
             End If
         End With

@@ -110,13 +110,13 @@ Friend Class frmGEN_Table
             SaveSetting(My.Application.Info.Title, "Settings_v8", "Table_Height", Me.Height)
             SaveSetting(My.Application.Info.Title, "Settings_v8", "Table_Width", Me.Width)
         End If
-        If Navigation.Feuille_Visible(33) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_FIT_BIEXP_MULTI) = True Then
             frmGEN_Fit_BiExp_Multi.CheckTable.CheckState = System.Windows.Forms.CheckState.Unchecked
         End If
 
         ' checkTable on form 16 is unchecked only when the scan finds no form named frmGEN_Table
         ' in Application.OpenForms.
-        If Navigation.Feuille_Visible(16) = True Then
+        If Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) = True Then
             found = True
             For Each frm As Form In Application.OpenForms
                 If frm.Name = "frmGEN_Table" Then found = False : Exit For
