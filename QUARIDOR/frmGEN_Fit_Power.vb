@@ -254,7 +254,7 @@ Friend Class frmGEN_Fit_Power
 
    Public Sub Validate_Renamed()
       '
-      Dim xmul As Double, xshift As Double, Test As String
+      Dim YMul As Double, YShift As Double, Test As String
       '
       ' chercher le facteur multiplicatif des valeurs
       Dim flag As Boolean = False
@@ -272,8 +272,8 @@ Friend Class frmGEN_Fit_Power
       Test = "error in unit factor, will continue with 1 check the definition of units"
       '
       With GEN_Defaut.VAR_InfoGraph_EditPoints(Indice)
-         If .UnitYFactor > 1.0E-30 Then xmul = .UnitYFactor Else MsgBox(Test) : xmul = 1
-         xshift = .UnitYshift
+         If .UnitYFactor > 1.0E-30 Then YMul = .UnitYFactor Else MsgBox(Test) : YMul = 1
+         YShift = .UnitYshift
       End With
       '
       With GEN_Defaut.VAR_PowerFit(Indice)
@@ -290,7 +290,7 @@ Friend Class frmGEN_Fit_Power
          .Alpha_Initial_SI = CDbl(txtAlpha_Initial.Text)
          ' Converts the entered a from display units to SI as (text + shift) × factor. For example,
          ' factor 1000, shift 0 and text 2 give 2000.
-         .YMax_Initial_SI = (CDbl(txtYMax_Initial.Text) + xshift) * xmul
+         .YMax_Initial_SI = (CDbl(txtYMax_Initial.Text) + YShift) * YMul
          '
          ' par defaut la valeur de fit = valeur initiale pour rester avec cette valeur
          ' si on valide meme sans faire le fit
