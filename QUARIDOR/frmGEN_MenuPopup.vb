@@ -67,16 +67,16 @@ Class frmGEN_MenuPopup
         ' This reads ActiveMdiChild.ActiveControl, so an MDI child must be active.
         If TypeOf frmGEN_Main.ActiveMdiChild.ActiveControl Is DataGridView Then
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
-                Dim VBLTIOPT As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
+                Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
                 ' Values 1, 2 and 3 match the X, Y and final-values menu items.
                 Dim Utilise_PolyExp_TPF As Integer = 1
-                VBLTIOPT.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
             Else
                 ' Any other MDI child is cast to frmGEN_Interpol_Table, and CType throws if it is
                 ' not one.
-                Dim VBLTI As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
+                Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
                 Dim Format_Politique As Integer = 1
-                VBLTI.Actualise_Format_Colonne(Format_Politique, Indice)
+                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
             End If
         End If
     End Sub
@@ -84,13 +84,13 @@ Class frmGEN_MenuPopup
     Public Sub mnuFormatY_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFormatY.Click
         If TypeOf frmGEN_Main.ActiveMdiChild.ActiveControl Is DataGridView Then
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
-                Dim VBLTIOPT As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
+                Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
                 Dim Utilise_PolyExp_TPF As Integer = 2
-                VBLTIOPT.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
             Else
-                Dim VBLTI As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
+                Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
                 Dim Format_Politique As Integer = 2
-                VBLTI.Actualise_Format_Colonne(Format_Politique, Indice)
+                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
             End If
         End If
     End Sub
@@ -98,13 +98,13 @@ Class frmGEN_MenuPopup
     Public Sub mnuFormatYFinal_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuFormatYFinal.Click
         If TypeOf frmGEN_Main.ActiveMdiChild.ActiveControl Is DataGridView Then
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
-                Dim VBLTIOPT As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
+                Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
                 Dim Utilise_PolyExp_TPF As Integer = 3
-                VBLTIOPT.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
             Else
-                Dim VBLTI As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
+                Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
                 Dim Format_Politique As Integer = 3
-                VBLTI.Actualise_Format_Colonne(Format_Politique, Indice)
+                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
             End If
         End If
     End Sub
