@@ -69,14 +69,14 @@ Class frmGEN_MenuPopup
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
                 Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
                 ' Values 1, 2 and 3 match the X, Y and final-values menu items.
-                Dim Utilise_PolyExp_TPF As Integer = 1
-                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                Dim FormatColumn As Integer = 1
+                InterpolOptimForm.Actualise_Format_Colonne(FormatColumn, Indice)
             Else
                 ' Any other MDI child is cast to frmGEN_Interpol_Table, and CType throws if it is
                 ' not one.
                 Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
-                Dim Format_Politique As Integer = 1
-                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
+                Dim FormatColumn As Integer = 1
+                InterpolTableForm.Actualise_Format_Colonne(FormatColumn, Indice)
             End If
         End If
     End Sub
@@ -85,12 +85,12 @@ Class frmGEN_MenuPopup
         If TypeOf frmGEN_Main.ActiveMdiChild.ActiveControl Is DataGridView Then
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
                 Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
-                Dim Utilise_PolyExp_TPF As Integer = 2
-                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                Dim FormatColumn As Integer = 2
+                InterpolOptimForm.Actualise_Format_Colonne(FormatColumn, Indice)
             Else
                 Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
-                Dim Format_Politique As Integer = 2
-                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
+                Dim FormatColumn As Integer = 2
+                InterpolTableForm.Actualise_Format_Colonne(FormatColumn, Indice)
             End If
         End If
     End Sub
@@ -99,12 +99,12 @@ Class frmGEN_MenuPopup
         If TypeOf frmGEN_Main.ActiveMdiChild.ActiveControl Is DataGridView Then
             If TypeOf frmGEN_Main.ActiveMdiChild Is frmTPF_Interpol_Optim Then
                 Dim InterpolOptimForm As frmTPF_Interpol_Optim = CType(frmGEN_Main.ActiveMdiChild, frmTPF_Interpol_Optim)
-                Dim Utilise_PolyExp_TPF As Integer = 3
-                InterpolOptimForm.Actualise_Format_Colonne(Utilise_PolyExp_TPF, Indice)
+                Dim FormatColumn As Integer = 3
+                InterpolOptimForm.Actualise_Format_Colonne(FormatColumn, Indice)
             Else
                 Dim InterpolTableForm As frmGEN_Interpol_Table = CType(frmGEN_Main.ActiveMdiChild, frmGEN_Interpol_Table)
-                Dim Format_Politique As Integer = 3
-                InterpolTableForm.Actualise_Format_Colonne(Format_Politique, Indice)
+                Dim FormatColumn As Integer = 3
+                InterpolTableForm.Actualise_Format_Colonne(FormatColumn, Indice)
             End If
         End If
     End Sub
