@@ -1087,8 +1087,8 @@ L10:
                     X_Move_End = eventArgs.X
                     Y_Move_End = eventArgs.Y
 
-                    Dim inverse As Double
-                    Dim inverse1 As Double
+                    Dim RelMove_X As Double
+                    Dim RelMove_Y As Double
                     Dim X_zoom As Double
                     Dim Y_zoom As Double
                     ' Movement is measured relative to the pixel positions of the bottom-axis
@@ -1097,19 +1097,19 @@ L10:
                     Y_zoom = TChart.Axes.Left.CalcYPosValue(TChart.Axes.Left.MinYValue)
 
                     If X_zoom <> 0.0# Then
-                        inverse = CDbl(X_Move_End - X_Move_Start) / X_zoom
+                        RelMove_X = CDbl(X_Move_End - X_Move_Start) / X_zoom
                     Else
-                        inverse = 0.0#
+                        RelMove_X = 0.0#
                     End If
                     If Y_zoom <> 0.0# Then
-                        inverse1 = CDbl(Y_Move_End - Y_Move_Start) / Y_zoom
+                        RelMove_Y = CDbl(Y_Move_End - Y_Move_Start) / Y_zoom
                     Else
-                        inverse1 = 0.0#
+                        RelMove_Y = 0.0#
                     End If
 
                     ' Under 1% on both axes the release counts as no move. With the axis maximum
                     ' at pixel 400, a shift of less than 4 pixels is ignored.
-                    If Math.Abs(inverse) < 0.01 And Math.Abs(inverse1) < 0.01 Then GoTo L0
+                    If Math.Abs(RelMove_X) < 0.01 And Math.Abs(RelMove_Y) < 0.01 Then GoTo L0
 
                     ' The dragged chart value is already the new position. It is converted to SI
                     ' and reordered to data X, Y through iX and iY.
