@@ -1895,7 +1895,7 @@ L0:
         Dim ithis As Integer
         Dim MinTcx As Double
         Dim MaxTcx As Double
-        Dim AnalitX As Double
+        Dim AnalitY As Double
         Dim Tcx As Double
         Dim TcxAdim As Double
         Dim DeltaTcx As Double
@@ -1934,12 +1934,12 @@ L0:
                 ' Samples outside 0 to 1 after GEN_Calcul_XAdim, or rejected by Calcul_Analytical,
                 ' are skipped.
                 If TcxAdim < 0.0# Or TcxAdim > 1.0# Then GoTo L1
-                Call Calcul_Analytical(TcxAdim, AnalitX, Appel_Physi_ok)
+                Call Calcul_Analytical(TcxAdim, AnalitY, Appel_Physi_ok)
                 If Not Appel_Physi_ok Then GoTo L1
                 .Analytical_NbPoints = .Analytical_NbPoints + 1
                 ReDim Preserve .Analytical_Value(3, .Analytical_NbPoints)
                 .Analytical_Value(1, .Analytical_NbPoints) = Tcx / Xfactor - Xshift
-                .Analytical_Value(2, .Analytical_NbPoints) = AnalitX / Yfactor - Yshift
+                .Analytical_Value(2, .Analytical_NbPoints) = AnalitY / Yfactor - Yshift
                 .Analytical_Value(3, .Analytical_NbPoints) = 1
 L1:
             Next IK
