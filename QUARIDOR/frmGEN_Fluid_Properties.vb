@@ -686,7 +686,7 @@ Friend Class frmGEN_Fluid_Properties
         ''
         '' http://www.insightbd.com/water_viscosity.html
         '' White Fluid Mechanics Book
-        Dim density, temp, S, coeff, ratio As Double
+        Dim MolarMass, temp, S, coeff, ratio As Double
         Dim Condition As Boolean
 
         With Fluid_Gen
@@ -781,18 +781,18 @@ Friend Class frmGEN_Fluid_Properties
                 ''density of air in kg/m3 at 0°C
                 Select Case .Type_Gas
                     Case "air"
-                        density = 28.95
+                        MolarMass = 28.95
                     Case "N2"
-                        density = 28.0134
+                        MolarMass = 28.0134
                     Case "He"
-                        density = 4.0026
+                        MolarMass = 4.0026
                     Case "CO2"
-                        density = 44.01
+                        MolarMass = 44.01
                     Case Else
                 End Select
 
                 ''to go from L/mole to kg/m3
-                .Density_SI = density / 22.414
+                .Density_SI = MolarMass / 22.414
                 ''correction with temperature
                 .Density_SI = .Density_SI * 273.15 / (273.15 + .Temperature_SI)
 
