@@ -21,7 +21,7 @@ Partial Public Class frmGEN_Import_Excel
         ' bad integer in BT_Values, a row index past the table, or an unparsable number.
         On Error GoTo L8
 
-        Dim NoSheet As Integer
+        Dim NbSteps As Integer
         Dim NoEnreg As Integer
         Dim Champ As String
 
@@ -35,7 +35,7 @@ Partial Public Class frmGEN_Import_Excel
         Dim ExcelFileColumnIndexBloctime3_SI As Integer
         Dim ExcelFileColumnIndexBloctime6_SI As Integer
 
-        NoSheet = 0
+        NbSteps = 0
         NoEnreg = 0
         Champ = ""
 
@@ -102,7 +102,7 @@ Partial Public Class frmGEN_Import_Excel
                     If ExcelFileRowIndexBloctime3_SI = -1 Then GoTo L8
                     If ExcelFileColumnIndexBloctime3_SI = -1 Then GoTo L8
 
-                    NoSheet = 0
+                    NbSteps = 0
                     Dim loFileRows As Integer
                     loFileRows = dtExcelFileData.Rows.Count
                     ' Skips header or blank rows under the template position until all three
@@ -135,12 +135,12 @@ Partial Public Class frmGEN_Import_Excel
 ' Counting loop, entered at L1. Each pass that finds all three cells numeric counts one step and
 ' moves every index down one row.
 L0:
-                    NoSheet = NoSheet + 1
+                    NbSteps = NbSteps + 1
                     ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI + 1
                     ExcelFileRowIndexBloctime2_SI = ExcelFileRowIndexBloctime2_SI + 1
                     ExcelFileRowIndexBloctime3_SI = ExcelFileRowIndexBloctime3_SI + 1
 
-                    ' Stop before Rows(Count) is read. The row just counted is already in NoSheet,
+                    ' Stop before Rows(Count) is read. The row just counted is already in NbSteps,
                     ' so the subtraction still lands on the first data row.
                     If dtExcelFileData.Rows.Count = ExcelFileRowIndexBloctime1_nocor_SI _
                 Or dtExcelFileData.Rows.Count = ExcelFileRowIndexBloctime2_SI _
@@ -155,16 +155,16 @@ L1:
                         GoTo L0
                     End If
 
-' Example: numeric rows 5, 6 and 7 with row 8 text gives NoSheet = 3 and indexes at 8. Subtracting
+' Example: numeric rows 5, 6 and 7 with row 8 text gives NbSteps = 3 and indexes at 8. Subtracting
 ' brings them back to row 5.
 L2:
-                    ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI - NoSheet
-                    ExcelFileRowIndexBloctime2_SI = ExcelFileRowIndexBloctime2_SI - NoSheet
-                    ExcelFileRowIndexBloctime3_SI = ExcelFileRowIndexBloctime3_SI - NoSheet
+                    ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI - NbSteps
+                    ExcelFileRowIndexBloctime2_SI = ExcelFileRowIndexBloctime2_SI - NbSteps
+                    ExcelFileRowIndexBloctime3_SI = ExcelFileRowIndexBloctime3_SI - NbSteps
 
-                    ' Sizes every per-step array for NoSheet steps. The loops below rely on
+                    ' Sizes every per-step array for NbSteps steps. The loops below rely on
                     ' BlocTime_Nb set here.
-                    InitializeBlockTime(NoSheet)
+                    InitializeBlockTime(NbSteps)
 
                     Dim res2 As String
 
@@ -300,7 +300,7 @@ L2:
                         If ExcelFileRowIndexBloctime6_SI = -1 Then GoTo L8
                         If ExcelFileColumnIndexBloctime6_SI = -1 Then GoTo L8
 
-                        NoSheet = 0
+                        NbSteps = 0
                         Dim loFileRows As Integer
                         loFileRows = dtExcelFileData.Rows.Count
                         For node = 1 To dtExcelFileData.Rows.Count
@@ -323,7 +323,7 @@ L2:
                         GoTo L4
 
 L3:
-                        NoSheet = NoSheet + 1
+                        NbSteps = NbSteps + 1
                         ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI + 1
                         ExcelFileRowIndexBloctime6_SI = ExcelFileRowIndexBloctime6_SI + 1
 
@@ -341,10 +341,10 @@ L4:
                         End If
 
 L5:
-                        ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI - NoSheet
-                        ExcelFileRowIndexBloctime6_SI = ExcelFileRowIndexBloctime6_SI - NoSheet
+                        ExcelFileRowIndexBloctime1_nocor_SI = ExcelFileRowIndexBloctime1_nocor_SI - NbSteps
+                        ExcelFileRowIndexBloctime6_SI = ExcelFileRowIndexBloctime6_SI - NbSteps
 
-                        InitializeBlockTime(NoSheet)
+                        InitializeBlockTime(NbSteps)
 
                     End If
 
@@ -482,9 +482,9 @@ L7:
 
                     ' An unsteady-state test is always loaded as one step. Its length is taken
                     ' from the data points, and its rate from the template cells below.
-                    NoSheet = 1
+                    NbSteps = 1
 
-                    InitializeBlockTime(NoSheet)
+                    InitializeBlockTime(NbSteps)
 
                     With TPF_flow
 
@@ -494,7 +494,7 @@ L7:
                         .ExperimentSousType_Out = "FreeSurface"
                         .GravityType = "horizontal"
 
-                        .BlocTime_4_SI(NoSheet) = .ExternalPressure_SI
+                        .BlocTime_4_SI(NbSteps) = .ExternalPressure_SI
                     End With
 
                     If VarData.Length > 0 Then
