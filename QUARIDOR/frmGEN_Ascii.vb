@@ -1225,7 +1225,7 @@ L0:
         Dim ReturnValue As String
         Dim UnEnteredDataFound As Boolean
         Dim Flag_Duplicate As Boolean
-        Dim Flag_2Target As Boolean
+        Dim Flag_XColumnOnly As Boolean
         Dim MaxPoints As Integer
         Dim InitProfile_Values() As String
         Flag_Duplicate = False
@@ -1237,19 +1237,19 @@ L0:
         Navigation.Modif = True
         UnEnteredDataFound = False
         Validate_Renamed()
-        Flag_2Target = False
+        Flag_XColumnOnly = False
         MaxPoints = 0
         ' For 114 and 155 in Two Phase Flow only an X column is read. Y is filled with 1 and the
         ' row count is capped by the sensor or electrode maximum.
         Select Case frmIndex
             Case TPF_VariablesGraph.numDatapoints.PressSensors
                 If GEN_Info.Categorie = "Two Phase Flow" Then
-                    Flag_2Target = True
+                    Flag_XColumnOnly = True
                     MaxPoints = TPF_flow.Psensor_Max
                 End If
             Case 155
                 If GEN_Info.Categorie = "Two Phase Flow" Then
-                    Flag_2Target = True
+                    Flag_XColumnOnly = True
                     MaxPoints = TPF_flow.RI_Electrodes_Max
                 End If
 
@@ -1270,7 +1270,7 @@ L0:
             ' Every check appends its own message so that all problems are shown together; any
             ' single message stops the load.
             If .ColX = 0 Then ReturnValue = "X column cannot be 0"
-            If .ColY = 0 And Not (Flag_2Target) Then ReturnValue = ReturnValue & vbCrLf & "Y column cannot be 0"
+            If .ColY = 0 And Not (Flag_XColumnOnly) Then ReturnValue = ReturnValue & vbCrLf & "Y column cannot be 0"
             If .FirstRow = 0 Then ReturnValue = ReturnValue & vbCrLf & "first row number cannot be 0"
             If .LastRow = 0 Then ReturnValue = ReturnValue & vbCrLf & "last row number cannot be 0"
             If .FirstRow > .LastRow Then ReturnValue = ReturnValue & vbCrLf & "last row must be larger than first row"
@@ -1310,7 +1310,7 @@ L0:
                 GoTo L3
             End If
 
-            If Flag_2Target = True Then
+            If Flag_XColumnOnly = True Then
                 Y = X.Clone
                 For i = 0 To .NbPoints
                     Y(i) = 1
