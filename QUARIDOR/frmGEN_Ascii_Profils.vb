@@ -1400,7 +1400,7 @@ ErrorHandler:
 	Public Sub Validate_Renamed()
 		Dim i As Integer
         Dim New_Unit_Y As String
-        Dim Indice_rnc As Integer
+        Dim Indice_Times As Integer
         Dim New_Saturation As Boolean = False
 		On Error GoTo ErrorHandler
         ' A cell still being edited is committed first so its text is part of the table that is
@@ -1426,20 +1426,20 @@ ErrorHandler:
                 Case "Dispersion"
                     Select Case frmIndex
                         Case 2
-                            Indice_rnc = 3
+                            Indice_Times = 3
                     End Select
                 Case Else
                     Select Case frmIndex
                         Case 33
-                            Indice_rnc = 49
+                            Indice_Times = 49
                         Case 34
-                            Indice_rnc = 50
+                            Indice_Times = 50
                         Case 36
-                            Indice_rnc = 32
+                            Indice_Times = 32
                         Case 37
-                            Indice_rnc = 38
+                            Indice_Times = 38
                         Case 161
-                            Indice_rnc = 160
+                            Indice_Times = 160
                         Case 35
                     End Select
             End Select
@@ -1450,18 +1450,18 @@ ErrorHandler:
             If .UnitTimes <> cboUnitTime.Text Then
                 If cboUnitTime.Text = "date" Then
                     txtDateFormat.Text = localDateTimeFormat()
-                    VAR_DataPoints(Indice_rnc).Format_Y = localDateTimeFormat()
+                    VAR_DataPoints(Indice_Times).Format_Y = localDateTimeFormat()
                 ElseIf VAR_InfoGraph_XY(frmIndex).UnitZ = "date" Then
-                    VAR_DataPoints(Indice_rnc).Format_Y = "0.0000"
+                    VAR_DataPoints(Indice_Times).Format_Y = "0.0000"
                 End If
             End If
             .UnitTimes = cboUnitTime.Text
 
             If .UnitTimes = "date" Then
-                VAR_DataPoints(Indice_rnc).Format_Y = txtDateFormat.Text
+                VAR_DataPoints(Indice_Times).Format_Y = txtDateFormat.Text
                 'check if the date is properly formated
-                If Not IsDate(Format(Today, VAR_DataPoints(Indice_rnc).Format_Y)) Then
-                    VAR_DataPoints(Indice_rnc).Format_Y = localDateTimeFormat()
+                If Not IsDate(Format(Today, VAR_DataPoints(Indice_Times).Format_Y)) Then
+                    VAR_DataPoints(Indice_Times).Format_Y = localDateTimeFormat()
                     txtDateFormat.Text = localDateTimeFormat()
 
                 End If
