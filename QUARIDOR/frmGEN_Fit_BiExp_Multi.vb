@@ -619,8 +619,8 @@ Friend Class frmGEN_Fit_BiExp_Multi
 
         Dim Nb_Steps As Integer
 
-        Dim Facteur_Opposable_en_X As Double
-        Dim Facteur_Opposable_en_Y As Double
+        Dim Facteur_Unite_en_X As Double
+        Dim Facteur_Unite_en_Y As Double
 
         Dim time_value_SI As Double
 
@@ -652,17 +652,17 @@ Friend Class frmGEN_Fit_BiExp_Multi
             ' A unit factor that is zero, negative or below 1E-30 would make the division fail or
             ' blow up. It is replaced by 1 after warning the user.
             If .UnitXFactor > 1.0E-30 Then
-                Facteur_Opposable_en_X = .UnitXFactor
+                Facteur_Unite_en_X = .UnitXFactor
             Else
                 MsgBox(Message_Error, MsgBoxStyle.OkOnly, Me.Text)
-                Facteur_Opposable_en_X = 1
+                Facteur_Unite_en_X = 1
             End If
 
             If .UnitYFactor > 1.0E-30 Then
-                Facteur_Opposable_en_Y = .UnitYFactor
+                Facteur_Unite_en_Y = .UnitYFactor
             Else
                 MsgBox(Message_Error, MsgBoxStyle.OkOnly, Me.Text)
-                Facteur_Opposable_en_Y = 1
+                Facteur_Unite_en_Y = 1
             End If
 
             Decalage_en_X = .UnitXshift
@@ -699,7 +699,7 @@ Friend Class frmGEN_Fit_BiExp_Multi
             For I_time = 1 To Nb_Steps
                 ' The time column of each row shows the end time of its block.
                 time_value_SI = GEN_Calcul_XReal(.X_Step(I_time + 1))
-                time_value_SI = (time_value_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                time_value_SI = (time_value_SI / Facteur_Unite_en_X) - Decalage_en_X
                 BiExpMultiParam(I_time - 1).time = Format(time_value_SI, .X_F)
             Next I_time
 
@@ -767,9 +767,9 @@ Friend Class frmGEN_Fit_BiExp_Multi
 
                     ' Yo takes the line's value at the block start and Yinf its value at the block
                     ' end.
-                    BiExpMultiParam(I_time - 1).Yo = Format((.Y_Step(I_time) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yo_F)
+                    BiExpMultiParam(I_time - 1).Yo = Format((.Y_Step(I_time) / Facteur_Unite_en_Y) - Decalage_en_Y, .Yo_F)
 
-                    BiExpMultiParam(I_time - 1).Yinf = Format((.Y_Step(I_time + 1) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yinf_F)
+                    BiExpMultiParam(I_time - 1).Yinf = Format((.Y_Step(I_time + 1) / Facteur_Unite_en_Y) - Decalage_en_Y, .Yinf_F)
 
                     ' Zero or negative values are replaced by defaults: alpha 1, and each tau one
                     ' third of the block width.
@@ -780,13 +780,13 @@ Friend Class frmGEN_Fit_BiExp_Multi
                     If (.Tau1_SI(I_time) < 1.0E-30) Then .Tau1_SI(I_time) = 1 / 3
 
                     time_value_SI = .Tau1_SI(I_time) * X_Gap_SI
-                    time_value_SI = (time_value_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                    time_value_SI = (time_value_SI / Facteur_Unite_en_X) - Decalage_en_X
                     BiExpMultiParam(I_time - 1).Tau1 = Format(time_value_SI, .Tau1_F)
 
                     If (.Tau2_SI(I_time) < 1.0E-30) Then .Tau2_SI(I_time) = 1 / 3
 
                     time_value_SI = .Tau2_SI(I_time) * X_Gap_SI
-                    time_value_SI = (time_value_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                    time_value_SI = (time_value_SI / Facteur_Unite_en_X) - Decalage_en_X
                     BiExpMultiParam(I_time - 1).Tau2 = Format(time_value_SI, .Tau2_F)
                 Next I_time
             Else
@@ -798,19 +798,19 @@ Friend Class frmGEN_Fit_BiExp_Multi
                         Exit Sub
                     End If
 
-                    BiExpMultiParam(I_time - 1).Yo = Format((.Yo_SI(I_time) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yo_F)
+                    BiExpMultiParam(I_time - 1).Yo = Format((.Yo_SI(I_time) / Facteur_Unite_en_Y) - Decalage_en_Y, .Yo_F)
 
-                    BiExpMultiParam(I_time - 1).Yinf = Format((.Yinf_SI(I_time) / Facteur_Opposable_en_Y) - Decalage_en_Y, .Yinf_F)
+                    BiExpMultiParam(I_time - 1).Yinf = Format((.Yinf_SI(I_time) / Facteur_Unite_en_Y) - Decalage_en_Y, .Yinf_F)
 
                     BiExpMultiParam(I_time - 1).Alpha = Format(.Alpha_SI(I_time), .Alpha_F)
 
                     time_value_SI = .Tau1_SI(I_time) * X_Gap_SI
-                    time_value_SI = (time_value_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                    time_value_SI = (time_value_SI / Facteur_Unite_en_X) - Decalage_en_X
                     BiExpMultiParam(I_time - 1).Tau1 = Format(time_value_SI, .Tau1_F)
 
 
                     time_value_SI = .Tau2_SI(I_time) * X_Gap_SI
-                    time_value_SI = (time_value_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                    time_value_SI = (time_value_SI / Facteur_Unite_en_X) - Decalage_en_X
                     BiExpMultiParam(I_time - 1).Tau2 = Format(time_value_SI, .Tau2_F)
                 Next I_time
             End If
@@ -873,9 +873,9 @@ Friend Class frmGEN_Fit_BiExp_Multi
                         ' Row k covers block k+1, so its band spans X_Step(k+1) to X_Step(k+2),
                         ' shown in graph units.
                         X_Gap_SI = GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_SI + 1))
-                        .Start = (X_Gap_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                        .Start = (X_Gap_SI / Facteur_Unite_en_X) - Decalage_en_X
                         X_Gap_SI = GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_SI + 2))
-                        .End = (X_Gap_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                        .End = (X_Gap_SI / Facteur_Unite_en_X) - Decalage_en_X
                     End With
                     I_time = I_time + 1
                 End If
@@ -1402,8 +1402,8 @@ Test_Point:
 	
 	Private Sub LanceTable_Parameters()
 		Dim I_time As Integer
-		Dim Facteur_Opposable_en_X As Double
-		Dim Facteur_Opposable_en_Y As Double
+		Dim Facteur_Unite_en_X As Double
+		Dim Facteur_Unite_en_Y As Double
 		Dim Decalage_en_X As Double
 		Dim Decalage_en_Y As Double
 		Dim Window_Title, Message_Error As String
@@ -1433,17 +1433,17 @@ Test_Point:
 		
 		With VAR_InfoGraph_EditPoints(Indice)
 			If .UnitXFactor > 1.0E-30 Then
-				Facteur_Opposable_en_X = .UnitXFactor
+				Facteur_Unite_en_X = .UnitXFactor
 			Else
 				MsgBox(Message_Error)
-				Facteur_Opposable_en_X = 1
+				Facteur_Unite_en_X = 1
 			End If
 			
 			If .UnitYFactor > 1.0E-30 Then
-				Facteur_Opposable_en_Y = .UnitYFactor
+				Facteur_Unite_en_Y = .UnitYFactor
 			Else
 				MsgBox(Message_Error)
-				Facteur_Opposable_en_Y = 1
+				Facteur_Unite_en_Y = 1
 			End If
 			
 			Decalage_en_X = .UnitXshift
@@ -1465,7 +1465,7 @@ Test_Point:
 			' column adds a tab before its value.
 			For I_time = 0 To .NbRow
                 Table_Data_Initial_SI = GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_time + 1))
-				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Opposable_en_X) - Decalage_en_X
+				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Unite_en_X) - Decalage_en_X
                 .tableau(I_time) = .tableau(I_time) & vbTab & Format(Table_Data_final_SI, VAR_BiExp_Multi(Indice).X_F)
 			Next I_time
 			
@@ -1473,14 +1473,14 @@ Test_Point:
 			.header(1) = "Yo (" & VAR_InfoGraph_EditPoints(Indice).UnitY & ")"
 			For I_time = 0 To .NbRow
                 Table_Data_Initial_SI = VAR_BiExp_Multi(Indice).Yo_SI(I_time)
-				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Opposable_en_Y) - Decalage_en_Y
+				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Unite_en_Y) - Decalage_en_Y
                 .tableau(I_time) = .tableau(I_time) & vbTab & Format(Table_Data_final_SI, VAR_BiExp_Multi(Indice).Yo_F)
 			Next I_time
 			
 			.header(2) = "Yinf (" & VAR_InfoGraph_EditPoints(Indice).UnitY & ")"
 			For I_time = 0 To .NbRow
                 Table_Data_Initial_SI = VAR_BiExp_Multi(Indice).Yinf_SI(I_time)
-				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Opposable_en_Y) - Decalage_en_Y
+				Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Unite_en_Y) - Decalage_en_Y
                 .tableau(I_time) = .tableau(I_time) & vbTab & Format(Table_Data_final_SI, VAR_BiExp_Multi(Indice).Yinf_F)
 			Next I_time
 			
@@ -1493,7 +1493,7 @@ Test_Point:
 			For I_time = 0 To .NbRow
                 Table_Data_Initial_SI = GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_time + 1)) - GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_time))
                 Table_Data_Initial_SI = VAR_BiExp_Multi(Indice).Tau1_SI(I_time) * Table_Data_Initial_SI
-                Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Unite_en_X) - Decalage_en_X
                 .tableau(I_time) = .tableau(I_time) & vbTab & Format(Table_Data_final_SI, VAR_BiExp_Multi(Indice).Tau1_F)
             Next I_time
 			
@@ -1501,7 +1501,7 @@ Test_Point:
 			For I_time = 0 To .NbRow
                 Table_Data_Initial_SI = GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_time + 1)) - GEN_Calcul_XReal(VAR_BiExp_Multi(Indice).X_Step(I_time))
                 Table_Data_Initial_SI = VAR_BiExp_Multi(Indice).Tau2_SI(I_time) * Table_Data_Initial_SI
-                Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Opposable_en_X) - Decalage_en_X
+                Table_Data_final_SI = (Table_Data_Initial_SI / Facteur_Unite_en_X) - Decalage_en_X
                 .tableau(I_time) = .tableau(I_time) & vbTab & Format(Table_Data_final_SI, VAR_BiExp_Multi(Indice).Tau2_F)
             Next I_time
             ' The whole table is handed over in element 1 of each array: rows joined with carriage
