@@ -11,7 +11,7 @@ Module PERM_Gestion_Graph
 
     Sub PERM_Calcul_GraphData_Klinkenberg_XY()
 
-        Dim Saut As String = ""
+        Dim Msg_UnitError As String = ""
         If (Indice = 0) Then Exit Sub
         ' Sauvegarde un indice
         On Error GoTo L1
@@ -26,7 +26,7 @@ Module PERM_Gestion_Graph
             Case "gas"
                 Indice = 2
         End Select
-        Saut = "error in unit factor - PERM_Calcul_GraphData_XY"
+        Msg_UnitError = "error in unit factor - PERM_Calcul_GraphData_XY"
         With VAR_InfoGraph_XY(Indice_Backup)
             Dim factX, factY As Double
             ' Factors must be positive. Otherwise a message is shown and 1 is used, so values are
@@ -34,13 +34,13 @@ Module PERM_Gestion_Graph
             If .UnitXFactor > 0.000000000000000000000000000001 Then
                 factX = .UnitXFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 factX = 1
             End If
             If .UnitYFactor > 0.000000000000000000000000000001 Then
                 factY = .UnitYFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 factY = 1
             End If
             'Efface donnees actuelles
@@ -261,12 +261,12 @@ Pas_O_pt:
 
         Dim ind, nb_Pts, i As Integer
         Dim Cx, CY, Cz As Double
-        Dim Saut As String = ""
+        Dim Msg_UnitError As String = ""
 
         ' Any run-time error skips only the failing statement, and the routine carries on.
         On Error Resume Next
         'Remet a 0 les variables
-        Saut = "error in unit factor - PERM_Calcul_GraphData_XY"
+        Msg_UnitError = "error in unit factor - PERM_Calcul_GraphData_XY"
 
         With VAR_InfoGraph_XY(Indice)
 
@@ -275,13 +275,13 @@ Pas_O_pt:
                 ' the other routines.
                 Cx = 1.0# / .UnitXFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Cx = 1
             End If
             If .UnitYFactor > 0.000000000000000000000000000001 Then
                 CY = 1.0# / .UnitYFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 CY = 1
             End If
 
@@ -295,7 +295,7 @@ Pas_O_pt:
             If .UnitZFactor > 0.000000000000000000000000000001 Then
                 Cz = 1.0# / .UnitZFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Cz = 1
             End If
 
@@ -395,27 +395,27 @@ Pas_BackUp:
         Dim Xmin, Xmax, Dx As Double
         Dim VAR_backup As GraphData
 
-        Dim Saut As String = ""
+        Dim Msg_UnitError As String = ""
 
         On Error Resume Next
         ' Indice is reused below as the loop variable over data sets, so the graph index is kept
         ' here.
         Indice_backup = Indice
         'Remet a 0 les variables
-        Saut = "error in unit factor - PERM_Calcul_GraphData_XY"
+        Msg_UnitError = "error in unit factor - PERM_Calcul_GraphData_XY"
 
         With VAR_InfoGraph_XY(Indice)
 
             If .UnitXFactor > 0.000000000000000000000000000001 Then
                 Cstx = 1.0# / .UnitXFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Cstx = 1
             End If
             If .UnitYFactor > 0.000000000000000000000000000001 Then
                 Csty = 1.0# / .UnitYFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Csty = 1
             End If
 
@@ -701,7 +701,7 @@ Pas_USS:
 
     Sub PERM_Calcul_GraphData_XY()
 
-        Dim Saut As String = ""
+        Dim Msg_UnitError As String = ""
         If (Indice = 0) Then Exit Sub
         ' Sauvegarde un indice
         On Error GoTo L0
@@ -709,18 +709,18 @@ Pas_USS:
         Dim Cstx, Csty As Double
         Dim Y_brut As Double
         Indice_Backup = Indice
-        Saut = "error in unit factor - PERM_Calcul_GraphData_XY"
+        Msg_UnitError = "error in unit factor - PERM_Calcul_GraphData_XY"
         With VAR_InfoGraph_XY(Indice_Backup)
             If .UnitXFactor > 0.000000000000000000000000000001 Then
                 Cstx = .UnitXFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Cstx = 1
             End If
             If .UnitYFactor > 0.000000000000000000000000000001 Then
                 Csty = .UnitYFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Csty = 1
             End If
             'Efface donnees actuelles
@@ -919,7 +919,7 @@ L0:      'PARTIE FAUTIVE
 
     Sub PERM_Calcul_GraphData_YvsY_XY()
 
-        Dim Saut As String = ""
+        Dim Msg_UnitError As String = ""
         If (Indice = 0) Then Exit Sub
         ' Sauvegarde un indice
         On Error GoTo L0
@@ -934,18 +934,18 @@ L0:      'PARTIE FAUTIVE
             Case "gas"
                 Indice = 2
         End Select
-        Saut = "error in unit factor - PERM_Calcul_GraphData_XY"
+        Msg_UnitError = "error in unit factor - PERM_Calcul_GraphData_XY"
         With VAR_InfoGraph_XY(Indice_Backup)
             If .UnitXFactor > 0.000000000000000000000000000001 Then
                 Cstx = .UnitXFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Cstx = 1
             End If
             If .UnitYFactor > 0.000000000000000000000000000001 Then
                 Csty = .UnitYFactor
             Else
-                MsgBox(Saut)
+                MsgBox(Msg_UnitError)
                 Csty = 1
             End If
             'Efface donnees actuelles
