@@ -1112,7 +1112,7 @@ L0:      'PARTIE FAUTIVE
         Indice_Backup = Indice
         'Cache le graphe si existe deja
         If Not VAR_DisplayGraph_XY(Indice).Visible Then
-            Dim acti As Boolean = False
+            Dim Flag_GraphClosed As Boolean = False
 
             ' Walk the list backwards, because closing a form removes it from OpenForms and shifts
             ' the indexes of the forms after it.
@@ -1123,11 +1123,11 @@ L0:      'PARTIE FAUTIVE
                     Dim frm As frmGEN_Graph_XY = CType(Application.OpenForms.Item(i), frmGEN_Graph_XY)
                     If frm.frmIndex = Indice Then
                         Application.OpenForms.Item(i).Close()
-                        acti = True
+                        Flag_GraphClosed = True
                         Exit For
                     End If
                     frm = Nothing
-                    If acti Then Exit For
+                    If Flag_GraphClosed Then Exit For
                 End If
             Next i
             Exit Sub
