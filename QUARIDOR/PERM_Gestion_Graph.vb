@@ -1106,7 +1106,7 @@ L0:      'PARTIE FAUTIVE
 
 
     Sub PERM_Lance_Graph_XY()
-        Dim UX As String
+        Dim FormName As String
         If (Indice = 0) Then Exit Sub
         Dim Indice_Backup, i As Integer
         Indice_Backup = Indice
@@ -1117,8 +1117,8 @@ L0:      'PARTIE FAUTIVE
             ' Walk the list backwards, because closing a form removes it from OpenForms and shifts
             ' the indexes of the forms after it.
             For i = Application.OpenForms.Count - 1 To 0 Step -1
-                UX = Application.OpenForms.Item(i).Name
-                If UX = "frmGEN_Graph_XY" Then
+                FormName = Application.OpenForms.Item(i).Name
+                If FormName = "frmGEN_Graph_XY" Then
 
                     Dim frm As frmGEN_Graph_XY = CType(Application.OpenForms.Item(i), frmGEN_Graph_XY)
                     If frm.frmIndex = Indice Then
