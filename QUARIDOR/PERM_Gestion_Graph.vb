@@ -1359,7 +1359,7 @@ L0:      'PARTIE FAUTIVE
 
     Sub PERM_USS_Pre_Graph()
         Dim np As Integer
-        Dim dec_prov As Integer = Indice
+        Dim Indice_Backup As Integer = Indice
         np = Permeability_USS.P_Prof_NbPts
         ' P_Prof_NbPts is held at 0 while graphs 7 to 14 are launched. The profile graph 12 then
         ' sees fewer than 3 nodes and builds no profile curves from earlier results. The real
@@ -1369,7 +1369,7 @@ L0:      'PARTIE FAUTIVE
             Call PERM_Lance_Graph_XY()
         Next Indice
         Permeability_USS.P_Prof_NbPts = np
-        Indice = dec_prov
+        Indice = Indice_Backup
     End Sub
 
 #End Region
