@@ -105,8 +105,8 @@ Module PERM_Gestion_Graph
                                 .EditPoints_Value(Value_X, .EditPoints_NbPoints) = invP / factX
                                 ' Y is the Klinkenberg line value K·(1 + b/P) at this point's 1/P,
                                 ' not a measured value. Example: b·(1/P) = 0.2 gives Y = 1.2·K.
-                                Dim Qv As Double = Permeability.K_SI * (1.0# + Permeability.b_SI * invP)
-                                .EditPoints_Value(Value_Y, .EditPoints_NbPoints) = Qv / factY
+                                Dim K_Line As Double = Permeability.K_SI * (1.0# + Permeability.b_SI * invP)
+                                .EditPoints_Value(Value_Y, .EditPoints_NbPoints) = K_Line / factY
                                 .EditPoints_Value(Value_Code, .EditPoints_NbPoints) = _
                                 Permeability.Data_Symbols(ip)
                             End If
@@ -173,8 +173,8 @@ Error_Pm:
                     ' axis, so the swept value is already the abscissa 1/P.
                     Dim invP As Double = P_bar 'au cours SI
                     VAR_GraphData(Indice_Backup).Analytical_Value(Value_X, ipt) = invP / factX
-                    Dim Qv As Double = Permeability.K_SI * (1.0# + Permeability.b_SI * invP)
-                    VAR_GraphData(Indice_Backup).Analytical_Value(Value_Y, ipt) = Qv / factY
+                    Dim K_Line As Double = Permeability.K_SI * (1.0# + Permeability.b_SI * invP)
+                    VAR_GraphData(Indice_Backup).Analytical_Value(Value_Y, ipt) = K_Line / factY
                     VAR_GraphData(Indice_Backup).Analytical_Value(Value_Code, ipt) = 1.0#
                 Next ipt
                 'definition des references
