@@ -188,7 +188,7 @@ NextIteration1:
         Dim Temps_Old As Double
         Dim ShowSimul As Boolean
         Dim Dt_Min As Double
-        Dim decision As Boolean
+        Dim Flag_DtReduced As Boolean
 
         Navigation.Flag_OptimStop = False
 
@@ -196,7 +196,7 @@ NextIteration1:
         ShowSimul = (Navigation.Flag_Optim = False) And _
                     (frmPERM_Calcul_USS.CheckShowSim.CheckState = CheckState.Checked)
 
-        decision = False
+        Flag_DtReduced = False
         Dim Result_Solveur As String = "direct_lu"
         If Navigation.Flag_Optim = True Then
             'Error during optimisation (optimisation stopped)
@@ -294,7 +294,7 @@ NextIteration1:
                 Pext(.K_Out, .Itime) = Pext(.K_Out, .Itime - 1)
                 Temps_Old = .Temps_Courant_Simul - .USS_Dt
 
-                decision = False
+                Flag_DtReduced = False
 
                 ' Boucle Newton-Raphson :
                 '-------------------------
@@ -341,7 +341,7 @@ NextIteration1:
                             ' accepted step restored. Once dt/10 would reach Dt_Min the step is
                             ' kept.
                             If .USS_Dt / 10 > Dt_Min Then
-                                decision = True : .USS_Dt = .USS_Dt / 10
+                                Flag_DtReduced = True : .USS_Dt = .USS_Dt / 10
                                 Pext(.K_In, .Itime) = Pext(.K_In, .Itime - 1) : Pext(.K_Out, .Itime) = Pext(.K_Out, .Itime - 1)
                                 .P_Prof = .P_ProfOld.Clone
                                 .Adim_Density = DensityOld.Clone
@@ -408,7 +408,7 @@ NextIteration1:
                 End If
 
                 'Increasing  or decreasing dt               
-                If (Diff_Max < .Precision) And (decision = False) Then
+                If (Diff_Max < .Precision) And (Flag_DtReduced = False) Then
                     If Diff_Max <> 0 Then
                         ' cas modifie pour ajustement de la condition sur dt a la perturbation du temps 
                         'find the closest time corresponding to one output to not go lower in time
