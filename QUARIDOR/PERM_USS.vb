@@ -182,7 +182,7 @@ NextIteration1:
         Dim Compteur As Integer
         Dim Jacob_Update As Integer
         Dim i As Integer
-        Dim Frp As Double
+        Dim Delta_SOR As Double
         Dim Diff_Max As Double
         Dim dp() As Double
         Dim Temps_Old As Double
@@ -319,12 +319,12 @@ NextIteration1:
                         ElseIf Result_Solveur = "Gauss_Seidel" Then
                             'gauss-Seidel method
                             i = 0
-                            Frp = 1
+                            Delta_SOR = 1
                             ReDim dp(.Nb_Maille)
-                            While (Frp > Output_Interval)
+                            While (Delta_SOR > Output_Interval)
                                 i = i + 1
                                 Diff_Max = 0
-                                Call GEN_SOR_Band_Matrix(dp, VecF, Jacob, Frp, Diff_Max, 1.0#, .Nb_Maille, 1, 0.0#)
+                                Call GEN_SOR_Band_Matrix(dp, VecF, Jacob, Delta_SOR, Diff_Max, 1.0#, .Nb_Maille, 1, 0.0#)
                                 If i > IterMax Then
                                     'Pas de convergence de Gauss-Seidel sur le systeme Jac*dp=F
                                     Error_Message = "Gauss Seidel: iteration > 1000, No convergence"
