@@ -1246,18 +1246,18 @@ ExitSimul:
         'output of pressure profile
         Dim i As Short
         Dim Idexp() As Short
-        Dim PermDum() As Double
+        Dim P_Interp() As Double
 
         ReDim Idexp(2)
-        ReDim PermDum(2)
+        ReDim P_Interp(2)
 
         With Permeability_USS
             ' calcul de la pression aux interfaces (l'input est la pression a t sans prendre en compte les effets d'inertie
             ' conductibilite des reservoirs et de l'echantillon
             ReDim Preserve .Result_PressProf(.P_Prof_NbPts, .Result_NbPoints)
-            PermDum(.K_In) = Pext(.K_In, .Itime) - _
+            P_Interp(.K_In) = Pext(.K_In, .Itime) - _
                 (.Temps_Courant_Simul - (.Result_Time(.Result_NbPoints) / .Tps_Ref)) * (Pext(.K_In, .Itime) - Pext(.K_In, .Itime - 1)) / .USS_Dt
-            PermDum(.K_Out) = Pext(.K_Out, .Itime) - _
+            P_Interp(.K_Out) = Pext(.K_Out, .Itime) - _
                 (.Temps_Courant_Simul - (.Result_Time(.Result_NbPoints) / .Tps_Ref)) * (Pext(.K_Out, .Itime) - Pext(.K_Out, .Itime - 1)) / .USS_Dt
 
             'conversion vers le systeme d'unites international
@@ -1265,8 +1265,8 @@ ExitSimul:
             Idexp(2) = .P_Prof_NbPts
             ' Position 1 of the profile always holds reservoir 2 and the last position always
             ' holds reservoir 1, whatever the flow direction.
-            .Result_PressProf(Idexp(.K_Out), .Result_NbPoints) = PermDum(.K_In) * .P_ref - .Pressure_SI(0)
-            .Result_PressProf(Idexp(.K_In), .Result_NbPoints) = PermDum(.K_Out) * .P_ref - .Pressure_SI(0)
+            .Result_PressProf(Idexp(.K_Out), .Result_NbPoints) = P_Interp(.K_In) * .P_ref - .Pressure_SI(0)
+            .Result_PressProf(Idexp(.K_In), .Result_NbPoints) = P_Interp(.K_Out) * .P_ref - .Pressure_SI(0)
 
             Idexp(1) = 1
             Idexp(2) = .Nb_Maille
@@ -1277,9 +1277,9 @@ ExitSimul:
                 Idexp(1) = Idexp(1) + 1
                 ' This moves the cell pressure back from the end of the step to the output time by
                 ' linear interpolation.
-                PermDum(1) = .P_Prof(i) - _
+                P_Interp(1) = .P_Prof(i) - _
                     (.Temps_Courant_Simul - (.Result_Time(.Result_NbPoints) / .Tps_Ref)) * (.P_Prof(i) - .P_ProfOld(i)) / .USS_Dt
-                .Result_PressProf(Idexp(1), .Result_NbPoints) = PermDum(1) * .P_ref - .Pressure_SI(0)
+                .Result_PressProf(Idexp(1), .Result_NbPoints) = P_Interp(1) * .P_ref - .Pressure_SI(0)
             Next
 
         End With
