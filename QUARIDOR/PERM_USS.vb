@@ -1245,10 +1245,10 @@ ExitSimul:
     Private Sub USS_Result_PressProf(ByRef Pext(,) As Double)
         'output of pressure profile
         Dim i As Short
-        Dim Idexp() As Short
+        Dim Idx_Prof() As Short
         Dim P_Interp() As Double
 
-        ReDim Idexp(2)
+        ReDim Idx_Prof(2)
         ReDim P_Interp(2)
 
         With Permeability_USS
@@ -1261,25 +1261,25 @@ ExitSimul:
                 (.Temps_Courant_Simul - (.Result_Time(.Result_NbPoints) / .Tps_Ref)) * (Pext(.K_Out, .Itime) - Pext(.K_Out, .Itime - 1)) / .USS_Dt
 
             'conversion vers le systeme d'unites international
-            Idexp(1) = 1
-            Idexp(2) = .P_Prof_NbPts
+            Idx_Prof(1) = 1
+            Idx_Prof(2) = .P_Prof_NbPts
             ' Position 1 of the profile always holds reservoir 2 and the last position always
             ' holds reservoir 1, whatever the flow direction.
-            .Result_PressProf(Idexp(.K_Out), .Result_NbPoints) = P_Interp(.K_In) * .P_ref - .Pressure_SI(0)
-            .Result_PressProf(Idexp(.K_In), .Result_NbPoints) = P_Interp(.K_Out) * .P_ref - .Pressure_SI(0)
+            .Result_PressProf(Idx_Prof(.K_Out), .Result_NbPoints) = P_Interp(.K_In) * .P_ref - .Pressure_SI(0)
+            .Result_PressProf(Idx_Prof(.K_In), .Result_NbPoints) = P_Interp(.K_Out) * .P_ref - .Pressure_SI(0)
 
-            Idexp(1) = 1
-            Idexp(2) = .Nb_Maille
+            Idx_Prof(1) = 1
+            Idx_Prof(2) = .Nb_Maille
             ' Cell 1 always sits on the K_In side, so the cells are listed backwards when K_In = 1
             ' (ListOrder = -1) and forwards when K_In = 2.
             Dim ListOrder As Short = -(.K_Out - .K_In)
-            For i = Idexp(.K_Out) To Idexp(.K_In) Step ListOrder
-                Idexp(1) = Idexp(1) + 1
+            For i = Idx_Prof(.K_Out) To Idx_Prof(.K_In) Step ListOrder
+                Idx_Prof(1) = Idx_Prof(1) + 1
                 ' This moves the cell pressure back from the end of the step to the output time by
                 ' linear interpolation.
                 P_Interp(1) = .P_Prof(i) - _
                     (.Temps_Courant_Simul - (.Result_Time(.Result_NbPoints) / .Tps_Ref)) * (.P_Prof(i) - .P_ProfOld(i)) / .USS_Dt
-                .Result_PressProf(Idexp(1), .Result_NbPoints) = P_Interp(1) * .P_ref - .Pressure_SI(0)
+                .Result_PressProf(Idx_Prof(1), .Result_NbPoints) = P_Interp(1) * .P_ref - .Pressure_SI(0)
             Next
 
         End With
