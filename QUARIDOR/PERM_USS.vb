@@ -1454,7 +1454,7 @@ ErrMsg:
 
         Dim txt() As String
         Dim ParaT() As String
-        Dim ParaO() As Boolean
+        Dim Param_Fitted() As Boolean
 
         With Permeability
             '1: valeurs positives de la permeabilite renseignees
@@ -1481,7 +1481,7 @@ ErrMsg:
             'TEST 4-volume of each reservoir is not null
             ReDim txt(3)
             ReDim ParaT(2)
-            ReDim ParaO(2)
+            ReDim Param_Fitted(2)
             With Permeability_USS
                 Select Case Permeability.Type_Experiment
                     Case "Vup-Vdown"
@@ -1616,11 +1616,11 @@ ErrMsg:
 
                     'TEST 9: initial_guess vs bounds
                     ParaT(0) = "K" : ParaT(1) = "Beta" : ParaT(2) = "b"
-                    ParaO(0) = Permeability.K_Fit : ParaO(1) = Permeability.beta_Fit : ParaO(2) = Permeability.b_Fit
+                    Param_Fitted(0) = Permeability.K_Fit : Param_Fitted(1) = Permeability.beta_Fit : Param_Fitted(2) = Permeability.b_Fit
                     Dim init_value As Double
 
                     For i = 0 To 2
-                        If .BoundsActivated(i) And ParaO(i) Then
+                        If .BoundsActivated(i) And Param_Fitted(i) Then
                             ' A True comparison is -1, so this picks K_Initial_SI for i = 0,
                             ' beta_Initial_SI for i = 1 and b_Initial_SI for i = 2.
                             init_value = -(i = 0) * Permeability.K_Initial_SI - (i = 1) * Permeability.beta_Initial_SI - (i = 2) * Permeability.b_Initial_SI
@@ -1638,7 +1638,7 @@ ErrMsg:
                         End If
                     Next
 
-                    If .LowerBounds_SI(0) = 0 And ParaO(0) = True And .BoundsActivated(0) Then Message = "K lower bound is zero."
+                    If .LowerBounds_SI(0) = 0 And Param_Fitted(0) = True And .BoundsActivated(0) Then Message = "K lower bound is zero."
                     If Txt(0) <> "" Then
                         If Message = "" Then
                             Message = "Lower bound greater than initial guess, check: " & Txt(0)
