@@ -1453,7 +1453,7 @@ ErrMsg:
         Dim Dp As Double
 
         Dim txt() As String
-        Dim ParaT() As String
+        Dim Param_Names() As String
         Dim Param_Fitted() As Boolean
 
         With Permeability
@@ -1480,7 +1480,7 @@ ErrMsg:
 
             'TEST 4-volume of each reservoir is not null
             ReDim txt(3)
-            ReDim ParaT(2)
+            ReDim Param_Names(2)
             ReDim Param_Fitted(2)
             With Permeability_USS
                 Select Case Permeability.Type_Experiment
@@ -1615,7 +1615,7 @@ ErrMsg:
                     If Message <> "" Then Message = "No data to fit. Load " & Message & " first."
 
                     'TEST 9: initial_guess vs bounds
-                    ParaT(0) = "K" : ParaT(1) = "Beta" : ParaT(2) = "b"
+                    Param_Names(0) = "K" : Param_Names(1) = "Beta" : Param_Names(2) = "b"
                     Param_Fitted(0) = Permeability.K_Fit : Param_Fitted(1) = Permeability.beta_Fit : Param_Fitted(2) = Permeability.b_Fit
                     Dim init_value As Double
 
@@ -1629,12 +1629,12 @@ ErrMsg:
                             'TEST 9.3 upper bounds smaller than initial guess
                             'TEST 9.4 upper and lower bounds equal
                             If .LowerBounds_SI(i) > init_value Then
-                                Txt(0) = Txt(0) & " " & ParaT(i)
+                                Txt(0) = Txt(0) & " " & Param_Names(i)
                             ElseIf .LowerBounds_SI(i) < 0 Then
-                                Txt(3) = Txt(3) & " " & ParaT(i)
+                                Txt(3) = Txt(3) & " " & Param_Names(i)
                             End If
-                            If .UpperBounds_SI(i) < init_value Then Txt(1) = Txt(1) & " " & ParaT(i)
-                            If .LowerBounds_SI(i) = .UpperBounds_SI(i) Then Txt(2) = Txt(2) & " " & ParaT(i)
+                            If .UpperBounds_SI(i) < init_value Then Txt(1) = Txt(1) & " " & Param_Names(i)
+                            If .LowerBounds_SI(i) = .UpperBounds_SI(i) Then Txt(2) = Txt(2) & " " & Param_Names(i)
                         End If
                     Next
 
