@@ -522,11 +522,11 @@ Err_Trap_Success:
             .Error_Pout = 0
             .Error_Pin_Pout = 0
 
-            Dim typ As Integer
-            typ = .Optimized_NbPoints(1)
-            NbPoints = typ ' Analytical_USS_Npts
-            .Analytical_USS_Npts = typ
-            If typ = 0 Then Exit Sub
+            Dim NbPts_Opt As Integer
+            NbPts_Opt = .Optimized_NbPoints(1)
+            NbPoints = NbPts_Opt ' Analytical_USS_Npts
+            .Analytical_USS_Npts = NbPts_Opt
+            If NbPts_Opt = 0 Then Exit Sub
             ReDim Preserve .Analytical_USS_P(2, 3, NbPoints)
 
             If .P_Fit(.K_In) Then
