@@ -1007,11 +1007,11 @@ FinError_:
         Dim Borne(1) As Integer
         Dim Erreur_f As Double = 0
         Dim Pa As Double
-        Dim Analytic(2) As String
+        Dim Extremite(2) As String
         With Permeability_USS
 
-            Analytic(.K_In) = "inlet"
-            Analytic(.K_Out) = "outlet"
+            Extremite(.K_In) = "inlet"
+            Extremite(.K_Out) = "outlet"
             If .P_Fit(.K_In) Then
                 Borne(0) = .K_In
                 Borne(1) = .K_In
@@ -1036,7 +1036,7 @@ FinError_:
                     If ii = 0 Then Continue For
 
                     For k = 1 To ii
-                        Pa = USS_Anal_P(.Optimized_Time(i, k) / .Tps_Ref, Analytic(i)) * .P_ref
+                        Pa = USS_Anal_P(.Optimized_Time(i, k) / .Tps_Ref, Extremite(i)) * .P_ref
                         Fct(j) = (Pa - .Optimized_Pressure(i, k)) / .P_ref
                         Erreur_f = Erreur_f + Fct(j) ^ 2
                         j = j + 1
