@@ -23,13 +23,13 @@ Module PDOS_Optim
         Dim TOL As Double
         Dim Flag_Error As Boolean
         Dim Messages, Messages_Error As String
-        Dim verif As Integer
+        Dim Nb_Max As Integer
         Dim indice_save As Integer
 
         On Error GoTo Erreur_Stop
 
         Messages = ""
-        Messages_Error = "" : verif = 0
+        Messages_Error = "" : Nb_Max = 0
         Navigation.Flag_OptimStop = False
         Messages_Error = vbLf
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
@@ -74,9 +74,9 @@ Module PDOS_Optim
             ' For example, NbVar 3 and Nb 1 give 2 * 3 * 19 + 4 + 5 + 68 = 191 as the upper index.
             DF = New Double(2 * NbVar * (NbVar + 16) + 4 * Nb + 5 * Nb + 68) {}
             DELTA = New Double(Nb) {} ' work
-            If Nb > NbVar Then verif = Nb Else verif = NbVar
+            If Nb > NbVar Then Nb_Max = Nb Else Nb_Max = NbVar
             ' Sized from the larger of Nb and NbVar.
-            IOH = New Integer(19 + verif) {} ' work
+            IOH = New Integer(19 + Nb_Max) {} ' work
             X_Prec = New Double(NbVar) {} ' for fitting
             DinitGrad = New Double(NbVar) {}
             .PremierPassage = True ' necessary for HE01A .PREMIER
