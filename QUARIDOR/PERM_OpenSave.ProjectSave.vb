@@ -283,7 +283,7 @@ EH:
         Dim K As Integer
 
         Dim tabIndice() As Integer
-        Dim TempSeparate As String
+        Dim WhichData As String
 
         J = 1
         Do
@@ -366,7 +366,7 @@ EH:
 
         End Select
 
-        TempSeparate = "data" & VB.vbTab & "edit" & VB.vbTab & "analytical" & VB.vbTab & "simulation" & VB.vbTab
+        WhichData = "data" & VB.vbTab & "edit" & VB.vbTab & "analytical" & VB.vbTab & "simulation" & VB.vbTab
 
         ' tabIndice has no elements for categories other than permeability and darcypress.
         For K = 1 To tabIndice.Length - 1
@@ -385,7 +385,7 @@ EH:
                 End Select
 
                 Call GEN_Calcul_GraphData_RawData(VAR_InfoGraph_XY(Indice))
-                Call GEN_Data_To_AsciiVar(Indice, .AsciiNbRows, .AsciiNbCols, .ligne, TempSeparate, VAR_GraphData(Indice))
+                Call GEN_Data_To_AsciiVar(Indice, .AsciiNbRows, .AsciiNbCols, .ligne, WhichData, VAR_GraphData(Indice))
                 With VAR_InfoGraph_XY(Indice)
                     ' Raw data for edit points is recalculated only when its units differ from the
                     ' XY graph's.
