@@ -125,10 +125,10 @@ End_PERMOpen_DarcyPress_RawChannel:
 
         Dim no As Short
         Dim o_VAR_DataPoints(11) As Datapoints
-        Dim o_test As Datapoints
+        Dim Empty_DataPoints As Datapoints
         Dim o_VAR_InfoGraph_XY(11) As InfoGraph
         Dim o_VAR_DisplayGraph_XY(11) As displaygraph
-        o_test.Initialize()
+        Empty_DataPoints.Initialize()
         o_VAR_DataPoints.Initialize()
         o_VAR_InfoGraph_XY.Initialize()
         o_VAR_DisplayGraph_XY.Initialize()
@@ -153,7 +153,7 @@ End_PERMOpen_DarcyPress_RawChannel:
         'On efface toutes les valeurs
         For no = 17 To 29
             VAR_DisplayGraph_XY(no).Visible = False
-            If no <= 20 Then VAR_DataPoints(no) = o_test.Clone
+            If no <= 20 Then VAR_DataPoints(no) = Empty_DataPoints.Clone
         Next
 
         If GEN_Info.Categorie = "darcypress" Then
@@ -161,7 +161,7 @@ End_PERMOpen_DarcyPress_RawChannel:
             For no = 0 To 3
                 J = Channel(no + 1).I_Data_Display
 
-                VAR_DataPoints(J) = o_test.Clone
+                VAR_DataPoints(J) = Empty_DataPoints.Clone
                 If GEN_FlagOpenSave.InfoGraph_XY(no + 17) Then
                     VAR_InfoGraph_XY(J) = o_VAR_InfoGraph_XY(no).Clone
                     VAR_DisplayGraph_XY(J) = o_VAR_DisplayGraph_XY(no).Clone
