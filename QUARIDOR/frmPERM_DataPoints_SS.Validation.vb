@@ -18,7 +18,7 @@ Partial Friend Class frmPERM_DataPoints_SS
         Dim Number_Of_Points As Integer
         Dim N As Integer
         Dim dTemp As Double
-        Dim lVariable As Integer
+        Dim Var_Nb_Old As Integer
         Dim flagInitializeDG As Boolean = False
 
         flextable.EndEdit()
@@ -435,7 +435,7 @@ Partial Friend Class frmPERM_DataPoints_SS
 
             ' Graph 1's Var_Nb is captured before all six are reset. It is the only reference
             ' value for deciding which open graphs to close.
-            lVariable = GEN_Defaut.VAR_DisplayGraph_XY(1).Var_Nb
+            Var_Nb_Old = GEN_Defaut.VAR_DisplayGraph_XY(1).Var_Nb
             For i = 1 To 6 : GEN_Defaut.VAR_DisplayGraph_XY(i).Var_Nb = 1 : Next i
 
             ' Var_Nb becomes 2 as soon as two consecutive points have different symbols, and stays
@@ -452,7 +452,7 @@ Partial Friend Class frmPERM_DataPoints_SS
             For i = 1 To 6
                 ' A visible graph is closed when the new Var_Nb differs from graph 1's previous
                 ' value. All six graphs are compared against that same previous value.
-                If lVariable <> GEN_Defaut.VAR_DisplayGraph_XY(i).Var_Nb And GEN_Defaut.VAR_DisplayGraph_XY(i).Visible Then
+                If Var_Nb_Old <> GEN_Defaut.VAR_DisplayGraph_XY(i).Var_Nb And GEN_Defaut.VAR_DisplayGraph_XY(i).Visible Then
                     GEN_Defaut.frmVAR_Graph_XY(i).Close()
                 End If
             Next i
