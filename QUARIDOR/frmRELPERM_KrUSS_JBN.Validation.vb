@@ -6,7 +6,7 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
 
     Public Sub Validate_Renamed()
 
-        Dim Volume, InjFactor As Double
+        Dim Volume, SatFactor As Double
         Dim Message As String = ""
         Dim NonBlocTime As Boolean = False
 
@@ -69,8 +69,8 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
                     TPF_flow.BlocTime_2_SI(1) = .CstRate_SI
             End Select
             JBN_CalculKr.SatUnit = cbo_SatInit_SatUnit.Text
-            InjFactor = Factor_Unit("saturation", JBN_CalculKr.SatUnit)
-            TPF_flow.SatInit_SI = CDbl(txtSatInit.Text) * InjFactor
+            SatFactor = Factor_Unit("saturation", JBN_CalculKr.SatUnit)
+            TPF_flow.SatInit_SI = CDbl(txtSatInit.Text) * SatFactor
             TPF_flow.KrInit = CDbl(txtKrInit.Text)
             With TPF_flow
                 .BT_Time_U = cboBT_Time_U.Text
@@ -93,8 +93,8 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
                 .Monotonuous = CheckMonotonuous.CheckState
                 .Positive_Kr = checkPositive_Kr.CheckState
                 .Positive_Nul = CheckPositive_Nul.CheckState
-                InjFactor = Factor_Unit("saturation", .SatUnit)
-                TPF_flow.SatInit_SI = CDbl(txtSatInit.Text) * InjFactor
+                SatFactor = Factor_Unit("saturation", .SatUnit)
+                TPF_flow.SatInit_SI = CDbl(txtSatInit.Text) * SatFactor
                 TPF_flow.KrInit = CDbl(txtKrInit.Text)
                 ' Affich_graph is used as the index into the limit control arrays. Values other
                 ' than 0 or 1 leave every limit unchanged.
@@ -104,8 +104,8 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
                         .LargerSat_Sat_Auto = checkLargerX_Auto(.Affich_graph).CheckState
                         .LowerSat_Kr_Auto = checkLowerY_Auto(.Affich_graph).CheckState
                         .LargerSat_Kr_Auto = checkLargerY_Auto(.Affich_graph).CheckState
-                        If .LowerSat_Sat_Auto = False Then .LowerSat_Sat_Value = CDbl(txtLowerX_Value(.Affich_graph).Text) * InjFactor
-                        If .LargerSat_Sat_Auto = False Then .LargerSat_Sat_Value = CDbl(txtLargerX_Value(.Affich_graph).Text) * InjFactor
+                        If .LowerSat_Sat_Auto = False Then .LowerSat_Sat_Value = CDbl(txtLowerX_Value(.Affich_graph).Text) * SatFactor
+                        If .LargerSat_Sat_Auto = False Then .LargerSat_Sat_Value = CDbl(txtLargerX_Value(.Affich_graph).Text) * SatFactor
                         ' The Kr limits are used as entered and are not scaled by the saturation
                         ' factor.
                         If .LowerSat_Kr_Auto = False Then .LowerSat_Kr_Value = CDbl(txtLowerY_Value(.Affich_graph).Text)
@@ -119,8 +119,8 @@ Partial Friend Class frmRELPERM_KrUSS_JBN
                         ' - S * factor - SatImmobile_SI. For example, 0.3 with factor 1 and
                         ' SatImmobile_SI 0.2 gives 0.5. This mapping reverses order, which is why
                         ' the lower limit is read from the "larger" box and the reverse.
-                        If .LowerSat_Sat_Auto = False Then .LowerSat_Sat_Value = 1 - CDbl(txtLargerX_Value(.Affich_graph).Text) * InjFactor - TPF_flow.SatImmobile_SI
-                        If .LargerSat_Sat_Auto = False Then .LargerSat_Sat_Value = 1 - CDbl(txtLowerX_Value(.Affich_graph).Text) * InjFactor - TPF_flow.SatImmobile_SI
+                        If .LowerSat_Sat_Auto = False Then .LowerSat_Sat_Value = 1 - CDbl(txtLargerX_Value(.Affich_graph).Text) * SatFactor - TPF_flow.SatImmobile_SI
+                        If .LargerSat_Sat_Auto = False Then .LargerSat_Sat_Value = 1 - CDbl(txtLowerX_Value(.Affich_graph).Text) * SatFactor - TPF_flow.SatImmobile_SI
                         If .LowerSat_Kr_Auto = False Then .LowerSat_Kr_Value = CDbl(txtLargerY_Value(.Affich_graph).Text)
                         If .LargerSat_Kr_Auto = False Then .LargerSat_Kr_Value = CDbl(txtLowerY_Value(.Affich_graph).Text)
                 End Select
