@@ -167,12 +167,12 @@ Friend Class frmPERM_Klinkenberg_correlation
 
     Private Sub cmdCalculate_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles cmdCalculate.Click
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
-        Dim MathResult As Boolean
+        Dim NoMesg As Boolean
 
         ' This reads the text boxes into the SI fields first, so the calculation uses what is on
         ' screen.
         Validate_Renamed()
-        Call Klinkenberg_correlation_calcul(MathResult)
+        Call Klinkenberg_correlation_calcul(NoMesg)
 
         Call Actualise_Frames()
     End Sub
