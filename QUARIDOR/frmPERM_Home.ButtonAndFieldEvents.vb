@@ -192,8 +192,8 @@ Partial Friend Class frmPERM_Home
         ' Any exception from the correlation is ignored, so the window is still activated showing
         ' what the first refresh gave.
         Try
-            Dim Flag_automatic_plot As Boolean = False
-            Klinkenberg_correlation_calcul(Flag_automatic_plot)
+            Dim NoMesg As Boolean = False
+            Klinkenberg_correlation_calcul(NoMesg)
             frmPERM_Klinkenberg_correlation.Actualise_Frames()
         Catch eg As Exception
         End Try
