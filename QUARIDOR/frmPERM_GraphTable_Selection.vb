@@ -243,7 +243,7 @@ Friend Class frmPERM_GraphTable_Selection
 
         On Error Resume Next
 
-        Dim O_Legend(2), i_Main As Short
+        Dim Nb_Windows(2), i_Main As Short
         ' Each list starts with one slot, so with no window of a kind the saved array holds a single
         ' 0, the empty value that the save and the layout buttons expect.
         Dim i_Graph_XY(0) As Integer, i_Graph_LED(0) As Integer, i_Forms(0) As Integer
@@ -256,21 +256,21 @@ Friend Class frmPERM_GraphTable_Selection
                 ' of the saved layout, and every other open form is stored by its tag number.
                 Select Case .Tag
                     Case CStr(60) 'Graph XY
-                        ReDim Preserve i_Graph_XY(O_Legend(0))
-                        i_Graph_XY(O_Legend(0)) = CType(oFreeForm, frmGEN_Graph_XY).FrmIndex
-                        O_Legend(0) += 1
+                        ReDim Preserve i_Graph_XY(Nb_Windows(0))
+                        i_Graph_XY(Nb_Windows(0)) = CType(oFreeForm, frmGEN_Graph_XY).FrmIndex
+                        Nb_Windows(0) += 1
 
                     Case CStr(72) 'Graph LED
-                        ReDim Preserve i_Graph_LED(O_Legend(1))
-                        i_Graph_LED(O_Legend(1)) = CType(oFreeForm, frmGEN_LED).FrmIndex
-                        O_Legend(1) += 1
+                        ReDim Preserve i_Graph_LED(Nb_Windows(1))
+                        i_Graph_LED(Nb_Windows(1)) = CType(oFreeForm, frmGEN_LED).FrmIndex
+                        Nb_Windows(1) += 1
 
                     Case CStr(59), CStr(66), CStr(67), CStr(73), CStr(94), CStr(95), CStr(98) _
                         , CType(100, String) To CType(103, String)
                     Case Else
-                        ReDim Preserve i_Forms(O_Legend(2))
-                        i_Forms(O_Legend(2)) = CType(oFreeForm.Tag, Int32)
-                        O_Legend(2) += 1
+                        ReDim Preserve i_Forms(Nb_Windows(2))
+                        i_Forms(Nb_Windows(2)) = CType(oFreeForm.Tag, Int32)
+                        Nb_Windows(2) += 1
 
                 End Select
             End With
