@@ -45,7 +45,7 @@ Friend Class frmPERM_DarcyPress_Experiment
     Private Sub frmPERM_DarcyPress_Experiment_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Load
         ' KeyPreview lets the form's key handlers see keystrokes before the focused control does.
         KeyPreview = True
-        Dim NumMaxF As Short
+        Dim iSlot As Short
         Dim ControlArray() As Object
 
         ' Each control array is filled from the designer controls whose names start with the given
@@ -147,19 +147,19 @@ Friend Class frmPERM_DarcyPress_Experiment
         ' Validate_Renamed half-way through loading.
         GEN_Defaut.Navigation.Flag_ActualiseFrames = True
 
-        For NumMaxF = 0 To 4
-            GEN_Combo_Unit(cboUnit_Pressure(NumMaxF), "pressure")
-        Next NumMaxF
+        For iSlot = 0 To 4
+            GEN_Combo_Unit(cboUnit_Pressure(iSlot), "pressure")
+        Next iSlot
 
         ' Only index 2 has a volume unit combo.
-        NumMaxF = 2
-        GEN_Combo_Unit(cboUnit_Vol_USS(NumMaxF), "volume")
+        iSlot = 2
+        GEN_Combo_Unit(cboUnit_Vol_USS(iSlot), "volume")
 
-        NumMaxF = 1
+        iSlot = 1
         With Permeability_USS
             ' CShort(True) is -1, and Math.Abs turns it into 1, which is CheckState.Checked. So
             ' the box is checked exactly when Vol_USS_SI(1) + Vol_Saved_SI(1, 1) is 0.
-            CheckNoVdown.CheckState = Math.Abs(CShort(.Vol_USS_SI(NumMaxF) + .Vol_Saved_SI(NumMaxF, 1) = 0))
+            CheckNoVdown.CheckState = Math.Abs(CShort(.Vol_USS_SI(iSlot) + .Vol_Saved_SI(iSlot, 1) = 0))
         End With
 
         ' Index 95 matches the form's Tag. It is cleared again in FormClosed.
@@ -278,7 +278,7 @@ Friend Class frmPERM_DarcyPress_Experiment
         Validate_Renamed()
     End Sub
     Sub Actualise_ExperimentType()
-        Dim NumMaxF As Short
+        Dim iSlot As Short
 
         With Permeability_USS
             OptionInitSampleP(0).Enabled = True
@@ -295,18 +295,18 @@ Friend Class frmPERM_DarcyPress_Experiment
             Case Else
                     _Frame_Pressure_4.Enabled = (-1)
                     _Frame_Pressure_3.Enabled = (-1)
-                    NumMaxF = 3
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "pressure from data"
-                    NumMaxF = 4
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "pressure from data"
+                    iSlot = 3
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "pressure from data"
+                    iSlot = 4
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "pressure from data"
             End Select
 
             ' Only the set-up option that fits the experiment type is left enabled, and it is
@@ -319,120 +319,120 @@ Friend Class frmPERM_DarcyPress_Experiment
                     OptionSetUp(1).Enabled = False
                     OptionSetUp(2).Enabled = True
                     OptionSetUp(2).Checked = True
-                    NumMaxF = 2
-                    OptionP_Initial(NumMaxF).Visible = False
-                    OptionP_Constant(NumMaxF).Visible = True
-                    OptionP_Constant(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "from data"
-                    NumMaxF = 1
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "initial pressure from data"
+                    iSlot = 2
+                    OptionP_Initial(iSlot).Visible = False
+                    OptionP_Constant(iSlot).Visible = True
+                    OptionP_Constant(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "from data"
+                    iSlot = 1
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "initial pressure from data"
                 Case "Vup-Pdown"
                     OptionSetUp(0).Enabled = False
                     OptionSetUp(1).Enabled = True
                     OptionSetUp(1).Checked = True
                     OptionSetUp(2).Enabled = False
-                    NumMaxF = 2
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "initial pressure from data"
-                    NumMaxF = 1
-                    OptionP_Constant(NumMaxF).Visible = True
-                    OptionP_Constant(NumMaxF).Enabled = True
-                    OptionP_Initial(NumMaxF).Visible = False
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "from data"
+                    iSlot = 2
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "initial pressure from data"
+                    iSlot = 1
+                    OptionP_Constant(iSlot).Visible = True
+                    OptionP_Constant(iSlot).Enabled = True
+                    OptionP_Initial(iSlot).Visible = False
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "from data"
                 Case "Vup-Vdown"
                     OptionSetUp(0).Enabled = True
                     OptionSetUp(0).Checked = True
                     OptionSetUp(1).Enabled = False
                     OptionSetUp(2).Enabled = False
-                    NumMaxF = 2
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "initial pressure from data"
-                    NumMaxF = 1
-                    OptionP_Constant(NumMaxF).Visible = False
-                    OptionP_Initial(NumMaxF).Visible = True
-                    OptionP_Initial(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Enabled = True
-                    OptionP_From_File(NumMaxF).Text = "initial pressure from data"
+                    iSlot = 2
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "initial pressure from data"
+                    iSlot = 1
+                    OptionP_Constant(iSlot).Visible = False
+                    OptionP_Initial(iSlot).Visible = True
+                    OptionP_Initial(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Enabled = True
+                    OptionP_From_File(iSlot).Text = "initial pressure from data"
                 ' For customized and deflating, the set-up options and pressure choices are left
                 ' as they were.
                 Case "customized", "deflating"
 
             End Select
 
-            For NumMaxF = 1 To 4
-                Select Case .Type_Pressure(NumMaxF)
+            For iSlot = 1 To 4
+                Select Case .Type_Pressure(iSlot)
                     Case "from_file"
-                        txt_Pressure(NumMaxF).Enabled = (0)
-                        cboUnit_Pressure(NumMaxF).Enabled = True
+                        txt_Pressure(iSlot).Enabled = (0)
+                        cboUnit_Pressure(iSlot).Enabled = True
                     Case Else
-                        txt_Pressure(NumMaxF).Enabled = True
-                        cboUnit_Pressure(NumMaxF).Enabled = True
+                        txt_Pressure(iSlot).Enabled = True
+                        cboUnit_Pressure(iSlot).Enabled = True
                 End Select
-            Next NumMaxF
+            Next iSlot
 
             ' With an imposed upstream pressure the up-volume fields are disabled. With an imposed
             ' downstream pressure the down-volume fields are disabled.
             Select Case Permeability.Type_Experiment
                 Case "Pup-Vdown"
-                    NumMaxF = 1
-                    LabelVol(NumMaxF).Enabled = (-1)
+                    iSlot = 1
+                    LabelVol(iSlot).Enabled = (-1)
                     CheckNoVdown.Enabled = (-1)
-                    NumMaxF = 2
-                    LabelVol(NumMaxF).Enabled = (0)
-                    txtVol_USS(NumMaxF).Enabled = (0)
-                    cboUnit_Vol_USS(NumMaxF).Enabled = (0)
-                    cboVolSaved(NumMaxF).Enabled = (0)
+                    iSlot = 2
+                    LabelVol(iSlot).Enabled = (0)
+                    txtVol_USS(iSlot).Enabled = (0)
+                    cboUnit_Vol_USS(iSlot).Enabled = (0)
+                    cboVolSaved(iSlot).Enabled = (0)
                 Case "Vup-Pdown"
-                    NumMaxF = 1
-                    LabelVol(NumMaxF).Enabled = (0)
+                    iSlot = 1
+                    LabelVol(iSlot).Enabled = (0)
                     CheckNoVdown.Enabled = (0)
-                    NumMaxF = 2
-                    LabelVol(NumMaxF).Enabled = (-1)
-                    txtVol_USS(NumMaxF).Enabled = (-1)
-                    cboUnit_Vol_USS(NumMaxF).Enabled = (-1)
-                    cboVolSaved(NumMaxF).Enabled = True
+                    iSlot = 2
+                    LabelVol(iSlot).Enabled = (-1)
+                    txtVol_USS(iSlot).Enabled = (-1)
+                    cboUnit_Vol_USS(iSlot).Enabled = (-1)
+                    cboVolSaved(iSlot).Enabled = True
                 Case "Vup-Vdown"
-                    NumMaxF = 1
-                    LabelVol(NumMaxF).Enabled = (-1)
+                    iSlot = 1
+                    LabelVol(iSlot).Enabled = (-1)
                     CheckNoVdown.Enabled = (-1)
-                    NumMaxF = 2
-                    LabelVol(NumMaxF).Enabled = (-1)
-                    txtVol_USS(NumMaxF).Enabled = (-1)
-                    cboUnit_Vol_USS(NumMaxF).Enabled = (-1)
-                    cboVolSaved(NumMaxF).Enabled = (-1)
+                    iSlot = 2
+                    LabelVol(iSlot).Enabled = (-1)
+                    txtVol_USS(iSlot).Enabled = (-1)
+                    cboUnit_Vol_USS(iSlot).Enabled = (-1)
+                    cboVolSaved(iSlot).Enabled = (-1)
             End Select
         End With
 
     End Sub
     Sub Actualise_Format()
-        Dim NumMaxF As Integer
+        Dim iSlot As Integer
 
         With Permeability_USS
-            NumMaxF = 0
-            .Pressure_F(NumMaxF) = txt_Pressure(NumMaxF).AccessibleDescription
+            iSlot = 0
+            .Pressure_F(iSlot) = txt_Pressure(iSlot).AccessibleDescription
 
-            NumMaxF = 2
-            .Vol_USS_F(NumMaxF) = txtVol_USS(NumMaxF).AccessibleDescription
+            iSlot = 2
+            .Vol_USS_F(iSlot) = txtVol_USS(iSlot).AccessibleDescription
 
-            For NumMaxF = 1 To 2
-                .Pressure_F(NumMaxF) = txt_Pressure(NumMaxF).AccessibleDescription
-            Next NumMaxF
+            For iSlot = 1 To 2
+                .Pressure_F(iSlot) = txt_Pressure(iSlot).AccessibleDescription
+            Next iSlot
 
-            For NumMaxF = 3 To 4
-                .Pressure_F(NumMaxF) = txt_Pressure(NumMaxF).AccessibleDescription
-            Next NumMaxF
+            For iSlot = 3 To 4
+                .Pressure_F(iSlot) = txt_Pressure(iSlot).AccessibleDescription
+            Next iSlot
         End With
     End Sub
     Sub Actualise_Frames()
@@ -449,7 +449,7 @@ Friend Class frmPERM_DarcyPress_Experiment
         LabelSampleName.Text = Permeability.Type_Experiment.ToString() & " - Sample: " & GEN_Defaut.GEN_Info.SampleName
         Actualise_ExperimentType()
 
-        Dim NumMaxF As Integer
+        Dim iSlot As Integer
         Dim Valeur As Double
 
         With Permeability_USS
@@ -459,51 +459,51 @@ Friend Class frmPERM_DarcyPress_Experiment
             OptionInitSampleP(2).Checked = (.P_Init_Sample = "P1P2")
 
             'Init Press
-            For NumMaxF = 0 To 4
-                OptionP_Constant(NumMaxF).Checked = (.Type_Pressure(NumMaxF) = "constant")
-                OptionP_Initial(NumMaxF).Checked = (.Type_Pressure(NumMaxF) = "initial")
-                OptionP_From_File(NumMaxF).Checked = (.Type_Pressure(NumMaxF) = "from_file")
+            For iSlot = 0 To 4
+                OptionP_Constant(iSlot).Checked = (.Type_Pressure(iSlot) = "constant")
+                OptionP_Initial(iSlot).Checked = (.Type_Pressure(iSlot) = "initial")
+                OptionP_From_File(iSlot).Checked = (.Type_Pressure(iSlot) = "from_file")
                 ' An empty unit defaults to bar, and that default is written back into the data.
                 ' The text box shows Pressure_SI divided by the unit factor.
-                If .Pressure_U(NumMaxF) = "" Then .Pressure_U(NumMaxF) = "bar"
-                cboUnit_Pressure(NumMaxF).Text = .Pressure_U(NumMaxF)
-                Valeur = .Pressure_SI(NumMaxF) / Factor_Unit("pressure", .Pressure_U(NumMaxF))
-                txt_Pressure(NumMaxF).Text = Format(Valeur, .Pressure_F(NumMaxF))
+                If .Pressure_U(iSlot) = "" Then .Pressure_U(iSlot) = "bar"
+                cboUnit_Pressure(iSlot).Text = .Pressure_U(iSlot)
+                Valeur = .Pressure_SI(iSlot) / Factor_Unit("pressure", .Pressure_U(iSlot))
+                txt_Pressure(iSlot).Text = Format(Valeur, .Pressure_F(iSlot))
                 ' AccessibleDescription carries the format string. Actualise_Format reads it back
                 ' into Pressure_F.
-                txt_Pressure(NumMaxF).AccessibleDescription = .Pressure_F(NumMaxF)
-            Next NumMaxF
+                txt_Pressure(iSlot).AccessibleDescription = .Pressure_F(iSlot)
+            Next iSlot
 
             'Vol
-            NumMaxF = 1
+            iSlot = 1
             ' The check box is recomputed only when a saved down volume exists. It is checked when
             ' the current down volume is zero or negative.
-            If .Vol_Saved_SI(NumMaxF, 1) > 0 Then
-                CheckNoVdown.CheckState = Math.Abs(CShort(.Vol_USS_SI(NumMaxF) <= 0))
+            If .Vol_Saved_SI(iSlot, 1) > 0 Then
+                CheckNoVdown.CheckState = Math.Abs(CShort(.Vol_USS_SI(iSlot) <= 0))
             End If
             ' The V down label is greyed when there is no down volume or when the downstream
             ' pressure is imposed.
-            LabelVol(NumMaxF).Enabled = (CheckNoVdown.CheckState = System.Windows.Forms.CheckState.Unchecked) And (Not .P_Impose(NumMaxF))
-            If LabelVol(NumMaxF).Enabled Then
-                If .Vol_USS_U(NumMaxF) = "" Then .Vol_USS_U(NumMaxF) = "cm3"
-                Valeur = .Vol_USS_SI(NumMaxF) / Factor_Unit("volume", .Vol_USS_U(NumMaxF))
-                LabelVol(NumMaxF).Text = ("V down     " & Format(Valeur, .Vol_USS_F(NumMaxF)) & "   " & .Vol_USS_U(NumMaxF))
+            LabelVol(iSlot).Enabled = (CheckNoVdown.CheckState = System.Windows.Forms.CheckState.Unchecked) And (Not .P_Impose(iSlot))
+            If LabelVol(iSlot).Enabled Then
+                If .Vol_USS_U(iSlot) = "" Then .Vol_USS_U(iSlot) = "cm3"
+                Valeur = .Vol_USS_SI(iSlot) / Factor_Unit("volume", .Vol_USS_U(iSlot))
+                LabelVol(iSlot).Text = ("V down     " & Format(Valeur, .Vol_USS_F(iSlot)) & "   " & .Vol_USS_U(iSlot))
             End If
 
             'Sum
-            NumMaxF = 2
+            iSlot = 2
             ' An index of 0 ("V ") means the user types the volume. Any other index takes the
             ' saved volume of that rank, so the box is shown read-only.
-            cboVolSaved(NumMaxF).SelectedIndex = .Vol_Index(NumMaxF)
-            If .Vol_USS_U(NumMaxF) = "" Then .Vol_USS_U(NumMaxF) = "cm3"
-            cboUnit_Vol_USS(NumMaxF).Text = .Vol_USS_U(NumMaxF)
-            Valeur = .Vol_USS_SI(NumMaxF) / Factor_Unit("volume", .Vol_USS_U(NumMaxF))
-            txtVol_USS(NumMaxF).Text = Format(Valeur, .Vol_USS_F(NumMaxF))
-            txtVol_USS(NumMaxF).AccessibleDescription = .Vol_USS_F(NumMaxF)
-            If .Vol_Index(NumMaxF) <> 0 Then
-                txtVol_USS(NumMaxF).BackColor = Color_Read_Only
+            cboVolSaved(iSlot).SelectedIndex = .Vol_Index(iSlot)
+            If .Vol_USS_U(iSlot) = "" Then .Vol_USS_U(iSlot) = "cm3"
+            cboUnit_Vol_USS(iSlot).Text = .Vol_USS_U(iSlot)
+            Valeur = .Vol_USS_SI(iSlot) / Factor_Unit("volume", .Vol_USS_U(iSlot))
+            txtVol_USS(iSlot).Text = Format(Valeur, .Vol_USS_F(iSlot))
+            txtVol_USS(iSlot).AccessibleDescription = .Vol_USS_F(iSlot)
+            If .Vol_Index(iSlot) <> 0 Then
+                txtVol_USS(iSlot).BackColor = Color_Read_Only
             Else
-                txtVol_USS(NumMaxF).BackColor = Color_Write
+                txtVol_USS(iSlot).BackColor = Color_Write
             End If
 
             ' The schematics are refreshed while Flag_ActualiseFrames is still set.
@@ -593,13 +593,13 @@ Friend Class frmPERM_DarcyPress_Experiment
     ''' </summary>
     Private Sub Data_to_EditPts()
         Dim Param_Ind As Integer
-        Dim NumMaxF As Integer
+        Dim iSlot As Integer
 
         Param_Ind = GEN_Definitions.Indice
 
-        For NumMaxF = 1 To 2
-            GEN_Definitions.Indice = 6 + NumMaxF
-            Select Case Permeability_USS.Type_Pressure(NumMaxF)
+        For iSlot = 1 To 2
+            GEN_Definitions.Indice = 6 + iSlot
+            Select Case Permeability_USS.Type_Pressure(iSlot)
                 Case "Initial"
                 Case "constant"
                 Case "From_File"
@@ -623,16 +623,16 @@ Friend Class frmPERM_DarcyPress_Experiment
 
         'Fermeture des feuilles filles
         Dim IndSave As Integer
-        Dim NumMaxF As Integer
+        Dim iSlot As Integer
         Dim Valeur As Double
 
         IndSave = Indice
         ' IndSave keeps Indice across this loop, which moves GEN_Definitions.Indice through every
         ' index to hide each edit-points graph.
-        For NumMaxF = 1 To GEN_IndexMax
-            GEN_Definitions.Indice = NumMaxF
+        For iSlot = 1 To GEN_IndexMax
+            GEN_Definitions.Indice = iSlot
             VAR_DisplayGraph_EditPoints(GEN_Definitions.Indice).Visible = False
-        Next NumMaxF
+        Next iSlot
         Indice = IndSave
         If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_EDITPOINTS) Then
             frmGEN_EditPoints.Close()
@@ -645,9 +645,9 @@ Friend Class frmPERM_DarcyPress_Experiment
 
             ' OptionSetUp(1), "V - P", imposes the downstream pressure (index 1). OptionSetUp(2),
             ' "P - V", imposes the upstream pressure (index 2). "V - V" imposes neither.
-            For NumMaxF = 1 To 2
-                .P_Impose(NumMaxF) = OptionSetUp(NumMaxF).Checked
-            Next NumMaxF
+            For iSlot = 1 To 2
+                .P_Impose(iSlot) = OptionSetUp(iSlot).Checked
+            Next iSlot
             ' The fit flags are rewritten only when a pressure is imposed. With V - V they keep
             ' their previous values.
             .P_input = (.P_Impose(1) Or .P_Impose(2))
@@ -663,56 +663,56 @@ Friend Class frmPERM_DarcyPress_Experiment
             If OptionInitSampleP(2).Checked Then .P_Init_Sample = "P1P2"
 
 
-            For NumMaxF = 1 To 4
+            For iSlot = 1 To 4
                 ' The values written here are "Initial" and "From_File", but other code tests for
                 ' "initial" and "from_file". These only match because Option Compare Text makes =
                 ' and Select Case ignore case. Changing that option would break those tests.
-                If OptionP_Constant(NumMaxF).Checked Then .Type_Pressure(NumMaxF) = "constant"
-                If OptionP_Initial(NumMaxF).Checked Then .Type_Pressure(NumMaxF) = "Initial"
-                If OptionP_From_File(NumMaxF).Checked Then .Type_Pressure(NumMaxF) = "From_File"
-            Next NumMaxF
+                If OptionP_Constant(iSlot).Checked Then .Type_Pressure(iSlot) = "constant"
+                If OptionP_Initial(iSlot).Checked Then .Type_Pressure(iSlot) = "Initial"
+                If OptionP_From_File(iSlot).Checked Then .Type_Pressure(iSlot) = "From_File"
+            Next iSlot
 
             ' Index 0 is the atmospheric pressure. It has a value and a unit but no type option,
             ' which is why the type loop above starts at 1.
-            For NumMaxF = 0 To 4
-                .Pressure_U(NumMaxF) = cboUnit_Pressure(NumMaxF).Text
+            For iSlot = 0 To 4
+                .Pressure_U(iSlot) = cboUnit_Pressure(iSlot).Text
                 ' The stored SI value is turned into the chosen unit first. If the next line
                 ' fails, Resume Next skips it and this value is written straight back, so the old
                 ' pressure is kept. Example: 200000 in kPa with a factor of 1000 gives 200, and
                 ' 200 times 1000 gives 200000 again.
-                Valeur = .Pressure_SI(NumMaxF) / Factor_Unit("pressure", .Pressure_U(NumMaxF))
+                Valeur = .Pressure_SI(iSlot) / Factor_Unit("pressure", .Pressure_U(iSlot))
                 ' Non-numeric or empty text raises error 13 here. The handler shows the message
                 ' once for each bad field and then carries on.
-                Valeur = txt_Pressure(NumMaxF).Text
-                .Pressure_SI(NumMaxF) = Valeur * Factor_Unit("pressure", .Pressure_U(NumMaxF))
-            Next NumMaxF
+                Valeur = txt_Pressure(iSlot).Text
+                .Pressure_SI(iSlot) = Valeur * Factor_Unit("pressure", .Pressure_U(iSlot))
+            Next iSlot
 
             'V reservoirs
             .Vol_Index(1) = 0
             .Vol_Index(2) = cboVolSaved(2).SelectedIndex
-            NumMaxF = 1
+            iSlot = 1
             ' When "no V down" is checked, only the SI value is zeroed; the unit and format are
             ' left as they were.
             If CheckNoVdown.CheckState = System.Windows.Forms.CheckState.Checked Then
-                .Vol_USS_SI(NumMaxF) = 0
+                .Vol_USS_SI(iSlot) = 0
             Else
-                .Vol_USS_SI(NumMaxF) = .Vol_Saved_SI(NumMaxF, 1)
-                .Vol_USS_U(NumMaxF) = .Vol_Saved_U(NumMaxF, 1)
-                .Vol_USS_F(NumMaxF) = .Vol_Saved_F(NumMaxF, 1)
+                .Vol_USS_SI(iSlot) = .Vol_Saved_SI(iSlot, 1)
+                .Vol_USS_U(iSlot) = .Vol_Saved_U(iSlot, 1)
+                .Vol_USS_F(iSlot) = .Vol_Saved_F(iSlot, 1)
             End If
 
-            NumMaxF = 2
+            iSlot = 2
             ' The unit is read even when a saved volume is used. In that case the SI value comes
             ' straight from the table, so the unit only affects the display.
-            .Vol_USS_U(NumMaxF) = cboUnit_Vol_USS(NumMaxF).Text
-            If .Vol_Index(NumMaxF) <> 0 Then
-                .Vol_USS_SI(NumMaxF) = .Vol_Saved_SI(NumMaxF, .Vol_Index(NumMaxF))
+            .Vol_USS_U(iSlot) = cboUnit_Vol_USS(iSlot).Text
+            If .Vol_Index(iSlot) <> 0 Then
+                .Vol_USS_SI(iSlot) = .Vol_Saved_SI(iSlot, .Vol_Index(iSlot))
             Else
                 ' This has the same purpose as the pressure loop. If the typed volume cannot be
                 ' converted, the stored SI volume is written back unchanged.
-                Valeur = .Vol_USS_SI(NumMaxF) / Factor_Unit("volume", .Vol_USS_U(NumMaxF))
-                Valeur = txtVol_USS(NumMaxF).Text
-                .Vol_USS_SI(NumMaxF) = Valeur * Factor_Unit("volume", .Vol_USS_U(NumMaxF))
+                Valeur = .Vol_USS_SI(iSlot) / Factor_Unit("volume", .Vol_USS_U(iSlot))
+                Valeur = txtVol_USS(iSlot).Text
+                .Vol_USS_SI(iSlot) = Valeur * Factor_Unit("volume", .Vol_USS_U(iSlot))
             End If
 
             ' The formats are copied back before the other forms are refreshed, so those forms
