@@ -231,7 +231,7 @@ Module PDOS_Calcul
         ' edited points it returns 0.
         Dim X, X1 As Double
         Dim P2 As Double
-        Dim Output_NorP As Boolean
+        Dim Flag_Succes As Boolean
         With PDOS
             If VAR_EditPoints(1).NbPoints = 0 Then Exit Function
             Indice = 1
@@ -241,7 +241,7 @@ Module PDOS_Calcul
             ' GEN_Calcul_XAdim reduces it again.
             X1 = X + XOld * .Tps_Ref
             X1 = GEN_Calcul_XAdim(X1)
-            Call Calcul_Analytical(X1, P2, Output_NorP)
+            Call Calcul_Analytical(X1, P2, Flag_Succes)
             A = P2 / .P_ref
         End With
         Return A
