@@ -96,7 +96,7 @@ Module PERM_USS
 
             Dim i As Integer
             Dim ii As Integer
-            Dim Rho_Fluid, DensPerm As Double
+            Dim Rho_Fluid, Compr_Fluid As Double
 
             For i = 1 To 2  '(down,up)
                 VT_SI = .Dead_Volume_SI(i) + .Vol_USS_SI(i)
@@ -146,17 +146,17 @@ Module PERM_USS
                     dy = (available_data(2, ii) - available_data(2, ii - 1))
                     Select Case PermFluid.Type_Fluid
                         Case "liquid"
-                            DensPerm = PermFluid.Compressibility_SI
+                            Compr_Fluid = PermFluid.Compressibility_SI
                             Rho_Fluid = PermFluid.Density_SI
                         Case "gas"
                             ' calcul de la compressibilite (a la maille i  a t) et de la vitese (interface i-1/2 a t)
-                            DensPerm = 1 / (available_data(3, ii) + .Pressure_SI(0))
+                            Compr_Fluid = 1 / (available_data(3, ii) + .Pressure_SI(0))
                             Rho_Fluid = PermFluid.Density_SI * ((available_data(3, ii) + .Pressure_SI(0)) / .Pressure_SI(0))
                     End Select
                     If dx_SI <> 0 Then
                         ' Velocity is VT * compressibility * |dP/dt| / (Section * Phi). The
                         ' Reynolds number uses sqrt(K) as its length.
-                        DP_SI = (DensPerm * (Math.Abs(dy / dx_SI) * VT_SI * Rho_Fluid * Math.Sqrt(Permeability.K_Initial_SI)) / (Sample.Section_SI * .Phi_SI * PermFluid.Viscosity_SI))
+                        DP_SI = (Compr_Fluid * (Math.Abs(dy / dx_SI) * VT_SI * Rho_Fluid * Math.Sqrt(Permeability.K_Initial_SI)) / (Sample.Section_SI * .Phi_SI * PermFluid.Viscosity_SI))
                         If DP_SI > .Estimated_Reynolds Then .Estimated_Reynolds = DP_SI
                     End If
                 Next ' ii
