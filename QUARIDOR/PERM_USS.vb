@@ -74,7 +74,7 @@ Module PERM_USS
         'Reynolds number (transient regime)
         'L = Reynolds = (u.K/Pclose).(g.Volume/Section)/Phi/nu
 
-        Dim DP_SI, dx_SI, VT_SI As Double
+        Dim Reynolds, dx_SI, VT_SI As Double
 
         ' Any error is skipped. Estimated_Reynolds keeps the largest value found so far.
         On Error Resume Next
@@ -156,8 +156,8 @@ Module PERM_USS
                     If dx_SI <> 0 Then
                         ' Velocity is VT * compressibility * |dP/dt| / (Section * Phi). The
                         ' Reynolds number uses sqrt(K) as its length.
-                        DP_SI = (Compr_Fluid * (Math.Abs(dy / dx_SI) * VT_SI * Rho_Fluid * Math.Sqrt(Permeability.K_Initial_SI)) / (Sample.Section_SI * .Phi_SI * PermFluid.Viscosity_SI))
-                        If DP_SI > .Estimated_Reynolds Then .Estimated_Reynolds = DP_SI
+                        Reynolds = (Compr_Fluid * (Math.Abs(dy / dx_SI) * VT_SI * Rho_Fluid * Math.Sqrt(Permeability.K_Initial_SI)) / (Sample.Section_SI * .Phi_SI * PermFluid.Viscosity_SI))
+                        If Reynolds > .Estimated_Reynolds Then .Estimated_Reynolds = Reynolds
                     End If
                 Next ' ii
 NextIteration1:
