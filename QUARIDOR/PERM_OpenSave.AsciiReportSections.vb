@@ -22,7 +22,7 @@ Partial Module PERM_OpenSave
       Dim P_Str(1) As String
       Dim Val(1) As Double
       Dim n As Double
-      Dim unit_p, noise As String
+      Dim unit_p, Row_Text As String
       Dim P_Nb(2) As String
 
       '##### ajout le 02072018 : liens vers les numéros des pressiosn avec les bons tags
@@ -53,7 +53,7 @@ Partial Module PERM_OpenSave
          ' With Option Compare Text this comparison ignores case, as does the Select Case above.
          If (nb = "Steady-State") Then
             'P(inlet) -P(atm)
-            noise = ""
+            Row_Text = ""
             If .Data_Pin_Measured Then
                unit_p = "pressure"
                ' Values are held in SI and divided by the factor for the display unit. For
@@ -63,77 +63,77 @@ Partial Module PERM_OpenSave
                Val(1) = .Data_Pin_Offset_SI / n
                P_Str(1) = Format(Val(1), .Data_Pin_Offset_F) & vbTab & .Data_Pin_U
                If .Data_Pin_Constant Then
-                  noise = "constant"
+                  Row_Text = "constant"
                   Val(0) = .Data_Pin_SI(1) / n
                   P_Str(0) = Format(Val(0), .Data_Pin_F) & vbTab & .Data_Pin_U
                Else
-                  noise = "experimental data"
+                  Row_Text = "experimental data"
                   ' When the value is not constant, the value column stays empty but the tab keeps
                   ' the unit in the same column.
                   P_Str(0) = vbTab & .Data_Pin_U
                End If
-               noise &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
+               Row_Text &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
 
             End If
             I += 1
-            ' If the pressure is not measured, noise is empty and the row holds only the label and
+            ' If the pressure is not measured, Row_Text is empty and the row holds only the label and
             ' a tab.
-            balise(I) = "P inlet (relative)" & vbTab & noise
+            balise(I) = "P inlet (relative)" & vbTab & Row_Text
 
             'P(outlet) -P(atm)
-            noise = ""
+            Row_Text = ""
             If .Data_Pout_Measured Then
                unit_p = "pressure"
                n = Factor_Unit(unit_p, .Data_Pout_U)
                Val(1) = .Data_Pout_Offset_SI / n
                P_Str(1) = Format(Val(1), .Data_Pout_Offset_F) & vbTab & .Data_Pout_U
                If .Data_Pout_Constant Then
-                  noise = "constant"
+                  Row_Text = "constant"
                   Val(0) = .Data_Pout_SI(1) / n
                   P_Str(0) = Format(Val(0), .Data_Pout_F) & vbTab & .Data_Pout_U
                Else
-                  noise = "experimental data"
+                  Row_Text = "experimental data"
                   P_Str(0) = vbTab & .Data_Pout_U
                End If
-               noise &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
+               Row_Text &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
             End If
             I += 1
-            balise(I) = "P outlet (relative)" & vbTab & noise
+            balise(I) = "P outlet (relative)" & vbTab & Row_Text
 
             'P(inlet)-P(outlet)
-            noise = ""
+            Row_Text = ""
             If .Data_DP_Measured Then
                unit_p = "pressure"
                n = Factor_Unit(unit_p, .Data_DP_U)
                Val(1) = .Data_DP_Offset_SI / n
                P_Str(1) = Format(Val(1), .Data_DP_Offset_F) & vbTab & .Data_DP_U
-               noise = "experimental data"
+               Row_Text = "experimental data"
                P_Str(0) = vbTab & .Data_DP_U
-               noise &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
+               Row_Text &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
             End If
             I += 1
-            balise(I) = "P inlet - P outlet (relative)" & vbTab & noise
+            balise(I) = "P inlet - P outlet (relative)" & vbTab & Row_Text
 
             'P atm (absolute)
-            noise = ""
+            Row_Text = ""
             unit_p = "pressure"
             n = Factor_Unit(unit_p, .Data_Patm_U)
             Val(1) = .Data_Patm_Offset_SI / n
             P_Str(1) = Format(Val(1), .Data_Patm_Offset_F) & vbTab & .Data_Patm_U
             If .Data_Patm_Constant Then
-               noise = "constant"
+               Row_Text = "constant"
                Val(0) = .Data_Patm_SI(1) / n
                P_Str(0) = Format(Val(0), .Data_Patm_F) & vbTab & .Data_Patm_U
             Else
-               noise = "experimental data"
+               Row_Text = "experimental data"
                P_Str(0) = vbTab & .Data_Patm_U
             End If
-            noise &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
+            Row_Text &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
             I += 1
-            balise(I) = "P atmospheric (absolute)" & vbTab & noise
+            balise(I) = "P atmospheric (absolute)" & vbTab & Row_Text
 
             'P flowmeter
-            noise = ""
+            Row_Text = ""
             ' The flowmeter pressure is written only for a gas. For a liquid the row holds a fixed
             ' note.
             If PERM_Misc.PermFluid.Type_Fluid = "gas" Then
@@ -142,32 +142,32 @@ Partial Module PERM_OpenSave
                Val(1) = .Data_PQ_Offset_SI / n
                P_Str(1) = Format(Val(1), .Data_PQ_Offset_F) & vbTab & .Data_PQ_U
                If .Data_PQ_Constant Then
-                  noise = "constant"
+                  Row_Text = "constant"
                   Val(0) = .Data_PQ_SI(1) / n
                   P_Str(0) = Format(Val(0), .Data_PQ_F) & vbTab & .Data_PQ_U
                Else
-                  noise = .Data_PQ_Type
+                  Row_Text = .Data_PQ_Type
                   P_Str(0) = vbTab & .Data_PQ_U
                End If
-               noise &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
+               Row_Text &= vbTab & P_Str(0) & vbTab & "offset" & vbTab & P_Str(1)
             Else
-               noise = "not used, the fluid is a liquid."
+               Row_Text = "not used, the fluid is a liquid."
             End If
 
             I += 1
-            balise(I) = "P at flowmeter (relative)" & vbTab & noise
+            balise(I) = "P at flowmeter (relative)" & vbTab & Row_Text
 
             'rate
-            noise = ""
+            Row_Text = ""
             Select Case .Data_FlowRate_Type
                Case "mass"
                   unit_p = "flowrate_m"
                   n = Factor_Unit(unit_p, .Data_Qmass_U)
-                  noise = .Data_Qmass_U
+                  Row_Text = .Data_Qmass_U
                Case "volume"
                   unit_p = "flowrate"
                   n = Factor_Unit(unit_p, .Data_Qvol_U)
-                  noise = .Data_Qvol_U
+                  Row_Text = .Data_Qvol_U
             End Select
             ' When the default is set, the maximum flow rate is taken from the data, and no number
             ' is converted.
@@ -178,7 +178,7 @@ Partial Module PERM_OpenSave
                P_Str(0) = Format(Val(0), .Data_Qvol_F)
             End If
             I += 1
-            balise(I) = "Flow rate" & vbTab & "maximum flow rate" & vbTab & P_Str(0) & vbTab & noise
+            balise(I) = "Flow rate" & vbTab & "maximum flow rate" & vbTab & P_Str(0) & vbTab & Row_Text
             ' Only the steady-state text leaves here. Any other experiment type, including an
             ' unknown one, falls through to the unsteady-state block.
             Exit Sub
