@@ -16,7 +16,7 @@ Partial Module GEN_OpenSave
     ''' also writes the file.
     ''' </summary>
     Public Sub DialogAscii(ByRef OpenSave As String)
-        Dim wrFiniName As String
+        Dim ErrMessage As String
 
         Err.Clear()
         On Error GoTo traite_erreur
@@ -139,13 +139,13 @@ traite_erreur:
         If Err.Number <> 32755 And Navigation.Flag_ErrMessageDone = False Then
             Select Case Err.Number
                 Case 53 'Dossier inexistant ou fichier non trouve
-                    wrFiniName = "cannot open/save: " & frmGEN_Main.dlgCommonDialogOpen.FileName
-                    MsgBox(wrFiniName)
+                    ErrMessage = "cannot open/save: " & frmGEN_Main.dlgCommonDialogOpen.FileName
+                    MsgBox(ErrMessage)
                 Case 13 ' mauvais nom de dossier
                     MsgBox("non compatible format ")
                 Case Else
-                    wrFiniName = Err.Description & ": " & frmGEN_Main.dlgCommonDialogOpen.FileName
-                    MsgBox(wrFiniName)
+                    ErrMessage = Err.Description & ": " & frmGEN_Main.dlgCommonDialogOpen.FileName
+                    MsgBox(ErrMessage)
             End Select
             Navigation.Flag_ErrMessageDone = True
         End If
@@ -156,7 +156,7 @@ traite_erreur:
     ''' succes stays False on cancel, on a read-only save, on a declined overwrite or on an error.
     ''' </summary>
     Public Sub DialogOpenSave(ByRef succes As Boolean, ByRef DialogType As String)
-        Dim wrFiniName As String
+        Dim ErrMessage As String
         Dim dirWork As String
         Dim infoFile As DirectoryInfo
 
@@ -277,13 +277,13 @@ traite_erreur:
         If Err.Number <> 32755 And Navigation.Flag_ErrMessageDone = False Then
             Select Case Err.Number
                 Case 53 'Dossier inexistant ou fichier non trouve
-                    wrFiniName = "Impossible to open/save the file: " & frmGEN_Main.dlgCommonDialogOpen.FileName
-                    MsgBox(wrFiniName)
+                    ErrMessage = "Impossible to open/save the file: " & frmGEN_Main.dlgCommonDialogOpen.FileName
+                    MsgBox(ErrMessage)
                 Case 13 ' mauvais nom de dossier
                     MsgBox("non compatible file format ")
                 Case Else
-                    wrFiniName = "problem to open/save file: " & " " & frmGEN_Main.dlgCommonDialogOpen.FileName
-                    MsgBox(wrFiniName)
+                    ErrMessage = "problem to open/save file: " & " " & frmGEN_Main.dlgCommonDialogOpen.FileName
+                    MsgBox(ErrMessage)
             End Select
             Navigation.Flag_ErrMessageDone = True
         End If
