@@ -292,7 +292,7 @@ Module GEN_GraphXY_Tool
         Dim Indice_Added As Double
         Dim Index_Cor As Integer
 
-        Dim ValeurY As Integer
+        Dim Index_Data As Integer
 
         Dim DeltaX As Double
 
@@ -353,16 +353,16 @@ Module GEN_GraphXY_Tool
                     If .Values_SI(3, Indice) >= 1 Then
                         Index_Cor = Abs(.Values_SI(3, Indice))
                         VAR_EditPoints_Cor(loIndice).Values_SI(3, Index_Cor) = 1
-                        ValeurY = Abs(Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor))
-                        VAR_DataPoints(loIndice).Values_SI(3, ValeurY) = 1
-                        Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor) = ValeurY
+                        Index_Data = Abs(Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor))
+                        VAR_DataPoints(loIndice).Values_SI(3, Index_Data) = 1
+                        Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor) = Index_Data
                         Continue For
                     ElseIf .Values_SI(3, Indice) <= -1 Then
                         Index_Cor = Abs(.Values_SI(3, Indice))
                         VAR_EditPoints_Cor(loIndice).Values_SI(3, Index_Cor) = -1
-                        ValeurY = Abs(Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor))
-                        VAR_DataPoints(loIndice).Values_SI(3, ValeurY) = -1
-                        Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor) = -ValeurY
+                        Index_Data = Abs(Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor))
+                        VAR_DataPoints(loIndice).Values_SI(3, Index_Data) = -1
+                        Var_EditPoints_NoCor(loIndice).Values_SI(3, Index_Cor) = -Index_Data
                     End If
                 End If
 
