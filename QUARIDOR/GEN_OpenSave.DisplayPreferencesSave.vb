@@ -17,16 +17,16 @@ Partial Module GEN_OpenSave
         ' Writes one chart view's preferences as a block of keyed lines. The key prefix depends on
         ' which of the two chart variants the view is, and the variants write different key sets.
         Dim T(1) As String
-        Dim XY As Boolean
+        Dim Flag_EditPoints As Boolean
 
         ' c is passed for every field that has no value, so it must be Nothing before any write.
         ' Otherwise, leftover content would land in the empty columns.
         c = Nothing
 
-        ' XY is True only for the edit-points variant. It decides both the key prefix and which
+        ' Flag_EditPoints is True only for the edit-points variant. It decides both the key prefix and which
         ' branch below runs.
-        XY = (displaygraph.FrameEditPoints_Caption = "DisplayGraph_EditPoints")
-        If XY = True Then
+        Flag_EditPoints = (displaygraph.FrameEditPoints_Caption = "DisplayGraph_EditPoints")
+        If Flag_EditPoints = True Then
             balise = "DisplayGraph_EditPoints"
         Else
             balise = "DisplayGraph_XY"
