@@ -12,7 +12,7 @@ Partial Module GEN_OpenSave
     Public Sub GENSave_FlagOpenSave()
 
         Dim I As Short
-        Dim Cpt As Integer
+        Dim NumFichier As Integer
 
         ' The module fields are shared between the save routines, so each routine clears them
         ' before use. Texte then fills the unused fields of each line.
@@ -22,104 +22,104 @@ Partial Module GEN_OpenSave
 
         Balise = "GEN_FlagOpenSave"
 
-        ' Cpt is set to 1 before every call, so no value carried over from an earlier write
+        ' NumFichier is set to 1 before every call, so no value carried over from an earlier write
         ' affects the next line.
-        Cpt = 1 : loWriteLine(Cpt, Balise, Texte, Texte)
+        NumFichier = 1 : loWriteLine(NumFichier, Balise, Texte, Texte)
 
         ' The layout is positional: each block is a count line followed by exactly that many
         ' values, for indices 1 to GEN_IndexMax. Index 0 is never written. Block order and counts
         ' must stay in step with whatever reads them back. With GEN_IndexMax = 3 this makes 1 + 22
         ' × (1 + 3) = 89 loWriteLine calls.
         With GEN_FlagOpenSave
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".DataPoints_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".DataPoints_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .Datapoints(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .Datapoints(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".DataPoints_Added_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".DataPoints_Added_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .Datapoints_Added(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .Datapoints_Added(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".EditPoints_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".EditPoints_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .EditPoints(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .EditPoints(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".InfoGraph_XY_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".InfoGraph_XY_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .InfoGraph_XY(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .InfoGraph_XY(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".InfoProperties_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".InfoProperties_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .InfoProperties(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .InfoProperties(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".DisplayGraph_XY_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".DisplayGraph_XY_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .DisplayGraph_XY(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .DisplayGraph_XY(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".InfoGraph_EditPoints_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".InfoGraph_EditPoints_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .InfoGraph_EditPoints(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .InfoGraph_EditPoints(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".DisplayGraph_EditPoints_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".DisplayGraph_EditPoints_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .DisplayGraph_EditPoints(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .DisplayGraph_EditPoints(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".SplinesFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".SplinesFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .SplinesFit(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .SplinesFit(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".SplinesFit_Linear_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".SplinesFit_Linear_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .SplinesFit_Linear(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .SplinesFit_Linear(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".SplinesInterpol_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".SplinesInterpol_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
                 ' These flags are the ones GENSave_Fit sets, so they are current only if
                 ' GENSave_Fit has run before this.
-                Cpt = 1 : loWriteLine(Cpt, .SplinesInterpol(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .SplinesInterpol(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".PowerFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".PowerFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .POWERFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .POWERFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".ModPowerFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".ModPowerFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .MODPOWERFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .MODPOWERFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".LETFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".LETFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .LETFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .LETFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".PcLETFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".PcLETFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .PcLETFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .PcLETFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".LogXFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".LogXFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .LOGXFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .LOGXFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".LogBetaFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".LogBetaFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .LogbetaFit(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .LogbetaFit(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".biExpFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".biExpFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .BIEXPFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .BIEXPFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".biExp_Multi_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".biExp_Multi_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .Biexp_multi(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .Biexp_multi(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".ParaboleFit_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".ParaboleFit_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .PARABOLEFIT(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .PARABOLEFIT(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".Splines_Multi_Nb", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".Splines_Multi_Nb", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .Splines_Multi(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .Splines_Multi(I), Texte, Texte)
             Next I
-            Cpt = 1 : loWriteLine(Cpt, Balise & ".HyperbolicFit", GEN_IndexMax, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, Balise & ".HyperbolicFit", GEN_IndexMax, Texte)
             For I = 1 To GEN_IndexMax
-                Cpt = 1 : loWriteLine(Cpt, .HyperbolicFit(I), Texte, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, .HyperbolicFit(I), Texte, Texte)
             Next I
         End With
 
@@ -136,7 +136,7 @@ Partial Module GEN_OpenSave
                         )
 
         Dim I As Short
-        Dim Cpt As Integer
+        Dim NumFichier As Integer
 
         Header = Nothing
         Data = Nothing
@@ -145,33 +145,33 @@ Partial Module GEN_OpenSave
         '2-Sauvegarde des numeros des points selectionnes:
         If EditPoints.NbPoints = 0 Then
         Else
-            Cpt = 1 : loWriteLine(Cpt, balise, Texte, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".FirstPoint_Nb", EditPoints.FirstPoint_Nb, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LastPoint_Nb", EditPoints.LastPoint_Nb, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise, Texte, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".FirstPoint_Nb", EditPoints.FirstPoint_Nb, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LastPoint_Nb", EditPoints.LastPoint_Nb, Texte)
 
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerX_Type", EditPoints.LowerX_Type, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerX_Values_SI", EditPoints.LowerX_Values_SI, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerX_value_F", EditPoints.LowerX_Value_F, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerY_Type", EditPoints.LowerY_Type, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerY_Values_SI", EditPoints.LowerY_Values_SI, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LowerY_Value_F", EditPoints.LowerY_Value_F, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerX_Type", EditPoints.LowerX_Type, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerX_Values_SI", EditPoints.LowerX_Values_SI, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerX_value_F", EditPoints.LowerX_Value_F, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerY_Type", EditPoints.LowerY_Type, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerY_Values_SI", EditPoints.LowerY_Values_SI, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LowerY_Value_F", EditPoints.LowerY_Value_F, Texte)
 
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerX_Type", EditPoints.LargerX_Type, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerX_Values_SI", EditPoints.LargerX_Values_SI, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerX_value_F", EditPoints.LargerX_Value_F, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerY_Type", EditPoints.LargerY_Type, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerY_Values_SI", EditPoints.LargerY_Values_SI, Texte)
-            Cpt = 1 : loWriteLine(Cpt, balise & ".LargerY_Value_F", EditPoints.LargerY_Value_F, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerX_Type", EditPoints.LargerX_Type, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerX_Values_SI", EditPoints.LargerX_Values_SI, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerX_value_F", EditPoints.LargerX_Value_F, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerY_Type", EditPoints.LargerY_Type, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerY_Values_SI", EditPoints.LargerY_Values_SI, Texte)
+            NumFichier = 1 : loWriteLine(NumFichier, balise & ".LargerY_Value_F", EditPoints.LargerY_Value_F, Texte)
             ' With doNotSaveData set, only the selection bounds are kept. The point count and
             ' values are left out.
             If Not doNotSaveData Then
-                Cpt = 1 : loWriteLine(Cpt, balise & ".NbPoints", EditPoints.NbPoints, Texte)
+                NumFichier = 1 : loWriteLine(NumFichier, balise & ".NbPoints", EditPoints.NbPoints, Texte)
 
                 If EditPoints.NbPoints > 0 Then
                     For I = 1 To EditPoints.NbPoints
                         ' Each point goes on one line, with its three Values_SI components in the
                         ' three fields.
-                        Cpt = 1 : loWriteLine(Cpt, EditPoints.Values_SI(1, I), EditPoints.Values_SI(2, I), EditPoints.Values_SI(3, I))
+                        NumFichier = 1 : loWriteLine(NumFichier, EditPoints.Values_SI(1, I), EditPoints.Values_SI(2, I), EditPoints.Values_SI(3, I))
                     Next
                 End If
             End If
