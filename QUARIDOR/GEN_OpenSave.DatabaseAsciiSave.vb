@@ -36,7 +36,7 @@ Partial Module GEN_OpenSave
         Dim TabCodeAll() As String
         Dim NbCodeAll As Integer = 0
 
-        Dim Invariant As Object
+        Dim loComment As Object
 
         On Error GoTo L0
 
@@ -88,19 +88,19 @@ Partial Module GEN_OpenSave
             FileOpen(1, GEN_Info.DTB_current_Name, OpenMode.Output)
 
             n = Nothing
-            Invariant = Nothing
+            loComment = Nothing
 
-            Call loWriteLine(1, "GEN_Info", n, Invariant)
+            Call loWriteLine(1, "GEN_Info", n, loComment)
 
-            Call loWriteLine(1, "GEN_Info.Categorie", "DataBase", Invariant)
+            Call loWriteLine(1, "GEN_Info.Categorie", "DataBase", loComment)
 
-            Call loWriteLine(1, "GEN_Info.SousCategorie", GEN_Info.SousCategorie, Invariant)
+            Call loWriteLine(1, "GEN_Info.SousCategorie", GEN_Info.SousCategorie, loComment)
 
-            Call loWriteLine(1, "GEN_Info.Version", GEN_Info.Version, Invariant)
+            Call loWriteLine(1, "GEN_Info.Version", GEN_Info.Version, loComment)
 
-            Call loWriteLine(1, "GEN_Info.SousVersion", GEN_Info.SousVersion, Invariant)
+            Call loWriteLine(1, "GEN_Info.SousVersion", GEN_Info.SousVersion, loComment)
 
-            Call loWriteLine(1, "GEN_Info.Date", (Today), Invariant)
+            Call loWriteLine(1, "GEN_Info.Date", (Today), loComment)
 
             Print(1, GEN_Info.SaveStringFile.ToString()) : GEN_Info.SaveStringFile.Clear()
             FileClose(1)
@@ -242,19 +242,19 @@ Partial Module GEN_OpenSave
         FileOpen(1, GEN_Info.DTB_current_Name, OpenMode.Output)
 
         n = Nothing
-        Invariant = Nothing
+        loComment = Nothing
 
-        Call loWriteLine(1, "GEN_Info", n, Invariant)
+        Call loWriteLine(1, "GEN_Info", n, loComment)
 
-        Call loWriteLine(1, "GEN_Info.Categorie", "DataBase", Invariant)
+        Call loWriteLine(1, "GEN_Info.Categorie", "DataBase", loComment)
 
-        Call loWriteLine(1, "GEN_Info.SousCategorie", GEN_Info.SousCategorie, Invariant)
+        Call loWriteLine(1, "GEN_Info.SousCategorie", GEN_Info.SousCategorie, loComment)
 
-        Call loWriteLine(1, "GEN_Info.Version", GEN_Info.Version, Invariant)
+        Call loWriteLine(1, "GEN_Info.Version", GEN_Info.Version, loComment)
 
-        Call loWriteLine(1, "GEN_Info.SousVersion", GEN_Info.SousVersion, Invariant)
+        Call loWriteLine(1, "GEN_Info.SousVersion", GEN_Info.SousVersion, loComment)
 
-        Call loWriteLine(1, "GEN_Info.Date", (Today), Invariant)
+        Call loWriteLine(1, "GEN_Info.Date", (Today), loComment)
 
         ' Tags sorting before balise are written before the new record and the rest after it. The
         ' file stays ordered only if it was already ordered, since each list keeps the file's
