@@ -439,7 +439,7 @@ EventExitSub:
 	Public Sub Validate_Renamed()
         'read the controls and update TPF_Flow
         Dim i As Integer
-        Dim sav_law As Integer
+        Dim i_param As Integer
         With TPF_Defaut.TPF_flow
             TPF_Defaut.TPF_flow.RI_Rload_In = OptionRload(0).Checked
 
@@ -459,13 +459,13 @@ EventExitSub:
                 If OptionLaw(i).Checked Then
                     If Not (.RI_law = i) Then
                         .RI_law = i
-                        For sav_law = 0 To 2
-                            txtParam(sav_law).AccessibleDescription = .RI_Param_F(.RI_law, sav_law)
-                        Next sav_law
+                        For i_param = 0 To 2
+                            txtParam(i_param).AccessibleDescription = .RI_Param_F(.RI_law, i_param)
+                        Next i_param
                     Else
-                        For sav_law = 0 To 2
-                            .RI_Param(.RI_law, sav_law) = CDbl(txtParam(sav_law).Text)
-                        Next sav_law
+                        For i_param = 0 To 2
+                            .RI_Param(.RI_law, i_param) = CDbl(txtParam(i_param).Text)
+                        Next i_param
                     End If
                     Exit For
                 End If
