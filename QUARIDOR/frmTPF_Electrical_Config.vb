@@ -539,7 +539,7 @@ EventExitSub:
 	End Sub
 
     Private Sub cmdMeasureToData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdMeasureToData.Click
-        Dim vv As Object
+        Dim Buttons As Object
         Dim indice_Origine As Integer
         Dim tt As Integer
         Dim reponse As Object
@@ -549,10 +549,10 @@ EventExitSub:
         ' holds data.
         If GEN_Defaut.VAR_DataPoints(60).NbPoints > 0 Or GEN_Defaut.VAR_DataPoints(36).NbProfils > 0 Then
             Message = "this action will erease the existing data. Continue ?"
-            vv = 36
+            Buttons = 36
 
             ' 36 is YesNo + Question. Only No stops the overwrite.
-            reponse = MsgBox(Message, CType(vv, MsgBoxStyle), "saturation from Electrical data")
+            reponse = MsgBox(Message, CType(Buttons, MsgBoxStyle), "saturation from Electrical data")
             Select Case reponse
                 Case MsgBoxResult.No
                     Exit Sub
