@@ -236,10 +236,10 @@ Partial Friend Class frmTPF_GraphTable_Selection
 
         If Navigation.Flag_Initialization Then Exit Sub
         If Navigation.Flag_ActualiseFrames Then Exit Sub
-        Dim pt As System.Windows.Forms.CheckBox = eventSender
+        Dim cb As System.Windows.Forms.CheckBox = eventSender
 
-        Indice = pt.Tag
-        VAR_DisplayGraph_XY(Indice).Visible = pt.CheckState
+        Indice = cb.Tag
+        VAR_DisplayGraph_XY(Indice).Visible = cb.CheckState
         Affiche_Graph_XY()
     End Sub
 
