@@ -816,7 +816,7 @@ EndWith1:
     End Sub
     Sub Validate_Renamed()
         On Error Resume Next
-        Dim i, Aug, n, Fin_col, debut_col, Fin_lig, debut_lig, Flag_Calculate, Old_Indice As Integer
+        Dim i, Aug, n, Fin_col, debut_col, Fin_lig, debut_lig, Max_NbOptimPoints, Old_Indice As Integer
         Dim Fit_calculation_Asked As Boolean
 
         Old_Indice = Indice
@@ -947,22 +947,22 @@ EndWith1:
         If total_Num_OptimPoints = 0 Then
             NbPts_Optim = 0
         Else
-            ' Flag_Calculate is the largest count among sets 1–3. Example: set 2 has 4 points and
+            ' Max_NbOptimPoints is the largest count among sets 1–3. Example: set 2 has 4 points and
             ' set 3 has 6, so the total is 10 and the arrays become (3, 6).
-            Flag_Calculate = VAR_OptimPoints(1).NbPoints
-            If VAR_OptimPoints(2).NbPoints > Flag_Calculate Then Flag_Calculate = VAR_OptimPoints(2).NbPoints
-            If VAR_OptimPoints(3).NbPoints > Flag_Calculate Then Flag_Calculate = VAR_OptimPoints(3).NbPoints
-            If Flag_Calculate = 0 Then
+            Max_NbOptimPoints = VAR_OptimPoints(1).NbPoints
+            If VAR_OptimPoints(2).NbPoints > Max_NbOptimPoints Then Max_NbOptimPoints = VAR_OptimPoints(2).NbPoints
+            If VAR_OptimPoints(3).NbPoints > Max_NbOptimPoints Then Max_NbOptimPoints = VAR_OptimPoints(3).NbPoints
+            If Max_NbOptimPoints = 0 Then
                 NbPts_Optim = 0
             Else
-                If total_Num_OptimPoints <> NbPts_Optim OrElse UBound(TPF_Optim.OptimPoints_Initial_SI, 2) < Flag_Calculate OrElse UBound(TPF_Optim.OptimPoints_Final_SI, 2) < Flag_Calculate Then
+                If total_Num_OptimPoints <> NbPts_Optim OrElse UBound(TPF_Optim.OptimPoints_Initial_SI, 2) < Max_NbOptimPoints OrElse UBound(TPF_Optim.OptimPoints_Final_SI, 2) < Max_NbOptimPoints Then
                     NbPts_Optim = total_Num_OptimPoints
-                    ReDim Preserve TPF_Optim.OptimPoints_Initial_SI(3, Flag_Calculate)
-                    ReDim Preserve TPF_Optim.OptimPoints_Final_SI(3, Flag_Calculate)
+                    ReDim Preserve TPF_Optim.OptimPoints_Initial_SI(3, Max_NbOptimPoints)
+                    ReDim Preserve TPF_Optim.OptimPoints_Final_SI(3, Max_NbOptimPoints)
                     TPF_Optim.OptimPoints_Initial_F(frmIndex) = VAR_DataPoints(frmIndex).Format_Y
                     If frmIndex = 2 Then
-                        ReDim Preserve TPF_Optim.OptimPoints_Initial_SI(3, Flag_Calculate)
-                        ReDim Preserve TPF_Optim.OptimPoints_Final_SI(3, Flag_Calculate)
+                        ReDim Preserve TPF_Optim.OptimPoints_Initial_SI(3, Max_NbOptimPoints)
+                        ReDim Preserve TPF_Optim.OptimPoints_Final_SI(3, Max_NbOptimPoints)
                         TPF_Optim.OptimPoints_Initial_F(3) = VAR_DataPoints(3).Format_Y
                     End If
                 End If
