@@ -605,11 +605,11 @@ Friend Class frmTPF_Interpol_Optim
     Private Sub Actualise_Paste_Table()
         Dim Point As Integer
         Dim TableIndex As Integer
-        Dim TableNb As Boolean
+        Dim Flag_SameNbPoints As Boolean
 
         TableIndex = frmIndex + PasteIndex
-        TableNb = (VAR_EditPoints(TableIndex).NbPoints = (flexTable(PasteIndex).RowCount - 1))
-        If TableNb Then
+        Flag_SameNbPoints = (VAR_EditPoints(TableIndex).NbPoints = (flexTable(PasteIndex).RowCount - 1))
+        If Flag_SameNbPoints Then
             With flexTable(PasteIndex)
                 For Point = 1 To .RowCount - 1
                     If PasteSaveTextMatrix(Point, 1) <> flexTable(PasteIndex)(0, Point - 1).Value Or PasteSaveTextMatrix(Point, 2) <> flexTable(PasteIndex)(1, Point - 1).Value Then
