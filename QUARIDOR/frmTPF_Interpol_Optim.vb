@@ -437,9 +437,9 @@ Friend Class frmTPF_Interpol_Optim
                 Case 2 : Format = .Format_Y
                 Case 3 : Format = TPF_Optim.OptimPoints_Final_F(TableIndex + frmIndex)
             End Select
-            Dim prompt As String = "format for numbers?"
+            Dim InputTitle As String = "format for numbers?"
             Dim message As String = " ex: 0.000 or 0.00E+00"
-            Dim Input_Format As String = InputBox(message, prompt, Format)
+            Dim Input_Format As String = InputBox(message, InputTitle, Format)
             If Input_Format = "" Then Input_Format = Format
             Select Case FirstColumn + 1
                 Case 1 : .Format_X = Input_Format
