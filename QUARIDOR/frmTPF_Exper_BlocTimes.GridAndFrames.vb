@@ -61,11 +61,11 @@ Partial Class frmTPF_Exper_BlocTimes
 							Exit For
 					End Select
 				Next
-				Dim message As String = "format for numbers?"
-				Dim defaultValue As String = " ex: 0.000 or 0.00E+00"
+				Dim InputTitle As String = "format for numbers?"
+				Dim MsgFormat As String = " ex: 0.000 or 0.00E+00"
 				' The example text is the prompt, and the box is prefilled with the current format
 				' of the matched column.
-				Dim myNewFormat As String = InputBox(defaultValue, message, Format)
+				Dim myNewFormat As String = InputBox(MsgFormat, InputTitle, Format)
 				' Cancel or an empty entry returns an empty string and leaves every format
 				' unchanged.
 				If myNewFormat = "" Then Exit Sub
