@@ -232,7 +232,7 @@ Partial Friend Class frmTPF_Optim_Objective
 	End Sub
 
 	Public Sub Validate_Renamed()
-        Dim donnees_invalides As Boolean
+        Dim succes As Boolean
         Dim i As Integer
         Dim resultat_modif As Boolean = False
 
@@ -292,7 +292,7 @@ Partial Friend Class frmTPF_Optim_Objective
 		' boxes from the stored formats.
 		Call Actualise_Format()
 		Call Actualise_Frames()
-		Call Optim_CalculTemps_Fit(donnees_invalides)
+		Call Optim_CalculTemps_Fit(succes)
         If VAR_DisplayGraph_XY(55).Visible = True Then
             ' Indice selects graph 55, the same graph whose visibility CheckFittingTimes mirrors,
             ' before redrawing it.
