@@ -130,7 +130,7 @@ Partial Friend Class frmTPF_Optim_Objective
         Navigation.Flag_ActualiseFrames = True
         Dim i As Short
         Dim Text As String
-        Dim el As Boolean
+        Dim Flag_FitPts As Boolean
 
 		With TPF_Optim
             For i = 0 To TPF_Simul.Optim_Data_Dim
@@ -194,18 +194,18 @@ Partial Friend Class frmTPF_Optim_Objective
 		CheckFittingTimes.CheckState = System.Math.Abs(CInt(VAR_DisplayGraph_XY(55).Visible))
 		txtTemps_NbparBT.Text = Format(TPF_Simul.Temps_NbparBT, "0")
 
-		el = False
+		Flag_FitPts = False
 
-        ' el takes the point flag of the first fitted series that is not fitted on points, or else
+        ' Flag_FitPts takes the point flag of the first fitted series that is not fitted on points, or else
         ' of the last fitted series. The time count stays enabled if any fitted series is not
         ' point-fitted, or if no series is fitted.
         For i = 0 To TPF_Simul.Optim_Data_Dim
             If (TPF_Optim.Fit_Data(i) = True) Then
-                el = TPF_Optim.FitPts_Data(i)
-                If el = False Then Exit For
+                Flag_FitPts = TPF_Optim.FitPts_Data(i)
+                If Flag_FitPts = False Then Exit For
             End If
         Next
-        LabelNbPoints.Enabled = Not (el)
+        LabelNbPoints.Enabled = Not (Flag_FitPts)
         txtTemps_NbparBT.Enabled = LabelNbPoints.Enabled
 
 		With Simul_Output
