@@ -18,7 +18,7 @@ Partial Friend Class frmTPF_Optim_Pc
         checkGraphPc.CheckState = Math.Abs(CInt(VAR_DisplayGraph_XY(1).Visible))
 
         'largeur frames
-        Dim W_Frame As Integer
+        Dim W_Form As Integer
         Dim W_Label As Integer
         ' The width follows the current analytical type, which the Select below also uses to
         ' choose the frame.
@@ -26,17 +26,17 @@ Partial Friend Class frmTPF_Optim_Pc
             If VAR_InfoProperties(1).Analytical_Type = "log(X^beta)" Then
                 ' The LogBeta frame is narrower than the LET frame when bounds are shown. Without
                 ' bounds both use 277 and 257.
-                W_Frame = 382
+                W_Form = 382
                 W_Label = 360
             Else
-                W_Frame = 404
+                W_Form = 404
                 W_Label = 380
             End If
             ' Set here and not cleared anywhere in this file, so it stays True once bounds have
             ' been shown.
             Flag_Bounds_Have_Been_Displayed = True
         Else
-            W_Frame = 277
+            W_Form = 277
             W_Label = 257
         End If
 
@@ -64,7 +64,7 @@ Partial Friend Class frmTPF_Optim_Pc
 
                 'dimenssion frame
                 FrameLogBeta.Width = W_Label
-                Me.Width = W_Frame
+                Me.Width = W_Form
 
                 ' Me.Controls holds only the form's direct children. A panel placed inside another
                 ' container is not reached by this loop. InStr with CompareMethod.Text matches the
@@ -175,7 +175,7 @@ Partial Friend Class frmTPF_Optim_Pc
 
                 'dimenssion frame
                 FramePcLET.Width = W_Label
-                Me.Width = W_Frame
+                Me.Width = W_Form
 
                 For Each MyCtrl As Control In Me.Controls
                     If InStr(MyCtrl.Name, "FramePcLET_", CompareMethod.Text) > 0 Then
