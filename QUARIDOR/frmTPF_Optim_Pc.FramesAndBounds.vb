@@ -19,7 +19,7 @@ Partial Friend Class frmTPF_Optim_Pc
 
         'largeur frames
         Dim W_Form As Integer
-        Dim W_Label As Integer
+        Dim W_Frame As Integer
         ' The width follows the current analytical type, which the Select below also uses to
         ' choose the frame.
         If checkDisplayBounds.CheckState = CheckState.Checked Then
@@ -27,17 +27,17 @@ Partial Friend Class frmTPF_Optim_Pc
                 ' The LogBeta frame is narrower than the LET frame when bounds are shown. Without
                 ' bounds both use 277 and 257.
                 W_Form = 382
-                W_Label = 360
+                W_Frame = 360
             Else
                 W_Form = 404
-                W_Label = 380
+                W_Frame = 380
             End If
             ' Set here and not cleared anywhere in this file, so it stays True once bounds have
             ' been shown.
             Flag_Bounds_Have_Been_Displayed = True
         Else
             W_Form = 277
-            W_Label = 257
+            W_Frame = 257
         End If
 
 
@@ -63,7 +63,7 @@ Partial Friend Class frmTPF_Optim_Pc
               Case "log(X^beta)"
 
                 'dimenssion frame
-                FrameLogBeta.Width = W_Label
+                FrameLogBeta.Width = W_Frame
                 Me.Width = W_Form
 
                 ' Me.Controls holds only the form's direct children. A panel placed inside another
@@ -71,7 +71,7 @@ Partial Friend Class frmTPF_Optim_Pc
                 ' prefix anywhere in the name, in any case.
                 For Each MyCtrl As Control In Me.Controls
                     If InStr(MyCtrl.Name, "FrameLogBeta_", CompareMethod.Text) > 0 Then
-                        MyCtrl.Width = W_Label - 6
+                        MyCtrl.Width = W_Frame - 6
                     End If
                 Next
 
@@ -174,12 +174,12 @@ Partial Friend Class frmTPF_Optim_Pc
               Case "Pc LET"
 
                 'dimenssion frame
-                FramePcLET.Width = W_Label
+                FramePcLET.Width = W_Frame
                 Me.Width = W_Form
 
                 For Each MyCtrl As Control In Me.Controls
                     If InStr(MyCtrl.Name, "FramePcLET_", CompareMethod.Text) > 0 Then
-                        MyCtrl.Width = W_Label - 6
+                        MyCtrl.Width = W_Frame - 6
                     End If
                 Next
 
