@@ -20,7 +20,7 @@ Partial Friend Class frmTPF_Optim_Pc
         Dim Factor_Cc As Double
         Dim Factor_Sat As Double
         Dim Validation As Boolean
-        Dim Flag_First_Here As Boolean
+        Dim Flag_BoundsChanged As Boolean
 
         ' Text that does not convert to a number stops validation with a warning before the
         ' values are pushed to the simulation.
@@ -146,8 +146,8 @@ Partial Friend Class frmTPF_Optim_Pc
 
                     ' Check_Pc_Bounds runs only while the bounds have not been displayed yet.
                     If Flag_Bounds_Have_Been_Displayed = False Then
-                        Flag_First_Here = False
-                        Check_Pc_Bounds(Flag_First_Here)
+                        Flag_BoundsChanged = False
+                        Check_Pc_Bounds(Flag_BoundsChanged)
                     End If
                 Case "Pc LET"
                     For Index = 0 To 2
@@ -164,8 +164,8 @@ Partial Friend Class frmTPF_Optim_Pc
                     Next Index
 
                     If Flag_Bounds_Have_Been_Displayed = False Then
-                        Flag_First_Here = False
-                        Check_Pc_Bounds(Flag_First_Here)
+                        Flag_BoundsChanged = False
+                        Check_Pc_Bounds(Flag_BoundsChanged)
                     End If
             End Select
 
