@@ -126,7 +126,7 @@ Partial Friend Class frmTPF_Optim_Kr
         Dim i As Integer
         Dim Value As Boolean
 
-        Dim testcalc As Boolean = Nothing
+        Dim Flag_BoundsChanged As Boolean = Nothing
 
         Dim res As Boolean
 
@@ -213,7 +213,7 @@ Partial Friend Class frmTPF_Optim_Kr
 
             If Not Flag_Bounds_Have_Been_Displayed Then
                 ' Bounds are checked automatically only if the user never displayed them.
-                Call Check_Kr_Bounds(testcalc)
+                Call Check_Kr_Bounds(Flag_BoundsChanged)
             End If
 
             .Memory_Index = 2
