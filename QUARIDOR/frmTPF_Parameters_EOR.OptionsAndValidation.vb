@@ -166,7 +166,7 @@ Partial Friend Class frmTPF_Parameters_EOR
     ''' is hidden or no checked button has a numeric Tag, and Indice is then left unchanged.
     ''' </summary>
     Private Sub Search_Indice(ByRef success As Boolean)
-        Dim MyAch As Control
+        Dim MyCtrl As Control
 
         success = False
         Dim lo_GroupBox As GroupBox
@@ -174,12 +174,12 @@ Partial Friend Class frmTPF_Parameters_EOR
         ' The HS_LS group is picked whenever APS is hidden, so it can itself be hidden. In that
         ' case nothing is searched.
         If lo_GroupBox.Visible = True Then
-            For Each MyAch In lo_GroupBox.Controls
-                If TypeOf MyAch Is RadioButton Then
-                    Dim btn As RadioButton = CType(MyAch, RadioButton)
+            For Each MyCtrl In lo_GroupBox.Controls
+                If TypeOf MyCtrl Is RadioButton Then
+                    Dim btn As RadioButton = CType(MyCtrl, RadioButton)
                     Dim test As Boolean = btn.Checked
-                    If test And loIsNumeric(MyAch.Tag) Then
-                        Indice = MyAch.Tag
+                    If test And loIsNumeric(MyCtrl.Tag) Then
+                        Indice = MyCtrl.Tag
                         success = True : Exit For
                     End If
                 End If
