@@ -28,7 +28,7 @@ Friend Class frmTPF_Pc_Home
 	End Sub
 	
 	Private Sub frmTPF_Pc_Home_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim Hidden_Object As System.Windows.Forms.Control
+		Dim lo_GroupBox As System.Windows.Forms.Control
 		Dim MyDispatch As Object
 
         Dim obj As System.Windows.Forms.Control
@@ -82,8 +82,8 @@ Friend Class frmTPF_Pc_Home
 			End If
 			If TypeOf obj Is System.Windows.Forms.GroupBox Then
 				obj.BackColor = Me.BackColor
-				Hidden_Object = obj
-				For Each MyDispatch In Hidden_Object.Controls
+				lo_GroupBox = obj
+				For Each MyDispatch In lo_GroupBox.Controls
 					If TypeOf MyDispatch Is System.Windows.Forms.CheckBox Or TypeOf MyDispatch Is System.Windows.Forms.Label Or TypeOf MyDispatch Is System.Windows.Forms.RadioButton Then
 						MyDispatch.BackColor = Me.BackColor
 					End If
