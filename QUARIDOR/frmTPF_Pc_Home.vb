@@ -29,7 +29,7 @@ Friend Class frmTPF_Pc_Home
 	
 	Private Sub frmTPF_Pc_Home_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim lo_GroupBox As System.Windows.Forms.Control
-		Dim MyDispatch As Object
+		Dim MyCtrl As Object
 
         Dim obj As System.Windows.Forms.Control
         Dim controlArray() As Object
@@ -83,9 +83,9 @@ Friend Class frmTPF_Pc_Home
 			If TypeOf obj Is System.Windows.Forms.GroupBox Then
 				obj.BackColor = Me.BackColor
 				lo_GroupBox = obj
-				For Each MyDispatch In lo_GroupBox.Controls
-					If TypeOf MyDispatch Is System.Windows.Forms.CheckBox Or TypeOf MyDispatch Is System.Windows.Forms.Label Or TypeOf MyDispatch Is System.Windows.Forms.RadioButton Then
-						MyDispatch.BackColor = Me.BackColor
+				For Each MyCtrl In lo_GroupBox.Controls
+					If TypeOf MyCtrl Is System.Windows.Forms.CheckBox Or TypeOf MyCtrl Is System.Windows.Forms.Label Or TypeOf MyCtrl Is System.Windows.Forms.RadioButton Then
+						MyCtrl.BackColor = Me.BackColor
 					End If
 				Next 
 			End If
