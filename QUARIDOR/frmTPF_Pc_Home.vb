@@ -932,7 +932,7 @@ Erreur:
 	
 	Private Sub Validate_New()
 		
-        Dim ans, str_Msg, str_add As Object
+        Dim ans, str_Msg, str_Title As Object
         Dim erreur As Boolean
         erreur = False
 		
@@ -942,11 +942,11 @@ Erreur:
 		' 35 is YesNoCancel (3) plus Question (32). The prompt only appears once a Pc has been
 		' validated.
 		ans = 35
-		str_add = "start a new Pc curve "
+		str_Title = "start a new Pc curve "
 		New_Cancelled = False
 		If CapPressure.Validated = True Then
 			
-			ans = MsgBox(str_Msg, CInt(ans), str_add)
+			ans = MsgBox(str_Msg, CInt(ans), str_Title)
 			
 			Select Case ans
 				Case MsgBoxResult.No
