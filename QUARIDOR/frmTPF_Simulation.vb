@@ -1110,7 +1110,7 @@ fin_initialise:
 		Dim flag_changed As Boolean
 		Dim flag_solver As String
 
-		Dim Ancien_DeltaP As Boolean
+		Dim Ancien_Pc_Nul As Boolean
 		Dim factor As Double
 
 
@@ -1127,9 +1127,9 @@ fin_initialise:
 		With TPF_Simul
 
 			' Holds the previous Pc_Nul, so a change can be detected and Modif raised.
-			Ancien_DeltaP = .Pc_Nul
+			Ancien_Pc_Nul = .Pc_Nul
 			.Pc_Nul = check_Pc_Nul.CheckState
-			If Not (Ancien_DeltaP = .Pc_Nul) Then
+			If Not (Ancien_Pc_Nul = .Pc_Nul) Then
 				.Modif = True
 				' When Pc is switched back on while the model marks Pc as null, the mark is
 				' cleared if any edited point on curve 1 has a non-zero second-row value. This
