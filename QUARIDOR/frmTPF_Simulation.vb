@@ -1108,7 +1108,7 @@ fin_initialise:
 		Dim val As Double
 		Dim flag_format As Boolean
 		Dim flag_changed As Boolean
-		Dim flag_solver As String
+		Dim Ancien_Solver As String
 
 		Dim Ancien_Pc_Nul As Boolean
 		Dim factor As Double
@@ -1279,7 +1279,7 @@ fin_initialise:
 				txtdelta_sat.AccessibleDescription = .delta_Sat_F
 			End If
 
-			flag_solver = .Solver
+			Ancien_Solver = .Solver
 
 			' The index order must match the item order built in Actualise_Frames. Indices 2 and 3
 			' map to their solvers only while flag 9 is set.
@@ -1303,7 +1303,7 @@ fin_initialise:
 			End Select
 
 			' A solver change forces initialise_simul to rebuild the Kr/Pc vectors.
-			If Not (flag_solver = .Solver) Then TPF_Simul.Modif = True
+			If Not (Ancien_Solver = .Solver) Then TPF_Simul.Modif = True
 
 			' The old value is compared before it is overwritten, so flag_changed records a real
 			' change.
