@@ -1106,7 +1106,7 @@ fin_initialise:
 		'-----------------------------------------------------------------------------------------
 		Dim i As Integer
 		Dim val As Double
-		Dim flag_format As Boolean
+		Dim succes As Boolean
 		Dim flag_changed As Boolean
 		Dim Ancien_Solver As String
 
@@ -1334,7 +1334,7 @@ fin_initialise:
 
 		' Grid and heterogeneity changes rebuild the vectors right away.
 		If flag_changed Then
-			Call Initialise_Vecteurs(flag_format)
+			Call Initialise_Vecteurs(succes)
 		End If
 
 
