@@ -246,7 +246,7 @@ Partial Friend Class frmTPF_Electrical_Config
 
 	End Sub
 
-	Private Sub OptionLaw_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _OptionVpower_0.Click, _OptionVpower_1.Click, _OptionCurrent_1.Click, _OptionCurrent_0.Click, _OptionLaw_2.Click, _OptionLaw_1.Click, _OptionLaw_0.Click, _OptionRload_1.Click, _OptionRload_0.Click, _OptionRload_Valeur_1.Click, _OptionRload_Valeur_0.Click
+	Private Sub OptionLaw_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _OptionVpower_0.Click, _OptionVpower_1.Click, _OptionCurrent_1.Click, _OptionCurrent_0.Click, _OptionLaw_2.Click, _OptionLaw_1.Click, _OptionLaw_0.Click, _OptionRload_1.Click, _OptionRload_0.Click, _OptionRload_Valeur_1.Click, _OptionRload_Valeur_0.Click
 		Dim Index As Short
 		If GEN_Defaut.Navigation.Flag_Initialization Then Exit Sub
 
