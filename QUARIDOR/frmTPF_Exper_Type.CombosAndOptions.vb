@@ -382,7 +382,7 @@ DisplayErrorMessage:
 
     End Sub
 
-    Private Sub CheckExternalPressure_Constant_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles checkExternalPressure_Constant.Click
+    Private Sub CheckExternalPressure_Constant_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles checkExternalPressure_Constant.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
