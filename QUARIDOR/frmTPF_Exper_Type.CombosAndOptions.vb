@@ -482,7 +482,7 @@ DisplayErrorMessage:
 
     End Sub
 
-    Private Sub optionBottom_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionBottom.Click
+    Private Sub optionBottom_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionBottom.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
