@@ -493,7 +493,7 @@ DisplayErrorMessage:
 
     End Sub
 
-    Private Sub optiondrainage_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionDrainage.Click
+    Private Sub optiondrainage_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionDrainage.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
