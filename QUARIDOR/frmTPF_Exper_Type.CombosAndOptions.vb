@@ -503,7 +503,7 @@ DisplayErrorMessage:
 
     End Sub
 
-    Private Sub optionExit_nonRefFluid_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionExit_NonRefFluid.Click
+    Private Sub optionExit_nonRefFluid_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionExit_NonRefFluid.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
