@@ -512,7 +512,7 @@ DisplayErrorMessage:
 
     End Sub
 
-    Private Sub optionExit_RefFluid_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionExit_RefFluid.Click
+    Private Sub optionExit_RefFluid_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles optionExit_RefFluid.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
