@@ -524,7 +524,7 @@ DisplayErrorMessage:
     ' EXPERIMENTAL TYPE
     '
 
-    Private Sub optionExperimentType_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _optionExperimentType_7.Click, _optionExperimentType_6.Click, _optionExperimentType_8.Click, _optionExperimentType_0.Click, _optionExperimentType_1.Click, _optionExperimentType_3.Click, _optionExperimentType_5.Click, _optionExperimentType_2.Click, _optionExperimentType_4.Click
+    Private Sub optionExperimentType_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _optionExperimentType_7.Click, _optionExperimentType_6.Click, _optionExperimentType_8.Click, _optionExperimentType_0.Click, _optionExperimentType_1.Click, _optionExperimentType_3.Click, _optionExperimentType_5.Click, _optionExperimentType_2.Click, _optionExperimentType_4.Click
         If Navigation.Flag_ActualiseFrames Then Exit Sub
         If Navigation.Flag_Initialization Then Exit Sub
 
