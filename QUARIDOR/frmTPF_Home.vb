@@ -503,7 +503,7 @@ Friend Partial Class frmTPF_Home
         Validate_Renamed()
     End Sub
     '*****************************************************************************************
-    Private Sub OptionTPFExperiment_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _OptionTPFExperiment_0.MouseClick, _OptionTPFExperiment_1.MouseClick, _OptionTPFExperiment_2.MouseClick, _OptionTPFExperiment_3.MouseClick
+    Private Sub OptionTPFExperiment_MouseClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _OptionTPFExperiment_0.MouseClick, _OptionTPFExperiment_1.MouseClick, _OptionTPFExperiment_2.MouseClick, _OptionTPFExperiment_3.MouseClick
         '-------------------------------------------------------------------------------
         ': description: modifie le type d'essai realisé type=0 à 3
         '   ou le type d'analyse Kr type=4 à 8 utilies pour Choper
