@@ -183,7 +183,7 @@ Partial Friend Class frmTPF_Kr_Home
 
     End Sub
 
-    Private Sub checkGraphKr_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles checkGraphKr.CheckedChanged
+    Private Sub checkGraphKr_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles checkGraphKr.CheckedChanged
 
         ' Both guards stop a redraw when the box is toggled by a refresh or while another window
         ' is being shown.
