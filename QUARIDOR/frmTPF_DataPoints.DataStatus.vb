@@ -73,7 +73,7 @@ Partial Friend Class frmTPF_DataPoints
         '**************************************************************************
         '**************************************************************************
 
-        Dim CancelLoad As Boolean
+        Dim succes As Boolean
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 
@@ -94,10 +94,10 @@ Partial Friend Class frmTPF_DataPoints
         End Select
 
         'Verifications des pressions
-        Call TPF_LoadData_Pressure_Verif(CancelLoad)
-        ' CancelLoad starts False, so the load only goes on when the pressure check sets it to
+        Call TPF_LoadData_Pressure_Verif(succes)
+        ' succes starts False, so the load only goes on when the pressure check sets it to
         ' True.
-        If CancelLoad = False Then Exit Sub
+        If succes = False Then Exit Sub
 
         'Signale que les parametres d'entree ont ete modifies
         TPF_Simul.Modif = True
