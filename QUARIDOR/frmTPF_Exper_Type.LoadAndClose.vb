@@ -277,7 +277,7 @@ Partial Friend Class frmTPF_Exper_Type
 
     Private Sub CheckBoxShowMore_Click(sender As Object, e As EventArgs) Handles CheckBoxShowMoreLess.Click
 
-        Dim ExperimentTypeShowLess As Boolean
+        Dim show_more_options As Boolean
 
         ' Both flags mark updates made by code. The toggle must not flip or save during them.
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
@@ -286,13 +286,13 @@ Partial Friend Class frmTPF_Exper_Type
         ' The caption text is the only record of the toggle state, so these literals must match
         ' the ones assigned on load exactly, or every click takes the Else branch.
         If CheckBoxShowMoreLess.Text = "show more options" Then
-            ExperimentTypeShowLess = True
+            show_more_options = True
             CheckBoxShowMoreLess.Text = "show less options"
         Else
-            ExperimentTypeShowLess = False
+            show_more_options = False
             CheckBoxShowMoreLess.Text = "show more options"
         End If
-        SaveSetting(My.Application.Info.Title, "Settings_v8", "ExperimentTypeShowMore", ExperimentTypeShowLess)
+        SaveSetting(My.Application.Info.Title, "Settings_v8", "ExperimentTypeShowMore", show_more_options)
         ' The box is always unticked again, so it acts as a push button and its Checked value
         ' never holds the state.
         CheckBoxShowMoreLess.Checked = False
