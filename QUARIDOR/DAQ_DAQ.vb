@@ -405,7 +405,7 @@ Module DAQ_DAQ
 
     Private Sub DAQ_Demo_Centri_Channel_Lecture_SI(ByRef J As Integer, ByRef value_single As Single, ByRef tps As Double)
 
-        Dim Imv, Lo_Pressure, Lo_Mob_Permeability, Dtps As Double
+        Dim Lo_Speed, Lo_Pressure, Lo_Mob_Permeability, Dtps As Double
 
 
         On Error Resume Next
@@ -413,7 +413,7 @@ Module DAQ_DAQ
         If DAQ_Misc.DAQ.Display_Nb = 0 Then
             w2Told = 0.0#
 
-            Imv = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI
+            Lo_Speed = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI
 
             Vp_Fraction = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI / 523.5987755982983
 
@@ -424,11 +424,11 @@ Module DAQ_DAQ
         Dim LsLoAdefRegime As Boolean
 
         If GEN_Defaut.Navigation.Flag_Misc Then
-            Imv = tps * 100 * 2 * pi / 60
+            Lo_Speed = tps * 100 * 2 * pi / 60
             Vp_Fraction = 1.0#
             LsLoAdefRegime = False
         Else
-            Imv = DAQ_Misc.Channel(7).Value_SI
+            Lo_Speed = DAQ_Misc.Channel(7).Value_SI
             LsLoAdefRegime = ((DAQ_Misc.Channel(7).Value_SI <> TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI) And (DAQ_Misc.DAQ.Display_Nb > 1))
         End If
 
@@ -461,7 +461,7 @@ Module DAQ_DAQ
                     TPF_Fonctions.PcCentri_Calcul_Parameters(LsLoError)
 
                     If LsLoError = vbNullString Then
-                        TPF_Centri_DAQ_Misc.DAQ_Centri_calcul_Pc(Imv, Lo_Pressure)
+                        TPF_Centri_DAQ_Misc.DAQ_Centri_calcul_Pc(Lo_Speed, Lo_Pressure)
 
                         With TPF_Defaut.Sample_CentriDAQ(Lo)
                             If loSwap * .Length_SI > 0.0# Then
@@ -492,11 +492,11 @@ Module DAQ_DAQ
 
                 If LsLoAdefRegime Then
                     w2Told = (TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI) ^ 2 * tps
-                    Imv = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI
-                    Vp_Fraction = Imv / 523.5987755982983 - Vp_Fraction
+                    Lo_Speed = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI
+                    Vp_Fraction = Lo_Speed / 523.5987755982983 - Vp_Fraction
                 End If
 
-                value_single = CSng(Imv)
+                value_single = CSng(Lo_Speed)
 
             Case 8
 
