@@ -446,13 +446,13 @@ Module DAQ_DAQ
                     GEN_Defaut.RefFluid = CType(TPF_Defaut.RefFluid_CentriDAQ(Lo).Clone, GEN_Definitions.Fluid_Def)
                     GEN_Defaut.NonRefFluid = CType(TPF_Defaut.NonRefFluid_CentriDAQ(Lo).Clone, GEN_Definitions.Fluid_Def)
 
-                    Dim loSwap As Double
+                    Dim Lo_Viscosity As Double
                     Select Case TPF_Defaut.TPF_Flow_CentriDAQ(Lo).DisplacementType
                         Case "drainage"
-                            loSwap = TPF_Defaut.RefFluid_CentriDAQ(Lo).Viscosity_SI
+                            Lo_Viscosity = TPF_Defaut.RefFluid_CentriDAQ(Lo).Viscosity_SI
                             Dtps = TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
                         Case "imbibition"
-                            loSwap = TPF_Defaut.NonRefFluid_CentriDAQ(Lo).Viscosity_SI
+                            Lo_Viscosity = TPF_Defaut.NonRefFluid_CentriDAQ(Lo).Viscosity_SI
                             Dtps = 1.0# - TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
                     End Select
 
@@ -464,8 +464,8 @@ Module DAQ_DAQ
                         TPF_Centri_DAQ_Misc.DAQ_Centri_calcul_Pc(Lo_Speed, Lo_Pressure)
 
                         With TPF_Defaut.Sample_CentriDAQ(Lo)
-                            If loSwap * .Length_SI > 0.0# Then
-                                Lo_Mob_Permeability = .Permeability_SI * .Section_SI / (loSwap * .Length_SI)
+                            If Lo_Viscosity * .Length_SI > 0.0# Then
+                                Lo_Mob_Permeability = .Permeability_SI * .Section_SI / (Lo_Viscosity * .Length_SI)
                             End If
                             If Lo_Mob_Permeability = 0.0# Then
                                 'elude an error
