@@ -405,7 +405,7 @@ Module DAQ_DAQ
 
     Private Sub DAQ_Demo_Centri_Channel_Lecture_SI(ByRef J As Integer, ByRef value_single As Single, ByRef tps As Double)
 
-        Dim Lo_Speed, Lo_Pressure, Lo_Mob_Permeability, Dtps As Double
+        Dim Lo_Speed, Lo_Pressure, Lo_Mob_Permeability, Lo_Sat_Displaced As Double
 
 
         On Error Resume Next
@@ -450,10 +450,10 @@ Module DAQ_DAQ
                     Select Case TPF_Defaut.TPF_Flow_CentriDAQ(Lo).DisplacementType
                         Case "drainage"
                             Lo_Viscosity = TPF_Defaut.RefFluid_CentriDAQ(Lo).Viscosity_SI
-                            Dtps = TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
+                            Lo_Sat_Displaced = TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
                         Case "imbibition"
                             Lo_Viscosity = TPF_Defaut.NonRefFluid_CentriDAQ(Lo).Viscosity_SI
-                            Dtps = 1.0# - TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
+                            Lo_Sat_Displaced = 1.0# - TPF_Defaut.TPF_Flow_CentriDAQ(Lo).SatInit_SI
                     End Select
 
 
@@ -474,7 +474,7 @@ Module DAQ_DAQ
                             End If
                             Lo_Mob_Permeability = Lo_Mob_Permeability * (Abs(Lo_Pressure) * tps - Abs(TPF_Defaut.PcCentri.Coeff) * w2Told)
 
-                            value_single = CSng(Vp_Fraction * (.PoreVolume_SI * Dtps * Lo_Mob_Permeability) / (.PoreVolume_SI + Lo_Mob_Permeability) + Vold(Lo))
+                            value_single = CSng(Vp_Fraction * (.PoreVolume_SI * Lo_Sat_Displaced * Lo_Mob_Permeability) / (.PoreVolume_SI + Lo_Mob_Permeability) + Vold(Lo))
 
 
                             '100% max
