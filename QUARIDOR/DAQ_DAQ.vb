@@ -421,15 +421,15 @@ Module DAQ_DAQ
         End If
 
         Dim LsLoError As String
-        Dim LsLoAdefRegime As Boolean
+        Dim Lo_Flag_SpeedChanged As Boolean
 
         If GEN_Defaut.Navigation.Flag_Misc Then
             Lo_Speed = tps * 100 * 2 * pi / 60
             Vp_Fraction = 1.0#
-            LsLoAdefRegime = False
+            Lo_Flag_SpeedChanged = False
         Else
             Lo_Speed = DAQ_Misc.Channel(7).Value_SI
-            LsLoAdefRegime = ((DAQ_Misc.Channel(7).Value_SI <> TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI) And (DAQ_Misc.DAQ.Display_Nb > 1))
+            Lo_Flag_SpeedChanged = ((DAQ_Misc.Channel(7).Value_SI <> TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI) And (DAQ_Misc.DAQ.Display_Nb > 1))
         End If
 
 
@@ -479,7 +479,7 @@ Module DAQ_DAQ
 
                             '100% max
                             If value_single > .PoreVolume_SI Then value_single = CSng(.PoreVolume_SI)
-                            If LsLoAdefRegime Then Vold(Lo) = value_single
+                            If Lo_Flag_SpeedChanged Then Vold(Lo) = value_single
 
                             value_single = CSng(0.01 * Rnd() + value_single / .PoreVolume_SI)
 
@@ -490,7 +490,7 @@ Module DAQ_DAQ
 
             Case 7
 
-                If LsLoAdefRegime Then
+                If Lo_Flag_SpeedChanged Then
                     w2Told = (TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI) ^ 2 * tps
                     Lo_Speed = TPF_Centri_DAQ_Misc.CentriDAQ_Data.Speed_SI
                     Vp_Fraction = Lo_Speed / 523.5987755982983 - Vp_Fraction
