@@ -35,7 +35,7 @@ Module DAQ_DAQ
 	Private Sub DAQ_ASCII_Data_To_ASCII()
 
 		Dim LoChannel, LoRecord, iAnot As Integer
-		Dim LoT_SI, Lod, LoVar, LoT_Tick As Double
+		Dim LoT_SI, LoFactor, LoVar, LoT_Tick As Double
 		Dim LoDate, LoTime As Date
 
 		iAnot = 0
@@ -69,11 +69,11 @@ Module DAQ_DAQ
 					' its last stored value, not the live reading.
 					.Value_SI = GEN_Defaut.VAR_DataPoints(.I_Data_Record).Values_SI(2, LoRecord)
 
-					Lod = GEN_Units.Factor_Unit(.TypeMeasure, GEN_Units.Get_Unit(.TypeMeasure, False))
+					LoFactor = GEN_Units.Factor_Unit(.TypeMeasure, GEN_Units.Get_Unit(.TypeMeasure, False))
 
 					LoVar = GEN_Units.Shift_Unit(.TypeMeasure, GEN_Units.Get_Unit(.TypeMeasure, False), 0)
 
-					Print(DAQ_Misc.DAQ.Fic, Chr(9) & CStr(.Value_SI / Lod - LoVar))
+					Print(DAQ_Misc.DAQ.Fic, Chr(9) & CStr(.Value_SI / LoFactor - LoVar))
 
 				End With
 			Next
