@@ -339,7 +339,7 @@ Module DAQ_DAQ
 	Private Sub DAQ_CTR_Lecture(ByRef loVar_Loop As DAQ_Misc.DAQ_Loop_Var, ByRef LectureFinal As Boolean)
 
 		Dim LoRetour, LoVal32 As Integer
-		Dim Lo_FF As Object
+		Dim Lo_CTR_Channel As Object
 
 
 		On Error Resume Next
@@ -354,23 +354,23 @@ Module DAQ_DAQ
 
         ' All counters are read at one time: each compares with the start time the interval opened at.
         Dim Lo_T_start As Double = loVar_Loop.T_start_CTR
-        For Each Lo_FF In DAQ_Misc.DAQ.iCTR
-            If Lo_FF = 0 Then Continue For ' slot 0 is unused: counter channels are listed from 1
+        For Each Lo_CTR_Channel In DAQ_Misc.DAQ.iCTR
+            If Lo_CTR_Channel = 0 Then Continue For ' slot 0 is unused: counter channels are listed from 1
 
             If DAQ_Misc.DAQ.Demo = 0 Then
-				LoRetour = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_FF).BoardNb, 1, LoVal32)
+				LoRetour = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_CTR_Channel).BoardNb, 1, LoVal32)
             Else
                 Exit For
 
                 If GEN_Defaut.GEN_Info.SousCategorie = "CentriDAQ" Then
                     If LectureFinal Then
                         'mean values instead of the last or the first
-                        loVar_Loop.Voltage(Lo_FF) = loVar_Loop.Voltage(Lo_FF) / loVar_Loop.NbMeasures(Lo_FF)
+                        loVar_Loop.Voltage(Lo_CTR_Channel) = loVar_Loop.Voltage(Lo_CTR_Channel) / loVar_Loop.NbMeasures(Lo_CTR_Channel)
 
 
-                        DAQ_Misc.Channel(Lo_FF).Value_SI = DAQ_Misc.Channel(Lo_FF).Cal_a_SI * loVar_Loop.Voltage(Lo_FF) + DAQ_Misc.Channel(Lo_FF).Cal_b_SI
-                        loVar_Loop.Voltage(Lo_FF) = 0.0#
-                        loVar_Loop.NbMeasures(Lo_FF) = 0
+                        DAQ_Misc.Channel(Lo_CTR_Channel).Value_SI = DAQ_Misc.Channel(Lo_CTR_Channel).Cal_a_SI * loVar_Loop.Voltage(Lo_CTR_Channel) + DAQ_Misc.Channel(Lo_CTR_Channel).Cal_b_SI
+                        loVar_Loop.Voltage(Lo_CTR_Channel) = 0.0#
+                        loVar_Loop.NbMeasures(Lo_CTR_Channel) = 0
                     End If
                     Exit For
                 Else
@@ -380,17 +380,17 @@ Module DAQ_DAQ
 
             ' Voltage() doubles as storage for the start count of counter channels.
             If Lo_T_start = 0.0# Then
-                loVar_Loop.Voltage(Lo_FF) = LoVal32
+                loVar_Loop.Voltage(Lo_CTR_Channel) = LoVal32
                 loVar_Loop.T_start_CTR = loVar_Loop.T_SI
             Else
                 If LectureFinal Then
-                    With DAQ_Misc.Channel(Lo_FF)
+                    With DAQ_Misc.Channel(Lo_CTR_Channel)
                         ' Zero elapsed time is skipped without resetting T_start_CTR, so the next
                         ' final read computes over the longer interval.
                         If Not (loVar_Loop.T_SI - Lo_T_start = 0.0#) Then
                             ' Rate = Cal_a * counts / seconds + Cal_b, e.g. 500 counts over 10 s
                             ' with Cal_a 0.002 gives 0.1 + Cal_b.
-                            .Value_SI = .Cal_a_SI * (LoVal32 - loVar_Loop.Voltage(Lo_FF)) / (loVar_Loop.T_SI - Lo_T_start) + .Cal_b_SI
+                            .Value_SI = .Cal_a_SI * (LoVal32 - loVar_Loop.Voltage(Lo_CTR_Channel)) / (loVar_Loop.T_SI - Lo_T_start) + .Cal_b_SI
                             loVar_Loop.T_start_CTR = 0.0#
                         End If
                     End With
