@@ -620,29 +620,29 @@ Module DAQ_OpenSave
 
     If IsNothing(GEN_Info.SousCategorie) Then GEN_Info.SousCategorie = ""
     If GEN_Info.SousCategorie = "PMD_Multi" Then
-      Dim dummy1 As Integer, dummy2 As Integer, dummy3 As Integer
+      Dim iCP_First As Integer, iCP_Last As Integer, iCP As Integer
       Dim Incr As Integer
       ' Example: 2 boards (18 channels) give the range 37..40, after the channels' slots. The odd
       ' numbers 37 and 39 go to display and the even numbers 38 and 40 to record. Incr advances
       ' after each even number, so each board gets one pair when the range starts on an odd number.
-      dummy1 = 2 * DAQ.Total_NumberChannels + 1
-      dummy2 = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
+      iCP_First = 2 * DAQ.Total_NumberChannels + 1
+      iCP_Last = 2 * DAQ.Total_NumberChannels + 2 * DAQ.NumberBoards
       Incr = 0
 
       ReDim DAQ.iDisplay_CPArray(DAQ.NumberBoards - 1)
       ReDim DAQ.iRecord_CPArray(DAQ.NumberBoards - 1)
 
-      For dummy3 = dummy1 To dummy2
+      For iCP = iCP_First To iCP_Last
         With DAQ
-          If dummy3 Mod 2 <> 0 Then
+          If iCP Mod 2 <> 0 Then
             If .iDisplay_CPArray.Length - 1 < Incr Then ReDim Preserve .iDisplay_CPArray(Incr)
-            .iDisplay_CPArray(Incr) = dummy3
+            .iDisplay_CPArray(Incr) = iCP
           Else
-            .iRecord_CPArray(Incr) = dummy3
+            .iRecord_CPArray(Incr) = iCP
             Incr = Incr + 1
           End If
         End With
-      Next dummy3
+      Next iCP
 
       ' 20171101
       ' hard coded for total of 19 channels
