@@ -839,21 +839,21 @@ Module DAQ_DAQ
     ''' </summary>
     Public Sub DAQ_RAZ_CTR(ByRef loVar_Loop() As DAQ_Misc.DAQ_Loop_Var)
 
-		Dim LoRet, LoVal32, Lo_FF As Integer
+		Dim LoRet, LoVal32, Lo_CTR_Channel As Integer
 
 
 		On Error Resume Next
 		If UBound(DAQ_Misc.DAQ.iCTR) = 0 Then Exit Sub
 
-		For Each Lo_FF In DAQ_Misc.DAQ.iCTR
-			If Lo_FF = 0 Then Continue For ' slot 0 is unused
+		For Each Lo_CTR_Channel In DAQ_Misc.DAQ.iCTR
+			If Lo_CTR_Channel = 0 Then Continue For ' slot 0 is unused
 
 			If DAQ_Misc.DAQ.Demo = 0 Then
-				LoRet = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_FF).BoardNb, 1, LoVal32)
+				LoRet = DAQ_Misc.cbCIn32(DAQ_Misc.Channel(Lo_CTR_Channel).BoardNb, 1, LoVal32)
 			Else
                 Exit For
 
-                LoVal32 = CInt(loVar_Loop(0).Voltage(Lo_FF))        'Warning it supposes that voltage is equal at the initialisation
+                LoVal32 = CInt(loVar_Loop(0).Voltage(Lo_CTR_Channel))        'Warning it supposes that voltage is equal at the initialisation
 				LoRet = 0
 			End If
 
@@ -861,21 +861,21 @@ Module DAQ_DAQ
 				If LoVal32 >= CTRMAX Then
 
 					If DAQ_Misc.DAQ.Display_Run Then
-						If loVar_Loop(0).Voltage(Lo_FF) > 0 Then
+						If loVar_Loop(0).Voltage(Lo_CTR_Channel) > 0 Then
 							' E.g. start 1,999,999,000 and reading 2,000,000,000 give -1000; a
 							' later reading of 500 still yields 1500 counts.
-							loVar_Loop(0).Voltage(Lo_FF) = loVar_Loop(0).Voltage(Lo_FF) - LoVal32
+							loVar_Loop(0).Voltage(Lo_CTR_Channel) = loVar_Loop(0).Voltage(Lo_CTR_Channel) - LoVal32
 						End If
 					End If
 
 					If DAQ_Misc.DAQ.Record_Record Then
-						If loVar_Loop(1).Voltage(Lo_FF) > 0 Then
-							loVar_Loop(1).Voltage(Lo_FF) = loVar_Loop(1).Voltage(Lo_FF) - LoVal32
+						If loVar_Loop(1).Voltage(Lo_CTR_Channel) > 0 Then
+							loVar_Loop(1).Voltage(Lo_CTR_Channel) = loVar_Loop(1).Voltage(Lo_CTR_Channel) - LoVal32
 						End If
 					End If
 
 					If DAQ_Misc.DAQ.Demo = 0 Then
-						LoRet = DAQ_Misc.cbCLoad32(DAQ_Misc.Channel(Lo_FF).BoardNb, 1, 0)
+						LoRet = DAQ_Misc.cbCLoad32(DAQ_Misc.Channel(Lo_CTR_Channel).BoardNb, 1, 0)
 					End If
 				End If
 			End If
