@@ -22,7 +22,7 @@ Module DAQ_Selection
     Public Sub Select_Ascii_Import_DAQ(ByRef Table As DataGridView)
         'Si la fenêtre frmASCIIimport a été démarré
         Dim i, k As Integer
-        Dim s_code As Double
+        Dim Date_Temps_Zero_Saved As Double
         Dim Data_Start() As String = Nothing
         Dim Data() As String = Nothing
         Dim Units() As String = Nothing
@@ -79,7 +79,7 @@ Module DAQ_Selection
 
                 If .UnitX = "date" Then
                     If Navigation.Flag_Add = True Then
-                        s_code = Math.Abs(GEN_Info.Date_Temps_Zero.ToOADate())
+                        Date_Temps_Zero_Saved = Math.Abs(GEN_Info.Date_Temps_Zero.ToOADate())
                     End If
                     GEN_Info.Date_Temps_Zero = CDate(Format(Data_Start(1), Import_Ascii.Datapoints_Renamed.Format_X))
                 End If
@@ -157,7 +157,7 @@ Module DAQ_Selection
                                 Application.DoEvents()
                                 If Navigation.Flag_Stop = True Then Exit Sub
                             Next i
-                            If Navigation.Flag_Add = True Then GEN_Info.Date_Temps_Zero = Date.FromOADate(s_code)
+                            If Navigation.Flag_Add = True Then GEN_Info.Date_Temps_Zero = Date.FromOADate(Date_Temps_Zero_Saved)
                         Else
 
                             For i = 1 To .NbPoints
