@@ -71,11 +71,11 @@ Friend Class frmCentri_Pc_Home
 			End If
 			If TypeOf C Is GroupBox Then
 				C.BackColor = Color_Home
-				For Each Ocbz As Object In C.Controls
-					If TypeOf Ocbz Is RadioButton Or TypeOf Ocbz Is CheckBox Then
-						Ocbz.BackColor = Color_Home
+				For Each innerCtl As Object In C.Controls
+					If TypeOf innerCtl Is RadioButton Or TypeOf innerCtl Is CheckBox Then
+						innerCtl.BackColor = Color_Home
 					End If
-				Next Ocbz
+				Next innerCtl
 			End If
 		Next
 		'
