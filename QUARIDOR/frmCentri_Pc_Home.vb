@@ -956,7 +956,7 @@ erreur:
         Dim Dsw_Seuil_moy_Adim_Cor As Double
         Dim PcAdimSeuil As Double
         Dim TmpVal1 As Double
-        Dim rkcp As Double
+        Dim Sat_First As Double
         Dim Succes As Boolean
         '
         On Error Resume Next
@@ -1049,13 +1049,13 @@ erreur:
                 .HB_Average_Value(3, i) = 1
             Next i
             If TPF_Defaut.PcCentri.Option_Radial = True Then
-                ' rkcp is the first computed saturation. Mapping point 1 with its own value
+                ' Sat_First is the first computed saturation. Mapping point 1 with its own value
                 ' returns it unchanged.
                 For i = 1 To .Calcul_NbPoints
                     If i = 1 Then
-                        rkcp = .HB_Average_Value(1, i)
+                        Sat_First = .HB_Average_Value(1, i)
                     End If
-                    .HB_Average_Value(1, i) = .HB_Average_Value(1, i) / (1 - TPF_Defaut.PcCentri.A0_radial) - (rkcp * TPF_Defaut.PcCentri.A0_radial / (1 - TPF_Defaut.PcCentri.A0_radial))
+                    .HB_Average_Value(1, i) = .HB_Average_Value(1, i) / (1 - TPF_Defaut.PcCentri.A0_radial) - (Sat_First * TPF_Defaut.PcCentri.A0_radial / (1 - TPF_Defaut.PcCentri.A0_radial))
                     .HB_Average_Value(2, i) = .HB_Average_Value(2, i) * TPF_Defaut.PcCentri.b_radial
                 Next i
             End If
