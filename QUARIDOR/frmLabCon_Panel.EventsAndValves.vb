@@ -226,11 +226,11 @@ Partial Class frmLabCon_Panel
         Dim sMarche() As String : ReDim sMarche(16)
 
         ' Initialise le Tag des controles Tubing à vide.
-        For Each wagon As Control In Me.Controls
+        For Each Ctl As Control In Me.Controls
             ' Option Compare Text makes this name test case-insensitive.
-            If wagon.Name = "Tubing" Then wagon.Tag = ""
+            If Ctl.Name = "Tubing" Then Ctl.Tag = ""
 
-        Next wagon
+        Next Ctl
         '==========================================================================================================================
         'Definition de tous les types de déplacement
         kT = 0
