@@ -9,7 +9,7 @@ Partial Friend Class frmLabCon_Panel
         '' Cette Fonction permet les Connexions entre les Tubing.serie  
         '' avec les Labcocks .series
         Dim NbTub, N1_Vb, N2_Vb, I, J, IFlag As Short
-        Dim SFlag(16) As String
+        Dim sValvePaths(16) As String
         Dim IN_Set(1) As Boolean
         Dim SS As String
         Dim Un_Tubing As Tubing
@@ -32,14 +32,14 @@ Partial Friend Class frmLabCon_Panel
         NbTub = 0
         For N1_Vb = 0 To 1 ' 2 V_In
             For N2_Vb = 0 To 1
-                ' NbTub moves on whether or not the path is open, so each SFlag slot from 1 to 16
+                ' NbTub moves on whether or not the path is open, so each sValvePaths slot from 1 to 16
                 ' always stands for the same inlet-outlet pair. Slot 0 is never used.
                 NbTub = NbTub + 1
                 If Not Vanne_In_B(N1_Vb).Closed And Not Vanne_Out_B(N2_Vb).Closed Then
                     ' A crossed B-to-B path counts only when the outlet with the inlet's own index
                     ' is closed. Otherwise only the straight path is kept.
                     If Vanne_Out_B(N1_Vb).Closed Or (N2_Vb = N1_Vb) Then
-                        SFlag(NbTub) = "Vanne_In_B" + CStr(N1_Vb) + "-" + "Vanne_Out_B" + CStr(N2_Vb)
+                        sValvePaths(NbTub) = "Vanne_In_B" + CStr(N1_Vb) + "-" + "Vanne_Out_B" + CStr(N2_Vb)
                     End If
                 End If
                 NbTub = NbTub + 1
@@ -47,7 +47,7 @@ Partial Friend Class frmLabCon_Panel
                     ' A B inlet reaches an A outlet only when its own A inlet is closed and both B
                     ' outlets are closed.
                     If Vanne_Out_B(0).Closed And Vanne_Out_B(1).Closed Then
-                        SFlag(NbTub) = "Vanne_In_B" + CStr(N1_Vb) + "-" + "Vanne_Out_A" + CStr(N2_Vb)
+                        sValvePaths(NbTub) = "Vanne_In_B" + CStr(N1_Vb) + "-" + "Vanne_Out_A" + CStr(N2_Vb)
                     End If
                 End If
             Next N2_Vb
@@ -60,13 +60,13 @@ Partial Friend Class frmLabCon_Panel
                     ' This mirrors the B-to-A rule: an A inlet reaches a B outlet only when both A
                     ' outlets are closed.
                     If Vanne_Out_A(0).Closed And Vanne_Out_A(1).Closed Then
-                        SFlag(NbTub) = "Vanne_In_A" + CStr(N1_Vb) + "-" + "Vanne_Out_B" + CStr(N2_Vb)
+                        sValvePaths(NbTub) = "Vanne_In_A" + CStr(N1_Vb) + "-" + "Vanne_Out_B" + CStr(N2_Vb)
                     End If
                 End If
                 NbTub = NbTub + 1
                 If Not (Vanne_In_A(N1_Vb).Closed) And Not Vanne_Out_A(N2_Vb).Closed Then
                     If Vanne_Out_A(N1_Vb).Closed Or (N2_Vb = N1_Vb) Then
-                        SFlag(NbTub) = "Vanne_In_A" + CStr(N1_Vb) + "-" + "Vanne_Out_A" + CStr(N2_Vb)
+                        sValvePaths(NbTub) = "Vanne_In_A" + CStr(N1_Vb) + "-" + "Vanne_Out_A" + CStr(N2_Vb)
                     End If
                 End If
             Next N2_Vb
@@ -74,7 +74,7 @@ Partial Friend Class frmLabCon_Panel
         '---------------------------------------------
         Dim Temp As String
         ' Temp is also searched below to choose which end fitting drives the arrows.
-        Temp = Join(SFlag, vbTab)
+        Temp = Join(sValvePaths, vbTab)
         ' With no open path, the arrows stay hidden and the tube counts stay as reset above.
         If Replace(Temp, vbTab, "") = "" Then
             Exit Sub
@@ -84,9 +84,9 @@ Partial Friend Class frmLabCon_Panel
         For I = 1 To 16
             For J = 0 To 13
                 With Me.Tubing(J)
-                    If InStr(.Tag, SFlag(I)) > 0 Then
+                    If InStr(.Tag, sValvePaths(I)) > 0 Then
                         For N1_Vb = 0 To 1 ' 2 V_In
-                            If InStr(SFlag(I), "Vanne_In_B" + CStr(N1_Vb)) > 0 Then
+                            If InStr(sValvePaths(I), "Vanne_In_B" + CStr(N1_Vb)) > 0 Then
                                 ' A tube's FluidsNb sums fluid codes: 1 for inlet index 0 and 2
                                 ' for inlet index 1, so 3 means both. This check stops a second
                                 ' path of the fluid the tube already holds from adding it again.
@@ -94,7 +94,7 @@ Partial Friend Class frmLabCon_Panel
                                     .FluidsNb = .FluidsNb + N1_Vb + 1
                                 End If
                             End If
-                            If InStr(SFlag(I), "Vanne_In_A" + CStr(N1_Vb)) > 0 Then
+                            If InStr(sValvePaths(I), "Vanne_In_A" + CStr(N1_Vb)) > 0 Then
                                 If (.FluidsNb And (N1_Vb + 1)) = 0 Then
                                     .FluidsNb = .FluidsNb + N1_Vb + 1
                                 End If
