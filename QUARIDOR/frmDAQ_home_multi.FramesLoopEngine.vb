@@ -266,10 +266,10 @@ Partial Friend Class frmDAQ_home_multi
 
         On Error Resume Next
         Dim disp_value As Double
-        ' lopass is static and is never cleared here, so the memory-full warning is raised at most
+        ' Flag_MemFullShown is static and is never cleared here, so the memory-full warning is raised at most
         ' once. Whichever of display or record fills first sets it, and the other check is skipped
         ' afterwards.
-        Static lopass As Boolean
+        Static Flag_MemFullShown As Boolean
 
         '_________________ DAQ ______________________________________________________________________
         Navigation.Flag_ActualiseFrames = True
@@ -277,14 +277,14 @@ Partial Friend Class frmDAQ_home_multi
             ' Only the last branch acts: the count has reached its total and no warning has been
             ' shown yet.
             If .Display_Nb < .Display_Nb_Total Then
-            ElseIf lopass Then
+            ElseIf Flag_MemFullShown Then
             Else
                 lblDisplay_Warning.BackColor = Color.Red
                 lblDisplay_Warning.Visible = True
                 lblDisplay_Warning.Height = 20
                 lblDisplay_Warning.Text = labelInfo_MemFull
 
-                lopass = True
+                Flag_MemFullShown = True
             End If
 
             disp_value = .Period_actual_SI / Factor_Unit("time", .Period_Display_U)
@@ -295,12 +295,12 @@ Partial Friend Class frmDAQ_home_multi
             txtRecordNb.Text = Format(DAQ.Record_Nb, "0")
 
             If .Record_Nb < .Record_Nb_Total Then
-            ElseIf lopass Then
+            ElseIf Flag_MemFullShown Then
             Else
                 lblRecord_Warning.Text = labelInfo_MemFull
                 lblRecord_Warning.Visible = True
 
-                lopass = True
+                Flag_MemFullShown = True
             End If
             ' While the user is typing a record period, the loop must not overwrite the box.
             If Flag_Entering_Rec_Period Then
