@@ -134,7 +134,7 @@ Partial Friend Class frmCentri_DAQ_Home
 	
 	Sub cmdDisplay_Run_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDisplay_Run.Click
 		Dim iChannel As Short
-		Dim iCournDisplay As Short
+		Dim iActiveChannel As Short
         Dim Flag_SaveExcel As Boolean
 
         If Navigation.Flag_ActualiseFrames = True Then Exit Sub
@@ -165,13 +165,13 @@ Partial Friend Class frmCentri_DAQ_Home
                     ' Collects the numbers (1 to 8) of active channels; with channels 2 and 5
                     ' active the array is {2, 5}. With none active it stays a single element
                     ' holding 0.
-                    iCournDisplay = 0
-                    ReDim DAQ.iDisplay_Array(iCournDisplay)
+                    iActiveChannel = 0
+                    ReDim DAQ.iDisplay_Array(iActiveChannel)
                     For iChannel = 1 To 8
                         If Channel(iChannel).Actif = True Then
-                            ReDim Preserve DAQ.iDisplay_Array(iCournDisplay)
-                            DAQ.iDisplay_Array(iCournDisplay) = iChannel
-                            iCournDisplay = iCournDisplay + 1
+                            ReDim Preserve DAQ.iDisplay_Array(iActiveChannel)
+                            DAQ.iDisplay_Array(iActiveChannel) = iChannel
+                            iActiveChannel = iActiveChannel + 1
                         End If
                     Next
 
