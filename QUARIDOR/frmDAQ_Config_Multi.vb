@@ -560,9 +560,9 @@ L0:
                     End With
                 Else
 
-                    Dim msgbox_a As String
+                    Dim Common_Cal_Unit As String
 
-                    msgbox_a = ""
+                    Common_Cal_Unit = ""
 
                     ' Runs from the highest channel down. The first active channel met supplies
                     ' the unit, which is then forced onto every other active channel so all share
@@ -570,11 +570,11 @@ L0:
                     For j = DAQ.Total_NumberChannels To 1 Step -1
                         With globChannel(j)
                             If .Actif Then
-                                If msgbox_a = "" Then
-                                    msgbox_a = globChannel(j).Cal_Unit
+                                If Common_Cal_Unit = "" Then
+                                    Common_Cal_Unit = globChannel(j).Cal_Unit
                                 End If
-                                globChannel(j).Cal_Unit = msgbox_a
-                                Channel(j).Cal_Unit = msgbox_a
+                                globChannel(j).Cal_Unit = Common_Cal_Unit
+                                Channel(j).Cal_Unit = Common_Cal_Unit
                                 ' Equal min and max volts would divide by zero. Exiting here
                                 ' leaves channels already handled in this loop with their new a
                                 ' and b.
