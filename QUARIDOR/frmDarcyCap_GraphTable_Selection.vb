@@ -217,9 +217,9 @@ Friend Class frmDarcyCap_GraphTable_Selection
                     indice_Count(0) = indice_Count(0) + 1
                 Case CStr(66)
                     ReDim Preserve indice_Form_LED(indice_Count(1))
-                    Dim Taux As frmGEN_LED
-                    Taux = Frame
-                    indice_Form_LED(indice_Count(1)) = Taux.frmIndex
+                    Dim frmLED As frmGEN_LED
+                    frmLED = Frame
+                    indice_Form_LED(indice_Count(1)) = frmLED.frmIndex
                     indice_Count(1) = indice_Count(1) + 1
                     'Maximized forms
                 Case CStr(105), CStr(106), CStr(107), CStr(108), CStr(109), CStr(61)
