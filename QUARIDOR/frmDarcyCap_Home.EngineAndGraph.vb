@@ -246,7 +246,7 @@ Partial Public Class frmDarcyCap_Home
         Dim X As Double
 
         Dim ErrorMessage As String = ""
-        Dim pLowerX As Double
+        Dim RangeX As Double
 
 
         If Indice = 0 Then
@@ -347,10 +347,10 @@ L4:
                 End If
 
 
-                pLowerX = MaxX - MinX
+                RangeX = MaxX - MinX
 
                 ' Equal or reversed bounds give no analytical curve.
-                If pLowerX < 1.0E-30 Then GoTo L0
+                If RangeX < 1.0E-30 Then GoTo L0
 
                 NbPoints = VAR_DisplayGraph_XY(tempi_Sample).Analytical_NbPoints
                 If NbPoints = 0 Then
