@@ -774,7 +774,7 @@ Module TPF_Centri_DAQ_Misc
         Dim Min_X As Double
         Dim Max_X As Double
         Dim DY As Double
-        Dim VMorg As Double
+        Dim Factor_Conversion As Double
         Dim VConversion As Double
         Dim V As Double
         Dim Pc As Double
@@ -862,15 +862,15 @@ Module TPF_Centri_DAQ_Misc
                         ' into a volume, and dividing by pore volume gives a saturation fraction.
                         ' For example, d = 0.01 m gives an area of 7.854e-5 m²; a 0.02 m
                         ' displacement gives 1.571e-6 m³; with PV = 1e-5 m³ that is 0.157.
-                        VMorg = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / (4 * Sample_CentriDAQ(l).PoreVolume_SI)
+                        Factor_Conversion = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / (4 * Sample_CentriDAQ(l).PoreVolume_SI)
                     Case "CentriDAQ"
-                        VMorg = 1 / Sample_CentriDAQ(l).PoreVolume_SI
+                        Factor_Conversion = 1 / Sample_CentriDAQ(l).PoreVolume_SI
                 End Select
                 For i = 1 To j
                     ' Raw reading of holder l (series 68..73) minus its correction series (32..37)
                     ' minus the initial reading. Points in the two series are paired by index i,
                     ' not by time.
-                    VConversion = VMorg * (VAR_EditPoints(Indice - 18).Values_SI(2, i) - VAR_EditPoints(Indice - 54).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
+                    VConversion = Factor_Conversion * (VAR_EditPoints(Indice - 18).Values_SI(2, i) - VAR_EditPoints(Indice - 54).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
                     ' Drainage subtracts the saturation change from the initial saturation, and
                     ' imbibition adds it. Any other type leaves the raw change.
                     Select Case TPF_Flow_CentriDAQ(l).DisplacementType
@@ -920,7 +920,7 @@ Module TPF_Centri_DAQ_Misc
         Dim Min_X As Double
         Dim Max_X As Double
         Dim DY As Double
-        Dim VMorg As Double
+        Dim Factor_Conversion As Double
         Dim VConversion As Double ' Sat_SI
         Dim Message_Name As String = ""
 
@@ -979,13 +979,13 @@ Module TPF_Centri_DAQ_Misc
                 Exit Sub
             End If
 
-            ' Any other subcategory leaves VMorg at 0, so every point collapses to the initial
+            ' Any other subcategory leaves Factor_Conversion at 0, so every point collapses to the initial
             ' saturation.
             Select Case GEN_Info.SousCategorie
                 Case "CentriVinci"
-                    VMorg = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / (4 * Sample_CentriDAQ(l).PoreVolume_SI)
+                    Factor_Conversion = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / (4 * Sample_CentriDAQ(l).PoreVolume_SI)
                 Case "CentriDAQ"
-                    VMorg = 1 / Sample_CentriDAQ(l).PoreVolume_SI
+                    Factor_Conversion = 1 / Sample_CentriDAQ(l).PoreVolume_SI
             End Select
 
             With GEN_GraphData_prov
@@ -997,7 +997,7 @@ Module TPF_Centri_DAQ_Misc
 
                 For i = 1 To j
                     ' calcul of saturation
-                    VConversion = VMorg * (VAR_EditPoints(Indice - 12).Values_SI(2, i) - VAR_EditPoints(Indice - 48).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
+                    VConversion = Factor_Conversion * (VAR_EditPoints(Indice - 12).Values_SI(2, i) - VAR_EditPoints(Indice - 48).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
                     Select Case TPF_Flow_CentriDAQ(l).DisplacementType
                         Case "drainage"
                             VConversion = TPF_Flow_CentriDAQ(l).SatInit_SI - VConversion
@@ -1133,7 +1133,7 @@ Module TPF_Centri_DAQ_Misc
         Dim Min_X As Double
         Dim Max_X As Double
         Dim DY As Double
-        Dim VMorg As Double
+        Dim Factor_Conversion As Double
         Dim VConversion As Double
         Dim Message_Name As String = ""
 
@@ -1191,9 +1191,9 @@ Module TPF_Centri_DAQ_Misc
                 Case "CentriVinci"
                     ' CentriVinci readings are lengths and are multiplied by the tube area.
                     ' CentriDAQ readings are already volumes, so the factor is 1.
-                    VMorg = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / 4
+                    Factor_Conversion = Math.PI * TPF_Flow_CentriDAQ(l).Centri_TubeDiameter_SI ^ 2 / 4
                 Case "CentriDAQ"
-                    VMorg = 1
+                    Factor_Conversion = 1
             End Select
 
             With GEN_GraphData_prov
@@ -1205,7 +1205,7 @@ Module TPF_Centri_DAQ_Misc
                 For i = 1 To j
 
                     ' calcul of volume
-                    VConversion = VMorg * (VAR_EditPoints(Indice - 6).Values_SI(2, i) - VAR_EditPoints(Indice - 42).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
+                    VConversion = Factor_Conversion * (VAR_EditPoints(Indice - 6).Values_SI(2, i) - VAR_EditPoints(Indice - 42).Values_SI(2, i) - CentriDAQ_Data.Xinit_SI(l))
 
                     ' X coordinates
                     .EditPoints_Value(1, i) = VAR_EditPoints(Indice - 6).Values_SI(1, i) / Unit_X - Unit_Xshift
