@@ -417,7 +417,7 @@ Check_Indice_2:
         'purpose: recalculate number of cuttings based on average density
 
         Dim volume As Double
-        Dim PlotL As Double
+        Dim Cutting_Mass As Double
         Dim NbCuttings As Double
 
         With Cuttings
@@ -430,11 +430,11 @@ Check_Indice_2:
             End If
             ' This is the mass of one cutting: the solid fraction times the grain density. For
             ' example, 4.19e-9 m³ × 0.9 × 2650 kg/m³ ≈ 9.99e-6 kg.
-            PlotL = volume * (1 - .Pyc_Porosity_SI) * .Pyc_GrainDensity_SI
-            If PlotL > 1.0E-30 Then
+            Cutting_Mass = volume * (1 - .Pyc_Porosity_SI) * .Pyc_GrainDensity_SI
+            If Cutting_Mass > 1.0E-30 Then
                 ' The count is left fractional. Continuing the example, 0.01 kg / 9.99e-6 kg ≈
                 ' 1001 cuttings.
-                NbCuttings = .K_Weight_SI / PlotL
+                NbCuttings = .K_Weight_SI / Cutting_Mass
                 .NbCuttings = NbCuttings
             Else
                 .NbCuttings = 0
