@@ -19,7 +19,7 @@ Partial Friend Class frmCentri_DAQ_Home
 	Private Sub CentriDAQ_EXCEL()
 		Dim Dname, FileName, Data As String
 		Dim Data_Date, Data_Duration, Data_Speed, Data_X, Data_X_Corr, Data_Vol, Data_Sat, Data_Pc As String
-		Dim Hi1 As Double
+		Dim Data_OADate As Double
 		Dim i, Point, PointFinal As Integer
 		Dim V_Data As Double
 		Dim Speed As Double
@@ -284,8 +284,8 @@ Partial Friend Class frmCentri_DAQ_Home
 					Indice_DAQ = 67
 					' Series 67 row 1 holds seconds since Date_Temps_Zero. Dividing by 86400 gives
 					' days for an OLE date, so 3600 s adds 0.041667.
-					Hi1 = VAR_DataPoints(Indice_DAQ).Values_SI(1, Point) / 86400 + GEN_Info.Date_Temps_Zero.ToOADate
-					Data_Date = CStr(Date.FromOADate(Hi1))
+					Data_OADate = VAR_DataPoints(Indice_DAQ).Values_SI(1, Point) / 86400 + GEN_Info.Date_Temps_Zero.ToOADate
+					Data_Date = CStr(Date.FromOADate(Data_OADate))
 					Speed = VAR_DataPoints(Indice_DAQ).Values_SI(2, Point)
 					X = Speed / Factor_Unit("speed", CentriDAQ_Data.Speed_U)
 					Data_Speed = Format(X, CentriDAQ_Data.Speed_F)
