@@ -19,7 +19,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         ' This is set first so that every early exit below reports failure to the caller.
         loSucces = False
 
-        Dim case_Board As Short
+        Dim iChannel As Short
         Dim iAdchan As Short
         Dim iBoardNb As Integer
         Dim lError As Long
@@ -42,17 +42,17 @@ Partial Friend Class frmDarcyCap_DAQhome
             ' cbAIn positioning call. After that, cbAIn runs again only when the board number
             ' changes from one active channel to the next.
             iBoardNb = 1000
-            For case_Board = 1 To DAQ.Total_NumberChannels
-                If Channel(case_Board).Actif Then
+            For iChannel = 1 To DAQ.Total_NumberChannels
+                If Channel(iChannel).Actif Then
                     ' "initialisation" board channels
                     lError = 0
                     ' cbCLoad32 is only called for ConfigIndex 8 channels, and only on the first
                     ' display pass.
-                    If Channel(case_Board).ConfigIndex = 8 And DAQ.Display_PremierPassage Then lError = cbCLoad32(Channel(case_Board).BoardNb, 1, 0)
-                    If Channel(case_Board).BoardNb <> iBoardNb Then
-                        iBoardNb = Channel(case_Board).BoardNb
+                    If Channel(iChannel).ConfigIndex = 8 And DAQ.Display_PremierPassage Then lError = cbCLoad32(Channel(iChannel).BoardNb, 1, 0)
+                    If Channel(iChannel).BoardNb <> iBoardNb Then
+                        iBoardNb = Channel(iChannel).BoardNb
                         ' on se positionne sur le premier channel defini dans la carte
-                        lError = cbAIn(Channel(case_Board).BoardNb, 0, 0, iAdchan)
+                        lError = cbAIn(Channel(iChannel).BoardNb, 0, 0, iAdchan)
                     End If
                     ' Any nonzero MccDaq error code ends initialisation with loSucces still False.
                     If lError Then
@@ -69,13 +69,13 @@ Partial Friend Class frmDarcyCap_DAQhome
                         Exit Sub
                     End If
                 End If
-            Next case_Board
+            Next iChannel
         End If
         'verification des Packetsize
-        For case_Board = 1 To DAQ.Total_NumberChannels
+        For iChannel = 1 To DAQ.Total_NumberChannels
             ' ConfigIndex is kept in the range 0 to 9; anything larger falls back to 0.
-            If Channel(case_Board).ConfigIndex > 9 Then Channel(case_Board).ConfigIndex = 0
-        Next case_Board
+            If Channel(iChannel).ConfigIndex > 9 Then Channel(iChannel).ConfigIndex = 0
+        Next iChannel
 
         'definir nombre total de channels a affichier en temps reel
         iAdchan = 0
@@ -84,13 +84,13 @@ Partial Friend Class frmDarcyCap_DAQhome
         ' holding 0 remains.
         ReDim DAQ.iDisplay_Array(iAdchan)
 
-        For case_Board = 1 To DAQ.Total_NumberChannels
-            If Channel(case_Board).Actif Then
+        For iChannel = 1 To DAQ.Total_NumberChannels
+            If Channel(iChannel).Actif Then
                 ReDim Preserve DAQ.iDisplay_Array(iAdchan)
-                DAQ.iDisplay_Array(iAdchan) = case_Board
+                DAQ.iDisplay_Array(iAdchan) = iChannel
                 iAdchan = iAdchan + 1
             End If
-        Next case_Board
+        Next iChannel
         loSucces = True
     End Sub
     ''' <summary>
