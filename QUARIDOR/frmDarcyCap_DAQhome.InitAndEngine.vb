@@ -126,7 +126,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         Dim case_DAQ As Integer
         ' Indice is the shared index read by the graph and LED routines. It is saved here and
         ' restored once the loops have overwritten it.
-        Dim idisplay As Integer = Indice
+        Dim Indice_Sauv As Integer = Indice
         Actualise_Frames()
         '' destruction des Grpahs temps réel
         For case_DAQ = 1 To DAQ.Total_NumberChannels
@@ -140,14 +140,14 @@ Partial Friend Class frmDarcyCap_DAQhome
             Indice = 67 + case_DAQ
             DAQ_Lance_Graph_XY()
         Next
-        Indice = idisplay
+        Indice = Indice_Sauv
         For case_DAQ = 1 To DAQ.Total_NumberChannels
             Indice = case_DAQ
             DAQ_Lance_LED()
         Next case_DAQ
         If GEN_Defaut.Navigation.Feuille_Visible(105) Then My.Forms.frmDarcyCap_GraphTable_Selection.Actualise_Frames()
 
-        Indice = idisplay
+        Indice = Indice_Sauv
         If GEN_Defaut.Navigation.Feuille_Visible(FORM_GEN_DISPLAYGRAPH_XY) Then
             My.Forms.frmGEN_DisplayGraph_XY.Visible = True
             GEN_Defaut.Navigation.Flag_Initialization = True
@@ -217,7 +217,7 @@ Partial Friend Class frmDarcyCap_DAQhome
 
     End Sub
     Public Sub DAQ_RAZTemps()
-        Dim idisplay As Integer = Indice
+        Dim Indice_Sauv As Integer = Indice
         Dim case_DAQ As Short
         ' The zero time and point count are saved first so that DAQ_RAZTemps_cancel can restore
         ' them.
@@ -234,7 +234,7 @@ Partial Friend Class frmDarcyCap_DAQhome
         Indice = DAQ.iDisplay_CP
         VAR_DataPoints(Indice).NbPoints = 0
         GEN_Efface_GraphData()
-        Indice = idisplay
+        Indice = Indice_Sauv
         GEN_Selection_FULL.Select_Moteur()
         DAQ.Display_PremierPassage = True
     End Sub
