@@ -621,7 +621,7 @@ L0:
         Dim Gain As Short
         Dim ErrCode As Integer
         Dim Return_Code As Short
-        Dim Return_Code_In_SI As Single
+        Dim Valeur_Eng As Single
 
         For i = 1 To DAQ.Total_NumberChannels Step 1
             With globChannel(i)
@@ -634,10 +634,10 @@ L0:
                     ErrCode = cbAIn(0, index_config, Gain, Return_Code)
                     If ErrCode <> 0 Then Exit Sub
 
-                    ErrCode = cbToEngUnits(0, Gain, Return_Code, Return_Code_In_SI)
+                    ErrCode = cbToEngUnits(0, Gain, Return_Code, Valeur_Eng)
                     If ErrCode Then Exit Sub
 
-                    .Value_SI = .Value_SI + Return_Code_In_SI
+                    .Value_SI = .Value_SI + Valeur_Eng
 
                 End If
             End With
