@@ -470,7 +470,7 @@ L0:
         Dim j As Short
         Dim Index As Integer
         Dim ErrCode As Integer
-        Dim Return_Code As Short
+        Dim Valeur_Meas As Short
         Dim Title As String
         Dim msg As String
 
@@ -515,7 +515,7 @@ L0:
                 If i <> 2 Then
                     ' One reading on board 0 serves as a presence test. The message appears only
                     ' when Navigation.FirstPassage is set, but the run is refused either way.
-                    ErrCode = cbAIn(0, 0, 0, Return_Code)
+                    ErrCode = cbAIn(0, 0, 0, Valeur_Meas)
                     If ErrCode <> 0 Then
                         If Navigation.FirstPassage Then
                             Title = "Acquisition desabled"
@@ -620,7 +620,7 @@ L0:
         Dim index_config As Short
         Dim Gain As Short
         Dim ErrCode As Integer
-        Dim Return_Code As Short
+        Dim Valeur_Meas As Short
         Dim Valeur_Eng As Single
 
         For i = 1 To DAQ.Total_NumberChannels Step 1
@@ -631,10 +631,10 @@ L0:
                     Gain = .Gain
 
                     ' ConfigIndex is passed as the input channel and Gain as the range code.
-                    ErrCode = cbAIn(0, index_config, Gain, Return_Code)
+                    ErrCode = cbAIn(0, index_config, Gain, Valeur_Meas)
                     If ErrCode <> 0 Then Exit Sub
 
-                    ErrCode = cbToEngUnits(0, Gain, Return_Code, Valeur_Eng)
+                    ErrCode = cbToEngUnits(0, Gain, Valeur_Meas, Valeur_Eng)
                     If ErrCode Then Exit Sub
 
                     .Value_SI = .Value_SI + Valeur_Eng
