@@ -355,7 +355,7 @@ Fin_Core:
 		Dim Titre As String
 		Dim Mydata As Short
 		Dim BoardPrev, Value As Integer
-		Dim ScanOptions As Short
+		Dim Valeur_Meas As Short
 		
 		Titre = ""
 		
@@ -404,7 +404,7 @@ Fin_Core:
 						
 						If .BoardNb <> BoardPrev Then
 							BoardPrev = .BoardNb
-							Value = cbAIn(.BoardNb, 0, 0, ScanOptions)
+							Value = cbAIn(.BoardNb, 0, 0, Valeur_Meas)
 						End If
 						' A non-zero return switches to no-board display. The message box shows
 						' only on the first passage.
