@@ -981,7 +981,7 @@ Module DAQ_DAQ
         'Only MCC channel with config index from 0 to 7
 
         Dim LoRetour As Integer
-        Dim Lo_CfgIndex As Short
+        Dim Lo_DataValue As Short
         Dim value_single As Single
 
         Dim LoChannel As Object
@@ -999,14 +999,14 @@ Module DAQ_DAQ
                         If loVar_Loop.NbMeasures(LoChannel) < DAQ_Misc.DAQ.DAQ_AverageNb Then  'averager: number of points pointed in 1 period
 
                             'Lecture de l'entrée
-                            LoRetour = DAQ_Misc.cbAIn(.BoardNb, .ConfigIndex, .Gain, Lo_CfgIndex)
+                            LoRetour = DAQ_Misc.cbAIn(.BoardNb, .ConfigIndex, .Gain, Lo_DataValue)
 
                             ' A failed board call ends the whole pass, so later channels miss this
                             ' sample and average over fewer readings.
                             If LoRetour <> 0 Then Exit Sub
 
                             'Lecture volts avec configuration index et gain
-                            LoRetour = DAQ_Misc.cbToEngUnits(.BoardNb, .Gain, Lo_CfgIndex, value_single)
+                            LoRetour = DAQ_Misc.cbToEngUnits(.BoardNb, .Gain, Lo_DataValue, value_single)
                             If LoRetour <> 0 Then Exit Sub
 
 
