@@ -211,11 +211,11 @@ Friend Class frmGEN_Interpol_Table
                     oldformat = .Format_Y
             End Select
 
-            Dim cMessage As String = "format for numbers?"
-            Dim cDefault As String = " ex: 0.000 or 0.00E+00"
+            Dim InputTitle As String = "format for numbers?"
+            Dim MsgFormat As String = " ex: 0.000 or 0.00E+00"
 
 
-            sFormat = InputBox(cDefault, cMessage, oldformat)
+            sFormat = InputBox(MsgFormat, InputTitle, oldformat)
             If sFormat = "" Then sFormat = oldformat
 
             Select Case Local_Indice
@@ -259,11 +259,11 @@ Friend Class frmGEN_Interpol_Table
                     oldformat = .Format_Y
             End Select
 
-            Dim cMessage As String = "format for numbers?"
-            Dim cDefault As String = " ex: 0.000 or 0.00E+00"
+            Dim InputTitle As String = "format for numbers?"
+            Dim MsgFormat As String = " ex: 0.000 or 0.00E+00"
 
 
-            sFormat = InputBox(cDefault, cMessage, oldformat)
+            sFormat = InputBox(MsgFormat, InputTitle, oldformat)
             If sFormat = "" Then sFormat = oldformat
 
             Select Case i

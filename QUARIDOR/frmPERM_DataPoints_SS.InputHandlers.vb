@@ -274,7 +274,7 @@ EventExitSub:
         ' Modif is set before the selection check, so it stays True even when the method exits
         ' with no column selected.
         GEN_Defaut.Navigation.Modif = True
-        Dim MsgForm, DefaultForm As String
+        Dim InputTitle, MsgFormat As String
         With Permeability
             Dim FormatNumbers, OldFormat As String
             ' Only whole-column selection counts. Selected cells alone leave SelectedColumns
@@ -321,11 +321,11 @@ EventExitSub:
                     Case Else
                 End Select
             Next
-            MsgForm = "format for numbers?"
-            DefaultForm = " ex: 0.000 or 0.00E+00"
+            InputTitle = "format for numbers?"
+            MsgFormat = " ex: 0.000 or 0.00E+00"
             ' If no selected header matched, OldFormat is still Nothing and the prompt starts
             ' empty. InputBox returns an empty string on Cancel, and then no format is changed.
-            FormatNumbers = InputBox(DefaultForm, MsgForm, OldFormat)
+            FormatNumbers = InputBox(MsgFormat, InputTitle, OldFormat)
             If FormatNumbers = "" Then Exit Sub
             ' Every recognised selected column gets the same format. Unlike the first loop, this
             ' one does not stop at the first match.

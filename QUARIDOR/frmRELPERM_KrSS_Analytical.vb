@@ -295,7 +295,7 @@ Friend Class frmRELPERM_KrSS_Analytical
     '
     Sub Actualise_Format_Grid()
 
-        Dim msg, Title, Response As String 'UPGRADE_WARNING: Dim style was upgraded to vbMsgBoxStyle and has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="CA1E4B14-59D7-47E7-8154-CD17A1C6AE01"'
+        Dim InputTitle, MsgFormat, Response As String 'UPGRADE_WARNING: Dim style was upgraded to vbMsgBoxStyle and has a new behavior. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="CA1E4B14-59D7-47E7-8154-CD17A1C6AE01"'
         Dim style As MsgBoxStyle
         Dim Help, Ctxt As Integer
         Dim Format As String
@@ -336,10 +336,10 @@ Friend Class frmRELPERM_KrSS_Analytical
         End With
         '
         '
-        msg = "format for numbers?"             ' Set prompt.
-        Title = " ex: 0.000 or 0.00E+00"  ' Set title.
+        InputTitle = "format for numbers?"      ' Set title.
+        MsgFormat = " ex: 0.000 or 0.00E+00"  ' Set prompt.
         Help = False    ' Set Help button.
-        Response = InputBox(Title, msg, Format)    ' Get user response.
+        Response = InputBox(MsgFormat, InputTitle, Format)    ' Get user response.
         If Response = "" Then Exit Sub
 
         With KrSS
