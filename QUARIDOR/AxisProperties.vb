@@ -72,25 +72,25 @@ Option Explicit On
         End If
     End Sub
     Private Sub cmdFontsAxis_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFontsAxis.Click
-        Dim myPut As FontDialog
-        myPut = FontDialogFont
+        Dim myFontDialog As FontDialog
+        myFontDialog = FontDialogFont
         ' Any error from here to the end, including one raised in the host's handler, skips the
         ' rest of the routine silently.
         On Error GoTo cancel_Renamed
         If firstTime Then Exit Sub
-        myPut.ShowEffects = True
+        myFontDialog.ShowEffects = True
         ' The font color is kept in FontDialogColor, not in FontDialogFont. It is copied into the
         ' font dialog here and copied back after the user confirms.
-        myPut.Font = New System.Drawing.Font(FontName, FontSize, FontStyle)
-        myPut.Color = FontColor
-        If myPut.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
-        ' myPut is FontDialogFont itself, so each of these lines reads the font that the line
+        myFontDialog.Font = New System.Drawing.Font(FontName, FontSize, FontStyle)
+        myFontDialog.Color = FontColor
+        If myFontDialog.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        ' myFontDialog is FontDialogFont itself, so each of these lines reads the font that the line
         ' before it replaced. The result is the font the user chose.
-        FontName = myPut.Font.Name
-        FontSize = myPut.Font.Size
-        FontStyle = myPut.Font.Style
-        FontColor = myPut.Color
-        myPut = Nothing
+        FontName = myFontDialog.Font.Name
+        FontSize = myFontDialog.Font.Size
+        FontStyle = myFontDialog.Font.Style
+        FontColor = myFontDialog.Color
+        myFontDialog = Nothing
         If GetParent(eventSender).GetType.ToString = "QUARIDOR.frmGEN_DisplayGraph_XY" Then
             frmGEN_DisplayGraph_XY.AxisProperties_AxisFontClick(Me, Nothing)
         ElseIf GetParent(eventSender).GetType.ToString = "QUARIDOR.frmGEN_DisplayGraph_EditPoints" Then
