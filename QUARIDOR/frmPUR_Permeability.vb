@@ -537,10 +537,10 @@ Friend Class frmPUR_Permeability
 		Dim Pc_AD As Double
 		Dim Pc_log As Double
 		Dim Sat_SI As Double
-		Dim Pc_totale As Double
+		Dim LogPc_Max As Double
 		Dim Tmp As Double
 		Dim Pc_UserSI As Double
-		Dim Pc_MaxSI As Double
+		Dim LogPc_Min As Double
 		
 		Dim Message As String
 		
@@ -574,8 +574,8 @@ Friend Class frmPUR_Permeability
 			
 			X_Nb_Pts = 1000
 			
-			Pc_MaxSI = System.Math.Log(Pc_Interval_SI_min) / System.Math.Log(10)
-			Pc_totale = System.Math.Log(Pc_Interval_SI_max) / System.Math.Log(10)
+			LogPc_Min = System.Math.Log(Pc_Interval_SI_min) / System.Math.Log(10)
+			LogPc_Max = System.Math.Log(Pc_Interval_SI_max) / System.Math.Log(10)
 			
 			Indice = 14
 			Pc_UserSI = 0
@@ -585,10 +585,10 @@ Friend Class frmPUR_Permeability
 			Dim Flag_OK As Boolean
 			
 			For i = 1 To X_Nb_Pts
-				' Sample 1000 points evenly in log10(Pc) between the two bounds. Pc_MaxSI holds
-				' the log of the lower bound and Pc_totale that of the upper. Example: 1e4 to 1e8
+				' Sample 1000 points evenly in log10(Pc) between the two bounds. LogPc_Min holds
+				' the log of the lower bound and LogPc_Max that of the upper. Example: 1e4 to 1e8
 				' gives 4 to 8 in steps of 4/999.
-				Pc_Direct = Pc_MaxSI + (Pc_totale - Pc_MaxSI) * (i - 1) / (X_Nb_Pts - 1)
+				Pc_Direct = LogPc_Min + (LogPc_Max - LogPc_Min) * (i - 1) / (X_Nb_Pts - 1)
 				Tmp = GEN_Calcul_XAdim(Pc_Direct)
 				If Tmp < 0 Or Tmp > 1 Then
 				Else
