@@ -535,11 +535,11 @@ Friend Class frmPUR_Permeability
 		Dim i As Integer
 		Dim Pc_Direct As Double
 		Dim Pc_AD As Double
-		Dim Pc_log As Double
+		Dim Ratio_SatPc As Double
 		Dim Sat_SI As Double
 		Dim LogPc_Max As Double
 		Dim Tmp As Double
-		Dim Pc_UserSI As Double
+		Dim Ratio_SatPc_Max As Double
 		Dim LogPc_Min As Double
 		
 		Dim Message As String
@@ -578,7 +578,7 @@ Friend Class frmPUR_Permeability
 			LogPc_Max = System.Math.Log(Pc_Interval_SI_max) / System.Math.Log(10)
 			
 			Indice = 14
-			Pc_UserSI = 0
+			Ratio_SatPc_Max = 0
 			
 			'initializing Swanson calculations
 			
@@ -595,14 +595,14 @@ Friend Class frmPUR_Permeability
 					Call Calcul_Analytical(Tmp, Sat_SI, Flag_OK)
 					If Flag_OK = True Then
 						Pc_AD = 10 ^ Pc_Direct
-						Pc_log = Sat_SI / Pc_AD
+						Ratio_SatPc = Sat_SI / Pc_AD
 						
-						' Keep the point with the largest Sat/Pc ratio. Pc_log holds that ratio,
+						' Keep the point with the largest Sat/Pc ratio. Ratio_SatPc holds that ratio,
 						' not a logarithm. The strict > keeps the first of equal maxima. If no
 						' point gives a positive ratio, the Pc and Sat from the previous run are
 						' left in place.
-						If Pc_log > Pc_UserSI Then
-							Pc_UserSI = Pc_log
+						If Ratio_SatPc > Ratio_SatPc_Max Then
+							Ratio_SatPc_Max = Ratio_SatPc
 							.PUR_Swanson_Pc_SI = Pc_AD
 							.PUR_Swanson_Sat_SI = Sat_SI
 						End If
