@@ -788,7 +788,7 @@ Friend Class frmPUR_Permeability
 		Dim Pc_interval_SI_min As Double
 		Dim Pc_interval_SI_max As Double
 		
-		Dim Litho_Max_Index As Integer
+		Dim LastPoint_Index As Integer
 		
 		Dim i As Integer
 		Dim Pc_Direct As Double
@@ -872,8 +872,8 @@ Ligne_Suivante:
 			Indice = 24
 			Call GEN_DataPoints_to_EditPoints()
 			VAR_InfoProperties(Indice).LowerX_Values_SI = VAR_DataPoints(24).Values_SI(1, 1)
-			Litho_Max_Index = VAR_DataPoints(24).NbPoints
-			VAR_InfoProperties(Indice).LargerX_Values_SI = VAR_DataPoints(24).Values_SI(1, Litho_Max_Index)
+			LastPoint_Index = VAR_DataPoints(24).NbPoints
+			VAR_InfoProperties(Indice).LargerX_Values_SI = VAR_DataPoints(24).Values_SI(1, LastPoint_Index)
 			
 			' Fit
 			
@@ -915,7 +915,7 @@ Ligne_Suivante:
         Dim Pc_interval_SI_min As Double
         Dim Pc_interval_SI_max As Double
 
-        Dim Litho_Max_Index As Integer
+        Dim LastPoint_Index As Integer
 
         Dim i As Integer
         Dim Pc_Direct As Double
@@ -988,8 +988,8 @@ Ligne_Suivante:
             Indice = 24
             Call GEN_DataPoints_to_EditPoints()
             VAR_InfoProperties(Indice).LowerX_Values_SI = VAR_DataPoints(24).Values_SI(1, 1)
-            Litho_Max_Index = VAR_DataPoints(24).NbPoints
-            VAR_InfoProperties(Indice).LargerX_Values_SI = VAR_DataPoints(24).Values_SI(1, Litho_Max_Index)
+            LastPoint_Index = VAR_DataPoints(24).NbPoints
+            VAR_InfoProperties(Indice).LargerX_Values_SI = VAR_DataPoints(24).Values_SI(1, LastPoint_Index)
 
             ' Fit
 
