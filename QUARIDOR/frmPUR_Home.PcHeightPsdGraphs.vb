@@ -81,17 +81,17 @@ Partial Friend Class frmPUR_Home
 
         End With
 
-        Dim DensityDifference_inNewtons As Double
+        Dim DensityDifference_SI As Double
 
         Select Case Indice
 
             Case 19 To 22, 31 To 33
                 'Ref and Non-Ref fluid densities used to compute gravity force
 
-                DensityDifference_inNewtons = RefFluid.Density_SI - NonRefFluid.Density_SI
+                DensityDifference_SI = RefFluid.Density_SI - NonRefFluid.Density_SI
                 ' A zero difference would divide h by zero, so the graph is hidden instead. Only
                 ' the cases that use h are checked.
-                If System.Math.Abs(DensityDifference_inNewtons) < 0.0000000001 Then
+                If System.Math.Abs(DensityDifference_SI) < 0.0000000001 Then
                     GoTo MsgError
                 End If
 
@@ -203,23 +203,23 @@ Partial Friend Class frmPUR_Home
                     Case 19
                         ' h = Pc / (g·Δρ) with g = 9.81. For example, Pc = 100000 Pa and Δρ = 200
                         ' kg/m3 give about 50.97 m. The sign follows RefFluid minus NonRefFluid.
-                        h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                        h = Permeability_ratio / (9.81 * DensityDifference_SI)
 
                         X_Graph = SbWetting
                         Y_Graph = h
 
                     Case 20
-                        h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                        h = Permeability_ratio / (9.81 * DensityDifference_SI)
                         X_Graph = 1.0# - SbWetting
                         Y_Graph = h
 
                     Case 21
-                        h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                        h = Permeability_ratio / (9.81 * DensityDifference_SI)
                         X_Graph = h
                         Y_Graph = SbWetting
 
                     Case 22
-                        h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                        h = Permeability_ratio / (9.81 * DensityDifference_SI)
                         X_Graph = h
                         Y_Graph = 1.0# - SbWetting
 
@@ -235,12 +235,12 @@ Partial Friend Class frmPUR_Home
                         Else
 
                             If GraphChoice = 31 Then
-                                h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                                h = Permeability_ratio / (9.81 * DensityDifference_SI)
                                 X_Graph = h
                             Else
 
                                 X_Graph = Y_Graph
-                                h = Permeability_ratio / (9.81 * DensityDifference_inNewtons)
+                                h = Permeability_ratio / (9.81 * DensityDifference_SI)
                                 Y_Graph = h
 
                             End If
@@ -262,8 +262,8 @@ Partial Friend Class frmPUR_Home
                             .Optimized_NbPoints = .Analytical_NbPoints
                             ReDim Preserve .Optimized_Value(3, .Analytical_NbPoints)
 
-                            If DensityDifference_inNewtons <> 0.0# Then
-                                .Optimized_Value(1, .Optimized_NbPoints) = Permeability_ratio / (9.81 * DensityDifference_inNewtons) / VAR_InfoGraph_XY(21).UnitXFactor - VAR_InfoGraph_XY(21).UnitXshift
+                            If DensityDifference_SI <> 0.0# Then
+                                .Optimized_Value(1, .Optimized_NbPoints) = Permeability_ratio / (9.81 * DensityDifference_SI) / VAR_InfoGraph_XY(21).UnitXFactor - VAR_InfoGraph_XY(21).UnitXshift
                             End If
                             .Optimized_Value(2, .Optimized_NbPoints) = Y_Graph / VAR_InfoGraph_XY(31).UnitYFactor - VAR_InfoGraph_XY(31).UnitYshift
                             .Optimized_Value(3, .Optimized_NbPoints) = 1.0#
