@@ -732,7 +732,7 @@ Module DISP_Gestion_Graphs
         Dim X, Y As Double
         Dim Message As String = ""
         Dim Valid_Y As Boolean
-        Dim NbASide As Integer
+        Dim Nb_AnalyticalPoints As Integer
 
         Dim Dummy1(,), Dummy2(,), Dummy3(,), Dummy4(,) As Double
 
@@ -776,31 +776,31 @@ Module DISP_Gestion_Graphs
             '
             '   Analytical curve (adimentioned)
             '
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
-            If NbASide = 0 Then NbASide = GEN_Calcul_NbPoints_Analytical
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            If Nb_AnalyticalPoints = 0 Then Nb_AnalyticalPoints = GEN_Calcul_NbPoints_Analytical
             ' Invalid or out-of-range points are dropped, so Analytical_NbPoints may end up below
-            ' NbASide.
-            Call DISP_Calcul_GraphData_Analytical(NbASide, .Analytical_NbPoints, .Analytical_Value, 0)
+            ' Nb_AnalyticalPoints.
+            Call DISP_Calcul_GraphData_Analytical(Nb_AnalyticalPoints, .Analytical_NbPoints, .Analytical_Value, 0)
 
             '
             '   Analytical curve (physical)
             '
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
-            If NbASide = 0 Then NbASide = GEN_Calcul_NbPoints_Analytical
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            If Nb_AnalyticalPoints = 0 Then Nb_AnalyticalPoints = GEN_Calcul_NbPoints_Analytical
 
             ' This Indice of 5 is in effect for the DISP_Calcul_Analytical calls in the loop
             ' below.
             Indice = 5
-            .Simulation_NbPoints = NbASide
-            ReDim .Simulation_Value_X(NbASide, 1)
-            ReDim .Simulation_Value_Y(NbASide, 1)
-            ReDim .Simulation_Value_Code(NbASide, 1)
+            .Simulation_NbPoints = Nb_AnalyticalPoints
+            ReDim .Simulation_Value_X(Nb_AnalyticalPoints, 1)
+            ReDim .Simulation_Value_Y(Nb_AnalyticalPoints, 1)
+            ReDim .Simulation_Value_Code(Nb_AnalyticalPoints, 1)
 
-            For i = 1 To NbASide
+            For i = 1 To Nb_AnalyticalPoints
 
                 ' Evenly spaced SI abscissa. For example, Xmin 0, DeltaX 100 and 5 points give 0,
                 ' 25, 50, 75, 100.
-                X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                 Y = DISP_Calcul_Analytical(Sample.Length_SI, X, Valid_Y)
 
@@ -826,17 +826,17 @@ Module DISP_Gestion_Graphs
             '
             ' CurveBackup allocations and INIT.
             '
-            .CurveBackUp_NbPoints = NbASide
-            ReDim .CurveBackUp_Value_X(NbASide, 1)
-            ReDim .CurveBackUp_Value_Y(NbASide, 1)
-            ReDim .CurveBackUp_Value_Code(NbASide, 1)
+            .CurveBackUp_NbPoints = Nb_AnalyticalPoints
+            ReDim .CurveBackUp_Value_X(Nb_AnalyticalPoints, 1)
+            ReDim .CurveBackUp_Value_Y(Nb_AnalyticalPoints, 1)
+            ReDim .CurveBackUp_Value_Code(Nb_AnalyticalPoints, 1)
 
             '
             ' CurveBackUp VALUEs
             '
-            For i = 1 To NbASide
+            For i = 1 To Nb_AnalyticalPoints
 
-                X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                 Y = DISP_Calcul_Analytical(Sample.Length_SI, X, Valid_Y)
 
@@ -856,17 +856,17 @@ Module DISP_Gestion_Graphs
             '
             Indice = 9
 
-            ' With Indice 9 the helper reads DISP.Result_* and writes Result_NbPoints into NbASide
-            ' through ByRef. If there are no results, NbASide becomes 0 and the loop below does
+            ' With Indice 9 the helper reads DISP.Result_* and writes Result_NbPoints into Nb_AnalyticalPoints
+            ' through ByRef. If there are no results, Nb_AnalyticalPoints becomes 0 and the loop below does
             ' nothing.
-            Call DISP_Calcul_GraphData_Simulation(NbASide, 1, Dummy1, Dummy2, Dummy3, Dummy4)
+            Call DISP_Calcul_GraphData_Simulation(Nb_AnalyticalPoints, 1, Dummy1, Dummy2, Dummy3, Dummy4)
 
-            .Optimized_NbPoints = NbASide
+            .Optimized_NbPoints = Nb_AnalyticalPoints
             ' Optimized_Value rows: 1 holds time, 2 holds value and 3 holds code, each read from
             ' column 1 of the helper output.
-            ReDim .Optimized_Value(3, NbASide)
+            ReDim .Optimized_Value(3, Nb_AnalyticalPoints)
 
-            For i = 1 To NbASide
+            For i = 1 To Nb_AnalyticalPoints
                 .Optimized_Value(1, i) = Dummy1(i, 1)
                 .Optimized_Value(2, i) = Dummy2(i, 1)
                 .Optimized_Value(3, i) = Dummy3(i, 1)
@@ -1130,7 +1130,7 @@ Module DISP_Gestion_Graphs
         '   See module GEN_Definitions for Indice value information.
         '   Messages:
         '------------------------------------------------------------
-        Dim NbASide As Integer
+        Dim Nb_AnalyticalPoints As Integer
         Dim Message As String = ""
 
         '-----------------------------------------------------------
@@ -1179,21 +1179,21 @@ Module DISP_Gestion_Graphs
             '      - selected graph data stored in
             '        GEN_Definitions.VAR_GraphData(Indice)
             '--------------------------------------------------------------
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
-            If NbASide = 0 Then NbASide = GEN_Calcul_NbPoints_Analytical
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            If Nb_AnalyticalPoints = 0 Then Nb_AnalyticalPoints = GEN_Calcul_NbPoints_Analytical
 
-            Call DISP_Calcul_GraphData_Analytical(NbASide, .Analytical_NbPoints, .Analytical_Value, 0)
+            Call DISP_Calcul_GraphData_Analytical(Nb_AnalyticalPoints, .Analytical_NbPoints, .Analytical_Value, 0)
 
             '
             '   Backup curve (adimentioned)
             '
             Indice = 12
             ' The point count comes from the display settings of Graph_Indice, not from index 12.
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
-            If NbASide = 0 Then NbASide = GEN_Calcul_NbPoints_Analytical
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            If Nb_AnalyticalPoints = 0 Then Nb_AnalyticalPoints = GEN_Calcul_NbPoints_Analytical
 
             ' Simulation_NbPoints returns the count of valid points and sizes the arrays below.
-            Call DISP_Calcul_GraphData_Analytical(NbASide, .Simulation_NbPoints, .Simulation_Value, 0)
+            Call DISP_Calcul_GraphData_Analytical(Nb_AnalyticalPoints, .Simulation_NbPoints, .Simulation_Value, 0)
             '
             '   SIMULATION CURVE
             '
@@ -1252,7 +1252,7 @@ Module DISP_Gestion_Graphs
         '   Messages:
         '------------------------------------------------------------
         Dim Message As String = ""
-        Dim NbASide As Integer
+        Dim Nb_AnalyticalPoints As Integer
 
         '-----------------------------------------------------------
         '   ERROR MANAGEMENT
@@ -1282,12 +1282,12 @@ Module DISP_Gestion_Graphs
         '      - selected graph data stored in
         '        GEN_Definitions.VAR_GraphData(Indice)
         '--------------------------------------------------------------
-        NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+        Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
         ' The default count is written back into the display settings, so it persists across
         ' calls.
-        If NbASide = 0 Then VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints = GEN_Calcul_NbPoints_Analytical
+        If Nb_AnalyticalPoints = 0 Then VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints = GEN_Calcul_NbPoints_Analytical
 
-        NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+        Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
 
         With VAR_GraphData(Graph_Indice)
             '
@@ -1298,7 +1298,7 @@ Module DISP_Gestion_Graphs
 
             ' Edit points get the profile-type distribution over the range of index 11, and the
             ' analytical slot gets the effluent-type distribution over the range of index 12.
-            Call DISP_Calcul_G_K(NbASide, .EditPoints_NbPoints, .EditPoints_Value, DISP.Profiles_Type, True)
+            Call DISP_Calcul_G_K(Nb_AnalyticalPoints, .EditPoints_NbPoints, .EditPoints_Value, DISP.Profiles_Type, True)
 
             Indice = Graph_Indice
 
@@ -1307,7 +1307,7 @@ Module DISP_Gestion_Graphs
             '
             Indice = 12
 
-            Call DISP_Calcul_G_K(NbASide, .Analytical_NbPoints, .Analytical_Value, DISP.Effluent_Type, True)
+            Call DISP_Calcul_G_K(Nb_AnalyticalPoints, .Analytical_NbPoints, .Analytical_Value, DISP.Effluent_Type, True)
 
             Indice = Graph_Indice
 
@@ -1333,7 +1333,7 @@ Module DISP_Gestion_Graphs
         Dim Valid_Y As Boolean
         Dim Message As String = ""
         Dim i As Integer
-        Dim NbASide, NbPtsCurve, NbCurves As Integer
+        Dim Nb_AnalyticalPoints, NbPtsCurve, NbCurves As Integer
         Dim Q_ums As Double
 
         '-----------------------------------------------------------
@@ -1383,21 +1383,21 @@ Module DISP_Gestion_Graphs
 
             Indice = 11
 
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
             NbCurves = VAR_DataPoints(Graph_Indice).NbProfils
 
             ' The point count is not defaulted here, so an unset count or no profiles skips both
             ' the simulation and the backup through the common exit.
-            If (NbASide * NbCurves = 0) Then GoTo LABEL_V_O
+            If (Nb_AnalyticalPoints * NbCurves = 0) Then GoTo LABEL_V_O
 
             '
             ' Simulation Array ALLOCATIONs
             '
-            .Simulation_NbPoints = NbASide
+            .Simulation_NbPoints = Nb_AnalyticalPoints
             .Simulation_NbCurves = NbCurves
-            ReDim .Simulation_Value_X(NbASide, NbCurves)
-            ReDim .Simulation_Value_Y(NbASide, NbCurves)
-            ReDim .Simulation_Value_Code(NbASide, NbCurves)
+            ReDim .Simulation_Value_X(Nb_AnalyticalPoints, NbCurves)
+            ReDim .Simulation_Value_Y(Nb_AnalyticalPoints, NbCurves)
+            ReDim .Simulation_Value_Code(Nb_AnalyticalPoints, NbCurves)
 
             ReDim .Simulation_Value(3, NbCurves)
 
@@ -1415,9 +1415,9 @@ Module DISP_Gestion_Graphs
 
                 If (YInterpol > 0) Then
 
-                    For i = 1 To NbASide
+                    For i = 1 To Nb_AnalyticalPoints
 
-                        X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                        X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                         YInterpol = VAR_DataPoints(GRAPH_Time_vs_X_By_Profile_XY).Values_SI(2, j) + _
                         DISP.A_tcor_SI * X + _
@@ -1457,16 +1457,16 @@ Module DISP_Gestion_Graphs
             NbPtsCurve = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
             NbCurves = VAR_DataPoints(Graph_Indice).NbProfils
 
-            If (NbASide * NbCurves = 0) Then GoTo LABEL_V_O
+            If (Nb_AnalyticalPoints * NbCurves = 0) Then GoTo LABEL_V_O
 
             ' 
             ' BACKUP ARRAY ALLOCATIONS
             '
-            .CurveBackUp_NbPoints = NbASide
+            .CurveBackUp_NbPoints = Nb_AnalyticalPoints
             .CurveBackUp_NbCurves = NbCurves
-            ReDim .CurveBackUp_Value_X(NbASide, NbCurves)
-            ReDim .CurveBackUp_Value_Y(NbASide, NbCurves)
-            ReDim .CurveBackUp_Value_Code(NbASide, NbCurves)
+            ReDim .CurveBackUp_Value_X(Nb_AnalyticalPoints, NbCurves)
+            ReDim .CurveBackUp_Value_Y(Nb_AnalyticalPoints, NbCurves)
+            ReDim .CurveBackUp_Value_Code(Nb_AnalyticalPoints, NbCurves)
 
             ReDim .CurveBackUp_Value(3, NbCurves)
 
@@ -1480,8 +1480,8 @@ Module DISP_Gestion_Graphs
                     YInterpol = VAR_DataPoints(GRAPH_Time_vs_X_By_Profile_XY).Values_SI(2, j)
                     .CurveBackUp_Value(2, j) = YInterpol * Zfactor - Zshift
                     If (YInterpol > 0) Then
-                        For i = 1 To NbASide
-                            X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                        For i = 1 To Nb_AnalyticalPoints
+                            X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                             YInterpol = VAR_DataPoints(GRAPH_Time_vs_X_By_Profile_XY).Values_SI(2, j) + _
                                         DISP.A_tcor_SI * X + _
@@ -1508,31 +1508,31 @@ Module DISP_Gestion_Graphs
                 '
                 ' ALLOCATION FOR THE USE OF GK MODEL OBJECT AND THE SPLINES FIT
                 '
-                Dim loData(3, NbASide) As Double
+                Dim loData(3, Nb_AnalyticalPoints) As Double
                 Dim loNbCurvesSpline As Integer
                 Dim Delta_X_Inv As Double
 
                 loNbCurvesSpline = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
                 Delta_X_Inv = 1 / (VAR_InfoProperties(Indice).LargerX_Values_SI - VAR_InfoProperties(Indice).LowerX_Values_SI)
-                ' Runs under Indice 12 with SI output. NbASide is overwritten with the number of
+                ' Runs under Indice 12 with SI output. Nb_AnalyticalPoints is overwritten with the number of
                 ' distribution points kept.
-                Call DISP_Calcul_G_K(loNbCurvesSpline, NbASide, loData, DISP.Effluent_Type, False)
+                Call DISP_Calcul_G_K(loNbCurvesSpline, Nb_AnalyticalPoints, loData, DISP.Effluent_Type, False)
 
 
                 ' For concentration, each distribution value is multiplied by its X.
                 If DISP.Effluent_Type = "Concentration" Then    ' F* to Cs
 
-                    For i = 1 To NbASide
+                    For i = 1 To Nb_AnalyticalPoints
                         loData(2, i) = loData(2, i) * loData(1, i)
                     Next
                 End If
 
-                ' The arrays are reallocated to the new NbASide; CurveBackUp_NbCurves keeps the
+                ' The arrays are reallocated to the new Nb_AnalyticalPoints; CurveBackUp_NbCurves keeps the
                 ' value set above.
-                .CurveBackUp_NbPoints = NbASide
-                ReDim .CurveBackUp_Value_X(NbASide, NbCurves)
-                ReDim .CurveBackUp_Value_Y(NbASide, NbCurves)
-                ReDim .CurveBackUp_Value_Code(NbASide, NbCurves)
+                .CurveBackUp_NbPoints = Nb_AnalyticalPoints
+                ReDim .CurveBackUp_Value_X(Nb_AnalyticalPoints, NbCurves)
+                ReDim .CurveBackUp_Value_Y(Nb_AnalyticalPoints, NbCurves)
+                ReDim .CurveBackUp_Value_Code(Nb_AnalyticalPoints, NbCurves)
 
                 Dim XX1, XX2 As Double
                 For j = 1 To NbCurves
@@ -1616,7 +1616,7 @@ LABEL_V_O:
         Dim X, Y As Double
         Dim Message As String = ""
         Dim Valid_Y As Boolean
-        Dim NbASide As Integer
+        Dim Nb_AnalyticalPoints As Integer
 
         '-----------------------------------------------------------
         '   ERROR MANAGEMENT
@@ -1644,24 +1644,24 @@ LABEL_V_O:
             '
             '   Analytical curve
             '
-            NbASide = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
-            If NbASide = 0 Then NbASide = GEN_Calcul_NbPoints_Analytical
+            Nb_AnalyticalPoints = VAR_DisplayGraph_XY(Graph_Indice).Analytical_NbPoints
+            If Nb_AnalyticalPoints = 0 Then Nb_AnalyticalPoints = GEN_Calcul_NbPoints_Analytical
 
             '
             'Edit Point Count (lsNbASide Points)
             '
             Indice = 15
             ' nDeriv 1 makes the helper divide each derivative by DeltaX.
-            Call DISP_Calcul_GraphData_Analytical(NbASide, .EditPoints_NbPoints, .EditPoints_Value, 1)
+            Call DISP_Calcul_GraphData_Analytical(Nb_AnalyticalPoints, .EditPoints_NbPoints, .EditPoints_Value, 1)
             ' Indice 5 stays in effect for the DISP_Calcul_Analytical_Deriv_Time calls in the
             ' loop.
             Indice = 5
-            .Analytical_NbPoints = NbASide
-            ReDim .Analytical_Value(3, NbASide)
+            .Analytical_NbPoints = Nb_AnalyticalPoints
+            ReDim .Analytical_Value(3, Nb_AnalyticalPoints)
 
-            For i = 1 To NbASide
+            For i = 1 To Nb_AnalyticalPoints
 
-                X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                 Y = DISP_Calcul_Analytical_Deriv_Time(Sample.Length_SI, X, Valid_Y)
 
@@ -1686,14 +1686,14 @@ LABEL_V_O:
             '
             '   SIMULATION CURVE
             '
-            .Simulation_NbPoints = NbASide
-            ReDim .Simulation_Value_X(NbASide, 1)
-            ReDim .Simulation_Value_Y(NbASide, 1)
-            ReDim .Simulation_Value_Code(NbASide, 1)
+            .Simulation_NbPoints = Nb_AnalyticalPoints
+            ReDim .Simulation_Value_X(Nb_AnalyticalPoints, 1)
+            ReDim .Simulation_Value_Y(Nb_AnalyticalPoints, 1)
+            ReDim .Simulation_Value_Code(Nb_AnalyticalPoints, 1)
 
-            For i = 1 To NbASide
+            For i = 1 To Nb_AnalyticalPoints
 
-                X = Xmin + (i - 1) * DeltaX / (NbASide - 1)
+                X = Xmin + (i - 1) * DeltaX / (Nb_AnalyticalPoints - 1)
 
                 Y = DISP_Calcul_Analytical_Deriv_Time(Sample.Length_SI, X, Valid_Y)
 
