@@ -797,7 +797,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim LaSatimposee1, LaSatimposee2 As Double
-        Dim LaPoteReduite, graininput, LocaValue As Double
+        Dim Tphys, graininput, LocaValue As Double
         Dim llFlag As Boolean
 
         Cursor.Current = Cursors.WaitCursor
@@ -828,15 +828,15 @@ suite:
 
             For i = 1 To Omega_temp
                 Indice = 66
-                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(LaPoteReduite)
+                Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
+                graininput = GEN_Calcul_XAdim(Tphys)
                 Call Calcul_Analytical(graininput, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_Pext_Out(i) = LocaValue / TwoPhaseFlow.ReferencePressure
 
 
                 Indice = 65
-                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(LaPoteReduite)
+                Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
+                graininput = GEN_Calcul_XAdim(Tphys)
                 Call Calcul_Analytical(graininput, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / TwoPhaseFlow.ReferencePressure
 
@@ -857,8 +857,8 @@ suite:
 
             For i = 1 To Omega_temp
                 Indice = 67
-                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(LaPoteReduite)
+                Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
+                graininput = GEN_Calcul_XAdim(Tphys)
                 Call Calcul_Analytical(graininput, LocaValue, llFlag)
                 If llFlag Then
                     .Vect_Input_Time_Potential_Ref(i) = LaSatimposee1 * LocaValue ^ 2
@@ -882,7 +882,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim LaSatimposee1 As Double
-        Dim LaPoteReduite, graininput, LocaValue As Double
+        Dim Tphys, graininput, LocaValue As Double
         Dim llFlag As Boolean
 
         Cursor.Current = Cursors.WaitCursor
@@ -908,8 +908,8 @@ suite:
 
                     For i = 1 To Omega_temp
                         Indice = 67
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                        graininput = GEN_Calcul_XAdim(LaPoteReduite)
+                        Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
+                        graininput = GEN_Calcul_XAdim(Tphys)
                         Call Calcul_Analytical(graininput, LocaValue, llFlag)
                         If llFlag Then
                             .Vect_Input_Time_Potential_Ref(i) = LocaValue ^ 2 / LaSatimposee1
@@ -954,7 +954,7 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
         Qvol_ref = TwoPhaseFlow.ReferenceRate
@@ -968,41 +968,41 @@ suite:
                 Case "QnQr"
                     .Entree_Type = "E_QnQr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QNonRef_In(i) = LocaValue / Qvol_ref
 
                         Indice = 16
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_QRef_In(i) = LocaValue / Qvol_ref
                     Next i
                 Case "QnPr"
                     .Entree_Type = "E_QnPr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
 
 
                         Indice = 17
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QNonRef_In(i) = LocaValue / Qvol_ref
                     Next
                 Case "PnQr"
                     .Entree_Type = "E_PnQr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
 
 
                         Indice = 16
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QRef_In(i) = LocaValue / Qvol_ref
                     Next
@@ -1129,7 +1129,7 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
 
@@ -1145,9 +1145,9 @@ suite:
                     .Sortie_Type = "Qn0Pr"
 
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pref
                         .Vect_Input_Time_QRef_In(i) = 0
 
@@ -1161,9 +1161,9 @@ suite:
 
 
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pref
                         .Vect_Input_Time_QNonRef_In(i) = 0
                     Next
@@ -1183,7 +1183,7 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
-        Dim LaPoteReduite, graininput, LocaValue As Double
+        Dim Xadim, graininput, LocaValue As Double
         Dim llFlag As Boolean
         Dim graininput1 As Double
 
@@ -1200,41 +1200,41 @@ suite:
                 Case "QnQr"
                     .Entree_Type = "E_QnQr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
-                        Call Calcul_Analytical(LaPoteReduite, graininput1, llFlag)
+                        Call Calcul_Analytical(Xadim, graininput1, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QNonRef_In(i) = graininput1 / Qvol_ref
 
                         Indice = 16
-                        Call Calcul_Analytical(LaPoteReduite, graininput, llFlag)
+                        Call Calcul_Analytical(Xadim, graininput, llFlag)
                         If llFlag Then .Vect_Input_Time_QRef_In(i) = graininput / Qvol_ref
                     Next i
                 Case "PnQr"
                     .Entree_Type = "E_PnQr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
 
 
                         Indice = 16
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QRef_In(i) = LocaValue / Qvol_ref
                     Next
                 Case "QnPr"
                     .Entree_Type = "E_QnPr"
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
                         If llFlag Then .Vect_Input_Time_QNonRef_In(i) = LocaValue / Qvol_ref
 
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
 
                     Next i
@@ -1261,7 +1261,7 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
 
@@ -1280,9 +1280,9 @@ suite:
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_r"
                             For i = 1 To Omega_temp
-                                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 17
-                                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                                 If llFlag Then .Vect_Input_Time_QNonRef_In(i) = LocaValue / Qvol_ref
                                 .Vect_Input_Time_QRef_In(i) = 0
                             Next
@@ -1292,9 +1292,9 @@ suite:
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_n"
                             For i = 1 To Omega_temp
-                                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 16
-                                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                                 If llFlag Then .Vect_Input_Time_QRef_In(i) = LocaValue / Qvol_ref
                                 .Vect_Input_Time_QNonRef_In(i) = 0
                             Next
@@ -1311,9 +1311,9 @@ suite:
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_r"
                             For i = 1 To Omega_temp
-                                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 65
-                                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
 
 
                                 If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
@@ -1326,9 +1326,9 @@ suite:
                             .Sortie_Type = "SL_n"
 
                             For i = 1 To Omega_temp
-                                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 65
-                                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                                 If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pext_ref
 
                                 .Vect_Input_Time_QNonRef_In(i) = 0
@@ -1349,7 +1349,7 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
 
@@ -1365,9 +1365,9 @@ suite:
                     .Sortie_Type = "Qn0Pr"
 
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pref
                         .Vect_Input_Time_QRef_In(i) = 0
 
@@ -1381,9 +1381,9 @@ suite:
 
 
                     For i = 1 To Omega_temp
-                        LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                        Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
-                        Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / Pref
                         .Vect_Input_Time_QNonRef_In(i) = 0
                     Next
@@ -1398,7 +1398,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
 
@@ -1411,9 +1411,9 @@ suite:
             .Sortie_Type = "SL_n"
 
             For i = 1 To Omega_temp
-                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                 Indice = 16
-                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_QRef_In(i) = LocaValue / Qvol_ref
                 .Vect_Input_Time_QNonRef_In(i) = 0
 
@@ -1429,7 +1429,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
-        Dim LaPoteReduite, LocaValue As Double
+        Dim Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
         Qvol_ref = TwoPhaseFlow.ReferenceRate
@@ -1441,9 +1441,9 @@ suite:
             .Sortie_Type = "SL_r"
 
             For i = 1 To Omega_temp
-                LaPoteReduite = VAR_EditPoints(64).Values_SI(1, i)
+                Xadim = VAR_EditPoints(64).Values_SI(1, i)
                 Indice = 17
-                Call Calcul_Analytical(LaPoteReduite, LocaValue, llFlag)
+                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_QNonRef_In(i) = LocaValue / Qvol_ref
                 .Vect_Input_Time_QRef_In(i) = 0
 
