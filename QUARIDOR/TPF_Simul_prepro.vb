@@ -797,7 +797,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim LaSatimposee1, LaSatimposee2 As Double
-        Dim Tphys, graininput, LocaValue As Double
+        Dim Tphys, Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
         Cursor.Current = Cursors.WaitCursor
@@ -829,15 +829,15 @@ suite:
             For i = 1 To Omega_temp
                 Indice = 66
                 Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(Tphys)
-                Call Calcul_Analytical(graininput, LocaValue, llFlag)
+                Xadim = GEN_Calcul_XAdim(Tphys)
+                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_Pext_Out(i) = LocaValue / TwoPhaseFlow.ReferencePressure
 
 
                 Indice = 65
                 Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(Tphys)
-                Call Calcul_Analytical(graininput, LocaValue, llFlag)
+                Xadim = GEN_Calcul_XAdim(Tphys)
+                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then .Vect_Input_Time_Pext_In(i) = LocaValue / TwoPhaseFlow.ReferencePressure
 
             Next i
@@ -858,8 +858,8 @@ suite:
             For i = 1 To Omega_temp
                 Indice = 67
                 Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                graininput = GEN_Calcul_XAdim(Tphys)
-                Call Calcul_Analytical(graininput, LocaValue, llFlag)
+                Xadim = GEN_Calcul_XAdim(Tphys)
+                Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then
                     .Vect_Input_Time_Potential_Ref(i) = LaSatimposee1 * LocaValue ^ 2
                     .Vect_Input_Time_Potential_NonRef(i) = LaSatimposee2 * LocaValue ^ 2
@@ -882,7 +882,7 @@ suite:
         Dim Omega_temp As Integer
         Dim i As Integer
         Dim LaSatimposee1 As Double
-        Dim Tphys, graininput, LocaValue As Double
+        Dim Tphys, Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
         Cursor.Current = Cursors.WaitCursor
@@ -909,8 +909,8 @@ suite:
                     For i = 1 To Omega_temp
                         Indice = 67
                         Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
-                        graininput = GEN_Calcul_XAdim(Tphys)
-                        Call Calcul_Analytical(graininput, LocaValue, llFlag)
+                        Xadim = GEN_Calcul_XAdim(Tphys)
+                        Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then
                             .Vect_Input_Time_Potential_Ref(i) = LocaValue ^ 2 / LaSatimposee1
                             .Vect_Input_Time_Potential_NonRef(i) = LocaValue ^ 2 / LaSatimposee1
@@ -1183,9 +1183,9 @@ suite:
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
-        Dim Xadim, graininput, LocaValue As Double
+        Dim Xadim, QRef_Value, LocaValue As Double
         Dim llFlag As Boolean
-        Dim graininput1 As Double
+        Dim QNonRef_Value As Double
 
 
         Qvol_ref = TwoPhaseFlow.ReferenceRate
@@ -1202,13 +1202,13 @@ suite:
                     For i = 1 To Omega_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
-                        Call Calcul_Analytical(Xadim, graininput1, llFlag)
+                        Call Calcul_Analytical(Xadim, QNonRef_Value, llFlag)
 
-                        If llFlag Then .Vect_Input_Time_QNonRef_In(i) = graininput1 / Qvol_ref
+                        If llFlag Then .Vect_Input_Time_QNonRef_In(i) = QNonRef_Value / Qvol_ref
 
                         Indice = 16
-                        Call Calcul_Analytical(Xadim, graininput, llFlag)
-                        If llFlag Then .Vect_Input_Time_QRef_In(i) = graininput / Qvol_ref
+                        Call Calcul_Analytical(Xadim, QRef_Value, llFlag)
+                        If llFlag Then .Vect_Input_Time_QRef_In(i) = QRef_Value / Qvol_ref
                     Next i
                 Case "PnQr"
                     .Entree_Type = "E_PnQr"
