@@ -796,7 +796,7 @@ suite:
 
         Dim Omega_temp As Integer
         Dim i As Integer
-        Dim LaSatimposee1, LaSatimposee2 As Double
+        Dim Potential_Factor_Ref, Potential_Factor_NonRef As Double
         Dim Tphys, Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
@@ -848,11 +848,11 @@ suite:
             ReDim .Vect_Input_Time_Potential_Ref(Omega_temp)
             ReDim .Vect_Input_Time_Potential_NonRef(Omega_temp)
 
-            LaSatimposee1 = (RefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
-            LaSatimposee2 = (NonRefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
+            Potential_Factor_Ref = (RefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
+            Potential_Factor_NonRef = (NonRefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
             If TPF_flow.CentriType = "bottom" Then
-                LaSatimposee1 = -LaSatimposee1
-                LaSatimposee2 = -LaSatimposee2
+                Potential_Factor_Ref = -Potential_Factor_Ref
+                Potential_Factor_NonRef = -Potential_Factor_NonRef
             End If
 
             For i = 1 To Omega_temp
@@ -861,8 +861,8 @@ suite:
                 Xadim = GEN_Calcul_XAdim(Tphys)
                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                 If llFlag Then
-                    .Vect_Input_Time_Potential_Ref(i) = LaSatimposee1 * LocaValue ^ 2
-                    .Vect_Input_Time_Potential_NonRef(i) = LaSatimposee2 * LocaValue ^ 2
+                    .Vect_Input_Time_Potential_Ref(i) = Potential_Factor_Ref * LocaValue ^ 2
+                    .Vect_Input_Time_Potential_NonRef(i) = Potential_Factor_NonRef * LocaValue ^ 2
                 End If
 
             Next i
@@ -881,14 +881,14 @@ suite:
 
         Dim Omega_temp As Integer
         Dim i As Integer
-        Dim LaSatimposee1 As Double
+        Dim Reference_Acceleration As Double
         Dim Tphys, Xadim, LocaValue As Double
         Dim llFlag As Boolean
 
         Cursor.Current = Cursors.WaitCursor
 
 
-        LaSatimposee1 = (TwoPhaseFlow.ReferencePressure / TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferenceDensity
+        Reference_Acceleration = (TwoPhaseFlow.ReferencePressure / TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferenceDensity
 
         With TPF_Simul
             Omega_temp = .Vect_Input_Time_Nb_total
@@ -900,7 +900,7 @@ suite:
                         Case "top"
 
                         Case "bottom"
-                            LaSatimposee1 = -LaSatimposee1
+                            Reference_Acceleration = -Reference_Acceleration
 
                         Case Else
                             Exit Sub
@@ -912,8 +912,8 @@ suite:
                         Xadim = GEN_Calcul_XAdim(Tphys)
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
                         If llFlag Then
-                            .Vect_Input_Time_Potential_Ref(i) = LocaValue ^ 2 / LaSatimposee1
-                            .Vect_Input_Time_Potential_NonRef(i) = LocaValue ^ 2 / LaSatimposee1
+                            .Vect_Input_Time_Potential_Ref(i) = LocaValue ^ 2 / Reference_Acceleration
+                            .Vect_Input_Time_Potential_NonRef(i) = LocaValue ^ 2 / Reference_Acceleration
                         End If
 
                     Next i
@@ -924,15 +924,15 @@ suite:
                         Case "top"
 
                         Case "bottom"
-                            LaSatimposee1 = -LaSatimposee1
+                            Reference_Acceleration = -Reference_Acceleration
 
                         Case Else
                             Exit Sub
                     End Select
 
                     For i = 1 To Omega_temp
-                        .Vect_Input_Time_Potential_Ref(i) = (9.81 * (TPF_flow.SinAngle_SI)) / LaSatimposee1
-                        .Vect_Input_Time_Potential_NonRef(i) = (9.81 * (TPF_flow.SinAngle_SI)) / LaSatimposee1
+                        .Vect_Input_Time_Potential_Ref(i) = (9.81 * (TPF_flow.SinAngle_SI)) / Reference_Acceleration
+                        .Vect_Input_Time_Potential_NonRef(i) = (9.81 * (TPF_flow.SinAngle_SI)) / Reference_Acceleration
 
                     Next i
 
