@@ -471,7 +471,7 @@ Module TPF_Simul_prepro
         Dim llFlag As Boolean
 
         Dim Ep_Dt, DtBT As Double
-        Dim Dt_Min_temp, Omega_temp As Integer
+        Dim Dt_Min_temp, Nb_temp As Integer
         Dim Pref As Double
         Dim Lref As Double
         Dim P_gravi_In,
@@ -555,8 +555,8 @@ Module TPF_Simul_prepro
 
             .Vect_Input_Time_Nb_par_BT = .Vect_Input_Time_Nb_par_BT + 1
 
-            Omega_temp = TPF_flow.BlocTime_Nb
-            If Omega_temp = 0 Then
+            Nb_temp = TPF_flow.BlocTime_Nb
+            If Nb_temp = 0 Then
                 Exit Sub
             End If
 
@@ -575,10 +575,10 @@ Module TPF_Simul_prepro
             ' exactly at the last point. Example: two 100 s blocks with 101 samples each give 102
             ' points per block plus the final point, 205 in all. The second point is at x = 0.0001
             ' / 200 = 5E-7.
-            ReDim VAR_EditPoints(64).Values_SI(3, Dt_Min_temp * Omega_temp)
+            ReDim VAR_EditPoints(64).Values_SI(3, Dt_Min_temp * Nb_temp)
             Indice_Vect_Input_temps = 0
 
-            For Ibt = 1 To Omega_temp
+            For Ibt = 1 To Nb_temp
 
                 DtBT = TPF_flow.BlocTime_1_Cor_SI(Ibt)
                 ' Blocks shorter than 1 ms add no points but still advance Tphys. Both simulation
@@ -623,19 +623,19 @@ suite:
 
 
             'initialisation des vecteurs de sortie pc and Pext
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
 
-            ReDim .Vect_Input_Time_Pext_In(Omega_temp)
-            ReDim .Vect_Input_Time_Pext_Out(Omega_temp)
-            ReDim .Vect_input_time_Pext_hybrid_r_out(Omega_temp)
-            ReDim .Vect_input_time_Pext_hybrid_n_out(Omega_temp)
+            ReDim .Vect_Input_Time_Pext_In(Nb_temp)
+            ReDim .Vect_Input_Time_Pext_Out(Nb_temp)
+            ReDim .Vect_input_time_Pext_hybrid_r_out(Nb_temp)
+            ReDim .Vect_input_time_Pext_hybrid_n_out(Nb_temp)
 
-            ReDim .Vect_Input_Time_QRef_In(Omega_temp)
-            ReDim .Vect_Input_Time_QNonRef_In(Omega_temp)
+            ReDim .Vect_Input_Time_QRef_In(Nb_temp)
+            ReDim .Vect_Input_Time_QNonRef_In(Nb_temp)
 
 
-            ReDim .Vect_Input_Time_Potential_Ref(Omega_temp)
-            ReDim .Vect_Input_Time_Potential_NonRef(Omega_temp)
+            ReDim .Vect_Input_Time_Potential_Ref(Nb_temp)
+            ReDim .Vect_Input_Time_Potential_NonRef(Nb_temp)
 
             P_gravi_In = 0
             P_gravi_Out = 0
@@ -655,7 +655,7 @@ suite:
                     P_gravi_Out = -9.81 * TPF_flow.SinAngle_SI * NonRefFluid.Density_SI * Lref / Pref
             End Select
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
 
                 .Vect_Input_Time_Potential_Ref(i) = P_gravi_In
                 .Vect_Input_Time_Potential_NonRef(i) = P_gravi_Out
@@ -681,8 +681,8 @@ suite:
                 ' dimensionless grid. A failed evaluation leaves the zero set by the ReDim above.
                 Select Case TPF_flow.ExperimentSousType_Out
                     Case "hybrid"
-                        Omega_temp = .Vect_Input_Time_Nb_total
-                        For i = 1 To Omega_temp
+                        Nb_temp = .Vect_Input_Time_Nb_total
+                        For i = 1 To Nb_temp
                             Xadim = VAR_EditPoints(64).Values_SI(1, i)
                             Yphys = TPF_flow.ExternalPressure_hybrid_r_SI
                             llFlag = True
@@ -695,8 +695,8 @@ suite:
 
                         Next
                     Case Else
-                        Omega_temp = .Vect_Input_Time_Nb_total
-                        For i = 1 To Omega_temp
+                        Nb_temp = .Vect_Input_Time_Nb_total
+                        For i = 1 To Nb_temp
                             Xadim = VAR_EditPoints(64).Values_SI(1, i)
                             If TPF_flow.ExternalPressure_Constant Then
                                 Yphys = TPF_flow.ExternalPressure_SI
@@ -794,7 +794,7 @@ suite:
     ''' </summary>
     Private Sub Initialise_Vect_Input_temps_Centri()
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Potential_Factor_Ref, Potential_Factor_NonRef As Double
         Dim Tphys, Xadim, LocaValue As Double
@@ -803,18 +803,18 @@ suite:
         Cursor.Current = Cursors.WaitCursor
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             .Maille_Type = "CC0"
             Select Case TPF_flow.DisplacementType
                 Case "drainage"
                     .Entree_Type = "E_PnQr0"
                     .Sortie_Type = "SL_n"
                     ' ReDim zeroes the inlet rate that the entry type imposes as 0.
-                    ReDim .Vect_Input_Time_QRef_In(Omega_temp)
+                    ReDim .Vect_Input_Time_QRef_In(Nb_temp)
                 Case "imbibition"
                     .Entree_Type = "E_Qn0Pr"
                     .Sortie_Type = "SL_r"
-                    ReDim .Vect_Input_Time_QNonRef_In(Omega_temp)
+                    ReDim .Vect_Input_Time_QNonRef_In(Nb_temp)
             End Select
 
             Select Case TPF_Numerical.Solver
@@ -826,7 +826,7 @@ suite:
                     End If
             End Select
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
                 Indice = 66
                 Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
                 Xadim = GEN_Calcul_XAdim(Tphys)
@@ -845,8 +845,8 @@ suite:
             ' ReDim discards the gravity potentials set by the caller. They are replaced by the
             ' square of curve 67 times density * ReferenceLength / ReferencePressure, negated for
             ' "bottom".
-            ReDim .Vect_Input_Time_Potential_Ref(Omega_temp)
-            ReDim .Vect_Input_Time_Potential_NonRef(Omega_temp)
+            ReDim .Vect_Input_Time_Potential_Ref(Nb_temp)
+            ReDim .Vect_Input_Time_Potential_NonRef(Nb_temp)
 
             Potential_Factor_Ref = (RefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
             Potential_Factor_NonRef = (NonRefFluid.Density_SI * (TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferencePressure)
@@ -855,7 +855,7 @@ suite:
                 Potential_Factor_NonRef = -Potential_Factor_NonRef
             End If
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
                 Indice = 67
                 Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
                 Xadim = GEN_Calcul_XAdim(Tphys)
@@ -879,7 +879,7 @@ suite:
     ''' </summary>
     Private Sub Initialise_Vect_Input_temps_Compr()
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Reference_Acceleration As Double
         Dim Tphys, Xadim, LocaValue As Double
@@ -891,7 +891,7 @@ suite:
         Reference_Acceleration = (TwoPhaseFlow.ReferencePressure / TwoPhaseFlow.ReferenceLength) / TwoPhaseFlow.ReferenceDensity
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
 
             Select Case TPF_flow.ExperimentType
                 Case "centri"
@@ -906,7 +906,7 @@ suite:
                             Exit Sub
                     End Select
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Indice = 67
                         Tphys = VAR_EditPoints(64).Values_SI(1, i) * .Duration_Cor_SI
                         Xadim = GEN_Calcul_XAdim(Tphys)
@@ -930,7 +930,7 @@ suite:
                             Exit Sub
                     End Select
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         .Vect_Input_Time_Potential_Ref(i) = (9.81 * (TPF_flow.SinAngle_SI)) / Reference_Acceleration
                         .Vect_Input_Time_Potential_NonRef(i) = (9.81 * (TPF_flow.SinAngle_SI)) / Reference_Acceleration
 
@@ -950,7 +950,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_Customized()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
@@ -961,13 +961,13 @@ suite:
         Pext_ref = TwoPhaseFlow.ReferencePressure
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
 
             .Maille_Type = "CCnr"
             Select Case TPF_flow.ExperimentSousType_In
                 Case "QnQr"
                     .Entree_Type = "E_QnQr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -980,7 +980,7 @@ suite:
                     Next i
                 Case "QnPr"
                     .Entree_Type = "E_QnPr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -994,7 +994,7 @@ suite:
                     Next
                 Case "PnQr"
                     .Entree_Type = "E_PnQr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1125,7 +1125,7 @@ suite:
     ''' </summary>
     Private Sub Initialise_Vect_Input_temps_Gravity()
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pref As Double
@@ -1137,14 +1137,14 @@ suite:
         Pref = TwoPhaseFlow.ReferencePressure
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             Select Case TPF_flow.DisplacementType
                 Case "drainage"
                     .Entree_Type = "E_PnQr0"
                     .Maille_Type = "CC0"
                     .Sortie_Type = "Qn0Pr"
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1160,7 +1160,7 @@ suite:
                     .Sortie_Type = "PnQr0"
 
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1179,7 +1179,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_KrSS()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
@@ -1192,14 +1192,14 @@ suite:
         Pext_ref = TwoPhaseFlow.ReferencePressure
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
 
             .Maille_Type = "CC0"
 
             Select Case TPF_flow.ExperimentSousType_In
                 Case "QnQr"
                     .Entree_Type = "E_QnQr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
                         Call Calcul_Analytical(Xadim, QNonRef_Value, llFlag)
@@ -1212,7 +1212,7 @@ suite:
                     Next i
                 Case "PnQr"
                     .Entree_Type = "E_PnQr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1226,7 +1226,7 @@ suite:
                     Next
                 Case "QnPr"
                     .Entree_Type = "E_QnPr"
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 17
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1257,7 +1257,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_KrUSS()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pext_ref As Double
@@ -1269,7 +1269,7 @@ suite:
         Pext_ref = TwoPhaseFlow.ReferencePressure
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
 
             Select Case TPF_flow.ExperimentSousType_In
                 Case "QnQr"
@@ -1279,7 +1279,7 @@ suite:
                             .Entree_Type = "E_QnQr0"
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_r"
-                            For i = 1 To Omega_temp
+                            For i = 1 To Nb_temp
                                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 17
                                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1291,7 +1291,7 @@ suite:
                             .Entree_Type = "E_Qn0Qr"
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_n"
-                            For i = 1 To Omega_temp
+                            For i = 1 To Nb_temp
                                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 16
                                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1310,7 +1310,7 @@ suite:
                             .Entree_Type = "E_PnQr0"
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_r"
-                            For i = 1 To Omega_temp
+                            For i = 1 To Nb_temp
                                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 65
                                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1325,7 +1325,7 @@ suite:
                             .Maille_Type = "CC0"
                             .Sortie_Type = "SL_n"
 
-                            For i = 1 To Omega_temp
+                            For i = 1 To Nb_temp
                                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                                 Indice = 65
                                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1345,7 +1345,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_PorousPlate()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Pref As Double
@@ -1357,14 +1357,14 @@ suite:
         Pref = TwoPhaseFlow.ReferencePressure
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             Select Case TPF_flow.DisplacementType
                 Case "drainage"
                     .Entree_Type = "E_PnQr0"
                     .Maille_Type = "CC0"
                     .Sortie_Type = "Qn0Pr"
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1380,7 +1380,7 @@ suite:
                     .Sortie_Type = "PnQr0"
 
 
-                    For i = 1 To Omega_temp
+                    For i = 1 To Nb_temp
                         Xadim = VAR_EditPoints(64).Values_SI(1, i)
                         Indice = 65
                         Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1395,7 +1395,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_SDM_neg()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Xadim, LocaValue As Double
@@ -1405,12 +1405,12 @@ suite:
         Qvol_ref = TwoPhaseFlow.ReferenceRate
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             .Entree_Type = "E_Qn0Qr"
             .Maille_Type = "CC0"
             .Sortie_Type = "SL_n"
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                 Indice = 16
                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1426,7 +1426,7 @@ suite:
     Private Sub Initialise_Vect_Input_temps_SDM_Pos()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
         Dim Xadim, LocaValue As Double
@@ -1435,12 +1435,12 @@ suite:
         Qvol_ref = TwoPhaseFlow.ReferenceRate
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             .Entree_Type = "E_QnQr0"
             .Maille_Type = "CCr"
             .Sortie_Type = "SL_r"
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
                 Xadim = VAR_EditPoints(64).Values_SI(1, i)
                 Indice = 17
                 Call Calcul_Analytical(Xadim, LocaValue, llFlag)
@@ -1457,14 +1457,14 @@ suite:
     Private Sub Initialise_Vect_Input_temps_Spontaneous()
         'initialisation des vecteurs de sortie Qext_vol, Qext_in et Qext_out
 
-        Dim Omega_temp As Integer
+        Dim Nb_temp As Integer
         Dim i As Integer
         Dim Qvol_ref As Double
 
         Qvol_ref = TwoPhaseFlow.ReferenceRate
 
         With TPF_Simul
-            Omega_temp = .Vect_Input_Time_Nb_total
+            Nb_temp = .Vect_Input_Time_Nb_total
             ' Nothing is injected for either phase; only capillary or gravity forces move the
             ' fluids.
             .Entree_Type = "E_Qn0Qr0"
@@ -1481,7 +1481,7 @@ suite:
                     Exit Sub
             End Select
 
-            For i = 1 To Omega_temp
+            For i = 1 To Nb_temp
 
                 .Vect_Input_Time_QRef_In(i) = 0
                 .Vect_Input_Time_QNonRef_In(i) = 0
