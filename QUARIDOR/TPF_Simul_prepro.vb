@@ -471,7 +471,7 @@ Module TPF_Simul_prepro
         Dim llFlag As Boolean
 
         Dim Ep_Dt, DtBT As Double
-        Dim Dt_Min_temp, Nb_temp As Integer
+        Dim Nb_par_BT, Nb_temp As Integer
         Dim Pref As Double
         Dim Lref As Double
         Dim P_gravi_In,
@@ -549,9 +549,9 @@ Module TPF_Simul_prepro
                 .Vect_Input_Time_Nb_par_BT = 101
             End If
 
-            ' Dt_Min_temp keeps the per-block sample count. The stored count is one higher, to
+            ' Nb_par_BT keeps the per-block sample count. The stored count is one higher, to
             ' cover the extra point placed just after each block start.
-            Dt_Min_temp = .Vect_Input_Time_Nb_par_BT
+            Nb_par_BT = .Vect_Input_Time_Nb_par_BT
 
             .Vect_Input_Time_Nb_par_BT = .Vect_Input_Time_Nb_par_BT + 1
 
@@ -575,7 +575,7 @@ Module TPF_Simul_prepro
             ' exactly at the last point. Example: two 100 s blocks with 101 samples each give 102
             ' points per block plus the final point, 205 in all. The second point is at x = 0.0001
             ' / 200 = 5E-7.
-            ReDim VAR_EditPoints(64).Values_SI(3, Dt_Min_temp * Nb_temp)
+            ReDim VAR_EditPoints(64).Values_SI(3, Nb_par_BT * Nb_temp)
             Indice_Vect_Input_temps = 0
 
             For Ibt = 1 To Nb_temp
@@ -584,9 +584,9 @@ Module TPF_Simul_prepro
                 ' Blocks shorter than 1 ms add no points but still advance Tphys. Both simulation
                 ' loops skip such blocks with the same threshold.
                 If DtBT < 0.001 Then GoTo suite
-                For i = 1 To Dt_Min_temp
+                For i = 1 To Nb_par_BT
                     Indice_Vect_Input_temps = Indice_Vect_Input_temps + 1
-                    Tpoint = Tphys + (DtBT) * (i - 1) / Dt_Min_temp
+                    Tpoint = Tphys + (DtBT) * (i - 1) / Nb_par_BT
                     Xadim = (Tpoint) / .Duration_Cor_SI
 
                     ReDim Preserve VAR_EditPoints(64).Values_SI(3, Indice_Vect_Input_temps)
