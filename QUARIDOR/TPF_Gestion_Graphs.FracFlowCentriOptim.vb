@@ -36,7 +36,7 @@ Partial Module TPF_Gestion_Graphs
         Dim index_sw As Integer
         Dim j As Integer
 
-        Dim BackupUnits As String = ""
+        Dim Unit_Message As String = ""
 
         Dim xfactor As Double
         Dim yfactor As Double
@@ -87,7 +87,7 @@ Partial Module TPF_Gestion_Graphs
         runit = RefFluid.Viscosity_SI
         nrunit = NonRefFluid.Viscosity_SI
 
-        BackupUnits = "error in unit factor, will continue with 1 check the definition of units"
+        Unit_Message = "error in unit factor, will continue with 1 check the definition of units"
 
         With VAR_InfoGraph_XY(indice)
             ' A factor at or below 1e-30 would make 1/factor overflow, so the user is warned and
@@ -96,7 +96,7 @@ Partial Module TPF_Gestion_Graphs
                 xfactor = 1 / .UnitXFactor
             Else
 
-                MsgBox(BackupUnits)
+                MsgBox(Unit_Message)
                 xfactor = 1
 
             End If
@@ -105,7 +105,7 @@ Partial Module TPF_Gestion_Graphs
                 yfactor = 1 / .UnitYFactor
             Else
 
-                MsgBox(BackupUnits)
+                MsgBox(Unit_Message)
                 yfactor = 1
 
             End If
@@ -547,7 +547,7 @@ Partial Module TPF_Gestion_Graphs
         Dim yshift As Double
         Dim Xmin As Double
         Dim Xmax As Double
-        Dim BackupUnits As String = ""
+        Dim Unit_Message As String = ""
 
         Dim Xmin1 As Double
         Dim Lx As Double
@@ -560,7 +560,7 @@ Partial Module TPF_Gestion_Graphs
 
         indice_gr = indice
 
-        BackupUnits = "error in unit factor, will continue with 1 check the definition of units"
+        Unit_Message = "error in unit factor, will continue with 1 check the definition of units"
 
         With VAR_InfoGraph_XY(indice_gr)
             If (.UnitXFactor > 0.000000000000000000000000000001) Then
@@ -570,7 +570,7 @@ Partial Module TPF_Gestion_Graphs
                 xfactor = (CDbl(indice_gr = 59) - CDbl(indice_gr = 29)) / .UnitXFactor
             Else
 
-                MsgBox(BackupUnits)
+                MsgBox(Unit_Message)
                 xfactor = CDbl(indice_gr = 59) - CDbl(indice_gr = 29)
 
             End If
@@ -579,7 +579,7 @@ Partial Module TPF_Gestion_Graphs
                 yfactor = 1 / .UnitYFactor
             Else
 
-                MsgBox(BackupUnits)
+                MsgBox(Unit_Message)
                 yfactor = 1
 
             End If
