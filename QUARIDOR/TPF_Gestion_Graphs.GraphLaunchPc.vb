@@ -260,7 +260,7 @@ Partial Module TPF_Gestion_Graphs
         Dim deltaXMax As Double
         Dim BorneMin As Double
         Dim test As Boolean
-        Dim Word As String = ""
+        Dim Unit_Message As String = ""
         Dim indice_G As Integer   'indice de graphique
         Dim Sw_r As Double
         Dim unitefacteur As Double, unit As Double, deltax As Double
@@ -272,7 +272,7 @@ Partial Module TPF_Gestion_Graphs
         ' - Sw) / UnitXFactor.
         VAR_DisplayGraph_XY(indice_G).Origine_Line = VAR_DisplayGraph_XY(indice_G).Origine
 
-        Word = "error in unit factor, will continue with 1 check the definition of units"
+        Unit_Message = "error in unit factor, will continue with 1 check the definition of units"
 
         With VAR_InfoGraph_XY(indice_G)
             If .UnitXFactor > 1.0E-30 Then
@@ -281,13 +281,13 @@ Partial Module TPF_Gestion_Graphs
                 ' dividing by zero and falls back to a factor of 1.
                 unit = (CDbl(indice_G = 51) - CDbl(indice_G = 1)) * 1 / .UnitXFactor
             Else
-                MsgBox(Word)
+                MsgBox(Unit_Message)
                 unit = CDbl(indice_G = 51) - CDbl(indice_G = 1)
             End If
             If .UnitYFactor > 1.0E-30 Then
                 unitefacteur = 1 / .UnitYFactor
             Else
-                MsgBox(Word)
+                MsgBox(Unit_Message)
                 unitefacteur = 1
             End If
             ' deltax is (1 - Sw_r)/UnitXFactor for graph 51 and 0 for graph 1. Example: Sw_r =
