@@ -14,7 +14,7 @@ Partial Module TPF_Optimisation
 
 
         Dim CR As String = Chr(10)
-        Dim erreur, erreur2, erreur3, tolerance, dxmin As Double
+        Dim erreur, Param_Value, erreur3, tolerance, dxmin As Double
         Dim erreur1, flag_simul As Boolean
         Dim c, d, f, h, i, j, k, m, n, o, p, q, r, s, num_var, BadValue As Integer
         Dim dl, it, infdf, inform As Integer
@@ -211,13 +211,13 @@ Partial Module TPF_Optimisation
                     ' 2.01 the probe is made at 1.98.
                     forward_fd(j) = System.Math.Abs(B_exp(j)) * .Gradient
                     If (forward_fd(j) < 0.0000000001) Then forward_fd(j) = 0.0000000001
-                    erreur2 = B_exp(j) + forward_fd(j)
-                    If (erreur2 > BSUP_LOC(j)) Then forward_fd(j) = -forward_fd(j)
-                    erreur2 = B_exp(j) + forward_fd(j)
+                    Param_Value = B_exp(j) + forward_fd(j)
+                    If (Param_Value > BSUP_LOC(j)) Then forward_fd(j) = -forward_fd(j)
+                    Param_Value = B_exp(j) + forward_fd(j)
 
                     num_var = .Ref_Table(j)
 
-                    Optim_To_Simul(num_var, erreur2)
+                    Optim_To_Simul(num_var, Param_Value)
 
                     '  ReInterpolation
                     For k = 1 To 3
@@ -245,8 +245,8 @@ Partial Module TPF_Optimisation
 
                     ' The unperturbed value is put back before the next parameter, so each
                     ' derivative moves one variable only.
-                    erreur2 = B_exp(j)
-                    Optim_To_Simul(num_var, erreur2)
+                    Param_Value = B_exp(j)
+                    Optim_To_Simul(num_var, Param_Value)
 
 
                     '-------------------------------------------------------------------------------------------------
@@ -266,12 +266,12 @@ Partial Module TPF_Optimisation
                 If (d > 1) Then
 
                     For j = 1 To i
-                        erreur2 = B_exp(j) * (1 + forward_fd(j))
+                        Param_Value = B_exp(j) * (1 + forward_fd(j))
                         num_var = .Ref_Table(j)
-                        Optim_To_Simul(num_var, erreur2)
+                        Optim_To_Simul(num_var, Param_Value)
                         Optim_Calcul_Contraintes_PcKr(forward)
-                        erreur2 = B_exp(j)
-                        Optim_To_Simul(num_var, erreur2)
+                        Param_Value = B_exp(j)
+                        Optim_To_Simul(num_var, Param_Value)
 
                         '---------------------------------DSNLS----------------------------------------------------------------
                         For h = 2 To d
@@ -324,8 +324,8 @@ Partial Module TPF_Optimisation
             ' the starting one.
             For j = 1 To i
                 num_var = .Ref_Table(j)
-                erreur2 = B_exp(j)
-                Optim_To_Simul(num_var, erreur2)
+                Param_Value = B_exp(j)
+                Optim_To_Simul(num_var, Param_Value)
                 .Memory_Index = 3
                 Simul_to_Memory()
                 Memory_to_Final()
