@@ -402,7 +402,7 @@ errHandler:
         Dim c, d, f, i, j, k, num_var As Integer
         Dim Idf_Valeur As String = ""
         Dim nsub, iterfin, info, lenw, lenwa, lenpvt, ierr, nb_occurences As Integer
-        Dim bitref, fx_norme, erreur_funct_co As Double
+        Dim Param_Value, fx_norme, erreur_funct_co As Double
         Dim p, bmax, succes_simul, flag_simul As Boolean
         Dim pas_relatif As Double = Nothing
         Dim iprmt_BCNLS(), IA_BCNLS(), WA2_BCNLS() As Integer
@@ -566,8 +566,8 @@ errHandler:
 
             For j = 1 To i
                 num_var = TPF_Defaut.TPF_Optim.Ref_Table(j)
-                bitref = B_exp(j)
-                Optim_To_Simul(num_var, bitref)
+                Param_Value = B_exp(j)
+                Optim_To_Simul(num_var, Param_Value)
             Next
 
             'valeur initiale de fvecF pour une norme de tous les ecarts -
@@ -639,13 +639,13 @@ errHandler:
                 ' Gradient whenever the error strictly improves.
                 forward_fd(j) = System.Math.Abs(B_exp(j)) * pas_relatif
                 If (forward_fd(j) < 0.0000000001) Then forward_fd(j) = 0.0000000001
-                bitref = B_exp(j) + forward_fd(j)
-                If (bitref > Xsup_BCNLS(j)) Then forward_fd(j) = -forward_fd(j)
-                bitref = B_exp(j) + forward_fd(j)
+                Param_Value = B_exp(j) + forward_fd(j)
+                If (Param_Value > Xsup_BCNLS(j)) Then forward_fd(j) = -forward_fd(j)
+                Param_Value = B_exp(j) + forward_fd(j)
 
                 num_var = TPF_Defaut.TPF_Optim.Ref_Table(j)
 
-                Optim_To_Simul(num_var, bitref)
+                Optim_To_Simul(num_var, Param_Value)
 
                 '  ReInterpolation
                 For k = 1 To 3
@@ -669,8 +669,8 @@ errHandler:
                     'writing the jacob vers l : number of colums= nombre var, ligne= nb de lignes= nb contrainte
                     DFX_BCNLS(info, j) = (vint_FDF(info) - vint_F(info)) / forward_fd(j)
                 Next
-                bitref = B_exp(j)
-                Optim_To_Simul(num_var, bitref)
+                Param_Value = B_exp(j)
+                Optim_To_Simul(num_var, Param_Value)
 
                 System.Windows.Forms.Application.DoEvents()
                 If GEN_Defaut.Navigation.Flag_OptimStop = True Then GoTo 30
