@@ -15,7 +15,7 @@ Partial Module TPF_Optimisation
 
         Dim CR As String = Chr(10)
         Dim erreur, Param_Value, erreur3, tolerance, dxmin As Double
-        Dim erreur1, flag_simul As Boolean
+        Dim succes_simul, flag_simul As Boolean
         Dim c, d, f, h, i, j, k, m, n, o, p, q, r, s, num_var, BadValue As Integer
         Dim dl, it, infdf, inform As Integer
         Dim B_exp(), fvec_dsnls(), gradient_fd(), WA1(), WA2(), BINF_LOC(), BSUP_LOC(), WA4(), resultats_simul(), forward(), forward_fd() As Double
@@ -165,10 +165,10 @@ Partial Module TPF_Optimisation
 
                 '-------------------------------------------------------------------------------------------------
                 '  appel simulation directe avec les opt variables actuelles
-                Optim_Simul_Direct(erreur1)
+                Optim_Simul_Direct(succes_simul)
                 ' A failed simulation jumps to label 30, which reloads the parameters saved in
                 ' memory slot 3.
-                If erreur1 = False Then MsgBox("error: direct simulation optimization loop fonction evaluation") : GoTo 30
+                If succes_simul = False Then MsgBox("error: direct simulation optimization loop fonction evaluation") : GoTo 30
 
                 '-------------------------------------------------------------------------------------------------
                 'calcul erreur totale
@@ -233,8 +233,8 @@ Partial Module TPF_Optimisation
 
                     '-------------------------------------------------------------------------------------------------
                     '  appel simulation directe avec les opt variables actuelles
-                    Optim_Simul_Direct(erreur1)
-                    If erreur1 = False Then MsgBox("error: direct simulation optimization loop gradient evaluation") : GoTo 30
+                    Optim_Simul_Direct(succes_simul)
+                    If succes_simul = False Then MsgBox("error: direct simulation optimization loop gradient evaluation") : GoTo 30
 
                     Optim_Calcul_Fonction_Cout(erreur)
                     ' This is a forward difference against Error_Total_SI, which holds the error
