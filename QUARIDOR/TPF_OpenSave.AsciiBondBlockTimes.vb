@@ -13,7 +13,7 @@ Partial Module TPF_OpenSave
 
         On Error Resume Next
         Dim Factor As Double, Value_SI As Double
-        Dim ValueInch As Double
+        Dim Value_Unit As Double
 
         With TPF_Defaut.TPF_flow
 
@@ -77,8 +77,8 @@ Partial Module TPF_OpenSave
                     ' to the chosen unit. The factor is the same on every pass of the loop.
                     Factor = Factor_Unit("Pressure", .CapillaryPressure_U)
                     Value_SI = .CapillaryPressure_SI(I)
-                    ValueInch = Value_SI / Factor
-                    LocalAscii.ligne(I + 2) = LocalAscii.ligne(I + 2) & Format(ValueInch, .CapillaryPressure_F) & Chr(9)
+                    Value_Unit = Value_SI / Factor
+                    LocalAscii.ligne(I + 2) = LocalAscii.ligne(I + 2) & Format(Value_Unit, .CapillaryPressure_F) & Chr(9)
                 Next I
             Else
                 For I = 1 To .BlocTime_Nb
@@ -92,11 +92,11 @@ Partial Module TPF_OpenSave
             ' Surface tension and contact angle are single values, not per-block values. Factor is
             ' reused at 88 to hold the converted angle.
             Factor = Factor_Unit("IFT", .IFT_U)
-            ValueInch = Value_SI / Factor
+            Value_Unit = Value_SI / Factor
             Value_SI = .Theta_SI
             Factor = Factor_Unit("angle", .Theta_U)
             Factor = Value_SI / Factor
-            LocalAscii.ligne(3) = LocalAscii.ligne(3) & Format(ValueInch, .IFT_F) & Chr(9) & Format(Factor, .Theta_F) & Chr(9)
+            LocalAscii.ligne(3) = LocalAscii.ligne(3) & Format(Value_Unit, .IFT_F) & Chr(9) & Format(Factor, .Theta_F) & Chr(9)
             ' The other lines get two empty cells so that the Rapoport column stays aligned with
             ' the first line.
             For I = 2 To .BlocTime_Nb
