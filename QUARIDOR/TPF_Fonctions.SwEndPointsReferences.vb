@@ -28,7 +28,7 @@ Partial Public Module TPF_Fonctions
         Dim n As Integer
         Dim DP_NbPts As Integer
         Dim Ep_NbPts As Integer
-        Dim StartSat_LengthIndex(), Rload(), Sw_LengthIndex() As Double
+        Dim Segment_Length(), Rload(), Sw_LengthIndex() As Double
         Dim Vpower(), [Is]() As Double
         Dim Rload_Fixed, Vpower_Fixed As Boolean
 
@@ -87,28 +87,28 @@ Partial Public Module TPF_Fonctions
         If VAR_DataPoints(161).UnitY_type = "resistance" Then
             With VAR_EditPoints(155)
                 Ep_NbPts = .NbPoints
-                ReDim StartSat_LengthIndex(Ep_NbPts)
+                ReDim Segment_Length(Ep_NbPts)
                 ' Each measure point owns the length between the midpoints with its neighbours,
                 ' and the end points extend to 0 and to Sample.Length_SI. Example: points 1, 3, 5
                 ' on length 6 give 2, 2, 2. Needs at least two points.
-                StartSat_LengthIndex(1) = .Values_SI(1, 1) + 0.5 * (.Values_SI(1, 2) - .Values_SI(1, 1))
+                Segment_Length(1) = .Values_SI(1, 1) + 0.5 * (.Values_SI(1, 2) - .Values_SI(1, 1))
                 For sI = 2 To (Ep_NbPts - 1)
-                    StartSat_LengthIndex(sI) = 0.5 * (.Values_SI(1, sI + 1) - .Values_SI(1, sI - 1))
+                    Segment_Length(sI) = 0.5 * (.Values_SI(1, sI + 1) - .Values_SI(1, sI - 1))
                 Next sI
-                StartSat_LengthIndex(Ep_NbPts) = Sample.Length_SI - .Values_SI(1, Ep_NbPts) + 0.5 * (.Values_SI(1, Ep_NbPts) - .Values_SI(1, Ep_NbPts - 1))
+                Segment_Length(Ep_NbPts) = Sample.Length_SI - .Values_SI(1, Ep_NbPts) + 0.5 * (.Values_SI(1, Ep_NbPts) - .Values_SI(1, Ep_NbPts - 1))
             End With
         Else
             With VAR_EditPoints(155)
                 Ep_NbPts = .NbPoints + 1
-                ReDim StartSat_LengthIndex(Ep_NbPts)
+                ReDim Segment_Length(Ep_NbPts)
                 ' Segments lie between consecutive electrodes, plus one from 0 to the first and
                 ' one from the last to the sample end. Example: electrodes at 2 and 5 on length 8
                 ' give 2, 3, 3.
-                StartSat_LengthIndex(1) = .Values_SI(1, 1)
+                Segment_Length(1) = .Values_SI(1, 1)
                 For sI = 2 To (Ep_NbPts - 1)
-                    StartSat_LengthIndex(sI) = .Values_SI(1, sI) - .Values_SI(1, sI - 1)
+                    Segment_Length(sI) = .Values_SI(1, sI) - .Values_SI(1, sI - 1)
                 Next sI
-                StartSat_LengthIndex(Ep_NbPts) = Sample.Length_SI - .Values_SI(1, Ep_NbPts - 1)
+                Segment_Length(Ep_NbPts) = Sample.Length_SI - .Values_SI(1, Ep_NbPts - 1)
             End With
         End If
 
@@ -125,16 +125,16 @@ Partial Public Module TPF_Fonctions
             ' X1 and X2 are the normalized bounds of segment sI. X1 advances only after the call,
             ' so segments are contiguous and X2 ends at 1.
             For sI = 1 To Ep_NbPts
-                X2 = X2 + StartSat_LengthIndex(sI) / Sample.Length_SI
+                X2 = X2 + Segment_Length(sI) / Sample.Length_SI
                 Calcul_Numerical_Integration(X1, X2, Sw_LengthIndex(sI), integration_problem)
                 Sw_LengthIndex(sI) = Sw_LengthIndex(sI) * Sample.Length_SI
-                X1 = X1 + StartSat_LengthIndex(sI) / Sample.Length_SI
+                X1 = X1 + Segment_Length(sI) / Sample.Length_SI
             Next sI
             Indice = indice_old
         Else
             ' Each segment's weight is average porosity times its length.
             For sI = 1 To Ep_NbPts
-                Sw_LengthIndex(sI) = Sample.Porosity_Average_SI * StartSat_LengthIndex(sI)
+                Sw_LengthIndex(sI) = Sample.Porosity_Average_SI * Segment_Length(sI)
             Next
         End If
 
