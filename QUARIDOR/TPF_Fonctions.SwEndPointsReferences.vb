@@ -28,7 +28,7 @@ Partial Public Module TPF_Fonctions
         Dim n As Integer
         Dim DP_NbPts As Integer
         Dim Ep_NbPts As Integer
-        Dim Segment_Length(), Rload(), Sw_LengthIndex() As Double
+        Dim Segment_Length(), Rload(), Segment_PhiLength() As Double
         Dim Vpower(), [Is]() As Double
         Dim Rload_Fixed, Vpower_Fixed As Boolean
 
@@ -114,7 +114,7 @@ Partial Public Module TPF_Fonctions
 
         'End saturations
 
-        ReDim Sw_LengthIndex(Ep_NbPts)
+        ReDim Segment_PhiLength(Ep_NbPts)
 
         If Sample.Heterogeneity <> "homogeneous" Then
             Indice = 96
@@ -126,15 +126,15 @@ Partial Public Module TPF_Fonctions
             ' so segments are contiguous and X2 ends at 1.
             For sI = 1 To Ep_NbPts
                 X2 = X2 + Segment_Length(sI) / Sample.Length_SI
-                Calcul_Numerical_Integration(X1, X2, Sw_LengthIndex(sI), integration_problem)
-                Sw_LengthIndex(sI) = Sw_LengthIndex(sI) * Sample.Length_SI
+                Calcul_Numerical_Integration(X1, X2, Segment_PhiLength(sI), integration_problem)
+                Segment_PhiLength(sI) = Segment_PhiLength(sI) * Sample.Length_SI
                 X1 = X1 + Segment_Length(sI) / Sample.Length_SI
             Next sI
             Indice = indice_old
         Else
             ' Each segment's weight is average porosity times its length.
             For sI = 1 To Ep_NbPts
-                Sw_LengthIndex(sI) = Sample.Porosity_Average_SI * Segment_Length(sI)
+                Segment_PhiLength(sI) = Sample.Porosity_Average_SI * Segment_Length(sI)
             Next
         End If
 
@@ -364,7 +364,7 @@ Partial Public Module TPF_Fonctions
                     B(Ep_NbPts, sJ) = B(Ep_NbPts - 1, sJ)
                 End If
                 For sI = 1 To Ep_NbPts
-                    SW_Moy += Sw_LengthIndex(sI) * B(sI, sJ)
+                    SW_Moy += Segment_PhiLength(sI) * B(sI, sJ)
                 Next sI
                 .Values_SI(1, sJ) = VAR_EditPoints(160).Values_SI(2, sJ)
                 ' Pore-weighted average. Example: porosity 0.2, lengths 2, 2, 2 and saturations
