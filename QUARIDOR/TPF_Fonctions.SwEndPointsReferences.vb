@@ -237,10 +237,10 @@ Partial Public Module TPF_Fonctions
         Dim SJ1, SJ2, SJ3 As Double
         Dim Indice_kl As Double
         Dim Rref() As Double
-        Dim Sw_And_StartSat(,) As Double
+        Dim RI_Values(,) As Double
 
         If VAR_DataPoints(161).UnitY_type = "voltage" Then
-            ReDim Sw_And_StartSat(Ep_NbPts, n), Rref(Ep_NbPts)
+            ReDim RI_Values(Ep_NbPts, n), Rref(Ep_NbPts)
             For sI = 1 To Ep_NbPts
                 ' Reference resistance of segment sI is the drop between nodes sI and sI+1 of
                 ' profile 157 over the reference current Is(0). A zero value jumps to L3 because
@@ -253,15 +253,15 @@ Partial Public Module TPF_Fonctions
                 For sI = 1 To Ep_NbPts
                     ' Segment voltage drop per unit current divided by Rref, which is the
                     ' resistivity index of segment sI at step sJ.
-                    Sw_And_StartSat(sI, sJ) = (VAR_DataPoints(161).Values_Profils_Y(sI + 1, sJ) - VAR_DataPoints(161).Values_Profils_Y(sI, sJ)) / [Is](sJ) / Rref(sI)
+                    RI_Values(sI, sJ) = (VAR_DataPoints(161).Values_Profils_Y(sI + 1, sJ) - VAR_DataPoints(161).Values_Profils_Y(sI, sJ)) / [Is](sJ) / Rref(sI)
                 Next sI
             Next sJ
 
         ElseIf VAR_DataPoints(161).UnitY_type = "resistance" Then
-            ReDim Sw_And_StartSat(Ep_NbPts, n)
+            ReDim RI_Values(Ep_NbPts, n)
             For sJ = 1 To n
                 For sI = 1 To Ep_NbPts
-                    Sw_And_StartSat(sI, sJ) = VAR_DataPoints(161).Values_Profils_Y(sI, sJ) / VAR_EditPoints(157).Values_SI(2, sI)
+                    RI_Values(sI, sJ) = VAR_DataPoints(161).Values_Profils_Y(sI, sJ) / VAR_EditPoints(157).Values_SI(2, sI)
                 Next sI
             Next sJ
         End If
@@ -283,7 +283,7 @@ Partial Public Module TPF_Fonctions
         If Indice_kl >= 2 Then
             For sJ = 1 To n
                 For sI = 1 To Ep_NbPts
-                    B(sI, sJ) = (Sw_And_StartSat(sI, sJ)) ^ (-1 / SJ2)
+                    B(sI, sJ) = (RI_Values(sI, sJ)) ^ (-1 / SJ2)
                 Next sI
             Next sJ
 
@@ -291,12 +291,12 @@ Partial Public Module TPF_Fonctions
             ' The first step of each segment starts from the direct power-law inverse. Later steps
             ' start from the previous step's result, set below.
             For sI = 1 To Ep_NbPts
-                DSwj = (Sw_And_StartSat(sI, 1)) ^ (-1 / SJ2)
+                DSwj = (RI_Values(sI, 1)) ^ (-1 / SJ2)
                 For sJ = 1 To n
                     B(sI, sJ) = DSwj
                     sn = 0
                     Do
-                        ' Newton solve for B in B^(-SJ2) · DPj/dr = Sw_And_StartSat. DFi is the
+                        ' Newton solve for B in B^(-SJ2) · DPj/dr = RI_Values. DFi is the
                         ' derivative of Fi with respect to B, so each step is B -= Fi/DFi.
                         ' Indice_kl weights the two forms of the SJ1 · B^(-SJ3) term.
                         DPj = 1 + (1 - Indice_kl) * SJ1 + Indice_kl * SJ1 * B(sI, sJ) ^ (-SJ3)
@@ -305,7 +305,7 @@ Partial Public Module TPF_Fonctions
                         Dim Sat_j As Double = DPj / dr
                         Dim DSi As Double = -SJ3 * SJ1 * B(sI, sJ) ^ (-SJ3 - 1) * (Indice_kl * dr - (1 - Indice_kl) * DPj) / dr ^ 2
                         Dim DFi As Double = B(sI, sJ) ^ (-SJ2) * (-SJ2 * Sat_j / B(sI, sJ) + DSi)
-                        Dim Fi As Double = B(sI, sJ) ^ (-SJ2) * Sat_j - Sw_And_StartSat(sI, sJ)
+                        Dim Fi As Double = B(sI, sJ) ^ (-SJ2) * Sat_j - RI_Values(sI, sJ)
 
                         B(sI, sJ) -= Fi / DFi
                         ' The step is measured relative to DSwj, the starting value for this
