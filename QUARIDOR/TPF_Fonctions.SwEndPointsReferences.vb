@@ -235,7 +235,7 @@ Partial Public Module TPF_Fonctions
         End If
 
         Dim SJ1, SJ2, SJ3 As Double
-        Dim Indice_kl As Double
+        Dim Law_Nb As Double
         Dim Rref() As Double
         Dim RI_Values(,) As Double
 
@@ -270,7 +270,7 @@ Partial Public Module TPF_Fonctions
             SJ1 = .RI_Param(.RI_law, 0)
             SJ2 = .RI_Param(.RI_law, 1)
             SJ3 = .RI_Param(.RI_law, 2)
-            Indice_kl = .RI_law
+            Law_Nb = .RI_law
         End With
 
         Dim DPj, DSwj As Double
@@ -280,7 +280,7 @@ Partial Public Module TPF_Fonctions
         ReDim B(Ep_NbPts, n)
 
         ' Direct inversion of RI = B^(-SJ2). Example: a ratio of 4 with SJ2 = 2 gives B = 0.5.
-        If Indice_kl >= 2 Then
+        If Law_Nb >= 2 Then
             For sJ = 1 To n
                 For sI = 1 To Ep_NbPts
                     B(sI, sJ) = (RI_Values(sI, sJ)) ^ (-1 / SJ2)
@@ -298,12 +298,12 @@ Partial Public Module TPF_Fonctions
                     Do
                         ' Newton solve for B in B^(-SJ2) · DPj/dr = RI_Values. DFi is the
                         ' derivative of Fi with respect to B, so each step is B -= Fi/DFi.
-                        ' Indice_kl weights the two forms of the SJ1 · B^(-SJ3) term.
-                        DPj = 1 + (1 - Indice_kl) * SJ1 + Indice_kl * SJ1 * B(sI, sJ) ^ (-SJ3)
-                        Dim dr As Double = 1 + Indice_kl * SJ1 + (1 - Indice_kl) * SJ1 * B(sI, sJ) ^ (-SJ3)
+                        ' Law_Nb weights the two forms of the SJ1 · B^(-SJ3) term.
+                        DPj = 1 + (1 - Law_Nb) * SJ1 + Law_Nb * SJ1 * B(sI, sJ) ^ (-SJ3)
+                        Dim dr As Double = 1 + Law_Nb * SJ1 + (1 - Law_Nb) * SJ1 * B(sI, sJ) ^ (-SJ3)
 
                         Dim Sat_j As Double = DPj / dr
-                        Dim DSi As Double = -SJ3 * SJ1 * B(sI, sJ) ^ (-SJ3 - 1) * (Indice_kl * dr - (1 - Indice_kl) * DPj) / dr ^ 2
+                        Dim DSi As Double = -SJ3 * SJ1 * B(sI, sJ) ^ (-SJ3 - 1) * (Law_Nb * dr - (1 - Law_Nb) * DPj) / dr ^ 2
                         Dim DFi As Double = B(sI, sJ) ^ (-SJ2) * (-SJ2 * Sat_j / B(sI, sJ) + DSi)
                         Dim Fi As Double = B(sI, sJ) ^ (-SJ2) * Sat_j - RI_Values(sI, sJ)
 
