@@ -273,7 +273,7 @@ Partial Public Module TPF_Fonctions
             Law_Nb = .RI_law
         End With
 
-        Dim DPj, DSwj As Double
+        Dim DPj, B_Start As Double
         Dim B(,) As Double
         Dim sn As Integer
 
@@ -291,9 +291,9 @@ Partial Public Module TPF_Fonctions
             ' The first step of each segment starts from the direct power-law inverse. Later steps
             ' start from the previous step's result, set below.
             For sI = 1 To Ep_NbPts
-                DSwj = (RI_Values(sI, 1)) ^ (-1 / SJ2)
+                B_Start = (RI_Values(sI, 1)) ^ (-1 / SJ2)
                 For sJ = 1 To n
-                    B(sI, sJ) = DSwj
+                    B(sI, sJ) = B_Start
                     sn = 0
                     Do
                         ' Newton solve for B in B^(-SJ2) · DPj/dr = RI_Values. DFi is the
@@ -308,13 +308,13 @@ Partial Public Module TPF_Fonctions
                         Dim Fi As Double = B(sI, sJ) ^ (-SJ2) * Sat_j - RI_Values(sI, sJ)
 
                         B(sI, sJ) -= Fi / DFi
-                        ' The step is measured relative to DSwj, the starting value for this
+                        ' The step is measured relative to B_Start, the starting value for this
                         ' point. After RI_Num_Nmax iterations the loop stops without error and
                         ' keeps the last iterate.
-                        If Math.Abs(-Fi / DFi) / DSwj > TPF_flow.RI_Num_Eps Then
+                        If Math.Abs(-Fi / DFi) / B_Start > TPF_flow.RI_Num_Eps Then
                             ' B must stay positive because it is raised to negative powers. A step
                             ' below 1e-30 restarts from half the starting value.
-                            If B(sI, sJ) < 1.0E-30 Then B(sI, sJ) = 1.0E-30 + DSwj * 0.5
+                            If B(sI, sJ) < 1.0E-30 Then B(sI, sJ) = 1.0E-30 + B_Start * 0.5
                             DPj = Fi
                             sn += 1
                             If sn > TPF_flow.RI_Num_Nmax Then Exit Do
@@ -323,7 +323,7 @@ Partial Public Module TPF_Fonctions
                         End If
                     Loop
 
-                    DSwj = B(sI, sJ)
+                    B_Start = B(sI, sJ)
 
                 Next sJ
             Next sI
