@@ -11,7 +11,7 @@ Partial Public Module TPF_Fonctions
     Public Sub TPF_Sw_From_Vol()
 
         Dim ListEFL() As Integer
-        Dim Composite As Integer
+        Dim Indice_Save As Integer
         Dim nEFL As Integer
         Dim NumUSdrp As Integer
         Dim NumUSimb As Integer
@@ -47,7 +47,7 @@ Partial Public Module TPF_Fonctions
             End Select
         End If
 
-        Composite = Indice
+        Indice_Save = Indice
 
         With Navigation
             If .Modif_SampleFluids Or .Modif_bloctimes Or .Modif_ExperimentType Then
