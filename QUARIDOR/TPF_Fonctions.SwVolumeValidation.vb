@@ -13,8 +13,8 @@ Partial Public Module TPF_Fonctions
         Dim ListEFL() As Integer
         Dim Indice_Save As Integer
         Dim nEFL As Integer
-        Dim NumUSdrp As Integer
-        Dim NumUSimb As Integer
+        Dim Num_VolOut As Integer
+        Dim Num_VolIn As Integer
         Dim kk As Integer
         Dim CapilPress As Double
         Dim SatWet As Double
@@ -75,8 +75,8 @@ Partial Public Module TPF_Fonctions
                 If nEFL = 0 Then Continue For
                 If VAR_DataPoints(nEFL).NbPoints > 0 Then
 
-                    NumUSdrp = nEFL
-                    NumUSimb = 0
+                    Num_VolOut = nEFL
+                    Num_VolIn = 0
                     presImb = 0
                     presStatique = 0
 
@@ -86,31 +86,31 @@ Partial Public Module TPF_Fonctions
                         ' after the loop.
                         Case 25, 26
                             Indice = nEFL
-                            NumUSdrp = nEFL - 15
-                            SaveEP = VAR_EditPoints(NumUSdrp)
+                            Num_VolOut = nEFL - 15
+                            SaveEP = VAR_EditPoints(Num_VolOut)
                             TPF_Sw_Calcul_VolOut_from_Q(Indice)
                     End Select
 
                     ' The imbibition counterpart is 13 or 14. It is subtracted only for sources
                     ' 10, 11, 25 and 26, and only when the check did not set FlagQin0.
                     If FlagQin0 = False And nEFL < 99 Then
-                        NumUSimb = NumUSdrp + 3
+                        Num_VolIn = Num_VolOut + 3
                     End If
 
-                    .Values_SI = VAR_EditPoints(NumUSdrp).Values_SI.Clone
-                    .NbPoints = VAR_EditPoints(NumUSdrp).NbPoints
-                    AnaType(0) = VAR_InfoProperties(NumUSdrp).Analytical_Type
+                    .Values_SI = VAR_EditPoints(Num_VolOut).Values_SI.Clone
+                    .NbPoints = VAR_EditPoints(Num_VolOut).NbPoints
+                    AnaType(0) = VAR_InfoProperties(Num_VolOut).Analytical_Type
                     ' Each fit is forced to linear while the curve is sampled. The original type
                     ' is put back after the point loop.
-                    VAR_InfoProperties(NumUSdrp).Analytical_Type = "linear"
+                    VAR_InfoProperties(Num_VolOut).Analytical_Type = "linear"
 
-                    Indice = NumUSdrp
+                    Indice = Num_VolOut
                     GEN_CalculFit_Fit()
 
-                    If NumUSimb > 0 Then
-                        AnaType(1) = VAR_InfoProperties(NumUSimb).Analytical_Type
-                        VAR_InfoProperties(NumUSimb).Analytical_Type = "linear"
-                        Indice = NumUSimb
+                    If Num_VolIn > 0 Then
+                        AnaType(1) = VAR_InfoProperties(Num_VolIn).Analytical_Type
+                        VAR_InfoProperties(Num_VolIn).Analytical_Type = "linear"
+                        Indice = Num_VolIn
                         GEN_CalculFit_Fit()
                     End If
 
@@ -119,32 +119,32 @@ Partial Public Module TPF_Fonctions
                         ' Column 1 keeps the X of each point. Only column 2 is overwritten with
                         ' saturation.
                         CapilPress = .Values_SI(1, kk)
-                        Indice = NumUSdrp
+                        Indice = Num_VolOut
                         SatWet = GEN_Calcul_XAdim(CapilPress)
                         Calcul_Analytical(SatWet, presStatique, UseFitted)
 
-                        If NumUSimb > 0 Then
-                            Indice = NumUSimb
+                        If Num_VolIn > 0 Then
+                            Indice = Num_VolIn
                             SatWet = GEN_Calcul_XAdim(CapilPress)
                             Calcul_Analytical(SatWet, presImb, UseFitted)
                         End If
 
-                        ' Sign is (-1)^(NumUSdrp-1): -1 for sets 10 and 100, +1 for 11 and 101.
+                        ' Sign is (-1)^(Num_VolOut-1): -1 for sets 10 and 100, +1 for 11 and 101.
                         ' With SatInit 1, a volume difference of 0.2e-6 and a pore volume of 1e-6,
                         ' set 10 gives 0.8 and set 11 gives 1.2. The check guarantees a positive
                         ' pore volume here.
-                        .Values_SI(2, kk) = TPF_flow.SatInit_SI + ((-1) ^ (NumUSdrp - 1)) * (presStatique - presImb) / Sample.PoreVolume_SI
+                        .Values_SI(2, kk) = TPF_flow.SatInit_SI + ((-1) ^ (Num_VolOut - 1)) * (presStatique - presImb) / Sample.PoreVolume_SI
 
                     Next kk
 
-                    VAR_InfoProperties(NumUSdrp).Analytical_Type = AnaType(0)
-                    If NumUSimb > 0 Then
-                        VAR_InfoProperties(NumUSimb).Analytical_Type = AnaType(1)
+                    VAR_InfoProperties(Num_VolOut).Analytical_Type = AnaType(0)
+                    If Num_VolIn > 0 Then
+                        VAR_InfoProperties(Num_VolIn).Analytical_Type = AnaType(1)
                     End If
 
                     Select Case nEFL
                         Case 25, 26
-                            VAR_EditPoints(NumUSdrp) = SaveEP
+                            VAR_EditPoints(Num_VolOut) = SaveEP
                     End Select
 
                     Exit For
