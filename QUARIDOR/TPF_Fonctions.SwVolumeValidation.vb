@@ -16,8 +16,8 @@ Partial Public Module TPF_Fonctions
         Dim Num_VolOut As Integer
         Dim Num_VolIn As Integer
         Dim kk As Integer
-        Dim CapilPress As Double
-        Dim SatWet As Double
+        Dim Xreal As Double
+        Dim Xadim As Double
         Dim presStatique As Double
         Dim presImb As Double
         Dim NbPts As Integer
@@ -118,15 +118,15 @@ Partial Public Module TPF_Fonctions
                     For kk = 1 To NbPts
                         ' Column 1 keeps the X of each point. Only column 2 is overwritten with
                         ' saturation.
-                        CapilPress = .Values_SI(1, kk)
+                        Xreal = .Values_SI(1, kk)
                         Indice = Num_VolOut
-                        SatWet = GEN_Calcul_XAdim(CapilPress)
-                        Calcul_Analytical(SatWet, presStatique, UseFitted)
+                        Xadim = GEN_Calcul_XAdim(Xreal)
+                        Calcul_Analytical(Xadim, presStatique, UseFitted)
 
                         If Num_VolIn > 0 Then
                             Indice = Num_VolIn
-                            SatWet = GEN_Calcul_XAdim(CapilPress)
-                            Calcul_Analytical(SatWet, presImb, UseFitted)
+                            Xadim = GEN_Calcul_XAdim(Xreal)
+                            Calcul_Analytical(Xadim, presImb, UseFitted)
                         End If
 
                         ' Sign is (-1)^(Num_VolOut-1): -1 for sets 10 and 100, +1 for 11 and 101.
