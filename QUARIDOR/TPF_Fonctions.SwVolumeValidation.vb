@@ -18,8 +18,8 @@ Partial Public Module TPF_Fonctions
         Dim kk As Integer
         Dim Xreal As Double
         Dim Xadim As Double
-        Dim presStatique As Double
-        Dim presImb As Double
+        Dim VolOut As Double
+        Dim VolIn As Double
         Dim NbPts As Integer
         Dim UseFitted As Boolean
         Dim FlagQin0 As Boolean
@@ -77,8 +77,8 @@ Partial Public Module TPF_Fonctions
 
                     Num_VolOut = nEFL
                     Num_VolIn = 0
-                    presImb = 0
-                    presStatique = 0
+                    VolIn = 0
+                    VolOut = 0
 
                     Select Case nEFL
                         ' Sets 25 and 26 map to edit sets 10 and 11. Those edit sets are saved
@@ -121,19 +121,19 @@ Partial Public Module TPF_Fonctions
                         Xreal = .Values_SI(1, kk)
                         Indice = Num_VolOut
                         Xadim = GEN_Calcul_XAdim(Xreal)
-                        Calcul_Analytical(Xadim, presStatique, UseFitted)
+                        Calcul_Analytical(Xadim, VolOut, UseFitted)
 
                         If Num_VolIn > 0 Then
                             Indice = Num_VolIn
                             Xadim = GEN_Calcul_XAdim(Xreal)
-                            Calcul_Analytical(Xadim, presImb, UseFitted)
+                            Calcul_Analytical(Xadim, VolIn, UseFitted)
                         End If
 
                         ' Sign is (-1)^(Num_VolOut-1): -1 for sets 10 and 100, +1 for 11 and 101.
                         ' With SatInit 1, a volume difference of 0.2e-6 and a pore volume of 1e-6,
                         ' set 10 gives 0.8 and set 11 gives 1.2. The check guarantees a positive
                         ' pore volume here.
-                        .Values_SI(2, kk) = TPF_flow.SatInit_SI + ((-1) ^ (Num_VolOut - 1)) * (presStatique - presImb) / Sample.PoreVolume_SI
+                        .Values_SI(2, kk) = TPF_flow.SatInit_SI + ((-1) ^ (Num_VolOut - 1)) * (VolOut - VolIn) / Sample.PoreVolume_SI
 
                     Next kk
 
