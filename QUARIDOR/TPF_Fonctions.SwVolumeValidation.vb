@@ -21,7 +21,7 @@ Partial Public Module TPF_Fonctions
         Dim VolOut As Double
         Dim VolIn As Double
         Dim NbPts As Integer
-        Dim UseFitted As Boolean
+        Dim IsOK As Boolean
         Dim FlagQin0 As Boolean
         Dim msg As String = ""
         Dim AnaType(1) As String
@@ -121,12 +121,12 @@ Partial Public Module TPF_Fonctions
                         Xreal = .Values_SI(1, kk)
                         Indice = Num_VolOut
                         Xadim = GEN_Calcul_XAdim(Xreal)
-                        Calcul_Analytical(Xadim, VolOut, UseFitted)
+                        Calcul_Analytical(Xadim, VolOut, IsOK)
 
                         If Num_VolIn > 0 Then
                             Indice = Num_VolIn
                             Xadim = GEN_Calcul_XAdim(Xreal)
-                            Calcul_Analytical(Xadim, VolIn, UseFitted)
+                            Calcul_Analytical(Xadim, VolIn, IsOK)
                         End If
 
                         ' Sign is (-1)^(Num_VolOut-1): -1 for sets 10 and 100, +1 for 11 and 101.
