@@ -33,10 +33,10 @@ Partial Public Module TPF_Fonctions
         succes = False
 
         ' verif que donnees PVT
-        Dim testEos As Boolean
-        TPF_test_SampleFluids(testEos)
+        Dim IsOK As Boolean
+        TPF_test_SampleFluids(IsOK)
         ' This exit leaves messagetext empty, so the failure is silent.
-        If testEos = False Then GoTo Err_JBN_Calcul_Kr_t
+        If IsOK = False Then GoTo Err_JBN_Calcul_Kr_t
 
         If TPF_flow.ExperimentType <> "KrUSS" Then
             messagetext = "error: the type of experiment must be unsteady state, open the box experiment"
@@ -408,10 +408,10 @@ Partial Public Module TPF_Fonctions
                 Time = JBN_CalculKr.LastPoint_Time
             End If
 
-            ' testEos is reused here as the per-point result flag. A failed point is skipped
+            ' IsOK is reused here as the per-point result flag. A failed point is skipped
             ' rather than stored, so the series can end up with fewer than NbPoints_Kr points.
-            JBN_Calcul_Point_Kr_t(Time, Sat_t, Kr_ref_t, Kr_nonref_t, DeltaT, testEos)
-            If Not testEos Then Continue For
+            JBN_Calcul_Point_Kr_t(Time, Sat_t, Kr_ref_t, Kr_nonref_t, DeltaT, IsOK)
+            If Not IsOK Then Continue For
             Npts = Npts + 1
             For Indice = 42 To 44
                 'time
