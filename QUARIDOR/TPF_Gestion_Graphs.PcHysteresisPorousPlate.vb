@@ -21,7 +21,7 @@ Partial Module TPF_Gestion_Graphs
         Dim Sat_X_min As Double, Sat_X_max As Double, Delta_Sat_X_min_max As Double, I_x As Double
         Dim UX_point_Real As Double
         Dim Y_tempo As Double
-        Dim Boolean_Accurate_XYZ As Boolean
+        Dim IsOK As Boolean
         Dim Unit_Message As String
         Dim Save_Indice_GraphData As Integer
         Dim SatImmobile As Double
@@ -185,11 +185,11 @@ Partial Module TPF_Gestion_Graphs
                     ' GEN_Definitions.Indice was set to this curve's index just before; it is
                     ' restored to the displayed graph's index at the end.
                     UX_point_Real = GEN_Fonctions.GEN_Calcul_XAdim(I_x)
-                    GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
+                    GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, IsOK)
 
                     ' Samples the model reports as inaccurate are dropped, so Analytical_NbPoints
                     ' can end below NbPoints.
-                    If Boolean_Accurate_XYZ = False Then GoTo Suite
+                    If IsOK = False Then GoTo Suite
                     'cette ligne reserve de la place pour la nouvelle valeur
                     .Analytical_NbPoints = .Analytical_NbPoints + 1
                     ' ReDim Preserve can only grow the last dimension, which is why the point
@@ -219,8 +219,8 @@ FinValue:
                     ' The simulation is sampled evenly on the dimensionless axis from 0 to 1; with
                     ' 50 points the step is 1/49.
                     UX_point_Real = CDbl(I - 1) / Math.Max(NbPoints - 1, 1)
-                    GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
-                    If Boolean_Accurate_XYZ Then
+                    GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, IsOK)
+                    If IsOK Then
                         I_x = GEN_Fonctions.GEN_Calcul_XReal(UX_point_Real)
 
                         ' The code stays 0 when the model is inaccurate, becomes -1 when the point
@@ -266,7 +266,7 @@ FinSimulation:
         Dim I_x As Double
         Dim UX_point_Real As Double
         Dim Y_tempo As Double
-        Dim Boolean_Accurate_XYZ As Boolean
+        Dim IsOK As Boolean
         Dim NbPoint As Integer
         Dim Unit_Message As String
         Dim Factor_Unit_X, Factor_Unit_Y As Double
@@ -393,9 +393,9 @@ FinSimulation:
                 If I_x > LargerX Then GoTo Suivant
                 'logicielle : Cette ligne calcule l'abscisse réel 
                 UX_point_Real = GEN_Fonctions.GEN_Calcul_XAdim(I_x)
-                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
+                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, IsOK)
 
-                If Boolean_Accurate_XYZ = False Then GoTo Suivant
+                If IsOK = False Then GoTo Suivant
                 ' J mirrors Analytical_NbPoints and counts only the kept samples.
                 J = J + 1
                 'cette ligne reserve de la place pour la nouvelle valeur
@@ -435,9 +435,9 @@ Suivant:
                 If I_x > LargerX Then GoTo Suivant2
                 'logicielle : Cette ligne calcule l'abscisse réel 
                 UX_point_Real = GEN_Fonctions.GEN_Calcul_XAdim(I_x)
-                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
+                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, IsOK)
 
-                If Boolean_Accurate_XYZ = False Then GoTo Suivant2
+                If IsOK = False Then GoTo Suivant2
                 J = J + 1
                 'cette ligne reserve de la place pour la nouvelle valeur
                 ReDim Preserve .Analytical_Value(3, J)
@@ -472,9 +472,9 @@ Suivant2:
                 If I_x > LargerX Then GoTo Suivant3
                 'logicielle : Cette ligne calcule l'abscisse réel 
                 UX_point_Real = GEN_Fonctions.GEN_Calcul_XAdim(I_x)
-                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, Boolean_Accurate_XYZ)
+                GEN_Fonctions.Calcul_Analytical(UX_point_Real, Y_tempo, IsOK)
 
-                If Boolean_Accurate_XYZ = False Then GoTo Suivant3
+                If IsOK = False Then GoTo Suivant3
                 J = J + 1
                 ReDim Preserve .Analytical_Value(3, J)
                 .Analytical_NbPoints = J
