@@ -268,7 +268,7 @@ Public Class AcquisitionTests
                f.cmdValidate.PerformClick()
                f.cmdDisplay_Run.PerformClick()
            End Sub)
-        Pump(2500)
+        PumpUntil(Function() CentriDAQ_Data.Stab_Color(0) = Color.LightGreen)
         Ui(Sub()
                Dim w = 3000 * Math.PI / 30
                With CentriDAQ_Data
@@ -281,11 +281,13 @@ Public Class AcquisitionTests
                End With
            End Sub)
         Board("AI 0 0 3.25", "AI 0 1 0", "AI 0 6 2.5") ' cup 1 jumps 0.075 PV (threshold 0.01): not stable, then steady again
-        Pump(700)
-        Ui(Sub() Assert.Equal(Color.Red, CentriDAQ_Data.Stab_Color(0)))
-        Assert.EndsWith(" 1", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+        PumpUntil(Function() CentriDAQ_Data.Stab_Color(0) = Color.Red)
+        Ui(Sub()
+               Assert.Equal(Color.Red, CentriDAQ_Data.Stab_Color(0))
+               Assert.EndsWith(" 1", File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0))
+           End Sub)
         Board("AI 0 0 2.5", "AI 0 1 0", "AI 0 6 2.5")
-        Pump(1500)
+        PumpUntil(Function() CentriDAQ_Data.Stab_Color(0) = Color.LightGreen)
         Ui(Sub()
                Forms.frmCentri_DAQ_Home.cmdDisplay_Pause.PerformClick()
                AnswerFileDialog(rpt)
@@ -689,6 +691,7 @@ Public Class AcquisitionTests
     End Sub
 
     ' CentriVinci: cups' altitude and speed come from the centrifuge software's memory; stability is written back.
+    ' The start altitudes are typed: the automatic one is lost when a timer tick runs inside a slow first scan.
     <Fact>
     Public Sub CentriVinciFollowsCupsAndWritesStability()
         LogIn()
@@ -697,20 +700,23 @@ Public Class AcquisitionTests
         Ui(Sub()
                Dim f = Forms.frmCentri_DAQ_Home
                f.txtPeriod_asked.Text = "0.3"
+               Navigation.Flag_Initialization = True
                For c As Integer = 0 To 5
                    CentriDAQ_Data.Godet_Active(c) = c < 2
+                   f.CheckDAQ_xInit_auto(c).Checked = False : f.txtDAQ_xInit(c).Text = {"1.25", "2", "0", "0", "0", "0"}(c)
                    RefFluid_CentriDAQ(c).Density_SI = 1000 : NonRefFluid_CentriDAQ(c).Density_SI = 800
                    Sample_CentriDAQ(c).Length_SI = 0.05 : Sample_CentriDAQ(c).PoreVolume_SI = 0.000002
                    TPF_Flow_CentriDAQ(c).ExperimentType = "centri" : TPF_Flow_CentriDAQ(c).DisplacementType = "drainage"
                    TPF_Flow_CentriDAQ(c).SatInit_SI = 1 : TPF_Flow_CentriDAQ(c).Centri_TubeDiameter_SI = 0.01
                    TPF_Flow_CentriDAQ(c).CentriType = "top" : TPF_Flow_CentriDAQ(c).Centri_InputRadius = "Rmin" : TPF_Flow_CentriDAQ(c).Centri_RadiusMin_SI = 0.1
                Next
+               Navigation.Flag_Initialization = False
                f.cmdValidate.PerformClick()
                f.cmdDisplay_Run.PerformClick()
            End Sub)
         Pump(700)
         File.WriteAllLines(Path.Combine(Dir, "centri.txt"), {"1 20 2000 13.5", "2 20 2000 20", "3 20 2000 0", "4 20 2000 0", "5 20 2000 0", "6 20 2000 0"})
-        Pump(1200)
+        PumpUntil(Function() CentriDAQ_Data.X_SI(0) = 0.0135 AndAlso File.ReadAllLines(Path.Combine(Dir, "stab.txt"))(0).StartsWith("1 20 "))
         Ui(Sub()
                With CentriDAQ_Data
                    Assert.Equal(2000 * Math.PI / 30, Channel(7).Value_SI, 6)

@@ -85,6 +85,14 @@ Friend Module TestSupport
            End Sub)
     End Sub
 
+    ' Pumps the UI thread until done, checked on it between scans, holds; for at most the given seconds.
+    Public Sub PumpUntil(done As Func(Of Boolean), Optional seconds As Integer = 30)
+        Dim until = Date.Now.AddSeconds(seconds), ok = False
+        Do Until ok OrElse Date.Now > until
+            Pump(100) : Ui(Sub() ok = done())
+        Loop
+    End Sub
+
     ' A user's typing into a box and leaving it.
     Public Sub Type(c As Control, text As String)
         c.Text = text
