@@ -492,6 +492,7 @@ label1:
             For i = 0 To N_Y + 1
                 .Rows.Insert(i)
                 .Rows(i).HeaderCell.Value = (i + 1).ToString
+                If i <= N_Y Then .Rows(i).SetValues(Split(Channel(i), Chr(9)))
             Next
             .Rows(.Rows.Count - 1).HeaderCell.Value = .Rows.Count.ToString
 

@@ -282,6 +282,14 @@ Public Class GeneralTests
                Assert.Equal(3, GEN_Defaut.VAR_DataPoints(n + 2).NbPoints)
                Assert.Equal(3000.0, GEN_Defaut.VAR_DisplayGraph_XY(n + 2).MaxY_SI, 6)
                Assert.Equal(1000.0, GEN_Defaut.VAR_DisplayGraph_XY(n + 2).MinY_SI, 6)
+               ' The same table opened from a tab-separated file: its fields fill the grid.
+               Dim txt = TempFile("daq.txt")
+               File.WriteAllText(txt, String.Join(vbCrLf, {"t" & vbTab & "Pin" & vbTab & "Pout", "s" & vbTab & "bar" & vbTab & "mbar", "0" & vbTab & "1.5" & vbTab & "20", "60" & vbTab & "2.5" & vbTab & "30", "120" & vbTab & "3.5" & vbTab & "50"}))
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
+               frm.Load_Preview()
+               frm.txtPoints_LastRow.Text = "5"
+               frm._cmdLoadData_1.PerformClick()
+               Assert.Equal(5000.0, GEN_Defaut.VAR_DataPoints(n + 2).Values_SI(2, 3), 6)
                frm.Close()
            End Sub)
     End Sub
