@@ -23,9 +23,9 @@ Friend Class frmGEN_DataOffset
 		If Navigation.Flag_ActualiseFrames Then Exit Sub
 		Indice = frmIndex
 		If IsDate(Me.Txt_Raw_data_Date_Start.Text) Then
-			Dim Temp_CultureInfo As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
-			' Parsed with the invariant culture; AdjustToUniversal converts a time that carries an
-			' offset to UTC.
+			Dim Temp_CultureInfo As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentCulture
+			' Parsed with the current culture, as IsDate checks it; AdjustToUniversal converts a time
+			' that carries an offset to UTC.
 			GEN_Info.Date_Temps_Zero = Date.Parse(Me.Txt_Raw_data_Date_Start.Text, Temp_CultureInfo, System.Globalization.DateTimeStyles.AdjustToUniversal)
 		Else
 			MsgBox("error in date format")

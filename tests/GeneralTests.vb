@@ -410,6 +410,17 @@ Public Class GeneralTests
                    Assert.Equal(10, .NbPoints)
                    Assert.Equal(1000000.0 - 1.5 * f, .Values_SI(2, 10), 6)
                End With
+               ' The raw data's start date, typed as a day-first user writes it, day and month in their place.
+               Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+               Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+               Try
+                   frm.Txt_Raw_data_Date_Start.Text = "05/03/2024 10:30:00" : frm.cmd_rawdata_starting_date.PerformClick()
+                   Assert.Equal(New Date(2024, 3, 5, 10, 30, 0), GEN_Defaut.GEN_Info.Date_Temps_Zero)
+                   frm.Txt_Raw_data_Date_Start.Text = "25/12/2024 10:30:00" : frm.cmd_rawdata_starting_date.PerformClick()
+                   Assert.Equal(New Date(2024, 12, 25, 10, 30, 0), GEN_Defaut.GEN_Info.Date_Temps_Zero)
+               Finally
+                   Threading.Thread.CurrentThread.CurrentCulture = culture
+               End Try
                frm.Close()
            End Sub)
     End Sub
