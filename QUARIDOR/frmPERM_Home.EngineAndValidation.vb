@@ -517,7 +517,7 @@ Partial Friend Class frmPERM_Home
                   PERM_Lance_Graph_XY()
                   Indice = 2
             End Select
-            Indice = Indice_Back
+            Indice = 1
             ' Only sets 1 to 4 have analytical curves, so indices above 4 skip the constancy
             ' check.
             If Indice > 4 Then

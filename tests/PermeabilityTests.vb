@@ -133,6 +133,26 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' Liquid steady state with graph 3 the last one opened: a point added is drawn on graph 1 (dP vs Q) too.
+    <Fact>
+    Public Sub LiquidGraphRedrawnWhenAnotherGraphIsCurrent()
+        OpenHome("cmdPERM")
+        Ui(Sub()
+               Press(Forms.frmPERM_Home.optionLiquid)
+               Press(Forms.frmPERM_Home.cmdDataPoints)
+               Dim d = Forms.frmPERM_DataPoints_SS
+               For i = 0 To 3 : d.flextable.Item(2, i).Value = CStr(0.5 + 0.5 * i) : d.flextable.Item(3, i).Value = CStr(1 + i) : Next
+               Press(d.cmdValidate)
+               Forms.frmGEN_Main.mnuDisplayGraph.PerformClick()
+               Press(Forms.frmPERM_GraphTable_Selection.Check_Graph(1))
+               Press(Forms.frmPERM_GraphTable_Selection.Check_Graph(3))
+               Assert.Equal(4, VAR_GraphData(1).EditPoints_NbPoints)
+               d.flextable.Item(2, 4).Value = "2.5" : d.flextable.Item(3, 4).Value = "5"
+               Press(d.cmdValidate)
+               Assert.Equal(5, Permeability.Number_Of_Points)
+               Assert.Equal(5, VAR_GraphData(1).EditPoints_NbPoints)
+           End Sub)
+    End Sub
     ' In the table bound by a paste, a line inserted (Edit > Insert line after) and left blank is no
     ' point, as in an unbound table; a line typed into it is taken.
     <Fact>
