@@ -507,7 +507,7 @@ Friend Class frmPUR_Permeability
             TxtFractal_D2.Text = Format(Value_U, .PUR_Fractal_D2_F)
             TxtFractal_D2.AccessibleDescription = .PUR_Fractal_D2_F
             ' a2
-            Value_U = .PUR_Fractal_D2
+            Value_U = .PUR_Fractal_a2
             TxtFractal_a2.Text = Format(Value_U, .PUR_Fractal_a2_F)
             TxtFractal_a2.AccessibleDescription = .PUR_Fractal_a2_F
             ' D3
@@ -515,7 +515,7 @@ Friend Class frmPUR_Permeability
             TxtFractal_D3.Text = Format(Value_U, .PUR_Fractal_D3_F)
             TxtFractal_D3.AccessibleDescription = .PUR_Fractal_D3_F
             ' a3
-            Value_U = .PUR_Fractal_D3
+            Value_U = .PUR_Fractal_a3
             TxtFractal_a3.Text = Format(Value_U, .PUR_Fractal_a3_F)
             TxtFractal_a3.AccessibleDescription = .PUR_Fractal_a3_F
         End With

@@ -164,6 +164,22 @@ Public Class ModulesTests
         Assert.Equal(p(n - 1) * 6894.757, VAR_DataPoints(2).Values_SI(1, n), 1)
     End Sub
 
+    ' A Purcell project whose fractal fit holds D2 2.5, a2 0.4, D3 2.8, a3 0.6: reopened, the permeability window shows each in its box.
+    <Fact>
+    Public Sub PurcellFractalPrefactorsShown()
+        Ui(Sub()
+               Home("cmdPUR")
+               With PUR_Misc.Purcell
+                   .PUR_Fractal_D2 = 2.5 : .PUR_Fractal_a2 = 0.4 : .PUR_Fractal_D3 = 2.8 : .PUR_Fractal_a3 = 0.6
+               End With
+               SaveAndReopen(Path.Combine(Dir, "fractal.cydx"))
+               Click(Forms.frmPUR_Home, "cmdPerm")
+               With Forms.frmPUR_Permeability
+                   Assert.Equal({"2.500", "0.400", "2.800", "0.600"}, {.TxtFractal_D2.Text, .TxtFractal_a2.Text, .TxtFractal_D3.Text, .TxtFractal_a3.Text})
+               End With
+           End Sub)
+    End Sub
+
     Private Shared Function OpenForm(name As String, Optional text As String = Nothing) As Form
         Return Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = name AndAlso (text Is Nothing OrElse f.Text = text))
     End Function
