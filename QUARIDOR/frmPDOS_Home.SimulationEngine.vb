@@ -117,7 +117,7 @@ Partial Friend Class frmPDOS_Home
                 For i = 1 To M 'RECUPERE LES VALEURS A ENREGISTRER SELON AXES X et Y
                     x = VAR_EditPoints(Indice).Values_SI(1, i)
                     y = VAR_EditPoints(Indice).Values_SI(2, i)
-                    If (VAR_DisplayGraph_XY(Indice).AutoX = False) And x < Minx Or x > Maxx Then GoTo L2
+                    If (VAR_DisplayGraph_XY(Indice).AutoX = False) And (x < Minx Or x > Maxx) Then GoTo L2
 
                     Flag_Empty_Graph = False : .EditPoints_NbPoints = .EditPoints_NbPoints + 1 :
                     ReDim Preserve .EditPoints_Value(3, .EditPoints_NbPoints)
@@ -168,7 +168,7 @@ L0:         If (Indice = 1) Then
                     .Simulation_NbPoints = 0
                     For i = 1 To M
                         x = PDOS.Result_Time(i) : y = PDOS.Result_Pressure(i)
-                        If (VAR_DisplayGraph_XY(Indice).AutoX = False) And x < Minx Or x > Maxx Then GoTo L1
+                        If (VAR_DisplayGraph_XY(Indice).AutoX = False) And (x < Minx Or x > Maxx) Then GoTo L1
                         Flag_Empty_Graph = False : .Simulation_NbPoints = .Simulation_NbPoints + 1 :
                         ' The count is unknown in advance, so the values are gathered in
                         ' one-dimensional buffers and then copied into arrays with a single column
@@ -197,7 +197,7 @@ L1:                 Next i
                     .CurveBackUp_NbPoints = 0
                     For i = 1 To M
                         x = PDOS_BckUp.Result_Time(i) : y = PDOS_BckUp.Result_Pressure(i)
-                        If (VAR_DisplayGraph_XY(Indice).AutoX = False) And x < Minx Or x > Maxx Then GoTo L2B
+                        If (VAR_DisplayGraph_XY(Indice).AutoX = False) And (x < Minx Or x > Maxx) Then GoTo L2B
                         Flag_Empty_Graph = False : .CurveBackUp_NbPoints = .CurveBackUp_NbPoints + 1 :
                         ' The buffers are reused from the simulation pass. Every index up to the
                         ' new count is written before it is copied.

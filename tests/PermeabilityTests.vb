@@ -235,6 +235,8 @@ Public Class PermeabilityTests
                    Next
                    Assert.InRange(.Result_Pressure(.Result_Nb) - .Result_Pressure(.Result_Nb - 1), 0, 0.001 * .Result_Pressure(.Result_Nb))
                    Assert.True(.Result_Pressure(10) < 0.99 * .Result_Pressure(.Result_Nb))
+                   ' Graph 1 (automatic X range) shows every simulated point.
+                   Assert.Equal(.Result_Nb, VAR_GraphData(1).Simulation_NbPoints)
                End With
            End Sub)
     End Sub
@@ -274,6 +276,7 @@ Public Class PermeabilityTests
                Assert.Equal(0.1, PDOS.Phi_SI, 4)
                Press(h.cmdAccept) : Press(h.cmdsim)
                Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
+               Assert.Equal(VAR_EditPoints(1).NbPoints, VAR_GraphData(1).EditPoints_NbPoints)
            End Sub)
     End Sub
     ' PDOS grid of a cylinder meshed with as many radial as axial cells (10 and 10): the two rim cells take
