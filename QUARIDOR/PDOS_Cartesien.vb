@@ -193,23 +193,23 @@ Module PDOS_Cartesien
                 A = 2 * K - 1 + (I - 1) * 2 * .NbMaille_j * .NbMaille_k
                 B = A + 1
 
-                som(3) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7) + .Vect_PDOS(.P_Nb + 2, 7)) *
+                som(3) = som(3) + (.Vect_PDOS(.P_Nb + 1, 7) + .Vect_PDOS(.P_Nb + 2, 7)) *
                                                 .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
-                som(4) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7) + .P_Prof(B) * .Vect_PDOS(.P_Nb + 2, 7)) *
+                som(4) = som(4) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7) + .P_Prof(B) * .Vect_PDOS(.P_Nb + 2, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
             ElseIf PDOS.Milieu_Model = "double_non_connecte" Then
                 A = 2 * K - 1 + (I - 1) * 2 * .NbMaille_j * .NbMaille_k
 
-                som(3) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7)) *
+                som(3) = som(3) + (.Vect_PDOS(.P_Nb + 1, 7)) *
                                                 .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
-                som(4) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
+                som(4) = som(4) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
             Else
                 A = K + (I - 1) * .NbMaille_j * .NbMaille_k
 
-                som(3) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7)) *
+                som(3) = som(3) + (.Vect_PDOS(.P_Nb + 1, 7)) *
                                                .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
-                som(4) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
+                som(4) = som(4) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dz(K) * .PDOS_Dt / (.PDOS_Dy(1) / 2)
             End If
 
@@ -241,25 +241,25 @@ Module PDOS_Cartesien
                     + (I - 1) * 2 * .NbMaille_j * .NbMaille_k
                 B = A + 1
 
-                som(5) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7) + .Vect_PDOS(.P_Nb + 2, 7)) *
+                som(5) = som(5) + (.Vect_PDOS(.P_Nb + 1, 7) + .Vect_PDOS(.P_Nb + 2, 7)) *
                                                 .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
-                som(6) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7) + .P_Prof(B) * .Vect_PDOS(.P_Nb + 2, 7)) *
+                som(6) = som(6) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7) + .P_Prof(B) * .Vect_PDOS(.P_Nb + 2, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
             ElseIf PDOS.Milieu_Model = "double_non_connecte" Then
                 A = 1 + (J - 1) * 2 * .NbMaille_k _
                     + (I - 1) * 2 * .NbMaille_j * .NbMaille_k
 
-                som(5) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7)) *
+                som(5) = som(5) + (.Vect_PDOS(.P_Nb + 1, 7)) *
                                                 .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
-                som(6) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
+                som(6) = som(6) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
             Else
                 A = 1 + (J - 1) * .NbMaille_k _
                     + (I - 1) * .NbMaille_j * .NbMaille_k
 
-                som(5) = som(1) + (.Vect_PDOS(.P_Nb + 1, 7)) *
+                som(5) = som(5) + (.Vect_PDOS(.P_Nb + 1, 7)) *
                                                 .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
-                som(6) = som(2) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
+                som(6) = som(6) + (.P_Prof(A) * .Vect_PDOS(.P_Nb + 1, 7)) *
                                             .PDOS_Dr(I) * .PDOS_Dy(J) * .PDOS_Dt / (.PDOS_Dz(1) / 2)
             End If
 

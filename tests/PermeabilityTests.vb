@@ -294,6 +294,27 @@ Public Class PermeabilityTests
                End With
            End Sub)
     End Sub
+    ' PDOS cube of 2 cm (rectangular, not granular, 3 cells a half side): its three faces at index 1 are alike,
+    ' so the flow sums over them that the cell pressure's Newton step uses are equal.
+    <Fact>
+    Public Sub PdosCubeFaces()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.CheckGranular)
+               h.cboPDOS_Geometry.Text = h.cboPDOS_Geometry.Items(3).ToString()
+               Type(h.txtSampleLength_x, "2") : Type(h.txtSampleLength_y, "2") : Type(h.txtSampleLength_z, "2")
+               PDOS_Numerical.NbMaille_r = 6 : PDOS_Numerical.NbMaille_y = 6 : PDOS_Numerical.NbMaille_z = 6
+               Press(h.cmdsim)
+               Assert.Equal("rectangular", Sample.Geometrie)
+               Dim som(6) As Double, pext = 1.0, pOld = 1.0
+               PDOS_CondLim_Cartesien(som, pext, pOld)
+               Assert.True(som(1) > 0)
+               Assert.Equal(1.0, som(3) / som(1), 6)
+               Assert.Equal(1.0, som(5) / som(1), 6)
+           End Sub)
+    End Sub
     ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
     <Fact>
     Public Sub SaveAndReopenPdosProject()
