@@ -122,8 +122,8 @@ Module PDOS_Optim
             End If
 20:         If (Ifevl = 0) Or (Ifevl = 2) Then
                 PDOS_Optim_Gradients(Fct_Value, X, X_Grad)
-                ' PDOS_Optim_Gradients leaves the perturbed parameters in PDOS. Writing X back
-                ' restores the unperturbed values before the optimiser runs again.
+                ' PDOS_Optim_Gradients puts each stepped parameter back. Writing X back also leaves
+                ' the unperturbed values in PDOS before the optimiser runs again.
                 PDOS_Optim_Exchange("OpttoSim", X)
                 Call System.Windows.Forms.Application.DoEvents()
                 If Navigation.Flag_OptimStop Then GoTo Erreur
@@ -478,6 +478,7 @@ Erreur_Stop:
                 ' 0.01.
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_KH = X(i) * .X_Init(i)
             End If
             If .BH_Fit Then
                 i = i + 1
@@ -489,6 +490,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_BH = X(i) * .X_Init(i)
             End If
             If .CH_Fit Then
                 i = i + 1
@@ -500,6 +502,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_CH = X(i) * .X_Init(i)
             End If
             If .KL_Fit Then
                 i = i + 1
@@ -511,6 +514,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec, Ecart)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_KL = X(i) * .X_Init(i)
             End If
             If .BL_Fit Then
                 i = i + 1
@@ -522,6 +526,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_BL = X(i) * .X_Init(i)
             End If
             If .CL_Fit Then
                 i = i + 1
@@ -533,6 +538,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_CL = X(i) * .X_Init(i)
             End If
             If .Echange_Fit Then
                 i = i + 1
@@ -544,6 +550,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Adim_Echange = X(i) * .X_Init(i)
             End If
             If .Fraction_Fit Then
                 i = i + 1
@@ -555,6 +562,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Fraction_SI = X(i) * .X_Init(i)
             End If
             If .Phi_Fit Then
                 i = i + 1
@@ -566,6 +574,7 @@ Erreur_Stop:
                 PDOS_Optim_Fct_Cout(Error_Prec)
                 DF(i) = (Error_Prec - FVALUE) / Delta_X
                 X(i) = X_Save
+                .Phi_SI = X(i) * .X_Init(i)
             End If
         End With
     End Sub

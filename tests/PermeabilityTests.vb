@@ -279,6 +279,40 @@ Public Class PermeabilityTests
                Assert.Equal(VAR_EditPoints(1).NbPoints, VAR_GraphData(1).EditPoints_NbPoints)
            End Sub)
     End Sub
+
+    ' PDOS slopes for a fit of K and φ from K 0.05 µD (data simulated at 0.1 µD): the slope in φ is the one
+    ' taken when φ alone is fitted, i.e. K is back at its value when φ is stepped.
+    <Fact>
+    Public Sub PdosGradientSlopes()
+        OpenHome("cmdPDOS")
+        Ui(Sub()
+               PdosSetUp()
+               Dim h = Forms.frmPDOS_Home
+               Press(h.cmdsim)
+               With PDOS
+                   Dim n = .Result_Nb, v(3, n) As Double
+                   For i = 1 To n
+                       v(1, i) = .Result_Time(i) - .Result_Time(1) : v(2, i) = .Result_Pressure(i) : v(3, i) = 1
+                   Next
+                   Indice = 1
+                   VAR_DataPoints(1).NbPoints = n : VAR_DataPoints(1).Values_SI = v
+                   DataPoints_MinMax()
+                   GEN_DataPoints_to_EditPoints()
+                   Actualisation_EditPoints()
+                   VAR_InfoProperties(1).Analytical_Type = "linear"
+                   GEN_CalculFit_Fit()
+                   Type(h.txtKH_Initial, "0.05")
+                   Press(h.cmdsim)
+                   Dim f As Double, x = {0, 1.0, 1.0}, df(2), dPhi(1) As Double
+                   PDOS_Optim_Fct_Cout(f)
+                   .KH_Fit = True : .Phi_Fit = True : .X_Init = {0, .Adim_KH, .Phi_SI}
+                   PDOS_Optim_Gradients(f, x, df)
+                   .KH_Fit = False : .X_Init = {0, .Phi_SI}
+                   PDOS_Optim_Gradients(f, {0, 1.0}, dPhi)
+                   Assert.Equal(1.0, df(2) / dPhi(1), 6)
+               End With
+           End Sub)
+    End Sub
     ' PDOS grid of a cylinder meshed with as many radial as axial cells (10 and 10): the two rim cells take
     ' 1/40 and 1/20 of the length and every cell width is positive.
     <Fact>
