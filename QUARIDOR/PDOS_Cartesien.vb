@@ -124,7 +124,7 @@ Module PDOS_Cartesien
         '----------------------------------------------------------------------
         Dim A, B As Integer
 
-        If J = 1 Then
+        If J = 1 And K = 1 Then
             som(1) = 0 : som(2) = 0
         End If
 
@@ -179,7 +179,7 @@ Module PDOS_Cartesien
         Dim A, B As Integer
 
 
-        If I = 1 Then
+        If I = 1 And K = 1 Then
             som(3) = 0 : som(4) = 0
         End If
 
@@ -226,7 +226,7 @@ Module PDOS_Cartesien
         '----------------------------------------------------------------------
         Dim A, B As Integer
 
-        If I = 1 Then
+        If I = 1 And J = 1 Then
             som(5) = 0 : som(6) = 0
         End If
 

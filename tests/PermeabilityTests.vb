@@ -345,6 +345,12 @@ Public Class PermeabilityTests
                Dim som(6) As Double, pext = 1.0, pOld = 1.0
                PDOS_CondLim_Cartesien(som, pext, pOld)
                Assert.True(som(1) > 0)
+               ' The x face sums every cell (1, J, K): the exterior density times the face area over Dr(1)/2.
+               With PDOS_Numerical
+                   Dim area = 0.0
+                   For j = 1 To .NbMaille_j : For k = 1 To .NbMaille_k : area += .PDOS_Dy(j) * .PDOS_Dz(k) : Next : Next
+                   Assert.Equal(1.0, som(1) * .PDOS_Dr(1) / 2 / (.Vect_PDOS(.P_Nb + 1, 7) * .PDOS_Dt * area), 6)
+               End With
                Assert.Equal(1.0, som(3) / som(1), 6)
                Assert.Equal(1.0, som(5) / som(1), 6)
            End Sub)
