@@ -537,15 +537,17 @@ nocalib2:
 
         Dim Changement As Boolean = False
 
+        On Error GoTo final
+
         Navigation.Modif = True
 
         With Cuttings
 
             .Manip_Auto_Interval = -checkAuto_Interval.CheckState
             .Manip_Auto_DP_U = cboAuto_DP.Text
-            ' Double.Parse throws on empty or non-numeric text, and nothing here catches it. Each
-            ' box is multiplied by its currently selected unit factor, so after a unit change the
-            ' shown number is kept and the SI value changes.
+            ' Empty or non-numeric text makes Double.Parse jump to final, and boxes read before it
+            ' keep their new values. Each box is multiplied by its currently selected unit factor,
+            ' so after a unit change the shown number is kept and the SI value changes.
             .Manip_Auto_DP_SI = Double.Parse(txtAuto_DP.Text) * Factor_Unit("pressure", .Manip_Auto_DP_U)
             .Manip_Temps_U = cboUnit_Time.Text
             .Manip_Temps_Init_SI = Double.Parse(txtInitialT.Text) * Factor_Unit("time", .Manip_Temps_U)
@@ -563,6 +565,10 @@ nocalib2:
 
         End With
 
+        Exit Sub
+
+final:
+        MsgBox("error: missing or non numeric data", MsgBoxStyle.OkOnly)
     End Sub
 	
 	Private Sub cmdDissCorrection_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDissCorrection.Click

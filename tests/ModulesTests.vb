@@ -385,6 +385,17 @@ Public Class ModulesTests
         Assert.Contains("initial gas saturation:" & vbTab & "0.500", File.ReadAllText(report))
     End Sub
 
+    ' Cuttings: a box of the volume calculation window cleared and left is refused with a message.
+    <Fact>
+    Public Sub CuttingsVolumeWindowsRefuseAnEmptyBox()
+        Ui(Sub()
+               Home("cmdCuttings")
+               Click(Forms.frmDarcyLog_Home, "cmdCalculate_Volume")
+               Type(Forms.frmDarcyLog_Calculate_Volume.txtAuto_DP, "")
+               Assert.Contains("error: missing or non numeric data", Said())
+           End Sub)
+    End Sub
+
     ' Database: two cuttings projects recorded into a new index file chosen in the record window; the
     ' index opened in the database window, filtered by experimentator, one record removed (the index
     ' is saved), then the other experiment opened from the reopened index; last the index and a copy
