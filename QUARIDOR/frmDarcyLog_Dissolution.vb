@@ -148,12 +148,14 @@ Friend Class frmDarcyLog_Dissolution
     Public Sub Validate_Renamed()
         Dim Permeability_SelectionIsChanged As Boolean = False
 
+        On Error GoTo final
+
         GEN_Defaut.Navigation.Modif = True
 
         With Cuttings
 
             ' Every mode other than calculate, including no correction, reads C from its text box.
-            ' Empty or non-numeric text makes Double.Parse throw.
+            ' Empty or non-numeric text makes Double.Parse jump to final.
             If .CorDiss_Correction = "calculate" Then
 
                 .CorDiss_T_U = cboUnit_CorDiss_T.Text
@@ -175,6 +177,10 @@ Friend Class frmDarcyLog_Dissolution
 
         End With
 
+        Exit Sub
+
+final:
+        MsgBox("error: missing or non numeric data", MsgBoxStyle.OkOnly)
     End Sub
     Public Sub Actualise_Format()
 

@@ -385,14 +385,18 @@ Public Class ModulesTests
         Assert.Contains("initial gas saturation:" & vbTab & "0.500", File.ReadAllText(report))
     End Sub
 
-    ' Cuttings: a box of the volume calculation window cleared and left is refused with a message.
+    ' Cuttings: a box of the volume calculation or dissolution window left empty is refused with a message.
     <Fact>
     Public Sub CuttingsVolumeWindowsRefuseAnEmptyBox()
         Ui(Sub()
                Home("cmdCuttings")
                Click(Forms.frmDarcyLog_Home, "cmdCalculate_Volume")
                Type(Forms.frmDarcyLog_Calculate_Volume.txtAuto_DP, "")
-               Assert.Contains("error: missing or non numeric data", Said())
+               Click(Forms.frmDarcyLog_Calculate_Volume, "cmdDissCorrection")
+               Forms.frmDarcyLog_Dissolution.optionCorDiss_Value.Checked = True
+               SetText(Forms.frmDarcyLog_Dissolution, "txtCorDiss_C", "")
+               Click(Forms.frmDarcyLog_Dissolution, "cmd_validate")
+               Assert.EndsWith("error: missing or non numeric data | error: missing or non numeric data", Said())
            End Sub)
     End Sub
 
