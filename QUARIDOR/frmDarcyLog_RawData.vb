@@ -134,7 +134,7 @@ Partial Friend Class frmDarcyLog_RawData
             txtCamp_Frequency.Text = Format(.Manip_Camp_Frequency, "0.000")
 
             'pc_1
-            txtPc_1_Frequency.Text = Format(.Manip_Pc_1_Frequency, CStr(0.0))
+            txtPc_1_Frequency.Text = Format(.Manip_Pc_1_Frequency, "0.000")
             txtPc_1_Col_Total.Text = CStr(.Manip_Pc_1_Col_Total)
             txtPc_1_Col_P.Text = CStr(.Manip_Pc_1_Col_P)
 

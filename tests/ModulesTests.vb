@@ -400,6 +400,20 @@ Public Class ModulesTests
            End Sub)
     End Sub
 
+    ' Cuttings: a Pc_1 logger's fractional frequency is kept through a second validation.
+    <Fact>
+    Public Sub CuttingsKeepsAFractionalPc1Frequency()
+        Ui(Sub()
+               Home("cmdCuttings")
+               Click(Forms.frmDarcyLog_Home, "cmdExperiment_Data")
+               Forms.frmDarcyLog_RawData.optionPc_1.Checked = True
+               SetText(Forms.frmDarcyLog_RawData, "txtPc_1_Frequency", "0.4")
+               Click(Forms.frmDarcyLog_RawData, "cmdValidate")
+               Click(Forms.frmDarcyLog_RawData, "cmdValidate")
+               Assert.Equal(0.4, CUT_Misc.Cuttings.Manip_Pc_1_Frequency)
+           End Sub)
+    End Sub
+
     ' Database: two cuttings projects recorded into a new index file chosen in the record window; the
     ' index opened in the database window, filtered by experimentator, one record removed (the index
     ' is saved), then the other experiment opened from the reopened index; last the index and a copy
