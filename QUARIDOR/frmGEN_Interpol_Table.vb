@@ -464,8 +464,8 @@ ErrorsEdt:
                 ' kk is reused here as the stored point number (column 3), not as a stack index.
                 kk = CShort(.Values_SI(3, i))
 
-                .Values_SI(1, i) = CDbl(X(i)) / FactorX - ShiftX
-                .Values_SI(2, i) = CDbl(Y(i)) / FactorY - ShiftY
+                .Values_SI(1, i) = (CDbl(X(i)) - ShiftX) / FactorX
+                .Values_SI(2, i) = (CDbl(Y(i)) - ShiftY) / FactorY
 
                 If i = 1 Then
                     ' The first and last rows get numbers a quarter step outside the existing

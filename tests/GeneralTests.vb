@@ -471,6 +471,34 @@ Public Class GeneralTests
            End Sub)
     End Sub
 
+    ' A temperature typed in the interpolation table in Farenheit (factor 5/9, shift -32) is stored as its Celsius value: 95 F is 35 °C.
+    <Fact>
+    Public Sub InterpolationTableKeepsAShiftedUnit()
+        Ui(Sub()
+               NewPermProject()
+               With GEN_Defaut.VAR_DataPoints(16)
+                   .NbPoints = 3
+                   ReDim .Values_SI(3, 3)
+                   For i = 1 To 3 : .Values_SI(1, i) = (i - 1) * 60 : .Values_SI(2, i) = 10 + i * 10 : .Values_SI(3, i) = 1 : Next
+               End With
+               GEN_Definitions.Indice = 16
+               GEN_Open_Feuilles(FORM_GEN_EDITPOINTS)
+               ' As the edit graph's axis dialog sets a new Y unit.
+               With GEN_Defaut.VAR_InfoGraph_EditPoints(16)
+                   .UnitY = "Farenheit" : .UnitYFactor = Factor_Unit(.UnitY_type, .UnitY) : .UnitYshift = Shift_Unit(.UnitY_type, .UnitY, 16)
+               End With
+               GEN_Defaut.VAR_DisplayGraph_EditPoints(16).Visible = True
+               GEN_Lance_Graph_EditPoints()
+               Forms.frmGEN_EditPoints.cmdMove.PerformClick()
+               Dim table = Forms.frmGEN_Interpol_Table
+               Assert.Equal(86.0, CDbl(table.flextable(1, 1).Value), 3)
+               table.flextable(1, 1).Value = "95"
+               Assert.Equal(35.0, GEN_Defaut.VAR_EditPoints(16).Values_SI(2, 2), 6)
+               table.Close()
+               Forms.frmGEN_EditPoints.Close()
+           End Sub)
+    End Sub
+
     ' A time axis of a two-phase-flow graph offers pore volumes once the injected volume vs time (graph 15) has points.
     <Fact>
     Public Sub TimeAxisOffersPoreVolumesOnceTheInjectedVolumeIsKnown()
