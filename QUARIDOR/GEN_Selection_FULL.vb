@@ -89,7 +89,7 @@ Module GEN_Selection_FULL
                 ' For Two Phase Flow, the acquisition motor of the sub-category runs first, then
                 ' TPF_Moteur runs for every sub-category.
                 Select Case GEN_Info.SousCategorie
-                    Case "CentriVinci"
+                    Case "CentriVinci", "CentriDAQ"
                         frmCentri_DAQ_Home.CentriDAQ_Moteur()
                     Case "DarcyCap"
                         frmDarcyCap_DAQhome.DarcyCapDAQ_Moteur()

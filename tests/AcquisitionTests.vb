@@ -328,6 +328,29 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' CentriDAQ: a cup's points loaded through its load button and the ASCII window drop those below -0.99 in SI (here
+    ' -1 m3), as on a CentriVinci.
+    <Fact>
+    Public Sub CentriDaqLoadedCupPointsDropNegativeOnes()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Ui(Sub()
+               CentriDAQ_Data.Godet_Active(0) = True : Forms.frmCentri_DAQ_Home.txtDAQ_SampleNb.Value = 1
+               Forms.frmCentri_DAQ_Home.cmdLoad_x.PerformClick()
+               With Forms.frmGEN_Ascii
+                   .cboUnitX.SelectedItem = "s" : .cboUnitY.SelectedItem = "m3"
+                   .flextable.Rows.Clear()
+                   If .flextable.ColumnCount < 2 Then .flextable.ColumnCount = 2
+                   .flextable.Rows.Add("0", "0.000001") : .flextable.Rows.Add("60", "-1") : .flextable.Rows.Add("120", "0.000002")
+                   .txtPoints_Col_X.Value = 1 : .txtPoints_Col_Y.Value = 2
+                   .txtPoints_FirstRow.Value = 1 : .txtPoints_LastRow.Value = 3
+                   .cmdLoadData.PerformClick()
+                   .Close()
+               End With
+               Assert.Equal(2, VAR_DataPoints(68).NbPoints)
+           End Sub)
+    End Sub
+
     ' CentriDAQ with the speed typed rather than acquired: a speed typed and left is taken (3000 rpm).
     <Fact>
     Public Sub CentriDaqTypedSpeedIsTakenOnLeavingTheBox()
