@@ -36,6 +36,11 @@ Module TPF_Centri_Kr
     ''' KrCentri_Cor_BlocTime skips it.
     ''' </summary>
     Private Flag_Pt_A_Vitesse_Nulle As Boolean
+    ''' <summary>
+    ''' The block-time array KrCentri_Cor_BlocTime last wrote corrected speeds into. While
+    ''' TPF_flow.BlocTime_6_SI is still that array, its speeds are not backed up again.
+    ''' </summary>
+    Private BlocTime_6_Corrected() As Double
 
     '**********************
     '*** selon Hagoort ***
@@ -524,9 +529,12 @@ Hagoort_Loop:
             End If
 
             ' idem le nombre de blocktime et le nombre de points edit
-            ReDim .BlocTime_6_NoCor_SI(.BlocTime_Nb)
-            ' This unchanged copy is what Krcentri_Cor_Desactivate restores.
-            .BlocTime_6_NoCor_SI = .BlocTime_6_SI.Clone		'Sauvegarde du bloc time sans correction,cree car on ecrase avec i_E
+            ' This unchanged copy is what Krcentri_Cor_Desactivate restores. Speeds that an earlier
+            ' run already corrected are not copied over it.
+            If .BlocTime_6_SI IsNot BlocTime_6_Corrected Then
+                ReDim .BlocTime_6_NoCor_SI(.BlocTime_Nb)
+                .BlocTime_6_NoCor_SI = .BlocTime_6_SI.Clone		'Sauvegarde du bloc time sans correction,cree car on ecrase avec i_E
+            End If
 
             ' The walk direction makes block times and speeds run the same way. Ascending speeds
             ' put the zero-speed point at index 1, so the offset moves the start past it.
@@ -563,6 +571,7 @@ Hagoort_Loop:
                 .BlocTime_6_SI(i_b) = VAR_EditPoints(30).Values_SI(1, i_E)
                 i_E = i_E + i_Inc
             Next i_b
+            BlocTime_6_Corrected = .BlocTime_6_SI
 
         End With
 

@@ -384,7 +384,8 @@ Public Class CentrifugeTests
 
     ' The Kr speed correction (one block time per speed step): it needs the splines of the Pc window first; on
     ' production that follows the model, the speeds it puts in the block times stay within 0.5 % of the measured
-    ' ones at the same saturations, and unticking it gives the measured speeds back.
+    ' ones at the same saturations, and unticking it gives the measured speeds back, also after a second run (the number
+    ' of Kr points typed while it is ticked).
     <Fact>
     Public Sub KrSpeedCorrection()
         Dim home = OpenCentri()
@@ -422,6 +423,7 @@ Public Class CentrifugeTests
                    Assert.InRange(TPF_flow.BlocTime_6_SI(i) / w(i - 1), 0.995, 1.005)
                    Assert.Equal(sat(i - 1), VAR_EditPoints(30).Values_SI(2, i), 9)
                Next
+               Type(Forms.frmCentri_Kr_Home.txtNbPoints_Kr, "50")
                Forms.frmCentri_Kr_Home.check_Speed_Cor.CheckState = CheckState.Unchecked
                Assert.False(KrCentri.Speed_Correction)
                For i = 1 To n
