@@ -422,10 +422,10 @@ L0:
         ' row's type.
         globFlag_Enable_Calcul = globChannel(i).Actif
         If globFlag_Enable_Calcul = False Then
-            For i = 1 To DAQ.Total_NumberChannels Step 1
+            For i = 1 To 9 Step 1
                 If globChannel(i).Actif Then
                     globFlag_Enable_Calcul = True
-                    globTypeMesure_Calcul_a_b = Channel(i).TypeMeasure
+                    globTypeMesure_Calcul_a_b = Channel(i + lowChannel - 1).TypeMeasure
                     Exit For
                 End If
 
@@ -496,7 +496,7 @@ L0:
                             .Text = "max"
                     End Select
                 End With
-                For j = 1 To DAQ.Total_NumberChannels
+                For j = 1 To 9
                     With globChannel(j)
                         If .Actif Then
                             ' Average of the samples summed by the timer: 1.0, 1.2 and 1.1 V over
@@ -531,8 +531,8 @@ L0:
                     ' flag, so the next min or max run takes a fresh copy.
                     If Not globFlag_Calcul_a_b Then
                         globFlag_Calcul_a_b = True
-                        For j = 1 To DAQ.Total_NumberChannels Step 1
-                            globChannel(j) = Channel(j).Clone
+                        For j = 1 To 9 Step 1
+                            globChannel(j) = Channel(j + lowChannel - 1).Clone
                             With globChannel(j)
                                 .Actif = Check_Cal_Calculation(j).CheckState
                                 ' Index 8 is the value Validate_Renamed files under DAQ.iCTR. The
@@ -545,7 +545,7 @@ L0:
 
                     globNbRecord = 0
 
-                    For j = 1 To DAQ.Total_NumberChannels Step 1
+                    For j = 1 To 9 Step 1
                         globChannel(j).Value_SI = 0
                     Next j
 
@@ -567,27 +567,27 @@ L0:
                     ' Runs from the highest channel down. The first active channel met supplies
                     ' the unit, which is then forced onto every other active channel so all share
                     ' one Y unit.
-                    For j = DAQ.Total_NumberChannels To 1 Step -1
+                    For j = 9 To 1 Step -1
                         With globChannel(j)
                             If .Actif Then
                                 If Common_Cal_Unit = "" Then
                                     Common_Cal_Unit = globChannel(j).Cal_Unit
                                 End If
                                 globChannel(j).Cal_Unit = Common_Cal_Unit
-                                Channel(j).Cal_Unit = Common_Cal_Unit
+                                Channel(j + lowChannel - 1).Cal_Unit = Common_Cal_Unit
                                 ' Equal min and max volts would divide by zero. Exiting here
                                 ' leaves channels already handled in this loop with their new a
                                 ' and b.
                                 If .Cal_MinMax(1) - .Cal_MinMax(0) <> 0.0# Then
                                     If Factor_Unit(.TypeMeasure, .Cal_Unit) > 0.0# Then
-                                        ' Two-point fit. Channel(j).Cal_MinMax holds the Y values
+                                        ' Two-point fit. Its channel's Cal_MinMax holds the Y values
                                         ' typed in the boxes, and globChannel(j).Cal_MinMax holds
                                         ' the averaged volts. With Y 0 and 100 read at 1 V and 5
                                         ' V, a = (100 - 0) / (5 - 1) = 25.
-                                        Channel(j).Cal_a = (Channel(j).Cal_MinMax(1) - Channel(j).Cal_MinMax(0)) / (.Cal_MinMax(1) - .Cal_MinMax(0))
+                                        Channel(j + lowChannel - 1).Cal_a = (Channel(j + lowChannel - 1).Cal_MinMax(1) - Channel(j + lowChannel - 1).Cal_MinMax(0)) / (.Cal_MinMax(1) - .Cal_MinMax(0))
                                         ' b puts the max point on the line: b = 100 - 25 * 5 =
                                         ' -25, so 1 V gives 25 * 1 - 25 = 0.
-                                        Channel(j).Cal_b = Channel(j).Cal_MinMax(1) - Channel(j).Cal_a * .Cal_MinMax(1)
+                                        Channel(j + lowChannel - 1).Cal_b = Channel(j + lowChannel - 1).Cal_MinMax(1) - Channel(j + lowChannel - 1).Cal_a * .Cal_MinMax(1)
                                     Else
                                         MsgBox("unit error.")
                                         Exit Sub
@@ -623,7 +623,7 @@ L0:
         Dim Valeur_Meas As Short
         Dim Valeur_Eng As Single
 
-        For i = 1 To DAQ.Total_NumberChannels Step 1
+        For i = 1 To 9 Step 1
             With globChannel(i)
                 If .Actif Then
 
