@@ -513,9 +513,9 @@ L0:
                 If TimerCalc_a_b.Enabled = True Then Exit Sub
 
                 If i <> 2 Then
-                    ' One reading on board 0 serves as a presence test. The message appears only
-                    ' when Navigation.FirstPassage is set, but the run is refused either way.
-                    ErrCode = cbAIn(0, 0, 0, Valeur_Meas)
+                    ' One reading on this window's board serves as a presence test. The message appears
+                    ' only when Navigation.FirstPassage is set, but the run is refused either way.
+                    ErrCode = cbAIn(DAQBoardNum, 0, 0, Valeur_Meas)
                     If ErrCode <> 0 Then
                         If Navigation.FirstPassage Then
                             Title = "Acquisition desabled"
@@ -631,10 +631,10 @@ L0:
                     Gain = .Gain
 
                     ' ConfigIndex is passed as the input channel and Gain as the range code.
-                    ErrCode = cbAIn(0, index_config, Gain, Valeur_Meas)
+                    ErrCode = cbAIn(DAQBoardNum, index_config, Gain, Valeur_Meas)
                     If ErrCode <> 0 Then Exit Sub
 
-                    ErrCode = cbToEngUnits(0, Gain, Valeur_Meas, Valeur_Eng)
+                    ErrCode = cbToEngUnits(DAQBoardNum, Gain, Valeur_Meas, Valeur_Eng)
                     If ErrCode Then Exit Sub
 
                     .Value_SI = .Value_SI + Valeur_Eng

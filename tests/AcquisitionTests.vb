@@ -686,6 +686,20 @@ Public Class AcquisitionTests
                c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
                c.cboType_Channel(1).SelectedItem = "length"
                c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
+               Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
+           End Sub)
+        ' Board 3's window reads board 3 (1 V then 3 V), not board 0 (held at 9 V), and fills board 3's first channel.
+        Board("AI 0 1 9", "AI 3 1 1")
+        Ui(Sub() c.cmdCalc(0).PerformClick())
+        Pump(300)
+        Ui(Sub() c.cmdCalc(0).PerformClick())
+        Board("AI 0 1 9", "AI 3 1 3")
+        Ui(Sub() c.cmdCalc(1).PerformClick())
+        Pump(300)
+        Ui(Sub()
+               c.cmdCalc(1).PerformClick() : c.cmdCalc(2).PerformClick()
+               Assert.Equal(50.0, Channel(10).Cal_a, 1)
+               Assert.Equal(-50.0, Channel(10).Cal_b, 1)
                c.Check_Cal_Calculation(1).CheckState = CheckState.Unchecked
                Assert.False(c.FrameCalc_a_b.Visible)
                c.Close()
