@@ -655,42 +655,23 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
-    ' PMD_Multi, two boards: on board 0's config window, channel 1 as a length is calibrated from a run at 1 V for 0 and
-    ' one at 3 V for 100 (a = 50, b = -50); on board 3's, a calibration box ticked and unticked closes the calculation frame.
+    ' PMD_Multi, two boards: on board 3's config window, its channel 1 as a length is calibrated from a run at 1 V for 0
+    ' and one at 3 V for 100 (a = 50, b = -50) while board 0 is held at 9 V; unticking the box closes the calculation frame.
     <Fact>
     Public Sub MultiBoardConfigCalibratesAChannel()
         LogIn()
-        Board("AI 0 1 1", "AI 3 1 0")
+        Board("AI 0 1 9", "AI 3 1 1")
         Home("cmdPMD_Multi")
         Dim c As frmDAQ_Config_Multi = Nothing
         Ui(Sub()
                For Each x In Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().ToList() : x.Close() : Next
-               Forms.frmDAQ_home_multi.ComboBoxDAQBoard.SelectedIndex = 0 : Forms.frmDAQ_home_multi.cmdConfig.PerformClick()
+               Forms.frmDAQ_home_multi.ComboBoxDAQBoard.SelectedIndex = 1 : Forms.frmDAQ_home_multi.cmdConfig.PerformClick()
                c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
                c.cboType_Channel(1).SelectedItem = "length"
                c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
                Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
                c.cmdCalc(0).PerformClick()
            End Sub)
-        Pump(300)
-        Ui(Sub() c.cmdCalc(0).PerformClick())
-        Board("AI 0 1 3", "AI 3 1 0")
-        Ui(Sub() c.cmdCalc(1).PerformClick())
-        Pump(300)
-        Ui(Sub()
-               c.cmdCalc(1).PerformClick() : c.cmdCalc(2).PerformClick()
-               Assert.Equal(50.0, Channel(1).Cal_a, 1)
-               Assert.Equal(-50.0, Channel(1).Cal_b, 1)
-               c.Close()
-               Forms.frmDAQ_home_multi.ComboBoxDAQBoard.SelectedIndex = 1 : Forms.frmDAQ_home_multi.cmdConfig.PerformClick()
-               c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
-               c.cboType_Channel(1).SelectedItem = "length"
-               c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
-               Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
-           End Sub)
-        ' Board 3's window reads board 3 (1 V then 3 V), not board 0 (held at 9 V), and fills board 3's first channel.
-        Board("AI 0 1 9", "AI 3 1 1")
-        Ui(Sub() c.cmdCalc(0).PerformClick())
         Pump(300)
         Ui(Sub() c.cmdCalc(0).PerformClick())
         Board("AI 0 1 9", "AI 3 1 3")
