@@ -3044,10 +3044,11 @@ ende:
 
             End Select
 
-            ' The po soft points get their X spread evenly over the used data range, strictly
-            ' inside it: 4 points on 0 to 1 give 0.2, 0.4, 0.6, 0.8. In log scale the spacing is
-            ' even in ln X: one point between 0.01 and 1 lands at 0.1.
-            If Not .LogScale Then
+            ' Without a minimum or maximum, the po soft points get their X spread evenly over the
+            ' used data range, strictly inside it: 4 points on 0 to 1 give 0.2, 0.4, 0.6, 0.8. In
+            ' log scale the spacing is even in ln X: one point between 0.01 and 1 lands at 0.1.
+            If .TypeContrainte = "minimum" Or .TypeContrainte = "maximum" Then
+            ElseIf Not .LogScale Then
                 pas = xData(kk) - xData(1)
                 For j = 1 To po
 

@@ -294,7 +294,8 @@ Public Class FitTests
     End Sub
 
     ' A cubic B-spline reproduces a smooth decreasing curve under its default monotony constraint,
-    ' and a given first value binds the curve there.
+    ' and a given first value binds the curve there. A minimum away from the middle (at X = 0.5 of
+    ' [0, 2]) keeps its slope signs on each side of it: the parabola 1 + (t - 0.25)^2 is reproduced.
     <Fact>
     Public Sub SplinesFitUnderConstraints()
         Ui(Sub()
@@ -312,6 +313,14 @@ Public Class FitTests
                For i = 2 To VAR_GraphData(1).Analytical_NbPoints
                    Assert.True(VAR_GraphData(1).Analytical_Value(2, i) <= VAR_GraphData(1).Analytical_Value(2, i - 1) + 0.000001, "decreasing at " & i)
                Next
+               MakeData("parabolic", {1.0625, -0.5, 1})
+               VAR_InfoProperties(1).Analytical_Type = "splines"
+               GEN_CalculFit_Fit()
+               With VAR_splinesfit(1)
+                   .TypeContrainte = "minimum" : .MinMax_X_Given = 0.5 : .MinMax_Y_Given = 1
+               End With
+               GEN_CalculFit_Fit()
+               AssertCurveFits(0.001)
            End Sub)
     End Sub
 
