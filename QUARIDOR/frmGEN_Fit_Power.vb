@@ -202,7 +202,7 @@ Friend Class frmGEN_Fit_Power
          txtAlpha_Final.Text = Format(Nb, .Alpha_F)
          txtAlpha_Final.AccessibleDescription = .Alpha_F
          '
-         If .YMax_Initial_SI < 1.0E-30 Then .YMax_Initial_SI = 1
+         If Math.Abs(.YMax_Initial_SI) < 1.0E-30 Then .YMax_Initial_SI = 1
          ' Shows SI as value / factor − shift. For example, 2000 with factor 1000 and shift 0
          ' shows as 2.
          Nb = .YMax_Initial_SI / YMul - YShift

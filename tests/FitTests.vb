@@ -205,7 +205,7 @@ Public Class FitTests
     End Sub
 
     ' The power fit from its window: the typed starting values and the Calculate button fit graph 1
-    ' and show the edit-points graph with the fitted curve.
+    ' and show the edit-points graph with the fitted curve. A negative a is kept as typed.
     <Fact>
     Public Sub PowerWindowCalculates()
         Ui(Sub()
@@ -226,6 +226,9 @@ Public Class FitTests
                Assert.True(frmVAR_Graph_EditPoints(1) IsNot Nothing AndAlso frmVAR_Graph_EditPoints(1).Visible)
                AssertCurveFits(0.001)
                Assert.Empty(Messages)
+               f.txtYMax_Initial.Text = "-2" : f.checkYMax_Fit.Checked = False : f.cmdValidate.PerformClick()
+               Assert.Equal(-2.0, VAR_PowerFit(1).YMax_Initial_SI)
+               Assert.Equal("-2.000", f.txtYMax_Initial.Text)
                f.Close() : home.Close()
            End Sub)
     End Sub
