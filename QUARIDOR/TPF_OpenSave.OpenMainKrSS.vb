@@ -300,8 +300,10 @@ Partial Module TPF_OpenSave
                     ' GEN_IndexMax.
                     ReDim Preserve VAR_splines_Multi(GEN_IndexMax, GEN_Info.BlocTimes_Nb - 1)
                     For J = 1 To GEN_Info.BlocTimes_Nb - 1
-                        balise = "TPF_Splines_Multi_" & J & I
+                        balise = "TPF_Splines_Multi_" & J & "_" & I
                         GENOpen_SplinesFit(VAR_splines_Multi(I, J), balise)
+                        ' Files saved before the separator hold the step and index joined.
+                        If Not Navigation.SuccesGetData Then GENOpen_SplinesFit(VAR_splines_Multi(I, J), "TPF_Splines_Multi_" & J & I)
                     Next
                 End If
             End If

@@ -306,9 +306,9 @@ Suivant:
                         Next
                         GEN_Defaut.GEN_FlagOpenSave.Splines_Multi(I) = True
                         For J = 1 To GEN_Defaut.GEN_Info.BlocTimes_Nb - 1
-                            ' Step and index are joined without a separator, e.g. J = 1 and I = 23
-                            ' give "TPF_Splines_Multi_123".
-                            BaliseSave = "TPF_Splines_Multi_" & CStr(J) & CStr(I)
+                            ' Step and index are joined with a separator, e.g. J = 1 and I = 23
+                            ' give "TPF_Splines_Multi_1_23", so no two pairs share a name.
+                            BaliseSave = "TPF_Splines_Multi_" & CStr(J) & "_" & CStr(I)
                             GENSave_SplinesFit(VAR_splines_Multi(I, J), BaliseSave)
                         Next
                     End If

@@ -137,7 +137,7 @@ Public Class TwoPhaseFlowTests
 
     <Fact>
     Public Sub SaveAndReopenProject()
-        OpenTPF()
+        Dim home = OpenTPF()
         Dim file = Path.Combine(Path.GetTempPath(), "tpf_" & Guid.NewGuid().ToString("N") & ".cydx")
         Ui(Sub()
                GEN_Info.NomProjet = file
@@ -150,6 +150,31 @@ Public Class TwoPhaseFlowTests
                Assert.Equal(60 / 3600 * 0.000001, TPF_flow.BlocTime_2_SI(1), 12)
                Assert.Equal(0.05, Sample.Length_SI, 6)
                Assert.Equal("power", RelPerm.Type)
+           End Sub)
+        ' Eleven time blocks and multi-step splines on curves 5 and 15: step 11 of curve 5 and step 1 of curve 15
+        ' each come back as saved (their coefficient 1 is 100 x curve + step).
+        Ui(Sub()
+               home.cmdExper_BlocTimes.PerformClick()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .txtNbBlockTimes.Value = 11
+                   For r = 0 To 10 : .flextable.Item(0, r).Value = "20" : .flextable.Item(1, r).Value = "60" : Next
+                   .Validate_Renamed()
+               End With
+               ReDim VAR_splines_Multi(GEN_IndexMax, 11)
+               For Each c In {5, 15}
+                   VAR_InfoProperties(c).Analytical_Type = "Splines Multi-Step"
+                   For s = 1 To 11
+                       VAR_splines_Multi(c, s).NbNoeuds = 2 : VAR_splines_Multi(c, s).XNoeuds = {0.0, 0.0, 1.0}
+                       VAR_splines_Multi(c, s).NbCoef = 2 : VAR_splines_Multi(c, s).Coef = {0.0, 100 * c + s, 1.0}
+                   Next
+               Next
+               GEN_Info.NomProjet = file
+               Select_Save()
+               ReDim VAR_splines_Multi(GEN_IndexMax, 11)
+               GEN_Info.NomProjet = file
+               Select_Open()
+               Assert.Equal(511, VAR_splines_Multi(5, 11).Coef(1))
+               Assert.Equal(1501, VAR_splines_Multi(15, 1).Coef(1))
            End Sub)
         IO.File.Delete(file)
     End Sub
