@@ -250,6 +250,8 @@ Module TPF_Centri_DAQ_Misc
             Next
             loWriteLine(1, balise + ".New_Step_Nb", .New_Step_Nb, c)
             If .New_Step_Nb > 0 Then
+                ' The times follow the count under the key that Open_Data reads them from.
+                loWriteLine(1, balise + ".BlocTime_1_Nb", .New_Step_Nb, c)
                 For i = 1 To .New_Step_Nb
                     ' Steps 1..New_Step_Nb are written; slot 0 is skipped.
                     loWriteLine(1, .New_Step_Time(i), c, c)

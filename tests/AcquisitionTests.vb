@@ -351,6 +351,24 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' CentriDAQ: the step times of a run come back when its project is saved and opened again.
+    <Fact>
+    Public Sub CentriDaqStepTimesComeBackWithTheProject()
+        LogIn()
+        Home("_cmdDAQ_Centri_1")
+        Dim file = Path.Combine(Dir, "steps.cydx")
+        Ui(Sub()
+               CentriDAQ_Data.New_Step_Nb = 2 : CentriDAQ_Data.New_Step_Time = {0.0, 0.0, 300.0}
+               GEN_Info.NomProjet = file
+               Select_Save()
+               CentriDAQ_Data.New_Step_Time = {0.0, 0.0, 0.0}
+               GEN_Info.NomProjet = file
+               Select_Open()
+               Assert.Equal(2, CentriDAQ_Data.New_Step_Nb)
+               Assert.Equal(300.0, CentriDAQ_Data.New_Step_Time(2))
+           End Sub)
+    End Sub
+
     ' CentriDAQ with the speed typed rather than acquired: a speed typed and left is taken (3000 rpm).
     <Fact>
     Public Sub CentriDaqTypedSpeedIsTakenOnLeavingTheBox()
