@@ -514,23 +514,23 @@ Friend Class frmGEN_Ascii_Profils
         With VAR_DataPoints(frmIndex)
 
             ' The current cell decides which format is edited: the time row or column, then the X
-            ' column, then any other column as Y.
+            ' column, then any other column as Y. The grid's indexes are 0-based, the boxes' 1-based.
             If .TimesTop_True Then
-                If flextable.CurrentCell.RowIndex = .TimesTop_Row Then
+                If flextable.CurrentCell.RowIndex + 1 = .TimesTop_Row Then
                     formatunite = VAR_DataPoints(Indice1).Format_Y
                     axisName = "row with times."
                     justification = "time"
                     GoTo next1
                 End If
             Else
-                If flextable.CurrentCell.ColumnIndex = .TimesCol_Col Then
+                If flextable.CurrentCell.ColumnIndex + 1 = .TimesCol_Col Then
                     formatunite = VAR_DataPoints(Indice1).Format_Y
                     axisName = "column with times."
                     justification = "time"
                     GoTo next1
                 End If
             End If
-            Select Case flextable.CurrentCell.ColumnIndex
+            Select Case flextable.CurrentCell.ColumnIndex + 1
                 Case .ColX
                     formatunite = .Format_X
                     justification = "X"

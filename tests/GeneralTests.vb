@@ -245,6 +245,12 @@ Public Class GeneralTests
                GEN_Defaut.VAR_DataPoints(3).NbPoints = 0
                frm.cmdloadTimes.PerformClick()
                Assert.Equal(3, GEN_Defaut.VAR_DataPoints(3).NbPoints)
+               ' Format > Number on a cell of the X column (column 1) edits the X format.
+               frm.Activate() : frm.ActiveControl = frm.flextable
+               frm.flextable.CurrentCell = frm.flextable(0, 2)
+               AnswerInputBox("0.00")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("0.00", GEN_Defaut.VAR_DataPoints(2).Format_X)
                frm.Close()
            End Sub)
     End Sub
