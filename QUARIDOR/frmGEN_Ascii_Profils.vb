@@ -493,18 +493,18 @@ Friend Class frmGEN_Ascii_Profils
             Case "Dispersion"
                 Select Case frmIndex
                     Case 2
-                        Indice = 3
+                        Indice1 = 3
                 End Select
             Case Else
                 Select Case frmIndex
                     Case 33
-                        Indice = 49
+                        Indice1 = 49
                     Case 34
-                        Indice = 50
+                        Indice1 = 50
                     Case 36
-                        Indice = 32
+                        Indice1 = 32
                     Case 37
-                        Indice = 38
+                        Indice1 = 38
                     Case 161
                         Indice1 = 160
                     Case 35

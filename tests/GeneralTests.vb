@@ -251,6 +251,12 @@ Public Class GeneralTests
                AnswerInputBox("0.00")
                Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
                Assert.Equal("0.00", GEN_Defaut.VAR_DataPoints(2).Format_X)
+               ' On a cell of the times row (row 1) it edits the times' format, kept with the times (3), and leaves Indice on the profiles.
+               frm.flextable.CurrentCell = frm.flextable(1, 0)
+               AnswerInputBox("yyyy-MM-dd")
+               Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
+               Assert.Equal("yyyy-MM-dd", GEN_Defaut.VAR_DataPoints(3).Format_Y)
+               Assert.Equal(2, GEN_Definitions.Indice)
                frm.Close()
            End Sub)
     End Sub
