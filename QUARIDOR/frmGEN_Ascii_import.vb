@@ -385,10 +385,10 @@ label0:
 						If loIsNumeric(tb(l)) = False Then GoTo label1
 					Next l
 					'prise en compte des sélections dans n'importe quel ordre
-					Index = (CInt(tb(0)) > CInt(tb(1))) - (CInt(tb(0)) < CInt(tb(1)))
+					Index = (CInt(tb(0)) > CInt(tb(1))) - (CInt(tb(0)) <= CInt(tb(1)))
 					' Step is +1 or -1, so a range can be typed either way round. For "3-6" it is
-					' +1, giving 3,4,5,6; for "8-3" it is -1, giving 8,7,6,5,4,3. In VB True is
-					' -1, so (a > b) - (a < b) yields these signs.
+					' +1, giving 3,4,5,6; for "8-3" it is -1, giving 8,7,6,5,4,3; for "5-5" it is
+					' +1, giving 5. In VB True is -1, so (a > b) - (a <= b) yields these signs.
 					For l = tb(0) To tb(1) Step Index
 						nc = nc + 1
 						ReDim Preserve nY(nc)

@@ -302,6 +302,11 @@ Public Class GeneralTests
                frm.txtPoints_LastRow.Text = "5"
                frm._cmdLoadData_1.PerformClick()
                Assert.Equal(5000.0, GEN_Defaut.VAR_DataPoints(n + 2).Values_SI(2, 3), 6)
+               ' A range whose two ends are equal, "3-3", selects that one column.
+               frm.txtYColSelNb.Text = "3-3"
+               frm._cmdLoadData_1.PerformClick()
+               Assert.Equal(1, DAQ_Misc.DAQ.NumberChannels)
+               Assert.Equal("Pout", Channel(1).Name)
                frm.Close()
            End Sub)
     End Sub
