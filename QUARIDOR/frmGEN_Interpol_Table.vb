@@ -380,8 +380,10 @@ Friend Class frmGEN_Interpol_Table
             For i = FirstRow To LastRow
                 k = k + 1
                 ' X is 1-based and the grid is 0-based, so row i and column col are read at i-1
-                ' and col-1. EndEdit above commits a cell still being typed in.
+                ' and col-1. EndEdit above commits a cell still being typed in. A cell that is
+                ' not a number, text or empty, fails the read.
                 X(k) = CStr(.Item(col - 1, i - 1).Value())
+                If Not IsNumeric(X(k)) Then GoTo ErrorsEdt
             Next i
         End With
 

@@ -483,6 +483,13 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
                Assert.Equal("0.000", GEN_Defaut.VAR_DataPoints(14).Format_Y)
                Assert.Equal(1.0.ToString("0.000"), CStr(table.flextable(1, 0).Value))
+               ' A Y cell typed as text is refused: its point keeps its X (not the X shown as 0.56 min) and its Y.
+               GEN_Defaut.VAR_DataPoints(14).Format_X = "0.00"
+               GEN_Defaut.VAR_EditPoints(14).Values_SI(1, 2) = 100.0 / 3
+               table.Actualise_Frames()
+               table.flextable(1, 1).Value = "abc"
+               Assert.Equal(100.0 / 3, GEN_Defaut.VAR_EditPoints(14).Values_SI(1, 2), 9)
+               Assert.Equal(250000.0, y(), 3)
                table.Close()
                Forms.frmGEN_EditPoints.Close()
            End Sub)
