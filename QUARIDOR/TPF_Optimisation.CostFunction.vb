@@ -446,13 +446,14 @@ Suite_BT:
                                 Indice_Maille = Data_PointsPos_Maille(u, y)
                                 Valeur_Exp = TPF_Defaut.TPF_Simul.Optim_RefSaturationProfils_SI(y, bt)
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_SatProfRef(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_SatProfRef(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_SatProfRef(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
-                                ' A profile gives a single entry per time. The signed weighted
-                                ' differences of all its points are added together, so deviations
-                                ' of opposite sign cancel. F is not cleared here, so the sum
+                                ' A profile gives a single entry per time: the root of the sum of
+                                ' the weighted squared differences of all its points, so its square
+                                ' is the profile's squared error. F is not cleared here, so the sum
                                 ' starts from the value already in that entry.
-                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += .Weight_RefSaturationProfils * (Valeur_Exp - Valeur_Calc) ^ 2
                             End If
                         Next y
+                        F(bt + iSeries * NbTotal_Bloc_Temps) = Sqrt(F(bt + iSeries * NbTotal_Bloc_Temps))
                         Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 1) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
                         iSeries += 1
                     End If
@@ -465,9 +466,10 @@ Suite_BT:
                                 Indice_Maille = Data_PointsPos_Maille(u, y)
                                 Valeur_Exp = TPF_Defaut.TPF_Simul.Optim_NonRefSaturationProfils_SI(y, bt)
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_SatProfNonRef(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
-                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefSaturationProfils) * (Valeur_Exp - Valeur_Calc)
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += .Weight_NonRefSaturationProfils * (Valeur_Exp - Valeur_Calc) ^ 2
                             End If
                         Next y
+                        F(bt + iSeries * NbTotal_Bloc_Temps) = Sqrt(F(bt + iSeries * NbTotal_Bloc_Temps))
                         Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 2) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
                         iSeries += 1
                     End If
@@ -482,9 +484,10 @@ Suite_BT:
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_PressProf_Ref(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
                                 ' Pressure differences are divided by 1E5, as in
                                 ' Optim_Calcul_Fonction_Cout.
-                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_RefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += .Weight_RefPressureProfils * ((Valeur_Exp - Valeur_Calc) / Ponderation_Press) ^ 2
                             End If
                         Next y
+                        F(bt + iSeries * NbTotal_Bloc_Temps) = Sqrt(F(bt + iSeries * NbTotal_Bloc_Temps))
                         Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 3) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
                         iSeries += 1
                     End If
@@ -497,9 +500,10 @@ Suite_BT:
                                 Indice_Maille = Data_PointsPos_Maille(u, y)
                                 Valeur_Exp = TPF_Defaut.TPF_Simul.Optim_NonRefPressureProfils_SI(y, bt)
                                 Valeur_Calc = TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 1, w) + (TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 2, w) - TPF_Defaut.TPF_Simul.Result_PressProf_NonRef(Indice_Maille + 1, w)) * Data_PointsPos_Pression(u, y)
-                                F(bt + iSeries * NbTotal_Bloc_Temps) += Sqrt(.Weight_NonRefPressureProfils) * (Valeur_Exp - Valeur_Calc) / Ponderation_Press
+                                F(bt + iSeries * NbTotal_Bloc_Temps) += .Weight_NonRefPressureProfils * ((Valeur_Exp - Valeur_Calc) / Ponderation_Press) ^ 2
                             End If
                         Next y
+                        F(bt + iSeries * NbTotal_Bloc_Temps) = Sqrt(F(bt + iSeries * NbTotal_Bloc_Temps))
                         Optim_Ponderation_Data(TPF_Defaut.TPF_Simul.Optim_Data_Dim + 4) += F(bt + iSeries * NbTotal_Bloc_Temps) ^ 2
                         iSeries += 1
                     End If

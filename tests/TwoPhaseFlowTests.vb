@@ -300,6 +300,38 @@ Public Class TwoPhaseFlowTests
            End Sub)
     End Sub
 
+    ' A reference saturation profile measured halfway through the flood, one point 0.1 above and one 0.1 below the
+    ' simulated profile: the residual vector carries the sum of the squared deviations (0.02), twice the cost.
+    <Fact>
+    Public Sub ProfileResidualSumsSquaredDeviations()
+        Dim home = OpenTPF()
+        Simulate(home, 2)
+        Ui(Sub()
+               With TPF_Simul
+                   Dim t = .Result_Time(.Result_NbPoints_Acquis \ 2)
+                   Dim w = Enumerable.Range(1, .Result_NbPoints_Acquis).First(Function(i) Math.Abs(.Result_Time(i) - t) < 1)
+                   .Temps_Nb_Total = 1 : ReDim .Optim_Temps_SI(1) : .Optim_Temps_SI(1) = t
+                   ReDim .Optim_RefSaturationProfils_SI(2, 1) : ReDim .Optim_RefSaturationProfils_Codes(2, 1)
+                   VAR_DataPoints(36).NbPoints = 2 : ReDim VAR_DataPoints(36).Values_Profils_X(2, 1)
+                   For y = 1 To 2 ' (on the positions of results 3 and 8)
+                       VAR_DataPoints(36).Values_Profils_X(y, 1) = .Result_Space(5 * y - 2)
+                       .Optim_RefSaturationProfils_SI(y, 1) = .Result_SatProfRef(5 * y - 2, w) + If(y = 1, 0.1, -0.1)
+                       .Optim_RefSaturationProfils_Codes(y, 1) = True
+                   Next
+               End With
+               For k = 0 To TPF_Simul.Optim_Data_Dim : TPF_Optim.Fit_Data(k) = False : Next
+               TPF_Optim.Fit_RefSaturationProfils = True : TPF_Optim.Weight_RefSaturationProfils = 1
+               Dim F(1) As Double, cost As Double
+               Optim_Calcul_Vecteur_F(F, True)
+               Dim total = TPF_Optim.Error_Total_SI
+               Optim_Calcul_Fonction_Cout(cost)
+               VAR_DataPoints(36).NbPoints = 0
+               Assert.Equal(0.02, F(1) ^ 2, 9)
+               Assert.Equal(0.02, total, 9)
+               Assert.Equal(2 * cost, total, 9)
+           End Sub)
+    End Sub
+
     ' Stop, pressed while the fit runs, ends it before it reaches the known alpha.
     <Fact>
     Public Sub HistoryMatchingStop()
