@@ -1625,11 +1625,11 @@ Module TPF_Simul_EOR
 
             Next
             ' Calcul de Rk2
-            TPF_EOR_Table_Rk(.Vect_Entree(11), Vect_Nc(0), Cs_min, Cs_max)
+            TPF_EOR_Table_Rk(.Vect_Entree(11), Vect_Nc(0), Crp_min, Crp_max)
             For I = 1 To TPF_Simul.Nb_Mailles
-                TPF_EOR_Table_Rk(.Tab_Profil(11, I), Vect_Nc(I), Cs_min, Cs_max)
+                TPF_EOR_Table_Rk(.Tab_Profil(11, I), Vect_Nc(I), Crp_min, Crp_max)
             Next I
-            TPF_EOR_Table_Rk(.Vect_Sortie(11), Vect_Nc(TPF_Simul.Nb_Mailles + 1), Cs_min, Cs_max)
+            TPF_EOR_Table_Rk(.Vect_Sortie(11), Vect_Nc(TPF_Simul.Nb_Mailles + 1), Crp_min, Crp_max)
 
             With TPF_Simul
                 ' Calcul de Rk1

@@ -605,10 +605,17 @@ Public Class TwoPhaseFlowTests
                    Next
                End With
            End Sub)
-        ' APS on the same path: 1 g/l of polymer injected into a plug without polymer.
+        ' APS on the same path: 1 g/l of polymer injected into a plug without polymer, with a resistance factor
+        ' Rk = 1 + Crp over Crp from 0 to 2 g/l.
         Ui(Sub()
                Forms.frmTPF_Simulation.Close() : Forms.frmTPF_Numerical_Expert.Close()
                Forms.frmTPF_Parameters_EOR.cboEOR_Type.Text = "Surfactant-Polymer"
+               With VAR_DataPoints(74)
+                   .NbPoints = 2 : ReDim .Values_SI(3, 2)
+                   .Values_SI(1, 2) = 2 : .Values_SI(2, 1) = 1 : .Values_SI(2, 2) = 3 : .Values_SI(3, 1) = 1 : .Values_SI(3, 2) = 1
+               End With
+               Indice = 74 : GEN_DataPoints_to_EditPoints()
+               VAR_InfoProperties(74).Analytical_Type = "linear" : GEN_CalculFit_Linear()
                Forms.frmTPF_Exper_BlocTimes.Close()
                home.cmdExper_BlocTimes.PerformClick()
                With Forms.frmTPF_Exper_BlocTimes
@@ -629,6 +636,12 @@ Public Class TwoPhaseFlowTests
                        Assert.True(.Tab_Profil(5, i) <= .Tab_Profil(5, i - 1) + 0.000001)
                    Next
                    Assert.InRange(.Tab_Profil(5, n), -0.000001, 0.000001)
+                   ' Rk divides the reference Kr: a stored Kr of 1 becomes 1 / (1 + Crp), Crp (row 11) in g/l.
+                   For i = 1 To n : TPF_Simul.Tab_Profil(8, i) = 1 : Next
+                   TPF_EOR_Kr_Pc()
+                   For i = 1 To n
+                       Assert.Equal(1 / (1 + .Tab_Profil(11, i) / .Vect_Entree(5)), TPF_Simul.Tab_Profil(8, i), 6)
+                   Next
                End With
                ' The salinity units and a rock density in g/m3 are taken as chosen.
                With Forms.frmTPF_Parameters_EOR
