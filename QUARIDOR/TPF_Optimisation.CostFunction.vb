@@ -403,11 +403,11 @@ Suivant_BT:
                     GoTo Suivant_BT
 
 Suite_BT:
-                    If Temps_Exp > bt_fin Then
+                    Do While Temps_Exp > bt_fin
                         bt_actif = bt_actif + 1
                         If bt_actif > TPF_Defaut.TPF_flow.BlocTime_Nb Then GoTo Suivant_BT
                         bt_fin += TPF_Defaut.TPF_flow.BlocTime_1_SI(bt_actif)
-                    End If
+                    Loop
 
                     If Not .Optim_On_All_BT Then
                         If .Optim_On_BT(bt_actif) = False Then GoTo Suivant_BT

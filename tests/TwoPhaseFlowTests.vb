@@ -300,15 +300,27 @@ Public Class TwoPhaseFlowTests
            End Sub)
     End Sub
 
-    ' A reference saturation profile measured halfway through the flood, one point 0.1 above and one 0.1 below the
-    ' simulated profile: the residual vector carries the sum of the squared deviations (0.02), twice the cost.
+    ' A flood in three blocks (5, 1 and 14 min), fitted on the last block only, on a reference saturation profile
+    ' measured at 10 min, one point 0.1 above and one 0.1 below the simulated profile: the residual vector carries
+    ' the sum of the squared deviations (0.02), twice the cost.
     <Fact>
     Public Sub ProfileResidualSumsSquaredDeviations()
         Dim home = OpenTPF()
+        Ui(Sub()
+               With Forms.frmTPF_Exper_BlocTimes
+                   .txtNbBlockTimes.Value = 3
+                   For r = 0 To 2
+                       .flextable.Item(0, r).Value = {"5", "1", "14"}(r) : .flextable.Item(1, r).Value = "60"
+                   Next
+                   .Validate_Renamed()
+               End With
+           End Sub)
         Simulate(home, 2)
         Ui(Sub()
+               Assert.Equal(3, TPF_flow.BlocTime_Nb)
+               TPF_Optim.Optim_On_All_BT = False : ReDim TPF_Optim.Optim_On_BT(3) : TPF_Optim.Optim_On_BT(3) = True
                With TPF_Simul
-                   Dim t = .Result_Time(.Result_NbPoints_Acquis \ 2)
+                   Dim t = .Result_Time(Enumerable.Range(1, .Result_NbPoints_Acquis).First(Function(i) .Result_Time(i) >= 600))
                    Dim w = Enumerable.Range(1, .Result_NbPoints_Acquis).First(Function(i) Math.Abs(.Result_Time(i) - t) < 1)
                    .Temps_Nb_Total = 1 : ReDim .Optim_Temps_SI(1) : .Optim_Temps_SI(1) = t
                    ReDim .Optim_RefSaturationProfils_SI(2, 1) : ReDim .Optim_RefSaturationProfils_Codes(2, 1)
