@@ -286,9 +286,11 @@ Error_Renamed:
 
     Private Sub cmdLoad_RawFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdLoad_RawFile.Click
 
-        ' The loaders return no status, so the steps below run even when loading was cancelled or
-        ' failed.
+        ' The loaders return no status. They leave the dialog's file name empty when the user
+        ' answers No, cancels the dialog or no acquisition type is set, and the steps below are then
+        ' skipped so the existing data are kept.
         VAR_DisplayGraph_XY(2).Reticule = True
+        frmGEN_Main.dlgCommonDialogOpen.FileName = ""
 
         Select Case Cuttings.Manip_Type
             Case "Campbell"
@@ -299,6 +301,7 @@ Error_Renamed:
                 Call Load_LabJack()
             Case Else : MsgBox("error: type of acquisition not defined, check the acquisition menu")
         End Select
+        If Len(frmGEN_Main.dlgCommonDialogOpen.FileName) = 0 Then Exit Sub
 
         ' DataPoints_MinMax takes no argument. Indice is set to 2, the slot the loaders fill.
         Indice = 2

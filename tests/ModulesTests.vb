@@ -304,6 +304,10 @@ Public Class ModulesTests
                    Assert.Equal(rows(199).t, VAR_DataPoints(2).Values_SI(1, 200), 6)
                    Assert.Equal(rows(199).p * 100000.0, VAR_DataPoints(2).Values_SI(2, 200), 3)
                Next
+               ' A load whose overwrite prompt is not answered Yes keeps the data, slot 1's points included.
+               VAR_DataPoints(1) = VAR_DataPoints(2).Clone : Navigation.Modif = True
+               Click(Forms.frmDarcyLog_RawData, "cmdLoad_RawFile")
+               Assert.True(rows.Count = VAR_DataPoints(1).NbPoints AndAlso rows.Count = VAR_DataPoints(2).NbPoints, Said())
                CUT_Misc.Cuttings.Ressort_Ref_Data = "spring 12"
                SaveAndReopen(Path.Combine(Dir, "cut.cydx"))
                Assert.Equal(rows.Count, VAR_DataPoints(2).NbPoints)
