@@ -818,9 +818,10 @@ suivant:
             Next Numero
             If Check_Calcul_DP.CheckState = System.Windows.Forms.CheckState.Checked Then
                 If VAR_DataPoints(17).NbPoints > 0 And VAR_DataPoints(18).NbPoints > 0 Then
-                    ' DP pairs slots 7 and 8 by point index, not by time, and reads slot 8 up to
-                    ' slot 7's point count.
+                    ' DP pairs slots 7 and 8 by point index, not by time, and stops at the shorter
+                    ' of the two series.
                     nb_int = VAR_DataPoints(7).NbPoints
+                    If VAR_DataPoints(8).NbPoints < nb_int Then nb_int = VAR_DataPoints(8).NbPoints
                     VAR_DataPoints(14).NbPoints = nb_int
                     ReDim VAR_DataPoints(14).Values_SI(3, nb_int)
                     For Indice2 = 1 To nb_int

@@ -749,6 +749,16 @@ Public Class PermeabilityTests
                VAR_DataPoints(18).NbPoints = 71 : VAR_DataPoints(18).Values_SI = w
                Permeability_USS.Manip_Temps_Final_SI = 0 : p.Actualise_Frames()
                Assert.Equal("70.00", p.txtFinalT.Text)
+               ' P down recorded to 80 s, 10 s longer than P up: DP ends with P up's last sample (70 s).
+               Dim d(3, 81) As Double
+               For i = 1 To 81
+                   d(1, i) = i - 1 : d(2, i) = 100000.0 : d(3, i) = 1
+               Next
+               VAR_DataPoints(17).NbPoints = 81 : VAR_DataPoints(17).Values_SI = d
+               Type(p.txtFinalT, "80")
+               Press(p.cmdPressure)
+               Assert.Equal({71, 61, 61}, {VAR_DataPoints(7).NbPoints, VAR_DataPoints(8).NbPoints, VAR_DataPoints(14).NbPoints})
+               Assert.Equal(-460000.0, VAR_DataPoints(14).Values_SI(2, 61))
            End Sub)
         Pump(500)
     End Sub
