@@ -78,9 +78,6 @@ Module DAQ_OpenSave
     Dim X_SI() As Double, CAL_a() As Double
     Dim Value_U() As Double
     Dim Champs() As String
-    ' Only the date parsing uses this invariant culture. The Double.Parse calls below use the
-    ' current culture.
-    Dim invariant As System.Globalization.CultureInfo = System.Globalization.CultureInfo.InvariantCulture
 
 
     '********************************************************************************
@@ -206,10 +203,10 @@ Module DAQ_OpenSave
       For NbLines = NbLines + 1 To UBound(ligne)
         If InStr(ligne(NbLines), "date") > 0 Then Exit For
       Next
-      ' The line after the "date" label holds the date in field 0 and the time in field 1, joined
-      ' without a separator, and elapsed seconds in field 2.
+      ' The line after the "date" label holds the date in field 0 and the time in field 1, written
+      ' in the current culture and joined here with a space, and elapsed seconds in field 2.
       Champs = Split(ligne(NbLines + 1), vbTab)
-      GEN_Info.Date_Temps_Zero = DateTime.Parse(Champs(0) & Champs(1), invariant, System.Globalization.DateTimeStyles.AdjustToUniversal)
+      GEN_Info.Date_Temps_Zero = DateTime.Parse(Champs(0) & " " & Champs(1))
       ' Moves the start back by the elapsed time, converted from seconds to days. Example: 7200 s
       ' subtracts 0.0833 days from the OLE Automation date.
       a = GEN_Info.Date_Temps_Zero.ToOADate - Double.Parse(Champs(2)) / 3600 / 24

@@ -91,6 +91,12 @@ Public Class AcquisitionTests
         Dim lines = File.ReadAllLines(rec)
         Assert.Contains(lines, Function(l) l.Contains("valve opened"))
         Assert.True(lines.Count(Function(l) l.Split(ControlChars.Tab).Any(Function(c) c.Trim() = "-1.5")) >= 3)
+        ' Read back as an ASCII backup in a session started days earlier, the file gives the recording's start.
+        Ui(Sub()
+               GEN_Info.Date_Temps_Zero = Date.Today.AddDays(-3) : GEN_Info.FileGetData = rec
+               DAQopen_ASCII_BackUp()
+               Assert.InRange(DAQ.Record_Temps_Zero / 86400, Date.Now.AddMinutes(-1).ToOADate, Date.Now.ToOADate)
+           End Sub)
     End Sub
 
     ' PMD_Multi: the boards the board file names (0 and 3) are found, and each one's channels (input 1 by default) are recorded.
