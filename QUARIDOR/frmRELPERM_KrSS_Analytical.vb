@@ -394,8 +394,8 @@ ControlError:
             cboSat_Unit.Enabled = False
             optionSat_Volume.Checked = False
             optionSat_Sat.Checked = False
-            ' CalculSat is reset to "sat" on every refresh, so column 3 shows saturation here.
-            .CalculSat = "sat"
+            ' An unset CalculSat shows saturation in column 3; a chosen mode is kept.
+            If .CalculSat = "" Then .CalculSat = "sat"
             Select Case .CalculSat
                 Case "volume"
                     optionSat_Volume.Checked = True

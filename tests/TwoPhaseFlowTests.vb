@@ -370,6 +370,7 @@ Public Class TwoPhaseFlowTests
                Assert.Equal("KrSS", TPF_flow.ExperimentType)
                home.cmdAnalytical_RelPerm.PerformClick()
                With Forms.frmRELPERM_KrSS_Analytical
+                   .optionSat_Sat.Checked = True
                    For r = 0 To 2
                        .flextable.Item(0, r).Value = CStr(0.1 * (3 - r)) : .flextable.Item(1, r).Value = CStr(0.1 * (r + 1)) : .flextable.Item(2, r).Value = "1" : .flextable.Item(3, r).Value = CStr(0.3 + 0.2 * r)
                    Next
@@ -382,6 +383,18 @@ Public Class TwoPhaseFlowTests
                    Assert.Equal(KrSS.Values_Rate_SI(1, r) * darcy * 0.001, VAR_DataPoints(2).Values_SI(2, r), 6)
                    Assert.Equal(KrSS.Values_Rate_SI(2, r) * darcy * 0.002, VAR_DataPoints(3).Values_SI(2, r), 6)
                Next
+               ' Effluent volumes (cm3) give the saturation by material balance from the initial one (imbibition).
+               With Forms.frmRELPERM_KrSS_Analytical
+                   .optionSat_Volume.Checked = True : .optionImbibition.Checked = True
+                   .txtSatInit.Text = "0.2"
+                   For r = 0 To 2
+                       .flextable.Item(3, r).Value = CStr(r + 1)
+                   Next
+                   .cmdCalculate_Kr.PerformClick()
+                   For r = 1 To 3
+                       Assert.Equal(0.2 + r * 0.000001 / Sample.PoreVolume_SI, VAR_DataPoints(2).Values_SI(1, r), 9)
+                   Next
+               End With
            End Sub)
     End Sub
     ' The Kr window's modified Corey, LET and points models and the Pc window's LogBeta (no threshold with the
