@@ -836,8 +836,10 @@ Next_I:
             '
             .SatInit_Unit = cbo_SatInit_SatUnit.Text
             Factor_Sat = Factor_Unit("saturation", .SatInit_Unit)
-            ' txtSatInit must hold a number in the current culture, because Double.Parse throws
-            ' otherwise.
+            ' A non-numeric or blank initial saturation is replaced with "0", as the grid cells are.
+            If loIsNumeric(txtSatInit.Text) = False Then
+                txtSatInit.Text = "0"
+            End If
             TPF_flow.SatInit_SI = Double.Parse(txtSatInit.Text) * Factor_Sat
             '
 

@@ -383,7 +383,8 @@ Public Class TwoPhaseFlowTests
                    Assert.Equal(KrSS.Values_Rate_SI(1, r) * darcy * 0.001, VAR_DataPoints(2).Values_SI(2, r), 6)
                    Assert.Equal(KrSS.Values_Rate_SI(2, r) * darcy * 0.002, VAR_DataPoints(3).Values_SI(2, r), 6)
                Next
-               ' Effluent volumes (cm3) give the saturation by material balance from the initial one (imbibition).
+               ' Effluent volumes (cm3) give the saturation by material balance from the initial one (imbibition);
+               ' a blank initial saturation is taken as 0.
                With Forms.frmRELPERM_KrSS_Analytical
                    .optionSat_Volume.Checked = True : .optionImbibition.Checked = True
                    .txtSatInit.Text = "0.2"
@@ -394,6 +395,9 @@ Public Class TwoPhaseFlowTests
                    For r = 1 To 3
                        Assert.Equal(0.2 + r * 0.000001 / Sample.PoreVolume_SI, VAR_DataPoints(2).Values_SI(1, r), 9)
                    Next
+                   .txtSatInit.Text = ""
+                   .cmdValidate.PerformClick()
+                   Assert.Equal(0, TPF_flow.SatInit_SI)
                End With
            End Sub)
     End Sub
