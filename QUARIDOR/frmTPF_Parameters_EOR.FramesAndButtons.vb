@@ -143,7 +143,7 @@ Partial Friend Class frmTPF_Parameters_EOR
         Actualise_OptionButton(80, optionPcLS, Nothing)
         Actualise_OptionButton(81, optionPcHS, Nothing)
         Actualise_OptionButton(83, optionWeightKrRef, RefFluid.Name & " Kr")
-        Actualise_OptionButton(84, optionWeightKrRef, NonRefFluid.Name & " Kr")
+        Actualise_OptionButton(84, optionWeightKrNonRef, NonRefFluid.Name & " Kr")
         Actualise_OptionButton(85, optionWeightPc, Nothing)
         Actualise_OptionButton(87, optionViscosity_vs_Salinity, RefFluid.Name & " viscosity(Salinity)")
 

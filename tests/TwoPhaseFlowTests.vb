@@ -604,6 +604,7 @@ Public Class TwoPhaseFlowTests
                    .cboEOR_Type.Text = "Low and high salinity"
                    .txtC_initial_Salinity.Text = "30" : .txtLS.Text = "5" : .txtHS.Text = "30"
                    .Validate_Renamed()
+                   Assert.Equal(RefFluid.Name & " Kr", .optionWeightKrRef.Text) : Assert.Equal(NonRefFluid.Name & " Kr", .optionWeightKrNonRef.Text)
                End With
                For Each i In {75, 76}
                    VAR_DataPoints(i).NbPoints = 2 : ReDim VAR_DataPoints(i).Values_SI(3, 2)
