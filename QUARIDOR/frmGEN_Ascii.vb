@@ -11,6 +11,7 @@ Friend Class frmGEN_Ascii
     Private X() As String
     Private Y() As String
     Private Vect_NbPoints As Integer
+    Private Vect_SI(,) As Double
     Public ckbInitValue() As RadioButton
     Public lblFrameFilter() As Label
     Public lblFrameReduction() As Label
@@ -930,9 +931,9 @@ L0:
 
     End Sub
     ''' <summary>
-    ''' Rebuilds Values_SI from the raw X and Y strings kept by the last LoadData, applying only the
-    ''' unit factors. Repeated filtering therefore always starts again from the loaded table, not
-    ''' from a previous result.
+    ''' Rebuilds Values_SI from the SI values kept by the last LoadData, after its date, shift,
+    ''' block-time and saturation conversions. Repeated filtering therefore always starts again from
+    ''' the loaded table, not from a previous result.
     ''' </summary>
     Private Sub ASCII_Filter()
 
@@ -957,20 +958,20 @@ L0:
         ' --- filtre et acquisition, Total et Duplicated ---
 
         Navigation.Modif = True
-        ' Validate_Renamed runs first so that the filter settings and unit factors currently typed
-        ' on the form are the ones used.
+        ' Validate_Renamed runs first so that the filter settings currently typed on the form are
+        ' the ones used.
         Validate_Renamed()
         With VAR_DataPoints(frmIndex)
             If .Filter_NbPoints = 0 Then .Filter_NbPoints = 1
 
             ' With one point per block nothing is averaged, and Values_SI is rebuilt one to one
-            ' from the raw strings.
+            ' from the loaded values.
             If .Filter_NbPoints = 1 Then
                 .NbPoints = Vect_NbPoints
                 ReDim .Values_SI(3, .NbPoints)
                 For index1 = 1 To Vect_NbPoints
-                    .Values_SI(1, index1) = .UnitXFactor * X(index1)
-                    .Values_SI(2, index1) = .UnitYFactor * Y(index1)
+                    .Values_SI(1, index1) = Vect_SI(1, index1)
+                    .Values_SI(2, index1) = Vect_SI(2, index1)
                     .Values_SI(3, index1) = 1#
                 Next index1
             Else
@@ -993,8 +994,8 @@ L0:
                 ' so both ends of the curve keep their measured values.
                 .NbPoints = .NbPoints + 1
                 index1 = 1
-                .Values_SI(1, .NbPoints) = .UnitXFactor * X(index1)
-                .Values_SI(2, .NbPoints) = .UnitYFactor * Y(index1)
+                .Values_SI(1, .NbPoints) = Vect_SI(1, index1)
+                .Values_SI(2, .NbPoints) = Vect_SI(2, index1)
                 .Values_SI(3, .NbPoints) = 1#
 
                 ' --- filtre et acquisition, Corps ---
@@ -1002,8 +1003,8 @@ L0:
                     NbPoinTemp = NbPoinTemp + 1
                     ' Datasi keeps Y in row 1 and X in row 2, the reverse of Values_SI. The sums
                     ' below read the rows back the same way, so both places must change together.
-                    Datasi(2, NbPoinTemp) = .UnitXFactor * X(index1)
-                    Datasi(1, NbPoinTemp) = .UnitYFactor * Y(index1)
+                    Datasi(2, NbPoinTemp) = Vect_SI(1, index1)
+                    Datasi(1, NbPoinTemp) = Vect_SI(2, index1)
                     ' --- filtre et acquisition, Moyenne 20131106 ---
 
                     If NbPoinTemp = .Filter_NbPoints Then
@@ -1031,8 +1032,8 @@ L0:
 
                 .NbPoints = .NbPoints + 1
                 ReDim Preserve .Values_SI(3, .NbPoints)
-                .Values_SI(1, .NbPoints) = .UnitXFactor * X(index1)
-                .Values_SI(2, .NbPoints) = .UnitYFactor * Y(index1)
+                .Values_SI(1, .NbPoints) = Vect_SI(1, index1)
+                .Values_SI(2, .NbPoints) = Vect_SI(2, index1)
                 .Values_SI(3, .NbPoints) = 1#
             End If
 
@@ -1498,6 +1499,7 @@ L0:
             ' Vect_NbPoints is set only here, after every conversion has gone through, and it is
             ' what enables filtering and removal.
             Vect_NbPoints = .NbPoints
+            Vect_SI = .Values_SI.Clone()
             Indice = frmIndex
 
             ' Added points and all three edit-point sets are emptied so that the plot shows only

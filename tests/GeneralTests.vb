@@ -186,6 +186,16 @@ Public Class GeneralTests
                    Assert.Equal(3.5 * 100, .Values_SI(2, 2), 6)
                End With
                frm.Close()
+               ' Filtering starts from the loaded values with their shift: 212 Farenheit stays 100 °C.
+               GEN_Definitions.Indice = 16
+               GEN_Open_Feuilles(FORM_GEN_ASCII)
+               frm = Forms.frmGEN_Ascii
+               FillAscii(frm, {New String() {"0", "32"}, New String() {"60", "212"}}, 1, 2, 1, 2, "s", "Farenheit")
+               frm.cmdLoadData.PerformClick()
+               frm.chkShowFilters.CheckState = CheckState.Checked
+               frm.cmdfilter.PerformClick()
+               Assert.Equal(100.0, GEN_Defaut.VAR_DataPoints(16).Values_SI(2, 2), 6)
+               frm.Close()
            End Sub)
     End Sub
 
