@@ -487,8 +487,9 @@ label1:
                 .Columns(i - 1).Name = i.ToString
             Next
 
-            ' This inserts N_Y + 2 rows, one more than the split lines. Row headers are numbered
-            ' from 1.
+            ' The previous rows are cleared, then N_Y + 2 rows are inserted, one more than the split
+            ' lines. Row headers are numbered from 1.
+            .Rows.Clear()
             For i = 0 To N_Y + 1
                 .Rows.Insert(i)
                 .Rows(i).HeaderCell.Value = (i + 1).ToString

@@ -309,6 +309,7 @@ Public Class GeneralTests
                File.WriteAllText(txt, String.Join(vbCrLf, {"t" & vbTab & "Pin" & vbTab & "Pout", "s" & vbTab & "bar" & vbTab & "mbar", "0" & vbTab & "1.5" & vbTab & "20", "60" & vbTab & "2.5" & vbTab & "30", "120" & vbTab & "3.5" & vbTab & "50"}))
                AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
                frm.Load_Preview()
+               Assert.Equal(6, frm.flextable.Rows.Count)      ' its five lines and a blank row, in place of the pasted ones
                frm.txtPoints_LastRow.Text = "5"
                frm._cmdLoadData_1.PerformClick()
                Assert.Equal(5000.0, GEN_Defaut.VAR_DataPoints(n + 2).Values_SI(2, 3), 6)
