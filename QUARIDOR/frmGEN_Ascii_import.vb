@@ -459,7 +459,7 @@ label1:
 
 		Channel = Split(CStr(In_Ascii_Buffer), Chr(13))
 		Nb_Col_MaxY = 1
-		For i = 1 To UBound(Channel)
+		For i = 0 To UBound(Channel)
 			If UBound(Split(Channel(i), Chr(9))) > Nb_Col_MaxY Then Nb_Col_MaxY = UBound(Split(Channel(i), Chr(9))) + 1
 		Next i
 

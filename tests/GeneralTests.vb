@@ -318,6 +318,11 @@ Public Class GeneralTests
                frm._cmdLoadData_1.PerformClick()
                Assert.Equal(1, DAQ_Misc.DAQ.NumberChannels)
                Assert.Equal("Pout", Channel(1).Name)
+               ' A file of one line: its fields all get a column.
+               File.WriteAllText(txt, "0" & vbTab & "1.5" & vbTab & "20" & vbCrLf)
+               AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
+               frm.Load_Preview()
+               Assert.Equal("20", frm.flextable(frm.flextable.Columns("3").Index, 0).Value)
                frm.Close()
            End Sub)
     End Sub
