@@ -568,12 +568,15 @@ Partial Friend Class frmDAQ_Config_8
 			
 			' Channel is snapshotted into globChannel only once per calculation session. Any edit
 			' through Validate_Renamed, Actualise_Frames or the calc checkboxes clears the flag,
-			' so the next acquisition takes a fresh copy.
+			' so the next acquisition takes a fresh copy. The readings already taken with the min
+			' and max buttons are kept in it.
 			If globFlag_Calcul_a_b = False Then
 				globFlag_Calcul_a_b = True
 				For i = 1 To DAQ.Total_NumberChannels
+                    Dim MinMax() As Double = globChannel(i).Cal_MinMax
                     globChannel(i) = CType(Channel(i).Clone(), DAQ_Misc.DAQ_Channel)
                     With globChannel(i)
+                        If MinMax IsNot Nothing Then .Cal_MinMax = MinMax
                         ' Here Actif means "selected for a and b calculation", taken from the calc
                         ' checkbox and not from the channel switch.
                         .Actif = CBool(Check_Cal_Calculation(i).CheckState)

@@ -679,6 +679,38 @@ Public Class AcquisitionTests
            End Sub)
     End Sub
 
+    ' PMD's config window: channel 1 as a length is calibrated from a run at 1 V for 0 and one at 3 V for 100 (a = 50,
+    ' b = -50), Y max typed again between the runs.
+    <Fact>
+    Public Sub PmdConfigCalibratesAChannel()
+        LogIn()
+        Board("AI 0 1 1")
+        Home("cmdPMD")
+        Dim c As frmDAQ_Config_8 = Nothing
+        Ui(Sub()
+               Forms.frmDAQ_home.cmdConfig.PerformClick()
+               c = Forms.frmDAQ_Config_8
+               c.cboType_Channel(1).SelectedItem = "length"
+               c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
+               Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
+               c.cmdCalc(0).PerformClick()
+           End Sub)
+        Pump(300)
+        Ui(Sub()
+               c.cmdCalc(0).PerformClick() : Type(c.txtCalc_a_b(1), "100")
+           End Sub)
+        Board("AI 0 1 3")
+        Ui(Sub() c.cmdCalc(1).PerformClick())
+        Pump(300)
+        Ui(Sub()
+               c.cmdCalc(1).PerformClick() : c.cmdCalc(2).PerformClick()
+               Assert.Equal(50.0, Channel(1).Cal_a, 1)
+               Assert.Equal(-50.0, Channel(1).Cal_b, 1)
+               c.Check_Cal_Calculation(1).CheckState = CheckState.Unchecked
+               c.Close()
+           End Sub)
+    End Sub
+
     ' PMD_Multi, two boards: on board 3's config window, its channel 1 as a length is calibrated from a run at 1 V for 0
     ' and one at 3 V for 100 (a = 50, b = -50) while board 0 is held at 9 V; unticking the box closes the calculation frame.
     <Fact>
