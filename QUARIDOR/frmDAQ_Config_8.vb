@@ -848,6 +848,8 @@ Partial Friend Class frmDAQ_Config_8
                                 cboUnit_Cal(Index).Text = CStr(cboUnit_Cal(Index).Items(2))
                             Case "flowrate"
                                 cboUnit_Cal(Index).Text = CStr(cboUnit_Cal(Index).Items(11))
+                            Case "mass"
+                                cboUnit_Cal(Index).Text = CStr(cboUnit_Cal(Index).Items(1))
                             Case Else
                                 cboUnit_Cal(Index).Text = CStr(cboUnit_Cal(Index).Items(0))
                         End Select
