@@ -181,6 +181,9 @@ Partial Friend Class frmDAQ_Config_8
 
         ' Channels are numbered from 1, so slot 0 of globChannel is not used.
         ReDim globChannel(DAQ.Total_NumberChannels)
+        For i = 1 To DAQ.Total_NumberChannels
+            globChannel(i).Initialize()
+        Next
 
         globFlag_Enable_Calcul = False
         globFlag_Calcul_a_b = False

@@ -680,7 +680,7 @@ Public Class AcquisitionTests
     End Sub
 
     ' PMD's config window: channel 1 as a length is calibrated from a run at 1 V for 0 and one at 3 V for 100 (a = 50,
-    ' b = -50), Y max typed again between the runs.
+    ' b = -50), Y max typed again between the runs; a calculation asked before any run does nothing.
     <Fact>
     Public Sub PmdConfigCalibratesAChannel()
         LogIn()
@@ -693,6 +693,7 @@ Public Class AcquisitionTests
                c.cboType_Channel(1).SelectedItem = "length"
                c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
                Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
+               c.cmdCalc(2).PerformClick()
                c.cmdCalc(0).PerformClick()
            End Sub)
         Pump(300)
@@ -726,6 +727,7 @@ Public Class AcquisitionTests
                c.cboType_Channel(1).SelectedItem = "length"
                c.Check_Cal_Calculation(1).CheckState = CheckState.Checked
                Type(c.txtCalc_a_b(0), "0") : Type(c.txtCalc_a_b(1), "100")
+               c.cmdCalc(2).PerformClick()
                c.cmdCalc(0).PerformClick()
            End Sub)
         Pump(300)
