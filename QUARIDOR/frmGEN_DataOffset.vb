@@ -299,7 +299,7 @@ Friend Class frmGEN_DataOffset
 
 			' Offset_SI(0) is in seconds and OA dates count days, so 3600 s adds 3600 / 86400 =
 			' 0.041667 day, one hour after the raw data start.
-			GEN_Info.Date_Temps_Zero = Date.FromOADate(GEN_Info.Date_Zero_Raw_Data.ToOADate + Date.FromOADate(Filter_Date_Debut / 86400.0#).ToOADate)
+			GEN_Info.Date_Temps_Zero = Date.FromOADate(GEN_Info.Date_Zero_Raw_Data.ToOADate + Filter_Date_Debut / 86400.0#)
 		End If
 		'=================================================================
 

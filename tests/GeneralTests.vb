@@ -454,6 +454,13 @@ Public Class GeneralTests
                Finally
                    Threading.Thread.CurrentThread.CurrentCulture = culture
                End Try
+               ' On a time graph an X shift back by less than a day moves time zero back from the raw data start.
+               GEN_Defaut.VAR_InfoGraph_EditPoints(14).UnitX_type = "time"
+               GEN_Defaut.GEN_Info.Date_Zero_Raw_Data = New Date(2024, 3, 5, 10, 30, 0)
+               frm.txt_Offset(0).Text = "-0.5" : frm.cmdCalculate.PerformClick()
+               Dim shift = GEN_Defaut.VAR_DataPoints(14).Offset_SI(0)
+               Assert.InRange(shift, -86399.0, -0.1)
+               Assert.Equal(New Date(2024, 3, 5, 10, 30, 0).AddSeconds(shift), GEN_Defaut.GEN_Info.Date_Temps_Zero, TimeSpan.FromSeconds(1))
                frm.Close()
            End Sub)
     End Sub
