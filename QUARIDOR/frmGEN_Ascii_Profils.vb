@@ -982,6 +982,8 @@ next1:
 	End Sub
 	
 	Public Sub Efface()
+        ' A grid bound to the data table is unbound first: its rows and columns cannot be cleared.
+        flextable.DataSource = Nothing
 		flextable.Rows.Clear()
         flextable.Columns.Clear()
         ' The grid is reset to the table size from GEN_Ascii_Param, with 1-based column names and

@@ -267,6 +267,9 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFormat_Number_Click(Nothing, EventArgs.Empty)
                Assert.Equal("yyyy-MM-dd", GEN_Defaut.VAR_DataPoints(3).Format_Y)
                Assert.Equal(2, GEN_Definitions.Indice)
+               ' The grid, now showing the data through its bound table, is reset to the import size.
+               frm.Efface()
+               Assert.Equal(GEN_Ascii_Param.AsciiNbCols, frm.flextable.ColumnCount)
                frm.Close()
            End Sub)
     End Sub
