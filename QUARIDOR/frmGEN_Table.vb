@@ -314,8 +314,8 @@ Friend Class frmGEN_Table
     End Sub
 
     ''' <summary>
-    ''' Only single-line header text writes labels. Field 0 is skipped and field i names column i -
-    ''' 1, so "x Time Signal" names columns 0 and 1.
+    ''' Only single-line header text writes labels. A lone field names column 0; otherwise field 0 is
+    ''' skipped and field i names column i - 1, so "x Time Signal" names columns 0 and 1.
     ''' </summary>
     Private Sub Paste2TableHeader(ByVal Data As String)
 
@@ -327,7 +327,7 @@ Friend Class frmGEN_Table
             Dim clip As String = Data
             Dim clipRows() As String = Data.Split(Microsoft.VisualBasic.vbCr)
             If clipRows(0).Contains(Microsoft.VisualBasic.vbTab) = False And clipRows.Length < 2 Then
-                .Item(curcol, currow).Value = clip 'simply add
+                .Columns(curcol).HeaderCell.Value = clip 'simply add
             Else  '2 rows or more need to be handled
 
                 'remove the extra space

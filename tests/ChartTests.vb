@@ -57,6 +57,12 @@ Public Class ChartTests
                    Assert.Equal(2 * fit.XValues(k) + 1, fit.YValues(k), 6)
                Next
                Assert.Equal({1.0, 6.0, 3.0, 13.0}, {chart.Axes.Bottom.Minimum, chart.Axes.Bottom.Maximum, chart.Axes.Left.Minimum, chart.Axes.Left.Maximum})
+               ' A table of one column whose header is a single field: the field labels the column, the value stays.
+               With GEN_TableData : .NbCol = 2 : .NbRow = 1 : .tableau = {"", vbCr & "1" & vbTab & "5"} : .header = {"", "x (cm)"} : End With
+               GEN_Affichage_Table(" table")
+               Dim t = Application.OpenForms.OfType(Of frmGEN_Table)().Last()
+               Assert.Equal({"5", "x (cm)"}, {CStr(t.flextable(0, 0).Value), CStr(t.flextable.Columns(0).HeaderCell.Value)})
+               t.Close()
            End Sub)
         CloseProject()
     End Sub
