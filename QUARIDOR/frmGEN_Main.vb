@@ -454,10 +454,13 @@ Friend Class frmGEN_Main
         UpdateMnuList()
 
         'Saves main window position in registry
-        SaveSetting(My.Application.Info.Title, "Settings_v8", "MainLeft", Me.Left)
-        SaveSetting(My.Application.Info.Title, "Settings_v8", "MainTop", Me.Top)
+        If Me.WindowState <> FormWindowState.Minimized Then
+            SaveSetting(My.Application.Info.Title, "Settings_v8", "MainLeft", Me.Left)
+            SaveSetting(My.Application.Info.Title, "Settings_v8", "MainTop", Me.Top)
+        End If
         ' Size is stored only in the normal state, so a maximized or minimized size never replaces
-        ' the restore size. Left and Top are stored in every state.
+        ' the restore size. Left and Top are stored in every state but minimized, where the window
+        ' stands off screen.
         If Me.WindowState <> FormWindowState.Minimized And Me.WindowState <> FormWindowState.Maximized Then
             SaveSetting(My.Application.Info.Title, "Settings_v8", "MainWidth", Me.Width)
             SaveSetting(My.Application.Info.Title, "Settings_v8", "MainHeight", Me.Height)
