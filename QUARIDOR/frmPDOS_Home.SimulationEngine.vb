@@ -482,7 +482,7 @@ L0:     End With
         'info global pour stopper la rotule a la fin de la premiere pulse
         Dim Cell_Vol_Solide1, Cell_Vol_Final, P_Aval_EQ As Double
         With PDOS
-            Cell_Vol_Solide1 = .Cell_Mass_Filling_SI / .Cell_Density_Filling_SI
+            If .Cell_Density_Filling_SI > 0.000000000000000000000000000001 Then Cell_Vol_Solide1 = .Cell_Mass_Filling_SI / .Cell_Density_Filling_SI
             ' Only calibration builds the step curve, and it returns before the porosity and
             ' permeability checks of the nominal branch.
             If .Manip_Calibration = False Then GoTo L1

@@ -237,6 +237,10 @@ Public Class PermeabilityTests
                    Assert.True(.Result_Pressure(10) < 0.99 * .Result_Pressure(.Result_Nb))
                    ' Graph 1 (automatic X range) shows every simulated point.
                    Assert.Equal(.Result_Nb, VAR_GraphData(1).Simulation_NbPoints)
+                   ' Calibration with no filling material (no mass, no density): the step curve has real pressures.
+                   Type(Forms.frmPDOS_Parameters.txtFillling_density, "0") : Press(Forms.frmPDOS_Home.CheckCalibration)
+                   Press(Forms.frmPDOS_Home.cmdsim)
+                   Assert.Equal(21, .Result_Nb) : Assert.False(Double.IsNaN(.Result_Pressure(21)))
                End With
            End Sub)
     End Sub
