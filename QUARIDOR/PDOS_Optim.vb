@@ -83,7 +83,7 @@ Module PDOS_Optim
             PDOS_Optim_Init() '.X_Init
             'Echange Variable & optimal entry
             PDOS_Optim_Exchange("SimtoOpt", X)
-            If Navigation.Flag_OptimStop Then GoTo Erreur
+            If Navigation.Flag_OptimStop Then GoTo Erreur_Stop
             'For Optimisation Evaluation
             Ibound = 0
             For jc = 1 To NbVar
@@ -179,16 +179,16 @@ Module PDOS_Optim
             System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
             Exit Sub
         End With
-' Reached on a user stop or a zero initial value. Writing X back keeps the displayed variables
-' consistent with the last optimiser point.
+' Reached on a user stop. Writing X back keeps the displayed variables consistent with the last
+' optimiser point.
 Erreur:
         'remise en place variable graphe
         PDOS_Optim_Exchange("OpttoVar", X)
         succes = False
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         Exit Sub
-' Any runtime error only restores the cursor. succes stays False if the error occurs after it was
-' cleared.
+' Any runtime error, or a zero initial value (X not yet filled), only restores the cursor. succes
+' stays False if the error occurs after it was cleared.
 Erreur_Stop:
         System.Windows.Forms.Cursor.Current = Windows.Forms.Cursors.Default
         Exit Sub

@@ -281,6 +281,9 @@ Public Class PermeabilityTests
                Press(h.cmdAccept) : Press(h.cmdsim)
                Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
                Assert.Equal(VAR_EditPoints(1).NbPoints, VAR_GraphData(1).EditPoints_NbPoints)
+               ' The other fit loop stops on a zero initial K (K and φ fitted) and leaves φ as it is.
+               PDOS.Adim_KH = 0 : PDOS_Boucle_Optim(False)
+               Assert.Equal(0.1, PDOS.Phi_SI, 4)
            End Sub)
     End Sub
 
