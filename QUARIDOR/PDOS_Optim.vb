@@ -778,6 +778,7 @@ Erreur_Stop:
         Call PDOS_Optim_Exchange("SimtoOpt", X_BCNLS_int)  '     Valeur initial devient 1
         ReDim X_BCNLS(X_BCNLS_int.Length - 1)
         Array.Copy(X_BCNLS_int, X_BCNLS, X_BCNLS_int.Length)
+        Array.Copy(X_BCNLS_int, X_Rc, X_BCNLS_int.Length) : PDOS_Optim_Error_Save = PDOS.Clone
         ' With a zero initial value, this jumps to the end with no message, so the saved best
         ' state is not restored.
         If Navigation.Flag_OptimStop Then NBETAN = 0 : GoTo 80
@@ -986,7 +987,7 @@ Erreur_Stop:
 
 80:
         ' result_BCNLS_3 is empty only on the zero-initial-value path. Every other path restores
-        ' the best accepted state.
+        ' the best accepted state, or the start state when none was accepted.
         If result_BCNLS_3 <> "" Then
             Call PDOS_Optim_Exchange("OpttoVar", X_Rc)
             PDOS.Error_Pext = Error_Tot_Prec_IMSL

@@ -281,6 +281,11 @@ Public Class PermeabilityTests
                Press(h.cmdAccept) : Press(h.cmdsim)
                Assert.Equal(1.0, PDOS.Result_Pressure(PDOS.Result_Nb) / pEnd, 6)
                Assert.Equal(VAR_EditPoints(1).NbPoints, VAR_GraphData(1).EditPoints_NbPoints)
+               ' Stop pressed during the fit's first simulation: the PDOS settings stay as they were.
+               Dim t As New Timer With {.Interval = 1}, vCell = PDOS.cell_vol_SI
+               AddHandler t.Tick, Sub() Press(h.cmdStop)
+               t.Start() : Press(h.cmdRun) : t.Stop()
+               Assert.Equal(vCell, PDOS.cell_vol_SI) : Assert.Equal(0.1, PDOS.Phi_SI, 4)
                ' The other fit loop stops on a zero initial K (K and φ fitted) and leaves φ as it is.
                PDOS.Adim_KH = 0 : PDOS_Boucle_Optim(False)
                Assert.Equal(0.1, PDOS.Phi_SI, 4)
