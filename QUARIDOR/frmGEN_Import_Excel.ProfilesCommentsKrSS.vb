@@ -554,6 +554,8 @@ L12:
             'Load Data
             .NbPoints = iDP
             .NbPoints_2 = iDP
+            ' The fourth column supplies saturations, not effluent volumes.
+            .CalculSat = "sat"
             ReDim .Values_DPV_SI(3, .NbPoints)
             ReDim .Values_Rate_SI(2, .NbPoints)
 
@@ -572,7 +574,6 @@ L12:
                 Qnonref = Double.Parse(dtExcelFileData.Rows(LabelLine04 + iDP - 1)(LabelColumn04).ToString)
 
                 .Values_DPV_SI(1, iDP) = Qref * Factor_Unit("pressure", .DP_U)
-                .Values_DPV_SI(2, iDP) = Qnonref * Factor_Unit("volume", .Effluent_U)
                 .Values_DPV_SI(3, iDP) = Qnonref * Factor_Unit("saturation", .Sat_U)
             Next iDP
 

@@ -518,9 +518,10 @@ Public Class AcquisitionTests
                         m("Drainage", "TPF_Flow.DisplacementType"), m("Prof", "sheet_profiles"), m("A:10", "Profile.UnitX"), m("B:10", "Profile.UnitTime"),
                         m("C:10", "Profile.UnitSaturation"), m("B:11", "Profile.Time"), m("A:12", "Profile.X"), m("B:12", "Profile.ProfileSaturation"), m("A:6", "VAR_DataPoints(10).UnitX"), m("B:6", "VAR_DataPoints(10).UnitY"), m("A:7", "VAR_DataPoints(10).X"),
                         m("B:7", "VAR_DataPoints(10).Y"), m("D:6", "TPF_flow.BlocTime_UnitTime"), m("E:6", "TPF_flow.BlocTime_UnitRate"),
-                        m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_2_SI"), m("F:7", "TPF_flow.BlocTime_3_SI")))
-        Xlsx(Path.Combine(Dir, "run2.xlsx"), Sheet("Data", {"sample", "plug B"}, {"x"}, {"x"}, {"x"}, {"time", "vol out", "", "step end", "rate 1", "rate 2"},
-                                                   {"s", "cm3", "", "min", "cm3/s", "cm3/s"}, {"60", "0.5", "", "1", "2", "3"}, {"180", "0.7", "", "3", "4", "5"}),
+                        m("D:7", "TPF_flow.BlocTime_1_NoCor_SI"), m("E:7", "TPF_flow.BlocTime_2_SI"), m("F:7", "TPF_flow.BlocTime_3_SI"),
+                        m("E:7", "KrSS.Values_Rate_SI(Qref)"), m("F:7", "KrSS.Values_Rate_SI(Qnonref)"), m("G:7", "KrSS.Values_DPV_SI(DP)"), m("H:7", "KrSS.Values_DPV_SI(Sat)")))
+        Xlsx(Path.Combine(Dir, "run2.xlsx"), Sheet("Data", {"sample", "plug B"}, {"x"}, {"x"}, {"x"}, {"time", "vol out", "", "step end", "rate 1", "rate 2", "dp", "sat"},
+                                                   {"s", "cm3", "", "min", "cm3/s", "cm3/s", "bar", "frac."}, {"60", "0.5", "", "1", "2", "3", "0.4", "0.8"}, {"180", "0.7", "", "3", "4", "5", "0.5", "0.6"}),
              Sheet("Prof", {"x"}, {"x"}, {"x"}, {"x"}, {"x"}, {"x"}, {"x"}, {"x"}, {"x"}, {"cm", "min", "%"}, {"", "1", "2"}, {"1", "50", "40"}, {"2", "60", "30"}))
         Ui(Sub()
                Dim f = ImportForm(Path.Combine(Dir, "run2.xlsx"), False)
@@ -535,6 +536,9 @@ Public Class AcquisitionTests
         Assert.Equal(0.000002, TPF_flow.BlocTime_2_SI(1), 12)
         Assert.Equal(0.000003, TPF_flow.BlocTime_3_SI(1), 12)
         Assert.Equal(120, TPF_flow.BlocTime_1_SI(2), 9)
+        ' Its KrSS table: the fourth column is a saturation, and no effluent volume is made of it.
+        Assert.Equal({0, 0.6}, {KrSS.Values_DPV_SI(2, 2), KrSS.Values_DPV_SI(3, 2)})
+        Assert.Equal("sat", KrSS.CalculSat)
         ' Its saturation profiles, placed below the Data sheet's last row, in %.
         Assert.Equal({0.5, 0.3}, {VAR_DataPoints(36).Values_Profils_Y(1, 1), VAR_DataPoints(36).Values_Profils_Y(2, 2)})
     End Sub
