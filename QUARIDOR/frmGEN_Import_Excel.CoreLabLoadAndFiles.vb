@@ -57,7 +57,8 @@ Partial Public Class frmGEN_Import_Excel
         Dim SheetDataTables As New List(Of DataTable)
 
         'get datatables for sheets
-        Call GetExcelSheetDataJallaRel(Path_ExcelFile, SheetNames, SheetDataTables)
+        Call GetExcelSheetDataJallaRel(Path_ExcelFile, SheetNames, SheetDataTables, ErMes)
+        If ErMes <> "" Then Err.Raise(vbObjectError, , ErMes)
         If SheetNames.Count = 6 Then
             ImportLog.appendLine("6 sheets where found in Excel file")
             Call UpdateTextBoxProcessLog()

@@ -13,7 +13,7 @@ Partial Public Class frmGEN_Import_Excel
     ''' Copies each sheet of the workbook, opened read-only, into its own DataTable of String
     ''' columns, appending names and tables to the caller's lists.
     ''' </summary>
-    Public Sub GetExcelSheetDataJallaRel(ByVal filePath As String, sheetNames As List(Of String), dataExcel As List(Of DataTable))
+    Public Sub GetExcelSheetDataJallaRel(ByVal filePath As String, sheetNames As List(Of String), dataExcel As List(Of DataTable), Optional ByRef ErrMessage As String = "")
 
         Dim excelApp As Microsoft.Office.Interop.Excel.Application = New Microsoft.Office.Interop.Excel.Application()
         Dim excelWorkbook As Microsoft.Office.Interop.Excel.Workbook = Nothing
@@ -88,9 +88,9 @@ Partial Public Class frmGEN_Import_Excel
 
 
         Catch ex As Exception
-            ' Failures are only written to the console; the caller keeps whatever sheets were read
-            ' so far and gets no error signal.
+            ' The caller gets the error in ErrMessage; the lists keep whatever sheets were read so far.
             Console.WriteLine("Error: " & ex.Message)
+            ErrMessage = "Error: " & ex.Message
 
         Finally
             ' Libère les ressources utilisées par Excel

@@ -575,6 +575,15 @@ Public Class AcquisitionTests
         Assert.Equal(2000 * Math.PI / 30, VAR_DataPoints(67).Values_SI(2, 2), 6)
         Assert.True(File.Exists(Path.Combine(Dir, "corelab-S1.cydx")))
         Assert.Contains("Saving QUARIDOR file", File.ReadAllText(Path.Combine(Dir, "corelab.log")))
+        ' A workbook that cannot be read is reported as a failed import.
+        File.WriteAllText(Path.Combine(Dir, "broken.xlsx"), "not a workbook")
+        Messages.Clear()
+        Ui(Sub()
+               Dim f = ImportForm(Path.Combine(Dir, "broken.xlsx"), True)
+               f.btnImport_Click(Nothing, EventArgs.Empty)
+               f.Close()
+           End Sub)
+        Assert.Contains(Messages, Function(m) m.StartsWith("Error importing Excel File"))
     End Sub
 
     Private Shared Sub ClickValve(v As Control)
