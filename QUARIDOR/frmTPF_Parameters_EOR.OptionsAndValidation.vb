@@ -336,11 +336,13 @@ Partial Friend Class frmTPF_Parameters_EOR
     ''' Reads every field of the window, not just the one that lost focus, into TPF_EOR. Each unit
     ''' text is stored first, then SI value = entered text * Factor_Unit(category, unit). For
     ''' example, text "5" with a factor of 0.01 gives 0.05. The text is converted to Double with the
-    ''' current culture's decimal separator. Empty or non-numeric text raises an error here, because
-    ''' this method has no error handling.
+    ''' current culture's decimal separator. A box holding empty or non-numeric text makes its line
+    ''' fail; On Error Resume Next skips that line, so the field keeps its stored value, which the
+    ''' refresh at the end shows again.
     ''' </summary>
     Public Sub Validate_Renamed()
 
+        On Error Resume Next
         With TPF_EOR
 
             Dim ValConvert As Double

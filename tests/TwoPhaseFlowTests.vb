@@ -604,6 +604,8 @@ Public Class TwoPhaseFlowTests
                    .cboEOR_Type.Text = "Low and high salinity"
                    .txtC_initial_Salinity.Text = "30" : .txtLS.Text = "5" : .txtHS.Text = "30"
                    .Validate_Renamed()
+                   Type(.txtLS, "") ' (a box cleared keeps its value)
+                   Assert.Equal(5, CDbl(.txtLS.Text))
                    Assert.Equal(RefFluid.Name & " Kr", .optionWeightKrRef.Text) : Assert.Equal(NonRefFluid.Name & " Kr", .optionWeightKrNonRef.Text)
                End With
                For Each i In {75, 76}
