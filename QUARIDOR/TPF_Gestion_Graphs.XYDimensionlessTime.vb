@@ -289,7 +289,8 @@ Partial Module TPF_Gestion_Graphs
                     Select Case ind
                         Case VariablesDistrib.PresCapVsSatT : kb = 49
                         Case VariablesDistrib.PresCapVsLogT : kb = 50
-                        Case VariablesDistrib.PressMultiStep_XI_time
+                        ' Pc profiles have no time list: entry 0 holds no points, so no labels are written.
+                        Case VariablesDistrib.PressMultiStep_XI_time : kb = 0
                         Case VariablesDistrib.LogFlowRateVsTime, VariablesDistrib.LogFlowRateVsTime_adim : kb = 32
                         Case VariablesDistrib.MeRelPermImbibition : kb = 38
                         Case VariablesDistrib.ICP_press To VariablesDistrib.ICP_log_press : kb = ind - 6

@@ -338,6 +338,14 @@ Public Class TwoPhaseFlowTests
                Dim total = TPF_Optim.Error_Total_SI
                Optim_Calcul_Fonction_Cout(cost)
                VAR_DataPoints(36).NbPoints = 0
+               ' Pc profiles (graph 35) have no time list: on a pore-volume axis their curves get no time labels.
+               With VAR_DataPoints(35)
+                   .NbPoints = 2 : .NbProfils = 2 : ReDim .Values_Profils_X(2, 2) : ReDim .Values_Profils_Y(2, 2) : ReDim .Values_Profils_Code(2, 2)
+               End With
+               VAR_DataPoints(3).NbPoints = 2 : ReDim VAR_DataPoints(3).Values_SI(3, 2) : VAR_DataPoints(3).Values_SI(2, 1) = 0.5 ' (2 Kr points)
+               VAR_InfoGraph_XY(35).UnitX = "adim (PoreVol)" : Indice = 35 : TPF_Calcul_GraphData_XY()
+               VAR_DataPoints(35).NbPoints = 0 : VAR_DataPoints(3).NbPoints = 0
+               Assert.Equal(0.0, GEN_GraphData_prov.EditPoints_Value(2, 1))
                Assert.Equal(0.02, F(1) ^ 2, 9)
                Assert.Equal(0.02, total, 9)
                Assert.Equal(2 * cost, total, 9)
