@@ -591,8 +591,8 @@ Partial Friend Class frmPERM_Home
          VAR_DisplayGraph_EditPoints(Indice).Visible = True
          GEN_Lance_Graph_EditPoints()
       End If
-      Indice = Indice_Back
 Fin:
+      Indice = Indice_Back
       GEN_Focus()
       PERM_Focus()
       Cursor.Current = System.Windows.Forms.Cursors.Default

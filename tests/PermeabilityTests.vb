@@ -151,6 +151,9 @@ Public Class PermeabilityTests
                Press(d.cmdValidate)
                Assert.Equal(5, Permeability.Number_Of_Points)
                Assert.Equal(5, VAR_GraphData(1).EditPoints_NbPoints)
+               ' P out made non-constant: no curve can be drawn, and graph 3 stays the current one.
+               Press(d.checkPout_Constant)
+               Assert.Equal(3, Indice)
            End Sub)
     End Sub
     ' In the table bound by a paste, a line inserted (Edit > Insert line after) and left blank is no
