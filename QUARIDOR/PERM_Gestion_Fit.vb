@@ -15,7 +15,7 @@ Module PERM_Gestion_Fit
 
         ' Fits offset, K, b and beta together in dimensionless form with the native PERMFIT
         ' routine. It then writes the results back in SI and warns for any fitted value left at a
-        ' bound.
+        ' bound, and for a fit the routine reports as failed (isev above 0).
         Dim intBothSides As Integer
         Dim intNbFittedParams As Integer    'nombre de parametres a fitter DXLAMP ou SNSQ
         Dim intM As Integer                 'nombre de points de l'exp    (doit etre >= N)
@@ -230,7 +230,9 @@ Module PERM_Gestion_Fit
                 End If
             End If
 
-            ' All bound messages are gathered into a single box.
+            If isev > 0 Then bounds_err = bounds_err & "The fit did not converge. " & vbCrLf
+
+            ' All bound and fit messages are gathered into a single box.
             If bounds_err <> "" Then
                 bounds_err = bounds_err & "Change initial values or modify units."
                 MsgBox(bounds_err)
