@@ -439,6 +439,7 @@ Hagoort_Loop:
         Dim X_Real As Double
         Dim derivee As Double
         Dim flag_ok As Boolean
+        Dim Indice_Save As Integer
 
         ' Each check below stops at the first failure and leaves its message.
         Message = "Pass"
@@ -480,6 +481,7 @@ Hagoort_Loop:
 
             'rosaire utilise pour connaitre le monotonisme de la courbe
             ' The slope is that of the production fit, read as a fraction of the mobile pore volume.
+            Indice_Save = Indice
             Indice = Hagoort_Indice
             For i_nb = 1 To .Calcul_NbPoints
                 X_Adim = (i_nb - 1) / (.Calcul_NbPoints - 1)
@@ -494,6 +496,7 @@ Hagoort_Loop:
                 End If
 
             Next i_nb
+            Indice = Indice_Save
 
         End With
     End Sub

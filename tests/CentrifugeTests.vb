@@ -246,6 +246,7 @@ Public Class CentrifugeTests
                Indice = 1 ' the curve last worked on is another one
                Forms.frmCentri_Kr_Home.cmdAnalytical_Kr.PerformClick()
                Assert.Equal({"The fit of the production curve is non monotonic and not increasing. Nothing to be done"}, Messages)
+               Assert.Equal(1, Indice) ' and that curve stays the current one
                Messages.Clear()
                Forms.frmTPF_Exper_Type.txtSatInit.Text = "1"
                Forms.frmTPF_Exper_Type.cmdValidate.PerformClick()
