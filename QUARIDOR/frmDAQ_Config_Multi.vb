@@ -31,8 +31,8 @@ Partial Friend Class frmDAQ_Config_Multi
     Public txt_Rec_Period() As TextBox
     Public txt_Rec_Time() As TextBox
 	
-	Dim lowChannel As Integer
-	Dim hiChannel As Integer
+	Dim lowChannel As Integer = 1
+	Dim hiChannel As Integer = 9
 	Dim DAQBoardNum As Integer
 	
     Private Sub frmDAQ_Config_Multi_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -184,8 +184,8 @@ Partial Friend Class frmDAQ_Config_Multi
 
         On Error GoTo L0
 
-        ' Under Option Compare Text this match ignores case. In demo mode the board number and
-        ' channel block keep their initial value of 0.
+        ' Under Option Compare Text this match ignores case. In demo mode the board number keeps
+        ' its initial 0 and the channel block its initial 1 to 9.
         If (frmDAQ_home_multi.ComboBoxDAQBoard.Text = "demo") Then Exit Sub
         ' Non-numeric text raises here and ends in the message below.
         DAQBoardNum = CInt(frmDAQ_home_multi.ComboBoxDAQBoard.Text)

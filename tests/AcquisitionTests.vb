@@ -757,6 +757,18 @@ Public Class AcquisitionTests
                c.Close()
                Forms.frmDAQ_home_multi.Close()
            End Sub)
+        ' With no board (demo), the window edits the first nine channels: row 2 ticked and named is channel 2.
+        Board()
+        Home("cmdPMD_Multi")
+        Ui(Sub()
+               Forms.frmDAQ_home_multi.cmdConfig.PerformClick()
+               c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
+               c.check_Channel(2).Checked = True : c.txtName_Channel(2).Text = "P2" : c.cmdValidate.PerformClick()
+               Assert.True(Channel(2).Actif)
+               Assert.Equal("P2", Channel(2).Name)
+               c.Close()
+               Forms.frmDAQ_home_multi.Close()
+           End Sub)
     End Sub
 
     ' PMD_Multi: board 0's and board 3's channel 9 set to "counter", one board's config window after the other: each
