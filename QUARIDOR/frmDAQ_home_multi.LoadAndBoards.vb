@@ -244,6 +244,8 @@ Partial Friend Class frmDAQ_home_multi
         If foundBoard1608FS = False Then  'if no 1608 board and no dmo board has been found
             Me.Enabled = True
             DAQ.Demo = 1
+            ' A first start with no board has no control panels yet: they are the defaults' single pair.
+            If DAQ.iDisplay_CPArray Is Nothing Then DAQ.iDisplay_CPArray = {DAQ.iDisplay_CP} : DAQ.iRecord_CPArray = {DAQ.iRecord_CP}
             ComboBoxDAQBoard.Items.Insert(0, "demo")
             MsgBox("No USB-1608FS found in system.  Please run InstaCal.", MsgBoxStyle.Critical, "No Board detected")
 

@@ -757,10 +757,13 @@ Public Class AcquisitionTests
                c.Close()
                Forms.frmDAQ_home_multi.Close()
            End Sub)
-        ' With no board (demo), the window edits the first nine channels: row 2 ticked and named is channel 2.
+        ' With no board (demo), first thing in a session (no control panels yet), the window opens on "demo" and its
+        ' config window edits the first nine channels: row 2 ticked and named is channel 2.
         Board()
+        DAQ.iDisplay_CPArray = Nothing : DAQ.iRecord_CPArray = Nothing
         Home("cmdPMD_Multi")
         Ui(Sub()
+               Assert.Equal("demo", Forms.frmDAQ_home_multi.ComboBoxDAQBoard.Text)
                Forms.frmDAQ_home_multi.cmdConfig.PerformClick()
                c = Application.OpenForms.OfType(Of frmDAQ_Config_Multi)().Last()
                c.check_Channel(2).Checked = True : c.txtName_Channel(2).Text = "P2" : c.cmdValidate.PerformClick()
