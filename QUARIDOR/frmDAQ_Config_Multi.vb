@@ -154,6 +154,9 @@ Partial Friend Class frmDAQ_Config_Multi
         Me.Height = 605
 
         ReDim globChannel(9)
+        For i = 1 To 9
+            globChannel(i).Initialize()
+        Next
 
         globFlag_Enable_Calcul = False
         globFlag_Calcul_a_b = False
@@ -528,12 +531,15 @@ L0:
 
                     ' Channel is copied into globChannel once per calibration session.
                     ' Validate_Renamed, Actualise_Frames and the calculation checkboxes clear the
-                    ' flag, so the next min or max run takes a fresh copy.
+                    ' flag, so the next min or max run takes a fresh copy. The readings already
+                    ' taken with the min and max buttons are kept in it.
                     If Not globFlag_Calcul_a_b Then
                         globFlag_Calcul_a_b = True
                         For j = 1 To 9 Step 1
+                            Dim MinMax() As Double = globChannel(j).Cal_MinMax
                             globChannel(j) = Channel(j + lowChannel - 1).Clone
                             With globChannel(j)
+                                .Cal_MinMax = MinMax
                                 .Actif = Check_Cal_Calculation(j).CheckState
                                 ' Index 8 is the value Validate_Renamed files under DAQ.iCTR. The
                                 ' copy used for analog reads falls back to 0 for anything above 7.

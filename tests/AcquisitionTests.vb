@@ -726,7 +726,8 @@ Public Class AcquisitionTests
     End Sub
 
     ' PMD_Multi, two boards: on board 3's config window, its channel 1 as a length is calibrated from a run at 1 V for 0
-    ' and one at 3 V for 100 (a = 50, b = -50) while board 0 is held at 9 V; unticking the box closes the calculation frame.
+    ' and one at 3 V for 100 (a = 50, b = -50) while board 0 is held at 9 V, Y max typed again between the runs;
+    ' unticking the box closes the calculation frame.
     <Fact>
     Public Sub MultiBoardConfigCalibratesAChannel()
         LogIn()
@@ -744,7 +745,9 @@ Public Class AcquisitionTests
                c.cmdCalc(0).PerformClick()
            End Sub)
         Pump(300)
-        Ui(Sub() c.cmdCalc(0).PerformClick())
+        Ui(Sub()
+               c.cmdCalc(0).PerformClick() : Type(c.txtCalc_a_b(1), "100")
+           End Sub)
         Board("AI 0 1 9", "AI 3 1 3")
         Ui(Sub() c.cmdCalc(1).PerformClick())
         Pump(300)
