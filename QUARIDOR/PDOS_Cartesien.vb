@@ -682,7 +682,7 @@ Module PDOS_Cartesien
                                     coeff_f(18, J \ 2) * PzMoins) *
                                     Fct_dAdP(PzMoins, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL)
 
-                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1) =
+                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 3) =
                                    RhoL * coeff_f(13, J \ 2) +
                                   coeff_f(16, J \ 2) * (coeff_f(16, J \ 2) * RhoZPlus +
                                    coeff_f(17, J \ 2) * RhoL +
@@ -692,7 +692,7 @@ Module PDOS_Cartesien
                                    coeff_f(18, J \ 2) * PzMoins) *
                                    Fct_dAdP(PzPlus, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL)
 
-                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 3) =
+                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1) =
                                   RhoL * coeff_f(7, J \ 2) +
                                  coeff_f(10, J \ 2) * (coeff_f(10, J \ 2) * RhoYPlus +
                                   coeff_f(11, J \ 2) * RhoL +

@@ -368,6 +368,18 @@ Public Class PermeabilityTests
                End With
                Assert.Equal(1.0, som(3) / som(1), 6)
                Assert.Equal(1.0, som(5) / som(1), 6)
+               ' Both phases connected, uniform pressure: the Jacobian's low-phase row of cell (1, 1, 2) holds its z-plus
+               ' neighbour two columns right of the diagonal.
+               h.cboMilieu_Model.Text = h.cboMilieu_Model.Items(1).ToString()
+               Type(h.txtKL_Initial, "0.01") : Type(h.txtEchange_Initial, "10000") : Type(h.txtFraction_Initial, "0.5")
+               Press(h.cmdsim)
+               With PDOS_Numerical
+                   Dim m = .Ndiag, jac(.P_Nb, 2 * m + 1), f(.P_Nb), c(18, .P_Nb \ 2) As Double, p = .P_Prof(1)
+                   For j = 1 To .P_Nb : .P_Prof(j) = p : PDOS_Vect_Trav(j, p) : Next
+                   Calcul_Coeff_F_cartesien(c)
+                   J_F_dble_cartesien(1, f, .P_Prof, .P_Prof, jac, som, PDOS.Adim_Echange, p, 0.05, 0.05, PDOS.Milieu_Model, c)
+                   Assert.Equal(1.0, jac(4, m + 3) / (.Vect_PDOS(4, 7) * c(13, 2)), 9)
+               End With
            End Sub)
     End Sub
     ' Save and reopen a PDOS project: K, cell volume, grains and saturation pressure come back as saved.
