@@ -712,7 +712,7 @@ Module PDOS_Cartesien
                                                 coeff_f(6, J \ 2) * PrMoins) *
                                                 Fct_dAdP(PrPlus, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL)
 
-                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2) = Tx_Echange * RhoL
+                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k) = Tx_Echange * RhoL
                                 Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 1) =
                                     RhoL * (coeff_f(2, J \ 2) +
                                      coeff_f(8, J \ 2) +

@@ -368,8 +368,8 @@ Public Class PermeabilityTests
                End With
                Assert.Equal(1.0, som(3) / som(1), 6)
                Assert.Equal(1.0, som(5) / som(1), 6)
-               ' Both phases connected, uniform pressure: the Jacobian's low-phase row of cell (1, 1, 2) holds its z-plus
-               ' neighbour two columns right of the diagonal.
+               ' Both phases connected, uniform pressure: the Jacobian's low-phase row of cell (1, 1, 2) holds its exchange
+               ' with the cell's high phase one column left of the diagonal, and its z-plus neighbour two columns right.
                h.cboMilieu_Model.Text = h.cboMilieu_Model.Items(1).ToString()
                Type(h.txtKL_Initial, "0.01") : Type(h.txtEchange_Initial, "10000") : Type(h.txtFraction_Initial, "0.5")
                Press(h.cmdsim)
@@ -379,6 +379,7 @@ Public Class PermeabilityTests
                    Calcul_Coeff_F_cartesien(c)
                    J_F_dble_cartesien(1, f, .P_Prof, .P_Prof, jac, som, PDOS.Adim_Echange, p, 0.05, 0.05, PDOS.Milieu_Model, c)
                    Assert.Equal(1.0, jac(4, m + 3) / (.Vect_PDOS(4, 7) * c(13, 2)), 9)
+                   Assert.Equal(1.0, jac(4, m) / (.Vect_PDOS(4, 7) * PDOS.Adim_Echange), 9)
                End With
            End Sub)
     End Sub
