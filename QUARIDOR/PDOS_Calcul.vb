@@ -578,8 +578,8 @@ Module PDOS_Calcul
                 .NbMaille_z = 1
                 .NbMaille_y = 1
             ElseIf GEN_Defaut.Sample.Geometrie = "OneDimentional" Then
-                If .NbMaille_z < 4 Then
-                    .NbMaille_z = 4
+                If .NbMaille_z < 6 Then
+                    .NbMaille_z = 6
                 End If
                 .NbMaille_r = 1
                 .NbMaille_y = 1
@@ -602,8 +602,8 @@ Module PDOS_Calcul
                     .NbMaille_z = .NbMaille_z + 1
                 End If
                 'QUARIDOR +++ 7.0.1.7
-                If .NbMaille_z < 4 Then
-                    .NbMaille_z = 4
+                If .NbMaille_z < 6 Then
+                    .NbMaille_z = 6
                 End If
                 'QUARIDOR +++ 7.2.1.1
                 .NbMaille_y = 1

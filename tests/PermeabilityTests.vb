@@ -341,6 +341,10 @@ Public Class PermeabilityTests
                    Assert.Equal({0.025, 0.05}, {.PDOS_Dz(1), .PDOS_Dz(2)})
                    Assert.True(.PDOS_Dz.Skip(1).Concat(.PDOS_Dr.Skip(1)).All(Function(d) d > 0))
                End With
+               ' A one-dimensional sample asked with 4 axial cells: the halved mesh still spans half the length.
+               Sample.Geometrie = "OneDimentional" : PDOS_Numerical.NbMaille_z = 4
+               PDOS_NbMailles_Proportion() : PDOS_Gestion_DrDyDz()
+               Assert.Equal(0.5, PDOS_Numerical.PDOS_Dz.Skip(1).Sum(), 9)
            End Sub)
     End Sub
     ' PDOS cube of 2 cm (rectangular, not granular, 3 cells a half side): its three faces at index 1 are alike,
