@@ -579,7 +579,7 @@ Partial Friend Class frmDAQ_Config_8
                     Dim MinMax() As Double = globChannel(i).Cal_MinMax
                     globChannel(i) = CType(Channel(i).Clone(), DAQ_Misc.DAQ_Channel)
                     With globChannel(i)
-                        If MinMax IsNot Nothing Then .Cal_MinMax = MinMax
+                        .Cal_MinMax = MinMax
                         ' Here Actif means "selected for a and b calculation", taken from the calc
                         ' checkbox and not from the channel switch.
                         .Actif = CBool(Check_Cal_Calculation(i).CheckState)
