@@ -3,6 +3,10 @@ Imports System.Windows.Forms
 Imports CalreVex
 Imports QUARIDOR
 
+' The test classes share one program's state, so they run in the order of their names, the same in every run, and not
+' in an order that xunit draws afresh for each run.
+<Assembly: TestCollectionOrderer("QUARIDOR.Tests.ClassesByName", "QUARIDOR.Tests")>
+
 ' What the tests share. Tests begin behind the licence checks: LogIn sets the logged-in state
 ' itself, as a successful server login would (nothing in the program sets it otherwise). Every
 ' form runs on one UI thread (Ui), where the message boxes the program shows are closed as they
@@ -50,7 +54,12 @@ Friend Module TestSupport
                                                                                       End SyncLock
                                                                                   End Sub
                                           ready.Set()
-                                          Application.Run()
+                                          ' Mono's message loop may throw as the run ends (a form it rebuilds for a closed MDI
+                                          ' parent): the thread then ends, and the process with it, instead of hanging.
+                                          Try
+                                              Application.Run()
+                                          Catch ex As ArgumentException
+                                          End Try
                                       End Sub)
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
@@ -138,3 +147,10 @@ Friend Module TestSupport
         t.Start()
     End Sub
 End Module
+
+Public Class ClassesByName
+    Implements ITestCollectionOrderer
+    Public Function OrderTestCollections(collections As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return collections.OrderBy(Function(c) c.DisplayName, StringComparer.Ordinal)
+    End Function
+End Class

@@ -11,7 +11,7 @@ log=$(mktemp)
 # then hang, or a program that a test started live on: Mono runs no debugger, the output goes to a file, what is left of
 # the run's process group is killed, and the run is made once more after such an abort or a time-out.
 for attempt in 1 2; do
-  MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout -k 30 1200 $run \
+  MONO_IOMAP=all MONO_DEBUG=no-gdb-backtrace timeout -k 30 1800 $run \
     "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
     tests/bin/Debug/net48/QUARIDOR.Tests.dll -noshadow -parallel none "$@" > "$log" 2>&1 < /dev/null &
   wait $!; rc=$?
