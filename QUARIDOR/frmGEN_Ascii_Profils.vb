@@ -1012,7 +1012,7 @@ next1:
 		Dim New_Saturation As Boolean = False
         Dim laEditPoints As EditPoints, Flag_Indice_Modif As Boolean
 		
-        DataPoints_sauv.Initialize()
+        DataPoints_sauv = VAR_DataPoints(frmIndex).Clone
 		On Error GoTo ErrorHandler
 		Navigation.Modif = True
 		
@@ -1251,8 +1251,8 @@ Fin:
 ErrorHandler:
 		Indice = frmIndex
 		If Flag_Indice_Modif Then
-            ' The record is replaced by a clone of DataPoints_sauv. That object holds only what
-            ' Initialize set, not the profiles loaded before.
+            ' The record is put back as it was before this load: selection, units and the profiles
+            ' loaded before.
             VAR_DataPoints(frmIndex) = DataPoints_sauv.Clone
             MsgBox("error: nonnumeric or missing data cell: (" & i & "," & j & ").")
         End If

@@ -237,6 +237,12 @@ Public Class GeneralTests
                    Assert.Equal(0.1, .Values_Profils_X(3, 2), 9)
                    Assert.Equal(21.0 * .UnitYFactor, .Values_Profils_Y(2, 2), 9)
                End With
+               ' A cell the load cannot read (a negative in brackets, as a spreadsheet shows it) leaves the profiles and selection loaded before.
+               frm.flextable(2, 2).Value = "(21)"
+               frm.cmdLoadProfils.PerformClick()
+               frm.flextable(2, 2).Value = "21"
+               Assert.Equal(4, GEN_Defaut.VAR_DataPoints(2).LastRow)
+               Assert.Equal(21.0 * GEN_Defaut.VAR_DataPoints(2).UnitYFactor, GEN_Defaut.VAR_DataPoints(2).Values_Profils_Y(2, 2), 9)
                frm.OptionTimes_Top.Checked = True
                frm.txtTimesTop_Row.Text = "1"
                frm.cboUnitTime.Text = "min"
