@@ -1291,6 +1291,7 @@ ErrorHandler:
             End Select
         End Select
         Indice_sauv = Indice
+        DataPoints_sauv = VAR_DataPoints(Indice_sauv).Clone
 
         With VAR_DataPoints(frmIndex)
 			If .TimesTop_True = True Then

@@ -251,6 +251,11 @@ Public Class GeneralTests
                    Assert.Equal(3, .NbPoints)
                    Assert.Equal(240.0, .Values_SI(2, 3), 9)
                End With
+               ' So does a time cell that is not a number, for the times.
+               frm.flextable(3, 0).Value = "x"
+               frm.cmdloadTimes.PerformClick()
+               frm.flextable(3, 0).Value = "4"
+               Assert.Equal(240.0, GEN_Defaut.VAR_DataPoints(3).Values_SI(2, 3), 9)
                ' Times given as dates, in the format typed: seconds from the first one.
                frm.cboUnitTime.Text = "date"
                frm.txtDateFormat.Text = "yyyy-MM-dd HH:mm"
