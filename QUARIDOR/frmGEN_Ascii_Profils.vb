@@ -987,12 +987,14 @@ next1:
 		flextable.Rows.Clear()
         flextable.Columns.Clear()
         ' The grid is reset to the table size from GEN_Ascii_Param, with 1-based column names and
-        ' row headers.
+        ' row headers. The columns do not sort, as in Actualise_Frames: the header click sets
+        ' ColumnHeaderSelect, which is refused while a column sorts automatically.
         flextable.ColumnCount = GEN_Ascii_Param.AsciiNbCols
         If GEN_Ascii_Param.AsciiNbRows > flextable.RowCount Then flextable.RowCount = GEN_Ascii_Param.AsciiNbRows
 		Dim i As Integer
 		For i = 1 To GEN_Ascii_Param.AsciiNbCols
             flextable.Columns.Item(i - 1).Name = i.ToString
+            flextable.Columns.Item(i - 1).SortMode = DataGridViewColumnSortMode.NotSortable
 		Next 
 		Dim j As Integer
 		
