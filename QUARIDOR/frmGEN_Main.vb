@@ -1235,6 +1235,7 @@ label_Exit:
 
         Dim grid As DataGridView
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If typeof ActiveMdiChild.ActiveControl is DataGridView then
             grid = CType(ActiveMdiChild.ActiveControl, DataGridView)
             For Each Cell As DataGridViewCell In grid.SelectedCells

@@ -666,6 +666,10 @@ Public Class GeneralTests
                Assert.Equal(2, GEN_Defaut.VAR_DataPoints(1).NbPoints)
                Assert.Equal(5.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 1), 12)
                frm.Close()
+               ' With no window open, Delete (the Delete key) does nothing.
+               For Each f In main.MdiChildren : f.Close() : Next
+               Assert.Null(main.ActiveMdiChild)
+               main.mnuEditDelete.PerformClick()
            End Sub)
     End Sub
 
