@@ -598,6 +598,7 @@ Friend Class frmGEN_Main
 
         sMsg = " ex: 0.000 or 0.00E+00"
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
 
         ' A cell being edited hands focus back to its grid, so the grid branch below is used.
         If TypeOf ActiveMdiChild.ActiveControl Is DataGridViewTextBoxEditingControl Then
