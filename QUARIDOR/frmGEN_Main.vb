@@ -1043,6 +1043,7 @@ ErrorHandler:
         Dim ctrl2 As System.Windows.Forms.TextBox
         Dim ctrl3 As System.Windows.Forms.NumericUpDown
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
         On Error GoTo label_Exit
 
 
