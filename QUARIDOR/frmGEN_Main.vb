@@ -906,6 +906,7 @@ ErrorHandler:
         Dim grid As System.Windows.Forms.DataGridView
         Dim iColCurrentCell As Integer, iRowCurrentCell As Integer, iRowLastCell As Integer, iRowInsert As Integer
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If TypeOf ActiveMdiChild.ActiveControl Is System.Windows.Forms.DataGridView Then
             grid = CType(ActiveMdiChild.ActiveControl, System.Windows.Forms.DataGridView)
             ' Rows can only be inserted next to whole selected rows. A column selection is
