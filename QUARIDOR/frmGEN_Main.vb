@@ -1254,6 +1254,7 @@ label_Exit:
         Dim grid As DataGridView, responseMessage As String
         Dim FlagRenumberRows As Boolean, FlagRenumberColumns As Boolean
 
+        If ActiveMdiChild Is Nothing Then Exit Sub
         If typeof ActiveMdiChild.ActiveControl Is DataGridView Then
             grid = CType(ActiveMdiChild.ActiveControl, DataGridView)
             FlagRenumberRows = False

@@ -666,7 +666,7 @@ Public Class GeneralTests
                Assert.Equal(2, GEN_Defaut.VAR_DataPoints(1).NbPoints)
                Assert.Equal(5.0 * Factor_Unit("flowrate", "cm3/min"), GEN_Defaut.VAR_DataPoints(1).Values_SI(1, 1), 12)
                frm.Close()
-               ' With no window open, Delete (the Delete key), Format > Number, Paste and Insert a line do nothing.
+               ' With no window open, Delete (the Delete key), Format > Number, Paste, Insert a line and Remove lines do nothing.
                For Each f In main.MdiChildren : f.Close() : Next
                Assert.Null(main.ActiveMdiChild)
                main.mnuEditDelete.PerformClick()
@@ -674,6 +674,7 @@ Public Class GeneralTests
                main.mnuFormat_Number.PerformClick()
                main.mnuEditPaste.PerformClick()
                main.MnuEditInserLignebefore.PerformClick() : main.MnuEditInserLigneafter.PerformClick()
+               main.mnuEditSupLigne.PerformClick()
            End Sub)
     End Sub
 
