@@ -304,7 +304,7 @@ label0:
 				Case "DAQ"
 					Frame_ColAnot.Visible = True
 					txtColAnot.Text = CStr(Import_Ascii.NumColAnot)
-						If Len(.Format_X) = 0 Then .Format_X = Format(Date.Now, "DD/MM/YY HH:MM:SS")
+						If Len(.Format_X) = 0 Then .Format_X = localDateTimeFormat()
 						If (.UnitX_type <> "time") Then .UnitX_type = "time"
 						lblCol_Sel_X.Text = "X" & .UnitX_type
 						lblUnit_X.Text = "X" & .UnitX_type

@@ -343,6 +343,14 @@ Public Class GeneralTests
                AnswerFileDialog(Forms.frmGEN_Main.dlgCommonDialogOpen, txt)
                frm.Load_Preview()
                Assert.Equal("20", frm.flextable(frm.flextable.Columns("3").Index, 0).Value)
+               ' Dates in X with no date format stored: the window stores a date pattern, a date written in it reads back, and validating accepts it.
+               With GEN_Defaut.Import_Ascii.Datapoints_Renamed : .Format_X = "" : .UnitX = "date" : End With
+               frm.Actualise_Frames()
+               Dim fmt = GEN_Defaut.Import_Ascii.Datapoints_Renamed.Format_X, t0 = New Date(2024, 3, 10, 14, 5, 0)
+               Assert.Equal(t0, Date.ParseExact(Format(t0, fmt), fmt, Globalization.CultureInfo.InvariantCulture))
+               SyncLock Messages : Messages.Clear() : End SyncLock
+               frm.Validate_Renamed()
+               Assert.Empty(Messages)
                frm.Close()
            End Sub)
     End Sub
