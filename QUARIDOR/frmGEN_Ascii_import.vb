@@ -336,6 +336,7 @@ label0:
 			Else
 				lblDateFormat.Visible = False
 				txtDateFormat.Visible = False
+				txtDateFormat.Text = .Format_X
 			End If
 		End With
 

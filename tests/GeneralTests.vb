@@ -352,6 +352,13 @@ Public Class GeneralTests
                frm.Validate_Renamed()
                Assert.Empty(Messages)
                frm.Close()
+               ' Picking dates for X in a window opened on minutes keeps that pattern, not the date box's designer text "d/m/yyyy hh:nn".
+               With GEN_Defaut.Import_Ascii.Datapoints_Renamed : .Format_X = "" : .UnitX = "min" : End With
+               GEN_Open_Feuilles(FORM_GEN_ASCII_IMPORT)
+               Forms.frmGEN_Ascii_import.cboUnitX.Text = "date"
+               Assert.Empty(Messages)
+               Assert.Equal(fmt, GEN_Defaut.Import_Ascii.Datapoints_Renamed.Format_X)
+               Forms.frmGEN_Ascii_import.Close()
            End Sub)
     End Sub
 
