@@ -441,7 +441,7 @@ Module PDOS_Cartesien
                                             coeff_f(6, J \ 2) * PrMoins) *
                                             Fct_dAdP(PrMoins, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH)
 
-                            Jacob(I, 2 * .NbMaille_j - 1) = RhoH * coeff_f(9, J \ 2) +
+                            Jacob(I, 2 * .NbMaille_j * .NbMaille_k - 2 * .NbMaille_k + 1) = RhoH * coeff_f(9, J \ 2) +
                                            coeff_f(12, J \ 2) * (coeff_f(10, J \ 2) * RhoYPlus +
                                             coeff_f(11, J \ 2) * RhoH +
                                             coeff_f(12, J \ 2) * RhoYMoins) +
@@ -469,7 +469,7 @@ Module PDOS_Cartesien
                                             coeff_f(18, J \ 2) * PzMoins) *
                                             Fct_dAdP(PzPlus, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH)
 
-                            Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1) =
+                            Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_k + 1) =
                                             RhoH * coeff_f(7, J \ 2) +
                                            coeff_f(10, J \ 2) * (coeff_f(10, J \ 2) * RhoYPlus +
                                             coeff_f(11, J \ 2) * RhoH +
@@ -544,7 +544,7 @@ Module PDOS_Cartesien
                             ' si nj = 1,nk=1,ni <> 1 ,ni<>nbmaille,il faut la somme de Drol,Dml,Dhol
                             If NJ = .NbMaille_j Then
                                 Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 1) = Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 1) +
-                                                                              Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1)
+                                                                              Jacob(I, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_k + 1)
                             End If
 
                             'si nj=1, nk=nbmaille,ni =ni <> 1, il faut la somme de Drol,Dmol,Ddol
@@ -663,7 +663,7 @@ Module PDOS_Cartesien
                                                 coeff_f(6, J \ 2) * PrMoins) *
                                                 Fct_dAdP(PrMoins, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL)
 
-                                Jacob(J, 2 * .NbMaille_j - 1) = RhoL * coeff_f(9, J \ 2) +
+                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k - 2 * .NbMaille_k + 1) = RhoL * coeff_f(9, J \ 2) +
                                                coeff_f(12, J \ 2) * (coeff_f(10, J \ 2) * RhoYPlus +
                                                 coeff_f(11, J \ 2) * RhoL +
                                                 coeff_f(12, J \ 2) * RhoYMoins) +
@@ -692,7 +692,7 @@ Module PDOS_Cartesien
                                    coeff_f(18, J \ 2) * PzMoins) *
                                    Fct_dAdP(PzPlus, PDOS.Adim_BL, PDOS.Adim_CL, PDOS.Adim_KL)
 
-                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1) =
+                                Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_k + 1) =
                                   RhoL * coeff_f(7, J \ 2) +
                                  coeff_f(10, J \ 2) * (coeff_f(10, J \ 2) * RhoYPlus +
                                   coeff_f(11, J \ 2) * RhoL +
@@ -758,7 +758,7 @@ Module PDOS_Cartesien
 
                                 ' si nj = 1,nk=1,ni <> 1 ,ni<>nbmaille,il faut la somme de Drol,Dml,Dhol
                                 If NJ = .NbMaille_j Then
-                                    Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 1) = Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 1) + Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_j + 1)
+                                    Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 1) = Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 1) + Jacob(J, 2 * .NbMaille_j * .NbMaille_k + 2 * .NbMaille_k + 1)
                                 End If
 
                                 'si nj=1, nk=nbmaille,ni =ni <> 1, il faut la somme de Drol,Dmol,Ddol

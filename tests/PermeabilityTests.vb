@@ -374,8 +374,10 @@ Public Class PermeabilityTests
                Assert.Equal(1.0, som(5) / som(1), 6)
                ' Both phases connected, uniform pressure: the Jacobian's low-phase row of cell (1, 1, 2) holds its exchange
                ' with the cell's high phase one column left of the diagonal, and its z-plus neighbour two columns right.
+               ' This run has 4 cells in j and 3 in k.
                h.cboMilieu_Model.Text = h.cboMilieu_Model.Items(1).ToString()
                Type(h.txtKL_Initial, "0.01") : Type(h.txtEchange_Initial, "10000") : Type(h.txtFraction_Initial, "0.5")
+               PDOS_Numerical.NbMaille_y = 8
                Press(h.cmdsim)
                With PDOS_Numerical
                    Dim m = .Ndiag, jac(.P_Nb, 2 * m + 1), f(.P_Nb), c(18, .P_Nb \ 2) As Double, p = .P_Prof(1)
@@ -384,6 +386,10 @@ Public Class PermeabilityTests
                    J_F_dble_cartesien(1, f, .P_Prof, .P_Prof, jac, som, PDOS.Adim_Echange, p, 0.05, 0.05, PDOS.Milieu_Model, c)
                    Assert.Equal(1.0, jac(4, m + 3) / (.Vect_PDOS(4, 7) * c(13, 2)), 9)
                    Assert.Equal(1.0, jac(4, m) / (.Vect_PDOS(4, 7) * PDOS.Adim_Echange), 9)
+                   ' Cell (2, 2, 2): its y-minus and y-plus neighbours sit 2·NbMaille_k columns either side of the diagonal.
+                   Dim r = 3 + 2 * .NbMaille_k + 2 * .NbMaille_j * .NbMaille_k, e = (r + 1) \ 2
+                   Assert.Equal(1.0, jac(r, m + 1 - 2 * .NbMaille_k) / (.Vect_PDOS(r, 7) * c(9, e)), 9)
+                   Assert.Equal(1.0, jac(r, m + 1 + 2 * .NbMaille_k) / (.Vect_PDOS(r, 7) * c(7, e)), 9)
                End With
            End Sub)
     End Sub
