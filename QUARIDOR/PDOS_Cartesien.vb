@@ -940,7 +940,7 @@ Module PDOS_Cartesien
                                 coeff_f(5, A) * PCentral + coeff_f(6, A) * PMoins) *
                                 Fct_dAdP(PMoins, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH)
 
-                            Jacob(A, .NbMaille_j) = rho * coeff_f(9, A) +
+                            Jacob(A, .NbMaille_j * .NbMaille_k - .NbMaille_k + 1) = rho * coeff_f(9, A) +
                                 coeff_f(12, A) * (coeff_f(10, A) * b2 + coeff_f(11, A) * rho +
                                 coeff_f(12, A) * b1) +
                                 coeff_f(12, A) * (coeff_f(10, A) * PyPlus + coeff_f(11, A) * PCentral +
@@ -965,7 +965,7 @@ Module PDOS_Cartesien
                                  coeff_f(17, A) * PCentral + coeff_f(18, A) * PzMoins) *
                                 Fct_dAdP(PzPlus, PDOS.Adim_BH, PDOS.Adim_CH, PDOS.Adim_KH)
 
-                            Jacob(A, .NbMaille_j * .NbMaille_k + .NbMaille_j + 1) =
+                            Jacob(A, .NbMaille_j * .NbMaille_k + .NbMaille_k + 1) =
                                 rho * coeff_f(7, A) +
                                 coeff_f(10, A) * (coeff_f(10, A) * b2 + coeff_f(11, A) * rho +
                                 coeff_f(12, A) * b1) +
@@ -1019,7 +1019,7 @@ Module PDOS_Cartesien
                             ' si nj = 1,nk=1,ni <> 1 ,ni<>nbmaille,il faut la somme de Drol,Dml,Dhol
                             If NJ = .NbMaille_j Then
                                 Jacob(A, .NbMaille_j * .NbMaille_k + 1) = Jacob(A, .NbMaille_j * .NbMaille_k + 1) +
-                                                                          Jacob(A, .NbMaille_j * .NbMaille_k + .NbMaille_j + 1)
+                                                                          Jacob(A, .NbMaille_j * .NbMaille_k + .NbMaille_k + 1)
                             End If
 
                             'si nj=1, nk=nbmaille,ni =ni <> 1, il faut la somme de Drol,Dmol,Ddol

@@ -386,10 +386,14 @@ Public Class PermeabilityTests
                    J_F_dble_cartesien(1, f, .P_Prof, .P_Prof, jac, som, PDOS.Adim_Echange, p, 0.05, 0.05, PDOS.Milieu_Model, c)
                    Assert.Equal(1.0, jac(4, m + 3) / (.Vect_PDOS(4, 7) * c(13, 2)), 9)
                    Assert.Equal(1.0, jac(4, m) / (.Vect_PDOS(4, 7) * PDOS.Adim_Echange), 9)
-                   ' Cell (2, 2, 2): its y-minus and y-plus neighbours sit 2·NbMaille_k columns either side of the diagonal.
-                   Dim r = 3 + 2 * .NbMaille_k + 2 * .NbMaille_j * .NbMaille_k, e = (r + 1) \ 2
+                   ' Cell (2, 2, 2): its y-minus and y-plus neighbours sit 2·NbMaille_k columns either side of the diagonal, and
+                   ' NbMaille_k columns in the single-porosity Jacobian.
+                   Dim r = 3 + 2 * .NbMaille_k + 2 * .NbMaille_j * .NbMaille_k, e = (r + 1) \ 2, js(.P_Nb \ 2, m + 1), fs(.P_Nb \ 2) As Double
                    Assert.Equal(1.0, jac(r, m + 1 - 2 * .NbMaille_k) / (.Vect_PDOS(r, 7) * c(9, e)), 9)
                    Assert.Equal(1.0, jac(r, m + 1 + 2 * .NbMaille_k) / (.Vect_PDOS(r, 7) * c(7, e)), 9)
+                   J_F_simple_cartesien(1, fs, .P_Prof, .P_Prof, js, som, p, 0.05, 0.05, "simple", c)
+                   Assert.Equal(1.0, js(e, m \ 2 + 1 - .NbMaille_k) / (.Vect_PDOS(e, 7) * c(9, e)), 9)
+                   Assert.Equal(1.0, js(e, m \ 2 + 1 + .NbMaille_k) / (.Vect_PDOS(e, 7) * c(7, e)), 9)
                End With
            End Sub)
     End Sub
