@@ -332,12 +332,11 @@ label0:
 			If .UnitX = "date" Then
 				lblDateFormat.Visible = True
 				txtDateFormat.Visible = True
-				txtDateFormat.Text = .Format_X
 			Else
 				lblDateFormat.Visible = False
 				txtDateFormat.Visible = False
-				txtDateFormat.Text = .Format_X
 			End If
+			txtDateFormat.Text = .Format_X
 		End With
 
 		' The factors are recomputed only after the unit type and unit are settled above.
