@@ -283,9 +283,7 @@ Public Class GeneralTests
                Assert.Equal(GEN_Ascii_Param.AsciiNbCols, frm.flextable.ColumnCount)
                ' A click on a column header of the reset grid selects that column.
                Dim hdr = frm.flextable.GetCellDisplayRectangle(1, -1, False)
-               For Each what In {"MouseDown", "MouseUp", "MouseClick"}
-                   GetType(DataGridView).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(frm.flextable, {New MouseEventArgs(MouseButtons.Left, 1, hdr.Left + 5, hdr.Top + 5, 0)})
-               Next
+               ClickGrid(frm.flextable, hdr.Left + 5, hdr.Top + 5)
                Assert.True(frm.flextable.Columns(1).Selected)
                frm.Close()
            End Sub)

@@ -110,7 +110,12 @@ Friend Module TestSupport
 
     ' A user's left click on a grid row's header (the table windows take it from MouseClick).
     Public Sub ClickRowHeader(grid As DataGridView, r As Integer)
-        Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, grid.GetRowDisplayRectangle(r, False).Top + 5, 0)
+        ClickGrid(grid, 5, grid.GetRowDisplayRectangle(r, False).Top + 5)
+    End Sub
+
+    ' A user's left click at a point of a grid.
+    Public Sub ClickGrid(grid As DataGridView, x As Integer, y As Integer)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
         For Each what In {"MouseDown", "MouseUp", "MouseClick"}
             GetType(DataGridView).GetMethod("On" & what, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {GetType(MouseEventArgs)}, Nothing).Invoke(grid, {e})
         Next
