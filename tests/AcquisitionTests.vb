@@ -413,7 +413,7 @@ Public Class AcquisitionTests
                Dim f = Forms.frmDarcyCap_DAQhome
                f.txtPeriod_asked.Text = "0.3" : f.txtPeriod_Record.Text = "0.3" : f.txtDAQAverage.Text = "1"
                f.cboUnit_Period.Text = "s" : f.cboUnit_Period_Record.Text = "s" : f.CheckPeriod_Average.Checked = False
-               f.cmdValidate.PerformClick()
+               f.ActiveControl = f.cmdValidate : f.cmdValidate.PerformClick() ' a user's click gives the button the focus
                Channel(1).Actif = True : Channel(1).Record = True
                f.cmdRecord_Record.PerformClick()
            End Sub)

@@ -3,9 +3,10 @@ Imports System.Windows.Forms
 Imports CalreVex
 Imports QUARIDOR
 
-' The test classes share one program's state, so they run in the order of their names, the same in every run, and not
-' in an order that xunit draws afresh for each run.
-<Assembly: TestCollectionOrderer("QUARIDOR.Tests.ClassesByName", "QUARIDOR.Tests")>
+' The tests share one program's state, so the classes, and the tests in each class, run in the order of their names, the
+' same in every run, and not in an order that xunit draws afresh for each run.
+<Assembly: TestCollectionOrderer("QUARIDOR.Tests.ByName", "QUARIDOR.Tests")>
+<Assembly: TestCaseOrderer("QUARIDOR.Tests.ByName", "QUARIDOR.Tests")>
 
 ' What the tests share. Tests begin behind the licence checks: LogIn sets the logged-in state
 ' itself, as a successful server login would (nothing in the program sets it otherwise). Every
@@ -153,9 +154,12 @@ Friend Module TestSupport
     End Sub
 End Module
 
-Public Class ClassesByName
-    Implements ITestCollectionOrderer
+Public Class ByName
+    Implements ITestCollectionOrderer, Xunit.Sdk.ITestCaseOrderer
     Public Function OrderTestCollections(collections As IEnumerable(Of Xunit.Abstractions.ITestCollection)) As IEnumerable(Of Xunit.Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
         Return collections.OrderBy(Function(c) c.DisplayName, StringComparer.Ordinal)
+    End Function
+    Public Function OrderTestCases(Of T As Xunit.Abstractions.ITestCase)(testCases As IEnumerable(Of T)) As IEnumerable(Of T) Implements Xunit.Sdk.ITestCaseOrderer.OrderTestCases
+        Return testCases.OrderBy(Function(c) c.TestMethod.Method.Name, StringComparer.Ordinal)
     End Function
 End Class
