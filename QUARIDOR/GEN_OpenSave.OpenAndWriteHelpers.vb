@@ -83,6 +83,7 @@ Partial Module GEN_OpenSave
          End If
          Navigation.DTB_ErrorFile = True
          Navigation.Flag_Stop = True
+         Navigation.Flag_OpeningProject = False
       Else
          '-----------------------------------------------
          '  VERIF CONTENU PROJET

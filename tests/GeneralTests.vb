@@ -145,6 +145,7 @@ Public Class GeneralTests
                Forms.frmGEN_Main.mnuFileOpen_Click(Nothing, EventArgs.Empty)
                Assert.Contains("notes.txt has moved or is not a valid Quaridor file", Messages)
                Assert.Equal(prj, GEN_Defaut.GEN_Info.NomProjet)
+               Assert.False(GEN_Defaut.Navigation.Flag_OpeningProject)  ' else slots 1-3 no longer take their data's X range
                GEN_Defaut.GEN_Info.HistoryFile(1) = txt                 ' the same file from the recent-files list, named
                SyncLock Messages : Messages.Clear() : End SyncLock
                Forms.frmGEN_Main.mnuHistFile_Click(Forms.frmGEN_Main._mnuHistFile_1, EventArgs.Empty)
