@@ -503,11 +503,15 @@ Public Class ModulesTests
                Dim h = Forms.frmDarcyLog_Home
                SetText(h, "txtPyc_Porosity", "0.1", "txtViscosity", "1.0", "txtNbCuttings", "10", "txtK_Initial", "0.02", "txtVG_HorsCuttings_Initial", "1000", "txtSg0_Initial", "0.995")
                h.optionNbCuttings_Count.Checked = True
+               CUT_Misc.Cuttings.Result_Nb = 0 ' no results left by an earlier test's run
                SyncLock Messages
                    Messages.Clear()
                End SyncLock
                Click(h, "cmdSimDirect")
                SetText(h, "txtSg0_Initial", "0.5")
+               For Each c In {"checkK_Fit", "checkSg0_Fit", "checkVG_HorsCuttings_Fit"}
+                   CType(h.Controls.Find(c, True)(0), CheckBox).Checked = False
+               Next
                Click(h, "cmdrun")
                Click(h, "cmdSimDirect")
                seen = Said()
